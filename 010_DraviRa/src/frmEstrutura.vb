@@ -1,0 +1,6 @@
+''' <summary>
+''' This form has no controls or code, so it shows only its caption.
+''' </summary>
+Public Class frmEstrutura
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' Empty class; INI reading and writing is done by ModIni.
+''' </summary>
+Public Class clsini
+
+
+End Class

@@ -1,0 +1,66 @@
+Partial Class frmConfig
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents Command7 As System.Windows.Forms.Button
+    Public WithEvents Image6 As System.Windows.Forms.PictureBox
+	Public WithEvents Label7 As System.Windows.Forms.Label
+	Public WithEvents Frame7 As System.Windows.Forms.GroupBox
+    Public WithEvents _SSTab1_TabPage5 As System.Windows.Forms.TabPage
+    Public WithEvents cmbVersaoVolare As System.Windows.Forms.ComboBox
+	Public WithEvents labVersaoVolare As System.Windows.Forms.Label
+	Public WithEvents labVolareLocalValor As System.Windows.Forms.Label
+	Public WithEvents labVolareLocal As System.Windows.Forms.Label
+	Public WithEvents Frame26 As System.Windows.Forms.GroupBox
+	Public WithEvents txtTaxaO As System.Windows.Forms.TextBox
+	Public WithEvents txtDiametroEletroduto As System.Windows.Forms.TextBox
+	Public WithEvents labTaxaO As System.Windows.Forms.Label
+	Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Frame20 As System.Windows.Forms.GroupBox
+    Public WithEvents cmdCorMat As System.Windows.Forms.Button
+    Public WithEvents cmdTLinMat As System.Windows.Forms.Button
+    Public WithEvents txtLayerTitMat As System.Windows.Forms.TextBox
+    Public WithEvents txtLayerBorMat As System.Windows.Forms.TextBox
+    Public WithEvents txtLayerTxtMat As System.Windows.Forms.TextBox
+    Public WithEvents txtLayerCabMat As System.Windows.Forms.TextBox
+    Public WithEvents Image7 As System.Windows.Forms.PictureBox
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents labTLinTitMat As System.Windows.Forms.Label
+    Public WithEvents labLayerMat As System.Windows.Forms.Label
+    Public WithEvents labTLinBorMat As System.Windows.Forms.Label
+    Public WithEvents labTLinTxtMat As System.Windows.Forms.Label
+    Public WithEvents labTLinCabMat As System.Windows.Forms.Label
+    Public WithEvents labCorTitMat As System.Windows.Forms.Label
+    Public WithEvents labCorBorMat As System.Windows.Forms.Label
+    Public WithEvents labCorTxtMat As System.Windows.Forms.Label
+    Public WithEvents labCorCabMat As System.Windows.Forms.Label
+    Public WithEvents Frame13 As System.Windows.Forms.GroupBox
+    Public WithEvents txtFatorM As System.Windows.Forms.TextBox
+    Public WithEvents txtTituloMat As System.Windows.Forms.TextBox
+    Public WithEvents labFatorM As System.Windows.Forms.Label
+    Public WithEvents labTituloMat As System.Windows.Forms.Label
+    Public WithEvents Frame14 As System.Windows.Forms.GroupBox
+    Public WithEvents _SSTab1_TabPage6 As System.Windows.Forms.TabPage
+    Public WithEvents cmdCorUnif As System.Windows.Forms.Button
+    Public WithEvents cmdTLinUnif As System.Windows.Forms.Button
+    Public WithEvents txtLayerUnif As System.Windows.Forms.TextBox
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Image8 As System.Windows.Forms.PictureBox
+    Public WithEvents labCorUnif As System.Windows.Forms.Label
+    Public WithEvents labLayerUnif As System.Windows.Forms.Label
+    Public WithEvents labTLinUnif As System.Windows.Forms.Label
+    Public WithEvents Frame15 As System.Windows.Forms.GroupBox
+    Public WithEvents txtTituloUnif As System.Windows.Forms.TextBox
+    Public WithEvents labTituloUnif As System.Windows.Forms.Label
+    Public WithEvents Frame16 As System.Windows.Forms.GroupBox
+    Public WithEvents Frame17 As System.Windows.Forms.GroupBox
+    Public WithEvents _SSTab1_TabPage7 As System.Windows.Forms.TabPage
+    Public WithEvents cmdCorLeg As System.Windows.Forms.Button
+    Public WithEvents cmdTLinLeg As System.Windows.Forms.Button
+    Public WithEvents txtLayerLeg As System.Windows.Forms.TextBox
+    Public WithEvents Image9 As System.Windows.Forms.PictureBox
+#End Region
+End Class

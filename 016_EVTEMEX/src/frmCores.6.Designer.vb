@@ -1,0 +1,54 @@
+Partial Friend Class frmCores
+    Inherits Form
+
+    Public WithEvents _Image1_27 As PictureBox
+    Public WithEvents _Image1_37 As PictureBox
+    Public WithEvents _Image1_47 As PictureBox
+    Public WithEvents _Image1_57 As PictureBox
+    Public WithEvents _Image1_67 As PictureBox
+    Public WithEvents _Image1_77 As PictureBox
+    Public WithEvents _Image1_87 As PictureBox
+    Public WithEvents _Image1_97 As PictureBox
+    Public WithEvents _Image1_107 As PictureBox
+    Public WithEvents _Image1_117 As PictureBox
+    Public WithEvents _Image1_127 As PictureBox
+    Public WithEvents _Image1_137 As PictureBox
+    Public WithEvents _Image1_147 As PictureBox
+    Public WithEvents _Image1_157 As PictureBox
+    Public WithEvents _Image1_167 As PictureBox
+    Public WithEvents _Image1_177 As PictureBox
+    Public WithEvents _Image1_187 As PictureBox
+    Public WithEvents _Image1_197 As PictureBox
+    Public WithEvents _Image1_207 As PictureBox
+    Public WithEvents _Image1_217 As PictureBox
+    Public WithEvents _Image1_227 As PictureBox
+    Public WithEvents _Image1_237 As PictureBox
+    Public WithEvents _Image1_247 As PictureBox
+    Public WithEvents _Image1_19 As PictureBox
+    Public WithEvents _Image1_29 As PictureBox
+    Public WithEvents _Image1_39 As PictureBox
+    Public WithEvents _Image1_49 As PictureBox
+    Public WithEvents _Image1_59 As PictureBox
+    Public WithEvents _Image1_69 As PictureBox
+    Public WithEvents _Image1_79 As PictureBox
+    Public WithEvents _Image1_89 As PictureBox
+    Public WithEvents _Image1_99 As PictureBox
+    Public WithEvents _Image1_109 As PictureBox
+    Public WithEvents _Image1_119 As PictureBox
+    Public WithEvents _Image1_129 As PictureBox
+    Public WithEvents _Image1_139 As PictureBox
+    Public WithEvents _Image1_149 As PictureBox
+    Public WithEvents _Image1_159 As PictureBox
+    Public WithEvents _Image1_169 As PictureBox
+    Public WithEvents _Image1_179 As PictureBox
+    Public WithEvents _Image1_189 As PictureBox
+    Public WithEvents _Image1_199 As PictureBox
+    Public WithEvents _Image1_209 As PictureBox
+    Public WithEvents _Image1_219 As PictureBox
+    Public WithEvents _Image1_229 As PictureBox
+    Public WithEvents _Image1_239 As PictureBox
+    Public WithEvents _Image1_249 As PictureBox
+    Public WithEvents fraPaleta As GroupBox
+    Public WithEvents _Image1_250 As PictureBox
+    Public WithEvents _Image1_251 As PictureBox
+End Class
