@@ -13,9 +13,6 @@ Imports Autodesk.AutoCAD.Colors
 
 Imports Autodesk.AutoCAD
 
-Imports Microsoft.VisualBasic
-Imports Autodesk.AutoCAD.DatabaseServices.Table
-Imports Autodesk.AutoCAD.DatabaseServices.Cell
 
 Partial Public Class LibraryTable
 

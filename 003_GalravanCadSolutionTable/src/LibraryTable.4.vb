@@ -1,6 +1,5 @@
 Imports Autodesk.AutoCAD
 Imports Autodesk.AutoCAD.ApplicationServices
-Imports Autodesk.AutoCAD.ApplicationServices.Core
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry

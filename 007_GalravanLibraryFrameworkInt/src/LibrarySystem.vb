@@ -12,7 +12,6 @@ Public Class LibrarySystem
     Private LibraryError As New LibraryError
     Private Shared mVar_NameClass As String = "LibrarySystem"
 
-    Private Declare Function GetVolumeSerialNumber Lib "kernel32.dll" Alias "GetVolumeInformationA" (ByVal lpRootPathName As String, ByVal lpVolumeNameBuffer As String, ByVal nVolumeNameSize As Long, ByVal lpVolumeSerialNumber As Long, ByVal lpMaximumComponentLength As Long, ByVal lpFileSystemFlags As Long, ByVal lpFileSystemNameBuffer As String, ByVal nFileSystemNameSize As Long) As Long
 
     Private Declare Function GetSystemDirectory Lib "kernel32" Alias "GetSystemDirectoryA" _
         (ByVal lpBuffer As String, ByVal nSize As Long) As Long

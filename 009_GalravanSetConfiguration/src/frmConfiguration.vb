@@ -25,10 +25,6 @@ Public Class frmConfiguration
     'lpFileName é o path do arquivo. P.ex.: "C:\Meu Diretório\Arquivo.ini"
 
 
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" _
-            (ByVal lpSectionName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" _
-            (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
 
     'API
     Private Declare Function LoadString Lib "user32" Alias "LoadStringA" _

@@ -33,6 +33,29 @@ Partial Public Class LibraryCad
     Implements IExtensionApplication
 
 #Region "INITIALIZE CLASS"
+    ''' <summary>
+    ''' Carregado pelo CAD: registra os menus de contexto e os eventos de documento e de comando.
+    ''' </summary>
+    Public Sub Initialize() Implements IExtensionApplication.Initialize
+        CountMenu.GALRAVAN_SubMenu_EditProp()
+        CountMenu.GALRAVAN_SubMenu_Personalizado()
+
+        AddHandler Acad.BeginQuit, AddressOf BeginQuitAcad
+        With Acad.DocumentManager
+            AddHandler .DocumentCreated, AddressOf ActivatedAcadCreated
+            AddHandler .DocumentActivated, AddressOf ActivatedAcadDocument
+            AddHandler .DocumentToBeDestroyed, AddressOf ActivatedAcadDocDestroy
+            AddHandler .DocumentDestroyed, AddressOf ActivatedAcadClosed
+            If .MdiActiveDocument IsNot Nothing Then
+                AddHandler .MdiActiveDocument.CommandWillStart, AddressOf ActivatedAcadCommandStart
+                AddHandler .MdiActiveDocument.CommandEnded, AddressOf ActivatedAcadCommandEnd
+            End If
+        End With
+    End Sub
+
+    Public Sub Terminate() Implements IExtensionApplication.Terminate
+        CountMenu.Detach()
+    End Sub
 
 #Region "CIRCUITOS AUTOMATICO"
 

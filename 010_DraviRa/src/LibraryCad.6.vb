@@ -66,7 +66,6 @@ Imports Microsoft.ReportViewer.WinForms
 Imports Galravan.Library.Component
 Imports Galravan.Library.Relato
 
-Imports System.Windows.Forms.DataVisualization.Charting
 Imports Galravan.Library.Log
 
 Imports Galravan.Library.Db.ConnMssql.Dba

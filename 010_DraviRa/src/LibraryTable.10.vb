@@ -1,14 +1,14 @@
-Imports Gssoft.Gscad.ApplicationServices.Core
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.Runtime
+Imports Autodesk.AutoCAD.ApplicationServices.Core
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.Runtime
 Imports System.Data
 Imports DraviRa.START
-Imports Gssoft.Gscad.Colors
+Imports Autodesk.AutoCAD.Colors
 Imports System.Collections.Generic
-Imports Gssoft.Gscad.GraphicsInterface
-Imports Document = Gssoft.Gscad.ApplicationServices.Document
+Imports Autodesk.AutoCAD.GraphicsInterface
+Imports Document = Autodesk.AutoCAD.ApplicationServices.Document
 
 Partial Public Class LibraryTable
 

@@ -2,15 +2,15 @@ Imports System.Xml.Serialization
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports System.ComponentModel
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.ApplicationServices.Core.Application
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.Internal
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.ApplicationServices.Core.Application
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.Internal
 Imports Microsoft.Win32
-Imports Gssoft.Gscad.Runtime
+Imports Autodesk.AutoCAD.Runtime
 
 Partial Public Class LibraryTable
 
@@ -21,7 +21,7 @@ Partial Public Class LibraryTable
     ''' </summary>
     Function PrintLayout4_NoFormat(ArrayTextInsert)
 
-        Dim acDoc As Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Dim acDoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
         Dim acCurDb As Database = acDoc.Database
         Dim ed As Editor = acDoc.Editor
 
@@ -46,7 +46,7 @@ Partial Public Class LibraryTable
 
             ' Layer 0 is made current before the table is created, so the new table is placed on
             ' layer 0.
-            Gssoft.Gscad.ApplicationServices.Core.Application.SetSystemVariable("CLAYER", "0")
+            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CLAYER", "0")
 
             Using tr As Transaction = acDoc.TransactionManager.StartTransaction()
 
@@ -326,12 +326,12 @@ Partial Public Class LibraryTable
 
                     Dim HandleTable As String = tb.Handle.ToString
 
-                    If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
-                        Escala = Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
+                    If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
+                        Escala = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
                     End If
 
-                    If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
-                        Escala2 = Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")
+                    If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
+                        Escala2 = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")
                     End If
 
                     ' The factor is USERR2 times USERR3, e.g. 50 * 0.02 = 1. A zero product
@@ -381,7 +381,7 @@ Partial Public Class LibraryTable
 
         Try
 
-            Dim acDoc As Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+            Dim acDoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
             Dim acCurDb As Database = acDoc.Database
 
             Using acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
@@ -405,7 +405,7 @@ Partial Public Class LibraryTable
 
             Return ArrayStyleReturn
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
 
             Return Nothing
 
@@ -420,7 +420,7 @@ Partial Public Class LibraryTable
     <LispFunctionAttribute("Fontes")>
     Public Function ValidateFontsCad(ByVal Rbf As ResultBuffer) As ResultBuffer
 
-        Dim acActiveDocument As Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Dim acActiveDocument As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
         Dim acDatabase As Database = acActiveDocument.Database
 
         ' The transaction is started outside the Using block but is still disposed when the Using
@@ -464,7 +464,7 @@ Partial Public Class LibraryTable
 
             End Using
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
 
             ' Only CAD runtime exceptions are caught here; other exception types pass to the
             ' caller.

@@ -1,15 +1,15 @@
 Imports System.Data.OleDb
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.DatabaseServices.SymbolTable
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.Runtime
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.EditorInput
-Imports Application = Gssoft.Gscad.ApplicationServices.Core.Application
-Imports Document = Gssoft.Gscad.ApplicationServices.Document
-Imports DBObject = Gssoft.Gscad.DatabaseServices.DBObject
-Imports PromptResult = Gssoft.Gscad.EditorInput.PromptResult
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.DatabaseServices.SymbolTable
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.Runtime
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.EditorInput
+Imports Application = Autodesk.AutoCAD.ApplicationServices.Core.Application
+Imports Document = Autodesk.AutoCAD.ApplicationServices.Document
+Imports DBObject = Autodesk.AutoCAD.DatabaseServices.DBObject
+Imports PromptResult = Autodesk.AutoCAD.EditorInput.PromptResult
 
 Partial Public Class LibraryTable
 
@@ -231,7 +231,7 @@ Partial Public Class LibraryTable
         dblLeft0Margin(0) = 0
         dblLeft0Margin(1) = 0
         dblLeft0Margin(2) = 0
-        thisMText = Gssoft.Gscad.ApplicationServices.Application.AcadApplication.ModelSpace.AddMText(dblLeft0Margin, 0, "")
+        thisMText = Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication.ModelSpace.AddMText(dblLeft0Margin, 0, "")
         thisMText.Visible = False
         Dim ColWidths() As Double
         ReDim ColWidths(acTable.Columns.Count)

@@ -1,9 +1,9 @@
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.Runtime
-Imports Application = Gssoft.Gscad.ApplicationServices.Core.Application
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.Runtime
+Imports Application = Autodesk.AutoCAD.ApplicationServices.Core.Application
 
 Partial Public Class LibraryTable
 
@@ -271,7 +271,7 @@ Partial Public Class LibraryTable
                 Case Else
 
             End Select
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ' Only CAD runtime exceptions are caught here, and any other exception leaves this
             ' command.
             MsgBox("Restrição de atualização de tabela - " & ex.Message, vbInformation, "Restrição de atualização")

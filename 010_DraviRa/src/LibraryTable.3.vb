@@ -1,15 +1,15 @@
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.Geometry
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.Geometry
 
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.Runtime
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.Runtime
 
-Imports GsApp = Gssoft.Gscad.ApplicationServices
-Imports GsDb = Gssoft.Gscad.DatabaseServices
-Imports GsGe = Gssoft.Gscad.Geometry
-Imports GsRx = Gssoft.Gscad.Runtime
+Imports GsApp = Autodesk.AutoCAD.ApplicationServices
+Imports GsDb = Autodesk.AutoCAD.DatabaseServices
+Imports GsGe = Autodesk.AutoCAD.Geometry
+Imports GsRx = Autodesk.AutoCAD.Runtime
 
 Partial Public Class LibraryTable
 
@@ -24,7 +24,7 @@ Partial Public Class LibraryTable
                                               ByVal Y As Double, _
                                               ByVal Z As Double) As Object
         '*-----------------------------------------------------------------------------3
-        Dim Db As Database = Gssoft.Gscad.DatabaseServices.HostApplicationServices.WorkingDatabase
+        Dim Db As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
         Dim linhaselecionada As Byte
         Dim contcollunm As Double = 0.0
         Dim controw As Double = 0.0
@@ -78,7 +78,7 @@ Partial Public Class LibraryTable
                 Dim _Color__ As Color
                 ' CShort throws if the configured value is not numeric. The value is taken as an
                 ' ACI colour index.
-                _Color__ = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, CShort(BordaTabela_PrintRelatorio1))
+                _Color__ = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, CShort(BordaTabela_PrintRelatorio1))
                 Dim bord As CellBorder
                 ' Setting the colour through Cells.Borders applies it to that edge of every cell
                 ' in the table.
@@ -219,7 +219,7 @@ Partial Public Class LibraryTable
                 returnhandle = table.Handle.ToString()
             End Using
             Return CStr(returnhandle)
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Restrição de inserção - " & ex.Message & " - Inserção de tabela", MsgBoxStyle.Information, "Restrição de inserção")
             Return Nothing
         End Try
@@ -257,7 +257,7 @@ Partial Public Class LibraryTable
     ''' </summary>
     Public Sub FormatarTabela_Legenda1(ByVal ArrayLayoutTabela As ArrayList, ByVal ArrayInfoTexto As Object)
 
-        Dim Db As Database = Gssoft.Gscad.DatabaseServices.HostApplicationServices.WorkingDatabase
+        Dim Db As Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
         Dim linhaselecionada As Byte
         Dim contcollunm As Double = 0.0
         Dim controw As Double = 0.0
@@ -298,7 +298,7 @@ Partial Public Class LibraryTable
             '*Fixando bored 
             If BordaTabela_PrintRelatorio1 = "" Then BordaTabela_PrintRelatorio1 = "7"
             Dim _Color__ As Color
-            _Color__ = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, CShort(BordaTabela_PrintRelatorio1))
+            _Color__ = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, CShort(BordaTabela_PrintRelatorio1))
             Dim bord As CellBorder
             bord = table.Cells.Borders.Left
             bord.Color = _Color__
@@ -361,7 +361,7 @@ Partial Public Class LibraryTable
             If LarguraColuna_PrintRelatorio1 = "" Then LarguraColuna_PrintRelatorio1 = "60"
             ' CShort throws on non-numeric configured colours. Empty values have already been
             ' replaced by defaults above.
-            table.Cells(0, 0).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, CShort(ForeColor_PrintRelatorio1_Titulo))
+            table.Cells(0, 0).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, CShort(ForeColor_PrintRelatorio1_Titulo))
 
             'Fixando a cor do fundo
             table.Cells(0, 0).BackgroundColor = Color.FromColorIndex(ColorMethod.ByAci, CShort(BackGroundColor_PrintRelatorio1_Titulo))

@@ -10,7 +10,7 @@ Partial Public Class LibraryTable
     ''' </summary>
     Public Sub FormatarTabela_Layout1_Original(ByVal ArrayLayoutTabela As ArrayList, ByVal ArrayInfoTexto As Object)
 
-        Dim db As Gssoft.Gscad.DatabaseServices.Database = Gssoft.Gscad.DatabaseServices.HostApplicationServices.WorkingDatabase
+        Dim db As Autodesk.AutoCAD.DatabaseServices.Database = Autodesk.AutoCAD.DatabaseServices.HostApplicationServices.WorkingDatabase
         Dim linhas, colunas As Double
         Dim qtdColunas, rowiCount, columnCount As Byte
         linhas = 0
@@ -79,8 +79,8 @@ Partial Public Class LibraryTable
 
             Dim mtxt As String
             Dim arrayEstiloTabela As ArrayList = New ArrayList
-            Dim cadDoc As Gssoft.Gscad.ApplicationServices.Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
-            Dim Ed As Gssoft.Gscad.EditorInput.Editor = cadDoc.Editor
+            Dim cadDoc As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+            Dim Ed As Autodesk.AutoCAD.EditorInput.Editor = cadDoc.Editor
 
 
             arrayEstiloTabela = ReturnArrayStyle()
@@ -110,15 +110,15 @@ Partial Public Class LibraryTable
                 _Estilo_PrintRelatorio1_Corpo = ""
             End If
 
-            Using transaction As Gssoft.Gscad.DatabaseServices.Transaction = db.TransactionManager.StartTransaction
+            Using transaction As Autodesk.AutoCAD.DatabaseServices.Transaction = db.TransactionManager.StartTransaction
 
-                Dim blockTable As Gssoft.Gscad.DatabaseServices.BlockTable
-                blockTable = transaction.GetObject(db.BlockTableId, Gssoft.Gscad.DatabaseServices.OpenMode.ForRead)
+                Dim blockTable As Autodesk.AutoCAD.DatabaseServices.BlockTable
+                blockTable = transaction.GetObject(db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
 
-                Dim blockTableRecord As Gssoft.Gscad.DatabaseServices.BlockTableRecord
-                blockTableRecord = transaction.GetObject(blockTable(Gssoft.Gscad.DatabaseServices.BlockTableRecord.ModelSpace), Gssoft.Gscad.DatabaseServices.OpenMode.ForWrite)
+                Dim blockTableRecord As Autodesk.AutoCAD.DatabaseServices.BlockTableRecord
+                blockTableRecord = transaction.GetObject(blockTable(Autodesk.AutoCAD.DatabaseServices.BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
 
-                Dim table As Gssoft.Gscad.DatabaseServices.Table = New Gssoft.Gscad.DatabaseServices.Table
+                Dim table As Autodesk.AutoCAD.DatabaseServices.Table = New Autodesk.AutoCAD.DatabaseServices.Table
                 table.TableStyle = db.Tablestyle
 
                 '//************************************************************************
@@ -153,9 +153,9 @@ Partial Public Class LibraryTable
 
                 ' The border value is an ACI colour index, with 7 used when the setting is empty
                 ' or non-numeric.
-                Dim _bordaLineWeight As Gssoft.Gscad.Colors.Color = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, CShort(_bordaTabela_PrintRelatorio1))
+                Dim _bordaLineWeight As Autodesk.AutoCAD.Colors.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, CShort(_bordaTabela_PrintRelatorio1))
 
-                Dim borderBottom As Gssoft.Gscad.DatabaseServices.CellBorder = table.Cells.Borders.Left
+                Dim borderBottom As Autodesk.AutoCAD.DatabaseServices.CellBorder = table.Cells.Borders.Left
                 borderBottom.Color = _bordaLineWeight
                 borderBottom = table.Cells.Borders.Right
                 borderBottom.Color = _bordaLineWeight
@@ -167,7 +167,7 @@ Partial Public Class LibraryTable
 
                 linhas = linhas + 1
                 '// ****************** INSERE O TITULO
-                Dim ActualHeight = New Gssoft.Gscad.DatabaseServices.MText()
+                Dim ActualHeight = New Autodesk.AutoCAD.DatabaseServices.MText()
                 Dim rowIndice As Double = 0
 
                 ' This measures the title cell text as it stands before the title is written
@@ -190,7 +190,7 @@ Partial Public Class LibraryTable
                 table.Cells(0, 0).TextHeight = CDbl(_txtHeightT)
 
                 Dim _textStyle As String = _Estilo_PrintRelatorio1_Titulo
-                Dim oTextStyleTable As Gssoft.Gscad.DatabaseServices.TextStyleTable = transaction.GetObject(db.TextStyleTableId, Gssoft.Gscad.DatabaseServices.OpenMode.ForRead)
+                Dim oTextStyleTable As Autodesk.AutoCAD.DatabaseServices.TextStyleTable = transaction.GetObject(db.TextStyleTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
 
                 If _textStyle = "" Then
                     _textStyle = "Standard"
@@ -202,7 +202,7 @@ Partial Public Class LibraryTable
                         Ed.WriteMessage("Estilo padrão foi selecionado para a tabela - " & Estilo_PrintRelatorio1_Padrao & vbNewLine)
                         table.Cells(0, 0).Contents.Item(0).TextStyleId = oTextStyleTable.Item(Estilo_PrintRelatorio1_Padrao)
                     Else
-                        Dim oCellTextStyle As Gssoft.Gscad.DatabaseServices.ObjectId = oTextStyleTable.Item(_textStyle)
+                        Dim oCellTextStyle As Autodesk.AutoCAD.DatabaseServices.ObjectId = oTextStyleTable.Item(_textStyle)
                         table.Cells(0, 0).Contents.Item(0).TextStyleId = oCellTextStyle
 
                     End If
@@ -212,12 +212,12 @@ Partial Public Class LibraryTable
                     _textStyle = "Standard"
                 End If
 
-                Dim oCellTextStyle2 As Gssoft.Gscad.DatabaseServices.ObjectId = oTextStyleTable.Item(_textStyle)
+                Dim oCellTextStyle2 As Autodesk.AutoCAD.DatabaseServices.ObjectId = oTextStyleTable.Item(_textStyle)
 
                 ' The title is the part of the first entry before the first "|". For example,
                 ' "Cabos|123" gives "Cabos". An entry with no "|" is used whole.
                 table.Cells(0, 0).TextString = ArrayInfoTexto(0).ToString.Split("|")(0).ToString()
-                table.Cells(0, 0).Alignment = Gssoft.Gscad.DatabaseServices.CellAlignment.MiddleCenter
+                table.Cells(0, 0).Alignment = Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleCenter
 
                 ' This removes the second column, leaving a single column whose width is set from
                 ' LarguraColuna_PrintRelatorio1.
@@ -228,10 +228,10 @@ Partial Public Class LibraryTable
                 table.Cells(2, 0).TextHeight = CDbl(_txtHeightC)
                 Dim indexArray As Int16 = 0
 
-                Dim PP1 As Gssoft.Gscad.EditorInput.PromptPointResult = Ed.GetPoint("\nSelecione o ponto de inserção da tabela : ")
+                Dim PP1 As Autodesk.AutoCAD.EditorInput.PromptPointResult = Ed.GetPoint("\nSelecione o ponto de inserção da tabela : ")
                 ' On cancel the method returns before Commit. The Using block then disposes the
                 ' transaction, so nothing is added to the drawing.
-                If PP1.Status = Gssoft.Gscad.EditorInput.PromptStatus.OK Then
+                If PP1.Status = Autodesk.AutoCAD.EditorInput.PromptStatus.OK Then
                     table.Position = PP1.Value
                 Else
                     Ed.WriteMessage("Comando cancelado pelo usuário...")
@@ -241,7 +241,7 @@ Partial Public Class LibraryTable
                 table.Cells(1, 0).TextHeight = CDbl(_txtHeightT)
 
 
-                table.Cells(1, 0).Alignment = Gssoft.Gscad.DatabaseServices.CellAlignment.TopLeft
+                table.Cells(1, 0).Alignment = Autodesk.AutoCAD.DatabaseServices.CellAlignment.TopLeft
                 _textStyle = _Estilo_PrintRelatorio1_Corpo
 
                 If _textStyle = "" Then
@@ -253,7 +253,7 @@ Partial Public Class LibraryTable
                         Ed.WriteMessage("Estilo padrão foi selecionado para a tabela - " & Estilo_PrintRelatorio1_Padrao & vbNewLine)
                         table.Cells(1, 0).Contents.Item(0).TextStyleId = oTextStyleTable.Item(Estilo_PrintRelatorio1_Padrao)
                     Else
-                        Dim oCellTextStyle As Gssoft.Gscad.DatabaseServices.ObjectId = oTextStyleTable.Item(_textStyle)
+                        Dim oCellTextStyle As Autodesk.AutoCAD.DatabaseServices.ObjectId = oTextStyleTable.Item(_textStyle)
                         table.Cells(1, 0).Contents.Item(0).TextStyleId = oCellTextStyle
                     End If
                 End If
@@ -270,7 +270,7 @@ Partial Public Class LibraryTable
                 Next
 
 
-                Dim ActualHeight_item = New Gssoft.Gscad.DatabaseServices.MText()
+                Dim ActualHeight_item = New Autodesk.AutoCAD.DatabaseServices.MText()
                 Dim rowIndice_item As Double = 0
 
                 '//***** FORMATAÇÃO DAS COLUNAS
@@ -286,10 +286,10 @@ Partial Public Class LibraryTable
 
 
                 '// linha do campo 1
-                table.Cells(0, 0).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, CShort(_foreColor_PrintRelatorio1_Titulo))
+                table.Cells(0, 0).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, CShort(_foreColor_PrintRelatorio1_Titulo))
                 ' A value of "none", in any letter case, leaves the title background unset.
                 If _backGroundColor_PrintRelatorio1_Titulo.ToLower <> "none".ToLower Then
-                    table.Cells(0, 0).BackgroundColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, CShort(_backGroundColor_PrintRelatorio1_Titulo))
+                    table.Cells(0, 0).BackgroundColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, CShort(_backGroundColor_PrintRelatorio1_Titulo))
                 End If
 
                 table.Columns(0).Width = CDbl(_largura_PrintRelatorio1)
@@ -327,12 +327,12 @@ Partial Public Class LibraryTable
                 Handle_Id = table.Handle.ToString()
 
                 ' A system variable that does not read as numeric keeps the value 1.
-                If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
-                    USERR2 = CDbl(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2"))
+                If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
+                    USERR2 = CDbl(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2"))
                 End If
 
-                If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
-                    USERR3 = CDbl(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3"))
+                If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
+                    USERR3 = CDbl(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3"))
                 End If
 
                 ' Worked example: USERR2 = 2 and USERR3 = 50 give a scale factor of 100. A zero
@@ -356,7 +356,7 @@ Partial Public Class LibraryTable
             End Using
 
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ' Only GstarCAD runtime exceptions are caught here. Other exception types propagate to
             ' the caller.
             MsgBox("Restrição de impressão de tabela - " & ex.Message & ". Caso persista a mensagem entre em contato com nosso suporte técnico.", MsgBoxStyle.Information, "Restrição de impressão")

@@ -1,8 +1,8 @@
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.EditorInput
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.EditorInput
 Imports System.Data.SqlClient
 
 Partial Public Class LibraryTable
@@ -21,7 +21,7 @@ Partial Public Class LibraryTable
     Public Sub FormatarTabela_Layout1(ByVal ArrayLayoutTabela As ArrayList, ByVal ArrayInfoTexto As Object)
 
         ' Declara um objeto de direto para banco de dados.
-        Dim oDb As Gssoft.Gscad.DatabaseServices.Database
+        Dim oDb As Autodesk.AutoCAD.DatabaseServices.Database
         ' Pega a referencia do banco de dados ativo.
         oDb = HostApplicationServices.WorkingDatabase
 
@@ -101,7 +101,7 @@ Partial Public Class LibraryTable
             'Verifica se os estilos existem
             Dim Estilos As New ArrayList()
 
-            Dim Dwg As Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+            Dim Dwg As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
             Dim ed As Editor = Dwg.Editor
 
             Estilos = ReturnArrayStyle()
@@ -134,7 +134,7 @@ Partial Public Class LibraryTable
                 Dim acBlkTblRec As BlockTableRecord = acTrans.GetObject _
                     (acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
-                Dim MTextTable As New Gssoft.Gscad.DatabaseServices.Table()
+                Dim MTextTable As New Autodesk.AutoCAD.DatabaseServices.Table()
 
                 MTextTable.TableStyle = oDb.Tablestyle
 
@@ -165,7 +165,7 @@ Partial Public Class LibraryTable
                 Dim cb As CellBorder
 
                 'Pega a cor da borda da tabela
-                Dim CorBorda As Gssoft.Gscad.Colors.Color = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, EspessuraBorda)
+                Dim CorBorda As Autodesk.AutoCAD.Colors.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, EspessuraBorda)
 
                 cb = MTextTable.Cells.Borders.Left
                 cb.Color = CorBorda
@@ -190,7 +190,7 @@ Partial Public Class LibraryTable
                 ' Inserindo o Título
                 Linha += 1
 
-                Dim TitleText As New Gssoft.Gscad.DatabaseServices.MText
+                Dim TitleText As New Autodesk.AutoCAD.DatabaseServices.MText
                 Dim TextHeightTitleText As Double = 0
 
                 TitleText.Contents = MTextTable.Cells(0, 0).TextString
@@ -208,8 +208,8 @@ Partial Public Class LibraryTable
                 ' Coloquei uma condição para verificar se existe o
                 ' estilo, senão existir ele não muda o estilo.
                 Dim EstiloTitulo As String = EstiloPrintRelatorio1_Titulo
-                Dim TextStyleTable2 As Gssoft.Gscad.DatabaseServices.TextStyleTable
-                Dim TextStyleId2 As Gssoft.Gscad.DatabaseServices.ObjectId
+                Dim TextStyleTable2 As Autodesk.AutoCAD.DatabaseServices.TextStyleTable
+                Dim TextStyleId2 As Autodesk.AutoCAD.DatabaseServices.ObjectId
 
                 TextStyleTable2 = acTrans.GetObject(oDb.TextStyleTableId, OpenMode.ForRead)
 
@@ -263,7 +263,7 @@ Partial Public Class LibraryTable
                 prPoint = ed.GetPoint("\nSelecione o ponto de inserção da tabela : ")
 
                 'se a opção escolhida foi um ponto, faz a ação
-                If prPoint.Status = Gssoft.Gscad.EditorInput.PromptStatus.OK Then
+                If prPoint.Status = Autodesk.AutoCAD.EditorInput.PromptStatus.OK Then
                     centerPoint = prPoint.Value
                     'já a opção avesso, exibe o texto falado e finaliza a rotina
                 Else
@@ -307,7 +307,7 @@ Partial Public Class LibraryTable
                 Next
 
 
-                Dim TextoTabela As New Gssoft.Gscad.DatabaseServices.MText
+                Dim TextoTabela As New Autodesk.AutoCAD.DatabaseServices.MText
                 Dim TextHeightFeature As Double = 0
 
                 If CorTextoTitulo = "" Then
@@ -324,14 +324,14 @@ Partial Public Class LibraryTable
 
 
                 'Insere a cor do texto titulo
-                MTextTable.Cells.Item(0, 0).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, CorTextoTitulo)
+                MTextTable.Cells.Item(0, 0).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, CorTextoTitulo)
 
                 'Insere a cor do texto do estado ativo
-                MTextTable.Cells.Item(1, 0).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, CorTextoTitulo)
+                MTextTable.Cells.Item(1, 0).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, CorTextoTitulo)
 
                 'Insere a cor do fundo titulo
                 If CorBackTitulo.ToLower <> "none".ToLower Then
-                    MTextTable.Cells.Item(0, 0).BackgroundColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, CorBackTitulo)
+                    MTextTable.Cells.Item(0, 0).BackgroundColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, CorBackTitulo)
                 End If
 
                 'Teste largura Coluna
@@ -366,12 +366,12 @@ Partial Public Class LibraryTable
 
                 ' A non-numeric value leaves the factor at 1, so the product depends only on the
                 ' other variable.
-                If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
-                    ScaleOnTextValueUserR2 = CDbl(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2"))
+                If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
+                    ScaleOnTextValueUserR2 = CDbl(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2"))
                 End If
 
-                If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
-                    ScaleOnTextValueUserR3 = CDbl(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3"))
+                If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
+                    ScaleOnTextValueUserR3 = CDbl(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3"))
                 End If
 
                 ' The scale factor is USERR2 times USERR3. For example 50 * 0.02 = 1, and 100 *
@@ -400,7 +400,7 @@ Partial Public Class LibraryTable
 
             End Using
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ' Only runtime exceptions from the drawing API are caught here. Any other exception
             ' propagates to the caller.
             MsgBox("Restrição de impressão de tabela - " & ex.Message & ". Caso persista a mensagem entre em contato com nosso suporte técnico.", MsgBoxStyle.Information, "Restrição de impressão")

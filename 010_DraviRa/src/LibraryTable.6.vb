@@ -1,13 +1,13 @@
 Imports Galravan.Library.Component
 Imports Galravan.Library.Db
 Imports Galravan.Library.Log
-Imports Gssoft.Gscad
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.Runtime
+Imports Autodesk.AutoCAD
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.Runtime
 
 Partial Public Class LibraryTable
 

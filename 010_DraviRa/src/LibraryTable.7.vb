@@ -1,12 +1,12 @@
-Imports Gssoft.Gscad.ApplicationServices
+Imports Autodesk.AutoCAD.ApplicationServices
 Imports System.Data.OleDb
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.Runtime
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.EditorInput
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Runtime
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.EditorInput
 Imports System.ComponentModel
-Imports Gssoft.Gscad.Windows
+Imports Autodesk.AutoCAD.Windows
 Imports System.Windows.Forms
 
 Partial Public Class LibraryTable
@@ -516,7 +516,7 @@ Partial Public Class LibraryTable
             End Using
 
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ' Only CAD runtime exceptions are reported here. Other exceptions reach the caller.
             MsgBox("Restrição ao imprimir as informações relacionadas aos dados - " & ex.Message, MsgBoxStyle.Information, "Restrição de impressão")
         End Try

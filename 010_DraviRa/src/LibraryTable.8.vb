@@ -1,8 +1,8 @@
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.ApplicationServices.Core
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.Colors
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.ApplicationServices.Core
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.Colors
 Imports Component_Library
 
 Partial Public Class LibraryTable
@@ -15,7 +15,7 @@ Partial Public Class LibraryTable
 
         Try
             Dim acDb As Database = HostApplicationServices.WorkingDatabase
-            Dim acDoc As Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+            Dim acDoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
             Dim AppInstall As String = GetAppInstall()
             Dim LigInsert As Double = 0
             Dim ColInsert As Double = 0
@@ -120,7 +120,7 @@ Partial Public Class LibraryTable
                     End If
                     ' An empty or non-numeric border setting falls back to ACI 7 before the string
                     ' is used as a colour index.
-                    Dim bc As Gssoft.Gscad.Colors.Color = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, BordaTabela)
+                    Dim bc As Autodesk.AutoCAD.Colors.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, BordaTabela)
                     cellBorder = y.Cells.Borders.Left
                     cellBorder.Color = bc
                     cellBorder = y.Cells.Borders.Right
@@ -427,10 +427,10 @@ Partial Public Class LibraryTable
                     If BackGroundColor_PrintRelatorio5_Cabecalho = "" Then BackGroundColor_PrintRelatorio5_Cabecalho = "142"
                     If LarguraColuna_PrintRelatorio5 = "" Then LarguraColuna_PrintRelatorio5 = "60"
 
-                    y.Cells(0, 0).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, ForeColor_PrintRelatorio5_Titulo)
+                    y.Cells(0, 0).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, ForeColor_PrintRelatorio5_Titulo)
                     ' The value "none", in any letter case, leaves the title background unset.
                     If BackGroundColor_PrintRelatorio5_Titulo.ToLower() <> "none".ToLower() Then
-                        y.Cells(0, 0).BackgroundColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, BackGroundColor_PrintRelatorio5_Titulo)
+                        y.Cells(0, 0).BackgroundColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, BackGroundColor_PrintRelatorio5_Titulo)
                     End If
 
                     Dim ContadorLinhas As Integer = 1
@@ -455,7 +455,7 @@ Partial Public Class LibraryTable
                             h = MText_Coluna.ActualHeight * AlturaTabela
 
                             If iCol = 1 Then
-                                y.Cells(1, iRow).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, 1)
+                                y.Cells(1, iRow).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, 1)
                             End If
 
                             If h2 < y.Cells(iCol, iRow).TextString.Length Then
@@ -466,12 +466,12 @@ Partial Public Class LibraryTable
                         If HabilitarRotacao = "T" Then
                             MText_Coluna.Rotation = 90
                         End If
-                        y.Cells(1, iRow).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, ForeColor_PrintRelatorio5_Cabecalho)
+                        y.Cells(1, iRow).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, ForeColor_PrintRelatorio5_Cabecalho)
 
                         ' The value "none", in any letter case, leaves the header background
                         ' unset.
                         If BackGroundColor_PrintRelatorio5_Cabecalho.ToLower <> "none".ToLower Then
-                            y.Cells(1, iRow).BackgroundColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, BackGroundColor_PrintRelatorio5_Cabecalho)
+                            y.Cells(1, iRow).BackgroundColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, BackGroundColor_PrintRelatorio5_Cabecalho)
                         End If
                         y.Cells(1, iRow).Alignment = CellAlignment.MiddleCenter
 
@@ -509,11 +509,11 @@ Partial Public Class LibraryTable
                     ' The handle is taken before the scale command, which finds the table through
                     ' handent.
                     Dim hhand = y.Handle.ToString
-                    If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
-                        scalefactty = Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
+                    If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
+                        scalefactty = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
                     End If
-                    If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
-                        scalefactt = Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")
+                    If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
+                        scalefactt = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")
                     End If
                     ' USERR2 and USERR3 are multiplied, so a zero in either one falls back to
                     ' 0.05. For example, 2 and 0.5 give 1, while 2 and 0 give 0.05.
@@ -540,7 +540,7 @@ Partial Public Class LibraryTable
 
             End Using
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ' Only Gscad runtime exceptions are shown here. .NET exceptions such as a
             ' FormatException from Double.Parse reach the caller.
             MsgBox("Restrição ao imprimir as informações relacionadas aos dados - " & ex.Message, vbInformation, "Restrição de impressão")

@@ -1,8 +1,8 @@
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.Runtime.__GsRx
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.Runtime.__GsRx
 Imports System.Reflection.MethodBase
 Imports System.Net.Mime.MediaTypeNames
 
@@ -40,7 +40,7 @@ Partial Public Class LibraryTable
 
             Dim LarguraColuna_PrintRelatorio4 As Double = 0.16
             '.................................................................
-            Dim doc As Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+            Dim doc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
             Dim ed As Editor = doc.Editor
 
             ' The caller's header DataTable is extended in place, so it now holds the body rows
@@ -106,10 +106,10 @@ Partial Public Class LibraryTable
 
                 '................................................................
                 'adicionando title wwwwww daqui pra baixo
-                Dim vllColor As Gssoft.Gscad.Colors.Color = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, BordaTabela)
+                Dim vllColor As Autodesk.AutoCAD.Colors.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, BordaTabela)
 
 
-                Dim objBorder As Gssoft.Gscad.DatabaseServices.CellBorder
+                Dim objBorder As Autodesk.AutoCAD.DatabaseServices.CellBorder
 
                 objBorder = tb.Cells.Borders.Left
                 objBorder.Color = vllColor
@@ -201,7 +201,7 @@ Partial Public Class LibraryTable
                 EspacoLinhas = mtxTitle.ActualHeight * RatioTit
                 ' Despite the name, this value is used below as a row height, not a column width.
                 LarguraColuna_PrintRelatorio4 = EspacoLinhas / 10
-                DirectCast(tb.Cells(0, 0), Gssoft.Gscad.DatabaseServices.CellRange).TextHeight = New System.Nullable(Of Double)(EspacoLinhas)
+                DirectCast(tb.Cells(0, 0), Autodesk.AutoCAD.DatabaseServices.CellRange).TextHeight = New System.Nullable(Of Double)(EspacoLinhas)
 
                 '..................Definindo estilos.......................
                 ' Set the text style
@@ -226,7 +226,7 @@ Partial Public Class LibraryTable
 
                 ' Assign an alignment to the cell (A cell rage of 1 is used)
 
-                DirectCast(tb.Cells(0, 0), Gssoft.Gscad.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Gssoft.Gscad.DatabaseServices.CellAlignment.MiddleCenter)
+                DirectCast(tb.Cells(0, 0), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleCenter)
                 ' Get the point to insert the table at
                 Dim insPtRes As PromptPointResult =
                 ed.GetPoint("Selecione o ponto de inserção da tabela : ")
@@ -277,11 +277,11 @@ Partial Public Class LibraryTable
 
                         tb.Rows(CountLin).Height = LarguraColuna_PrintRelatorio4
 
-                        DirectCast(tb.Cells(CountLin, 0), Gssoft.Gscad.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Gssoft.Gscad.DatabaseServices.CellAlignment.MiddleLeft)
+                        DirectCast(tb.Cells(CountLin, 0), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
                         tb.Cells(CountLin, 0).TextString = ArrayLayoutCab.Rows(CountLin)(0).ToString()
-                        DirectCast(tb.Cells(CountLin, 1), Gssoft.Gscad.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Gssoft.Gscad.DatabaseServices.CellAlignment.MiddleLeft)
+                        DirectCast(tb.Cells(CountLin, 1), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
                         tb.Cells(CountLin, 1).TextString = ArrayLayoutCab.Rows(CountLin)(1).ToString()
-                        DirectCast(tb.Cells(CountLin, 2), Gssoft.Gscad.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Gssoft.Gscad.DatabaseServices.CellAlignment.MiddleLeft)
+                        DirectCast(tb.Cells(CountLin, 2), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
                         tb.Cells(CountLin, 2).TextString = ArrayLayoutCab.Rows(CountLin)(2).ToString()
                         CountLin += 1
                         countDelete = 1
@@ -292,7 +292,7 @@ Partial Public Class LibraryTable
                     For nColuna As Integer = 0 To ColA
                         ' Header and body cells get a fixed text height of 1. Only the title uses
                         ' the computed height.
-                        DirectCast(tb.Cells(CountLin, nColuna), Gssoft.Gscad.DatabaseServices.CellRange).TextHeight = New System.Nullable(Of Double)(1)
+                        DirectCast(tb.Cells(CountLin, nColuna), Autodesk.AutoCAD.DatabaseServices.CellRange).TextHeight = New System.Nullable(Of Double)(1)
 
                         ' '....................Definindo o espaço interno da linha.................................
 
@@ -347,7 +347,7 @@ Partial Public Class LibraryTable
 
                             tb.Rows(1).Height = LarguraColuna_PrintRelatorio4
 
-                            DirectCast(tb.Cells(CountLin, nColuna), Gssoft.Gscad.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Gssoft.Gscad.DatabaseServices.CellAlignment.MiddleLeft)
+                            DirectCast(tb.Cells(CountLin, nColuna), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
                             TextoFormatacaoSup = TextoFormatacaoSup.ToString().Replace("¹", "").Replace("²", "").Replace("³", "")
                             tb.Cells(CountLin, nColuna).TextString = TextoFormatacaoSup
 
@@ -387,7 +387,7 @@ Partial Public Class LibraryTable
                 MergeAction2 = CellRange.Create(tb, 1, 0, 1, ColA)
                 tb.MergeCells(MergeAction2)
                 '..............................................
-                DirectCast(tb.Cells(MaxRow, 0), Gssoft.Gscad.DatabaseServices.CellRange).TextHeight = New System.Nullable(Of Double)(0.5)
+                DirectCast(tb.Cells(MaxRow, 0), Autodesk.AutoCAD.DatabaseServices.CellRange).TextHeight = New System.Nullable(Of Double)(0.5)
                 tb.DeleteRows(MaxRow, 1)
 
                 '.........configurando for color
@@ -428,11 +428,11 @@ Partial Public Class LibraryTable
                     LarguraCelulaConfig = 60
                 End If
                 '..................................Implementando setagem da cor de fundo  com base na configuração do estilo............................
-                tb.Cells(0, 0).ContentColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, ColorFont_PrintRelatorio4_Titulo)
+                tb.Cells(0, 0).ContentColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, ColorFont_PrintRelatorio4_Titulo)
 
                 ' "none" in any letter case leaves the title without a background colour.
                 If BkgColorFont_PrintRelatorio4_Titulo.ToLower() <> "none".ToLower() Then
-                    tb.Cells(0, 0).BackgroundColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, BkgColorFont_PrintRelatorio4_Titulo)
+                    tb.Cells(0, 0).BackgroundColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, BkgColorFont_PrintRelatorio4_Titulo)
                 End If
 
                 '.........pegando nome da layer.....
@@ -466,12 +466,12 @@ Partial Public Class LibraryTable
                 Dim CurrentHandleImage As String = tb.Handle.ToString()
 
                 ' USERR2 and USERR3 are read only when numeric. Otherwise each factor stays 1.
-                If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
-                    ScaleByPlot = Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
+                If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")) Then
+                    ScaleByPlot = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
                 End If
 
-                If IsNumeric(Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
-                    scale = Gssoft.Gscad.ApplicationServices.Core.Application.GetSystemVariable("USERR3")
+                If IsNumeric(Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")) Then
+                    scale = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")
                 End If
                 '.....definindo escala na imagem...Reduz para 5%
                 '....a final eh multiplicar o Print do scale da imagem por finaScale, isso reduz
@@ -490,7 +490,7 @@ Partial Public Class LibraryTable
                 doc.SendStringToExecute(ScaleByViewport & vbCr, True, False, False)
             End Using
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
 
             ' Only CAD runtime exceptions are caught here. Parse and index exceptions reach the
             ' caller.
@@ -504,7 +504,7 @@ Partial Public Class LibraryTable
     ''' height of cell (1, 0) and RatioColumn. For example, with a height of 1, a ratio of 1.25 and
     ''' a longest text of 12 characters, the width is 15. Empty columns get a width of 1.
     ''' </summary>
-    <Gssoft.Gscad.Runtime.CommandMethod("ChangeTableColumnsWidths")>
+    <Autodesk.AutoCAD.Runtime.CommandMethod("ChangeTableColumnsWidths")>
     Public Shared Sub ChangeTableColumnsWidths(ByVal ObjIdTable As ObjectId, Doc As Document)
         Try
             Try
@@ -578,7 +578,7 @@ Partial Public Class LibraryTable
                     current_transaction.Commit()
                 End Using
             Catch ex As Exception
-                Gssoft.Gscad.ApplicationServices.Core.Application.ShowAlertDialog(vbLf & ex.Message & vbLf & ex.StackTrace)
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.ShowAlertDialog(vbLf & ex.Message & vbLf & ex.StackTrace)
             End Try
         Finally
 

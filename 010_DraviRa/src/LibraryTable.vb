@@ -1,9 +1,9 @@
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.Colors
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.Runtime
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.Colors
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.Runtime
 
 Imports Galravan.Library.Component
 Imports System.Security.Cryptography.X509Certificates
@@ -261,7 +261,7 @@ Partial Public Class LibraryTable
                 End Using
             End If
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Ocorrência de restrição - Impressão de tabela legenda - " & ex.Message, MsgBoxStyle.Information, "Restrição de impressão")
             Return False
 
@@ -312,7 +312,7 @@ Partial Public Class LibraryTable
                 .SendStringToExecute("(printlayout1) ", False, False, True)
             End With
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Ocorrência de erro - Impressão - " & ex.Message, MsgBoxStyle.Information, "Erro")
         End Try
 
@@ -358,7 +358,7 @@ Partial Public Class LibraryTable
                 Call CreateAndAssignALayer(CurrentLayer, CurrentColor)
             End If
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Ocorrência de erro - Impressão - " & ex.Message, MsgBoxStyle.Information, "Erro")
         End Try
 
@@ -404,7 +404,7 @@ Partial Public Class LibraryTable
 
             Return TextHeight
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             Return 0
         End Try
     End Function
@@ -420,7 +420,7 @@ Partial Public Class LibraryTable
 
             Return RowHeight
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ' The fallback of 1 applies only to a CAD runtime exception.
             Return 1
         End Try

@@ -1,5 +1,5 @@
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.EditorInput
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
 Imports System
 
 Public Class frmEditTable
@@ -939,7 +939,7 @@ Public Class frmEditTable
                 End Using
 
                 'Chama Regeneração da tabela...
-                Dim doc As Gssoft.Gscad.ApplicationServices.Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+                Dim doc As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
                 ' Queued to the active document after the commit, so the drawing is regenerated
                 ' with the new texts.
                 doc.SendStringToExecute("Regen" & vbCr, False, False, False)

@@ -41,10 +41,9 @@ Public Class AeleConjBLL
         Dim dt As New DataTable
         Try
             If mVar_AeleConjDAL Is Nothing Then mVar_AeleConjDAL = New AeleConjDAL
-            ' This runs the same DAL query as S_sp_AeleConj. The only difference is the CODCOMP
-            ' handed over first.
+            ' CODCOMP is handed over first, so the DAL lists only the links of that composition.
             mVar_AeleConjDAL.CODCOMP = mVar_CODCOMP
-            dt = CType(mVar_AeleConjDAL.S_sp_AeleConj, Object)
+            dt = CType(mVar_AeleConjDAL.S_sp_AeleConj_CodComp, Object)
             Return dt
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Erro ao consultar as informações relacionadas a insumos - dados gerais !", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "AELECONJDAL001", False, "", "suportetecnico@empresa.example", False)

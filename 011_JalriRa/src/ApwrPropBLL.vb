@@ -120,7 +120,7 @@ Public Class ApwrPropBLL
             ' DES_ATT is copied onto the DAL before the query runs. The shared DAL keeps this
             ' value for later calls.
             ApwrPropDAL.DES_ATT = mVar_DES_ATT
-            mVar_DataTable = ApwrPropDAL.S_sp_ApwrProp
+            mVar_DataTable = ApwrPropDAL.S_sp_ApwrProp_DesAtt
 
             Return mVar_DataTable
         Catch ex As Exception

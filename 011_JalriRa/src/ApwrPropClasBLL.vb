@@ -119,7 +119,7 @@ Public Class ApwrPropClasBLL
             ' CODCLAS must reach the DAL before the query runs. The shared DAL keeps it for later
             ' calls.
             ApwrPropClasDAL.CODCLAS = mVar_CODCLAS
-            mVar_DataTable = ApwrPropClasDAL.S_sp_ApwrPropClas
+            mVar_DataTable = ApwrPropClasDAL.S_sp_ApwrPropClas_CodClas
 
             Return mVar_DataTable
         Catch ex As Exception

@@ -295,7 +295,7 @@ Public Class ApwrFotoV_CidadeDAL
         tStrSql = "Select MAX(ID_CIDADE) As ID_CIDADE From APWRFOTOV_CIDADE"
         Try
             ' Validar a conexão  
-            Call ValidateConn()
+            Call ValidateConnApower("APOWER_")
             ' Montar a query  
             tOleDbDtaAdapter = New OleDbDataAdapter(tStrSql, ConnApower_)
             ' Executar a query e encher a tabela 

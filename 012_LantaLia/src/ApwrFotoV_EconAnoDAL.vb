@@ -20,7 +20,7 @@ Public Class ApwrFotoV_EconAnoDAL
     Public _DES_ANO As String = "DES_ANO"
     Public _NUM_POUP As String = "NUM_POUP"
     Public _NUM_VALOR As String = "NUM_VALOR"
-    Public _NUM_VALORINV As String = "NUM_VALORIN"
+    Public _NUM_VALORINV As String = "NUM_VALORINV"
     Private Shared mVar_ID_SIST As Integer
     Private Shared mVar_DES_ANO As String
     Private Shared mVar_NUM_POUP As Double

@@ -203,7 +203,7 @@ Public Class ApwrFotoV_EquipDAL
         strSelectSP = ""
         strSelect = "Select MAX(ID_EQUIP) As ID_EQUIP From APWRFOTOV_EQUIP"
         Try
-            ModFrameWorkDAL.ValidateConn()
+            ModFrameWorkDAL.ValidateConnApower("APOWER_")
             objConsult = New OleDb.OleDbDataAdapter(strSelect, ModFrameWorkDAL.ConnApower_)
             objConsult.Fill(DatTable)
             If DatTable Is Nothing Then

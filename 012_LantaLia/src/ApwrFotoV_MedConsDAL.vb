@@ -199,7 +199,7 @@ Public Class ApwrFotoV_MedConsDAL
         DBcmdText = "Select ID_MEDCONS From APWRFOTOV_MEDCONS ORDER BY " & _ID_MEDCONS & " DESC"
 
         Try
-            ValidateConn()
+            ValidateConnApower("APOWER_")
             objDataAdapter = New OleDbDataAdapter(DBcmdText, ConnApower_)
             objDataAdapter.Fill(dt1)
 

@@ -53,7 +53,7 @@ Public Class ApwrFotoV_SisDAL
     Public _ID As String = "ID"
     Public _NUM_CONSUMOVALTARIFA As String = "NUM_CONSUMOVALTARIFA"
     Public _NUM_VALORKWH As String = "NUM_VALORKWH"
-    Public _NUM_DEMAISANO As String = "_NUM_DEMAISANO"
+    Public _NUM_DEMAISANO As String = "NUM_DEMAISANO"
     Public _NUM_REAJ1 As String = "NUM_REAJ1"
     Public _NUM_REAJ2 As String = "NUM_REAJ2"
     Public _NUM_BVERM As String = "NUM_BVERM"
@@ -498,7 +498,7 @@ Public Class ApwrFotoV_SisDAL
 
         Try
 
-            ValidateConn()
+            ValidateConnApower("APOWER_")
             da = New OleDbDataAdapter(Limite, ConnApower_)
             da.Fill(dtr)
 

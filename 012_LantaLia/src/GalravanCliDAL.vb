@@ -454,7 +454,7 @@ Public Class GalravanCliDAL
             mDataAdapter.Fill(mDataTable)
 
             If mDataTable.Rows.Count > 0 Then
-                Return mDataTable(0)(_DES_NOME).ToString
+                Return mDataTable.Rows(0)(_DES_NOME).ToString
             Else
                 ' An empty string means no project matched, while Nothing below means the query
                 ' failed, so callers can tell the two apart.

@@ -1435,13 +1435,9 @@ Instal:
             ' autocad.exe is not currently running
             Try
                 ' Create a new instance of the application object
-                ' We must use both Type.GetTypeFromProgID and Activator.CreateInstance
-                ' to de-late-bind from the application type
 
-                Dim acadType As System.Type = System.Type.GetTypeFromProgID(progId)
-                ' An unregistered ProgID gives Nothing from GetTypeFromProgID. CreateInstance then
-                ' throws, which leads to the message.
-                acadApp = CType(System.Activator.CreateInstance(acadType, True), AutoCAD.AcadApplication)
+                ' An unregistered ProgID makes CreateObject throw, which leads to the message.
+                acadApp = CType(CreateObject(progId), AutoCAD.AcadApplication)
             Catch acExc As System.Exception
                 MessageBox.Show("O registro do Cad não pode ser carregado. Tente novamente ! Caso esta mensagem volte a ocorrer, entre em contato com nosso suporte técnico. Versão do Cad - " + My.Settings.NameAppOwner.ToString() + " " + My.Settings.CadNumber + ". ")
 

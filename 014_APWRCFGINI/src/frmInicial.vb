@@ -115,7 +115,7 @@ Public Class frmInicial
     Private Sub btnConfig_Click(sender As Object, e As EventArgs) Handles btnConfig.Click
         Dim dialog As New EVTEMEX.CDialogApwrCfg
         ' Runs modally. The combos here are not refilled afterwards.
-        dialog.DoModal(True, Application_Library.AcadRef)
+        dialog.DoModal(True, Application_Library.AcadRef, Nothing)
         dialog = Nothing
     End Sub
 

@@ -114,7 +114,7 @@ Public Class frmConcessionaria
     Private Sub frmConcessionaria_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             OpenConn()
-            Diretorio = GetAppInstall() & "Dratevio.cfg"
+            Diretorio = GetAppInstall()
             TactualProject = Galravan_GetCfg("AppData", "AENGEPROJ", GetAppInstall() & DratevioCfg)
             DwgTactual = Galravan_GetCfg("AppData", "AENGEDWG", GetAppInstall() & DratevioCfg)
             codCons_Default = Galravan_GetCfg("DIMENSIONAMENTO", "CONCESSIONARIA", GetAppInstall() & TactualProject & "\" & DwgTactual & ".cfg")

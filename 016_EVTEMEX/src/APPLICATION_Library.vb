@@ -72,13 +72,13 @@ Module APPLICATION_Library
     ''' </summary>
     Function OpenConn()
 
-        Dim strTipoCfg As String = GALRAVAN_Library.Galravan_GetCfg("Configuration", "TGalravan", DiretorioCorrente & "Iniapp.ini")
+        Dim strTipoCfg As String = GALRAVAN_Library.Galravan_GetCfg("Configuration", "TGalravan", GALRAVAN_Library.GetAppInstall() & "Iniapp.ini")
 
         If strTipoCfg = "" Then ' Ainda não foi criado no INI
             strTipoCfg = "GALRAVAN_"
             ' Writing the default back means later runs read "GALRAVAN_" from the file instead of
             ' falling through here again.
-            GALRAVAN_Library.Galravan_SetCfg("Configuration", "TGalravan", strTipoCfg, DiretorioCorrente & "Iniapp.ini")
+            GALRAVAN_Library.Galravan_SetCfg("Configuration", "TGalravan", strTipoCfg, GALRAVAN_Library.GetAppInstall() & "Iniapp.ini")
         End If
 
         Dim oLibraryConnection As New LibraryConnection

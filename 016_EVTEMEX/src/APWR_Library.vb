@@ -13,14 +13,7 @@ Module APWR_Library
     Public sProjeto As String
     Dim lResourceMsg As Integer
 
-    ''' <summary>
-    ''' Native calls into GALRAVAN32, with strings passed as ANSI.
-    ''' </summary>
-    Public Declare Ansi Function aele_VbClasProp Lib "GALRAVAN32" (ByVal CodClas As String, ByVal Posicao As Integer, ByRef strSize As Integer, ByVal Prop As String, ByRef NumVal As Short, ByVal Valores As String) As Short
     Public Declare Ansi Function apwr_GetDbPwd Lib "GALRAVAN32" (ByVal Pwd As String) As Short
-    Private Declare Ansi Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
-    Private Declare Ansi Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
-    Private Declare Ansi Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
     '=========================================================================================
     Function APWR_sGetInstallationDirectory() As String

@@ -7,10 +7,10 @@ Public Class CDialogApwrCfg
     ''' Callable from GstarCAD LISP as (loader). It passes the active document, not the application,
     ''' and always returns nil to LISP.
     ''' </summary>
-    <Gssoft.Gscad.Runtime.LispFunctionAttribute("loader")> _
-    Public Function Loader(ByVal Rbf As Gssoft.Gscad.DatabaseServices.ResultBuffer) As Gssoft.Gscad.DatabaseServices.ResultBuffer
+    <Autodesk.AutoCAD.Runtime.LispFunctionAttribute("loader")> _
+    Public Function Loader(ByVal Rbf As Autodesk.AutoCAD.DatabaseServices.ResultBuffer) As Autodesk.AutoCAD.DatabaseServices.ResultBuffer
 
-        Dim Acad As Object = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Dim Acad As Object = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
         DoModal(True, Acad, Nothing)
         Return Nothing
 

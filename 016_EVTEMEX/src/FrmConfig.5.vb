@@ -50,7 +50,7 @@ Partial Friend Class frmConfig
 			' between the first parts.
 			sMsgRsp = APWR_sGetMsgRsc("2128") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2129") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2130") & Chr(13) & APWR_sGetMsgRsc("2131") & Chr(13) & APWR_sGetMsgRsc("2132")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 5
+			Me.SSTab1.SelectedIndex = 2
 			Me.txtLayerTitDimens.Focus()
 			' Selecting the whole name lets the next keystroke replace it.
 			Me.txtLayerTitDimens.SelectionStart = 0
@@ -61,7 +61,7 @@ Partial Friend Class frmConfig
 			' Trim removes spaces only, so a name made only of spaces counts as empty here.
 			sMsgRsp = APWR_sGetMsgRsc("2134")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 5
+			Me.SSTab1.SelectedIndex = 2
 			Me.txtLayerTitDimens.Focus()
 			Me.txtLayerTitDimens.SelectionStart = 0
 			Me.txtLayerTitDimens.SelectionLength = Len(Me.txtLayerTitDimens.Text)
@@ -74,7 +74,7 @@ Partial Friend Class frmConfig
 			' labels.
 			sMsgRsp = APWR_sGetMsgRsc("2135") & Chr(13) & APWR_sGetMsgRsc("2136")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 5
+			Me.SSTab1.SelectedIndex = 2
 			Me.txtLayerTitDimens.Focus()
 			Me.txtLayerTitDimens.SelectionStart = 0
 			Me.txtLayerTitDimens.SelectionLength = Len(Me.txtLayerTitDimens.Text)
@@ -110,7 +110,7 @@ Err_Handler:
 			sMsgRsp = APWR_sGetMsgRsc("2128") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2129") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2130") & Chr(13) & APWR_sGetMsgRsc("2131") & Chr(13) & APWR_sGetMsgRsc("2132")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
 			' Tab 6 must be the page holding the Mat boxes.
-			Me.SSTab1.SelectedIndex = 6
+			Me.SSTab1.SelectedIndex = 3
 			Me.txtLayerTitMat.Focus()
 			Me.txtLayerTitMat.SelectionStart = 0
 			Me.txtLayerTitMat.SelectionLength = Len(Me.txtLayerTitMat.Text)
@@ -119,7 +119,7 @@ Err_Handler:
 		If Trim(Me.txtLayerTitMat.Text) = "" Then
 			sMsgRsp = APWR_sGetMsgRsc("2134")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 6
+			Me.SSTab1.SelectedIndex = 3
 			Me.txtLayerTitMat.Focus()
 			Me.txtLayerTitMat.SelectionStart = 0
 			Me.txtLayerTitMat.SelectionLength = Len(Me.txtLayerTitMat.Text)
@@ -128,7 +128,7 @@ Err_Handler:
 		If VerificaLayer(Me.txtLayerTitMat, Me.labCorTitMat, Me.labTLinTitMat) = False Then
 			sMsgRsp = APWR_sGetMsgRsc("2135") & Chr(13) & APWR_sGetMsgRsc("2136")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 6
+			Me.SSTab1.SelectedIndex = 3
 			Me.txtLayerTitMat.Focus()
 			Me.txtLayerTitMat.SelectionStart = 0
 			Me.txtLayerTitMat.SelectionLength = Len(Me.txtLayerTitMat.Text)
@@ -159,7 +159,7 @@ Err_Handler:
 		sStrAux = Me.txtLayerTxtCalcDemanda.Text
 		' The current text and giMaxLenLayer go in along with KeyAscii. Whether the key is kept is
 		' decided below by KeyAscii alone; bExito is not read.
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		' When gsAcadVersion is "14", a typed space (32) is also refused.
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
@@ -208,7 +208,7 @@ Exit_Handler:
 			sMsgRsp = APWR_sGetMsgRsc("2128") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2129") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2130") & Chr(13) & APWR_sGetMsgRsc("2131") & Chr(13) & APWR_sGetMsgRsc("2132")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
 			' Tab 9 must be the page holding this box.
-			Me.SSTab1.SelectedIndex = 9
+			Me.SSTab1.SelectedIndex = 6
 			Me.txtLayerTxtCalcDemanda.Focus()
 			Me.txtLayerTxtCalcDemanda.SelectionStart = 0
 			Me.txtLayerTxtCalcDemanda.SelectionLength = Len(Me.txtLayerTxtCalcDemanda.Text)
@@ -217,7 +217,7 @@ Exit_Handler:
 		If Trim(Me.txtLayerTxtCalcDemanda.Text) = "" Then
 			sMsgRsp = APWR_sGetMsgRsc("2134")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 9
+			Me.SSTab1.SelectedIndex = 6
 			Me.txtLayerTxtCalcDemanda.Focus()
 			Me.txtLayerTxtCalcDemanda.SelectionStart = 0
 			Me.txtLayerTxtCalcDemanda.SelectionLength = Len(Me.txtLayerTxtCalcDemanda.Text)
@@ -226,7 +226,7 @@ Exit_Handler:
 		If VerificaLayer(Me.txtLayerTxtCalcDemanda, Me.labCorTxtCalcDemanda, Me.labTLinTxtCalcDemanda) = False Then
 			sMsgRsp = APWR_sGetMsgRsc("2135") & Chr(13) & APWR_sGetMsgRsc("2136")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 9
+			Me.SSTab1.SelectedIndex = 6
 			Me.txtLayerTxtCalcDemanda.Focus()
 			Me.txtLayerTxtCalcDemanda.SelectionStart = 0
 			Me.txtLayerTxtCalcDemanda.SelectionLength = Len(Me.txtLayerTxtCalcDemanda.Text)
@@ -255,7 +255,7 @@ Err_Handler:
 		On Error GoTo Err_Handler
 		
 		sStrAux = Me.txtLayerTxtDimens.Text
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
 				KeyAscii = 0
@@ -291,7 +291,7 @@ Exit_Handler:
 		On Error GoTo Err_Handler
 		
 		sStrAux = Me.txtLayerBorDimens.Text
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
 				KeyAscii = 0
@@ -327,7 +327,7 @@ Exit_Handler:
 		On Error GoTo Err_Handler
 		
 		sStrAux = Me.txtLayerLeg.Text
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
 				KeyAscii = 0
@@ -365,7 +365,7 @@ Exit_Handler:
 		On Error GoTo Err_Handler
 		
 		sStrAux = Me.txtLayerTitMat.Text
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
 				KeyAscii = 0
@@ -401,7 +401,7 @@ Exit_Handler:
 		On Error GoTo Err_Handler
 		
 		sStrAux = Me.txtLayerCabMat.Text
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
 				KeyAscii = 0
@@ -443,7 +443,7 @@ Exit_Handler:
 		If VerificaCaracteres(sStrAux) = False Then
 			sMsgRsp = APWR_sGetMsgRsc("2128") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2129") & Chr(13) & Chr(13) & APWR_sGetMsgRsc("2130") & Chr(13) & APWR_sGetMsgRsc("2131") & Chr(13) & APWR_sGetMsgRsc("2132")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 5
+			Me.SSTab1.SelectedIndex = 2
 			Me.txtLayerTxtDimens.Focus()
 			Me.txtLayerTxtDimens.SelectionStart = 0
 			Me.txtLayerTxtDimens.SelectionLength = Len(Me.txtLayerTxtDimens.Text)
@@ -452,7 +452,7 @@ Exit_Handler:
 		If Trim(Me.txtLayerTxtDimens.Text) = "" Then
 			sMsgRsp = APWR_sGetMsgRsc("2134")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 5
+			Me.SSTab1.SelectedIndex = 2
 			Me.txtLayerTxtDimens.Focus()
 			Me.txtLayerTxtDimens.SelectionStart = 0
 			Me.txtLayerTxtDimens.SelectionLength = Len(Me.txtLayerTxtDimens.Text)
@@ -461,7 +461,7 @@ Exit_Handler:
 		If VerificaLayer(Me.txtLayerTxtDimens, Me.labCorTxtDimens, Me.labTLinTxtDimens) = False Then
 			sMsgRsp = APWR_sGetMsgRsc("2135") & Chr(13) & APWR_sGetMsgRsc("2136")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
-			Me.SSTab1.SelectedIndex = 5
+			Me.SSTab1.SelectedIndex = 2
 			Me.txtLayerTxtDimens.Focus()
 			Me.txtLayerTxtDimens.SelectionStart = 0
 			Me.txtLayerTxtDimens.SelectionLength = Len(Me.txtLayerTxtDimens.Text)
@@ -488,7 +488,7 @@ Err_Handler:
 		On Error GoTo Err_Handler
 		
 		sStrAux = Me.txtLayerTxtMat.Text
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
 				KeyAscii = 0
@@ -525,7 +525,7 @@ Exit_Handler:
 		On Error GoTo Err_Handler
 		
 		sStrAux = Me.txtLayerBorMat.Text
-		bExito = GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
+		GALRAVAN_VerifyStringType(sStrAux, giMaxLenLayer, KeyAscii)
 		If gsAcadVersion = "14" Then
 			If KeyAscii = 32 Then
 				KeyAscii = 0

@@ -12,9 +12,7 @@ Module GALRAVAN_Library
 
     Declare Function OleCreatePictureIndirect Lib "olepro32.dll" (ByRef PicDesc As PicBmp, ByRef RefIID As GUID, ByVal fPictureOwnsHandle As Integer, ByRef IPic As System.Drawing.Image) As Integer
     ' Module defined function to read the configuration file and retrieve information
-    Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpSectionName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     ' Module defined function to write information to the configuration file
-    Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     ' Module defined function to set the focus to a button (control)
     Declare Function SetFocusAPI Lib "user32" Alias "SetFocus" (ByVal hWnd As Integer) As Integer
     ' Module defined function to get window intermediaries in search process
@@ -32,21 +30,16 @@ Module GALRAVAN_Library
     ' Module defined function to get the length of the Text of window in search process
     Declare Function GetWindowTextLength Lib "user32" Alias "GetWindowTextLengthA" (ByVal hWnd As Integer) As Integer
     ' Module defined function to get the decimal point separator
-    Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Integer, ByVal LCType As Integer, ByVal lpLCData As String, ByVal cchData As Integer) As Integer
     ' Module defined function to get a specific language ID
-    Declare Function GetUserDefaultLCID Lib "kernel32" () As Integer
 
     ' Specifies constants defining preferred local data.
     Public Const LOCALE_SDECIMAL = &HE ' decimal separator string
     ' Module defined function to load a library and create a module 32-bit buffer
-    Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
     ''' <summary>
     ''' Maps a file for its resources only; its code is not run.
     ''' </summary>
     Public Const LOAD_LIBRARY_AS_DATAFILE = 2
     ' Module defined function to clear the 32-bit buffer
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
     ''' <summary>
     ''' COM GUID layout, 16 bytes. VBFixedArray(7) sets the upper bound, so Data4 has 8 bytes, but
@@ -106,9 +99,7 @@ Module GALRAVAN_Library
     ' Module defined function used to copy files
     Declare Function CopyFile Lib "kernel32" Alias "CopyFileA" (ByVal lpExistingFileName As String, ByVal lpNewFileName As String, ByVal bFailIfExists As Integer) As Integer
     ' Module defined function used to remove a menu
-    Declare Function DeleteMenu Lib "user32" (ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
     ' retorna o handle do menu do sistema. Esta funçao é usada quando se necessita trabalhar com seus itens (desabilitar ou habilitar), ou deletar itens do menu, ou criar novos itens.
-    Declare Function GetSystemMenu Lib "user32" (ByVal hWnd As Integer, ByVal bRevert As Integer) As Integer
 
     ''' <summary>
     ''' Octal literals, equal to 0 through 5.

@@ -121,35 +121,35 @@ erro:
         GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "SISTEMAPADRAO", sAutoCADVersion, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "COR_TIT", labCorTitDimens.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "COR_CAB", labCorCabDimens.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "COR_TXT", labCorTxtDimens.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "COR_BOR", labCorBorDimens.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "COR_TEXT", labCorTxtDimens.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "COR_BORDA", labCorBorDimens.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "TIPOLINHA_TIT", labTLinTitDimens.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "TIPOLINHA_CAB", labTLinCabDimens.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "TIPOLINHA_TXT", labTLinTxtDimens.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "TIPOLINHA_BOR", labTLinBorDimens.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "TIPOLINHA_TEXT", labTLinTxtDimens.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDimens, "TIPOLINHA_BORDA", labTLinBorDimens.Text, FullPath_Current)
 
 
         GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "COR_TIT", labCorTitMat.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "COR_CAB", labCorCabMat.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "COR_TXT", labCorTxtMat.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "COR_BOR", labCorBorMat.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "COR_TEXT", labCorTxtMat.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "COR_BORDA", labCorBorMat.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "TIPOLINHA_TIT", labTLinTitMat.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "TIPOLINHA_CAB", labTLinCabMat.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "TIPOLINHA_TXT", labTLinTxtMat.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "TIPOLINHA_BOR", labTLinBorMat.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "TIPOLINHA_TEXT", labTLinTxtMat.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoMateriais, "TIPOLINHA_BORDA", labTLinBorMat.Text, FullPath_Current)
 
         GALRAVAN_Library.Galravan_SetCfg(SecaoUnifilar, "COR", labCorUnif.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoUnifilar, "TIPOLINHA", labTLinUnif.Text, FullPath_Current)
 
-        GALRAVAN_Library.Galravan_SetCfg(SecaoLegenda, "COR", labTLinLeg.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoLegenda, "TIPOLINHA", labCorLeg.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoLegenda, "COR", labCorLeg.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoLegenda, "TIPOLINHA", labTLinLeg.Text, FullPath_Current)
 
         GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "COR_TIT", labCorTitCalcDemanda.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "COR_BOR", labCorBorCalcDemanda.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "COR_TXT", labCorTxtCalcDemanda.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "COR_BORDA", labCorBorCalcDemanda.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "COR_TEXT", labCorTxtCalcDemanda.Text, FullPath_Current)
         GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "TIPOLINHA_TIT", labTLinTitCalcDemanda.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "TIPOLINHA_BOR", labTLinBorCalcDemanda.Text, FullPath_Current)
-        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "TIPOLINHA_TXT", labTLinTxtCalcDemanda.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "TIPOLINHA_BORDA", labTLinBorCalcDemanda.Text, FullPath_Current)
+        GALRAVAN_Library.Galravan_SetCfg(SecaoDemanda, "TIPOLINHA_TEXT", labTLinTxtCalcDemanda.Text, FullPath_Current)
 
         ' The menu and palette choices go to DrateVio.cfg in the install folder, not to
         ' FullPath_Current. The path is built by plain concatenation, so GetAppInstall must return
@@ -402,6 +402,7 @@ erro:
             Row("TypeLayout") = 4
             DtConfigTable.Rows.Add(Row)
 
+            LeLayoutTabela()
             FillLstLayout(TipoLayout)
             '// Carrega campos
             Dim gsValPadraoTabela As String = ""

@@ -1,5 +1,5 @@
 Imports APWR_Library.APWR_DwgSetup
-Imports GrxCAD.Windows
+Imports Autodesk.AutoCAD.Windows
 Imports Galravan.Library
 Imports APPLICATION_Library
 Imports GALRAVAN_Library
@@ -87,37 +87,37 @@ Partial Friend Class frmConfig
         ' *******************************************************************************************************
         labCorTitDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "COR_TIT", Caminho)
         labCorCabDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "COR_CAB", Caminho)
-        labCorTxtDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "COR_TXT", Caminho)
-        labCorBorDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "COR_BOR", Caminho)
+        labCorTxtDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "COR_TEXT", Caminho)
+        labCorBorDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "COR_BORDA", Caminho)
         labTLinTitDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "TIPOLINHA_TIT", Caminho)
         labTLinCabDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "TIPOLINHA_CAB", Caminho)
-        labTLinTxtDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "TIPOLINHA_TXT", Caminho)
-        labTLinBorDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "TIPOLINHA_BOR", Caminho)
+        labTLinTxtDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "TIPOLINHA_TEXT", Caminho)
+        labTLinBorDimens.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDimens, "TIPOLINHA_BORDA", Caminho)
         ' *******************************************************************************************************
         '  CARREGAR DADOS DO QUANTITATIVO
         ' *******************************************************************************************************
         labCorTitMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "COR_TIT", Caminho)
         labCorCabMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "COR_CAB", Caminho)
-        labCorTxtMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "COR_TXT", Caminho)
-        labCorBorMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "COR_BOR", Caminho)
+        labCorTxtMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "COR_TEXT", Caminho)
+        labCorBorMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "COR_BORDA", Caminho)
         labTLinTitMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "TIPOLINHA_TIT", Caminho)
         labTLinCabMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "TIPOLINHA_CAB", Caminho)
-        labTLinTxtMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "TIPOLINHA_TXT", Caminho)
-        labTLinBorMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "TIPOLINHA_BOR", Caminho)
+        labTLinTxtMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "TIPOLINHA_TEXT", Caminho)
+        labTLinBorMat.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoMateriais, "TIPOLINHA_BORDA", Caminho)
         ' *******************************************************************************************************
         '  CARREGAR DADOS DE COR E TIPO DE LINHA ÁREA DE INSERÇÃO DE LEGENDA
         ' *******************************************************************************************************
-        labTLinLeg.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoLegenda, "COR", Caminho)
-        labCorLeg.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoLegenda, "TIPOLINHA", Caminho)
+        labCorLeg.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoLegenda, "COR", Caminho)
+        labTLinLeg.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoLegenda, "TIPOLINHA", Caminho)
         ' *******************************************************************************************************
         '  CARREGAR DADOS DO CALCULO DEMADA
         ' *******************************************************************************************************
         labCorTitCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "COR_TIT", Caminho)
-        labCorBorCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "COR_BOR", Caminho)
-        labCorTxtCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "COR_TXT", Caminho)
+        labCorBorCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "COR_BORDA", Caminho)
+        labCorTxtCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "COR_TEXT", Caminho)
         labTLinTitCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "TIPOLINHA_TIT", Caminho)
-        labTLinBorCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "TIPOLINHA_BOR", Caminho)
-        labTLinTxtCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "TIPOLINHA_TXT", Caminho)
+        labTLinBorCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "TIPOLINHA_BORDA", Caminho)
+        labTLinTxtCalcDemanda.Text = GALRAVAN_Library.Galravan_GetCfg(SecaoDemanda, "TIPOLINHA_TEXT", Caminho)
         ' *******************************************************************************************************
 
 
@@ -258,6 +258,7 @@ ErrorHandler:
                 End If
 
             End If
+            GravaLayoutTabela()
             'faz a gravação da cor da tabela
             If chkformat.Checked Then
                 ' Checked stores "0" and unchecked stores "1". Windows paths are not case

@@ -1,11 +1,11 @@
-Imports GrxCAD.EditorInput
-Imports GrxCAD.DatabaseServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.DatabaseServices
 Imports System.Math
 
 
-Imports GrxCAD.ApplicationServices
+Imports Autodesk.AutoCAD.ApplicationServices
 Imports System.Data.SqlClient
-Imports GrxCAD.Runtime
+Imports Autodesk.AutoCAD.Runtime
 Imports Galravan.Tabelas
 Imports Microsoft.VisualBasic.FileIO
 Imports System.Drawing.Text
@@ -15,6 +15,7 @@ Partial Friend Class frmConfig
     ''' Each new frmConfig gets its own table, which starts empty.
     ''' </summary>
     Dim DtConfigTable As New DataTable
+    Private m_IsDisposed As Boolean
     ''' <summary>
     ''' Field initializers run after MyBase.New and before InitializeComponent, so the install
     ''' folder is already set when the controls are built. If GetAppInstall throws, New fails and no

@@ -326,7 +326,7 @@ Trata_Exit:
             Call MsgBox(sMsg, MsgBoxStyle.Exclamation, APWR_sGetMsgRsc(iRespMsg))
             ' The field can take focus only once its tab page is selected, so the tab changes
             ' before Focus is called.
-            SSTab1.SelectedIndex = 9
+            SSTab1.SelectedIndex = 6
             Me.txtLayerBorCalcDemanda.Focus()
             Me.txtLayerBorCalcDemanda.SelectionStart = 0
             Me.txtLayerBorCalcDemanda.SelectionLength = Len(Me.txtLayerBorCalcDemanda.Text)
@@ -334,7 +334,7 @@ Trata_Exit:
         If IsNothing(Trim(Me.txtLayerBorCalcDemanda.Text)) Then
             iRespMsg = "2134"
             Call MsgBox(APWR_sGetMsgRsc(iRespMsg), MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
-            SSTab1.SelectedIndex = 9
+            SSTab1.SelectedIndex = 6
             Me.txtLayerBorCalcDemanda.Focus()
             Me.txtLayerBorCalcDemanda.SelectionStart = 0
             Me.txtLayerBorCalcDemanda.SelectionLength = Len(Me.txtLayerBorCalcDemanda.Text)
@@ -345,7 +345,7 @@ Trata_Exit:
             sMsg = APWR_sGetMsgRsc(iRespMsg) & vbCr & APWR_sGetMsgRsc("2136")
             iRespMsg = "2133"
             Call MsgBox(sMsg, MsgBoxStyle.Exclamation, APWR_sGetMsgRsc(iRespMsg))
-            SSTab1.SelectedIndex = 9
+            SSTab1.SelectedIndex = 6
             Me.txtLayerBorCalcDemanda.Focus()
             Me.txtLayerBorCalcDemanda.SelectionStart = 0
             Me.txtLayerBorCalcDemanda.SelectionLength = Len(Me.txtLayerBorCalcDemanda.Text)
@@ -373,7 +373,7 @@ bBorcaldem:
             Call MsgBox(sMsg, MsgBoxStyle.Exclamation, APWR_sGetMsgRsc(iRespMsg))
             ' Tab 5 holds the dimension fields. It must be selected before the field can take
             ' focus.
-            SSTab1.SelectedIndex = 5
+            SSTab1.SelectedIndex = 2
             Me.txtLayerBorDimens.Focus()
             Me.txtLayerBorDimens.SelectionStart = 0
             Me.txtLayerBorDimens.SelectionLength = Len(Me.txtLayerBorDimens.Text)
@@ -381,7 +381,7 @@ bBorcaldem:
         If IsNothing(Trim(Me.txtLayerBorDimens.Text)) Then
             iRespMsg = "2134"
             Call MsgBox(APWR_sGetMsgRsc(iRespMsg), MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
-            SSTab1.SelectedIndex = 5
+            SSTab1.SelectedIndex = 2
             Me.txtLayerBorDimens.Focus()
             Me.txtLayerBorDimens.SelectionStart = 0
             Me.txtLayerBorDimens.SelectionLength = Len(Me.txtLayerBorDimens.Text)
@@ -391,7 +391,7 @@ bBorcaldem:
             sMsg = APWR_sGetMsgRsc(iRespMsg) & vbCr & APWR_sGetMsgRsc("2136")
             iRespMsg = "2133"
             Call MsgBox(sMsg, MsgBoxStyle.Exclamation, APWR_sGetMsgRsc(iRespMsg))
-            SSTab1.SelectedIndex = 5
+            SSTab1.SelectedIndex = 2
             Me.txtLayerBorDimens.Focus()
             Me.txtLayerBorDimens.SelectionStart = 0
             Me.txtLayerBorDimens.SelectionLength = Len(Me.txtLayerBorDimens.Text)

@@ -33,7 +33,7 @@ Partial Friend Class frmConfig
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2128) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2129) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2130) & vbCr & APWR_Library.APWR_sGetMsgRsc(2131) & vbCr & APWR_Library.APWR_sGetMsgRsc(2132), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
             ' The tab page is selected before Focus is called, because a control on a tab page
             ' that is not shown cannot take focus.
-            SSTab1.SelectedIndex = 6
+            SSTab1.SelectedIndex = 3
             Call txtLayerBorMat.Focus()
             txtLayerBorMat.SelectionStart = 0
             ' Selecting the whole text lets the next keystrokes replace the rejected name.
@@ -42,7 +42,7 @@ Partial Friend Class frmConfig
 
         If IsNothing(Trim(txtLayerBorMat.Text)) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 6
+            SSTab1.SelectedIndex = 3
             Call txtLayerBorMat.Focus()
             txtLayerBorMat.SelectionStart = 0
             txtLayerBorMat.SelectionLength = Len(txtLayerBorMat.Text)
@@ -55,7 +55,7 @@ Partial Friend Class frmConfig
         ' result is reported with the same tab, focus and select steps as above.
         If Not bValLayer Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2135) & vbCr & APWR_Library.APWR_sGetMsgRsc(2136), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 6
+            SSTab1.SelectedIndex = 3
             Call txtLayerBorMat.Focus()
             txtLayerBorMat.SelectionStart = 0
             txtLayerBorMat.SelectionLength = Len(txtLayerBorMat.Text)
@@ -86,7 +86,7 @@ ErrorHandler:
         If Not VerificaCaracteres(Texto) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2128) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2129) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2130) & vbCr & APWR_Library.APWR_sGetMsgRsc(2131) & vbCr & APWR_Library.APWR_sGetMsgRsc(2132), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
             ' Tab 5 holds the dimension layer fields.
-            SSTab1.SelectedIndex = 5
+            SSTab1.SelectedIndex = 2
             Call txtLayerCabDimens.Focus()
             txtLayerCabDimens.SelectionStart = 0
             txtLayerCabDimens.SelectionLength = Len(txtLayerCabDimens.Text)
@@ -94,7 +94,7 @@ ErrorHandler:
 
         If IsNothing(Trim(txtLayerCabDimens.Text)) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 5
+            SSTab1.SelectedIndex = 2
             Call txtLayerCabDimens.Focus()
             txtLayerCabDimens.SelectionStart = 0
             txtLayerCabDimens.SelectionLength = Len(txtLayerCabDimens.Text)
@@ -105,7 +105,7 @@ ErrorHandler:
 
         If Not bValLayer Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2135) & vbCr & APWR_Library.APWR_sGetMsgRsc(2136), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 5
+            SSTab1.SelectedIndex = 2
             Call txtLayerCabDimens.Focus()
             txtLayerCabDimens.SelectionStart = 0
             txtLayerCabDimens.SelectionLength = Len(txtLayerCabDimens.Text)
@@ -133,7 +133,7 @@ ErrorHandler:
         Texto = txtLayerCabMat.Text
         If Not VerificaCaracteres(Texto) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2128) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2129) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2130) & vbCr & APWR_Library.APWR_sGetMsgRsc(2131) & vbCr & APWR_Library.APWR_sGetMsgRsc(2132), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 6
+            SSTab1.SelectedIndex = 3
             Call txtLayerCabMat.Focus()
             txtLayerCabMat.SelectionStart = 0
             txtLayerCabMat.SelectionLength = Len(txtLayerCabMat.Text)
@@ -141,7 +141,7 @@ ErrorHandler:
 
         If IsNothing(Trim(txtLayerCabMat.Text)) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 6
+            SSTab1.SelectedIndex = 3
             Call txtLayerCabMat.Focus()
             txtLayerCabMat.SelectionStart = 0
             txtLayerCabMat.SelectionLength = Len(txtLayerCabMat.Text)
@@ -152,7 +152,7 @@ ErrorHandler:
 
         If Not bValLayer Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2135) & vbCr & APWR_Library.APWR_sGetMsgRsc(2136), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 6
+            SSTab1.SelectedIndex = 3
             Call txtLayerCabMat.Focus()
             txtLayerCabMat.SelectionStart = 0
             txtLayerCabMat.SelectionLength = Len(txtLayerCabMat.Text)
@@ -180,7 +180,7 @@ ErrorHandler:
         Texto = txtLayerLeg.Text
         If Not VerificaCaracteres(Texto) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2128) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2129) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2130) & vbCr & APWR_Library.APWR_sGetMsgRsc(2131) & vbCr & APWR_Library.APWR_sGetMsgRsc(2132), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 8
+            SSTab1.SelectedIndex = 5
             Call txtLayerLeg.Focus()
             txtLayerLeg.SelectionStart = 0
             txtLayerLeg.SelectionLength = Len(txtLayerLeg.Text)
@@ -188,7 +188,7 @@ ErrorHandler:
 
         If IsNothing(Trim(txtLayerLeg.Text)) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 8
+            SSTab1.SelectedIndex = 5
             Call txtLayerLeg.Focus()
             txtLayerLeg.SelectionStart = 0
             txtLayerLeg.SelectionLength = Len(txtLayerLeg.Text)
@@ -199,7 +199,7 @@ ErrorHandler:
 
         If Not bValLayer Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2135) & vbCr & APWR_Library.APWR_sGetMsgRsc(2136), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 8
+            SSTab1.SelectedIndex = 5
             Call txtLayerLeg.Focus()
             txtLayerLeg.SelectionStart = 0
             txtLayerLeg.SelectionLength = Len(txtLayerLeg.Text)
@@ -267,7 +267,7 @@ cleanup:
         Texto = txtLayerTitCalcDemanda.Text
         If Not VerificaCaracteres(Texto) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2128) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2129) & vbCr & vbCr & APWR_Library.APWR_sGetMsgRsc(2130) & vbCr & APWR_Library.APWR_sGetMsgRsc(2131) & vbCr & APWR_Library.APWR_sGetMsgRsc(2132), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 9
+            SSTab1.SelectedIndex = 6
             Call txtLayerTitCalcDemanda.Focus()
             txtLayerTitCalcDemanda.SelectionStart = 0
             txtLayerTitCalcDemanda.SelectionLength = Len(txtLayerTitCalcDemanda.Text)
@@ -275,7 +275,7 @@ cleanup:
 
         If IsNothing(Trim(txtLayerTitCalcDemanda.Text)) Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 9
+            SSTab1.SelectedIndex = 6
             Call txtLayerTitCalcDemanda.Focus()
             txtLayerTitCalcDemanda.SelectionStart = 0
             txtLayerTitCalcDemanda.SelectionLength = Len(txtLayerTitCalcDemanda.Text)
@@ -286,7 +286,7 @@ cleanup:
 
         If Not bValLayer Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2135) & vbCr & APWR_Library.APWR_sGetMsgRsc(2136), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
-            SSTab1.SelectedIndex = 9
+            SSTab1.SelectedIndex = 6
             Call txtLayerTitCalcDemanda.Focus()
             txtLayerTitCalcDemanda.SelectionStart = 0
             txtLayerTitCalcDemanda.SelectionLength = Len(txtLayerTitCalcDemanda.Text)

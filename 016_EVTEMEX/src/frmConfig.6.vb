@@ -33,7 +33,7 @@ Partial Friend Class frmConfig
 
 			' Index 6 must stay the tab page that holds txtLayerTxtMat. Otherwise Focus targets a
 			' control on a hidden page.
-			SSTab1.SelectedIndex = 6
+			SSTab1.SelectedIndex = 3
 			txtLayerTxtMat.Focus()
 			txtLayerTxtMat.SelectionStart = 0
 			txtLayerTxtMat.SelectionLength = Len(txtLayerTxtMat.Text)
@@ -43,7 +43,7 @@ Partial Friend Class frmConfig
 		' This test trims spaces, so a name made only of spaces counts as empty.
 		If Trim(txtLayerTxtMat.Text) = "" Then
 			MsgBox(APWR_sGetMsgRsc("2134"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
-			SSTab1.SelectedIndex = 6
+			SSTab1.SelectedIndex = 3
 			txtLayerTxtMat.Focus()
 			txtLayerTxtMat.SelectionStart = 0
 			txtLayerTxtMat.SelectionLength = Len(txtLayerTxtMat.Text)
@@ -51,7 +51,7 @@ Partial Friend Class frmConfig
 
 		If Not VerificaLayer(txtLayerTxtMat, labCorTxtMat, labTLinTxtMat) Then
 			MsgBox(APWR_sGetMsgRsc("2135") & vbCr & APWR_sGetMsgRsc("2136"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
-			SSTab1.SelectedIndex = 6
+			SSTab1.SelectedIndex = 3
 			txtLayerTxtMat.Focus()
 			txtLayerTxtMat.SelectionStart = 0
 			txtLayerTxtMat.SelectionLength = Len(txtLayerTxtMat.Text)
@@ -119,7 +119,7 @@ final:
 			MsgBox(APWR_sGetMsgRsc("2128") & vbCr & vbCr & APWR_sGetMsgRsc("2129") & vbCr & vbCr & APWR_sGetMsgRsc("2130") & vbCr & APWR_sGetMsgRsc("2131") & vbCr & APWR_sGetMsgRsc("2132"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
 
 			' Index 7 must stay the tab page that holds txtLayerUnif.
-			SSTab1.SelectedIndex = 7
+			SSTab1.SelectedIndex = 4
 			txtLayerUnif.Focus()
 			txtLayerUnif.SelectionStart = 0
 			txtLayerUnif.SelectionLength = Len(txtLayerUnif.Text)
@@ -128,7 +128,7 @@ final:
 
 		If Trim(txtLayerUnif.Text) = "" Then
 			MsgBox(APWR_sGetMsgRsc("2134"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
-			SSTab1.SelectedIndex = 7
+			SSTab1.SelectedIndex = 4
 			txtLayerUnif.Focus()
 			txtLayerUnif.SelectionStart = 0
 			txtLayerUnif.SelectionLength = Len(txtLayerUnif.Text)
@@ -136,7 +136,7 @@ final:
 
 		If Not VerificaLayer(txtLayerUnif, labCorUnif, labTLinUnif) Then
 			MsgBox(APWR_sGetMsgRsc("2135") & vbCr & APWR_sGetMsgRsc("2136"), MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
-			SSTab1.SelectedIndex = 7
+			SSTab1.SelectedIndex = 4
 			txtLayerUnif.Focus()
 			txtLayerUnif.SelectionStart = 0
 			txtLayerUnif.SelectionLength = Len(txtLayerUnif.Text)

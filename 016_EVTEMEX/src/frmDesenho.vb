@@ -1,6 +1,6 @@
 Imports GALRAVAN_Library
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.Runtime
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.Runtime
 
 Friend Class frmDesenho
 
@@ -251,20 +251,20 @@ Friend Class frmDesenho
             ' Both branches send USERR2 before USERR3.
             Select Case Mid(RefApp.ToLower(), 1, 5)
                 Case "gstar"
-                    Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdUserR2 & vbCr, True, False, False)
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdUserR2 & vbCr, True, False, False)
                     ' cmbEscala needs a selection here. CDbl of empty text throws, and only Gscad
                     ' runtime exceptions are caught below.
                     cmdUserR2 = "(Setvar ""USERR3"" " & CDbl(cmbEscala.Text) & ")"
-                    Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdUserR2 & vbCr, True, False, False)
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdUserR2 & vbCr, True, False, False)
 
                 Case Else
 
                     cmdScale = ""
                     cmdScale = "(SetVar ""USERR2"" " & strEscala & ")"
-                    Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdScale & " ", True, False, False)
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdScale & " ", True, False, False)
 
                     cmdScale = "(SetVar ""USERR3"" " & CDbl(cmbEscala.Text) & ")"
-                    Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdScale & " ", True, False, False)
+                    Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute(cmdScale & " ", True, False, False)
             End Select
 
             ' SendStringToExecute only queues the expressions. The success message confirms the
@@ -275,7 +275,7 @@ Friend Class frmDesenho
             MsgBox("Dados gravados com sucesso !", MsgBoxStyle.Information, "Dados salvos")
             Ret = True
 
-        Catch ex As Gssoft.Gscad.Runtime.Exception
+        Catch ex As Autodesk.AutoCAD.Runtime.Exception
 
             MsgBox("Ocorrencia de restrição - Atualizacao de dados - " & ex.Message, MsgBoxStyle.Information, "Restrição ao configurar")
             Ret = False

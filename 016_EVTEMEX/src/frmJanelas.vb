@@ -1,9 +1,9 @@
-Imports Gssoft.Gscad.Runtime
-Imports Gssoft.Gscad.ApplicationServices
-Imports Gssoft.Gscad.EditorInput
-Imports Gssoft.Gscad.DatabaseServices
-Imports Gssoft.Gscad.Geometry
-Imports Gssoft.Gscad.Colors
+Imports Autodesk.AutoCAD.Runtime
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.EditorInput
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports Autodesk.AutoCAD.Colors
 
 Friend Class frmJanelas
     Inherits System.Windows.Forms.Form
@@ -27,7 +27,7 @@ Friend Class frmJanelas
         labCorJanela.Text = Galravan_GetCfg(SecaoJanelas, "COR", Arquivo)
         ' COR must hold a numeric colour index. If it is empty or not a number, this throws after
         ' width and layer are already filled, and the colour swatch keeps its previous background.
-        labCorJanela.BackColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, CShort(labCorJanela.Text.ToString)).ColorValue
+        labCorJanela.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, CShort(labCorJanela.Text.ToString)).ColorValue
         Exit Sub
 
 Erro:
@@ -181,7 +181,7 @@ erro:
 
     Private Sub cmdCorJanela_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCorJanela.Click
         On Error GoTo Trap
-        Dim newColorDialog As New Gssoft.Gscad.Windows.ColorDialog
+        Dim newColorDialog As New Autodesk.AutoCAD.Windows.ColorDialog
         Dim arrColorReturn As New ArrayList
 
         Dim dr As Object
@@ -195,7 +195,7 @@ erro:
 
         txtLayerJanela.Text = newColorDialog.Color.ColorIndex.ToString
         labCorJanela.Text = newColorDialog.Color.ColorIndex.ToString
-        labCorJanela.BackColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, newColorDialog.Color.ColorIndex).ColorValue
+        labCorJanela.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, newColorDialog.Color.ColorIndex).ColorValue
 
         Exit Sub
 Trap:

@@ -1,4 +1,4 @@
-Imports GsApp = Gssoft.Gscad.ApplicationServices.Application
+Imports GsApp = Autodesk.AutoCAD.ApplicationServices.Application
 
 Friend Class frmLayers
     Inherits System.Windows.Forms.Form
@@ -47,7 +47,7 @@ err_:
     End Sub
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        Dim Cd As New Gssoft.Gscad.Windows.ColorDialog
+        Dim Cd As New Autodesk.AutoCAD.Windows.ColorDialog
 
         Dim cores As New ArrayList
         Dim intResult
@@ -58,7 +58,7 @@ err_:
         Else
             Text2.Text = Cd.Color.ColorIndex.ToString
             ' The swatch shows the RGB equivalent of the ACI index just chosen.
-            Dim corQualquer As Gssoft.Gscad.Colors.Color = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, Cd.Color.ColorIndex)
+            Dim corQualquer As Autodesk.AutoCAD.Colors.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, Cd.Color.ColorIndex)
             Image1.BackColor = corQualquer.ColorValue
         End If
 
@@ -69,7 +69,7 @@ err_:
     End Sub
 
     Private Sub btnCorDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCorDetail.Click
-        Dim Cd As New Gssoft.Gscad.Windows.ColorDialog
+        Dim Cd As New Autodesk.AutoCAD.Windows.ColorDialog
 
         Dim cores As New ArrayList
         Dim intResult
@@ -78,7 +78,7 @@ err_:
             MsgBox("Não foi selecionada uma cor válida! Permanecerá o valor padrão anterior para a cor...", MsgBoxStyle.Information, "Cor não selecionada")
         Else
             txtColorDetail.Text = Cd.Color.ColorIndex.ToString
-            Dim corQualquer As Gssoft.Gscad.Colors.Color = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, Cd.Color.ColorIndex)
+            Dim corQualquer As Autodesk.AutoCAD.Colors.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, Cd.Color.ColorIndex)
             imgColorDetail.BackColor = corQualquer.ColorValue
 
             'Salva os valores no properties...
@@ -200,7 +200,7 @@ err_:
 
             ' The colour text is converted to an ACI index here. A non-numeric value in the file
             ' raises, and the Catch below reports it.
-            imgColorDetail.BackColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, _LayerColor_Value).ColorValue
+            imgColorDetail.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, _LayerColor_Value).ColorValue
             imgColorDetail.Refresh()
 
             ' Any stored value except "F" counts as visible. Changing chkVis raises its
@@ -229,7 +229,7 @@ err_:
                 Text2.Text = RsLayers.Select("LAYNOME = '" & Combo1.Text.Replace("'", "''") & "'")(0)("LAYCOR").ToString
                 ' The swatch is only recoloured when a colour is stored, so an empty LAYCOR leaves
                 ' the previous swatch in place.
-                If Text2.Text <> "" Then Image1.BackColor = Gssoft.Gscad.Colors.Color.FromColorIndex(Gssoft.Gscad.Colors.ColorMethod.ByAci, Text2.Text).ColorValue
+                If Text2.Text <> "" Then Image1.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, Text2.Text).ColorValue
             End If
 
         Catch ex As Exception

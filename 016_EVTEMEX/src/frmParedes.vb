@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports Gssoft.Gscad.Colors
+Imports Autodesk.AutoCAD.Colors
 ''' <summary>
 ''' Dialog for the project's default wall settings, kept in a per-drawing .cfg file under the
 ''' PAREDES and GENERAL sections.
@@ -50,7 +50,7 @@ Friend Class frmParedes
     If labCorParede.Text = "" Then labCorParede.Text = "1"
 
     'Seta a cor
-    labCorParede.BackColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, CShort(labCorParede.Text)).ColorValue
+    labCorParede.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, CShort(labCorParede.Text)).ColorValue
 
     Exit Sub
 
@@ -201,7 +201,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         'VARIAVEL DECLARADA PARA ACESSO AS FUNÇÕES DA LIB.
-        Dim cDialog As New Gssoft.Gscad.Windows.ColorDialog()
+        Dim cDialog As New Autodesk.AutoCAD.Windows.ColorDialog()
 
         'inicializando o array que irá receber a cor
         Dim alCores As New ArrayList
@@ -216,7 +216,7 @@ ErrorHandler:
             txtLayerParede.Text = cDialog.Color.ColorIndex.ToString
             labCorParede.Text = cDialog.Color.ColorIndex.ToString
             'Configura cor no botão baseando-se no layer selecionado
-            labCorParede.BackColor = Gssoft.Gscad.Colors.Color.FromColorIndex(ColorMethod.ByAci, cDialog.Color.ColorIndex).ColorValue
+            labCorParede.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, cDialog.Color.ColorIndex).ColorValue
         End If
 
         Exit Sub

@@ -25,12 +25,6 @@ Module APWR_Library
     ' Abertura e fechamento de conexão na base de dados padrão
     Public Declare Function apwr_GetDbPwd Lib "GALRAVAN32" (ByVal Pwd As String) As Short
 
-    ''' <summary>
-    ''' Win32 declarations used to load message strings from ApowerRSMsg.dll.
-    ''' </summary>
-    Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
     ''' <summary>
     ''' On error this shows the error and returns Nothing, since the handler falls through to End

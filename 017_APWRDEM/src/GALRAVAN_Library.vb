@@ -61,29 +61,9 @@ Module GALRAVAN_Library
     Public gbReadyToClose As Boolean
 
     ' API Win32
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpSectionName As String,
-                                                                                                     ByVal lpKeyName As String,
-                                                                                                     ByVal lpDefault As String,
-                                                                                                     ByVal lpReturnedString As String,
-                                                                                                     ByVal nSize As Integer,
-                                                                                                     ByVal lpFileName As String) As Integer
 
-    ''' <summary>
-    ''' ANSI form; a nonzero return means success.
-    ''' </summary>
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String,
-                                                                                                         ByVal lpKeyName As String,
-                                                                                                         ByVal lpString As String,
-                                                                                                         ByVal lpFileName As String) As Integer
 
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Long,
-                                                                          ByVal wID As Long,
-                                                                          ByVal lpBuffer As String,
-                                                                          ByVal nBufferMax As Long) As Long
 
-    Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, _
-                                                                                  ByVal hFile As Integer, _
-                                                                                  ByVal dwFlags As Integer) As Integer
 
     ''' <summary>
     ''' Maps the DLL for resource reading only; DllMain and the rest of its code are never run.
@@ -92,12 +72,7 @@ Module GALRAVAN_Library
 
     Private Const MF_BYPOSITION As Integer = &H400
 
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
 
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer,
-                                                                          ByVal wID As Integer,
-                                                                          ByVal lpBuffer As String,
-                                                                          ByVal nBufferMax As Integer) As Integer
 
 
     'GALRAVAN - DRATEVIO  - Grava as informações no Arquivo de Configuração

@@ -364,7 +364,7 @@ ErrorHandler:
     ''' </summary>
     Function PrintInfoZwcad() As Object
         Try
-            Dim oLibraryTable As New Galravan.CadSolution.Table.LibraryTable
+            Dim oLibraryTable As New Library_ObviNix.LibraryFunction
             With oLibraryTable
                 .FormatText_Print(rtxtRelatorio, RDados_Codigo, txtTitulo.Text, GALRAVAN_Library.GetAppInstall & "Layout1.txt")
             End With

@@ -1,4 +1,4 @@
-Imports Gssoft.Gscad.DatabaseServices
+Imports Autodesk.AutoCAD.DatabaseServices
 ''' <summary>
 ''' Form that turns the drawing's device blocks into per-circuit rows in AeleGer and per-board load
 ''' groups in AelePot, shows the installed load and writes the load table file. The connection is
@@ -364,16 +364,16 @@ Public Class frmPot
 
 
         Try
-            Dim acDoc As Gssoft.Gscad.ApplicationServices.Document = Gssoft.Gscad.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
-            Dim acDocEd As Gssoft.Gscad.EditorInput.Editor = acDoc.Editor
+            Dim acDoc As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+            Dim acDocEd As Autodesk.AutoCAD.EditorInput.Editor = acDoc.Editor
 
             Dim dt As New DataTable
 
             Dim acCurDb As Database = New Database(False, True)
 
-            Dim acSSet As Gssoft.Gscad.EditorInput.SelectionSet = Nothing
+            Dim acSSet As Autodesk.AutoCAD.EditorInput.SelectionSet = Nothing
             Dim DescStr As String = ""
-            Dim aTypes(0) As Gssoft.Gscad.DatabaseServices.TypedValue
+            Dim aTypes(0) As Autodesk.AutoCAD.DatabaseServices.TypedValue
 
             Dim objClass As Object = Nothing
             Dim StrClass As String = ""
@@ -387,14 +387,14 @@ Public Class frmPot
 
 
 
-            aTypes(0) = New Gssoft.Gscad.DatabaseServices.TypedValue(DxfCode.Start, "INSERT")
+            aTypes(0) = New Autodesk.AutoCAD.DatabaseServices.TypedValue(DxfCode.Start, "INSERT")
 
-            Dim acSSPrompt As Gssoft.Gscad.EditorInput.PromptSelectionResult
+            Dim acSSPrompt As Autodesk.AutoCAD.EditorInput.PromptSelectionResult
             Dim ATUALSIZE As Object
             Dim Potencia2 As Object
             ' SelectAll with a start-type filter of INSERT takes every block reference in the
             ' drawing without prompting. Value is Nothing when none is found.
-            acSSPrompt = acDocEd.SelectAll(New Gssoft.Gscad.EditorInput.SelectionFilter(aTypes))
+            acSSPrompt = acDocEd.SelectAll(New Autodesk.AutoCAD.EditorInput.SelectionFilter(aTypes))
             acSSet = acSSPrompt.Value
 
             If acSSet Is Nothing Then
@@ -472,7 +472,7 @@ Public Class frmPot
                                 Circuito = datainfo.asArray(4).Value
                             End If
 
-                            DescStr = DirectCast(acEnt, Gssoft.Gscad.DatabaseServices.BlockReference).Name
+                            DescStr = DirectCast(acEnt, Autodesk.AutoCAD.DatabaseServices.BlockReference).Name
 
                             TrcTeste = "Trch4"
                             ' Codes in ListClass_Validate are wrapped in pipes so a code only
@@ -552,7 +552,7 @@ Public Class frmPot
                             TrcTeste = "Trch7"
                             RowIns("ID") = IdAtual
                             RowIns("ELENOME") = DescStr
-                            RowIns("HANDLE") = DirectCast(acEnt, Gssoft.Gscad.DatabaseServices.BlockReference).Handle
+                            RowIns("HANDLE") = DirectCast(acEnt, Autodesk.AutoCAD.DatabaseServices.BlockReference).Handle
                             RowIns("OBJ_CLASS") = objClass
                             RowIns("OBJ_DESC") = DescClassBloc
                             RowIns("CIRC") = Circuito
@@ -589,7 +589,7 @@ Public Class frmPot
                                     .CommandText = ("INSERT INTO AeleGer (ID, ELENOME, HANDLE, OBJ_CLASS, OBJ_DESC, CIRC, QDC, TIPO) VALUES  (" & IdAtual & ", ?, ?, ?, ?, ?, ?, ?)")
                                     .Parameters.Clear()
                                     .Parameters.AddWithValue("@ELENOME", DescStr)
-                                    .Parameters.AddWithValue("@HANDLE", DirectCast(acEnt, Gssoft.Gscad.DatabaseServices.BlockReference).Handle.ToString)
+                                    .Parameters.AddWithValue("@HANDLE", DirectCast(acEnt, Autodesk.AutoCAD.DatabaseServices.BlockReference).Handle.ToString)
                                     .Parameters.AddWithValue("@OBJ_CLASS", CStr(objClass))
                                     .Parameters.AddWithValue("@OBJ_DESC", DescClassBloc)
                                     .Parameters.AddWithValue("@CIRC", Circuito.Replace(",", "."))
@@ -609,7 +609,7 @@ Public Class frmPot
                                     .CommandText = ("UPDATE AeleGer SET ID = " & IdAtual & ", ELENOME = ?, HANDLE = ?, OBJ_CLASS = ?, OBJ_DESC = ?, CIRC = ?, QDC = ?, TIPO = ? WHERE ID = 0" & IdAtual & " AND CIRC = ? AND QDC = ?")
                                     .Parameters.Clear()
                                     .Parameters.AddWithValue("@ELENOME", DescStr)
-                                    .Parameters.AddWithValue("@HANDLE", DirectCast(acEnt, Gssoft.Gscad.DatabaseServices.BlockReference).Handle.ToString)
+                                    .Parameters.AddWithValue("@HANDLE", DirectCast(acEnt, Autodesk.AutoCAD.DatabaseServices.BlockReference).Handle.ToString)
                                     .Parameters.AddWithValue("@OBJ_CLASS", CStr(objClass))
                                     .Parameters.AddWithValue("@OBJ_DESC", DescClassBloc.Replace(",", "."))
                                     .Parameters.AddWithValue("@CIRC", Circuito.Replace(",", "."))

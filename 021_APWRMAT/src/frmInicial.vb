@@ -1060,10 +1060,10 @@ ErrGet:
         DtAELEBASE.Fill(tbClas)
 
         If tbClas.Rows.Count > 0 Then
-            sClasPCon = tbClas(0)("CLASPCON")
-            sQuery = "QryAELEPCON" & tbClas(0)("CLASPCON")
+            sClasPCon = tbClas.Rows(0)("CLASPCON")
+            sQuery = "QryAELEPCON" & tbClas.Rows(0)("CLASPCON")
 
-            sSQL = tbClas(0)("CLASDES").ToString
+            sSQL = tbClas.Rows(0)("CLASDES").ToString
         End If
 
         APWR_sGetQueryPCon = sQuery

@@ -16,12 +16,9 @@ Module APWR_Library
     Public gsAENGEDBPassword As Object
     Private lResourceMsg As Integer
 
-    Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
     Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
 
-    Public Declare Function apwr_GetDbPwd Lib "GALRAVAN32" (ByVal Pwd As String) As Short
     Public Declare Function aele_VbClasProp Lib "GALRAVAN32" (ByVal CodClas As String, ByVal Posicao As Integer, ByRef strSize As Integer, ByVal Prop As String, ByRef NumVal As Short, ByVal Valores As String) As Short
 
 

@@ -36,11 +36,6 @@ Module Application_Library
         ByVal bAlpha As Byte, _
         ByVal dwFlags As Integer) As Integer
 
-    ''' <summary>
-    ''' LoadString fills lpBuffer with at most nBufferMax characters and returns how many were
-    ''' copied, or 0 if the id is not found.
-    ''' </summary>
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
     Private Const GWL_EXSTYLE As Short = -20
     Private Const WS_EX_LAYERED = &H80000
     Private Const LWA_ALPHA = &H2

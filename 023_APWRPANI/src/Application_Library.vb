@@ -10,8 +10,6 @@ Module Application_Library
     Private Const LWA_ALPHA As Integer = &H2
 	'/*---------------------------------------------------------------------------------------*/
 	Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-	Declare Function GetPrivateProfileString Lib "kernel32"  Alias "GetPrivateProfileStringA" (ByVal lpSectionName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-	Declare Function WritePrivateProfileString Lib "kernel32"  Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
 
 	Dim PathAPWR As String
 	Dim PathGalravan As String

@@ -11,10 +11,6 @@ Module APWR_Library
 '*************************************************************************************************************************************
 
 Declare Function aele_VbClasProp Lib "GALRAVAN32" (ByVal CodClas As String, ByVal Posicao As Integer, ByRef strSize As Integer, ByVal Prop As String, ByRef NumVal As Short, ByVal Valores As String) As Short
-''' <summary>
-''' A return of 0 is taken as the password being accepted.
-''' </summary>
-Declare Function apwr_GetDbPwd Lib "GALRAVAN32" (ByVal Pwd As String) As Short
 '*************************************************************************************************************************************
 'declaração das constantes relativas a BD do APWR
 '*************************************************************************************************************************************
@@ -31,8 +27,6 @@ Public gsAENGEDBPassword As Object = New Object
 Public sProjeto As String
 
 Private lResourceMsg As Integer
-Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
-Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
 Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
 Public Function APWR_sGetInstallationDirectory() As String

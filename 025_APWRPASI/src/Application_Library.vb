@@ -2,8 +2,6 @@ Option Strict Off
 Option Explicit On
 Module Application_Library
 Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
-Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpSectionName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
 '*************************************************************************************************************************************
 'OBJETIVO : Fazer declaraçõe  de procedures, funcoes e conjunto de variaveis de uso geral na Aplicação
 '*************************************************************************************************************************************
@@ -22,7 +20,6 @@ Private lResourceMsg As Integer
 Public gsTipoNav_Class As String
 Public Conn As OleDb.OleDbConnection
 Public ConnGALRAVAN As OleDb.OleDbConnection
-Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
 Private PathAPWR  As String
 Private PathGalravan As String

@@ -21,18 +21,7 @@ Module APPLICATION_Library
     Public TabBrac As New DataTable
     Public TabRaioC As New DataTable
 
-    ''' <summary>
-    ''' These are the ANSI entry points, so section, key and file names are passed as ANSI strings.
-    ''' </summary>
-    Public Declare Function GetPrivateProfileString Lib "kernel32" Alias _
-       "GetPrivateProfileStringA" (ByVal lpSectionName As String, ByVal _
-       lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString _
-        As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias _
-       "WritePrivateProfileStringA" (ByVal lpApplicationName As String, _
-       ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName _
-        As String) As Integer
 
     ''' <summary>
     ''' Returns True only when the write call reports success, which is a nonzero result. An

@@ -142,8 +142,6 @@ ErrBox:
         GALRAVAN_ShowError(Err, "1315", True)
     End Sub
 
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
-    Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
 
     ''' <summary>
     ''' LoadString returns the number of characters copied. When it is nonzero, the text is trimmed
@@ -175,6 +173,5 @@ ErrBox:
         GALRAVAN_ShowError(Err, "1316", True)
     End Function
 
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
 End Module

@@ -22,10 +22,7 @@ Module APWR_Library
     ''' </summary>
     Private lResourceMsg As Integer
 
-    Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
 
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
     Public Function APWR_sGetInstallationDirectory() As String
         On Error GoTo ERROR_APWR_sGetInstallationDirectory

@@ -13,7 +13,6 @@ Public Declare Function aele_VbClasProp Lib "GALRAVAN32" _
      ByRef NumVal As Short, _
      ByVal Valores As String) As Short
 
-Public Declare Function apwr_GetDbPwd Lib "GALRAVAN32" (ByVal Pwd As String) As Short
 
 Public Const gsAPwrCFG As String = "apower.cfg"
 Public Const gsArquivoBD As String = "APower.mdb"
@@ -347,10 +346,7 @@ ERR_APWR_sGetMsgRsc:
 End Function
 
 
-Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
 
-Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
 
-Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
 End Module

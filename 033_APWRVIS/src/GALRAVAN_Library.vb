@@ -68,12 +68,6 @@ Module GALRAVAN_Library
     Declare Function GetWindowTextLength Lib "user32" Alias "GetWindowTextLengthA" (ByVal hWnd As Integer) As Integer
     Declare Function GetLocaleInfo Lib "kernel32" Alias "GetLocaleInfoA" (ByVal Locale As Integer, ByVal LCType As Integer, ByVal lpLCData As String, ByVal cchData As Integer) As Integer
     Declare Function GetUserDefaultLCID Lib "kernel32" () As Integer
-    ''' <summary>
-    ''' Used only to open the message DLL as a data file and read strings from it.
-    ''' </summary>
-    Private Declare Function LoadLibraryEx Lib "kernel32" Alias "LoadLibraryExA" (ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Integer) As Integer
-    Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
     Public Const LOCALE_SDECIMAL As Integer = &HE
     Public Const LOAD_LIBRARY_AS_DATAFILE As Integer = &H2
 
@@ -130,24 +124,9 @@ Module GALRAVAN_Library
     Const FILE_ATTRIBUTE_SYSTEM As Integer = 4
     Const FILE_ATTRIBUTE_TEMPORARY As Integer = 256
 
-    Declare Function FindFirstFile Lib "kernel32" Alias "FindFirstFileA" (ByVal lpFileName As String, ByRef lpFindFileData As WIN32_FIND_DATA) As Integer
-    Declare Function FindNextFile Lib "kernel32" Alias "FindNextFileA" (ByVal hFindFile As Integer, ByRef lpFindFileData As WIN32_FIND_DATA) As Integer
-    Declare Function GetFileAttributes Lib "kernel32" Alias "GetFileAttributesA" (ByVal lpFileName As String) As Integer
-    Declare Function FindClose Lib "kernel32" (ByVal hFindFile As Integer) As Integer
     Declare Function CopyFile Lib "kernel32" Alias "CopyFileA" (ByVal lpExistingFileName As String, ByVal lpNewFileName As String, ByVal bFailIfExists As Integer) As Integer
-    Declare Function DeleteMenu Lib "user32" (ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer) As Integer
-    Declare Function GetSystemMenu Lib "user32" (ByVal hWnd As Integer, ByVal bRevert As Integer) As Integer
 
-    Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpSectionName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
 
-    ''' <summary>
-    ''' These GALRAVAN32 functions write a database password into the string passed. The callers here
-    ''' treat a return of 0 as success.
-    ''' </summary>
-    Private Declare Function AHID_GetDbPwd Lib "GALRAVAN32" Alias "ahid_GetDbPwd" (ByVal sPwd As String) As Short
-    Private Declare Function galravan_GetDbPwd Lib "GALRAVAN32" (ByVal sPwd As String) As Short
-    Private Declare Function AHID_GetDbPwd20 Lib "GALRAVAN32" (ByVal sPwd As String) As Short
 
     Public gsAppArxAPWR As String
     Public giReturnDoModal_Class As Short

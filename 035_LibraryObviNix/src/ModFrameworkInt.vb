@@ -274,4 +274,14 @@ Module ModFrameworkInt
 #End Region
 
 
+    ''' <summary>
+    ''' Registra o erro no log da aplicação (Galravan.Library.Log.LibraryError); mostra a mensagem quando ShowMessage.
+    ''' </summary>
+    Public Sub CreateErrorGalravan(ByVal ErrorObject As Object, ByVal Message As String, Optional ByVal ShowMessage As Boolean = False,
+                                   Optional ByVal NameApplication As String = "", Optional ByVal NameOwner As String = "",
+                                   Optional ByVal NameClass As String = "", Optional ByVal CodeError As String = "")
+        Dim LibraryError As New Galravan.Library.Log.LibraryError
+        LibraryError.CreateErrorGalravan(ErrorObject, Message, ShowMessage, NameApplication, NameOwner, NameClass, CodeError)
+    End Sub
+
 End Module

@@ -13,7 +13,7 @@ Namespace My
         
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>  _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.Galravan.CadSolution.ConfiguraCAD.Ferramentas
+            Me.MainForm = Global.Galravan.CadSolution.ConfiguraCAD.frmConfigureCad
         End Sub
     End Class
 End Namespace

@@ -3,7 +3,7 @@ Imports System.Web.Services
 Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
-Namespace WSCodeAuto2018
+Namespace WsFreeCode
 
     ''' <summary>
     ''' Each operation has four parts: a blocking function, two Async overloads, a private
@@ -73,7 +73,7 @@ Namespace WSCodeAuto2018
             ' The address comes from application settings. Assigning Me.Url runs the shadowing
             ' setter below. MyBase.Url holds no address yet, so that setter's local-to-remote
             ' check cannot fire and it only stores the value.
-            Me.Url = My.MySettings.Default.APWR_WSCodeAuto2018_Service
+            Me.Url = My.MySettings.Default.Library_ObviNix_WsFreeCode_Service
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 ' Only a localhost address on port 1024 or higher gets the logged-on Windows
                 ' credentials automatically.

@@ -47,7 +47,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.licenseservice.example/codeautorization2017/wscodeautorization.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18017/codeautorization2017/wscodeautorization.asmx")>  _
         Public ReadOnly Property Library_ObviNix_WsTrial_Service() As String
             Get
                 Return CType(Me("Library_ObviNix_WsTrial_Service"),String)
@@ -57,7 +57,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.licenseservice.example/codeautorization2017/wscodeautorization.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18017/codeautorization2017/wscodeautorization.asmx")>  _
         Public ReadOnly Property Library_ObviNix_WsRevalCode_Service() As String
             Get
                 Return CType(Me("Library_ObviNix_WsRevalCode_Service"),String)
@@ -85,7 +85,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.licenseservice.example/codeautorization2017/WsCodeAutorization.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18017/codeautorization2017/WsCodeAutorization.asmx")>  _
         Public ReadOnly Property Library_ObviNix_WsFreeCode_Service() As String
             Get
                 Return CType(Me("Library_ObviNix_WsFreeCode_Service"),String)

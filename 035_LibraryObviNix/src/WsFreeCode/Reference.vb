@@ -501,4 +501,112 @@ Namespace WsFreeCode
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WsDratevioDefault_NroSerie_RegistradoClienteCompletedEventHandler(ByVal sender As Object, ByVal e As WsDratevioDefault_NroSerie_RegistradoClienteCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WsDratevioDefault_NroSerie_TentativaRegistroClienteCompletedEventHandler(ByVal sender As Object, ByVal e As WsDratevioDefault_NroSerie_TentativaRegistroClienteCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub CloseAllConnCompletedEventHandler(ByVal sender As Object, ByVal e As CloseAllConnCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub GetInfo_OnLineApwrDoorCompletedEventHandler(ByVal sender As Object, ByVal e As GetInfo_OnLineApwrDoorCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub GetInfo_LastUpdateOnLineApwr2018CompletedEventHandler(ByVal sender As Object, ByVal e As GetInfo_LastUpdateOnLineApwr2018CompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub GetInfo_LastUpdateOnLineAhid2018CompletedEventHandler(ByVal sender As Object, ByVal e As GetInfo_LastUpdateOnLineAhid2018CompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub RegisterDllCompletedEventHandler(ByVal sender As Object, ByVal e As RegisterDllCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_ValidationCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_ValidationCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_REvalCodeCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_REvalCodeCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_FreeRegisterCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_FreeRegisterCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_BlockSerialCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_BlockSerialCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_ValidationAppPathCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_ValidationAppPathCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_HomologationCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_HomologationCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_ValidationAppWebCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_ValidationAppWebCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSTrial_GeneratorCompletedEventHandler(ByVal sender As Object, ByVal e As WSTrial_GeneratorCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WsDratevioDefault_NroSerial_InsereRegistroCompletedEventHandler(ByVal sender As Object, ByVal e As WsDratevioDefault_NroSerial_InsereRegistroCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WsDratevioDefault_NroSerial_AtualizaRegistroCompletedEventHandler(ByVal sender As Object, ByVal e As WsDratevioDefault_NroSerial_AtualizaRegistroCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WsDratevioDefault_NroSerial_LiberaRegistroCompletedEventHandler(ByVal sender As Object, ByVal e As WsDratevioDefault_NroSerial_LiberaRegistroCompletedEventArgs)
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.7.3062.0")>  _
+    Public Delegate Sub WSCodeAutorization_ValAssignCompletedEventHandler(ByVal sender As Object, ByVal e As WSCodeAutorization_ValAssignCompletedEventArgs)
+    
+End Namespace
+
+Namespace WsTrial
+
+    ''' <summary>
+    ''' The licence service proxy (WsFreeCode.Service, all operations) at the trial address.
+    ''' </summary>
+    Public Class Service
+        Inherits WsFreeCode.Service
+
+        Public Sub New()
+            MyBase.New
+            Me.Url = My.MySettings.Default.Library_ObviNix_WsTrial_Service
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace WsRevalCode
+
+    ''' <summary>
+    ''' The licence service proxy (WsFreeCode.Service, all operations) at the re-validation address.
+    ''' </summary>
+    Public Class Service
+        Inherits WsFreeCode.Service
+
+        Public Sub New()
+            MyBase.New
+            Me.Url = My.MySettings.Default.Library_ObviNix_WsRevalCode_Service
+        End Sub
+    End Class
+
 End Namespace

@@ -1,0 +1,3 @@
+Public Class LibraryRegister
+
+End Class

@@ -1,0 +1,3 @@
+Module ModFramework
+
+End Module

@@ -1,0 +1,4 @@
+Public Class UsrCGeneral
+    Inherits System.Windows.Forms.UserControl
+
+End Class

@@ -1,0 +1,4 @@
+Public Class UsrC_Info
+    Inherits System.Windows.Forms.UserControl
+
+End Class

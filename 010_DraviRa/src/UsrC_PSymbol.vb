@@ -1,0 +1,4 @@
+Public Class UsrC_PSymbol
+    Inherits System.Windows.Forms.UserControl
+
+End Class

@@ -1,0 +1,4 @@
+Public Class UsrC_Project
+    Inherits System.Windows.Forms.UserControl
+
+End Class

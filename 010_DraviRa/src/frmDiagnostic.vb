@@ -1,0 +1,9 @@
+Public Class frmDiagnostic
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Me.Text = "Diagnóstico do circuito"
+        Me.StartPosition = FormStartPosition.CenterScreen
+    End Sub
+
+End Class

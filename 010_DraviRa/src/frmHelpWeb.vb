@@ -1,0 +1,9 @@
+Public Class frmHelpWeb
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        Me.Text = "Novidades"
+        Me.StartPosition = FormStartPosition.CenterScreen
+    End Sub
+
+End Class

@@ -1,0 +1,32 @@
+' Stand-ins for the functions the code declares from acad.exe and accore.dll.
+Imports System.Runtime.InteropServices
+
+''' <summary>acad.exe</summary>
+Public Module Acad
+
+    ''' <summary>Shows the colour dialog; True when the user confirms a colour.</summary>
+    Public Function acedSetColorDialog(ByVal color As Long, ByVal bAllowMetaColor As Boolean, ByVal nCurLayerColor As Long) As Boolean
+        Dim d As New Autodesk.AutoCAD.Windows.ColorDialog() With {.IncludeByBlockByLayer = bAllowMetaColor}
+        Return d.ShowDialog() = System.Windows.Forms.DialogResult.OK
+    End Function
+
+    ''' <summary>Asks for a hatch pattern name (the current one offered); True with the new name when confirmed.</summary>
+    Public Function acedHatchPalletteDialog(ByRef currentPattern As String, ByVal showcustom As Boolean, ByRef newpattern As IntPtr) As Boolean
+        Dim name As String = Microsoft.VisualBasic.Interaction.InputBox("Hatch pattern", "Hatch Pattern Palette", currentPattern)
+        If name = "" Then Return False
+        newpattern = Marshal.StringToHGlobalAuto(name)
+        Return True
+    End Function
+
+End Module
+
+''' <summary>accore.dll</summary>
+Public Module Accore
+
+    ''' <summary>Runs a command with one argument through the host (RTNORM 5100 when it ran).</summary>
+    Public Function acedCommand(ByVal type1 As Integer, ByVal command As String, ByVal type2 As Integer, ByVal blockName As String, ByVal [end] As Integer) As Integer
+        AutoCADHost.Host.RunCommandCall(New Object() {command, blockName})
+        Return 5100
+    End Function
+
+End Module

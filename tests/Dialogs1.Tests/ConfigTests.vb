@@ -1,0 +1,50 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' 016: the configuration dialog as the plug-in opens it (CDialogApwrCfg.DoModal).
+''' </summary>
+Public Class ConfigTests
+
+    <Fact>
+    Public Sub DoModal_SavesColourLineTypeAndTableLayout()
+        OpenProject(7, "P1", "D1")
+        File.WriteAllText(Path.Combine(AppFolder(), "P1", "D1.cfg"), "")
+        File.WriteAllText(Path.Combine(AppFolder(), "GALRAVAN.LIN"),
+                          "*BYLAYER,ByLayer" & vbCrLf & "*DASHED,Dashed __ __" & vbCrLf & "A,.5,-.25" & vbCrLf)
+
+        Dim Dialog As New Driver
+        Dialog.On("frmConfig",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "optDesenho").Checked = True
+                      Driver.Ctl(Of RadioButton)(f, "OptTituloMateriais").Checked = True
+                      Driver.Click(f, "cmdCorMat")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "cmdTLinMat"),
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "rdoLayout1").Checked = True
+                      Driver.Ctl(Of ListBox)(f, "lstLayout").SelectedValue = "EspacoVazio_PrintRelatorio1"
+                      Driver.Ctl(Of TextBox)(f, "txtValueFieldTable").Text = "5"
+                      Driver.Click(f, "cmdOk")
+                  End Sub)
+        Dialog.On("frmCores", Sub(f)
+                                  Driver.Ctl(Of TextBox)(f, "txtCor").Text = "3"
+                                  Driver.Click(f, "cmdOk")
+                              End Sub)
+        Dialog.On("frmTipoLinha", Sub(f)
+                                      Driver.Ctl(Of ListBox)(f, "lstTipoLinha").SelectedIndex = 1
+                                      Driver.Click(f, "cmdOk")
+                                  End Sub)
+
+        Dim Result As Short
+        Dialog.Run(Sub() Result = New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
+
+        Assert.Equal(1, Result)
+        Assert.Equal("3", Ini("QUANTITATIVO DE MATERIAIS", "COR_TIT", "P1\D1.cfg"))
+        Assert.Equal("DASHED", Ini("QUANTITATIVO DE MATERIAIS", "TIPOLINHA_TIT", "P1\D1.cfg"))
+        Assert.Equal("5", Ini("Layout", "EspacoVazio_PrintRelatorio1", "IniApp.ini"))
+        ' Both save paths write the text colour under one key.
+        Assert.Equal("", Ini("QUANTITATIVO DE MATERIAIS", "COR_TXT", "P1\D1.cfg"))
+    End Sub
+
+End Class

@@ -1,0 +1,37 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' 018: utilization factors of a luminaire (CDialogFatorUtilizacao.DoModal), saved per row and
+''' exported to the data file on closing.
+''' </summary>
+Public Class FatorUtilizacaoTests
+
+    <Fact>
+    Public Sub DoModal_SavesEditedFactorAndExportsDataFile()
+        OpenProject(7, "P1", "D1")
+        Reset("APOWER", "AeleUtil", "AeleBase", "AeleClas", "AELELUX", "TFluxoLuminoso", "TIntensidadeLuminosa")
+        Exec("APOWER", "Insert Into AeleClas (CODCLAS, CLASDES, CODGRP) Values ('0100', 'Luminárias', 33)")
+        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('000001', '0100', 'Luminária A')")
+        Dim DataFile As String = Path.Combine(AppFolder(), "Aengedt3.dll")
+        File.Delete(DataFile)
+
+        Dim Dialog As New Driver
+        Dialog.On("frmFatUtil",
+                  Sub(f)
+                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "tdgFatUtil")
+                      Grid.CurrentCell = Grid.Rows(0).Cells("R551")
+                      Grid.CurrentCell.Value = "0.45"
+                      Grid.CurrentCell = Grid.Rows(1).Cells("R551")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+
+        Dialog.Run(Sub() New APWRFUTI.CDialogFatorUtilizacao().DoModal())
+
+        Dim Util As DataTable = Query("APOWER", "Select FatLocal, R551 From AeleUtil Where CodEle = '000001'")
+        Assert.Equal(10, Util.Rows.Count)
+        Assert.Equal(0.45, CDbl(Util.Select("FatLocal = '0.60'").Single()("R551")), 3)
+        Assert.Contains("[TAB_AELEUTIL]", File.ReadAllText(DataFile))
+    End Sub
+
+End Class

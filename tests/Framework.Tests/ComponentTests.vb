@@ -1,0 +1,43 @@
+Imports Xunit
+Imports Galravan.Library.Component
+
+''' <summary>005 LibraryComponent and 004 CodeValidator jobs.</summary>
+Public Class ComponentTests
+
+    <Fact>
+    Public Sub FillCombo_BindsTheTableWithAnEmptyFirstRow()
+        Dim dt As New DataTable
+        dt.Columns.Add("Id", GetType(Integer)) : dt.Columns.Add("Nome", GetType(String))
+        dt.Rows.Add(1, "Cobre") : dt.Rows.Add(2, "Aluminio")
+        Dim cbo As New ComboBox
+        Using frm As New Form
+            frm.Controls.Add(cbo)
+            frm.Show()
+            Dim lib1 As New LibraryComponent
+            lib1.FillCombo(cbo, dt, "Nome", "Id", True)
+            Assert.Equal(3, cbo.Items.Count)
+            Assert.Equal("Nome", cbo.DisplayMember)
+            cbo.SelectedIndex = 2
+            Assert.Equal("Aluminio", cbo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FormatNumber_Br_FollowsTheCultureSettingOfIniApp()
+        Dim lib1 As New LibraryComponent
+        WithFile("IniApp.ini", "[Caracteres]" & vbCrLf & "ActiveCultureInfo=F" & vbCrLf, Sub() Assert.Equal("1.234.567,89", lib1.FormatNumber_Br(1234567.891)))
+        WithFile("IniApp.ini", "[Caracteres]" & vbCrLf & "ActiveCultureInfo=T" & vbCrLf, Sub() Assert.Equal(0.5, lib1.FormatNumber_Br(0.5)))
+    End Sub
+
+    <Fact>
+    Public Sub CodeValidator_RefusesToSendARequestWithoutTheCustomerName()
+        Using frm As New Galravan.CodeValidator.frmEnterCode
+            frm.Show()
+            Dim btn As Button = CType(frm.Controls.Find("btnCodigo", True)(0), Button)
+            btn.Enabled = True
+            Dim titles = CloseModals(Sub() btn.PerformClick())
+            Assert.Equal({"Campo inválido"}, titles)
+        End Using
+    End Sub
+
+End Class
