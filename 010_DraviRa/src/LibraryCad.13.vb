@@ -14,7 +14,7 @@ Imports WF = System.Windows.Forms
 Imports FC = Library_ObviNix.LibraryFunction
 
 Imports Galravan.Library.FW
-Imports FW = Galravan.Library.FW.Component_Library
+Imports FW = DraviRa.Component_Library
 Imports AWDAT = Library_ObviNix.LibraryData
 Imports AWFUN = Library_ObviNix.LibraryFunction
 Imports FWDAT = Galravan.Library.FW.LibraryData

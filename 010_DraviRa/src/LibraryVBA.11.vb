@@ -35,7 +35,7 @@ Partial Public Class LibraryVBA
 
         Dim mVar_Dir_aplication As String = ""
 
-        mVar_Dir_aplication = Library_ObviNix.Component_Library.GetAppInstall()
+        mVar_Dir_aplication = Component_Library.GetAppInstall()
 
         Dim mVar_File_IniApp As String = mVar_Dir_aplication & My.Settings.File_IniApp      'arquivo Ini da aplicacao
 
@@ -190,7 +190,7 @@ Partial Public Class LibraryVBA
 
         Dim mVar_Dir_aplication As String = ""
 
-        mVar_Dir_aplication = Library_ObviNix.Component_Library.GetAppInstall()
+        mVar_Dir_aplication = Component_Library.GetAppInstall()
 
         Dim mVar_File_IniApp As String = mVar_Dir_aplication & My.Settings.File_IniApp      'arquivo Ini da aplicacao
 

@@ -53,7 +53,7 @@ Partial Public Class LibraryVBA
             Tbl_Description = LibraryRegister.CreateTable("leituradescricao", 20)
             LibraryRegister = Nothing
 
-            Dim sECIR As String = ModFramework.Galravan_GetCfg("DimenQuadro", "LType", Library_ObviNix.Component_Library.GetAppInstall & "Iniapp.ini").ToString
+            Dim sECIR As String = ModFramework.Galravan_GetCfg("DimenQuadro", "LType", Component_Library.GetAppInstall & "Iniapp.ini").ToString
             Dim SplitCirc As Object = sECIR.Split("|"c)
             Using TR As Transaction = db.TransactionManager.StartTransaction
                 For Each ObjId As ObjectId In Sel.GetObjectIds
@@ -145,12 +145,12 @@ Partial Public Class LibraryVBA
                         .CommandType = CommandType.Text
                         .Parameters.Clear()
                         .Parameters.AddWithValue("@CirDesc", Row("EleNome"))
-                        .Parameters.AddWithValue("@Id", Library_ObviNix.Component_Library.Id_Tactual)
+                        .Parameters.AddWithValue("@Id", Component_Library.Id_Tactual)
                         .Parameters.AddWithValue("@CirQdc", Row("CirQdc"))
                         ' CirCod is compared with EleMenu after CompleteString with width 6, not
                         ' with the raw value kept in the table.
                         .Parameters.AddWithValue("@CirCod", CompleteString(Row("EleMenu").ToString, 6, " ", True))
-                        .Connection = Library_ObviNix.Component_Library.ConnApower
+                        .Connection = Component_Library.ConnApower
                         ' A zero row count is not checked, so a circuit missing from AeleCir is
                         ' passed over without notice.
                         nRowAffect = .ExecuteNonQuery

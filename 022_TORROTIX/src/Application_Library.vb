@@ -435,7 +435,7 @@ trata_Erro:
     ''' The result is the integer part of nValor, plus 1 when the first decimal digit is not 0.
     ''' Example: 2.59 gives 3, 2.09 gives 2, and -2.5 gives -1.
     ''' </summary>
-    Function Arredonda(ByRef nValor As Double, ByRef nDigitos As Int16) As Double
+    Function Arredonda(ByRef nValor As Double, Optional ByRef nDigitos As Int16 = 0) As Double
         'A Função Arredonda arredonda um valor baseado no parametro indicado
 
         'Parametros:

@@ -24,40 +24,6 @@ Partial Friend Class frmParaRaio
     Public WithEvents txtC1 As System.Windows.Forms.TextBox
     Public WithEvents lblObs As System.Windows.Forms.Label
 
-    Public Function GetFieldsProject_Atual()
-        Dim ArqAnt As String
-        Dim PathRoot As String
-        Dim ARQMDB_PROJECTtemp As String
-
-        ARQMDB_PROJECTtemp = GetAppInstall()
-        ' The first GetAppInstall call above runs before the error handler is set.
-        On Error GoTo TrataErro
-
-        ARQMDB_PROJECTtemp = Galravan_GetCfg("AppData", "AENGEPROJ", ARQMDB_PROJECTtemp & "DrateVio.cfg")
-        ArqAnt = Galravan_GetCfg("AppData", "AENGEDWG", GetAppInstall() & "DrateVio.cfg")
-        PathRoot = Galravan_GetCfg("AppData", "AENGEPATH", GetAppInstall() & "DrateVio.cfg")
-        ARQMDB_PROJVER = Galravan_GetCfg("AppData", "AENGEPROJVER", GetAppInstall() & "DrateVio.cfg")
-        IDTactual = Galravan_GetCfg("AppData", "AENGEPROJID", GetAppInstall() & "DrateVio.cfg")
-
-        ' A blank page setting is read as page 0.
-        If Galravan_GetCfg("AppData", "AENGENPAG", GetAppInstall() & "DrateVio.cfg") <> "" Then
-            NPagTactual = Galravan_GetCfg("AppData", "AENGENPAG", GetAppInstall() & "DrateVio.cfg")
-        Else
-            NPagTactual = 0
-        End If
-
-        ARQMDB_PROJECT = ARQMDB_PROJECTtemp
-        ProjTactual = ARQMDB_PROJECTtemp
-        DrawTactual = ArqAnt
-        GetFieldsProject_Atual = Nothing
-        Exit Function
-TrataErro:
-        GetFieldsProject_Atual = Err.Number
-        CreateErr(Err.Number, Err.Description)
-        ' Resume Next continues after the failing statement. A failed read leaves that field
-        ' unassigned, and the remaining settings are still read.
-        Resume Next
-    End Function
     Function CalculaFrankling()
         Dim CAtracc As Double
         Dim NLargesc As Double

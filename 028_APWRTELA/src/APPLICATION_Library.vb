@@ -386,7 +386,7 @@ Problema:
     ''' </summary>
     Public Function OpenConn() As Object
 
-        Dim oConn As LibraryConnection = New LibraryConnection
+        Dim oConn As Galravan.Library.Db.LibraryConnection = New Galravan.Library.Db.LibraryConnection
 
         With oConn
             '

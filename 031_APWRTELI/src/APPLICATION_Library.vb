@@ -125,7 +125,7 @@ Module APPLICATION_Library
     ''' database type, and returns it.
     ''' </summary>
     Public Function OpenConn()
-        Dim Objacess As New LibraryConnection
+        Dim Objacess As New Galravan.Library.Db.LibraryConnection
 
         With Objacess
             .TypeDb = "APOWER"

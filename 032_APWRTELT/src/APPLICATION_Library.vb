@@ -41,7 +41,7 @@ Module APPLICATION_Library
     Public TabDadosPadrao As New DataTable
     Public RecSet_GlobalBase As New DataTable
 
-    Public TabAeleQuantPtos As New DataTable
+    Public TabQuantPtos As New DataTable
     Public TabAeleContaAptos As New DataTable
     Public GridContaAptos As New DataTable
 

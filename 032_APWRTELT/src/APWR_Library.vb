@@ -12,6 +12,8 @@ Module APWR_Library
     Public Const gsArquivoBD_P As String = "APOWER"
 
     Public Const gsAPwrCFG As String = "apower.cfg"
+    Public Const ARQ_CFG As String = "DrateVio.cfg"
+    Public Const ERR_RSC_MSG As Integer = -10
 
     ' Sistema
 

@@ -2,7 +2,7 @@
 Imports System.Runtime.InteropServices
 
 ''' <summary>acad.exe</summary>
-Public Module Acad
+Public Module AcadExe
 
     ''' <summary>Shows the colour dialog; True when the user confirms a colour.</summary>
     Public Function acedSetColorDialog(ByVal color As Long, ByVal bAllowMetaColor As Boolean, ByVal nCurLayerColor As Long) As Boolean

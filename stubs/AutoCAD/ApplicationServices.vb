@@ -137,15 +137,17 @@ Namespace Autodesk.AutoCAD.ApplicationServices.Core
                 Return AutoCADHost.Host.CurrentCommand = ""
             End Get
         End Property
-        ''' <summary>The COM application object (the same one that CreateObject("AutoCAD.Application") gives).</summary>
+        Private Shared _acadApplication As Object
+        ''' <summary>The COM application object, made as CreateObject("AutoCAD.Application") makes it.</summary>
         Public Shared ReadOnly Property AcadApplication As Object
             Get
-                Return Global.AutoCAD.AcadApplication.Instance
+                If _acadApplication Is Nothing Then _acadApplication = CreateObject("AutoCAD.Application")
+                Return _acadApplication
             End Get
         End Property
         Public Shared ReadOnly Property Preferences As Object
             Get
-                Return Global.AutoCAD.AcadApplication.Instance.Preferences
+                Return AcadApplication.Preferences
             End Get
         End Property
         Public Shared Sub UpdateScreen()
@@ -431,7 +433,7 @@ Namespace Autodesk.AutoCAD.ApplicationServices
             AutoCADHost.Host.Queue(command)
         End Sub
         Public Function GetAcadDocument() As Object
-            Return Global.AutoCAD.AcadApplication.Instance.DocumentFor(Me)
+            Return Core.Application.AcadApplication.DocumentFor(Me)
         End Function
         Public ReadOnly Property AcadDocument As Object
             Get

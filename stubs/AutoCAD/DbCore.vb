@@ -569,12 +569,50 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Sub [Erase]()
             [Erase](True)
         End Sub
-        Public Overridable Sub [Erase](eraseIt As Boolean)
+        ''' <summary>Erases (or unerases); an object overrule registered for the class decides, and
+        ''' an exception from it leaves the object as it was.</summary>
+        Public Sub [Erase](eraseIt As Boolean)
+            Dim ov = Overrule.Find(Me)
+            If ov Is Nothing Then
+                EraseCore(eraseIt)
+                Return
+            End If
+            Dim was = _erased
+            Try
+                ov.Erase(Me, eraseIt)
+            Catch
+                _erased = was
+                Throw
+            End Try
+        End Sub
+        Friend Sub EraseCore(eraseIt As Boolean)
             If _erased = eraseIt Then Return
             _erased = eraseIt
             RaiseEvent Erased(Me, New ObjectErasedEventArgs(Me, eraseIt))
             If _db IsNot Nothing Then _db.OnErased(Me, eraseIt)
         End Sub
+        ''' <summary>The extents of an entity; Nothing for other objects.</summary>
+        Public Overridable ReadOnly Property Bounds As Nullable(Of Extents3d)
+            Get
+                Return Nothing
+            End Get
+        End Property
+        Public Property Annotative As AnnotativeStates = AnnotativeStates.NotApplicable
+        Public ReadOnly Property PaperOrientation As Boolean
+            Get
+                Return _paperOrientation
+            End Get
+        End Property
+        Private _paperOrientation As Boolean
+        Public Sub SetPaperOrientation(value As Boolean)
+            _paperOrientation = value
+        End Sub
+        ''' <summary>The COM view of the object (its handle as text, its layer).</summary>
+        Public ReadOnly Property AcadObject As Object
+            Get
+                Return New AcadObjectView(Me)
+            End Get
+        End Property
         Public Function GetPersistentReactorIds() As ObjectIdCollection
             Return New ObjectIdCollection()
         End Function
@@ -670,6 +708,66 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Friend Overridable Function Describe() As String
             Return Me.GetType().Name
         End Function
+    End Class
+
+    Public Class Overrule
+        Inherits RXObject
+        Private Shared ReadOnly Registered As New List(Of KeyValuePair(Of RXClass, Overrule))
+        Public Shared Property Overruling As Boolean
+        Public Shared Sub AddOverrule(targetClass As RXClass, overrule As Overrule, addAtHead As Boolean)
+            Dim kv As New KeyValuePair(Of RXClass, Overrule)(targetClass, overrule)
+            If addAtHead Then Registered.Insert(0, kv) Else Registered.Add(kv)
+        End Sub
+        Public Shared Sub RemoveOverrule(targetClass As RXClass, overrule As Overrule)
+            Registered.RemoveAll(Function(kv) kv.Key Is targetClass AndAlso kv.Value Is overrule)
+        End Sub
+        Public Shared Function HasOverrule(subject As RXObject, overrideType As RXClass) As Boolean
+            Return Registered.Any(Function(kv) kv.Value.GetRXClass().IsDerivedFrom(overrideType))
+        End Function
+        Friend Shared Function Find(o As DBObject) As ObjectOverrule
+            If Not Overruling Then Return Nothing
+            Dim c = RXClass.GetClass(o.GetType())
+            For Each kv In Registered
+                If c.IsDerivedFrom(kv.Key) AndAlso TypeOf kv.Value Is ObjectOverrule Then Return CType(kv.Value, ObjectOverrule)
+            Next
+            Return Nothing
+        End Function
+    End Class
+
+    Public Class ObjectOverrule
+        Inherits Overrule
+        Public Overridable Sub [Erase](dbObject As DBObject, erasing As Boolean)
+            dbObject.EraseCore(erasing)
+        End Sub
+        Public Overridable Sub Open(dbObject As DBObject, mode As OpenMode)
+        End Sub
+        Public Overridable Sub Close(dbObject As DBObject)
+        End Sub
+        Public Overridable Sub Cancel(dbObject As DBObject)
+        End Sub
+    End Class
+
+    Public Class AcadObjectView
+        Private ReadOnly _o As DBObject
+        Friend Sub New(o As DBObject)
+            _o = o
+        End Sub
+        Public ReadOnly Property Handle As String
+            Get
+                Return _o.Handle.ToString()
+            End Get
+        End Property
+        Public ReadOnly Property ObjectName As String
+            Get
+                Return RXClass.GetClass(_o.GetType()).Name
+            End Get
+        End Property
+        Public ReadOnly Property Layer As String
+            Get
+                Dim e = TryCast(_o, Entity)
+                Return If(e Is Nothing, "", e.Layer)
+            End Get
+        End Property
     End Class
 
     Public Class IdMapping

@@ -179,7 +179,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return Extents3d.Of_(KeyPoints())
             End Get
         End Property
-        Public Property Bounds As Nullable(Of Extents3d)
+        Public Overrides ReadOnly Property Bounds As Nullable(Of Extents3d)
             Get
                 Try
                     Return GeometricExtents
@@ -187,8 +187,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                     Return Nothing
                 End Try
             End Get
-            Set(value As Nullable(Of Extents3d))
-            End Set
         End Property
         ''' <summary>The points that define the entity (for extents and the host listing).</summary>
         Friend Overridable Function KeyPoints() As IEnumerable(Of Point3d)

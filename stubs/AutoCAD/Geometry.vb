@@ -115,6 +115,9 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Shared Operator *(d As Double, v As Vector2d) As Vector2d
             Return New Vector2d(v.X * d, v.Y * d)
         End Operator
+        Public Shared Operator /(v As Vector2d, d As Double) As Vector2d
+            Return New Vector2d(v.X / d, v.Y / d)
+        End Operator
         Public Shared Operator +(a As Vector2d, b As Vector2d) As Vector2d
             Return New Vector2d(a.X + b.X, a.Y + b.Y)
         End Operator
@@ -248,6 +251,12 @@ Namespace Autodesk.AutoCAD.Geometry
             Dim a = GetAngleTo(v)
             If CrossProduct(v).DotProduct(reference) < 0 Then a = 2 * Math.PI - a
             Return a
+        End Function
+        ''' <summary>The angle of the vector, projected on the plane, from the plane's X axis.</summary>
+        Public Function AngleOnPlane(plane As Plane) As Double
+            Dim v = Me - plane.Normal * DotProduct(plane.Normal)
+            Dim a = Math.Atan2(v.DotProduct(plane.YAxis), v.DotProduct(plane.XAxis))
+            Return If(a < 0, a + 2 * Math.PI, a)
         End Function
         Public Function GetPerpendicularVector() As Vector3d
             If Math.Abs(X) < 1.0 / 64 AndAlso Math.Abs(Y) < 1.0 / 64 Then Return YAxis.CrossProduct(Me)
@@ -534,7 +543,14 @@ Namespace Autodesk.AutoCAD.Geometry
         Inherits List(Of Double)
     End Class
 
+    Public Class Entity3d
+        Implements IDisposable
+        Public Sub Dispose() Implements IDisposable.Dispose
+        End Sub
+    End Class
+
     Public Class Curve3d
+        Inherits Entity3d
     End Class
 
     Public Class CircularArc3d

@@ -309,6 +309,12 @@ Namespace Autodesk.AutoCAD.Runtime
                 Return "ObjectDBX Classes"
             End Get
         End Property
+        Public Shared Operator =(a As RXClass, b As RXClass) As Boolean
+            Return a Is b
+        End Operator
+        Public Shared Operator <>(a As RXClass, b As RXClass) As Boolean
+            Return a IsNot b
+        End Operator
         Public Function IsDerivedFrom(other As RXClass) As Boolean
             Return other IsNot Nothing AndAlso other._type.IsAssignableFrom(_type)
         End Function

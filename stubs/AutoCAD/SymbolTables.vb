@@ -256,7 +256,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property IsShapeFile As Boolean
         Public Property IsVertical As Boolean
         Public Property FlagBits As Byte
-        Public Property Annotative As AnnotativeStates
         Public Property Font As GraphicsInterface.FontDescriptor = New GraphicsInterface.FontDescriptor("", False, False, 0, 0)
     End Class
 

@@ -924,6 +924,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             If Data(row, column).Margins.TryGetValue(margin_, v) Then Return v
             Return If(margin_ = CellMargins.Left OrElse margin_ = CellMargins.Right, HorizontalCellMargin, VerticalCellMargin)
         End Function
+        Public Function GetMargin(row As Integer, column As Integer, margin_ As CellMargins) As Double
+            Return Margin(row, column, margin_)
+        End Function
         Public Sub SetAutoScale(row As Integer, column As Integer, autoFit As Boolean)
             Data(row, column).AutoScale = autoFit
         End Sub

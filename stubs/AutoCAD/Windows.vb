@@ -5,6 +5,12 @@ Imports Autodesk.AutoCAD.Colors
 Namespace Autodesk.AutoCAD.Windows
 
     Public Class Window
+        Public Enum State
+            Normal = 0
+            Minimized = 1
+            Maximized = 2
+            Hidden = 3
+        End Enum
         Public Property Text As String = "AutoCAD"
         Public Property Visible As Boolean = True
         Public Property WindowState As Integer
@@ -51,7 +57,18 @@ Namespace Autodesk.AutoCAD.Windows
     ''' <summary>A palette set: its palettes' controls in tabs of a tool window.</summary>
     Public Class PaletteSet
         Inherits Runtime.DisposableWrapper
+        Implements IEnumerable
         Private ReadOnly _palettes As New List(Of Palette)
+        Public Property WindowState As Window.State = Window.State.Normal
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return _palettes.ToList().GetEnumerator()
+        End Function
+        Public Shared Operator =(a As PaletteSet, b As PaletteSet) As Boolean
+            Return a Is b
+        End Operator
+        Public Shared Operator <>(a As PaletteSet, b As PaletteSet) As Boolean
+            Return a IsNot b
+        End Operator
         Private _form As System.Windows.Forms.Form
         Public Property Name As String
         Public Property Style As PaletteSetStyles
@@ -201,6 +218,10 @@ Namespace Autodesk.AutoCAD.Windows
         Public Sub New(fileName As String)
             Me.FileName = fileName
         End Sub
+        ''' <summary>The slide as an image at the given size (blank: no slide reader here).</summary>
+        Public Function Export(width As Integer, height As Integer) As Object
+            Return GetImage(width, height)
+        End Function
         Public Function GetImage(width As Integer, height As Integer) As System.Drawing.Bitmap
             Return New System.Drawing.Bitmap(Math.Max(1, width), Math.Max(1, height))
         End Function

@@ -54,6 +54,7 @@ Friend Class Driver
         Finally
             T.Stop()
             T.Dispose()
+            For Each M As String In Messages : Console.WriteLine("MSG " & M) : Next
         End Try
     End Sub
 

@@ -26,7 +26,7 @@ Public Class FatorUtilizacaoTests
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
 
-        Dialog.Run(Sub() New APWRFUTI.CDialogFatorUtilizacao().DoModal())
+        Dialog.Run(Sub() Call New APWRFUTI.CDialogFatorUtilizacao().DoModal())
 
         Dim Util As DataTable = Query("APOWER", "Select FatLocal, R551 From AeleUtil Where CodEle = '000001'")
         Assert.Equal(10, Util.Rows.Count)

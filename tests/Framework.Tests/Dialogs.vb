@@ -39,3 +39,34 @@ Public Module Dialogs
     End Sub
 
 End Module
+
+''' <summary>Keeps the licence service stand-in (bin/LicenceService.exe) listening while a test runs.</summary>
+Public Module LicenceService
+
+    Private Function Listening() As Boolean
+        Try
+            Using c As New Net.Sockets.TcpClient("127.0.0.1", 18017)
+                Return True
+            End Using
+        Catch
+            Return False
+        End Try
+    End Function
+
+    Public Sub WithLicenceService(ByVal action As Action)
+        Dim p As Process = Nothing
+        If Not Listening() Then
+            p = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(AppFolder(), "LicenceService.exe") & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            For i As Integer = 1 To 100
+                If Listening() Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+        End If
+        Try
+            action()
+        Finally
+            If p IsNot Nothing Then p.Kill() : p.Dispose()
+        End Try
+    End Sub
+
+End Module

@@ -92,10 +92,11 @@ Public Class LicenceTests
                                 frm.Show()
                             End Sub)
                 Using frm
-                    CloseModals(Sub() Find(Of Button)(frm, "btnClear").PerformClick())
+                    Dim titles As List(Of String) = Nothing
+                    WithLicenceService(Sub() titles = CloseModals(Sub() Find(Of Button)(frm, "btnClear").PerformClick()))
+                    Assert.Equal({"Restrição"}, titles)
                     Assert.False(frm.IsDisposed)
-                    Console.WriteLine("[" & Find(Of Label)(frm, "lblReturn").Text & "]")
-                    Assert.DoesNotContain("Aguarde enquanto o software é configurado", Find(Of Label)(frm, "lblReturn").Text)
+                    Assert.EndsWith("recusada pelo serviço de licenças. - Details (@@F01)", Find(Of Label)(frm, "lblReturn").Text)
                 End Using
             End Sub)
     End Sub

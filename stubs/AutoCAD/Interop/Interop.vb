@@ -92,7 +92,8 @@ Namespace AutoCAD
                 Return ActiveDocument.ModelSpace
             End Get
         End Property
-        Friend Function DocumentFor(d As Autodesk.AutoCAD.ApplicationServices.Document) As AcadDocument
+        <ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Never)>
+        Public Function DocumentFor(d As Autodesk.AutoCAD.ApplicationServices.Document) As AcadDocument
             If d Is Nothing Then Return Nothing
             SyncLock Docs
                 Dim a As AcadDocument = Nothing
