@@ -210,7 +210,7 @@ NextObject:
             Dim y As Double = CType(rbF.AsArray(0).Value, Point3d).Y
             Dim z As Double = CType(rbF.AsArray(0).Value, Point3d).Z
 
-            Dim LibraryTable As New Galravan.CadSolution.Table.LibraryTable
+            Dim LibraryTable As New LibraryTable
             Dim Handle_Table As String = ""
 
             With LibraryTable

@@ -405,7 +405,7 @@ Partial Public Class LibraryCad
             Dim DtGrupo As New DataTable
             DtGrupo = DtMapTub
             Dim acDB As Database = mdiActiveDoucment.Database
-            Dim myGroup As Group
+            Dim myGroup As Autodesk.AutoCAD.DatabaseServices.Group
             Dim myGroupMetadata As Object
             Dim listGroupCells As ObjectId() = Nothing
             Dim groupHandleCount As Double = 0

@@ -252,7 +252,7 @@ Partial Public Class LibraryCad
 
                 If ConnApower Is Nothing Then
                     'Abrindo Conexão com Projeto DraviRa - Arquivo de Inserção de Codigo e Verificação de Codigo Existente
-                    Dim CtrlConn As New LibraryConnection
+                    Dim CtrlConn As New Galravan.Library.Db.LibraryConnection
                     CtrlConn.TypeDb = "APOWER"
                     ConnApower = CType(CtrlConn.Galravan_OpenConnectionDB(), OleDbConnection)
                 End If
@@ -379,7 +379,7 @@ Partial Public Class LibraryCad
 
             ' The block table is opened for write inside the caller's transaction, which must stay
             ' open while the returned reference is used.
-            Dim bt As BlockTable = tr.GetObject(dwgdb.BlockTableId, OpenMode.ForWrite)
+            Dim bt As BlockTable = tr.GetObject(dwgdb.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
 
             ' Uses a string for the block name
             Dim blockname As String = FileName
@@ -475,7 +475,7 @@ Partial Public Class LibraryCad
                 ObjBref = dwgdb.Insert(PathDwgBlock, block, True)
                 Using tr
 
-                    Dim bt As BlockTable = DirectCast(tr.GetObject(dwgdb.BlockTableId, OpenMode.ForRead), BlockTable)
+                    Dim bt As BlockTable = DirectCast(tr.GetObject(dwgdb.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), BlockTable)
                     ' An existing block of the target name stops the insertion and returns Nothing
                     ' before anything is renamed.
                     If bt.Has(blockname) Then
@@ -484,7 +484,7 @@ Partial Public Class LibraryCad
                         Return Nothing
                     End If
                     bt.UpgradeOpen()
-                    Dim btrecord As BlockTableRecord = DirectCast(ObjBref.GetObject(OpenMode.ForRead), BlockTableRecord)
+                    Dim btrecord As BlockTableRecord = DirectCast(ObjBref.GetObject(Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), BlockTableRecord)
 
                     btrecord.UpgradeOpen()
 
@@ -494,7 +494,7 @@ Partial Public Class LibraryCad
 
                     For Each btId As ObjectId In btrecord
 
-                        Dim obj As Entity = DirectCast(btId.GetObject(OpenMode.ForRead), Entity)
+                        Dim obj As Entity = DirectCast(btId.GetObject(Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), Entity)
 
                         Dim attdef As AttributeDefinition = TryCast(obj, AttributeDefinition)
 
@@ -505,7 +505,7 @@ Partial Public Class LibraryCad
                     Next
 
                     Dim ObjectId As ObjectId = dwgdb.CurrentSpaceId
-                    Dim btrecord1 As BlockTableRecord = DirectCast(ObjectId.GetObject(OpenMode.ForWrite), BlockTableRecord)
+                    Dim btrecord1 As BlockTableRecord = DirectCast(ObjectId.GetObject(Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), BlockTableRecord)
 
                     Dim Complemento As String = ""
 

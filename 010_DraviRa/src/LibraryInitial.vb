@@ -38,7 +38,7 @@ Public Class LibraryInitial
     ''' Only the exact value "32" counts as 32-bit. Any other value, including an empty one, is
     ''' treated as 64-bit.
     ''' </summary>
-    Public Function Is64Bit() As Boolean
+    Public Shared Function Is64Bit() As Boolean
         If My.Settings.Version = "32" Then
             Return False
         Else

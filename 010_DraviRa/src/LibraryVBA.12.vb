@@ -149,7 +149,7 @@ Partial Public Class LibraryVBA
             dtrLista = LibraryCad.CreateDataTable("listamaterial")
 
             For Each ObjectItem As Object In ACCelulasNA
-                DbObject = tr.GetObject(ObjectItem, OpenMode.ForRead)
+                DbObject = tr.GetObject(ObjectItem, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
 
                 EscadaValue = DbObject.GetXDataForApplication(mVar_AdsAppName)
 

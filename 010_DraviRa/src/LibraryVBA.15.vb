@@ -111,7 +111,7 @@ Partial Public Class LibraryVBA
                     Return Nothing
                 End If
 
-                Dim YF_Table As New Galravan.CadSolution.Table.LibraryTable
+                Dim YF_Table As New LibraryTable
                 Dim YF_Titult As String
                 ' An empty title is replaced by the default and written back to the ini file, so
                 ' later runs read it from there.

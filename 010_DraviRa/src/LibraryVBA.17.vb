@@ -88,10 +88,10 @@ Partial Public Class LibraryVBA
             With ResultBuff
                 ' On .NET Framework the separator string is converted to a Char, so only its first
                 ' character splits the text.
-                .Add(New acDb.TypedValue(acDb.LispDataType.Text, param2.ToString.Split(param1)(0)))
+                .Add(New acDb.TypedValue(Autodesk.AutoCAD.Runtime.LispDataType.Text, param2.ToString.Split(param1)(0)))
                 ' A text without the separator fails here and returns Nothing; with "|" and
                 ' "A|B|C" the result is "A" and "B", and the rest is dropped.
-                .Add(New acDb.TypedValue(acDb.LispDataType.Text, param2.ToString.Split(param1)(1)))
+                .Add(New acDb.TypedValue(Autodesk.AutoCAD.Runtime.LispDataType.Text, param2.ToString.Split(param1)(1)))
             End With
             Return ResultBuff
         Catch ex As Exception
@@ -247,7 +247,7 @@ Partial Public Class LibraryVBA
                     Dim Block As BlockReference
                     ' A non-block entity fails this cast with error 13, which ends in the
                     ' information message rather than the error log.
-                    Block = tr.GetObject(AcadId, OpenMode.ForWrite)
+                    Block = tr.GetObject(AcadId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
                     If Not Block Is Nothing Then
                         ArrContVar = CType(FormataArrayTxt(mCodEle), ArrayList)
                         Dim iRet As Int32 = 0
@@ -266,7 +266,7 @@ Partial Public Class LibraryVBA
                                             If Xdataaux.AsArray()(1).Value.ToString() = "0201" Then Enable = False
                                         End If
                                     End If
-                                    attRef = TryCast(AttObId.GetObject(OpenMode.ForRead, False), AttributeReference)
+                                    attRef = TryCast(AttObId.GetObject(Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead, False), AttributeReference)
                                     attRef.UpgradeOpen()
                                     For Each Linha As Object In ArrContVar
                                         If Linha <> "" Then

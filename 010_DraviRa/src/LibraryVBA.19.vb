@@ -61,7 +61,7 @@ Partial Public Class LibraryVBA
 
             Return vrBf
 
-        Catch oEx As Runtime.Exception
+        Catch oEx As Autodesk.AutoCAD.Runtime.Exception
             Call LibraryError.CreateErrorGalravan(Err, "Erro ao validar as informações de ReturnCPoly.", _
                                                 False, mVar_NameApplication, mVar_NameOwner, _
                                                 mVar_NameClass, "LibraryVBA003")
@@ -109,7 +109,7 @@ Partial Public Class LibraryVBA
 
             Return vrBf
 
-        Catch oEx As Runtime.Exception
+        Catch oEx As Autodesk.AutoCAD.Runtime.Exception
             Call LibraryError.CreateErrorGalravan(Err, "Erro ao validar as informações de ReturnLTub.", _
                                                 False, mVar_NameApplication, mVar_NameOwner, _
                                                 mVar_NameClass, "LibraryVBA004")
@@ -153,7 +153,7 @@ Partial Public Class LibraryVBA
 
             Return vrBf
 
-        Catch oEx As Runtime.Exception
+        Catch oEx As Autodesk.AutoCAD.Runtime.Exception
             Call LibraryError.CreateErrorGalravan(Err, "Erro ao validar as informações de ReturnLTub.", _
                                                 False, mVar_NameApplication, mVar_NameOwner, _
                                                 mVar_NameClass, "LibraryVBA004")
@@ -192,7 +192,7 @@ Partial Public Class LibraryVBA
 
             Return vrBf
 
-        Catch oEx As Runtime.Exception
+        Catch oEx As Autodesk.AutoCAD.Runtime.Exception
             Return Nothing
 
         End Try
@@ -214,7 +214,7 @@ Partial Public Class LibraryVBA
 
             Return vrBf
 
-        Catch oEX As Runtime.Exception
+        Catch oEX As Autodesk.AutoCAD.Runtime.Exception
             Return Nothing
 
         End Try
@@ -235,7 +235,7 @@ Partial Public Class LibraryVBA
 
             Return vrBf
 
-        Catch oEX As Runtime.Exception
+        Catch oEX As Autodesk.AutoCAD.Runtime.Exception
             Return Nothing
 
         End Try
@@ -301,7 +301,7 @@ Partial Public Class LibraryVBA
 
             Return Nothing
 
-        Catch oEX As Runtime.Exception
+        Catch oEX As Autodesk.AutoCAD.Runtime.Exception
             Return Nothing
 
         End Try
@@ -391,7 +391,7 @@ Partial Public Class LibraryVBA
 
             Return Nothing
 
-        Catch oEx As Runtime.Exception
+        Catch oEx As Autodesk.AutoCAD.Runtime.Exception
             Call LibraryError.CreateErrorGalravan(oEx, "Error GalravanCodAuto - " & oEx.Message, _
                                                 False, mVar_NameApplication, mVar_NameOwner, _
                                                 mVar_NameClass, "LibraryVBA001")

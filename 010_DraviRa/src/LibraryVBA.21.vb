@@ -33,7 +33,7 @@ Imports System.Management
 Imports System.Data.DataRelation
 Imports Microsoft.Office.Interop
 Imports Galravan.CadSolution.Components
-Imports Galravan.CadSolution.Table.LibraryTable
+Imports DraviRa.LibraryTable
 Imports Galravan.CadSolution.Components.LibraryComponent
 
 Partial Public Class LibraryVBA

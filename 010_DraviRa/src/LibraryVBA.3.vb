@@ -288,7 +288,7 @@ Partial Public Class LibraryVBA
 
                             ' Blocks are opened only for reading. The drawing is not changed, and
                             ' the commit just ends the transaction.
-                            acBlkRef = CType(cur_Tr.GetObject(acObjID, OpenMode.ForRead), BlockReference)
+                            acBlkRef = CType(cur_Tr.GetObject(acObjID, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), BlockReference)
 
                             objEle = acBlkRef.GetXDataForApplication("APWR")
 

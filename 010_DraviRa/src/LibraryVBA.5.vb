@@ -423,7 +423,7 @@ Partial Public Class LibraryVBA
 
         ' Code 2 from the sizing dialog prints layout 4.
         If ExecImport = 2 Then
-            Dim LibraryTable As Galravan.CadSolution.Table.LibraryTable = New Galravan.CadSolution.Table.LibraryTable
+            Dim LibraryTable As LibraryTable = New LibraryTable
             LibraryTable.SetFileRTF_PrintLayout4(Nothing)
             LibraryTable = Nothing
         End If
@@ -464,7 +464,7 @@ Partial Public Class LibraryVBA
         Dim ExecImport = cCdialog.DoModal()
         ' Code 2 prints layout 4, as in Load_ApwrDim.
         If ExecImport = 2 Then
-            Dim LibraryTable As Galravan.CadSolution.Table.LibraryTable = New Galravan.CadSolution.Table.LibraryTable
+            Dim LibraryTable As LibraryTable = New LibraryTable
             LibraryTable.SetFileRTF_PrintLayout4(Nothing)
             LibraryTable = Nothing
         End If

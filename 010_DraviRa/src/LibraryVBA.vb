@@ -425,7 +425,7 @@ Partial Public Class LibraryVBA
 
         ValidateUsers(Nothing)
 
-        Dim _LibraryTable As New Galravan.CadSolution.Table.LibraryTable
+        Dim _LibraryTable As New LibraryTable
         _LibraryTable.SetFileRTF_PrintLayout1(Nothing)
         _LibraryTable = Nothing
 
@@ -440,7 +440,7 @@ Partial Public Class LibraryVBA
 
         ValidateUsers(Nothing)
 
-        Dim _LibraryTable As New Galravan.CadSolution.Table.LibraryTable
+        Dim _LibraryTable As New LibraryTable
         _LibraryTable.SetFileRTF_PrintLayout4(Nothing)
         _LibraryTable = Nothing
 

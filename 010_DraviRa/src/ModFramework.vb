@@ -96,6 +96,22 @@ Module ModFramework
     Public frm_Info As FrmInfo
 #End Region
 
+    ''' <summary>
+    ''' Registra o erro no log da aplicação (LibraryError).
+    ''' </summary>
+    Public Sub CreateErrorGalravan(ByVal ErrorObject As Object, ByVal Message As String, ByVal ShowMessage As Boolean,
+                                   ByVal NameApplication As String, ByVal NameOwner As String, ByVal NameClass As String,
+                                   ByVal CodeError As String, Optional ByVal SendMail As Boolean = False,
+                                   Optional ByVal FileAttach As String = "", Optional ByVal EmailSupport As String = "",
+                                   Optional ByVal Connection As Object = Nothing)
+        Dim LibraryError As New LibraryError
+        LibraryError.CreateErrorGalravan(ErrorObject, Message, ShowMessage, NameApplication, NameOwner, NameClass, CodeError, SendMail, FileAttach, EmailSupport, Connection)
+    End Sub
+
+    Public Function Is64Bit() As Boolean
+        Return LibraryInitial.Is64Bit()
+    End Function
+
     Public Function Galravan_SetCfg(ByVal sAppName As String, ByVal sKeyName As String, ByVal sSetting As String, ByVal sFileName As String) As Boolean
         Try
             'Set cfg key
@@ -419,4 +435,43 @@ Module ModFramework
         End If
 
     End Function
+    ''' <summary>
+    ''' '.' and ',' pass whenever ValidaPontoVirgula is True, in both EhMoeda cases. Any other
+    ''' character passes only if IsNumeric accepts it, so "7" passes and "a" fails.
+    ''' </summary>
+    Public Function Valida_Numericos(ByVal Caracter As String, Optional ByVal txt As TextBox = Nothing, Optional ByVal EhMoeda As Boolean = False, Optional ByVal ValidaPontoVirgula As Boolean = True) As Boolean
+        '
+        '   Esta rotina recebe um caractere e procura validar se
+        '     a digitação é um numerico
+        '**************************************************
+        Dim txtNumerico As TextBox = txt
+
+        If ValidaPontoVirgula = True Then
+            '
+            '' ACEITA VIRGULA NO MEIO
+            If EhMoeda = True Then
+                If Caracter = "." Or Caracter = "," Then
+                    Return (True)
+                End If
+            Else
+                '' ACEITA VIRGULA NO MEIO
+                '
+                If Caracter = "." Or Caracter = "," Then
+
+                    Return (True)
+                End If
+            End If
+        End If
+        '
+        '''''''''''
+        '   VALIDAÇÃO, AGORA , DOS CARACTERES NUMERICOS
+        '
+        If Not IsNumeric(Caracter) Then
+            Return (False)
+        Else
+            Return (True)
+        End If
+
+    End Function
+
 End Module

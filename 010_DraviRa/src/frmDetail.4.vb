@@ -292,7 +292,7 @@ Partial Public Class frmDetail
             GALRAVAN_FilterClassDetail()
             ' Finally still runs after this Return.
             Return True
-        Catch ex As Exception
+        Catch ex As System.Exception
             If IniDetail = True Then
                 LibError.CreateErrorGalravan(ex, "Restrição ao salvar as informações do detalhamento - " + ex.Message.ToString, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "", False, "", "suporte@empresa.example", False)
                 Try
@@ -339,7 +339,7 @@ Partial Public Class frmDetail
                         AddParam(CodEleNew)
                         .ExecuteNonQuery()
                     End With
-                Catch exR As Exception
+                Catch exR As System.Exception
                     LibError.CreateErrorGalravan(ex, "Restrição ao executar o RollBack das informações do detalhamento - " + ex.Message.ToString, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "", False, "", "suporte@empresa.example", False)
                 End Try
             End If
@@ -383,7 +383,7 @@ Partial Public Class frmDetail
             End If
             AeleConjBLL = Nothing
             Return True
-        Catch ex As Exception
+        Catch ex As System.Exception
             LibError.CreateErrorGalravan(ex, "Restrição ao carregar as informações dos símbolos - " + ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDetail008", True, "", "suporte@empresa.example", False)
             Return False
         Finally

@@ -79,7 +79,7 @@ Partial Public Class frmDimens
 
             ' Errors are logged by the handler below and reported as False, not rethrown.
             Return True
-        Catch ex As Exception
+        Catch ex As System.Exception
 
             Call LibError.CreateErrorGalravan(ex, "Ocorrência de restrição - " &
                                            "Carregando os dados principais dos cálculos - " & ex.Message,
@@ -178,7 +178,7 @@ Partial Public Class frmDimens
 
             Next
 
-        Catch ex As Exception
+        Catch ex As System.Exception
             Call LibError.CreateErrorGalravan(ex, "Ocorrência de restrição - " &
                                            "CalculaSecaoGeral - " & ex.Message,
                                            False, mVar_NameApplication, mVar_NameOwner,
@@ -381,7 +381,7 @@ Partial Public Class frmDimens
 
             Return True
 
-        Catch ex As Exception
+        Catch ex As System.Exception
             Call LibError.CreateErrorGalravan(ex, "Restrição ao calcular as informações " &
                                            "dos agrupamentos de quadros - " & ex.Message,
                                            False, mVar_NameApplication, mVar_NameOwner,
@@ -435,7 +435,7 @@ Partial Public Class frmDimens
             '*** Chamo a rotia que irá pegar todo o grid e irá atualizar todos os valores
             Call Atualiza_GridGeral()
 
-        Catch ex As Exception
+        Catch ex As System.Exception
             Call LibError.CreateErrorGalravan(ex, "Restrição ao atualizar as informações " &
                                            "de demanda e seleção de dados - " & ex.Message,
                                            False, mVar_NameApplication, mVar_NameOwner,
@@ -541,7 +541,7 @@ Partial Public Class frmDimens
 
             Return True
 
-        Catch ex As Exception
+        Catch ex As System.Exception
 
             Call LibError.CreateErrorGalravan(ex, "Restrição na atualização dos dados para a visualização em tela - " & ex.Message,
                                            False, mVar_NameApplication, mVar_NameOwner,
@@ -578,7 +578,7 @@ Partial Public Class frmDimens
                     DrAeleCir = tabAeleCir.Rows(0)
                 End If
             End If
-        Catch ex As Exception
+        Catch ex As System.Exception
             Call LibError.CreateErrorGalravan(ex, "Restrição ao carrega as informações " &
                                            "de verificação de quadros - " & ex.Message,
                                            False, mVar_NameApplication, mVar_NameOwner,

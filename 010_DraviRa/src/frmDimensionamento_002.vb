@@ -35,7 +35,7 @@ Partial Public Class frmDimension
             End If
 
         Catch ex As Exception
-            CreateErrorGalravan(ex, "Restrição na consulta de alteração de index - Camadas - " & ex.Message, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension0021", "LIBENTI001", False, "", "suporte@empresa.example", False)
+            CreateErrorGalravan(ex, "Restrição na consulta de alteração de index - Camadas - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension0021", False, "", "suporte@empresa.example", False)
         End Try
     End Sub
 
@@ -65,7 +65,7 @@ Partial Public Class frmDimension
             End If
 
         Catch ex As Exception
-            CreateErrorGalravan(ex, "Restrição na consulta de cbdProtecao - " & ex.Message, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension0020", "LIBENTI001", False, "", "suporte@empresa.example", False)
+            CreateErrorGalravan(ex, "Restrição na consulta de cbdProtecao - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension0020", False, "", "suporte@empresa.example", False)
         End Try
     End Sub
 
@@ -610,7 +610,7 @@ Partial Public Class frmDimension
             End If
 
         Catch ex As Exception
-            CreateErrorGalravan(ex, "Restrição lostfocus - Fator - " & ex.Message, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension0035", "LIBENTI001", False, "", "suporte@empresa.example", False)
+            CreateErrorGalravan(ex, "Restrição lostfocus - Fator - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension0035", False, "", "suporte@empresa.example", False)
         End Try
     End Sub
 

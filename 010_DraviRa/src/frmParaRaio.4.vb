@@ -315,12 +315,12 @@ Partial Friend Class frmParaRaio
 
     Public Function ValidateLayers()
 
-        Dim AcadLayer As Galravan.Library.Cad.LibraryCad
+        Dim AcadLayer As LibraryCad
         Dim LayerName, LayerColor As String
 
         Try
 
-            AcadLayer = New Galravan.Library.Cad.LibraryCad
+            AcadLayer = New LibraryCad
             Dim _Config_owner As String = Component_Library.GetAppInstall()
 
             LayerName = Galravan_GetCfg("SPDA", "LayerNameVisA", _Config_owner & My.Settings.File_IniApp)

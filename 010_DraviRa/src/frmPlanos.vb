@@ -1089,7 +1089,7 @@ Public Class frmPlanos
             Dim i As Object = 0
 
             Dim bllLay As New JalriRa.AeleLayBLL
-            Dim o_cad As New Galravan.Library.Component.LibraryCad()
+            Dim o_cad As New LibraryCad()
 
             'Cria a Layer caso não exista.
             If str_LayName <> "" Then
@@ -1128,7 +1128,7 @@ Public Class frmPlanos
 
     Public Function ValidateLayers()
 
-        Dim o_cad As New Galravan.Library.Component.LibraryCad()
+        Dim o_cad As New LibraryCad()
 
         'Cria a Layer caso não exista.
         Dim i As String

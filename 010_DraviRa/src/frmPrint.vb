@@ -171,7 +171,7 @@ Public Class frmPrint
             ' SetFileRTF_PrintLayout1 call.
             Select Case mVar_TypePrint.ToString.ToLower
                 Case "printlayout1".ToLower
-                    Dim objTable As New Galravan.CadSolution.Table.LibraryTable
+                    Dim objTable As New LibraryTable
 
                     objTable.SetFileRTF_PrintLayout1(Nothing)
 
@@ -179,7 +179,7 @@ Public Class frmPrint
 
                     objTable = Nothing
                 Case Else
-                    Dim objTable As New Galravan.CadSolution.Table.LibraryTable
+                    Dim objTable As New LibraryTable
                     objTable.SetFileRTF_PrintLayout1(Nothing)
                     System.Windows.Forms.Application.DoEvents()
 

@@ -267,7 +267,7 @@ Public Class frmSetAmbiente
         End If
 
         ' PRINT LAYOUT NEW 2
-        Dim APrints As New Galravan.CadSolution.Table.LibraryTable
+        Dim APrints As New LibraryTable
         ' This runs only after PrintRelato has written FilePrint to the application path.
         APrints.SetFileRTF_PrintLayout4(Nothing)
         APrints = Nothing

@@ -3090,7 +3090,7 @@ Partial Friend Class frmCores
         '
         '_Image1_0
         '
-        Me._Image1_0.BackColor = System.Drawing.Color.FromArgb(255, -64, 0)
+        Me._Image1_0.BackColor = System.Drawing.SystemColors.Control
         Me._Image1_0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me._Image1_0.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_0.Location = New System.Drawing.Point(8, 20)

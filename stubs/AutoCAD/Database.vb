@@ -372,14 +372,13 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
         End Property
         Public Overridable Function GetObject(id As ObjectId, mode As OpenMode) As DBObject
-            If id.IsNull Then Throw New Runtime.Exception(ErrorStatus.NullObjectId)
-            Return id.Obj
+            Return id.GetObject(mode)
         End Function
         Public Overridable Function GetObject(id As ObjectId, mode As OpenMode, openErased As Boolean) As DBObject
-            Return GetObject(id, mode)
+            Return id.GetObject(mode, openErased)
         End Function
         Public Overridable Function GetObject(id As ObjectId, mode As OpenMode, openErased As Boolean, forceOpenOnLockedLayer As Boolean) As DBObject
-            Return GetObject(id, mode)
+            Return id.GetObject(mode, openErased)
         End Function
         Public Sub AddNewlyCreatedDBObject(obj As DBObject, add As Boolean)
             If Not add AndAlso obj._db IsNot Nothing Then obj._db.RemoveObject(obj)

@@ -262,21 +262,23 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return Handle.Value
             End Get
         End Property
+        ''' <summary>The object; an erased one only when asked for (else eWasErased, as in the real API).</summary>
         Public Function GetObject(mode As OpenMode) As DBObject
-            If Obj Is Nothing Then Throw New Runtime.Exception(ErrorStatus.NullObjectId)
-            Return Obj
+            Return GetObject(mode, False)
         End Function
         Public Function GetObject(mode As OpenMode, openErased As Boolean) As DBObject
-            Return GetObject(mode)
+            If Obj Is Nothing Then Throw New Runtime.Exception(ErrorStatus.NullObjectId)
+            If Obj.IsErased AndAlso Not openErased Then Throw New Runtime.Exception(ErrorStatus.WasErased)
+            Return Obj
         End Function
         Public Function GetObject(mode As OpenMode, openErased As Boolean, forceOpenOnLockedLayer As Boolean) As DBObject
-            Return GetObject(mode)
+            Return GetObject(mode, openErased)
         End Function
         <Obsolete> Public Function Open(mode As OpenMode) As DBObject
             Return GetObject(mode)
         End Function
         <Obsolete> Public Function Open(mode As OpenMode, openErased As Boolean) As DBObject
-            Return GetObject(mode)
+            Return GetObject(mode, openErased)
         End Function
         Public Function CompareTo(other As ObjectId) As Integer Implements IComparable(Of ObjectId).CompareTo
             Return Handle.Value.CompareTo(other.Handle.Value)

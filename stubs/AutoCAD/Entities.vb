@@ -1046,6 +1046,16 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return _attributes
             End Get
         End Property
+        ''' <summary>Attributes appended before the reference joined the drawing join it with it.</summary>
+        Friend Overrides Sub OnAppended()
+            MyBase.OnAppended()
+            For Each a In _attributes.Items
+                If a.Database Is Nothing Then
+                    Database.AddObject(a, ObjectId)
+                    a.OnAppended()
+                End If
+            Next
+        End Sub
         Public ReadOnly Property Name As String
             Get
                 Dim b = TryCast(BlockTableRecord.Obj, BlockTableRecord)

@@ -244,7 +244,7 @@ Namespace AutoCADHost
                 If InputIsConsole Then
                     _atLineStart = True
                 Else
-                    Print(a)
+                    Write(a & vbLf)
                 End If
                 Return a
             End If
@@ -255,6 +255,12 @@ Namespace AutoCADHost
         ' ---- running ------------------------------------------------------------------------------
         ''' <summary>Runs the lines (commands, Lisp calls and prompt answers) and returns what was printed.</summary>
         Public Shared Function Run(ParamArray lines() As String) As String
+            Return Run(Nothing, lines)
+        End Function
+
+        ''' <summary>Runs program code that works on the drawing (as a dialog of the plug-in does), then
+        ''' the lines; what the code queues and the prompts it asks take the lines as input.</summary>
+        Public Shared Function Run(action As Action, ParamArray lines() As String) As String
             Dim q As New Queue(Of String)(lines)
             Dim savedIn = Input, savedOut = Out, savedConsole = InputIsConsole
             Dim sw As New StringWriter()
@@ -262,6 +268,16 @@ Namespace AutoCADHost
             InputIsConsole = False
             Out = sw
             Try
+                If action IsNot Nothing Then
+                    _depth += 1
+                    Try
+                        action()
+                    Catch ex As System.Exception
+                        PrintError(ex)
+                    Finally
+                        _depth -= 1
+                    End Try
+                End If
                 RunLoop()
             Finally
                 Input = savedIn : Out = savedOut : InputIsConsole = savedConsole
@@ -280,7 +296,7 @@ Namespace AutoCADHost
                     Print("")
                     Exit Do
                 End If
-                If Not InputIsConsole Then Print(line) Else _atLineStart = True
+                If Not InputIsConsole Then Write(line & vbLf) Else _atLineStart = True
                 Execute(line)
             Loop
         End Sub
@@ -338,7 +354,11 @@ Namespace AutoCADHost
             While TypeOf ex Is TargetInvocationException AndAlso ex.InnerException IsNot Nothing
                 ex = ex.InnerException
             End While
-            Print("; error: " & ex.GetType().Name & ": " & ex.Message)
+            If TypeOf ex Is MissingMethodException Then
+                Print("; error: " & ex.Message)
+            Else
+                Print("; error: " & ex.GetType().Name & ": " & ex.Message)
+            End If
         End Sub
 
         Private Shared Function Instance(m As MethodInfo) As Object
@@ -435,6 +455,8 @@ Namespace AutoCADHost
             doc.OnLispWillStart()
             Try
                 Dim ps = m.GetParameters()
+                ' With no arguments the function gets Nothing, as from the CAD's Lisp.
+                If args IsNot Nothing AndAlso Not args.Any() Then args = Nothing
                 Dim values = If(ps.Length = 0, Nothing, New Object() {args})
                 Return m.Invoke(Instance(m), values)
             Finally

@@ -163,6 +163,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Entities.Add(entity)
             Database.AddObject(entity, ObjectId)
             entity.OnAppended()
+            ' Appended outside any transaction: it is in the drawing at once.
+            If Database.Transactions.Count = 0 Then AutoCADHost.Host.ReportCommitted({entity})
             Return entity.ObjectId
         End Function
         Friend Sub RemoveChild(o As DBObject) Implements IOwnerOfChildren.RemoveChild

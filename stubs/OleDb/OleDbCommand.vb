@@ -125,9 +125,25 @@ Namespace System.Data.OleDb
             Return c
         End Function
 
+        ''' <summary>Rows changed: a statement on a view (AENGE* names) changes its rows through triggers,
+        ''' which SQLite leaves out of the statement's own count, so the connection's total tells them.</summary>
         Public Overrides Function ExecuteNonQuery() As Integer
             Using c As SqliteCommand = MakeInner()
-                Return c.ExecuteNonQuery()
+                Dim before As Long = TotalChanges()
+                Dim n As Integer = c.ExecuteNonQuery()
+                If n <= 0 Then
+                    Dim changed As Long = TotalChanges() - before
+                    If changed > 0 Then n = CInt(changed)
+                End If
+                Return n
+            End Using
+        End Function
+
+        Private Function TotalChanges() As Long
+            Using t As SqliteCommand = mConnection.Inner.CreateCommand()
+                t.CommandText = "SELECT total_changes()"
+                If mTransaction IsNot Nothing Then t.Transaction = mTransaction.Inner
+                Return Convert.ToInt64(t.ExecuteScalar())
             End Using
         End Function
 

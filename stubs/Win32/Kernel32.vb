@@ -180,12 +180,6 @@ Public Module Kernel32
         End SyncLock
     End Function
 
-    Friend Function IsLibrary(ByVal hInstance As Long) As Boolean
-        SyncLock Libraries
-            Return hInstance >= Integer.MinValue AndAlso hInstance <= Integer.MaxValue AndAlso Libraries.ContainsKey(CInt(hInstance))
-        End SyncLock
-    End Function
-
     ' ------------------------------------------------------------------------------------------
     ' Directory search (FindFirstFileA / FindNextFileA / FindClose / GetFileAttributesA).
     ' The caller's WIN32_FIND_DATA structure is filled by its field names.

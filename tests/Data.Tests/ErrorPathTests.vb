@@ -25,17 +25,16 @@ Public Class ErrorPathTests
 
     <Fact>
     Public Sub MissingDatabase_QueriesGiveNothingAndSavesGiveZero()
+        ' The connections the data layer keeps open are closed and the database taken away, as
+        ' when the program starts without it.
+        Dim ModDal As Type = GetType(LantaLia.AeleBaseDAL).Assembly.GetType("LantaLia.ModFrameWorkDAL")
+        For Each Name As String In {"ConnApower", "ConnApower_"}
+            Dim Conn As OleDbConnection = ModDal.GetField(Name).GetValue(Nothing)
+            If Conn IsNot Nothing Then Conn.Close()
+        Next
         Dim Db As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "APower.mdb")
         File.Move(Db, Db & ".aside")
         Try
-            ' The connections the data layer keeps open are dropped, as when the program starts
-            ' without its database.
-            Dim ModDal As Type = GetType(LantaLia.AeleBaseDAL).Assembly.GetType("LantaLia.ModFrameWorkDAL")
-            For Each Name As String In {"ConnApower", "ConnApower_"}
-                Dim Conn As OleDbConnection = ModDal.GetField(Name).GetValue(Nothing)
-                If Conn IsNot Nothing Then Conn.Close()
-            Next
-
             Assert.Null(New AeleBaseBLL().S_sp_AeleBase())
             Dim Equip As New ApwrFotoV_EquipBLL
             Equip.ID_EQUIP = 0 : Equip.DES_EQUIP = "Geladeira"

@@ -17,10 +17,9 @@ Public Class ConfigTests
         Dialog.On("frmConfig",
                   Sub(f)
                       Driver.Ctl(Of RadioButton)(f, "optDesenho").Checked = True
-                      Driver.Ctl(Of RadioButton)(f, "OptTituloMateriais").Checked = True
-                      Driver.Click(f, "cmdCorMat")
+                      Driver.Click(f, "cmdCorLeg")
                   End Sub,
-                  Sub(f) Driver.Click(f, "cmdTLinMat"),
+                  Sub(f) Driver.Click(f, "cmdTLinLeg"),
                   Sub(f)
                       Driver.Ctl(Of RadioButton)(f, "rdoLayout1").Checked = True
                       Driver.Ctl(Of ListBox)(f, "lstLayout").SelectedValue = "EspacoVazio_PrintRelatorio1"
@@ -40,11 +39,11 @@ Public Class ConfigTests
         Dialog.Run(Sub() Result = New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
 
         Assert.Equal(1, Result)
-        Assert.Equal("3", Ini("QUANTITATIVO DE MATERIAIS", "COR_TIT", "P1\D1.cfg"))
-        Assert.Equal("DASHED", Ini("QUANTITATIVO DE MATERIAIS", "TIPOLINHA_TIT", "P1\D1.cfg"))
+        ' Both save paths (Gravar and SetValueCFG) write the legend colour and line type each to its
+        ' own key.
+        Assert.Equal("3", Ini("INSERCAO DE LEGENDA", "COR", "P1\D1.cfg"))
+        Assert.Equal("DASHED", Ini("INSERCAO DE LEGENDA", "TIPOLINHA", "P1\D1.cfg"))
         Assert.Equal("5", Ini("Layout", "EspacoVazio_PrintRelatorio1", "IniApp.ini"))
-        ' Both save paths write the text colour under one key.
-        Assert.Equal("", Ini("QUANTITATIVO DE MATERIAIS", "COR_TXT", "P1\D1.cfg"))
     End Sub
 
 End Class

@@ -37,6 +37,7 @@ Friend Class Driver
                                End If
                                If Steps.ContainsKey(Top.Name) AndAlso Steps(Top.Name).Count > 0 Then
                                    Dim Act As Action(Of Form) = Steps(Top.Name).Dequeue()
+                                   Console.WriteLine("STEP " & Top.Name)
                                    Pending = True
                                    ' Posted, so a step that opens a modal form does not hold this tick.
                                    Top.BeginInvoke(Sub()
@@ -44,7 +45,7 @@ Friend Class Driver
                                                        Act(Top)
                                                    End Sub)
                                ElseIf Not Steps.ContainsKey(Top.Name) Then
-                                   Messages.Add(Top.Text & ": " & String.Join(" ", Top.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                                   Messages.Add(Top.Text & ": " & String.Join(" ", Top.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(Top)))))
                                    Top.Close()
                                End If
                            End Sub
@@ -63,8 +64,16 @@ Friend Class Driver
         Return DirectCast(F.Controls.Find(Name, True).Single(), T)
     End Function
 
+    ''' <summary>Clicks the button, bringing forward the tab page it sits on first.</summary>
     Public Shared Sub Click(ByVal F As Form, ByVal Name As String)
-        Ctl(Of Button)(F, Name).PerformClick()
+        Dim B As Button = Ctl(Of Button)(F, Name)
+        Dim P As Control = B.Parent
+        While P IsNot Nothing
+            If TypeOf P Is TabPage Then DirectCast(P.Parent, TabControl).SelectedTab = DirectCast(P, TabPage)
+            P = P.Parent
+        End While
+        Console.WriteLine("CLICK " & Name & " vis=" & B.Visible & " en=" & B.Enabled & " sel=" & B.CanSelect)
+        B.PerformClick()
     End Sub
 
 End Class

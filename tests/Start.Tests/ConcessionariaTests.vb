@@ -10,13 +10,21 @@ Public Class ConcessionariaTests
         Dim Nome As String = "Concessionária " & DateTime.Now.Ticks.ToString()
         Using d As New Dialogs(Function(f)
                                    If f.Name <> "frmConcessionaria" Then Return True
+                                   Try
+                                   Console.WriteLine("a")
                                    CType(f.Controls.Find("cmdNova", True)(0), Button).PerformClick()
+                                   Console.WriteLine("b")
                                    f.Controls.Find("txtCONCES", True)(0).Text = Nome
                                    CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
+                                   Console.WriteLine("c")
                                    CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
+                                   Catch ex As Exception
+                                   Console.WriteLine(ex.ToString())
+                                   End Try
                                    Return False
                                End Function)
             Call New APWRCON.CDialogConcessionaria().DoModal()
+            Console.WriteLine(String.Join(vbLf, d.Shown))
         End Using
 
         Dim Conn As OleDb.OleDbConnection = New Galravan.Library.Db.LibraryConnection() With {.TypeDb = "APOWER"}.Galravan_OpenConnectionDB()

@@ -25,6 +25,9 @@ Public Class Dialogs
             Dim texto As String = f.Text & " | " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text))
             Shown.Add(texto)
             If f.GetType().Name = "MessageBoxForm" Then
+                ' Mono's message box paints its text: it is read from the form's field.
+                Dim Campo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If Campo IsNot Nothing Then Shown(Shown.Count - 1) &= " | " & CStr(Campo.GetValue(f))
                 Dim b As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.DialogResult = mAnswer)
                 If b Is Nothing Then b = f.Controls.OfType(Of Button)().First()
                 b.PerformClick()
