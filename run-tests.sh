@@ -1,9 +1,25 @@
 #!/usr/bin/env bash
-# Builds the whole suite (APWR.sln) and runs every test project under Mono in Xvfb.
-set -euo pipefail
+# Builds the whole suite (APWR.sln) and runs every test project under Mono in Xvfb,
+# each test assembly in its own process (the parts keep shared state).
+set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-dotnet build APWR.sln -nologo -v:q -clp:ErrorsOnly
+dotnet build APWR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
-tests=$(ls bin/*.Tests.dll)
-xvfb-run -a mono "$runner" $tests -noshadow -parallel none
+passed=0; failed=0; status=0
+for t in bin/*.Tests.dll; do
+  out=$(timeout 600 xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1)
+  rc=$?
+  echo "$out" | grep -v '^\s*at '
+  line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
+  if [ -z "$line" ]; then status=1; failed=$((failed + 1)); echo "$t: the runner ended without a summary"; continue; fi
+  total=$(echo "$line" | sed -E 's/.*Total: ([0-9]+).*/\1/')
+  errs=$(echo "$line" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
+  fails=$(echo "$line" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
+  bad=$((errs + fails))
+  skip=$(echo "$line" | sed -E 's/.*Skipped: ([0-9]+).*/\1/')
+  passed=$((passed + total - bad - skip)); failed=$((failed + bad))
+  [ $rc -ne 0 ] && status=1
+done
+echo "$passed passed, $failed failed"
+exit $status

@@ -20,4 +20,9 @@ Module Application_Library
         Return Mid(sBuffer, 1, lLen)
     End Function
 
+
+    Public Function Gartetor_SetCfg(ByVal sAppName As String, ByVal sKeyName As String, ByVal sSetting As String, ByVal sFileName As String) As Boolean
+        Return WritePrivateProfileString(sAppName, sKeyName, sSetting, sFileName) <> 0
+    End Function
+
 End Module

@@ -49,6 +49,37 @@ Namespace Global.DraviRa
             Return Gartetor_GetCfg(NameBloco, NameField, FileCfg)
         End Function
 
+        'Arquivo cfg do desenho corrente: <pasta do programa>\<projeto>\<desenho>.cfg
+        Private Function FileCfgDrawing() As String
+            Return ReturnPathApplication() & Return_TactualProject() & "\" & Return_TactualDrawing() & ".cfg"
+        End Function
+
+        ''' <summary>
+        ''' Valor do campo (bloco/campo) do cfg do desenho corrente, para o LISP
+        ''' </summary>
+        Public Function Return_AllFieldCfg_Cab(ByVal NameBloco As String, ByVal NameField As String) As Autodesk.AutoCAD.DatabaseServices.ResultBuffer
+            Return New Autodesk.AutoCAD.DatabaseServices.ResultBuffer(New Autodesk.AutoCAD.DatabaseServices.TypedValue(Autodesk.AutoCAD.Runtime.LispDataType.Text, Return_FieldCfg(NameBloco, NameField, FileCfgDrawing())))
+        End Function
+
+        Public Function Return_Old_AllFieldCfg_Cab(ByVal NameBloco As String, ByVal NameField As String) As Autodesk.AutoCAD.DatabaseServices.ResultBuffer
+            Return New Autodesk.AutoCAD.DatabaseServices.ResultBuffer(New Autodesk.AutoCAD.DatabaseServices.TypedValue(Autodesk.AutoCAD.Runtime.LispDataType.Text, Return_FieldCfg(NameBloco, NameField, Return_Old_FileCfgDrawing())))
+        End Function
+
+        ''' <summary>
+        ''' Grava no cfg do desenho corrente o valor passado pelo LISP (bloco, campo, valor)
+        ''' </summary>
+        Public Function SetCfg_DataFull(ByVal NameBloco As String, ByVal NameField As String, ByVal Rbf As Autodesk.AutoCAD.DatabaseServices.ResultBuffer) As Autodesk.AutoCAD.DatabaseServices.ResultBuffer
+            Dim Value As String = Rbf.AsArray()(2).Value.ToString
+            Gartetor_SetCfg(NameBloco, NameField, Value, FileCfgDrawing())
+            Return New Autodesk.AutoCAD.DatabaseServices.ResultBuffer(New Autodesk.AutoCAD.DatabaseServices.TypedValue(Autodesk.AutoCAD.Runtime.LispDataType.Text, Value))
+        End Function
+
+        Public Function SetCfg_Old_DataFull(ByVal NameBloco As String, ByVal NameField As String, ByVal Rbf As Autodesk.AutoCAD.DatabaseServices.ResultBuffer) As Autodesk.AutoCAD.DatabaseServices.ResultBuffer
+            Dim Value As String = Rbf.AsArray()(2).Value.ToString
+            Gartetor_SetCfg(NameBloco, NameField, Value, Return_Old_FileCfgDrawing())
+            Return New Autodesk.AutoCAD.DatabaseServices.ResultBuffer(New Autodesk.AutoCAD.DatabaseServices.TypedValue(Autodesk.AutoCAD.Runtime.LispDataType.Text, Value))
+        End Function
+
     End Class
 
 End Namespace

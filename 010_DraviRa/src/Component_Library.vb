@@ -23,6 +23,95 @@ Module Component_Library
         ReturnPaperSel = 2
     End Enum
 
+    Public Const DratevioCfgFile As String = "Dratevio.cfg"
+    Public Const FileDratevio As String = "Dratevio.cfg"
+
+    ' Formatos de papel, na ordem da lista de formatos do cadastro de desenho
+    Public Enum LibraryDrawing
+        Paper_A0 = 0
+        Paper_A1 = 1
+        Paper_A2 = 2
+        Paper_A3 = 3
+        Paper_A4 = 4
+        A0_Escala = 5
+    End Enum
+
+    ''' <summary>
+    ''' Retira do nome os caracteres que não podem compor nome de pasta ou de arquivo.
+    ''' </summary>
+    Public Function TrataCaracteresInvalidos(ByVal Texto As String) As String
+        Dim Invalidos As String = "\/:*?""<>|"
+        For Each Caracter As Char In Invalidos & New String(System.IO.Path.GetInvalidFileNameChars())
+            Texto = Texto.Replace(Caracter, "")
+        Next
+        Return Texto.Trim
+    End Function
+
+    ''' <summary>
+    ''' Id do projeto (GalravanDef) pelo nome; 0 quando não cadastrado.
+    ''' </summary>
+    Public Function IDProject(ByVal NameProject As String) As Integer
+        ValidateConnection("galravan")
+        Dim da As New OleDbDataAdapter("Select Id From GalravanDef Where PrjNome = ?", ConnGalravan)
+        da.SelectCommand.Parameters.AddWithValue("@PrjNome", NameProject)
+        Dim dt As New DataTable
+        da.Fill(dt)
+        If dt.Rows.Count > 0 Then Return CInt(dt.Rows(0).Item("Id"))
+        Return 0
+    End Function
+
+    ''' <summary>
+    ''' Monta a árvore cliente / projeto / desenho (tags "C", "P" e "D" seguidas do Id).
+    ''' </summary>
+    Public Sub FillTreeView_Projeto(ByVal Trv As TreeView, ByVal ClearNodes As Boolean, ByVal DtProjetos As DataTable, Optional ByVal ExpandNodes As String = "", Optional ByVal ShowDrawings As Boolean = True)
+        If ClearNodes Then Trv.Nodes.Clear()
+        If DtProjetos Is Nothing Then Exit Sub
+        For Each row As DataRow In DtProjetos.Rows
+            Dim NodeCliente As TreeNode = FindNode(Trv.Nodes, "C" & row("ID_CLIENTE").ToString)
+            If NodeCliente Is Nothing Then
+                NodeCliente = Trv.Nodes.Add(row("DES_NOME").ToString)
+                NodeCliente.Tag = "C" & row("ID_CLIENTE").ToString
+            End If
+            Dim NodeProjeto As TreeNode = FindNode(NodeCliente.Nodes, "P" & row("ID").ToString)
+            If NodeProjeto Is Nothing Then
+                NodeProjeto = NodeCliente.Nodes.Add(row("PRJNOME").ToString)
+                NodeProjeto.Tag = "P" & row("ID").ToString
+            End If
+            If ShowDrawings AndAlso row("PRJDWGNOME").ToString <> "" Then
+                Dim NodeDesenho As TreeNode = NodeProjeto.Nodes.Add(row("PRJDWGNOME").ToString)
+                NodeDesenho.Tag = "D" & row("ID").ToString
+            End If
+        Next
+        If ExpandNodes = CStr(True) Then Trv.ExpandAll()
+    End Sub
+
+    ''' <summary>
+    ''' Seleciona na árvore o projeto do cliente indicado e devolve o nó (Nothing se não existir).
+    ''' </summary>
+    Public Function SetCurrentNode(ByVal IdCliente As String, ByVal NameProject As String, ByVal NameDrawing As String, ByVal Trv As TreeView) As TreeNode
+        Dim NodeCliente As TreeNode = FindNode(Trv.Nodes, "C" & IdCliente)
+        If NodeCliente Is Nothing Then Return Nothing
+        For Each NodeProjeto As TreeNode In NodeCliente.Nodes
+            If NodeProjeto.Text.ToLower = NameProject.ToLower Then
+                Dim NodeSel As TreeNode = NodeProjeto
+                For Each NodeDesenho As TreeNode In NodeProjeto.Nodes
+                    If NameDrawing <> "" AndAlso NodeDesenho.Text.ToLower = NameDrawing.ToLower Then NodeSel = NodeDesenho
+                Next
+                NodeSel.EnsureVisible()
+                Trv.SelectedNode = NodeSel
+                Return NodeSel
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    Private Function FindNode(ByVal Nodes As TreeNodeCollection, ByVal TagNode As String) As TreeNode
+        For Each Node As TreeNode In Nodes
+            If Node.Tag IsNot Nothing AndAlso Node.Tag.ToString = TagNode Then Return Node
+        Next
+        Return Nothing
+    End Function
+
     ''' <summary>
     ''' Pasta da aplicação (onde está o DraviRa.dll), terminada em barra.
     ''' </summary>

@@ -241,11 +241,15 @@ Partial Public Class LibraryCad
 
         End Try
     End Sub
+    <CommandMethod("Quadros")>
+    Public Sub Quadros()
+        AddPaletteQdc(New LibrarySymbol().SumQDC_Drawing())
+    End Sub
+
     ''' <summary>
     ''' Opens the board panel with the given table. Unlike the other two panels, it does not change
     ''' docking, roll-up or window state.
     ''' </summary>
-    <CommandMethod("Quadros")>
     Public Sub AddPaletteQdc(ByVal Dt As DataTable)
 
         Dim Newq As Boolean = False

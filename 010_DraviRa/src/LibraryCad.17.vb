@@ -27,7 +27,7 @@ Partial Public Class LibraryCad
                 Return Nothing
             End If
 
-            Dim AppInstall As String = Galravan.Library.Component.Component_Library.GetAppInstall
+            Dim AppInstall As String = Component_Library.GetAppInstall
 
             Dim Pasta_Dps As String = galravan_getcfg("EsquemaTrifilar", "Dps", AppInstall & My.Settings.File_IniApp)
             Dim Pasta_Dr As String = galravan_getcfg("EsquemaTrifilar", "Dr", AppInstall & My.Settings.File_IniApp)

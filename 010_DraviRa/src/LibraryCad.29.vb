@@ -85,3 +85,11 @@ Public Class BlockMovingRotating
     End Function
 
 End Class
+
+Partial Public Class LibraryCad
+
+    Public Function ACAD_GetInfoGroup(ByVal GroupCod As String, ByVal TypeInfo As String, ByVal AppName As String) As String
+        Throw New NotImplementedException()
+    End Function
+
+End Class

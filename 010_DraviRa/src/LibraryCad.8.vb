@@ -163,7 +163,7 @@ Partial Public Class LibraryCad
             ' Pending window messages are processed before objects are extracted from the file.
             System.Windows.Forms.Application.DoEvents()
 
-            ExtractObjectsFromFile(Nothing)
+            ExtractObjectsFromFile_SelSet(Nothing)
 
             Return True
 
@@ -182,7 +182,7 @@ Partial Public Class LibraryCad
 
             System.Windows.Forms.Application.DoEvents()
 
-            ExtractObjectsFromFile(Nothing)
+            ExtractObjectsFromFile_SelSet(Nothing)
 
             Return True
 

@@ -106,7 +106,6 @@ Partial Public Class LibraryCad
         End Try
     End Function
 
-    <CommandMethod("AppendAttribute")>
     Public Sub AppendAttribute(ByVal Tr As Transaction, ByVal BlockRef As BlockReference, ByVal ArrayAttDef As Object, ByVal ArrayAtt As Object)
         ' BlockRef itself receives the new attributes, so it must already be open for write in Tr;
         ' BlockRefRead only serves to find its definition.

@@ -209,7 +209,7 @@ Public Class LibraryInitial
                 With frm_Autorizacao
                     .lblDias.Text = Ds
                     .ShowDialog()
-                    Ret = .RetSelected
+                    Ret = APWR.ModIni.Ret
                 End With
                 Return True
             Catch ex As Exception

@@ -104,6 +104,10 @@ Public Class LibraryRegister
         Return ExistTables("APWRFOTOV_PLACASINST")
     End Function
 
+    Public Function AppendAllFilesDB_Project(ByVal ShowMessage As Boolean) As Boolean
+        Throw New NotImplementedException()
+    End Function
+
     Private Shared Function ExistTables(ByVal ParamArray NameTables() As String) As Boolean
         Dim Conn As OleDbConnection = Component_Library.ValidateConnection("apower_")
         For Each NameTable As String In NameTables

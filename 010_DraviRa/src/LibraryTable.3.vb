@@ -231,7 +231,7 @@ Partial Public Class LibraryTable
     ''' </summary>
     <GsRx.LispFunction("printlayout1")> _
     <Obsolete()> _
-    Public Sub PrintLayout1L()
+    Public Sub PrintLayout1L(Optional ByVal Rbf As ResultBuffer = Nothing)
         PrintLayout1()
     End Sub
     <GsRx.CommandMethod("PrintLayout1")> _

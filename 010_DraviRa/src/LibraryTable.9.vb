@@ -505,6 +505,15 @@ Partial Public Class LibraryTable
     ''' a longest text of 12 characters, the width is 15. Empty columns get a width of 1.
     ''' </summary>
     <Autodesk.AutoCAD.Runtime.CommandMethod("ChangeTableColumnsWidths")>
+    Public Shared Sub ChangeTableColumnsWidths()
+        Dim Doc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Dim peo As New PromptEntityOptions(vbLf & "Select table to fix columns")
+        peo.SetRejectMessage(vbLf & "You have to select table...")
+        peo.AddAllowedClass(GetType(Table), False)
+        Dim per As PromptEntityResult = Doc.Editor.GetEntity(peo)
+        If per.Status = PromptStatus.OK Then ChangeTableColumnsWidths(per.ObjectId, Doc)
+    End Sub
+
     Public Shared Sub ChangeTableColumnsWidths(ByVal ObjIdTable As ObjectId, Doc As Document)
         Try
             Try

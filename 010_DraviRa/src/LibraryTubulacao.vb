@@ -953,7 +953,7 @@ Partial Public Class LibraryTubulacao
                     zC = pt.ToString.Split("|")(2)
 
                     'Esta linha irá inserir o simbolo do Captor da Gaiola de Faraday
-                    ObjId = LibrarySym.ACAD_InsertBlock(My.Settings.Spda_CapFaradayBlock.ToString, Diretorio & My.Settings.Folder_Dwg & SlideName, New Point3d(xC, yC, zC), LayName)
+                    ObjId = LibrarySym.ACAD_InsertBlock(My.Settings.Spda_CapFaradayBlock.ToString, Diretorio & My.Settings.Folder_Dwg & SlideName, New Point3d(xC, yC, zC), LayName, New ArrayList)
 
                     'Se conseguiu inserir o simbolo
                     If Not ObjId Is Nothing Then
@@ -977,7 +977,7 @@ Partial Public Class LibraryTubulacao
                             zC = pt.ToString.Split("|")(2)
 
                             'Esta linha irá inserir o simbolo do Captor da Gaiola de Faraday
-                            ObjId = LibrarySym.ACAD_InsertBlock(My.Settings.Spda_CapFaradayBlock.ToString, Diretorio & My.Settings.Folder_Dwg & SlideName, New Point3d(xC, yC, zC), LayName)
+                            ObjId = LibrarySym.ACAD_InsertBlock(My.Settings.Spda_CapFaradayBlock.ToString, Diretorio & My.Settings.Folder_Dwg & SlideName, New Point3d(xC, yC, zC), LayName, New ArrayList)
 
                             'Se conseguiu inserir o simbolo
                             If Not ObjId Is Nothing Then

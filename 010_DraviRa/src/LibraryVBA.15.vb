@@ -169,7 +169,7 @@ Partial Public Class LibraryVBA
     End Function
     ' Calculo de dimensão no tubo Fotovoltaico 
     <LispFunctionAttribute("Calc_DimensionTub")>
-    Public Function Calc_DimensionTub() As Double
+    Public Function Calc_DimensionTub(Optional ByVal Rbf As ResultBuffer = Nothing) As Double
         Dim YB_tblDial As New DataTable
         Dim YB_AedAc As OleDb.OleDbConnection
         Dim YB_AedDa As OleDb.OleDbDataAdapter

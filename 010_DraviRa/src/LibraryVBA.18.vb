@@ -462,7 +462,7 @@ Partial Public Class LibraryVBA
     End Function
 
     <LispFunctionAttribute("Ccolor1")>
-    Public Sub Ccolor1()
+    Public Sub Ccolor1(Optional ByVal Rbf As ResultBuffer = Nothing)
 
         Dim ActiveDocument As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
 

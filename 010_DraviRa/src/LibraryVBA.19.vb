@@ -553,7 +553,7 @@ Partial Public Class LibraryVBA
 
     ''' <summary>Macro [LISP] para iniciar o Formulário de Cadastro  do Ar Condicionado</summary> 
     <LispFunction("ArCondicionado_Cadastro")>
-    Public Sub ArCondicionado_Cadastro()
+    Public Sub ArCondicionado_Cadastro(Optional ByVal Rbf As ResultBuffer = Nothing)
         ' The field is set back to Nothing after the dialog closes, so every call opens a new
         ' form.
         If frm_ArCond_InitialData Is Nothing Then frm_ArCond_InitialData = New frmArCond_InitialData

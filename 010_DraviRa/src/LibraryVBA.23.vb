@@ -145,7 +145,7 @@ Partial Public Class LibraryVBA
     ''' </summary>
 
     Private Shared Function ImageSourceToGDI(
-      ByVal src As BitmapSource
+      ByVal src As Object
     ) As Image
 
         ' The stream is not disposed, because GDI+ needs it open for as long as the returned Image

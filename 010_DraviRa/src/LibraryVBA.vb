@@ -340,7 +340,7 @@ Partial Public Class LibraryVBA
         frm_HelpWeb = Nothing
     End Sub
     <LispFunction("Agenda")>
-    Public Sub Load_ApwrAgendamento()
+    Public Sub Load_ApwrAgendamento(Optional ByVal Rbf As ResultBuffer = Nothing)
         DtAgendamento = Nothing
         DtAgendamento = New DataTable
 
@@ -386,7 +386,7 @@ Partial Public Class LibraryVBA
         End If
     End Sub
     <LispFunction("Chm")>
-    Public Sub Chm()
+    Public Sub Chm(Optional ByVal Rbf As ResultBuffer = Nothing)
         If LibraryReference Is Nothing Then : LibraryReference = New LibraryReference : End If 'Busca o caminho, onde esta a dll    
 
         Dim strPath = LibraryReference.ReturnPathApplication.ToString

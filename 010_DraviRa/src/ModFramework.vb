@@ -62,6 +62,7 @@ Module ModFramework
     Public ResultBf_Bitola As ResultBuffer
     Public RetornoFrmImport As Boolean
     Public RetornoBoolean As Boolean
+    Public Msg As Boolean
     Public Dt_HandleTub_Circ As DataTable
     Public DtAgendamento As DataTable
     Public Dt_QdcDraw As DataTable
@@ -473,5 +474,49 @@ Module ModFramework
         End If
 
     End Function
+
+    ''' <summary>
+    ''' Always returns True, so callers must read the result from BackColor: LightCoral means invalid. A
+    ''' maximum of 0 means no upper limit. With PermiteMaior1 False, "0.5" passes and "1.5" is flagged.
+    ''' </summary>
+    Public Function ConfiguraTxt_ValorValido(ByVal Txt As TextBox, ByVal IsNumber As Boolean, Optional ByVal PermiteMaior1 As Boolean = True, Optional ByVal ValMaximoPermitido As Decimal = 0, Optional ByVal PermiteZero As Boolean = False) As Boolean
+      ' Reset first so a failure from an earlier check does not stay red after the text is corrected.
+      Txt.BackColor = Color.White
+      With Txt
+        If IsNumber = True Then
+          If IsNumeric(Txt.Text) = False Then
+            Txt.BackColor = Color.LightCoral
+          Else
+            ' Only the literal text "0" is accepted here. "00" or "0.0" still reach the <= 0 check and
+            ' are flagged.
+            If PermiteZero = True Then If Txt.Text = "0" Then Return True
+            If Double.Parse(Txt.Text) <= 0 Then Txt.BackColor = Color.LightCoral
+            If PermiteMaior1 = False Then
+              If Decimal.Parse(Txt.Text) > 1 Then Txt.BackColor = Color.LightCoral
+            ElseIf ValMaximoPermitido <> 0 Then
+              If Decimal.Parse(Txt.Text) > ValMaximoPermitido Then Txt.BackColor = Color.LightCoral
+            End If
+          End If
+        Else
+          If Txt.Text.Trim = "" Then Txt.BackColor = Color.LightCoral
+        End If
+      End With
+      Return True
+    End Function
+
+    ''' <summary>
+    ''' Abre o cadastro de tipos de saída ("tsaida") ou o de ambientes.
+    ''' </summary>
+    Public Sub SelectionSetInfo(ByVal TypeForm As String)
+        If LCase(TypeForm) = "tsaida" Then
+            frm_TSaida = New frmTSaida
+            frm_TSaida.ShowDialog()
+            frm_TSaida = Nothing
+        Else
+            frm_Ambiente = New frmAmbiente
+            frm_Ambiente.ShowDialog()
+            frm_Ambiente = Nothing
+        End If
+    End Sub
 
 End Module

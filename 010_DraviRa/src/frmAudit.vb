@@ -1001,7 +1001,7 @@ Public Class frmAudit
 
                                             Dim handleCirc As String = itemPoint
 
-                                            Dim OBJ_Circuito As Object = LibCad.ObjectFromHandle(handleCirc, trans)
+                                            Dim OBJ_Circuito As Object = LibCad.ObjectFromHandle(handleCirc, Nothing)
 
                                             If OBJ_Circuito Is Nothing Then
 

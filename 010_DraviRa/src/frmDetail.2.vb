@@ -211,22 +211,22 @@ Partial Public Class frmDetail
         PicDetailCad.Image = Nothing
         If Not IsNumeric(txtCodEleSel.Text) Then Exit Sub
         Try
-            Dim row As DataRow() = DtAeleBase.Select(JalriRa.AeleBaseBLL._CODELE & " = '" & txtCodEleSel.Text & "'")
+            Dim row As DataRow() = DtAeleBase.Select(AeleBaseBLL._CODELE & " = '" & txtCodEleSel.Text & "'")
             If row.Count > 0 Then
-                txtDescRes.Text = row(0)(JalriRa.AeleBaseBLL._ELEMENU).ToString
-                txtDescricaoDet.Text = row(0)(JalriRa.AeleBaseBLL._ELELEG).ToString
+                txtDescRes.Text = row(0)(AeleBaseBLL._ELEMENU).ToString
+                txtDescricaoDet.Text = row(0)(AeleBaseBLL._ELELEG).ToString
 
                 ' A row with a block name shows its .dwg and .png only where each file exists, so
                 ' either one may stay blank.
-                If row(0)(JalriRa.AeleBaseBLL._ELENOME).ToString.Trim <> "" Then
+                If row(0)(AeleBaseBLL._ELENOME).ToString.Trim <> "" Then
 
-                    If My.Computer.FileSystem.FileExists(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(JalriRa.AeleBaseBLL._ELENOME).ToString & ".dwg".ToString) Then
+                    If My.Computer.FileSystem.FileExists(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(AeleBaseBLL._ELENOME).ToString & ".dwg".ToString) Then
 
-                        txtDwgPath.Text = Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(JalriRa.AeleBaseBLL._ELENOME).ToString & ".dwg".ToString
+                        txtDwgPath.Text = Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(AeleBaseBLL._ELENOME).ToString & ".dwg".ToString
                     End If
-                    If My.Computer.FileSystem.FileExists(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(JalriRa.AeleBaseBLL._ELENOME).ToString & ".png".ToString) Then
+                    If My.Computer.FileSystem.FileExists(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(AeleBaseBLL._ELENOME).ToString & ".png".ToString) Then
 
-                        PicDetailCad.Image = Image.FromFile(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(JalriRa.AeleBaseBLL._ELENOME).ToString & ".png".ToString)
+                        PicDetailCad.Image = Image.FromFile(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(AeleBaseBLL._ELENOME).ToString & ".png".ToString)
                     End If
                 Else
                     txtDwgPath.Text = Diretorio & My.Settings.Folder_Dwg & "\" & My.Settings.Detail_BlockDefault.ToString

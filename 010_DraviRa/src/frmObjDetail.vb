@@ -469,7 +469,6 @@ Public Class frmObjDetail
                 End If
 
                 ' Nothing is written here, so the transaction ends without Commit.
-                AcadTrans = Nothing
             End Using
             Return AllTreeNode
         Catch ex As System.Exception

@@ -237,7 +237,7 @@ Public Class frmSetTSaida
     Public Function FillLst_Ambiente()
 
         Dim RsAmbiente As New DataTable
-        Dim Rs As New Autodesk.AutoCAD.DatabaseServices.DataTable
+        Dim Rs As New DataTable
 
         'Limpando a lista de ambiente
         Me.lstAmbiente.DataSource = Nothing

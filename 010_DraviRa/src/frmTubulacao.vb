@@ -135,7 +135,7 @@ Public Class frmTubulacao
             ' A failure is reported, but the form stays open with whatever was loaded before the
             ' error.
             LibError.CreateErrorGalravan(ex, "Restrição ao carregar as informações do formulário de tubulação - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner,
-                             mVar_NameClass, , False)
+                             mVar_NameClass, "", False)
         End Try
 
 
@@ -281,7 +281,7 @@ Public Class frmTubulacao
 
         Catch ex As Exception
             LibError.CreateErrorGalravan(ex, "Restrição ao carregar as informações dos tipos de tubulação - " & ex.Message, _
-                                        False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, , False)
+                                        False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "", False)
         End Try
     End Function
 
@@ -311,7 +311,7 @@ Public Class frmTubulacao
 
         Catch ex As Exception
             LibError.CreateErrorGalravan(ex, "Restrição ao carregar as informações dos tipos de tubulação - " & ex.Message, _
-                                       False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, , False)
+                                       False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "", False)
         End Try
 
     End Function

@@ -5,7 +5,7 @@ Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry
 
-Friend Class frmVisao
+Public Class frmVisao
     Inherits System.Windows.Forms.Form
 
     Dim ApwrConn_ As OleDbConnection

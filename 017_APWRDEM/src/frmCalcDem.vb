@@ -201,8 +201,9 @@ ErrorHandler:
     Private Sub cmdDesenho_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDesenho.Click
         On Error GoTo ErrorHandler
         mbCmdDesenho = True
+        ' Aberto sobre este formulário (Owner); ao inserir a tabela, frmDesenho descarta os dois.
         frm_Desenho = New frmDesenho
-        frm_Desenho.ShowDialog()
+        frm_Desenho.Show(Me)
         Exit Sub
 
 ErrorHandler:

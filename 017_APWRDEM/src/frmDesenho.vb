@@ -291,8 +291,7 @@ ErrorHandler:
 
             rtxtRelatorio.Text = rtxtRelatorio.Text + vbNewLine
             rtxtRelatorio.Text = rtxtRelatorio.Text & "Demanda dos apartamentos residenciais (D(apto))" & vbNewLine & "Demanda = Fs x Ff x Fa " & vbNewLine & "Demanda = Valores a serem informados" + vbNewLine
-            ' Only indexes 1 through Rows.Count - 1 of DadosAptoDesc and DadosAptoDem are read.
-            For Demcont = 1 To frm_CalcDem.tabAELEAPTO.Rows.Count - 1
+            For Demcont = 1 To frm_CalcDem.tabAELEAPTO.Rows.Count
                 rtxtRelatorio.Text = rtxtRelatorio.Text & "D(" & DadosAptoDesc(Demcont) & ") = " & GALRAVAN_CTwoDecimals(CDbl(DadosAptoDem(Demcont))) & vbCr & vbLf
                 DemandaApto = DemandaApto + CDbl(DadosAptoDem(Demcont))
             Next Demcont
@@ -401,7 +400,7 @@ ErrorHandler:
                 If App.ToLower.Contains("zw".ToLower) Then .Text &= vbNewLine & "*BODY*" & vbNewLine
                 .Text &= rtxtRelatorio.Text
                 ' Each line of the combined text becomes one line of the file.
-                Dim vLines() As String = .Lines
+                Dim vLines() As String = .Text.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.None)
                 For Each item As Object In vLines
                     LAyoutTxt.Add(item.ToString)
                 Next

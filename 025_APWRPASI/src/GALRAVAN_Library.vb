@@ -284,10 +284,12 @@ GALRAVAN_sGetGALRAVANDataBaseBACKUP_Error:
 
     ''' <summary>
     ''' Option Strict Off lets erro be read late-bound, so any object with Description and Number
-    ''' works. iD is not shown in the message. The function always returns True as an Object.
+    ''' works; a number (Err.Number) stands for the Err being handled. iD is not shown in the
+    ''' message. The function always returns True as an Object.
     ''' </summary>
     Function GALRAVAN_ShowError(ByRef erro As Object, Optional ByRef iD As String = "", Optional ByRef Encerrar As Boolean = False) As Object
 
+        If Not TypeOf erro Is ErrObject Then erro = Err
         MsgBox("Ocorrência de erro : " & erro.Description & " - " & erro.Number, MsgBoxStyle.Information, "Erro")
         Err.Clear()
         GALRAVAN_ShowError = True

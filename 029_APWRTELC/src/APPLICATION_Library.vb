@@ -115,7 +115,7 @@ TrataErro:
     End Function
 
     Public Function OpenConn()
-        Dim ConnectDb As New LibraryConnection
+        Dim ConnectDb As New Galravan.Library.Db.LibraryConnection
         With ConnectDb
             .TypeDb = "APOWER"
             ' This replaces the shared Conn with whatever connection the library opens.

@@ -66,7 +66,7 @@ End Function
 ''' </summary>
 Public Function Initialize() As Boolean
   On Error GoTo ErrFunction
-  Dim CodeApp As String = Galravan_GetCfg("Configuration", "CodeApplication", APWR_HELP.GetAppInstall() & "IniApp.ini")
+  Dim CodeApp As String = Galravan_GetCfg("Configuration", "CodeApplication", GALRAVAN_Library.GetAppInstall() & "IniApp.ini")
   Dim TestConsist As New Library_ObviNix.LibraryValidation
   Dim Test As String = TestConsist.KeyWindows(CodeApp)
   Initialize = True
@@ -108,7 +108,6 @@ Public Sub Main_Renamed(ByVal ArrayObject As Object, ByVal CadApplication As Obj
   frm_Visao = New frmVisao
   With frm_Visao
     .ArrayObject = ArrayObject
-    .CadApplication = CadApplication
     .TopMost = True
     ' Blocks until the dialog closes. TopMost keeps it above the CAD window.
     .ShowDialog()

@@ -62,7 +62,7 @@ Public Function Galravan_GetCfg(ByVal sAppName As String, _
 End Function
 Public Function CallHelp()
   Dim Caminho As String
-  Caminho = APWR_HELP.GetAppInstall() & "apwr.chm"
+  Caminho = GALRAVAN_Library.GetAppInstall() & "apwr.chm"
   ' Does nothing when the help file is absent.
   If My.Computer.FileSystem.FileExists(Caminho) Then Help.ShowHelp(Nothing, Caminho)
   Return Nothing
@@ -76,7 +76,7 @@ ErrFunction:
   GALRAVAN_ShowError(Err, "1302", True)
 End Function
 Public Function APWR_sGetDataBaseDirectory()
-  Return APWR_HELP.GetAppInstall()
+  Return GALRAVAN_Library.GetAppInstall()
 End Function
 
 Public Function APWR_sGetDwgFilesDirectory() As String
@@ -108,7 +108,7 @@ ErrFunction:
 End Function
 
 Public Function APWR_sGetProjectAppDirectory()
-  Return APWR_HELP.GetAppInstall()
+  Return GALRAVAN_Library.GetAppInstall()
 End Function
 Public Function APWR_sGetCurrentApplication() As String
   On Error GoTo ErrFunction

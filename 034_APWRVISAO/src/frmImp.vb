@@ -64,7 +64,7 @@ Public Class frmImp
 
         ' A non-numeric setting falls back to 2 spaces. A number outside 0 to 255 makes CByte
         ' throw, and that exception escapes Load.
-        SpaceBefore = APWR_Library.Galravan_GetCfg("Configuration", "SpaceBefore", APWR_HELP.GetAppInstall() & "Iniapp.ini")
+        SpaceBefore = APWR_Library.Galravan_GetCfg("Configuration", "SpaceBefore", GALRAVAN_Library.GetAppInstall() & "Iniapp.ini")
 
         If Not IsNumeric(SpaceBefore) Then
             SpaceBefore = "2"
@@ -189,7 +189,7 @@ Public Class frmImp
         Dim FullName As String
         Dim LeadMember As Object
 
-        FullName = APWR_HELP.GetAppInstall() & NameFileTxt
+        FullName = GALRAVAN_Library.GetAppInstall() & NameFileTxt
 
         Try
             FileID = Microsoft.VisualBasic.FreeFile()

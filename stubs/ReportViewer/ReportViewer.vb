@@ -1,93 +1,54 @@
-' Stand-in for the ReportViewer control of Microsoft.Reporting.WinForms (not served): the report
-' definition path, its data sources and parameters are kept, and RefreshReport shows them as
-' plain text (parameters, then the rows of each data source) in the control.
-Imports System.Collections.ObjectModel
-Imports System.Text
+' Stand-in for the ReportViewer control of Microsoft.Reporting.WinForms (not served): RefreshReport
+' processes the local report and shows it in plain controls (a label per text box, a grid per table,
+' or the processing error as the control does); its toolbar's Exportar writes the report to a file
+' through LocalReport.Render (Excel as CSV, PDF as plain text).
+Imports System.IO
 Imports System.Windows.Forms
 
 Namespace Microsoft.Reporting.WinForms
-
-    Public Class ReportParameter
-        Public Property Name As String
-        Public Property Values As New List(Of String)
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal name As String, ByVal value As String)
-            Me.Name = name
-            Values.Add(value)
-        End Sub
-    End Class
-
-    Public Class ReportDataSource
-        Public Property Name As String
-        Public Property Value As Object
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal name As String, ByVal value As Object)
-            Me.Name = name
-            Me.Value = value
-        End Sub
-    End Class
-
-    Public Class LocalReport
-        Public Property ReportPath As String
-        Public ReadOnly Property DataSources As New Collection(Of ReportDataSource)
-        Private ReadOnly mParameters As New List(Of ReportParameter)
-
-        Public Sub SetParameters(ByVal parameter As ReportParameter)
-            mParameters.RemoveAll(Function(p) p.Name = parameter.Name)
-            mParameters.Add(parameter)
-        End Sub
-
-        Public Sub SetParameters(ByVal parameters As IEnumerable(Of ReportParameter))
-            For Each parameter As ReportParameter In parameters
-                If parameter IsNot Nothing Then SetParameters(parameter)
-            Next
-        End Sub
-
-        Public Function GetParameters() As IList(Of ReportParameter)
-            Return mParameters.AsReadOnly()
-        End Function
-
-        Public Sub Refresh()
-        End Sub
-
-        ''' <summary>The report as text: its path, its parameters and the rows of each data source.</summary>
-        Public Function Render() As String
-            Dim sb As New StringBuilder
-            sb.AppendLine(ReportPath)
-            For Each parameter As ReportParameter In mParameters
-                sb.AppendLine(parameter.Name & ": " & String.Join(", ", parameter.Values))
-            Next
-            For Each source As ReportDataSource In DataSources
-                sb.AppendLine("[" & source.Name & "]")
-                Dim table As DataTable = TryCast(source.Value, DataTable)
-                If table IsNot Nothing Then
-                    For Each row As DataRow In table.Rows
-                        sb.AppendLine(String.Join(" | ", row.ItemArray.Select(Function(v) Convert.ToString(v))))
-                    Next
-                End If
-            Next
-            Return sb.ToString
-        End Function
-    End Class
 
     Public Class ReportViewer
         Inherits UserControl
 
         Public ReadOnly Property LocalReport As New LocalReport
-        Private ReadOnly mText As New TextBox With {.Multiline = True, .ReadOnly = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Both}
+        Private ReadOnly mToolBar As New ToolStrip With {.Dock = DockStyle.Top}
+        Private ReadOnly mPage As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
 
         Public Sub New()
-            Controls.Add(mText)
+            Controls.Add(mPage)
+            Controls.Add(mToolBar)
+            mToolBar.Items.Add(New ToolStripButton("Exportar", Nothing, Sub() Export()) With {.Name = "Export"})
         End Sub
 
         Public Sub RefreshReport()
-            mText.Text = LocalReport.Render()
+            mPage.Controls.Clear()
+            Try
+                For Each block As ReportBlock In LocalReport.Layout()
+                    If block.Rows Is Nothing Then
+                        mPage.Controls.Add(New Label With {.Name = block.Name, .Text = block.Text, .AutoSize = True})
+                    Else
+                        Dim grid As New DataGridView With {.Name = block.Name, .ReadOnly = True, .AllowUserToAddRows = False, .Width = 760, .Height = 300}
+                        For Each title As String In block.Header
+                            grid.Columns.Add("c" & grid.Columns.Count, title)
+                        Next
+                        For Each row As String() In block.Rows
+                            grid.Rows.Add(row)
+                        Next
+                        mPage.Controls.Add(grid)
+                    End If
+                Next
+            Catch ex As Exception
+                mPage.Controls.Add(New Label With {.Name = "Error", .Text = ex.Message, .AutoSize = True})
+            End Try
+        End Sub
+
+        ''' <summary>Asks for a file and writes the report to it (*.csv as Excel, else plain text).</summary>
+        Private Sub Export()
+            Using dialog As New SaveFileDialog With {.Filter = "Excel (CSV)|*.csv|Texto|*.txt"}
+                If dialog.ShowDialog(Me) = DialogResult.OK Then
+                    File.WriteAllBytes(dialog.FileName, LocalReport.Render(If(dialog.FilterIndex = 1, "EXCEL", "PDF")))
+                End If
+            End Using
         End Sub
     End Class
 

@@ -42,6 +42,7 @@ Public Class DemandaTests
         Assert.Equal(2, Result)
         Dim Text As String = File.ReadAllText(Layout, System.Text.Encoding.Default)
         ' D(apto) = 1 x 4 x 2 + 1 x 2 x 1,5 = 11 kVA; D(cond) = 1 x 5 = 5 kVA.
+        Assert.Contains("D(apto) = 11", Text)
         Assert.Contains("Demanda = 16 kVA", Text)
         ' The smallest rating of the utility that covers 16000 VA.
         Assert.Contains("ALIMENTADOR 16 mm²", Text)

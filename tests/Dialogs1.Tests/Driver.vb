@@ -14,6 +14,7 @@ Friend Class Driver
     Private ReadOnly Steps As New Dictionary(Of String, Queue(Of Action(Of Form)))
     Public ReadOnly Messages As New List(Of String)
     Private Pending As Boolean
+    Private StepError As Exception
 
     ''' <summary>Queues the steps done on the form of that name, each on a later tick.</summary>
     Public Function [On](ByVal FormName As String, ParamArray Actions() As Action(Of Form)) As Driver
@@ -39,10 +40,16 @@ Friend Class Driver
                                    Dim Act As Action(Of Form) = Steps(Top.Name).Dequeue()
                                    Console.WriteLine("STEP " & Top.Name)
                                    Pending = True
+                                   ' Under Mono a modal form that disposes itself leaves the form below it disabled.
+                                   If Not Top.Enabled Then Top.Enabled = True
                                    ' Posted, so a step that opens a modal form does not hold this tick.
                                    Top.BeginInvoke(Sub()
                                                        Pending = False
-                                                       Act(Top)
+                                                       Try
+                                                           Act(Top)
+                                                       Catch Ex As Exception
+                                                           If StepError Is Nothing Then StepError = Ex
+                                                       End Try
                                                    End Sub)
                                ElseIf Not Steps.ContainsKey(Top.Name) Then
                                    Messages.Add(Top.Text & ": " & String.Join(" ", Top.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String)).Select(Function(x) CStr(x.GetValue(Top)))))
@@ -57,6 +64,7 @@ Friend Class Driver
             T.Dispose()
             For Each M As String In Messages : Console.WriteLine("MSG " & M) : Next
         End Try
+        If StepError IsNot Nothing Then Throw New InvalidOperationException("A step failed: " & StepError.Message, StepError)
     End Sub
 
     ''' <summary>The control of that name anywhere on the form.</summary>

@@ -13,11 +13,15 @@ Public Class FatorUtilizacaoTests
         Reset("APOWER", "AeleUtil", "AeleBase", "AeleClas", "AELELUX", "TFluxoLuminoso", "TIntensidadeLuminosa")
         Exec("APOWER", "Insert Into AeleClas (CODCLAS, CLASDES, CODGRP) Values ('0100', 'Luminárias', 33)")
         Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('000001', '0100', 'Luminária A')")
+        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('000002', '0100', 'Luminária B')")
         Dim DataFile As String = Path.Combine(AppFolder(), "Aengedt3.dll")
         File.Delete(DataFile)
 
         Dim Dialog As New Driver
         Dialog.On("frmFatUtil",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "000002"
+                  End Sub,
                   Sub(f)
                       Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "tdgFatUtil")
                       Grid.CurrentCell = Grid.Rows(0).Cells("R551")
@@ -28,7 +32,7 @@ Public Class FatorUtilizacaoTests
 
         Dialog.Run(Sub() Call New APWRFUTI.CDialogFatorUtilizacao().DoModal())
 
-        Dim Util As DataTable = Query("APOWER", "Select FatLocal, R551 From AeleUtil Where CodEle = '000001'")
+        Dim Util As DataTable = Query("APOWER", "Select FatLocal, R551 From AeleUtil Where CodEle = '000002'")
         Assert.Equal(10, Util.Rows.Count)
         Assert.Equal(0.45, CDbl(Util.Select("FatLocal = '0.60'").Single()("R551")), 3)
         Assert.Contains("[TAB_AELEUTIL]", File.ReadAllText(DataFile))

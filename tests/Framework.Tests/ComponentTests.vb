@@ -40,4 +40,16 @@ Public Class ComponentTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub LibraryReference_ReadsTheCurrentProjectAndDrawingOfDratevioCfg()
+        WithFile("Dratevio.cfg", "[AppData]" & vbCrLf & "AENGEPROJ=P9" & vbCrLf & "AENGEDWG=D9" & vbCrLf & "AENGEPROJID=19" & vbCrLf,
+            Sub()
+                Dim ref As New DraviRa.LibraryReference
+                Assert.Equal("P9", ref.Return_TactualProject())
+                Assert.Equal("D9", ref.Return_TactualDrawing())
+                Assert.Equal("19", ref.Return_TactualID())
+                Assert.Equal(ref.ReturnPathApplication() & "P9\D9.cfg", ref.Return_Old_FileCfgDrawing())
+            End Sub)
+    End Sub
+
 End Class

@@ -3,12 +3,16 @@
 ''' </summary>
 Public Module Dialogs
 
-    Public Function CloseModals(ByVal action As Action) As List(Of String)
+    Public Function CloseModals(ByVal action As Action, Optional ByVal onModal As Action(Of Form) = Nothing) As List(Of String)
         Dim titles As New List(Of String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal Then titles.Add(f.Text) : f.Close()
+                                   If f.Modal AndAlso Not titles.Contains(f.Text & "#" & f.GetHashCode()) Then
+                                       titles.Add(f.Text & "#" & f.GetHashCode())
+                                       If onModal IsNot Nothing Then onModal(f)
+                                       f.Close()
+                                   End If
                                Next
                            End Sub
         t.Start()
@@ -18,7 +22,7 @@ Public Module Dialogs
             t.Stop()
             t.Dispose()
         End Try
-        Return titles
+        Return titles.Select(Function(x) x.Substring(0, x.LastIndexOf("#"))).ToList()
     End Function
 
     ''' <summary>Program folder (where the programs and these tests run).</summary>
@@ -28,7 +32,8 @@ Public Module Dialogs
 
     ''' <summary>Runs the action with a file of the program folder set to the given text, then puts the file back.</summary>
     Public Sub WithFile(ByVal name As String, ByVal text As String, ByVal action As Action)
-        Dim path As String = IO.Path.Combine(AppFolder(), name)
+        Dim path As String = If(IO.Directory.GetFiles(AppFolder()).FirstOrDefault(Function(f) String.Equals(IO.Path.GetFileName(f), name, StringComparison.OrdinalIgnoreCase)),
+                                IO.Path.Combine(AppFolder(), name))
         Dim saved As Byte() = If(IO.File.Exists(path), IO.File.ReadAllBytes(path), Nothing)
         Try
             If text Is Nothing Then IO.File.Delete(path) Else IO.File.WriteAllText(path, text)

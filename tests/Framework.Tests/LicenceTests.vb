@@ -35,7 +35,7 @@ Public Class LicenceTests
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Try
-            WithFile("CadSetup.ini", setup,
+            Dim titles = CloseModals(Sub() WithFile("CadSetup.ini", setup,
                 Sub()
                     Dim lv As New LibraryValidation
                     Assert.True(CBool(lv.AddQtOL_IApplicationWindows()))
@@ -43,7 +43,8 @@ Public Class LicenceTests
                     Assert.False(CBool(lv.ActOL_IApplicationWindows()))
                     lv.ClrQtOL_IApplicationWindows()
                     Assert.Contains("EXE_PARAM=0", IO.File.ReadAllText(IO.Path.Combine(AppFolder(), "CadSetup.ini")))
-                End Sub)
+                End Sub))
+            Assert.Empty(titles)
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
@@ -98,6 +99,71 @@ Public Class LicenceTests
                     Assert.False(frm.IsDisposed)
                     Assert.EndsWith("recusada pelo serviço de licenças. - Details (@@F01)", Find(Of Label)(frm, "lblReturn").Text)
                 End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FormatText_Print_WritesTheReportFileWithHeadAndBody()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "Relatorio_" & Guid.NewGuid().ToString("N") & ".txt")
+        Dim dados As Object = New TextBox With {.Text = "Circuito 1 - 1200 W"}
+        Dim codigo As Object = New TextBox
+        Try
+            Assert.Equal(2S, New LibraryFunction().FormatText_Print(dados, codigo, "Quadro QD1", file))
+            Assert.Equal({"*HEAD*", "Quadro QD1", "*BODY*", "Circuito 1 - 1200 W"}, IO.File.ReadAllLines(file).Where(Function(l) l <> "").ToArray())
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TrialBookkeeping_CountsRunsAndDaysLeftOfTheSerial()
+        Dim serial As String = "TST-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Dim titles = CloseModals(Sub() WithFile("IniApp.ini", "[Configuration]" & vbCrLf & "GalravanApplicationOle=OLE" & vbCrLf,
+                Sub()
+                    Dim lv As New LibraryValidation
+                    Dim first As String() = lv.EditInfo_Olesve32(serial)
+                    Assert.Equal({"1", "15"}, {first(3), first(4)})
+                    Dim second As String() = lv.EditInfo_Olesve32(serial)
+                    Assert.Equal({"2", "15"}, {second(3), second(4)})
+                    Using conn As OleDb.OleDbConnection = New LibraryConnection().OpenConn("", "", "OLE")
+                        Using cmd As New OleDb.OleDbCommand("UPDATE ApwrPInfo SET DI = ?, DE = ? WHERE SERIAL = ?", conn)
+                            cmd.Parameters.AddWithValue("@DI", Date.Today.AddDays(-20).ToString("ddMMyyyy"))
+                            cmd.Parameters.AddWithValue("@DE", Date.Today.AddDays(-20).ToString("ddMMyyyy"))
+                            cmd.Parameters.AddWithValue("@SERIAL", serial)
+                            cmd.ExecuteNonQuery()
+                        End Using
+                        Dim expired As String() = lv.EditInfo_Olesve32(serial)
+                        Assert.Equal({"3", "0"}, {expired(3), expired(4)})
+                        Using cmd As New OleDb.OleDbCommand("DELETE FROM ApwrPInfo WHERE SERIAL = ?", conn)
+                            cmd.Parameters.AddWithValue("@SERIAL", serial)
+                            cmd.ExecuteNonQuery()
+                        End Using
+                    End Using
+                End Sub))
+            Assert.Empty(titles)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LicenceRelease_IsTheFormTheReleaseProgramOpens()
+        Dim titles = CloseModals(Sub() Call New LibraryValidation().LS_OM())
+        Assert.Contains("Liberação de registro de software - Vendorsoft", titles)
+    End Sub
+
+    <Fact>
+    Public Sub LicenceTypeChoice_MarksSubscriptionInTheRegistryPathOfIniApp()
+        Dim ini As String = "[RegistryCad]" & vbCrLf & "CadRegisterAnalistics=SOFTWARE\Autodesk\AutoCAD\R22.0\ACAD-1001:409\A9plications" & vbCrLf
+        WithFile("IniApp.ini", ini,
+            Sub()
+                Dim titles = CloseModals(Sub() Call New LibraryValidation().SO_TL(),
+                                         Sub(f) If TypeOf f Is frmSelectTypeLinc Then Find(Of RadioButton)(f, "rdoAssinatura").Checked = True)
+                Assert.Equal({"Tipo de validação..."}, titles)
+                Assert.Contains("CadRegisterAnalistics=SOFTWARE\Autodesk\AutoCAD\R22.0\ACAD-1001:409\A8plications", IO.File.ReadAllText(IO.Path.Combine(AppFolder(), "IniApp.ini")))
             End Sub)
     End Sub
 

@@ -63,9 +63,11 @@ Public Class JetSqlTests
 
     <Fact>
     Public Sub DateLiteralsAndBooleans_FilterAndCloseTheAgendaTasks()
-        ' frmAgenda: tasks written with #date# literals, closed with True, listed by date and state.
-        Exec(Conn, "Insert Into TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) Values (7, 1, #12/14/2026#, #09:30#, ?, ?, False)", "Vistoria", "Quadro geral")
+        ' frmAgenda: a task written with date texts, another with #date# literals, one closed with True,
+        ' then listed by date and state.
+        Exec(Conn, "Insert Into TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) Values (7, 1, '12/14/26',  '09:30:00', ?, ?, False)", "Vistoria", "Quadro geral")
         Exec(Conn, "Insert Into TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) Values (7, 2, #01/20/2027#, #14:00#, ?, ?, False)", "Entrega", "Memorial")
+        Exec(Conn, "Update TTarefas Set Data = #01/21/27#, Hora = #15:00:00#, Assunto = ?, Descricao = ?, Concluida = False Where IdTarefa = 2", "Entrega", "Memorial")
         Assert.Equal(1, Exec(Conn, "Update TTarefas Set Concluida = True, DataConclusao = #" & New Date(2026, 12, 15).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# Where IdTarefa = 1"))
 
         Dim Dia As DataTable = Fill(New OleDbDataAdapter("SELECT TTAREFAS.ID, TTAREFAS.IDTAREFA, TTAREFAS.Data, TTAREFAS.Hora, TTAREFAS.Assunto, TTAREFAS.Descricao, TTAREFAS.Concluida, TTAREFAS.DataConclusao FROM TTAREFAS WHERE Data BETWEEN #12/01/2026# AND #12/31/2026#", Conn))
@@ -76,8 +78,8 @@ Public Class JetSqlTests
         Assert.Equal(New Date(2026, 12, 15), CDate(Row("DataConclusao")))
         Assert.True(CBool(Row("Concluida")))
 
-        Dim Abertas As DataTable = Fill(New OleDbDataAdapter("SELECT TTAREFAS.IDTAREFA FROM TTAREFAS WHERE Concluida = FALSE", Conn))
-        Assert.Equal(2, CInt(Abertas.Rows.Cast(Of DataRow).Single()("IDTAREFA")))
+        Dim Abertas As DataTable = Fill(New OleDbDataAdapter("SELECT TTAREFAS.IDTAREFA, TTAREFAS.Data FROM TTAREFAS WHERE Concluida = FALSE", Conn))
+        Assert.Equal(New Date(2027, 1, 21), CDate(Abertas.Rows.Cast(Of DataRow).Single()("Data")))
     End Sub
 
     <Fact>

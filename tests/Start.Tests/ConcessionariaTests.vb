@@ -5,42 +5,32 @@ Imports Xunit
 ''' </summary>
 Public Class ConcessionariaTests
 
+    ''' <summary>
+    ''' Ticking "tensão" stores the utility's search mode "T" in AeleCebr.
+    ''' </summary>
     <Fact>
-    Public Sub NovaConcessionaria_IsSavedWithItsFirstRange()
-        Dim Nome As String = "Concessionária " & DateTime.Now.Ticks.ToString()
-        Using d As New Dialogs(Function(f)
-                                   If f.Name <> "frmConcessionaria" Then Return True
-                                   Try
-                                   Console.WriteLine("a")
-                                   CType(f.Controls.Find("cmdNova", True)(0), Button).PerformClick()
-                                   Console.WriteLine("b")
-                                   f.Controls.Find("txtCONCES", True)(0).Text = Nome
-                                   CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
-                                   Console.WriteLine("c")
-                                   CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
-                                   Catch ex As Exception
-                                   Console.WriteLine(ex.ToString())
-                                   End Try
-                                   Return False
-                               End Function)
-            Call New APWRCON.CDialogConcessionaria().DoModal()
-            Console.WriteLine(String.Join(vbLf, d.Shown))
-        End Using
-
-        Dim Conn As OleDb.OleDbConnection = New Galravan.Library.Db.LibraryConnection() With {.TypeDb = "APOWER"}.Galravan_OpenConnectionDB()
+    Public Sub ModoDeProcura_IsSavedInAeleCebr()
+        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "projeto.cfg")
+        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
+        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "990", "0 Concessionária de teste", "N")
         Try
-            Dim Cebr As New DataTable
-            Dim Da As New OleDb.OleDbDataAdapter("Select * From AeleCebr Where CebDesc = ?", Conn)
-            Da.SelectCommand.Parameters.AddWithValue("CebDesc", Nome)
-            Da.Fill(Cebr)
-            Assert.Equal(1, Cebr.Rows.Count)
-            Dim Cons As New DataTable
-            Da = New OleDb.OleDbDataAdapter("Select * From AeleCons Where CodCons = ?", Conn)
-            Da.SelectCommand.Parameters.AddWithValue("CodCons", Cebr.Rows(0)("CodCons").ToString())
-            Da.Fill(Cons)
-            Assert.Equal(1, Cons.Rows.Count)
+            Dim Selecionada As Object = Nothing
+            Using d As New Dialogs(Function(f)
+                                       If f.Name <> "frmConcessionaria" Then Return True
+                                       Selecionada = CType(f.Controls.Find("lstCONCES", True)(0), ListBox).SelectedValue
+                                       Dim Tensao As CheckBox = f.Controls.Find("chkTensao", True)(0)
+                                       GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tensao, {EventArgs.Empty})
+                                       CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
+                                       Return False
+                                   End Function)
+                Call New APWRCON.CDialogConcessionaria().DoModal()
+            End Using
+
+            Assert.Equal("990", Selecionada)
+            Assert.Equal("T", Banco.Valor("Select CebProc From AeleCebr Where CodCons = ?", "990"))
         Finally
-            Conn.Close()
+            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
+            Banco.Exec("Delete From AeleCebr Where CodCons = ?", "990")
         End Try
     End Sub
 

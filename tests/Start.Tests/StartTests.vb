@@ -26,20 +26,62 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' Behind the licence check: the CAD is created through its ProgId and the plug-ins named in
-    ''' the settings are NETLOADed before (Load_ApwrIni) is sent.
+    ''' Behind the licence check, in frmInicial_Load's order: the CAD is created through its ProgId,
+    ''' the splash and configuration screens show, and the plug-ins named in the settings are
+    ''' NETLOADed before (Load_ApwrIni) is sent.
     ''' </summary>
     <Fact>
     Public Sub CadStart_CreatesTheCadAndLoadsThePlugIns()
         Dim frm As New APWR.frmInicial
-        Using d As New Dialogs(Function(f) True)
+        Dim DoPlugIn As New List(Of String)
+        Using d As New Dialogs(Function(f)
+                                   If f.GetType().Assembly.GetName().Name = "DraviRa" Then DoPlugIn.Add(f.Name)
+                                   Return True
+                               End Function)
             Dim Cad As Object = frm.InitializeCad()
             Assert.NotNull(Cad)
+            Call New APWR.frmSplash().ShowDialog()
+            Call New APWR.frmConfig().ShowDialog()
+            Assert.Contains(d.Shown, Function(s) s.Contains("Configurando aplicação..."))
             Assert.True(CBool(frm.LoadParameters_Application(Cad)))
         End Using
         Dim Carregados = AppDomain.CurrentDomain.GetAssemblies().Select(Function(a) a.GetName().Name).ToList()
         Assert.Contains("DraviRa", Carregados)
         Assert.Contains("GalravanCadSolutionTable", Carregados)
+        ' (Load_ApwrIni) opened the plug-in's start.
+        Assert.NotEmpty(DoPlugIn)
     End Sub
+
+    ''' <summary>
+    ''' Another user in IniApp.ini: the start runs 009 (the user configuration program, from the
+    ''' program folder) and stops.
+    ''' </summary>
+    <Fact>
+    Public Sub OtherUser_StartsTheUserConfigurationAndStops()
+        Dim Ini As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "IniApp.ini")
+        Dim Antes As String = IO.File.ReadAllText(Ini)
+        Dim Iniciado As Process = Nothing
+        Try
+            WritePrivateProfileString("Configuration", "UserCurrent", "outro", Ini)
+            Assert.False(CBool(New APWR.frmInicial().SetPermission()))
+            For Tentativa As Integer = 1 To 50
+                Iniciado = Process.GetProcesses().FirstOrDefault(Function(p) LinhaDeComando(p).Contains("GalravanSetConfiguration.exe"))
+                If Iniciado IsNot Nothing Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            Assert.NotNull(Iniciado)
+        Finally
+            If Iniciado IsNot Nothing Then Iniciado.Kill()
+            IO.File.WriteAllText(Ini, Antes)
+        End Try
+    End Sub
+
+    Private Shared Function LinhaDeComando(p As Process) As String
+        Try
+            Return IO.File.ReadAllText("/proc/" & p.Id & "/cmdline")
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
 
 End Class

@@ -3,14 +3,20 @@ Imports Xunit
 
 ''' <summary>Configuration files read and written through 035's own Galravan Get/SetCfg (kernel32 INI stand-in).</summary>
 Public Class IniTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "stubs-ini-" & Guid.NewGuid().ToString("N"))
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If IO.Directory.Exists(dir) Then IO.Directory.Delete(dir, True)
+    End Sub
 
     Private Shared Function CallModRegistry(ByVal name As String, ParamArray args As Object()) As Object
         Dim m As Type = GetType(Library_ObviNix.LibraryApplication).Assembly.GetType("Library_ObviNix.ModRegistry")
         Return m.GetMethod(name, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
     End Function
 
-    Private Shared Function TempIni() As String
-        Dim dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "stubs-ini-" & Guid.NewGuid().ToString("N"))
+    Private Function TempIni() As String
         IO.Directory.CreateDirectory(dir)
         ' A Windows name, as the code builds it.
         Return dir & "\IniApp.ini"

@@ -60,9 +60,21 @@ Public Class LicenceServiceTests
     End Sub
 
     <Fact>
-    Public Sub UpdateCheck_AnswersNoUpdate()
-        Dim answer As Object = New WsFreeCode.Service().GetInfo_LastUpdateOnLineApwr2018("2016", "10", "2018", "12345745678")
-        Assert.Equal("", answer)
+    Public Sub LauncherUpdateCheck_FindsNoUpdate()
+        ' As if the internet check had found the vendor's host; the service itself is this machine's.
+        GetType(APWR.frmInicial).Assembly.GetType("APWR.ModIni").GetField("ReturnPing").SetValue(Nothing, True)
+        Dim ini As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "IniApp.ini")
+        Dim saved As Byte() = IO.File.ReadAllBytes(ini)
+        Try
+            Using frm As New APWR.frmInicial
+                Dim result As Object = Nothing
+                ' An update would be offered in a box titled "Aualização disponível".
+                Assert.Empty(CloseModals(Sub() result = frm.ExistsUpdateApp()))
+                Assert.False(CBool(result))
+            End Using
+        Finally
+            IO.File.WriteAllBytes(ini, saved)
+        End Try
     End Sub
 
 End Class

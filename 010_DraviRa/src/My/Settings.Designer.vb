@@ -1278,7 +1278,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("PDF")>
+         Global.System.Configuration.DefaultSettingValueAttribute(".rdlc")>
         Public ReadOnly Property TypeReport() As String
             Get
                 Return CType(Me("TypeReport"), String)
@@ -1417,6 +1417,13 @@ Namespace My
         Public ReadOnly Property PrintQdcSoma_Text() As String
             Get
                 Return CType(Me("PrintQdcSoma_Text"), String)
+            End Get
+        End Property
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("Layout4.txt")>
+        Public ReadOnly Property FileLayout4() As String
+            Get
+                Return CType(Me("FileLayout4"), String)
             End Get
         End Property
     End Class

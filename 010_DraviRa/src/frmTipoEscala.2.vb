@@ -1,0 +1,7 @@
+Partial Class frmTipoEscala
+
+    Private Sub SelectObjectScale()
+        Throw New NotImplementedException()
+    End Sub
+
+End Class
