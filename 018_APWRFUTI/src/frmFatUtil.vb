@@ -401,7 +401,7 @@ Public Class frmFatUtil
     End Sub
 
     Private Sub tdgFatUtil_RowLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles tdgFatUtil.RowLeave
-
+        tdgFatUtil_RowValidated(sender, e)
     End Sub
 
     ''' <summary>

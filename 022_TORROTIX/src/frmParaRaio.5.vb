@@ -114,7 +114,7 @@ Partial Friend Class frmParaRaio
     End Function
 
 
-    Private Sub frmParaRaio_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub frmParaRaio_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Any failing query shows the error number and description and stops filling the remaining
         ' combos.
         On Error GoTo Trata_Exceção
@@ -663,11 +663,11 @@ Trata_Exceção:
     End Sub
 
 
-    Private Sub txtAlt_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtAlt_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlt.Enter
         FocusTXT(txtAlt)
     End Sub
 
-    Private Sub txtAlt_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtAlt_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAlt.Leave
         ' The captor lookup runs before the radius lookup. The parentheses around each argument
         ' pass a copy, so the ByRef parameters never write back into the text boxes.
         GetCaptoresNivelProt((TXTnIVEL.Text))
@@ -695,7 +695,7 @@ Trata_Exceção:
     ''' A plane change reloads all plane fields and marks the additional calculations as not done,
     ''' so they are run again for the new plane.
     ''' </summary>
-    Private Sub txtCodPlano_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtCodPlano_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCodPlano.TextChanged
 
         GetDadosPlano()
         Timer1.Enabled = True

@@ -5,7 +5,7 @@ Imports Galravan.Library.Component
 Partial Friend Class frmParaRaio
 	Inherits System.Windows.Forms.Form
 	
-	Private Sub txtCodTPlano_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtCodTPlano_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCodTPlano.TextChanged
 		If txtCodTPlano.Text = "" Then
 			PicGeral.Visible = True
 		Else
@@ -164,15 +164,15 @@ Partial Friend Class frmParaRaio
 		
 	End Sub
 	
-	Private Sub txtComp_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtComp_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtComp.Enter
 		FocusTXT(txtComp)
 	End Sub
 	
-	Private Sub txtLarg_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub txtLarg_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtLarg.Enter
 		FocusTXT(txtLarg)
 	End Sub
 	
-	Private Sub TXTnIVEL_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub TXTnIVEL_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TXTnIVEL.TextChanged
 		Dim tb As TextBox = TXTnIVEL
 		If TXTnIVEL.Text = "" Then
 			txtAng.Text = ""
@@ -591,7 +591,7 @@ L_0002:
         Me.Dispose(True)
 	End Sub
 	
-	Private Sub Image5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub Image5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Image5.Click
 		PicAltura.Visible = Not PicAltura.Visible
 	End Sub
 	

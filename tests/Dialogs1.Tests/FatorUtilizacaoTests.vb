@@ -23,6 +23,10 @@ Public Class FatorUtilizacaoTests
                       Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "000002"
                   End Sub,
                   Sub(f)
+                      ' Shows the reflectance 551 column, as ticking it in the list does.
+                      Dim Reflec As CheckedListBox = Driver.Ctl(Of CheckedListBox)(f, "lisReflec")
+                      Reflec.SelectedIndex = Reflec.Items.IndexOf("551")
+                      Reflec.SetItemChecked(Reflec.SelectedIndex, True)
                       Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "tdgFatUtil")
                       Grid.CurrentCell = Grid.Rows(0).Cells("R551")
                       Grid.CurrentCell.Value = "0.45"

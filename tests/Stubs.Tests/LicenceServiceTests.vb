@@ -61,7 +61,9 @@ Public Class LicenceServiceTests
 
     <Fact>
     Public Sub LauncherUpdateCheck_FindsNoUpdate()
-        ' As if the internet check had found the vendor's host; the service itself is this machine's.
+        ' The launcher's proxy reaches the service here and hears "no update" (an empty name) ...
+        Assert.Equal("", New APWR.WSCodeAuto2018.Service().GetInfo_LastUpdateOnLineApwr2018("2018", "64", "2018", "12345745678"))
+        ' ... so its update check offers nothing. As if the internet check had found the vendor's host.
         GetType(APWR.frmInicial).Assembly.GetType("APWR.ModIni").GetField("ReturnPing").SetValue(Nothing, True)
         Dim ini As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "IniApp.ini")
         Dim saved As Byte() = IO.File.ReadAllBytes(ini)
