@@ -30,7 +30,7 @@ Public Class CDialogApwrCfg
 
     Public Overloads Function DoModal(ByRef bInitialForm As Boolean, _
                                          ByVal Acad As Object, _
-                                         ByVal AcadColor As Object) As Short
+                                         Optional ByVal AcadColor As Object = Nothing) As Short
         ' Retorno_DoModal = "-1" e abortar.
         GALRAVAN_Library.giReturnDoModal_Class = -1
         ' Kept in module globals for the dialog code to read.

@@ -239,6 +239,8 @@ ErrorHandler:
     ''' Relê as configurações do arquivo da abrangência escolhida.
     ''' </summary>
     Private Sub RecarregaAbrangencia()
+        ' Antes da primeira ativação os dados ainda não foram carregados.
+        If Not mbActivate Then Exit Sub
         On Error GoTo ErrorHandler
         GetValueCFG_Draw()
         VerificaConcesUtilizada()

@@ -282,2821 +282,1285 @@ Partial Friend Class frmCores
         Me.fraCinza.SuspendLayout()
         Me.Frame1.SuspendLayout()
         Me.SuspendLayout()
-        '
-        '_Image1_10
-        '
         Me._Image1_10.BackColor = System.Drawing.Color.FromArgb(255, 0, 0)
-        Me._Image1_10.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_10.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_10.Location = New System.Drawing.Point(8, 18)
         Me._Image1_10.Name = "_Image1_10"
         Me._Image1_10.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_10.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_10)
-        '
-        '_Image1_11
-        '
         Me._Image1_11.BackColor = System.Drawing.Color.FromArgb(255, 128, 128)
-        Me._Image1_11.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_11.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_11.Location = New System.Drawing.Point(8, 34)
         Me._Image1_11.Name = "_Image1_11"
         Me._Image1_11.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_11.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_11)
-        '
-        '_Image1_12
-        '
         Me._Image1_12.BackColor = System.Drawing.Color.FromArgb(204, 0, 0)
-        Me._Image1_12.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_12.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_12.Location = New System.Drawing.Point(8, 50)
         Me._Image1_12.Name = "_Image1_12"
         Me._Image1_12.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_12.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_12)
-        '
-        '_Image1_13
-        '
         Me._Image1_13.BackColor = System.Drawing.Color.FromArgb(204, 102, 102)
-        Me._Image1_13.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_13.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_13.Location = New System.Drawing.Point(8, 66)
         Me._Image1_13.Name = "_Image1_13"
         Me._Image1_13.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_13.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_13)
-        '
-        '_Image1_14
-        '
         Me._Image1_14.BackColor = System.Drawing.Color.FromArgb(153, 0, 0)
-        Me._Image1_14.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_14.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_14.Location = New System.Drawing.Point(8, 82)
         Me._Image1_14.Name = "_Image1_14"
         Me._Image1_14.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_14.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_14)
-        '
-        '_Image1_15
-        '
         Me._Image1_15.BackColor = System.Drawing.Color.FromArgb(153, 76, 76)
-        Me._Image1_15.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_15.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_15.Location = New System.Drawing.Point(8, 98)
         Me._Image1_15.Name = "_Image1_15"
         Me._Image1_15.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_15.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_15)
-        '
-        '_Image1_16
-        '
         Me._Image1_16.BackColor = System.Drawing.Color.FromArgb(128, 0, 0)
-        Me._Image1_16.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_16.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_16.Location = New System.Drawing.Point(8, 114)
         Me._Image1_16.Name = "_Image1_16"
         Me._Image1_16.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_16.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_16)
-        '
-        '_Image1_17
-        '
         Me._Image1_17.BackColor = System.Drawing.Color.FromArgb(128, 64, 64)
-        Me._Image1_17.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_17.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_17.Location = New System.Drawing.Point(8, 130)
         Me._Image1_17.Name = "_Image1_17"
         Me._Image1_17.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_17.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_17)
-        '
-        '_Image1_18
-        '
         Me._Image1_18.BackColor = System.Drawing.Color.FromArgb(76, 0, 0)
-        Me._Image1_18.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_18.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_18.Location = New System.Drawing.Point(8, 146)
         Me._Image1_18.Name = "_Image1_18"
         Me._Image1_18.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_18.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_18)
-        '
-        '_Image1_19
-        '
         Me._Image1_19.BackColor = System.Drawing.Color.FromArgb(76, 38, 38)
-        Me._Image1_19.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_19.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_19.Location = New System.Drawing.Point(8, 162)
         Me._Image1_19.Name = "_Image1_19"
         Me._Image1_19.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_19.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_19)
-        '
-        '_Image1_20
-        '
         Me._Image1_20.BackColor = System.Drawing.Color.FromArgb(255, 64, 0)
-        Me._Image1_20.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_20.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_20.Location = New System.Drawing.Point(24, 18)
         Me._Image1_20.Name = "_Image1_20"
         Me._Image1_20.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_20.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_20)
-        '
-        '_Image1_21
-        '
         Me._Image1_21.BackColor = System.Drawing.Color.FromArgb(255, 159, 128)
-        Me._Image1_21.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_21.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_21.Location = New System.Drawing.Point(24, 34)
         Me._Image1_21.Name = "_Image1_21"
         Me._Image1_21.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_21.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_21)
-        '
-        '_Image1_22
-        '
         Me._Image1_22.BackColor = System.Drawing.Color.FromArgb(204, 51, 0)
-        Me._Image1_22.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_22.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_22.Location = New System.Drawing.Point(24, 50)
         Me._Image1_22.Name = "_Image1_22"
         Me._Image1_22.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_22.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_22)
-        '
-        '_Image1_23
-        '
         Me._Image1_23.BackColor = System.Drawing.Color.FromArgb(204, 128, 102)
-        Me._Image1_23.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_23.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_23.Location = New System.Drawing.Point(24, 66)
         Me._Image1_23.Name = "_Image1_23"
         Me._Image1_23.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_23.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_23)
-        '
-        '_Image1_24
-        '
         Me._Image1_24.BackColor = System.Drawing.Color.FromArgb(153, 38, 0)
-        Me._Image1_24.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_24.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_24.Location = New System.Drawing.Point(24, 82)
         Me._Image1_24.Name = "_Image1_24"
         Me._Image1_24.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_24.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_24)
-        '
-        '_Image1_25
-        '
         Me._Image1_25.BackColor = System.Drawing.Color.FromArgb(153, 96, 76)
-        Me._Image1_25.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_25.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_25.Location = New System.Drawing.Point(24, 98)
         Me._Image1_25.Name = "_Image1_25"
         Me._Image1_25.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_25.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_25)
-        '
-        '_Image1_26
-        '
         Me._Image1_26.BackColor = System.Drawing.Color.FromArgb(128, 32, 0)
-        Me._Image1_26.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_26.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_26.Location = New System.Drawing.Point(24, 114)
         Me._Image1_26.Name = "_Image1_26"
         Me._Image1_26.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_26.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_26)
-        '
-        '_Image1_27
-        '
         Me._Image1_27.BackColor = System.Drawing.Color.FromArgb(128, 80, 64)
-        Me._Image1_27.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_27.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_27.Location = New System.Drawing.Point(24, 130)
         Me._Image1_27.Name = "_Image1_27"
         Me._Image1_27.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_27.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_27)
-        '
-        '_Image1_28
-        '
         Me._Image1_28.BackColor = System.Drawing.Color.FromArgb(76, 19, 0)
-        Me._Image1_28.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_28.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_28.Location = New System.Drawing.Point(24, 146)
         Me._Image1_28.Name = "_Image1_28"
         Me._Image1_28.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_28.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_28)
-        '
-        '_Image1_29
-        '
         Me._Image1_29.BackColor = System.Drawing.Color.FromArgb(76, 48, 38)
-        Me._Image1_29.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_29.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_29.Location = New System.Drawing.Point(24, 162)
         Me._Image1_29.Name = "_Image1_29"
         Me._Image1_29.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_29.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_29)
-        '
-        '_Image1_30
-        '
         Me._Image1_30.BackColor = System.Drawing.Color.FromArgb(255, 128, 0)
-        Me._Image1_30.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_30.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_30.Location = New System.Drawing.Point(40, 18)
         Me._Image1_30.Name = "_Image1_30"
         Me._Image1_30.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_30.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_30)
-        '
-        '_Image1_31
-        '
         Me._Image1_31.BackColor = System.Drawing.Color.FromArgb(255, 191, 128)
-        Me._Image1_31.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_31.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_31.Location = New System.Drawing.Point(40, 34)
         Me._Image1_31.Name = "_Image1_31"
         Me._Image1_31.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_31.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_31)
-        '
-        '_Image1_32
-        '
         Me._Image1_32.BackColor = System.Drawing.Color.FromArgb(204, 102, 0)
-        Me._Image1_32.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_32.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_32.Location = New System.Drawing.Point(40, 50)
         Me._Image1_32.Name = "_Image1_32"
         Me._Image1_32.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_32.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_32)
-        '
-        '_Image1_33
-        '
         Me._Image1_33.BackColor = System.Drawing.Color.FromArgb(204, 153, 102)
-        Me._Image1_33.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_33.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_33.Location = New System.Drawing.Point(40, 66)
         Me._Image1_33.Name = "_Image1_33"
         Me._Image1_33.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_33.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_33)
-        '
-        '_Image1_34
-        '
         Me._Image1_34.BackColor = System.Drawing.Color.FromArgb(153, 76, 0)
-        Me._Image1_34.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_34.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_34.Location = New System.Drawing.Point(40, 82)
         Me._Image1_34.Name = "_Image1_34"
         Me._Image1_34.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_34.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_34)
-        '
-        '_Image1_35
-        '
         Me._Image1_35.BackColor = System.Drawing.Color.FromArgb(153, 115, 76)
-        Me._Image1_35.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_35.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_35.Location = New System.Drawing.Point(40, 98)
         Me._Image1_35.Name = "_Image1_35"
         Me._Image1_35.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_35.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_35)
-        '
-        '_Image1_36
-        '
         Me._Image1_36.BackColor = System.Drawing.Color.FromArgb(128, 64, 0)
-        Me._Image1_36.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_36.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_36.Location = New System.Drawing.Point(40, 114)
         Me._Image1_36.Name = "_Image1_36"
         Me._Image1_36.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_36.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_36)
-        '
-        '_Image1_37
-        '
         Me._Image1_37.BackColor = System.Drawing.Color.FromArgb(128, 96, 64)
-        Me._Image1_37.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_37.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_37.Location = New System.Drawing.Point(40, 130)
         Me._Image1_37.Name = "_Image1_37"
         Me._Image1_37.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_37.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_37)
-        '
-        '_Image1_38
-        '
         Me._Image1_38.BackColor = System.Drawing.Color.FromArgb(76, 38, 0)
-        Me._Image1_38.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_38.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_38.Location = New System.Drawing.Point(40, 146)
         Me._Image1_38.Name = "_Image1_38"
         Me._Image1_38.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_38.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_38)
-        '
-        '_Image1_39
-        '
         Me._Image1_39.BackColor = System.Drawing.Color.FromArgb(76, 57, 38)
-        Me._Image1_39.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_39.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_39.Location = New System.Drawing.Point(40, 162)
         Me._Image1_39.Name = "_Image1_39"
         Me._Image1_39.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_39.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_39)
-        '
-        '_Image1_40
-        '
         Me._Image1_40.BackColor = System.Drawing.Color.FromArgb(255, 191, 0)
-        Me._Image1_40.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_40.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_40.Location = New System.Drawing.Point(56, 18)
         Me._Image1_40.Name = "_Image1_40"
         Me._Image1_40.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_40.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_40)
-        '
-        '_Image1_41
-        '
         Me._Image1_41.BackColor = System.Drawing.Color.FromArgb(255, 223, 128)
-        Me._Image1_41.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_41.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_41.Location = New System.Drawing.Point(56, 34)
         Me._Image1_41.Name = "_Image1_41"
         Me._Image1_41.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_41.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_41)
-        '
-        '_Image1_42
-        '
         Me._Image1_42.BackColor = System.Drawing.Color.FromArgb(204, 153, 0)
-        Me._Image1_42.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_42.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_42.Location = New System.Drawing.Point(56, 50)
         Me._Image1_42.Name = "_Image1_42"
         Me._Image1_42.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_42.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_42)
-        '
-        '_Image1_43
-        '
         Me._Image1_43.BackColor = System.Drawing.Color.FromArgb(204, 179, 102)
-        Me._Image1_43.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_43.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_43.Location = New System.Drawing.Point(56, 66)
         Me._Image1_43.Name = "_Image1_43"
         Me._Image1_43.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_43.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_43)
-        '
-        '_Image1_44
-        '
         Me._Image1_44.BackColor = System.Drawing.Color.FromArgb(153, 115, 0)
-        Me._Image1_44.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_44.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_44.Location = New System.Drawing.Point(56, 82)
         Me._Image1_44.Name = "_Image1_44"
         Me._Image1_44.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_44.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_44)
-        '
-        '_Image1_45
-        '
         Me._Image1_45.BackColor = System.Drawing.Color.FromArgb(153, 134, 76)
-        Me._Image1_45.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_45.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_45.Location = New System.Drawing.Point(56, 98)
         Me._Image1_45.Name = "_Image1_45"
         Me._Image1_45.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_45.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_45)
-        '
-        '_Image1_46
-        '
         Me._Image1_46.BackColor = System.Drawing.Color.FromArgb(128, 96, 0)
-        Me._Image1_46.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_46.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_46.Location = New System.Drawing.Point(56, 114)
         Me._Image1_46.Name = "_Image1_46"
         Me._Image1_46.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_46.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_46)
-        '
-        '_Image1_47
-        '
         Me._Image1_47.BackColor = System.Drawing.Color.FromArgb(128, 112, 64)
-        Me._Image1_47.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_47.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_47.Location = New System.Drawing.Point(56, 130)
         Me._Image1_47.Name = "_Image1_47"
         Me._Image1_47.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_47.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_47)
-        '
-        '_Image1_48
-        '
         Me._Image1_48.BackColor = System.Drawing.Color.FromArgb(76, 57, 0)
-        Me._Image1_48.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_48.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_48.Location = New System.Drawing.Point(56, 146)
         Me._Image1_48.Name = "_Image1_48"
         Me._Image1_48.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_48.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_48)
-        '
-        '_Image1_49
-        '
         Me._Image1_49.BackColor = System.Drawing.Color.FromArgb(76, 67, 38)
-        Me._Image1_49.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_49.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_49.Location = New System.Drawing.Point(56, 162)
         Me._Image1_49.Name = "_Image1_49"
         Me._Image1_49.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_49.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_49)
-        '
-        '_Image1_50
-        '
         Me._Image1_50.BackColor = System.Drawing.Color.FromArgb(255, 255, 0)
-        Me._Image1_50.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_50.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_50.Location = New System.Drawing.Point(72, 18)
         Me._Image1_50.Name = "_Image1_50"
         Me._Image1_50.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_50.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_50)
-        '
-        '_Image1_51
-        '
         Me._Image1_51.BackColor = System.Drawing.Color.FromArgb(255, 255, 128)
-        Me._Image1_51.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_51.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_51.Location = New System.Drawing.Point(72, 34)
         Me._Image1_51.Name = "_Image1_51"
         Me._Image1_51.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_51.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_51)
-        '
-        '_Image1_52
-        '
         Me._Image1_52.BackColor = System.Drawing.Color.FromArgb(204, 204, 0)
-        Me._Image1_52.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_52.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_52.Location = New System.Drawing.Point(72, 50)
         Me._Image1_52.Name = "_Image1_52"
         Me._Image1_52.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_52.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_52)
-        '
-        '_Image1_53
-        '
         Me._Image1_53.BackColor = System.Drawing.Color.FromArgb(204, 204, 102)
-        Me._Image1_53.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_53.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_53.Location = New System.Drawing.Point(72, 66)
         Me._Image1_53.Name = "_Image1_53"
         Me._Image1_53.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_53.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_53)
-        '
-        '_Image1_54
-        '
         Me._Image1_54.BackColor = System.Drawing.Color.FromArgb(153, 153, 0)
-        Me._Image1_54.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_54.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_54.Location = New System.Drawing.Point(72, 82)
         Me._Image1_54.Name = "_Image1_54"
         Me._Image1_54.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_54.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_54)
-        '
-        '_Image1_55
-        '
         Me._Image1_55.BackColor = System.Drawing.Color.FromArgb(153, 153, 76)
-        Me._Image1_55.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_55.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_55.Location = New System.Drawing.Point(72, 98)
         Me._Image1_55.Name = "_Image1_55"
         Me._Image1_55.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_55.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_55)
-        '
-        '_Image1_56
-        '
         Me._Image1_56.BackColor = System.Drawing.Color.FromArgb(128, 128, 0)
-        Me._Image1_56.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_56.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_56.Location = New System.Drawing.Point(72, 114)
         Me._Image1_56.Name = "_Image1_56"
         Me._Image1_56.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_56.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_56)
-        '
-        '_Image1_57
-        '
         Me._Image1_57.BackColor = System.Drawing.Color.FromArgb(128, 128, 64)
-        Me._Image1_57.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_57.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_57.Location = New System.Drawing.Point(72, 130)
         Me._Image1_57.Name = "_Image1_57"
         Me._Image1_57.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_57.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_57)
-        '
-        '_Image1_58
-        '
         Me._Image1_58.BackColor = System.Drawing.Color.FromArgb(76, 76, 0)
-        Me._Image1_58.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_58.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_58.Location = New System.Drawing.Point(72, 146)
         Me._Image1_58.Name = "_Image1_58"
         Me._Image1_58.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_58.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_58)
-        '
-        '_Image1_59
-        '
         Me._Image1_59.BackColor = System.Drawing.Color.FromArgb(76, 76, 38)
-        Me._Image1_59.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_59.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_59.Location = New System.Drawing.Point(72, 162)
         Me._Image1_59.Name = "_Image1_59"
         Me._Image1_59.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_59.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_59)
-        '
-        '_Image1_60
-        '
         Me._Image1_60.BackColor = System.Drawing.Color.FromArgb(191, 255, 0)
-        Me._Image1_60.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_60.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_60.Location = New System.Drawing.Point(88, 18)
         Me._Image1_60.Name = "_Image1_60"
         Me._Image1_60.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_60.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_60)
-        '
-        '_Image1_61
-        '
         Me._Image1_61.BackColor = System.Drawing.Color.FromArgb(223, 255, 128)
-        Me._Image1_61.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_61.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_61.Location = New System.Drawing.Point(88, 34)
         Me._Image1_61.Name = "_Image1_61"
         Me._Image1_61.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_61.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_61)
-        '
-        '_Image1_62
-        '
         Me._Image1_62.BackColor = System.Drawing.Color.FromArgb(153, 204, 0)
-        Me._Image1_62.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_62.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_62.Location = New System.Drawing.Point(88, 50)
         Me._Image1_62.Name = "_Image1_62"
         Me._Image1_62.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_62.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_62)
-        '
-        '_Image1_63
-        '
         Me._Image1_63.BackColor = System.Drawing.Color.FromArgb(179, 204, 102)
-        Me._Image1_63.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_63.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_63.Location = New System.Drawing.Point(88, 66)
         Me._Image1_63.Name = "_Image1_63"
         Me._Image1_63.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_63.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_63)
-        '
-        '_Image1_64
-        '
         Me._Image1_64.BackColor = System.Drawing.Color.FromArgb(115, 153, 0)
-        Me._Image1_64.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_64.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_64.Location = New System.Drawing.Point(88, 82)
         Me._Image1_64.Name = "_Image1_64"
         Me._Image1_64.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_64.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_64)
-        '
-        '_Image1_65
-        '
         Me._Image1_65.BackColor = System.Drawing.Color.FromArgb(134, 153, 76)
-        Me._Image1_65.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_65.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_65.Location = New System.Drawing.Point(88, 98)
         Me._Image1_65.Name = "_Image1_65"
         Me._Image1_65.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_65.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_65)
-        '
-        '_Image1_66
-        '
         Me._Image1_66.BackColor = System.Drawing.Color.FromArgb(96, 128, 0)
-        Me._Image1_66.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_66.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_66.Location = New System.Drawing.Point(88, 114)
         Me._Image1_66.Name = "_Image1_66"
         Me._Image1_66.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_66.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_66)
-        '
-        '_Image1_67
-        '
         Me._Image1_67.BackColor = System.Drawing.Color.FromArgb(112, 128, 64)
-        Me._Image1_67.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_67.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_67.Location = New System.Drawing.Point(88, 130)
         Me._Image1_67.Name = "_Image1_67"
         Me._Image1_67.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_67.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_67)
-        '
-        '_Image1_68
-        '
         Me._Image1_68.BackColor = System.Drawing.Color.FromArgb(57, 76, 0)
-        Me._Image1_68.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_68.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_68.Location = New System.Drawing.Point(88, 146)
         Me._Image1_68.Name = "_Image1_68"
         Me._Image1_68.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_68.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_68)
-        '
-        '_Image1_69
-        '
         Me._Image1_69.BackColor = System.Drawing.Color.FromArgb(67, 76, 38)
-        Me._Image1_69.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_69.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_69.Location = New System.Drawing.Point(88, 162)
         Me._Image1_69.Name = "_Image1_69"
         Me._Image1_69.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_69.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_69)
-        '
-        '_Image1_70
-        '
         Me._Image1_70.BackColor = System.Drawing.Color.FromArgb(128, 255, 0)
-        Me._Image1_70.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_70.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_70.Location = New System.Drawing.Point(104, 18)
         Me._Image1_70.Name = "_Image1_70"
         Me._Image1_70.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_70.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_70)
-        '
-        '_Image1_71
-        '
         Me._Image1_71.BackColor = System.Drawing.Color.FromArgb(191, 255, 128)
-        Me._Image1_71.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_71.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_71.Location = New System.Drawing.Point(104, 34)
         Me._Image1_71.Name = "_Image1_71"
         Me._Image1_71.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_71.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_71)
-        '
-        '_Image1_72
-        '
         Me._Image1_72.BackColor = System.Drawing.Color.FromArgb(102, 204, 0)
-        Me._Image1_72.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_72.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_72.Location = New System.Drawing.Point(104, 50)
         Me._Image1_72.Name = "_Image1_72"
         Me._Image1_72.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_72.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_72)
-        '
-        '_Image1_73
-        '
         Me._Image1_73.BackColor = System.Drawing.Color.FromArgb(153, 204, 102)
-        Me._Image1_73.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_73.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_73.Location = New System.Drawing.Point(104, 66)
         Me._Image1_73.Name = "_Image1_73"
         Me._Image1_73.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_73.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_73)
-        '
-        '_Image1_74
-        '
         Me._Image1_74.BackColor = System.Drawing.Color.FromArgb(76, 153, 0)
-        Me._Image1_74.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_74.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_74.Location = New System.Drawing.Point(104, 82)
         Me._Image1_74.Name = "_Image1_74"
         Me._Image1_74.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_74.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_74)
-        '
-        '_Image1_75
-        '
         Me._Image1_75.BackColor = System.Drawing.Color.FromArgb(115, 153, 76)
-        Me._Image1_75.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_75.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_75.Location = New System.Drawing.Point(104, 98)
         Me._Image1_75.Name = "_Image1_75"
         Me._Image1_75.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_75.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_75)
-        '
-        '_Image1_76
-        '
         Me._Image1_76.BackColor = System.Drawing.Color.FromArgb(64, 128, 0)
-        Me._Image1_76.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_76.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_76.Location = New System.Drawing.Point(104, 114)
         Me._Image1_76.Name = "_Image1_76"
         Me._Image1_76.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_76.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_76)
-        '
-        '_Image1_77
-        '
         Me._Image1_77.BackColor = System.Drawing.Color.FromArgb(96, 128, 64)
-        Me._Image1_77.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_77.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_77.Location = New System.Drawing.Point(104, 130)
         Me._Image1_77.Name = "_Image1_77"
         Me._Image1_77.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_77.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_77)
-        '
-        '_Image1_78
-        '
         Me._Image1_78.BackColor = System.Drawing.Color.FromArgb(38, 76, 0)
-        Me._Image1_78.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_78.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_78.Location = New System.Drawing.Point(104, 146)
         Me._Image1_78.Name = "_Image1_78"
         Me._Image1_78.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_78.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_78)
-        '
-        '_Image1_79
-        '
         Me._Image1_79.BackColor = System.Drawing.Color.FromArgb(57, 76, 38)
-        Me._Image1_79.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_79.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_79.Location = New System.Drawing.Point(104, 162)
         Me._Image1_79.Name = "_Image1_79"
         Me._Image1_79.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_79.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_79)
-        '
-        '_Image1_80
-        '
         Me._Image1_80.BackColor = System.Drawing.Color.FromArgb(64, 255, 0)
-        Me._Image1_80.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_80.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_80.Location = New System.Drawing.Point(120, 18)
         Me._Image1_80.Name = "_Image1_80"
         Me._Image1_80.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_80.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_80)
-        '
-        '_Image1_81
-        '
         Me._Image1_81.BackColor = System.Drawing.Color.FromArgb(159, 255, 128)
-        Me._Image1_81.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_81.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_81.Location = New System.Drawing.Point(120, 34)
         Me._Image1_81.Name = "_Image1_81"
         Me._Image1_81.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_81.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_81)
-        '
-        '_Image1_82
-        '
         Me._Image1_82.BackColor = System.Drawing.Color.FromArgb(51, 204, 0)
-        Me._Image1_82.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_82.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_82.Location = New System.Drawing.Point(120, 50)
         Me._Image1_82.Name = "_Image1_82"
         Me._Image1_82.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_82.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_82)
-        '
-        '_Image1_83
-        '
         Me._Image1_83.BackColor = System.Drawing.Color.FromArgb(128, 204, 102)
-        Me._Image1_83.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_83.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_83.Location = New System.Drawing.Point(120, 66)
         Me._Image1_83.Name = "_Image1_83"
         Me._Image1_83.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_83.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_83)
-        '
-        '_Image1_84
-        '
         Me._Image1_84.BackColor = System.Drawing.Color.FromArgb(38, 153, 0)
-        Me._Image1_84.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_84.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_84.Location = New System.Drawing.Point(120, 82)
         Me._Image1_84.Name = "_Image1_84"
         Me._Image1_84.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_84.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_84)
-        '
-        '_Image1_85
-        '
         Me._Image1_85.BackColor = System.Drawing.Color.FromArgb(96, 153, 76)
-        Me._Image1_85.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_85.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_85.Location = New System.Drawing.Point(120, 98)
         Me._Image1_85.Name = "_Image1_85"
         Me._Image1_85.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_85.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_85)
-        '
-        '_Image1_86
-        '
         Me._Image1_86.BackColor = System.Drawing.Color.FromArgb(32, 128, 0)
-        Me._Image1_86.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_86.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_86.Location = New System.Drawing.Point(120, 114)
         Me._Image1_86.Name = "_Image1_86"
         Me._Image1_86.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_86.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_86)
-        '
-        '_Image1_87
-        '
         Me._Image1_87.BackColor = System.Drawing.Color.FromArgb(80, 128, 64)
-        Me._Image1_87.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_87.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_87.Location = New System.Drawing.Point(120, 130)
         Me._Image1_87.Name = "_Image1_87"
         Me._Image1_87.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_87.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_87)
-        '
-        '_Image1_88
-        '
         Me._Image1_88.BackColor = System.Drawing.Color.FromArgb(19, 76, 0)
-        Me._Image1_88.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_88.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_88.Location = New System.Drawing.Point(120, 146)
         Me._Image1_88.Name = "_Image1_88"
         Me._Image1_88.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_88.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_88)
-        '
-        '_Image1_89
-        '
         Me._Image1_89.BackColor = System.Drawing.Color.FromArgb(48, 76, 38)
-        Me._Image1_89.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_89.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_89.Location = New System.Drawing.Point(120, 162)
         Me._Image1_89.Name = "_Image1_89"
         Me._Image1_89.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_89.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_89)
-        '
-        '_Image1_90
-        '
         Me._Image1_90.BackColor = System.Drawing.Color.FromArgb(0, 255, 0)
-        Me._Image1_90.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_90.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_90.Location = New System.Drawing.Point(136, 18)
         Me._Image1_90.Name = "_Image1_90"
         Me._Image1_90.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_90.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_90)
-        '
-        '_Image1_91
-        '
         Me._Image1_91.BackColor = System.Drawing.Color.FromArgb(128, 255, 128)
-        Me._Image1_91.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_91.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_91.Location = New System.Drawing.Point(136, 34)
         Me._Image1_91.Name = "_Image1_91"
         Me._Image1_91.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_91.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_91)
-        '
-        '_Image1_92
-        '
         Me._Image1_92.BackColor = System.Drawing.Color.FromArgb(0, 204, 0)
-        Me._Image1_92.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_92.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_92.Location = New System.Drawing.Point(136, 50)
         Me._Image1_92.Name = "_Image1_92"
         Me._Image1_92.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_92.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_92)
-        '
-        '_Image1_93
-        '
         Me._Image1_93.BackColor = System.Drawing.Color.FromArgb(102, 204, 102)
-        Me._Image1_93.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_93.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_93.Location = New System.Drawing.Point(136, 66)
         Me._Image1_93.Name = "_Image1_93"
         Me._Image1_93.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_93.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_93)
-        '
-        '_Image1_94
-        '
         Me._Image1_94.BackColor = System.Drawing.Color.FromArgb(0, 153, 0)
-        Me._Image1_94.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_94.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_94.Location = New System.Drawing.Point(136, 82)
         Me._Image1_94.Name = "_Image1_94"
         Me._Image1_94.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_94.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_94)
-        '
-        '_Image1_95
-        '
         Me._Image1_95.BackColor = System.Drawing.Color.FromArgb(76, 153, 76)
-        Me._Image1_95.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_95.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_95.Location = New System.Drawing.Point(136, 98)
         Me._Image1_95.Name = "_Image1_95"
         Me._Image1_95.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_95.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_95)
-        '
-        '_Image1_96
-        '
         Me._Image1_96.BackColor = System.Drawing.Color.FromArgb(0, 128, 0)
-        Me._Image1_96.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_96.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_96.Location = New System.Drawing.Point(136, 114)
         Me._Image1_96.Name = "_Image1_96"
         Me._Image1_96.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_96.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_96)
-        '
-        '_Image1_97
-        '
         Me._Image1_97.BackColor = System.Drawing.Color.FromArgb(64, 128, 64)
-        Me._Image1_97.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_97.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_97.Location = New System.Drawing.Point(136, 130)
         Me._Image1_97.Name = "_Image1_97"
         Me._Image1_97.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_97.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_97)
-        '
-        '_Image1_98
-        '
         Me._Image1_98.BackColor = System.Drawing.Color.FromArgb(0, 76, 0)
-        Me._Image1_98.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_98.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_98.Location = New System.Drawing.Point(136, 146)
         Me._Image1_98.Name = "_Image1_98"
         Me._Image1_98.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_98.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_98)
-        '
-        '_Image1_99
-        '
         Me._Image1_99.BackColor = System.Drawing.Color.FromArgb(38, 76, 38)
-        Me._Image1_99.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_99.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_99.Location = New System.Drawing.Point(136, 162)
         Me._Image1_99.Name = "_Image1_99"
         Me._Image1_99.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_99.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_99)
-        '
-        '_Image1_100
-        '
         Me._Image1_100.BackColor = System.Drawing.Color.FromArgb(0, 255, 64)
-        Me._Image1_100.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_100.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_100.Location = New System.Drawing.Point(152, 18)
         Me._Image1_100.Name = "_Image1_100"
         Me._Image1_100.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_100.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_100)
-        '
-        '_Image1_101
-        '
         Me._Image1_101.BackColor = System.Drawing.Color.FromArgb(128, 255, 159)
-        Me._Image1_101.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_101.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_101.Location = New System.Drawing.Point(152, 34)
         Me._Image1_101.Name = "_Image1_101"
         Me._Image1_101.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_101.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_101)
-        '
-        '_Image1_102
-        '
         Me._Image1_102.BackColor = System.Drawing.Color.FromArgb(0, 204, 51)
-        Me._Image1_102.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_102.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_102.Location = New System.Drawing.Point(152, 50)
         Me._Image1_102.Name = "_Image1_102"
         Me._Image1_102.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_102.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_102)
-        '
-        '_Image1_103
-        '
         Me._Image1_103.BackColor = System.Drawing.Color.FromArgb(102, 204, 128)
-        Me._Image1_103.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_103.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_103.Location = New System.Drawing.Point(152, 66)
         Me._Image1_103.Name = "_Image1_103"
         Me._Image1_103.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_103.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_103)
-        '
-        '_Image1_104
-        '
         Me._Image1_104.BackColor = System.Drawing.Color.FromArgb(0, 153, 38)
-        Me._Image1_104.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_104.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_104.Location = New System.Drawing.Point(152, 82)
         Me._Image1_104.Name = "_Image1_104"
         Me._Image1_104.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_104.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_104)
-        '
-        '_Image1_105
-        '
         Me._Image1_105.BackColor = System.Drawing.Color.FromArgb(76, 153, 96)
-        Me._Image1_105.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_105.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_105.Location = New System.Drawing.Point(152, 98)
         Me._Image1_105.Name = "_Image1_105"
         Me._Image1_105.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_105.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_105)
-        '
-        '_Image1_106
-        '
         Me._Image1_106.BackColor = System.Drawing.Color.FromArgb(0, 128, 32)
-        Me._Image1_106.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_106.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_106.Location = New System.Drawing.Point(152, 114)
         Me._Image1_106.Name = "_Image1_106"
         Me._Image1_106.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_106.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_106)
-        '
-        '_Image1_107
-        '
         Me._Image1_107.BackColor = System.Drawing.Color.FromArgb(64, 128, 80)
-        Me._Image1_107.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_107.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_107.Location = New System.Drawing.Point(152, 130)
         Me._Image1_107.Name = "_Image1_107"
         Me._Image1_107.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_107.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_107)
-        '
-        '_Image1_108
-        '
         Me._Image1_108.BackColor = System.Drawing.Color.FromArgb(0, 76, 19)
-        Me._Image1_108.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_108.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_108.Location = New System.Drawing.Point(152, 146)
         Me._Image1_108.Name = "_Image1_108"
         Me._Image1_108.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_108.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_108)
-        '
-        '_Image1_109
-        '
         Me._Image1_109.BackColor = System.Drawing.Color.FromArgb(38, 76, 48)
-        Me._Image1_109.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_109.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_109.Location = New System.Drawing.Point(152, 162)
         Me._Image1_109.Name = "_Image1_109"
         Me._Image1_109.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_109.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_109)
-        '
-        '_Image1_110
-        '
         Me._Image1_110.BackColor = System.Drawing.Color.FromArgb(0, 255, 128)
-        Me._Image1_110.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_110.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_110.Location = New System.Drawing.Point(168, 18)
         Me._Image1_110.Name = "_Image1_110"
         Me._Image1_110.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_110.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_110)
-        '
-        '_Image1_111
-        '
         Me._Image1_111.BackColor = System.Drawing.Color.FromArgb(128, 255, 191)
-        Me._Image1_111.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_111.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_111.Location = New System.Drawing.Point(168, 34)
         Me._Image1_111.Name = "_Image1_111"
         Me._Image1_111.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_111.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_111)
-        '
-        '_Image1_112
-        '
         Me._Image1_112.BackColor = System.Drawing.Color.FromArgb(0, 204, 102)
-        Me._Image1_112.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_112.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_112.Location = New System.Drawing.Point(168, 50)
         Me._Image1_112.Name = "_Image1_112"
         Me._Image1_112.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_112.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_112)
-        '
-        '_Image1_113
-        '
         Me._Image1_113.BackColor = System.Drawing.Color.FromArgb(102, 204, 153)
-        Me._Image1_113.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_113.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_113.Location = New System.Drawing.Point(168, 66)
         Me._Image1_113.Name = "_Image1_113"
         Me._Image1_113.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_113.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_113)
-        '
-        '_Image1_114
-        '
         Me._Image1_114.BackColor = System.Drawing.Color.FromArgb(0, 153, 76)
-        Me._Image1_114.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_114.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_114.Location = New System.Drawing.Point(168, 82)
         Me._Image1_114.Name = "_Image1_114"
         Me._Image1_114.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_114.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_114)
-        '
-        '_Image1_115
-        '
         Me._Image1_115.BackColor = System.Drawing.Color.FromArgb(76, 153, 115)
-        Me._Image1_115.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_115.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_115.Location = New System.Drawing.Point(168, 98)
         Me._Image1_115.Name = "_Image1_115"
         Me._Image1_115.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_115.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_115)
-        '
-        '_Image1_116
-        '
         Me._Image1_116.BackColor = System.Drawing.Color.FromArgb(0, 128, 64)
-        Me._Image1_116.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_116.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_116.Location = New System.Drawing.Point(168, 114)
         Me._Image1_116.Name = "_Image1_116"
         Me._Image1_116.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_116.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_116)
-        '
-        '_Image1_117
-        '
         Me._Image1_117.BackColor = System.Drawing.Color.FromArgb(64, 128, 96)
-        Me._Image1_117.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_117.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_117.Location = New System.Drawing.Point(168, 130)
         Me._Image1_117.Name = "_Image1_117"
         Me._Image1_117.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_117.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_117)
-        '
-        '_Image1_118
-        '
         Me._Image1_118.BackColor = System.Drawing.Color.FromArgb(0, 76, 38)
-        Me._Image1_118.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_118.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_118.Location = New System.Drawing.Point(168, 146)
         Me._Image1_118.Name = "_Image1_118"
         Me._Image1_118.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_118.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_118)
-        '
-        '_Image1_119
-        '
         Me._Image1_119.BackColor = System.Drawing.Color.FromArgb(38, 76, 57)
-        Me._Image1_119.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_119.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_119.Location = New System.Drawing.Point(168, 162)
         Me._Image1_119.Name = "_Image1_119"
         Me._Image1_119.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_119.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_119)
-        '
-        '_Image1_120
-        '
         Me._Image1_120.BackColor = System.Drawing.Color.FromArgb(0, 255, 191)
-        Me._Image1_120.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_120.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_120.Location = New System.Drawing.Point(184, 18)
         Me._Image1_120.Name = "_Image1_120"
         Me._Image1_120.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_120.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_120)
-        '
-        '_Image1_121
-        '
         Me._Image1_121.BackColor = System.Drawing.Color.FromArgb(128, 255, 223)
-        Me._Image1_121.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_121.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_121.Location = New System.Drawing.Point(184, 34)
         Me._Image1_121.Name = "_Image1_121"
         Me._Image1_121.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_121.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_121)
-        '
-        '_Image1_122
-        '
         Me._Image1_122.BackColor = System.Drawing.Color.FromArgb(0, 204, 153)
-        Me._Image1_122.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_122.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_122.Location = New System.Drawing.Point(184, 50)
         Me._Image1_122.Name = "_Image1_122"
         Me._Image1_122.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_122.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_122)
-        '
-        '_Image1_123
-        '
         Me._Image1_123.BackColor = System.Drawing.Color.FromArgb(102, 204, 179)
-        Me._Image1_123.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_123.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_123.Location = New System.Drawing.Point(184, 66)
         Me._Image1_123.Name = "_Image1_123"
         Me._Image1_123.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_123.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_123)
-        '
-        '_Image1_124
-        '
         Me._Image1_124.BackColor = System.Drawing.Color.FromArgb(0, 153, 115)
-        Me._Image1_124.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_124.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_124.Location = New System.Drawing.Point(184, 82)
         Me._Image1_124.Name = "_Image1_124"
         Me._Image1_124.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_124.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_124)
-        '
-        '_Image1_125
-        '
         Me._Image1_125.BackColor = System.Drawing.Color.FromArgb(76, 153, 134)
-        Me._Image1_125.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_125.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_125.Location = New System.Drawing.Point(184, 98)
         Me._Image1_125.Name = "_Image1_125"
         Me._Image1_125.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_125.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_125)
-        '
-        '_Image1_126
-        '
         Me._Image1_126.BackColor = System.Drawing.Color.FromArgb(0, 128, 96)
-        Me._Image1_126.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_126.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_126.Location = New System.Drawing.Point(184, 114)
         Me._Image1_126.Name = "_Image1_126"
         Me._Image1_126.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_126.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_126)
-        '
-        '_Image1_127
-        '
         Me._Image1_127.BackColor = System.Drawing.Color.FromArgb(64, 128, 112)
-        Me._Image1_127.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_127.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_127.Location = New System.Drawing.Point(184, 130)
         Me._Image1_127.Name = "_Image1_127"
         Me._Image1_127.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_127.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_127)
-        '
-        '_Image1_128
-        '
         Me._Image1_128.BackColor = System.Drawing.Color.FromArgb(0, 76, 57)
-        Me._Image1_128.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_128.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_128.Location = New System.Drawing.Point(184, 146)
         Me._Image1_128.Name = "_Image1_128"
         Me._Image1_128.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_128.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_128)
-        '
-        '_Image1_129
-        '
         Me._Image1_129.BackColor = System.Drawing.Color.FromArgb(38, 76, 67)
-        Me._Image1_129.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_129.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_129.Location = New System.Drawing.Point(184, 162)
         Me._Image1_129.Name = "_Image1_129"
         Me._Image1_129.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_129.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_129)
-        '
-        '_Image1_130
-        '
         Me._Image1_130.BackColor = System.Drawing.Color.FromArgb(0, 255, 255)
-        Me._Image1_130.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_130.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_130.Location = New System.Drawing.Point(200, 18)
         Me._Image1_130.Name = "_Image1_130"
         Me._Image1_130.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_130.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_130)
-        '
-        '_Image1_131
-        '
         Me._Image1_131.BackColor = System.Drawing.Color.FromArgb(128, 255, 255)
-        Me._Image1_131.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_131.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_131.Location = New System.Drawing.Point(200, 34)
         Me._Image1_131.Name = "_Image1_131"
         Me._Image1_131.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_131.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_131)
-        '
-        '_Image1_132
-        '
         Me._Image1_132.BackColor = System.Drawing.Color.FromArgb(0, 204, 204)
-        Me._Image1_132.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_132.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_132.Location = New System.Drawing.Point(200, 50)
         Me._Image1_132.Name = "_Image1_132"
         Me._Image1_132.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_132.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_132)
-        '
-        '_Image1_133
-        '
         Me._Image1_133.BackColor = System.Drawing.Color.FromArgb(102, 204, 204)
-        Me._Image1_133.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_133.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_133.Location = New System.Drawing.Point(200, 66)
         Me._Image1_133.Name = "_Image1_133"
         Me._Image1_133.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_133.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_133)
-        '
-        '_Image1_134
-        '
         Me._Image1_134.BackColor = System.Drawing.Color.FromArgb(0, 153, 153)
-        Me._Image1_134.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_134.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_134.Location = New System.Drawing.Point(200, 82)
         Me._Image1_134.Name = "_Image1_134"
         Me._Image1_134.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_134.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_134)
-        '
-        '_Image1_135
-        '
         Me._Image1_135.BackColor = System.Drawing.Color.FromArgb(76, 153, 153)
-        Me._Image1_135.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_135.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_135.Location = New System.Drawing.Point(200, 98)
         Me._Image1_135.Name = "_Image1_135"
         Me._Image1_135.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_135.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_135)
-        '
-        '_Image1_136
-        '
         Me._Image1_136.BackColor = System.Drawing.Color.FromArgb(0, 128, 128)
-        Me._Image1_136.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_136.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_136.Location = New System.Drawing.Point(200, 114)
         Me._Image1_136.Name = "_Image1_136"
         Me._Image1_136.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_136.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_136)
-        '
-        '_Image1_137
-        '
         Me._Image1_137.BackColor = System.Drawing.Color.FromArgb(64, 128, 128)
-        Me._Image1_137.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_137.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_137.Location = New System.Drawing.Point(200, 130)
         Me._Image1_137.Name = "_Image1_137"
         Me._Image1_137.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_137.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_137)
-        '
-        '_Image1_138
-        '
         Me._Image1_138.BackColor = System.Drawing.Color.FromArgb(0, 76, 76)
-        Me._Image1_138.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_138.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_138.Location = New System.Drawing.Point(200, 146)
         Me._Image1_138.Name = "_Image1_138"
         Me._Image1_138.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_138.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_138)
-        '
-        '_Image1_139
-        '
         Me._Image1_139.BackColor = System.Drawing.Color.FromArgb(38, 76, 76)
-        Me._Image1_139.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_139.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_139.Location = New System.Drawing.Point(200, 162)
         Me._Image1_139.Name = "_Image1_139"
         Me._Image1_139.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_139.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_139)
-        '
-        '_Image1_140
-        '
         Me._Image1_140.BackColor = System.Drawing.Color.FromArgb(0, 191, 255)
-        Me._Image1_140.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_140.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_140.Location = New System.Drawing.Point(216, 18)
         Me._Image1_140.Name = "_Image1_140"
         Me._Image1_140.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_140.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_140)
-        '
-        '_Image1_141
-        '
         Me._Image1_141.BackColor = System.Drawing.Color.FromArgb(128, 223, 255)
-        Me._Image1_141.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_141.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_141.Location = New System.Drawing.Point(216, 34)
         Me._Image1_141.Name = "_Image1_141"
         Me._Image1_141.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_141.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_141)
-        '
-        '_Image1_142
-        '
         Me._Image1_142.BackColor = System.Drawing.Color.FromArgb(0, 153, 204)
-        Me._Image1_142.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_142.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_142.Location = New System.Drawing.Point(216, 50)
         Me._Image1_142.Name = "_Image1_142"
         Me._Image1_142.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_142.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_142)
-        '
-        '_Image1_143
-        '
         Me._Image1_143.BackColor = System.Drawing.Color.FromArgb(102, 179, 204)
-        Me._Image1_143.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_143.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_143.Location = New System.Drawing.Point(216, 66)
         Me._Image1_143.Name = "_Image1_143"
         Me._Image1_143.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_143.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_143)
-        '
-        '_Image1_144
-        '
         Me._Image1_144.BackColor = System.Drawing.Color.FromArgb(0, 115, 153)
-        Me._Image1_144.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_144.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_144.Location = New System.Drawing.Point(216, 82)
         Me._Image1_144.Name = "_Image1_144"
         Me._Image1_144.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_144.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_144)
-        '
-        '_Image1_145
-        '
         Me._Image1_145.BackColor = System.Drawing.Color.FromArgb(76, 134, 153)
-        Me._Image1_145.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_145.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_145.Location = New System.Drawing.Point(216, 98)
         Me._Image1_145.Name = "_Image1_145"
         Me._Image1_145.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_145.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_145)
-        '
-        '_Image1_146
-        '
         Me._Image1_146.BackColor = System.Drawing.Color.FromArgb(0, 96, 128)
-        Me._Image1_146.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_146.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_146.Location = New System.Drawing.Point(216, 114)
         Me._Image1_146.Name = "_Image1_146"
         Me._Image1_146.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_146.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_146)
-        '
-        '_Image1_147
-        '
         Me._Image1_147.BackColor = System.Drawing.Color.FromArgb(64, 112, 128)
-        Me._Image1_147.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_147.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_147.Location = New System.Drawing.Point(216, 130)
         Me._Image1_147.Name = "_Image1_147"
         Me._Image1_147.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_147.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_147)
-        '
-        '_Image1_148
-        '
         Me._Image1_148.BackColor = System.Drawing.Color.FromArgb(0, 57, 76)
-        Me._Image1_148.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_148.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_148.Location = New System.Drawing.Point(216, 146)
         Me._Image1_148.Name = "_Image1_148"
         Me._Image1_148.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_148.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_148)
-        '
-        '_Image1_149
-        '
         Me._Image1_149.BackColor = System.Drawing.Color.FromArgb(38, 67, 76)
-        Me._Image1_149.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_149.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_149.Location = New System.Drawing.Point(216, 162)
         Me._Image1_149.Name = "_Image1_149"
         Me._Image1_149.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_149.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_149)
-        '
-        '_Image1_150
-        '
         Me._Image1_150.BackColor = System.Drawing.Color.FromArgb(0, 128, 255)
-        Me._Image1_150.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_150.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_150.Location = New System.Drawing.Point(232, 18)
         Me._Image1_150.Name = "_Image1_150"
         Me._Image1_150.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_150.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_150)
-        '
-        '_Image1_151
-        '
         Me._Image1_151.BackColor = System.Drawing.Color.FromArgb(128, 191, 255)
-        Me._Image1_151.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_151.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_151.Location = New System.Drawing.Point(232, 34)
         Me._Image1_151.Name = "_Image1_151"
         Me._Image1_151.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_151.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_151)
-        '
-        '_Image1_152
-        '
         Me._Image1_152.BackColor = System.Drawing.Color.FromArgb(0, 102, 204)
-        Me._Image1_152.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_152.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_152.Location = New System.Drawing.Point(232, 50)
         Me._Image1_152.Name = "_Image1_152"
         Me._Image1_152.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_152.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_152)
-        '
-        '_Image1_153
-        '
         Me._Image1_153.BackColor = System.Drawing.Color.FromArgb(102, 153, 204)
-        Me._Image1_153.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_153.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_153.Location = New System.Drawing.Point(232, 66)
         Me._Image1_153.Name = "_Image1_153"
         Me._Image1_153.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_153.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_153)
-        '
-        '_Image1_154
-        '
         Me._Image1_154.BackColor = System.Drawing.Color.FromArgb(0, 76, 153)
-        Me._Image1_154.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_154.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_154.Location = New System.Drawing.Point(232, 82)
         Me._Image1_154.Name = "_Image1_154"
         Me._Image1_154.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_154.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_154)
-        '
-        '_Image1_155
-        '
         Me._Image1_155.BackColor = System.Drawing.Color.FromArgb(76, 115, 153)
-        Me._Image1_155.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_155.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_155.Location = New System.Drawing.Point(232, 98)
         Me._Image1_155.Name = "_Image1_155"
         Me._Image1_155.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_155.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_155)
-        '
-        '_Image1_156
-        '
         Me._Image1_156.BackColor = System.Drawing.Color.FromArgb(0, 64, 128)
-        Me._Image1_156.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_156.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_156.Location = New System.Drawing.Point(232, 114)
         Me._Image1_156.Name = "_Image1_156"
         Me._Image1_156.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_156.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_156)
-        '
-        '_Image1_157
-        '
         Me._Image1_157.BackColor = System.Drawing.Color.FromArgb(64, 96, 128)
-        Me._Image1_157.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_157.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_157.Location = New System.Drawing.Point(232, 130)
         Me._Image1_157.Name = "_Image1_157"
         Me._Image1_157.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_157.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_157)
-        '
-        '_Image1_158
-        '
         Me._Image1_158.BackColor = System.Drawing.Color.FromArgb(0, 38, 76)
-        Me._Image1_158.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_158.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_158.Location = New System.Drawing.Point(232, 146)
         Me._Image1_158.Name = "_Image1_158"
         Me._Image1_158.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_158.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_158)
-        '
-        '_Image1_159
-        '
         Me._Image1_159.BackColor = System.Drawing.Color.FromArgb(38, 57, 76)
-        Me._Image1_159.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_159.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_159.Location = New System.Drawing.Point(232, 162)
         Me._Image1_159.Name = "_Image1_159"
         Me._Image1_159.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_159.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_159)
-        '
-        '_Image1_160
-        '
         Me._Image1_160.BackColor = System.Drawing.Color.FromArgb(0, 64, 255)
-        Me._Image1_160.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_160.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_160.Location = New System.Drawing.Point(248, 18)
         Me._Image1_160.Name = "_Image1_160"
         Me._Image1_160.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_160.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_160)
-        '
-        '_Image1_161
-        '
         Me._Image1_161.BackColor = System.Drawing.Color.FromArgb(128, 159, 255)
-        Me._Image1_161.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_161.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_161.Location = New System.Drawing.Point(248, 34)
         Me._Image1_161.Name = "_Image1_161"
         Me._Image1_161.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_161.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_161)
-        '
-        '_Image1_162
-        '
         Me._Image1_162.BackColor = System.Drawing.Color.FromArgb(0, 51, 204)
-        Me._Image1_162.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_162.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_162.Location = New System.Drawing.Point(248, 50)
         Me._Image1_162.Name = "_Image1_162"
         Me._Image1_162.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_162.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_162)
-        '
-        '_Image1_163
-        '
         Me._Image1_163.BackColor = System.Drawing.Color.FromArgb(102, 128, 204)
-        Me._Image1_163.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_163.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_163.Location = New System.Drawing.Point(248, 66)
         Me._Image1_163.Name = "_Image1_163"
         Me._Image1_163.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_163.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_163)
-        '
-        '_Image1_164
-        '
         Me._Image1_164.BackColor = System.Drawing.Color.FromArgb(0, 38, 153)
-        Me._Image1_164.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_164.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_164.Location = New System.Drawing.Point(248, 82)
         Me._Image1_164.Name = "_Image1_164"
         Me._Image1_164.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_164.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_164)
-        '
-        '_Image1_165
-        '
         Me._Image1_165.BackColor = System.Drawing.Color.FromArgb(76, 96, 153)
-        Me._Image1_165.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_165.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_165.Location = New System.Drawing.Point(248, 98)
         Me._Image1_165.Name = "_Image1_165"
         Me._Image1_165.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_165.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_165)
-        '
-        '_Image1_166
-        '
         Me._Image1_166.BackColor = System.Drawing.Color.FromArgb(0, 32, 128)
-        Me._Image1_166.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_166.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_166.Location = New System.Drawing.Point(248, 114)
         Me._Image1_166.Name = "_Image1_166"
         Me._Image1_166.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_166.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_166)
-        '
-        '_Image1_167
-        '
         Me._Image1_167.BackColor = System.Drawing.Color.FromArgb(64, 80, 128)
-        Me._Image1_167.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_167.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_167.Location = New System.Drawing.Point(248, 130)
         Me._Image1_167.Name = "_Image1_167"
         Me._Image1_167.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_167.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_167)
-        '
-        '_Image1_168
-        '
         Me._Image1_168.BackColor = System.Drawing.Color.FromArgb(0, 19, 76)
-        Me._Image1_168.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_168.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_168.Location = New System.Drawing.Point(248, 146)
         Me._Image1_168.Name = "_Image1_168"
         Me._Image1_168.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_168.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_168)
-        '
-        '_Image1_169
-        '
         Me._Image1_169.BackColor = System.Drawing.Color.FromArgb(38, 48, 76)
-        Me._Image1_169.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_169.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_169.Location = New System.Drawing.Point(248, 162)
         Me._Image1_169.Name = "_Image1_169"
         Me._Image1_169.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_169.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_169)
-        '
-        '_Image1_170
-        '
         Me._Image1_170.BackColor = System.Drawing.Color.FromArgb(0, 0, 255)
-        Me._Image1_170.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_170.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_170.Location = New System.Drawing.Point(264, 18)
         Me._Image1_170.Name = "_Image1_170"
         Me._Image1_170.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_170.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_170)
-        '
-        '_Image1_171
-        '
         Me._Image1_171.BackColor = System.Drawing.Color.FromArgb(128, 128, 255)
-        Me._Image1_171.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_171.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_171.Location = New System.Drawing.Point(264, 34)
         Me._Image1_171.Name = "_Image1_171"
         Me._Image1_171.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_171.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_171)
-        '
-        '_Image1_172
-        '
         Me._Image1_172.BackColor = System.Drawing.Color.FromArgb(0, 0, 204)
-        Me._Image1_172.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_172.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_172.Location = New System.Drawing.Point(264, 50)
         Me._Image1_172.Name = "_Image1_172"
         Me._Image1_172.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_172.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_172)
-        '
-        '_Image1_173
-        '
         Me._Image1_173.BackColor = System.Drawing.Color.FromArgb(102, 102, 204)
-        Me._Image1_173.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_173.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_173.Location = New System.Drawing.Point(264, 66)
         Me._Image1_173.Name = "_Image1_173"
         Me._Image1_173.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_173.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_173)
-        '
-        '_Image1_174
-        '
         Me._Image1_174.BackColor = System.Drawing.Color.FromArgb(0, 0, 153)
-        Me._Image1_174.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_174.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_174.Location = New System.Drawing.Point(264, 82)
         Me._Image1_174.Name = "_Image1_174"
         Me._Image1_174.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_174.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_174)
-        '
-        '_Image1_175
-        '
         Me._Image1_175.BackColor = System.Drawing.Color.FromArgb(76, 76, 153)
-        Me._Image1_175.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_175.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_175.Location = New System.Drawing.Point(264, 98)
         Me._Image1_175.Name = "_Image1_175"
         Me._Image1_175.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_175.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_175)
-        '
-        '_Image1_176
-        '
         Me._Image1_176.BackColor = System.Drawing.Color.FromArgb(0, 0, 128)
-        Me._Image1_176.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_176.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_176.Location = New System.Drawing.Point(264, 114)
         Me._Image1_176.Name = "_Image1_176"
         Me._Image1_176.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_176.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_176)
-        '
-        '_Image1_177
-        '
         Me._Image1_177.BackColor = System.Drawing.Color.FromArgb(64, 64, 128)
-        Me._Image1_177.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_177.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_177.Location = New System.Drawing.Point(264, 130)
         Me._Image1_177.Name = "_Image1_177"
         Me._Image1_177.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_177.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_177)
-        '
-        '_Image1_178
-        '
         Me._Image1_178.BackColor = System.Drawing.Color.FromArgb(0, 0, 76)
-        Me._Image1_178.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_178.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_178.Location = New System.Drawing.Point(264, 146)
         Me._Image1_178.Name = "_Image1_178"
         Me._Image1_178.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_178.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_178)
-        '
-        '_Image1_179
-        '
         Me._Image1_179.BackColor = System.Drawing.Color.FromArgb(38, 38, 76)
-        Me._Image1_179.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_179.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_179.Location = New System.Drawing.Point(264, 162)
         Me._Image1_179.Name = "_Image1_179"
         Me._Image1_179.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_179.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_179)
-        '
-        '_Image1_180
-        '
         Me._Image1_180.BackColor = System.Drawing.Color.FromArgb(64, 0, 255)
-        Me._Image1_180.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_180.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_180.Location = New System.Drawing.Point(280, 18)
         Me._Image1_180.Name = "_Image1_180"
         Me._Image1_180.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_180.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_180)
-        '
-        '_Image1_181
-        '
         Me._Image1_181.BackColor = System.Drawing.Color.FromArgb(159, 128, 255)
-        Me._Image1_181.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_181.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_181.Location = New System.Drawing.Point(280, 34)
         Me._Image1_181.Name = "_Image1_181"
         Me._Image1_181.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_181.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_181)
-        '
-        '_Image1_182
-        '
         Me._Image1_182.BackColor = System.Drawing.Color.FromArgb(51, 0, 204)
-        Me._Image1_182.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_182.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_182.Location = New System.Drawing.Point(280, 50)
         Me._Image1_182.Name = "_Image1_182"
         Me._Image1_182.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_182.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_182)
-        '
-        '_Image1_183
-        '
         Me._Image1_183.BackColor = System.Drawing.Color.FromArgb(128, 102, 204)
-        Me._Image1_183.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_183.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_183.Location = New System.Drawing.Point(280, 66)
         Me._Image1_183.Name = "_Image1_183"
         Me._Image1_183.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_183.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_183)
-        '
-        '_Image1_184
-        '
         Me._Image1_184.BackColor = System.Drawing.Color.FromArgb(38, 0, 153)
-        Me._Image1_184.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_184.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_184.Location = New System.Drawing.Point(280, 82)
         Me._Image1_184.Name = "_Image1_184"
         Me._Image1_184.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_184.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_184)
-        '
-        '_Image1_185
-        '
         Me._Image1_185.BackColor = System.Drawing.Color.FromArgb(96, 76, 153)
-        Me._Image1_185.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_185.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_185.Location = New System.Drawing.Point(280, 98)
         Me._Image1_185.Name = "_Image1_185"
         Me._Image1_185.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_185.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_185)
-        '
-        '_Image1_186
-        '
         Me._Image1_186.BackColor = System.Drawing.Color.FromArgb(32, 0, 128)
-        Me._Image1_186.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_186.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_186.Location = New System.Drawing.Point(280, 114)
         Me._Image1_186.Name = "_Image1_186"
         Me._Image1_186.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_186.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_186)
-        '
-        '_Image1_187
-        '
         Me._Image1_187.BackColor = System.Drawing.Color.FromArgb(80, 64, 128)
-        Me._Image1_187.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_187.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_187.Location = New System.Drawing.Point(280, 130)
         Me._Image1_187.Name = "_Image1_187"
         Me._Image1_187.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_187.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_187)
-        '
-        '_Image1_188
-        '
         Me._Image1_188.BackColor = System.Drawing.Color.FromArgb(19, 0, 76)
-        Me._Image1_188.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_188.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_188.Location = New System.Drawing.Point(280, 146)
         Me._Image1_188.Name = "_Image1_188"
         Me._Image1_188.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_188.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_188)
-        '
-        '_Image1_189
-        '
         Me._Image1_189.BackColor = System.Drawing.Color.FromArgb(48, 38, 76)
-        Me._Image1_189.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_189.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_189.Location = New System.Drawing.Point(280, 162)
         Me._Image1_189.Name = "_Image1_189"
         Me._Image1_189.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_189.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_189)
-        '
-        '_Image1_190
-        '
         Me._Image1_190.BackColor = System.Drawing.Color.FromArgb(128, 0, 255)
-        Me._Image1_190.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_190.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_190.Location = New System.Drawing.Point(296, 18)
         Me._Image1_190.Name = "_Image1_190"
         Me._Image1_190.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_190.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_190)
-        '
-        '_Image1_191
-        '
         Me._Image1_191.BackColor = System.Drawing.Color.FromArgb(191, 128, 255)
-        Me._Image1_191.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_191.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_191.Location = New System.Drawing.Point(296, 34)
         Me._Image1_191.Name = "_Image1_191"
         Me._Image1_191.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_191.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_191)
-        '
-        '_Image1_192
-        '
         Me._Image1_192.BackColor = System.Drawing.Color.FromArgb(102, 0, 204)
-        Me._Image1_192.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_192.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_192.Location = New System.Drawing.Point(296, 50)
         Me._Image1_192.Name = "_Image1_192"
         Me._Image1_192.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_192.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_192)
-        '
-        '_Image1_193
-        '
         Me._Image1_193.BackColor = System.Drawing.Color.FromArgb(153, 102, 204)
-        Me._Image1_193.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_193.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_193.Location = New System.Drawing.Point(296, 66)
         Me._Image1_193.Name = "_Image1_193"
         Me._Image1_193.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_193.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_193)
-        '
-        '_Image1_194
-        '
         Me._Image1_194.BackColor = System.Drawing.Color.FromArgb(76, 0, 153)
-        Me._Image1_194.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_194.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_194.Location = New System.Drawing.Point(296, 82)
         Me._Image1_194.Name = "_Image1_194"
         Me._Image1_194.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_194.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_194)
-        '
-        '_Image1_195
-        '
         Me._Image1_195.BackColor = System.Drawing.Color.FromArgb(115, 76, 153)
-        Me._Image1_195.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_195.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_195.Location = New System.Drawing.Point(296, 98)
         Me._Image1_195.Name = "_Image1_195"
         Me._Image1_195.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_195.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_195)
-        '
-        '_Image1_196
-        '
         Me._Image1_196.BackColor = System.Drawing.Color.FromArgb(64, 0, 128)
-        Me._Image1_196.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_196.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_196.Location = New System.Drawing.Point(296, 114)
         Me._Image1_196.Name = "_Image1_196"
         Me._Image1_196.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_196.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_196)
-        '
-        '_Image1_197
-        '
         Me._Image1_197.BackColor = System.Drawing.Color.FromArgb(96, 64, 128)
-        Me._Image1_197.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_197.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_197.Location = New System.Drawing.Point(296, 130)
         Me._Image1_197.Name = "_Image1_197"
         Me._Image1_197.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_197.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_197)
-        '
-        '_Image1_198
-        '
         Me._Image1_198.BackColor = System.Drawing.Color.FromArgb(38, 0, 76)
-        Me._Image1_198.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_198.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_198.Location = New System.Drawing.Point(296, 146)
         Me._Image1_198.Name = "_Image1_198"
         Me._Image1_198.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_198.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_198)
-        '
-        '_Image1_199
-        '
         Me._Image1_199.BackColor = System.Drawing.Color.FromArgb(57, 38, 76)
-        Me._Image1_199.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_199.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_199.Location = New System.Drawing.Point(296, 162)
         Me._Image1_199.Name = "_Image1_199"
         Me._Image1_199.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_199.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_199)
-        '
-        '_Image1_200
-        '
         Me._Image1_200.BackColor = System.Drawing.Color.FromArgb(191, 0, 255)
-        Me._Image1_200.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_200.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_200.Location = New System.Drawing.Point(312, 18)
         Me._Image1_200.Name = "_Image1_200"
         Me._Image1_200.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_200.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_200)
-        '
-        '_Image1_201
-        '
         Me._Image1_201.BackColor = System.Drawing.Color.FromArgb(223, 128, 255)
-        Me._Image1_201.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_201.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_201.Location = New System.Drawing.Point(312, 34)
         Me._Image1_201.Name = "_Image1_201"
         Me._Image1_201.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_201.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_201)
-        '
-        '_Image1_202
-        '
         Me._Image1_202.BackColor = System.Drawing.Color.FromArgb(153, 0, 204)
-        Me._Image1_202.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_202.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_202.Location = New System.Drawing.Point(312, 50)
         Me._Image1_202.Name = "_Image1_202"
         Me._Image1_202.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_202.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_202)
-        '
-        '_Image1_203
-        '
         Me._Image1_203.BackColor = System.Drawing.Color.FromArgb(179, 102, 204)
-        Me._Image1_203.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_203.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_203.Location = New System.Drawing.Point(312, 66)
         Me._Image1_203.Name = "_Image1_203"
         Me._Image1_203.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_203.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_203)
-        '
-        '_Image1_204
-        '
         Me._Image1_204.BackColor = System.Drawing.Color.FromArgb(115, 0, 153)
-        Me._Image1_204.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_204.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_204.Location = New System.Drawing.Point(312, 82)
         Me._Image1_204.Name = "_Image1_204"
         Me._Image1_204.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_204.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_204)
-        '
-        '_Image1_205
-        '
         Me._Image1_205.BackColor = System.Drawing.Color.FromArgb(134, 76, 153)
-        Me._Image1_205.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_205.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_205.Location = New System.Drawing.Point(312, 98)
         Me._Image1_205.Name = "_Image1_205"
         Me._Image1_205.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_205.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_205)
-        '
-        '_Image1_206
-        '
         Me._Image1_206.BackColor = System.Drawing.Color.FromArgb(96, 0, 128)
-        Me._Image1_206.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_206.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_206.Location = New System.Drawing.Point(312, 114)
         Me._Image1_206.Name = "_Image1_206"
         Me._Image1_206.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_206.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_206)
-        '
-        '_Image1_207
-        '
         Me._Image1_207.BackColor = System.Drawing.Color.FromArgb(112, 64, 128)
-        Me._Image1_207.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_207.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_207.Location = New System.Drawing.Point(312, 130)
         Me._Image1_207.Name = "_Image1_207"
         Me._Image1_207.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_207.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_207)
-        '
-        '_Image1_208
-        '
         Me._Image1_208.BackColor = System.Drawing.Color.FromArgb(57, 0, 76)
-        Me._Image1_208.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_208.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_208.Location = New System.Drawing.Point(312, 146)
         Me._Image1_208.Name = "_Image1_208"
         Me._Image1_208.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_208.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_208)
-        '
-        '_Image1_209
-        '
         Me._Image1_209.BackColor = System.Drawing.Color.FromArgb(67, 38, 76)
-        Me._Image1_209.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_209.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_209.Location = New System.Drawing.Point(312, 162)
         Me._Image1_209.Name = "_Image1_209"
         Me._Image1_209.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_209.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_209)
-        '
-        '_Image1_210
-        '
         Me._Image1_210.BackColor = System.Drawing.Color.FromArgb(255, 0, 255)
-        Me._Image1_210.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_210.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_210.Location = New System.Drawing.Point(328, 18)
         Me._Image1_210.Name = "_Image1_210"
         Me._Image1_210.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_210.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_210)
-        '
-        '_Image1_211
-        '
         Me._Image1_211.BackColor = System.Drawing.Color.FromArgb(255, 128, 255)
-        Me._Image1_211.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_211.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_211.Location = New System.Drawing.Point(328, 34)
         Me._Image1_211.Name = "_Image1_211"
         Me._Image1_211.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_211.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_211)
-        '
-        '_Image1_212
-        '
         Me._Image1_212.BackColor = System.Drawing.Color.FromArgb(204, 0, 204)
-        Me._Image1_212.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_212.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_212.Location = New System.Drawing.Point(328, 50)
         Me._Image1_212.Name = "_Image1_212"
         Me._Image1_212.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_212.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_212)
-        '
-        '_Image1_213
-        '
         Me._Image1_213.BackColor = System.Drawing.Color.FromArgb(204, 102, 204)
-        Me._Image1_213.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_213.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_213.Location = New System.Drawing.Point(328, 66)
         Me._Image1_213.Name = "_Image1_213"
         Me._Image1_213.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_213.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_213)
-        '
-        '_Image1_214
-        '
         Me._Image1_214.BackColor = System.Drawing.Color.FromArgb(153, 0, 153)
-        Me._Image1_214.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_214.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_214.Location = New System.Drawing.Point(328, 82)
         Me._Image1_214.Name = "_Image1_214"
         Me._Image1_214.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_214.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_214)
-        '
-        '_Image1_215
-        '
         Me._Image1_215.BackColor = System.Drawing.Color.FromArgb(153, 76, 153)
-        Me._Image1_215.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_215.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_215.Location = New System.Drawing.Point(328, 98)
         Me._Image1_215.Name = "_Image1_215"
         Me._Image1_215.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_215.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_215)
-        '
-        '_Image1_216
-        '
         Me._Image1_216.BackColor = System.Drawing.Color.FromArgb(128, 0, 128)
-        Me._Image1_216.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_216.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_216.Location = New System.Drawing.Point(328, 114)
         Me._Image1_216.Name = "_Image1_216"
         Me._Image1_216.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_216.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_216)
-        '
-        '_Image1_217
-        '
         Me._Image1_217.BackColor = System.Drawing.Color.FromArgb(128, 64, 128)
-        Me._Image1_217.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_217.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_217.Location = New System.Drawing.Point(328, 130)
         Me._Image1_217.Name = "_Image1_217"
         Me._Image1_217.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_217.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_217)
-        '
-        '_Image1_218
-        '
         Me._Image1_218.BackColor = System.Drawing.Color.FromArgb(76, 0, 76)
-        Me._Image1_218.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_218.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_218.Location = New System.Drawing.Point(328, 146)
         Me._Image1_218.Name = "_Image1_218"
         Me._Image1_218.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_218.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_218)
-        '
-        '_Image1_219
-        '
         Me._Image1_219.BackColor = System.Drawing.Color.FromArgb(76, 38, 76)
-        Me._Image1_219.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_219.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_219.Location = New System.Drawing.Point(328, 162)
         Me._Image1_219.Name = "_Image1_219"
         Me._Image1_219.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_219.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_219)
-        '
-        '_Image1_220
-        '
         Me._Image1_220.BackColor = System.Drawing.Color.FromArgb(255, 0, 191)
-        Me._Image1_220.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_220.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_220.Location = New System.Drawing.Point(344, 18)
         Me._Image1_220.Name = "_Image1_220"
         Me._Image1_220.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_220.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_220)
-        '
-        '_Image1_221
-        '
         Me._Image1_221.BackColor = System.Drawing.Color.FromArgb(255, 128, 223)
-        Me._Image1_221.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_221.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_221.Location = New System.Drawing.Point(344, 34)
         Me._Image1_221.Name = "_Image1_221"
         Me._Image1_221.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_221.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_221)
-        '
-        '_Image1_222
-        '
         Me._Image1_222.BackColor = System.Drawing.Color.FromArgb(204, 0, 153)
-        Me._Image1_222.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_222.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_222.Location = New System.Drawing.Point(344, 50)
         Me._Image1_222.Name = "_Image1_222"
         Me._Image1_222.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_222.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_222)
-        '
-        '_Image1_223
-        '
         Me._Image1_223.BackColor = System.Drawing.Color.FromArgb(204, 102, 179)
-        Me._Image1_223.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_223.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_223.Location = New System.Drawing.Point(344, 66)
         Me._Image1_223.Name = "_Image1_223"
         Me._Image1_223.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_223.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_223)
-        '
-        '_Image1_224
-        '
         Me._Image1_224.BackColor = System.Drawing.Color.FromArgb(153, 0, 115)
-        Me._Image1_224.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_224.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_224.Location = New System.Drawing.Point(344, 82)
         Me._Image1_224.Name = "_Image1_224"
         Me._Image1_224.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_224.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_224)
-        '
-        '_Image1_225
-        '
         Me._Image1_225.BackColor = System.Drawing.Color.FromArgb(153, 76, 134)
-        Me._Image1_225.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_225.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_225.Location = New System.Drawing.Point(344, 98)
         Me._Image1_225.Name = "_Image1_225"
         Me._Image1_225.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_225.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_225)
-        '
-        '_Image1_226
-        '
         Me._Image1_226.BackColor = System.Drawing.Color.FromArgb(128, 0, 96)
-        Me._Image1_226.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_226.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_226.Location = New System.Drawing.Point(344, 114)
         Me._Image1_226.Name = "_Image1_226"
         Me._Image1_226.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_226.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_226)
-        '
-        '_Image1_227
-        '
         Me._Image1_227.BackColor = System.Drawing.Color.FromArgb(128, 64, 112)
-        Me._Image1_227.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_227.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_227.Location = New System.Drawing.Point(344, 130)
         Me._Image1_227.Name = "_Image1_227"
         Me._Image1_227.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_227.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_227)
-        '
-        '_Image1_228
-        '
         Me._Image1_228.BackColor = System.Drawing.Color.FromArgb(76, 0, 57)
-        Me._Image1_228.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_228.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_228.Location = New System.Drawing.Point(344, 146)
         Me._Image1_228.Name = "_Image1_228"
         Me._Image1_228.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_228.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_228)
-        '
-        '_Image1_229
-        '
         Me._Image1_229.BackColor = System.Drawing.Color.FromArgb(76, 38, 67)
-        Me._Image1_229.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_229.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_229.Location = New System.Drawing.Point(344, 162)
         Me._Image1_229.Name = "_Image1_229"
         Me._Image1_229.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_229.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_229)
-        '
-        '_Image1_230
-        '
         Me._Image1_230.BackColor = System.Drawing.Color.FromArgb(255, 0, 128)
-        Me._Image1_230.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_230.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_230.Location = New System.Drawing.Point(360, 18)
         Me._Image1_230.Name = "_Image1_230"
         Me._Image1_230.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_230.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_230)
-        '
-        '_Image1_231
-        '
         Me._Image1_231.BackColor = System.Drawing.Color.FromArgb(255, 128, 191)
-        Me._Image1_231.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_231.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_231.Location = New System.Drawing.Point(360, 34)
         Me._Image1_231.Name = "_Image1_231"
         Me._Image1_231.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_231.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_231)
-        '
-        '_Image1_232
-        '
         Me._Image1_232.BackColor = System.Drawing.Color.FromArgb(204, 0, 102)
-        Me._Image1_232.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_232.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_232.Location = New System.Drawing.Point(360, 50)
         Me._Image1_232.Name = "_Image1_232"
         Me._Image1_232.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_232.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_232)
-        '
-        '_Image1_233
-        '
         Me._Image1_233.BackColor = System.Drawing.Color.FromArgb(204, 102, 153)
-        Me._Image1_233.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_233.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_233.Location = New System.Drawing.Point(360, 66)
         Me._Image1_233.Name = "_Image1_233"
         Me._Image1_233.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_233.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_233)
-        '
-        '_Image1_234
-        '
         Me._Image1_234.BackColor = System.Drawing.Color.FromArgb(153, 0, 76)
-        Me._Image1_234.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_234.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_234.Location = New System.Drawing.Point(360, 82)
         Me._Image1_234.Name = "_Image1_234"
         Me._Image1_234.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_234.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_234)
-        '
-        '_Image1_235
-        '
         Me._Image1_235.BackColor = System.Drawing.Color.FromArgb(153, 76, 115)
-        Me._Image1_235.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_235.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_235.Location = New System.Drawing.Point(360, 98)
         Me._Image1_235.Name = "_Image1_235"
         Me._Image1_235.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_235.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_235)
-        '
-        '_Image1_236
-        '
         Me._Image1_236.BackColor = System.Drawing.Color.FromArgb(128, 0, 64)
-        Me._Image1_236.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_236.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_236.Location = New System.Drawing.Point(360, 114)
         Me._Image1_236.Name = "_Image1_236"
         Me._Image1_236.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_236.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_236)
-        '
-        '_Image1_237
-        '
         Me._Image1_237.BackColor = System.Drawing.Color.FromArgb(128, 64, 96)
-        Me._Image1_237.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_237.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_237.Location = New System.Drawing.Point(360, 130)
         Me._Image1_237.Name = "_Image1_237"
         Me._Image1_237.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_237.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_237)
-        '
-        '_Image1_238
-        '
         Me._Image1_238.BackColor = System.Drawing.Color.FromArgb(76, 0, 38)
-        Me._Image1_238.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_238.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_238.Location = New System.Drawing.Point(360, 146)
         Me._Image1_238.Name = "_Image1_238"
         Me._Image1_238.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_238.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_238)
-        '
-        '_Image1_239
-        '
         Me._Image1_239.BackColor = System.Drawing.Color.FromArgb(76, 38, 57)
-        Me._Image1_239.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_239.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_239.Location = New System.Drawing.Point(360, 162)
         Me._Image1_239.Name = "_Image1_239"
         Me._Image1_239.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_239.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_239)
-        '
-        '_Image1_240
-        '
         Me._Image1_240.BackColor = System.Drawing.Color.FromArgb(255, 0, 64)
-        Me._Image1_240.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_240.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_240.Location = New System.Drawing.Point(376, 18)
         Me._Image1_240.Name = "_Image1_240"
         Me._Image1_240.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_240.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_240)
-        '
-        '_Image1_241
-        '
         Me._Image1_241.BackColor = System.Drawing.Color.FromArgb(255, 128, 159)
-        Me._Image1_241.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_241.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_241.Location = New System.Drawing.Point(376, 34)
         Me._Image1_241.Name = "_Image1_241"
         Me._Image1_241.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_241.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_241)
-        '
-        '_Image1_242
-        '
         Me._Image1_242.BackColor = System.Drawing.Color.FromArgb(204, 0, 51)
-        Me._Image1_242.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_242.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_242.Location = New System.Drawing.Point(376, 50)
         Me._Image1_242.Name = "_Image1_242"
         Me._Image1_242.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_242.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_242)
-        '
-        '_Image1_243
-        '
         Me._Image1_243.BackColor = System.Drawing.Color.FromArgb(204, 102, 128)
-        Me._Image1_243.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_243.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_243.Location = New System.Drawing.Point(376, 66)
         Me._Image1_243.Name = "_Image1_243"
         Me._Image1_243.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_243.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_243)
-        '
-        '_Image1_244
-        '
         Me._Image1_244.BackColor = System.Drawing.Color.FromArgb(153, 0, 38)
-        Me._Image1_244.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_244.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_244.Location = New System.Drawing.Point(376, 82)
         Me._Image1_244.Name = "_Image1_244"
         Me._Image1_244.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_244.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_244)
-        '
-        '_Image1_245
-        '
         Me._Image1_245.BackColor = System.Drawing.Color.FromArgb(153, 76, 96)
-        Me._Image1_245.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_245.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_245.Location = New System.Drawing.Point(376, 98)
         Me._Image1_245.Name = "_Image1_245"
         Me._Image1_245.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_245.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_245)
-        '
-        '_Image1_246
-        '
         Me._Image1_246.BackColor = System.Drawing.Color.FromArgb(128, 0, 32)
-        Me._Image1_246.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_246.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_246.Location = New System.Drawing.Point(376, 114)
         Me._Image1_246.Name = "_Image1_246"
         Me._Image1_246.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_246.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_246)
-        '
-        '_Image1_247
-        '
         Me._Image1_247.BackColor = System.Drawing.Color.FromArgb(128, 64, 80)
-        Me._Image1_247.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_247.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_247.Location = New System.Drawing.Point(376, 130)
         Me._Image1_247.Name = "_Image1_247"
         Me._Image1_247.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_247.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_247)
-        '
-        '_Image1_248
-        '
         Me._Image1_248.BackColor = System.Drawing.Color.FromArgb(76, 0, 19)
-        Me._Image1_248.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_248.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_248.Location = New System.Drawing.Point(376, 146)
         Me._Image1_248.Name = "_Image1_248"
         Me._Image1_248.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_248.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_248)
-        '
-        '_Image1_249
-        '
         Me._Image1_249.BackColor = System.Drawing.Color.FromArgb(76, 38, 48)
-        Me._Image1_249.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_249.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_249.Location = New System.Drawing.Point(376, 162)
         Me._Image1_249.Name = "_Image1_249"
         Me._Image1_249.Size = New System.Drawing.Size(14, 14)
-        Me._Image1_249.TabStop = False
         Me.fraPaleta.Controls.Add(Me._Image1_249)
-        '
-        '_Image1_1
-        '
         Me._Image1_1.BackColor = System.Drawing.Color.FromArgb(255, 0, 0)
-        Me._Image1_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_1.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_1.Location = New System.Drawing.Point(8, 18)
         Me._Image1_1.Name = "_Image1_1"
         Me._Image1_1.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_1.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_1)
-        '
-        '_Image1_2
-        '
         Me._Image1_2.BackColor = System.Drawing.Color.FromArgb(255, 255, 0)
-        Me._Image1_2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_2.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_2.Location = New System.Drawing.Point(30, 18)
         Me._Image1_2.Name = "_Image1_2"
         Me._Image1_2.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_2.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_2)
-        '
-        '_Image1_3
-        '
         Me._Image1_3.BackColor = System.Drawing.Color.FromArgb(0, 255, 0)
-        Me._Image1_3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_3.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_3.Location = New System.Drawing.Point(52, 18)
         Me._Image1_3.Name = "_Image1_3"
         Me._Image1_3.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_3.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_3)
-        '
-        '_Image1_4
-        '
         Me._Image1_4.BackColor = System.Drawing.Color.FromArgb(0, 255, 255)
-        Me._Image1_4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_4.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_4.Location = New System.Drawing.Point(74, 18)
         Me._Image1_4.Name = "_Image1_4"
         Me._Image1_4.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_4.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_4)
-        '
-        '_Image1_5
-        '
         Me._Image1_5.BackColor = System.Drawing.Color.FromArgb(0, 0, 255)
-        Me._Image1_5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_5.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_5.Location = New System.Drawing.Point(96, 18)
         Me._Image1_5.Name = "_Image1_5"
         Me._Image1_5.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_5.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_5)
-        '
-        '_Image1_6
-        '
         Me._Image1_6.BackColor = System.Drawing.Color.FromArgb(255, 0, 255)
-        Me._Image1_6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_6.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_6.Location = New System.Drawing.Point(118, 18)
         Me._Image1_6.Name = "_Image1_6"
         Me._Image1_6.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_6.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_6)
-        '
-        '_Image1_7
-        '
         Me._Image1_7.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
-        Me._Image1_7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_7.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_7.Location = New System.Drawing.Point(140, 18)
         Me._Image1_7.Name = "_Image1_7"
         Me._Image1_7.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_7.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_7)
-        '
-        '_Image1_8
-        '
         Me._Image1_8.BackColor = System.Drawing.Color.FromArgb(128, 128, 128)
-        Me._Image1_8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_8.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_8.Location = New System.Drawing.Point(162, 18)
         Me._Image1_8.Name = "_Image1_8"
         Me._Image1_8.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_8.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_8)
-        '
-        '_Image1_9
-        '
         Me._Image1_9.BackColor = System.Drawing.Color.FromArgb(192, 192, 192)
-        Me._Image1_9.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_9.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_9.Location = New System.Drawing.Point(184, 18)
         Me._Image1_9.Name = "_Image1_9"
         Me._Image1_9.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_9.TabStop = False
         Me.fraPadroes.Controls.Add(Me._Image1_9)
-        '
-        '_Image1_250
-        '
         Me._Image1_250.BackColor = System.Drawing.Color.FromArgb(51, 51, 51)
-        Me._Image1_250.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_250.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_250.Location = New System.Drawing.Point(8, 18)
         Me._Image1_250.Name = "_Image1_250"
         Me._Image1_250.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_250.TabStop = False
         Me.fraCinza.Controls.Add(Me._Image1_250)
-        '
-        '_Image1_251
-        '
         Me._Image1_251.BackColor = System.Drawing.Color.FromArgb(91, 91, 91)
-        Me._Image1_251.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_251.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_251.Location = New System.Drawing.Point(30, 18)
         Me._Image1_251.Name = "_Image1_251"
         Me._Image1_251.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_251.TabStop = False
         Me.fraCinza.Controls.Add(Me._Image1_251)
-        '
-        '_Image1_252
-        '
         Me._Image1_252.BackColor = System.Drawing.Color.FromArgb(132, 132, 132)
-        Me._Image1_252.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_252.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_252.Location = New System.Drawing.Point(52, 18)
         Me._Image1_252.Name = "_Image1_252"
         Me._Image1_252.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_252.TabStop = False
         Me.fraCinza.Controls.Add(Me._Image1_252)
-        '
-        '_Image1_253
-        '
         Me._Image1_253.BackColor = System.Drawing.Color.FromArgb(173, 173, 173)
-        Me._Image1_253.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_253.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_253.Location = New System.Drawing.Point(74, 18)
         Me._Image1_253.Name = "_Image1_253"
         Me._Image1_253.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_253.TabStop = False
         Me.fraCinza.Controls.Add(Me._Image1_253)
-        '
-        '_Image1_254
-        '
         Me._Image1_254.BackColor = System.Drawing.Color.FromArgb(214, 214, 214)
-        Me._Image1_254.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_254.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_254.Location = New System.Drawing.Point(96, 18)
         Me._Image1_254.Name = "_Image1_254"
         Me._Image1_254.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_254.TabStop = False
         Me.fraCinza.Controls.Add(Me._Image1_254)
-        '
-        '_Image1_255
-        '
         Me._Image1_255.BackColor = System.Drawing.Color.FromArgb(255, 255, 255)
-        Me._Image1_255.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_255.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_255.Location = New System.Drawing.Point(118, 18)
         Me._Image1_255.Name = "_Image1_255"
         Me._Image1_255.Size = New System.Drawing.Size(18, 18)
-        Me._Image1_255.TabStop = False
         Me.fraCinza.Controls.Add(Me._Image1_255)
-        '
-        '_Image1_0
-        '
         Me._Image1_0.BackColor = System.Drawing.SystemColors.Control
-        Me._Image1_0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me._Image1_0.Cursor = System.Windows.Forms.Cursors.Hand
         Me._Image1_0.Location = New System.Drawing.Point(8, 20)
         Me._Image1_0.Name = "_Image1_0"
         Me._Image1_0.Size = New System.Drawing.Size(30, 30)
-        Me._Image1_0.TabStop = False
         Me.Frame1.Controls.Add(Me._Image1_0)
         '
         'fraPaleta

@@ -68,10 +68,13 @@ Module APPLICATION_Library
 
             frm_Inicial = New frmInicial
             frm_Inicial.ShowDialog()
-            frm_Inicial = Nothing
+        Catch ex As ObjectDisposedException
+            ' frmInicial faz todo o trabalho no Load e é descartado ao final (lista vazia, Cancelar ou
+            ' tabela inserida).
         Catch ex As Exception
             MsgBox("Ocorrência de erro : " & ex.Message, MsgBoxStyle.Information, "Erro")
         End Try
+        frm_Inicial = Nothing
     End Sub
 
     ''' <summary>

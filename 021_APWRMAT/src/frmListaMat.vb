@@ -23,7 +23,7 @@ Public Class frmListaMat
         frm_Escolha = New frmEscolha
         ' The chooser gets the report table of whichever view was set last.
         frm_Escolha.DataTable_Report = mVar_DataTable_Report
-        frm_Escolha.ShowDialog()
+        frm_Escolha.Show(Me)
         frm_Escolha = Nothing
     End Sub
 

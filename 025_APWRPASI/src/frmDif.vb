@@ -78,6 +78,12 @@ Friend Class frmDif
         Me.Dispose(True)
     End Sub
 
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        frm_Imp = New frmImp
+        frm_Imp.ShowDialog()
+        frm_Imp = Nothing
+    End Sub
+
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
         Application_Library.CallHelp()
     End Sub

@@ -18,7 +18,7 @@ Friend Class frmImp
 
     Private Sub btnInsert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsert.Click
         Dim FileName As String = GALRAVAN_Library.GetAppInstall & FilePrint
-        Dim objPrint As Object
+        Dim objPrint As Object = New Library_ObviNix.LibraryFunction
 
         ' Passes the visible report, the hidden code box, the title and the layout path. The
         ' result is kept in a shared field that other forms can read.
@@ -61,7 +61,7 @@ ErrTrap:
         Dim NC_Aux As Double
         Dim Legenda As String
         Dim AeX As String
-        Dim Frm As Object
+        Dim Frm As Object = frm_Dif
         Dim resultado As String
         Dim ResultadoObtido As Object
         Dim Memor_Proj As String

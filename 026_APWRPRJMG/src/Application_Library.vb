@@ -45,7 +45,8 @@ Module Application_Library
 
     Public Function Galravan_GetCfg(ByVal sAppName As String, ByVal sKeyName As String, ByVal sFileName As String)
         Dim sSetting As String = Space(260)
-        Galravan_GetCfg = Mid(sSetting, 1, GetPrivateProfileString(sAppName, sKeyName, "", sSetting, Len(sSetting), sFileName))
+        Dim iLen As Integer = GetPrivateProfileString(sAppName, sKeyName, "", sSetting, Len(sSetting), sFileName)
+        Galravan_GetCfg = Mid(sSetting, 1, iLen)
     End Function
 
 End Module

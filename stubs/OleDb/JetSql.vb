@@ -1,5 +1,5 @@
 ' Part of the System.Data.OleDb stand-in: turns the Jet SQL that the code sends into SQLite SQL, only
-' where the two differ: "DELETE * FROM", IsNull(x), & concatenation, #date# literals, "text" literals,
+' where the two differ: "DELETE * FROM", IsNull(x), & and text + concatenation, #date# literals, "text" literals,
 ' Now()/Date(), AUTOINCREMENT/COUNTER columns, a bare table name as the command, and positional "?"
 ' or "@name" parameters (made @p1, @p2 … in the order they stand).
 Imports System.Globalization
@@ -54,6 +54,10 @@ Namespace System.Data.OleDb
                 ElseIf c = "&"c Then
                     o.Append("||")
                     i += 1
+                ElseIf c = "+"c AndAlso (LastChar(o) = "'"c OrElse (SkipSpaces(s, i + 1) < n AndAlso s(SkipSpaces(s, i + 1)) = "'"c)) Then
+                    ' Jet joins texts with +: a text literal on either side makes it a concatenation.
+                    o.Append("||")
+                    i += 1
                 ElseIf c = "("c Then
                     closers.Push(")")
                     o.Append(c)
@@ -106,6 +110,13 @@ Namespace System.Data.OleDb
 
         Private Function IsWordChar(ByVal c As Char) As Boolean
             Return Char.IsLetterOrDigit(c) OrElse c = "_"c
+        End Function
+
+        Private Function LastChar(ByVal o As StringBuilder) As Char
+            For k As Integer = o.Length - 1 To 0 Step -1
+                If Not Char.IsWhiteSpace(o(k)) Then Return o(k)
+            Next
+            Return " "c
         End Function
 
         Private Function SkipSpaces(ByVal s As String, ByVal i As Integer) As Integer

@@ -33,12 +33,11 @@ Friend Class Driver
                                Dim Open_ As Form() = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToArray()
                                If Open_.Length = 0 Then Exit Sub
                                Dim Top As Form = Open_.Last()
-                               If (Now - Started).TotalSeconds > 60 Then
-                                   Messages.Add("timeout: " & Top.Name) : Top.Close() : Exit Sub
+                               If (Now - Started).TotalSeconds > 30 Then
+                                   Messages.Add("timeout: " & Top.Name) : Top.Dispose() : Exit Sub
                                End If
                                If Steps.ContainsKey(Top.Name) AndAlso Steps(Top.Name).Count > 0 Then
                                    Dim Act As Action(Of Form) = Steps(Top.Name).Dequeue()
-                                   Console.WriteLine("STEP " & Top.Name)
                                    Pending = True
                                    ' Under Mono a modal form that disposes itself leaves the form below it disabled.
                                    If Not Top.Enabled Then Top.Enabled = True
@@ -62,9 +61,9 @@ Friend Class Driver
         Finally
             T.Stop()
             T.Dispose()
-            For Each M As String In Messages : Console.WriteLine("MSG " & M) : Next
         End Try
         If StepError IsNot Nothing Then Throw New InvalidOperationException("A step failed: " & StepError.Message, StepError)
+        If Messages.Any(Function(m) m.StartsWith("timeout")) Then Throw New TimeoutException(String.Join(" / ", Messages))
     End Sub
 
     ''' <summary>The control of that name anywhere on the form.</summary>
@@ -80,7 +79,6 @@ Friend Class Driver
             If TypeOf P Is TabPage Then DirectCast(P.Parent, TabControl).SelectedTab = DirectCast(P, TabPage)
             P = P.Parent
         End While
-        Console.WriteLine("CLICK " & Name & " vis=" & B.Visible & " en=" & B.Enabled & " sel=" & B.CanSelect)
         B.PerformClick()
     End Sub
 

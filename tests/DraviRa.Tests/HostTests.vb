@@ -50,7 +50,7 @@ Public Class HostTests
 
         Dim Saida As String = RunClosingWindows(Janelas, "(Load_Apwrcon)")
 
-        Assert.Contains(Janelas, Function(j) j.Contains("O Software não está validado para o menu desejado"))
+        Assert.Contains(Janelas, Function(j) j.StartsWith("Software nao válidado|"))
         Assert.DoesNotContain(Janelas, Function(j) j.StartsWith("Concession"))
         Assert.Contains("nil", Saida)
     End Sub

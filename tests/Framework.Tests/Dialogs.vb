@@ -8,9 +8,11 @@ Public Module Dialogs
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso Not titles.Contains(f.Text & "#" & f.GetHashCode()) Then
-                                       titles.Add(f.Text & "#" & f.GetHashCode())
-                                       If onModal IsNot Nothing Then onModal(f)
+                                   If f.Modal Then
+                                       If Not titles.Contains(f.Text & "#" & f.GetHashCode()) Then
+                                           titles.Add(f.Text & "#" & f.GetHashCode())
+                                           If onModal IsNot Nothing Then onModal(f)
+                                       End If
                                        f.Close()
                                    End If
                                Next

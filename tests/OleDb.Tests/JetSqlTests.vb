@@ -23,6 +23,14 @@ Public Class JetSqlTests
         ConnGalravan = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Folder & "\galravan.mdb")
         Conn.Open()
         ConnGalravan.Open()
+        ' The program's databases may hold rows of other runs: the tests start from the empty tables.
+        For Each C As OleDbConnection In {Conn, ConnGalravan}
+            Dim Tables As DataTable = Fill(New OleDbDataAdapter("SELECT name FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%'", C))
+            For Each T As DataRow In Tables.Rows
+                Exec(C, "DELETE FROM [" & T("name").ToString() & "]")
+            Next
+        Next
+        Exec(Conn, "DROP TABLE IF EXISTS APWRSPDA_HASTE")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -100,12 +108,17 @@ Public Class JetSqlTests
     End Sub
 
     <Fact>
-    Public Sub Ampersand_ConcatenatesTheStructureNameOfEachZone()
-        ' frmZonas lists the zones with their structure's name joined by & in the SQL.
+    Public Sub AmpersandAndTextPlus_JoinTextsButPlusStillAddsNumbers()
+        ' frmZonas joins the structure's name with &; frmPot joins the descriptions with + ''.
         Exec(Conn, "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT) Values (?, ?, ?)", 5, 1, "Bloco A")
         Exec(Conn, "Insert Into APWRSPDA_ZONA (ID_ESTRUT, ID_ZONA, DES_ZONA) Values (?, ?, ?)", 1, 1, "Z1")
         Dim Dt As DataTable = Fill(New OleDbDataAdapter("SELECT ('Estrut: ' & APWRSPDA_ESTRUT.DES_ESTRUT) AS DES_ESTRUT, APWRSPDA_ZONA.* FROM APWRSPDA_ZONA, APWRSPDA_ESTRUT WHERE APWRSPDA_ZONA.ID_ESTRUT = APWRSPDA_ESTRUT.ID_ESTRUT", Conn))
         Assert.Equal("Estrut: Bloco A", Dt.Rows(0)("DES_ESTRUT"))
+
+        Exec(Conn, "INSERT INTO AELEPOT (ID, QUANT,QDC,DESC_OBJ,POT,DESC_ILU,CLASSOBJ) VALUES (7,1,?,?, 100, ?, ?)", "QD1", "Tomada", " 2P+T", "0001")
+        Dim Pot As DataRow = Fill(New OleDbDataAdapter("SELECT Quant, (Desc_Obj + '' + Desc_Ilu) AS Desc_Obj, Pot, (Pot * Quant) AS Total, Circ, ClassObj, Qdc, Id, Desc_Ilu FROM AelePot WHERE ID = 7 ORDER BY DESC_OBJ ASC", Conn)).Rows(0)
+        Assert.Equal("Tomada 2P+T", Pot("Desc_Obj"))
+        Assert.Equal(101.0, CDbl(New OleDbCommand("SELECT Pot + Quant FROM AelePot WHERE ID = 7", Conn).ExecuteScalar()))
     End Sub
 
     <Fact>

@@ -8,13 +8,15 @@ Public Class CfgIniTests
 
     <Fact>
     Public Sub Ok_StoresTheDrawingDefaultsInTheProjectCfg()
-        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "projeto.cfg")
-        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
+        Dim Pasta As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        Dim Guardados As Dictionary(Of String, String) = Guardar(Pasta, "dratevio.cfg", "projeto.cfg")
         Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "990", "0 Concessionária de teste", "N")
         Banco.Exec("Insert Into TPADRAO (TENS) Values (?)", 990.0)
         Banco.Exec("Insert Into AELEESQ (CODESQ, ESQDES) Values (?, ?)", "990", "0 Sistema de teste")
         Try
-            Dim PlugIn As Reflection.Assembly = Reflection.Assembly.LoadFrom(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DraviRa.dll"))
+            ' No current project: the dialog writes the projeto.cfg of the program folder.
+            WritePrivateProfileString("AppData", "AENGEPROJ", "", Pasta & "Dratevio.cfg")
+            Dim PlugIn As Reflection.Assembly = Reflection.Assembly.LoadFrom(Pasta & "DraviRa.dll")
             Dim CfgIni As Type = PlugIn.GetType("DraviRa.frmCfgIni", True)
             Using d As New Dialogs(Function(f)
                                        If f.GetType() IsNot CfgIni Then Return True
@@ -29,16 +31,37 @@ Public Class CfgIniTests
                 PlugIn.GetType("DraviRa.Component_Library", True).GetMethod("ValidateConnection").Invoke(Nothing, {"all"})
                 CType(Activator.CreateInstance(CfgIni), Form).ShowDialog()
             End Using
-            Dim Gravado As String = IO.File.ReadAllText(Projeto)
-            Assert.Contains("CONCESSIONARIA=990", Gravado)
-            Assert.Contains("TENSAO=990", Gravado)
-            Assert.Contains("SISTEMA=990", Gravado)
+            Assert.Equal("990", Ler("CONCESSIONARIA", Pasta & "projeto.cfg"))
+            Assert.Equal("990", Ler("TENSAO", Pasta & "projeto.cfg"))
+            Assert.Equal("990", Ler("SISTEMA", Pasta & "projeto.cfg"))
         Finally
-            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
+            For Each Arquivo In Guardados
+                If Arquivo.Value Is Nothing Then IO.File.Delete(Arquivo.Key) Else IO.File.WriteAllText(Arquivo.Key, Arquivo.Value)
+            Next
             Banco.Exec("Delete From AeleCebr Where CodCons = ?", "990")
             Banco.Exec("Delete From TPADRAO Where TENS = ?", 990.0)
             Banco.Exec("Delete From AELEESQ Where CODESQ = ?", "990")
         End Try
     End Sub
+
+    Private Shared Function Ler(Chave As String, Arquivo As String) As String
+        Dim Valor As String = Space(260)
+        Dim Tamanho As Integer = GetPrivateProfileString("DIMENSIONAMENTO", Chave, "", Valor, 260, Arquivo)
+        Return Left(Valor, Tamanho)
+    End Function
+
+    ''' <summary>The contents of the program folder's files of these names (any case), Nothing when absent.</summary>
+    Private Shared Function Guardar(Pasta As String, ParamArray Nomes() As String) As Dictionary(Of String, String)
+        Dim Guardados As New Dictionary(Of String, String)
+        For Each Nome As String In Nomes
+            Dim Existente As String = IO.Directory.GetFiles(Pasta.TrimEnd("\"c)).FirstOrDefault(Function(x) IO.Path.GetFileName(x).ToLower() = Nome)
+            If Existente Is Nothing Then
+                Guardados(IO.Path.Combine(Pasta.TrimEnd("\"c), Nome)) = Nothing
+            Else
+                Guardados(Existente) = IO.File.ReadAllText(Existente)
+            End If
+        Next
+        Return Guardados
+    End Function
 
 End Class

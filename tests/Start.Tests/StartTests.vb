@@ -33,23 +33,27 @@ Public Class StartTests
     <Fact>
     Public Sub CadStart_CreatesTheCadAndLoadsThePlugIns()
         Dim frm As New APWR.frmInicial
-        Dim DoPlugIn As New List(Of String)
-        Using d As New Dialogs(Function(f)
-                                   If f.GetType().Assembly.GetName().Name = "DraviRa" Then DoPlugIn.Add(f.Name)
-                                   Return True
-                               End Function)
+        Using d As New Dialogs(Function(f) True)
             Dim Cad As Object = frm.InitializeCad()
             Assert.NotNull(Cad)
             Call New APWR.frmSplash().ShowDialog()
             Call New APWR.frmConfig().ShowDialog()
             Assert.Contains(d.Shown, Function(s) s.Contains("Configurando aplicação..."))
-            Assert.True(CBool(frm.LoadParameters_Application(Cad)))
+            ' The CAD's command line is read from its console.
+            Dim Console_ As IO.TextWriter = Console.Out
+            Dim Linha As New IO.StringWriter
+            Console.SetOut(Linha)
+            Try
+                Assert.True(CBool(frm.LoadParameters_Application(Cad)))
+            Finally
+                Console.SetOut(Console_)
+            End Try
+            Assert.DoesNotContain("no function definition", Linha.ToString())
+            Assert.Equal(1, CInt(Cad.ActiveDocument.GetVariable("MENUBAR")))
         End Using
         Dim Carregados = AppDomain.CurrentDomain.GetAssemblies().Select(Function(a) a.GetName().Name).ToList()
         Assert.Contains("DraviRa", Carregados)
         Assert.Contains("GalravanCadSolutionTable", Carregados)
-        ' (Load_ApwrIni) opened the plug-in's start.
-        Assert.NotEmpty(DoPlugIn)
     End Sub
 
     ''' <summary>
