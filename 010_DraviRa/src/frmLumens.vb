@@ -200,6 +200,7 @@ Public Class frmLumens
 
                     .BodyText = ""
                     .Dt_Source = DtSource
+                    .TableReport = "DtApwrLumens"
                     .TypeReport = My.Settings.TypeReport
                     .FillReport_DataSource(My.Settings.RptName_MLumens)
 

@@ -6,6 +6,15 @@ Imports Xunit
 ''' </summary>
 Public Class TelTests
 
+    ''' <summary>
+    ''' A modal form that disposes itself (as Ok/Sair do here) ends its ShowDialog on Windows; under
+    ''' Mono the loop waits for a quit message, so the test posts it.
+    ''' </summary>
+    Friend Shared Sub EndDisposedDialog(ByVal f As Form)
+        If Not f.IsDisposed Then Exit Sub
+        GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostQuitMessage", Reflection.BindingFlags.Static Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(Nothing, {0})
+    End Sub
+
     Private Shared Sub NewProject()
         OpenProject(5, "P1", "D1")
         IO.Directory.CreateDirectory(IO.Path.Combine(AppFolder(), "APWR"))
@@ -62,7 +71,10 @@ Public Class TelTests
                       Shown = String.Join(",", {"Text1", "Text2", "Text3", "Text4"}.Select(Function(n) Driver.Ctl(Of TextBox)(f, n).Text))
                       Driver.Click(f, "btnCalcular")
                   End Sub,
-                  Sub(f) Driver.Click(f, "btnOk"))
+                  Sub(f)
+                      Driver.Click(f, "btnOk")
+                      EndDisposedDialog(f)
+                  End Sub)
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRTELA.CDialogApto().DoModal())
 

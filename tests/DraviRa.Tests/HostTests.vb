@@ -37,6 +37,18 @@ Public Class HostTests
         End Try
     End Function
 
+    ''' <summary>Runs SQL on the program's APower database.</summary>
+    Private Shared Sub Banco(ParamArray Sqls() As String)
+        Using Conn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.Combine(Pasta, "APower.mdb"))
+            Conn.Open()
+            For Each Sql As String In Sqls
+                Using Cmd As New OleDbCommand(Sql, Conn)
+                    Cmd.ExecuteNonQuery()
+                End Using
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ReturnPath_Install_GivesTheProgramFolder()
         Dim Saida As String = Host.Run("(ReturnPath_Install)")
@@ -70,18 +82,13 @@ Public Class HostTests
     Public Sub ReturnData_GalravanDt_WritesTheSymbolsOfTheCodeToTheExchangeFile()
         Dim Arquivo As String = Path.Combine(Pasta, "GalravanDt.dll")
         If File.Exists(Arquivo) Then File.Delete(Arquivo)
-        Using Conn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.Combine(Pasta, "APower.mdb"))
-            Conn.Open()
-            For Each Sql As String In {"DELETE FROM AeleBase WHERE CodEle = '990001'", "DELETE FROM AeleClas WHERE CodClas = '9901'",
-                                       "INSERT INTO AeleClas (CodClas, ClasDes) VALUES ('9901', 'Tomada teste')",
-                                       "INSERT INTO AeleBase (CodEle, CodClas, EleLeg, EleNome) VALUES ('990001', '9901', 'TUG 100VA', 'TOM01')"}
-                Using Cmd As New OleDbCommand(Sql, Conn)
-                    Cmd.ExecuteNonQuery()
-                End Using
-            Next
-        End Using
-
-        Host.Run("(ReturnData_GalravanDt ""990001"")")
+        Banco("INSERT INTO AeleClas (CodClas, ClasDes) VALUES ('9901', 'Tomada teste')",
+              "INSERT INTO AeleBase (CodEle, CodClas, EleLeg, EleNome) VALUES ('990001', '9901', 'TUG 100VA', 'TOM01')")
+        Try
+            Host.Run("(ReturnData_GalravanDt ""990001"")")
+        Finally
+            Banco("DELETE FROM AeleBase WHERE CodEle = '990001'", "DELETE FROM AeleClas WHERE CodClas = '9901'")
+        End Try
 
         Dim Linhas As String() = File.ReadAllLines(Arquivo, System.Text.Encoding.Default)
         Assert.Equal("CODSYMB||CLASSE|DESCR|??????|DWGFILE", Linhas(0))

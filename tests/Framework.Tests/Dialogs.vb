@@ -5,12 +5,14 @@ Public Module Dialogs
 
     Public Function CloseModals(ByVal action As Action, Optional ByVal onModal As Action(Of Form) = Nothing) As List(Of String)
         Dim titles As New List(Of String)
+        Dim seen As New List(Of Form)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If f.Modal Then
                                        If Not titles.Contains(f.Text & "#" & f.GetHashCode()) Then
                                            titles.Add(f.Text & "#" & f.GetHashCode())
+                                           seen.Add(f)
                                            If onModal IsNot Nothing Then onModal(f)
                                        End If
                                        f.Close()
@@ -23,6 +25,9 @@ Public Module Dialogs
         Finally
             t.Stop()
             t.Dispose()
+            For Each f As Form In seen
+                f.Dispose()
+            Next
         End Try
         Return titles.Select(Function(x) x.Substring(0, x.LastIndexOf("#"))).ToList()
     End Function

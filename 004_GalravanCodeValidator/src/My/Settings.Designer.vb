@@ -43,7 +43,7 @@ Namespace My
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
          Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("http://www.vendor.example/autorizacao2010/WSGalravanValidation.asmx")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:18017/autorizacao2010/WSGalravanValidation.asmx")>  _
         Public ReadOnly Property Galravan_CodeValidator_WSGalravanValidation_Service1() As String
             Get
                 Return CType(Me("Galravan_CodeValidator_WSGalravanValidation_Service1"),String)
