@@ -38,6 +38,16 @@ Namespace Global.Galravan.Library.Log
             End If
         End Sub
 
+        ''' <summary>Forma usada pelo dimensionamento: sem o indicador de mensagem e com o codigo da biblioteca.</summary>
+        Public Sub CreateErrorGalravan(ByVal ErrorObject As Object, ByVal Message As String, ByVal NameApplication As String,
+                                       ByVal NameOwner As String, ByVal NameClass As String, ByVal CodeError As String,
+                                       ByVal CodeLibrary As String, Optional ByVal SendMail As Boolean = False,
+                                       Optional ByVal FileAttach As String = "", Optional ByVal EmailSupport As String = "",
+                                       Optional ByVal Connection As Object = Nothing)
+            CreateErrorGalravan(ErrorObject, Message, False, NameApplication, NameOwner, NameClass, CodeError & " " & CodeLibrary,
+                                SendMail, FileAttach, EmailSupport, Connection)
+        End Sub
+
     End Class
 
 End Namespace

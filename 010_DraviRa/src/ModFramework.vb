@@ -401,7 +401,7 @@ Module ModFramework
         Dim num2 As String
         Dim Potencia As String
         Dim i As Int16
-        Dim F As String
+        Dim F As Boolean
         Dim nTam As Int16
         Dim Valor As String
         num1 = ""

@@ -94,4 +94,12 @@ Public Class frmCriterios
 
         Return True
     End Function
+
+    Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
+        If SaveCriterios() Then Me.Close()
+    End Sub
+
+    Private Sub cmdCancelar_Click(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+        Me.Close()
+    End Sub
 End Class

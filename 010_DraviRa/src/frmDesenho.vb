@@ -4,7 +4,7 @@ Friend Class frmDesenho
     ''' and title to display.
     ''' </summary>
     Public IDDraw As String
-    Private Sub CommandButton1_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CommandButton1_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandButton1.Click
         Me.Close()
     End Sub
     Private Sub frmDesenho_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

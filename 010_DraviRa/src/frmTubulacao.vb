@@ -61,6 +61,17 @@ Public Class frmTubulacao
         Dispose()
     End Sub
 
+    Private Sub Configuracoes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Configuracoes.Click
+        pnlConfig.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Confirms: the values are written when the form is disposed.
+    ''' </summary>
+    Private Sub Button15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button15.Click
+        Dispose()
+    End Sub
+
     Private Sub frmTubulacao_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
         Dim NameFileCfg As String
 

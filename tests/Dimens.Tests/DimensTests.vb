@@ -46,17 +46,8 @@ Public Class DimensTests
         Return Dr
     End Function
 
-    ''' <summary>
-    ''' QD1: circuits 1 (2540 VA, 20 m), 2 (1270 VA) and 3 (1000 VA), phase-neutral 127 V, PVC copper,
-    ''' method T1; QD2 (one 900 VA circuit) is grouped into QD1.
-    ''' Circuit 1: Ip = 2540/127 = 20 A, F1 = F2 = F3 = 1, so 2.5 mm² (24 A) by capacity; its drop
-    ''' 2·(1/56)·20·20/2.5/127 = 4.50% exceeds 4%, 4 mm² gives 2.81%: 4 mm², "Queda de tensão";
-    ''' breaker In = 20 A (first of 16/20/25 not below 20 A); neutral 4, earth 4 (≤ 16: same).
-    ''' Balancing, largest first: 2540 → A ("AB"), 1270 → B ("BC"), 1000 → C ("CA"); QD2's 900 → A.
-    ''' QD1 sum: 2540 + 1270 + 1000 + 900 = 5710 VA, phase A 2540 + 900 = 3440, B 1270, C 1000.
-    ''' </summary>
-    <Fact>
-    Public Sub FrmDimensIni_SizesCircuits_BalancesPhases_AndSumsGroupedPanels()
+    ''' <summary>The project 913 of the test below, with its catalogue rows.</summary>
+    Private Shared Sub Semeia()
         For Each Tabela As String In {"AeleCir Where Id = 913", "AeleSoma Where Id = 913", "AELEESQ Where CODESQ = 'T13'", "AELEMAN Where CODMAN = '913'",
                                       "AELEBASE Where CODELE Like '913%'", "AELEPVAL Where CODELE Like '913%'", "AELECAP Where CAPMAN = 'T1'", "AeleDp Where DpCod = '913101'"}
             Exec("Delete From " & Tabela)
@@ -78,19 +69,35 @@ Public Class DimensTests
             Exec("Insert Into AeleCir (ID, CIRQDC, CIRCOD, CIRPOTW, CIRPOTVA, CIRTEN, CIRLEN, CIRCOND, CIRESQ, CIRESQTIPO, CIRINTER, CIRMANCOD) " &
                  "Values (913, ?, ?, ?, ?, 127, ?, ?, 'T13', '1', '913101', '913')", C(0), C(1), C(2), C(2), C(3), If(C(1) = "SOMA", "", "913001"))
         Next
+    End Sub
+
+    ''' <summary>Closes the modal windows (the sizing screen, message boxes) once they wait.</summary>
+    Private Shared Sub Fechar(ByVal s As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Visible AndAlso f.Modal Then f.Close()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' QD1: circuits 1 (2540 VA, 20 m), 2 (1270 VA) and 3 (1000 VA), phase-neutral 127 V, PVC copper,
+    ''' method T1; QD2 (one 900 VA circuit) is grouped into QD1.
+    ''' Circuit 1: Ip = 2540/127 = 20 A, F1 = F2 = F3 = 1, so 2.5 mm² (24 A) by capacity; its drop
+    ''' 2·(1/56)·20·20/2.5/127 = 4.50% exceeds 4%, 4 mm² gives 2.81%: 4 mm², "Queda de tensão";
+    ''' breaker In = 20 A (first of 16/20/25 not below 20 A); neutral 4, earth 4 (≤ 16: same).
+    ''' Balancing, largest first: 2540 → A ("AB"), 1270 → B ("BC"), 1000 → C ("CA"); QD2's 900 → A.
+    ''' QD1 sum: 2540 + 1270 + 1000 + 900 = 5710 VA, phase A 2540 + 900 = 3440, B 1270, C 1000.
+    ''' </summary>
+    <Fact>
+    Public Sub FrmDimensIni_SizesCircuits_BalancesPhases_AndSumsGroupedPanels()
+        Semeia()
         Id_Tactual = Projeto
 
-        Dim Fechar As EventHandler = Sub(s, e)
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                             If f.Visible AndAlso f.Modal Then f.Close()
-                                         Next
-                                     End Sub
-        AddHandler Application.Idle, Fechar
+        AddHandler Application.Idle, AddressOf Fechar
         Try
             Frm_DimensIni = New frmDimensIni
-            Frm_DimensIni.ShowDialog()
+            Frm_DimensIni.Show()
         Finally
-            RemoveHandler Application.Idle, Fechar
+            RemoveHandler Application.Idle, AddressOf Fechar
             Frm_DimensIni = Nothing
         End Try
 

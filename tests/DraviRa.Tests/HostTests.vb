@@ -17,7 +17,7 @@ Public Class HostTests
         Host.NetLoad(Path.Combine(Pasta, "DraviRa.dll"))
     End Sub
 
-    ''' <summary>Runs the lines while every window that opens is read and closed by Escape.</summary>
+    ''' <summary>Runs the lines while every modal window that opens is read (title and texts) and cancelled.</summary>
     Private Shared Function RunClosingWindows(ByVal Titulos As List(Of String), ParamArray lines() As String) As String
         Dim AoOcioso As EventHandler =
             Sub(s, e)
@@ -65,6 +65,51 @@ Public Class HostTests
         Assert.Contains(Janelas, Function(j) j.StartsWith("Software nao válidado|"))
         Assert.DoesNotContain(Janelas, Function(j) j.StartsWith("Concession"))
         Assert.Contains("nil", Saida)
+    End Sub
+
+    <Fact>
+    Public Sub Load_ApwrPrjMg_OpensTheProjectManagerUpToItsDoModalReturn()
+        Dim Janelas As New List(Of String)
+
+        Dim Saida As String = RunClosingWindows(Janelas, "(Load_ApwrPrjMg)")
+
+        Assert.Equal(1, Janelas.Count)
+        Assert.Contains("nil", Saida)
+    End Sub
+
+    <Fact>
+    Public Sub EstiloTexto_OpensTheTextStyleForm()
+        Dim Janelas As New List(Of String)
+
+        RunClosingWindows(Janelas, "EstiloTexto")
+
+        Assert.Equal(1, Janelas.Count)
+    End Sub
+
+    <Fact>
+    Public Sub IniciarAutoPOWER_StopsBehindTheLicenceCheck()
+        Dim Janelas As New List(Of String)
+
+        Dim Saida As String = RunClosingWindows(Janelas, "IniciarAutoPOWER")
+
+        ' With no licence registered the serial-number dialog is shown; closed, the load stops
+        ' before the framework table is NETLOADed.
+        Assert.Contains(Janelas, Function(j) j.StartsWith("Cadastro de número de série"))
+        Assert.DoesNotContain("NETLOAD", Saida)
+    End Sub
+
+    <Fact>
+    Public Sub CircuitoAuto_CreateTree_WalksEveryConduitOfTheCircuitOnce()
+        ' Panel Q1 feeds conduits A1 and A2; the object at the end of A2 feeds A3. Each call
+        ' reports the object reached and returns the next pending branch (from, conduit, key).
+        Dim Saida As String = Host.Run(
+            "(CircuitoAuto_CreateTree ""0"" ""Q1"" ""C1"" ""T"" ""N|"" ""A1|C1"" ""A2|C1"")",
+            "(CircuitoAuto_CreateTree ""2"" ""L2"" ""C1"" ""N"" ""N|"" ""A3|C1"")",
+            "(CircuitoAuto_CreateTree ""2.1"" ""L3"" ""C1"" ""N"" ""N|"")",
+            "(CircuitoAuto_CreateTree ""1"" ""L1"" ""C1"" ""N"" ""N|"")")
+
+        Dim Ramos As String() = Saida.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) l.StartsWith("(")).ToArray()
+        Assert.Equal({"(""Q1"" ""A2"" ""2"")", "(""L2"" ""A3"" ""2.1"")", "(""Q1"" ""A1"" ""1"")", "(""F"" ""F"" ""F"")"}, Ramos)
     End Sub
 
     <Fact>

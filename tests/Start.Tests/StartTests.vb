@@ -11,18 +11,26 @@ Public Class StartTests
     ''' </summary>
     <Fact>
     Public Sub Start_PassesItsChecksAndStopsAtTheLicence()
-        Dim frm As New APWR.frmInicial
-        Assert.True(CBool(frm.SetPermission()))
-        Assert.False(CBool(frm.ValidateProvider()))
+        Dim Ini As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "IniApp.ini")
+        Dim Antes As String = IO.File.ReadAllText(Ini)
+        Try
+            ' The user set up by 009.
+            WritePrivateProfileString("Configuration", "UserCurrent", Environment.UserName, Ini)
+            Dim frm As New APWR.frmInicial
+            Assert.True(CBool(frm.SetPermission()))
+            Assert.False(CBool(frm.ValidateProvider()))
 
-        Dim Liberado As Boolean
-        Using d As New Dialogs(Function(f) True)
-            With New Library_ObviNix.LibraryValidation
-                Liberado = .EX_SN() OrElse .CF_SN()
-            End With
-            Assert.False(Liberado)
-            Assert.Contains(d.Shown, Function(s) s.StartsWith("Cadastro de número de série"))
-        End Using
+            Dim Liberado As Boolean
+            Using d As New Dialogs(Function(f) True)
+                With New Library_ObviNix.LibraryValidation
+                    Liberado = .EX_SN() OrElse .CF_SN()
+                End With
+                Assert.False(Liberado)
+                Assert.Contains(d.Shown, Function(s) s.StartsWith("Cadastro de número de série"))
+            End Using
+        Finally
+            IO.File.WriteAllText(Ini, Antes)
+        End Try
     End Sub
 
     ''' <summary>

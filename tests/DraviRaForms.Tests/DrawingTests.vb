@@ -1,0 +1,65 @@
+Imports System.IO
+Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
+Imports AutoCADHost
+Imports Xunit
+
+''' <summary>
+''' Forms that work on the open drawing, opened by their commands through the CAD host.
+''' </summary>
+Public Class DrawingTests
+
+    Shared Sub New()
+        Host.NetLoad(Path.Combine(AppFolder(), "DraviRa.dll"))
+    End Sub
+
+    ''' <summary>A block of the symbol code, carrying the program's extended data; returns its handle.</summary>
+    Private Shared Function InsertSymbol(ByVal CodClas As String, ByVal CodEle As String) As String
+        Dim Db As Database = Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            Dim Def As New BlockTableRecord With {.Name = "S" & CodEle}
+            Bt.Add(Def)
+            Tr.AddNewlyCreatedDBObject(Def, True)
+            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, OpenMode.ForWrite)
+            If Not Rat.Has("APWR") Then
+                Dim App As New RegAppTableRecord With {.Name = "APWR"}
+                Rat.Add(App)
+                Tr.AddNewlyCreatedDBObject(App, True)
+            End If
+            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId)
+            Ms.AppendEntity(Br)
+            Tr.AddNewlyCreatedDBObject(Br, True)
+            Br.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, CodClas), New TypedValue(1000, CodEle))
+            Tr.Commit()
+            Return Br.Handle.ToString()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub AlteraEscala_SetsTheScaleTypeOfTheSymbolsPicked()
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('990101', '990102')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleNome, EleEsc) Values ('990101', '9901', 'TOM01', 'Real')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleNome, EleEsc) Values ('990102', '9901', 'TOM02', 'Real')")
+        Dim Handle As String = InsertSymbol("9901", "990101")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmTipoEscala",
+                  Sub(f) Driver.Click(f, "btnSelect"),
+                  Sub(f)
+                      Driver.Ctl(Of ListBox)(f, "lstSymbol").SelectedIndex = 0
+                      Driver.Ctl(Of ComboBox)(f, "cboTypeEsc").Text = "PAPEL"
+                      Driver.Click(f, "btnUpdate")
+                  End Sub,
+                  Sub(f) f.Close())
+        Dialog.Run(Sub() Host.Run("AlteraEscala", Handle))
+
+        Dim Base As DataTable = Query("APOWER", "Select CodEle, EleEsc From AeleBase Where CodEle In ('990101', '990102') Order By CodEle")
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('990101', '990102')")
+        Assert.Equal("PAPEL", Base.Rows(0)("EleEsc"))
+        Assert.Equal("Real", Base.Rows(1)("EleEsc"))
+    End Sub
+
+End Class

@@ -1,0 +1,39 @@
+Imports Xunit
+
+''' <summary>
+''' Photovoltaic registers, opened as their Lisp functions open them once past the menu's licence
+''' check.
+''' </summary>
+Public Class FotoVoltaicoTests
+
+    <Fact>
+    Public Sub MediaKwh_SavesTheMonthlyConsumptionOfTheSystemChosen()
+        OpenProject(44, "P1", "D1")
+        PluginReadsProject()
+        Reset("APOWER", "APWRFOTOV_SIST", "APWRFOTOV_MEDCONS")
+        Exec("APOWER", "Insert Into APWRFOTOV_SIST (ID, ID_SIST, DES_SIST) Values (44, 7, 'Residência')")
+
+        Dim Dialog As New Driver
+        Dialog.On("frm_FotoV_MediaKwh",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cboSistema").SelectedIndex = 0
+                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridConsumo")
+                      Grid.Rows(0).Cells(1).Value = 350
+                      Grid.Rows(11).Cells(1).Value = 410.5
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) f.Close())
+        Dialog.Run(Sub()
+                       Dim Form As New DraviRa.frm_FotoV_MediaKwh With {.ID_SIST = 0}
+                       Form.ShowDialog()
+                   End Sub)
+
+        Dim MedCons As DataTable = Query("APOWER", "Select * From APWRFOTOV_MEDCONS Order By ID_MEDCONS")
+        Assert.Equal(12, MedCons.Rows.Count)
+        Assert.All(MedCons.Rows.Cast(Of DataRow)(), Sub(r) Assert.Equal(7, CInt(r("ID_FTV_SISTEMA"))))
+        Assert.Equal(350.0, CDbl(MedCons.Select("DES_MES = 'JAN'")(0)("NUM_CONSUMO")))
+        Assert.Equal(410.5, CDbl(MedCons.Select("DES_MES = 'DEZ'")(0)("NUM_CONSUMO")))
+        Assert.Equal(0.0, CDbl(MedCons.Select("DES_MES = 'JUN'")(0)("NUM_CONSUMO")))
+    End Sub
+
+End Class

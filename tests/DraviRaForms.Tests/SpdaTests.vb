@@ -1,0 +1,74 @@
+Imports Xunit
+
+''' <summary>
+''' SPDA: the memorial of a structure as the plug-in opens it (CDialogApwrSpda.CallForm_Memorial,
+''' behind the menu's licence check) and, from it, the air-termination sizing (frmParaRaio).
+''' </summary>
+Public Class SpdaTests
+
+    <Fact>
+    Public Sub Planos_SavesTheStructureEnteredInTheForm()
+        OpenProject(42, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTADJ", "APWRSPDA_B2")
+        Exec("APOWER", "Insert Into APWRSPDA_B2 (ID_B2, DES_B2, NUM_B2, DES_CLASSE) Values (1, 'Estrutura protegida por SPDA', 0.1, 'II')")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmPlanos",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txt_DES_ESTRUT").Text = "Bloco A"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPR").Text = "30"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_LARG").Text = "12"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_ALT").Text = "9"
+                      Driver.Ctl(Of TextBox)(f, "txt_ID_DENDES").Text = "4"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_CD").Text = "1"
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnSave"),
+                  Sub(f) f.Close())
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Estrutura(New ArrayList))
+
+        Dim Estrut As DataTable = Query("APOWER", "Select * From APWRSPDA_ESTRUT")
+        Assert.Equal(1, Estrut.Rows.Count)
+        Assert.Equal("Bloco A", Estrut.Rows(0)("DES_ESTRUT"))
+        Assert.Equal(42, CInt(Estrut.Rows(0)("ID")))
+        Assert.Equal(9.0, CDbl(Estrut.Rows(0)("NUM_ALT")))
+        Assert.Equal(4.0, CDbl(Estrut.Rows(0)("ID_DENDES")))
+        Assert.Equal("II", Estrut.Rows(0)("DES_NIVELPROT"))
+        Assert.False(IsDBNull(Estrut.Rows(0)("ID_ESTRUT")))
+    End Sub
+
+    <Fact>
+    Public Sub ParaRaio_FromTheMemorial_SizesByFranklinAndSavesTheCalculation()
+        OpenProject(41, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTCALC", "APARNIVEL", "APARCAPT", "APWRSPDA_ZONA")
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT, NUM_COMPR, NUM_LARG, NUM_ALT) Values (?, ?, ?, ?, ?, ?)", 41, 5, "Galpão", 40, 10, 6)
+        Exec("APOWER", "Insert Into APARNIVEL (NIVEL) Values ('I')")
+        Exec("APOWER", "Insert Into APARNIVEL (NIVEL) Values ('II')")
+        Exec("APOWER", "Insert Into APARCAPT (NIVEL, HMIN, HMAX, ANGULO, OBS) Values ('II', 0, 20, 45, '')")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmMemorial", Sub(f) Driver.Click(f, "btnSpda"), Sub(f) f.Close())
+        Dialog.On("frmParaRaio",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "txtTPlano").SelectedIndex = 7
+                      Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "11"
+                      Driver.Ctl(Of ComboBox)(f, "cboNivel").Text = "II"
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnCalculate"),
+                  Sub(f) Driver.Click(f, "CommandButton2"),
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Memorial())
+
+        Dim Calc As DataTable = Query("APOWER", "Select * From APWRSPDA_ESTRUTCALC")
+        Assert.Equal(1, Calc.Rows.Count)
+        Assert.Equal(5, CInt(Calc.Rows(0)("ID_ESTRUT")))
+        Assert.Equal(41, CInt(Calc.Rows(0)("ID")))
+        Assert.Equal(11.0, CDbl(Calc.Rows(0)("CAP1")))
+        Assert.Equal("45", Calc.Rows(0)("ANGULO").ToString)
+        ' 11 m terminal on a 6 m roof at 45°: 5 m of protective radius.
+        Assert.Equal(5.0, CDbl(Calc.Rows(0)("RCAP1")))
+        Assert.Equal(7, CInt(Calc.Rows(0)("INDEX_PLANO")))
+    End Sub
+
+End Class
