@@ -9,11 +9,6 @@ Imports Galravan.Library.Component.Visual
 Imports System.Data.OleDb
 
 Public Class CDialogApwrSpda
-    ''' <summary>
-    ''' The alias is the decorated name exported by acad.exe; it must match exactly, or the call
-    ''' throws EntryPointNotFoundException.
-    ''' </summary>
-    Private Declare Auto Function acedHatchPalletteDialog Lib "acad.exe" Alias "?acedHatchPalletteDialog@@YA_NPEB_W_NAEAPEA_W@Z" (ByRef currentPattern As String, ByVal showcustom As Boolean, ByRef newpattern As IntPtr) As Boolean
 
     Public Function ShowHatchDialog()
         Dim ReturnToDialog As Boolean

@@ -61,7 +61,6 @@ Partial Public Class LibraryVBA
 
 #Region "Autocad method"
 
-    Declare Function acedSetColorDialog Lib "acad.exe" Alias "acedSetColorDialog" (ByVal color As Long, ByVal bAllowMetaColor As Boolean, ByVal nCurLayerColor As Long) As Boolean
 
 #End Region
 

@@ -22,7 +22,8 @@ Module APPLICATION_Library
 
     Public Function Galravan_GetCfg(ByVal sAppName As String, ByVal sKeyName As String, ByVal sFileName As String)
         Dim sAux As String = Space(260)
-        Galravan_GetCfg = Mid(sAux, 1, GetPrivateProfileString(sAppName, sKeyName, "", sAux, Len(sAux), sFileName))
+        Dim iLen As Integer = GetPrivateProfileString(sAppName, sKeyName, "", sAux, Len(sAux), sFileName)
+        Galravan_GetCfg = Mid(sAux, 1, iLen)
     End Function
 
     Public Function OpenConn()

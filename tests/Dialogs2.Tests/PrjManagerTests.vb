@@ -28,7 +28,12 @@ Public Class PrjManagerTests
     Private Shared Sub DeleteDrawing(ByVal f As Form, ByVal NodePath As String)
         Dim Tree As TreeView = Driver.Ctl(Of TreeView)(f, "trvProjeto")
         If Tree.Nodes.Count = 0 Then
-            f.BeginInvoke(Sub() DeleteDrawing(f, NodePath))
+            Dim Later As New Timer With {.Interval = 100}
+            AddHandler Later.Tick, Sub()
+                                       Later.Dispose()
+                                       DeleteDrawing(f, NodePath)
+                                   End Sub
+            Later.Start()
             Exit Sub
         End If
         Dim Node As TreeNode = Nothing

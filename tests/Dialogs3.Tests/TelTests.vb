@@ -44,6 +44,7 @@ Public Class TelTests
                   End Sub)
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRTELE.CDialogEdificacao().DoModal())
+        Console.WriteLine("DBG " & String.Join(" | ", Dialog.Messages))
 
         Assert.Equal(1, Result)
         Assert.Equal("84", Total)
@@ -89,11 +90,13 @@ Public Class TelTests
                   Sub(f)
                       Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridTrechos")
                       Grid.Rows(0).Cells(2).Value = "30"
+                      f.BindingContext(Grid.DataSource).EndCurrentEdit()
                       Driver.Click(f, "cmdCalcular")
                   End Sub,
                   Sub(f) Driver.Click(f, "cmdOk"))
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRTELI.CDialogInt().DoModal())
+        Console.WriteLine("DBG " & String.Join(" | ", Dialog.Messages))
 
         Assert.Equal(1, Result)
         Dim Row As DataRow = Query("APOWER", "Select NROCD, DIMCD, CABODES, NROPARES From ATELTRECHOINTER Where ID = 5 And TRECHO = 'T1'").Rows.Cast(Of DataRow).Single()
