@@ -88,8 +88,22 @@ End Class
 
 Partial Public Class LibraryCad
 
+    ''' <summary>
+    ''' Informação do grupo GroupCod (nome no dicionário de grupos) que carrega XData de AppName;
+    ''' TypeInfo "handle" dá o handle do grupo. Vazio quando o grupo não existe ou não tem o XData.
+    ''' </summary>
     Public Function ACAD_GetInfoGroup(ByVal GroupCod As String, ByVal TypeInfo As String, ByVal AppName As String) As String
-        Throw New NotImplementedException()
+        Dim db As Database = Core.Application.DocumentManager.MdiActiveDocument.Database
+        Using tr As Transaction = db.TransactionManager.StartTransaction
+            Dim GroupDict As DBDictionary = tr.GetObject(db.GroupDictionaryId, OpenMode.ForRead)
+            If Not GroupDict.Contains(GroupCod) Then Return ""
+            Dim Gr As Group = tr.GetObject(GroupDict.GetAt(GroupCod), OpenMode.ForRead)
+            If Gr.GetXDataForApplication(AppName) Is Nothing Then Return ""
+            Select Case LCase(TypeInfo)
+                Case "handle" : Return Gr.Handle.ToString
+            End Select
+            Return ""
+        End Using
     End Function
 
 End Class

@@ -104,8 +104,31 @@ Public Class LibraryRegister
         Return ExistTables("APWRFOTOV_PLACASINST")
     End Function
 
+    ''' <summary>
+    ''' Cadastra no projeto corrente (GalravanDes) os desenhos da pasta do projeto que ainda não
+    ''' estão cadastrados. ShowMessage avisa quantos foram incluídos.
+    ''' </summary>
     Public Function AppendAllFilesDB_Project(ByVal ShowMessage As Boolean) As Boolean
-        Throw New NotImplementedException()
+        Dim NameProject As String = GetNameProject_Tactual()
+        Dim PathProject As String = Component_Library.GetAppInstall() & NameProject & "\"
+        If NameProject = "" OrElse Not IO.Directory.Exists(PathProject) Then Return False
+        Dim ArrayDraw As ArrayList = RetunAllDraw_Project("array")
+        Dim QtdAppend As Integer = 0
+        For Each FileDwg As String In IO.Directory.GetFiles(PathProject)
+            If LCase(IO.Path.GetExtension(FileDwg)) <> ".dwg" Then Continue For
+            Dim NameDwg As String = UCase(IO.Path.GetFileNameWithoutExtension(FileDwg))
+            If ArrayDraw.Cast(Of String).Any(Function(d) UCase(d) = NameDwg) Then Continue For
+            Using cmd As New OleDbCommand("INSERT INTO GalravanDes (PrjNome, PrjTipo, PrjDwg, PrjDwgNome, Id) VALUES (?, 'APWR', ?, ?, ?)", Component_Library.ConnGalravan)
+                cmd.Parameters.AddWithValue("@PrjNome", NameProject)
+                cmd.Parameters.AddWithValue("@PrjDwg", UCase(PathProject & IO.Path.GetFileName(FileDwg)))
+                cmd.Parameters.AddWithValue("@PrjDwgNome", NameDwg)
+                cmd.Parameters.AddWithValue("@Id", Component_Library.Id_Tactual)
+                cmd.ExecuteNonQuery()
+            End Using
+            QtdAppend += 1
+        Next
+        If ShowMessage Then MsgBox(QtdAppend & " desenho(s) incluído(s) no projeto " & NameProject & ".", MsgBoxStyle.Information, "Projeto")
+        Return True
     End Function
 
     Private Shared Function ExistTables(ByVal ParamArray NameTables() As String) As Boolean

@@ -930,6 +930,8 @@ TrataErro:
             .ExecuteNonQuery()
         End With
         CMD = Nothing
+        ' The row just inserted is the one Ok updates.
+        If InsertInto Then TabQuantPtos.LoadDataRow(New Object() {IDProj}, True)
 
         System.Windows.Forms.Application.DoEvents()
 

@@ -44,7 +44,6 @@ Public Class TelTests
                   End Sub)
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRTELE.CDialogEdificacao().DoModal())
-        Console.WriteLine("DBG " & String.Join(" | ", Dialog.Messages))
 
         Assert.Equal(1, Result)
         Assert.Equal("84", Total)
@@ -75,32 +74,27 @@ Public Class TelTests
     End Sub
 
     <Fact>
-    Public Sub Teli_SizesAnInsertedSection()
+    Public Sub Teli_SizesTheSectionsAndInsertsANewOne()
         NewProject()
         Building()
         CableTables()
         Exec("APOWER", "Insert Into ATELDCAIXAPRIM (TIPOEDIFICIO, PTOINI, PTOFIM, CDNRO, CDDIM) Values ('0', 1, 100, '3', '60x60x12')")
-        Dim Cable As String = ""
+        Exec("APOWER", "Insert Into ATELTRECHOINTER (ID, TRECHO, NROPTOS) Values (5, 'T1', '30')")
         Dim Dialog As New Driver
         Dialog.On("frmTubInter",
+                  Sub(f) Driver.Click(f, "cmdCalcular"),
                   Sub(f)
-                      Driver.Ctl(Of TextBox)(f, "Text2").Text = "T1"
+                      Driver.Ctl(Of TextBox)(f, "Text2").Text = "T2"
                       Driver.Click(f, "Incluir")
-                  End Sub,
-                  Sub(f)
-                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridTrechos")
-                      Grid.Rows(0).Cells(2).Value = "30"
-                      f.BindingContext(Grid.DataSource).EndCurrentEdit()
-                      Driver.Click(f, "cmdCalcular")
                   End Sub,
                   Sub(f) Driver.Click(f, "cmdOk"))
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRTELI.CDialogInt().DoModal())
-        Console.WriteLine("DBG " & String.Join(" | ", Dialog.Messages))
 
         Assert.Equal(1, Result)
-        Dim Row As DataRow = Query("APOWER", "Select NROCD, DIMCD, CABODES, NROPARES From ATELTRECHOINTER Where ID = 5 And TRECHO = 'T1'").Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"3", "60x60x12", "CI 50x10", "50"}, Row.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Dim Rows As DataTable = Query("APOWER", "Select TRECHO, NROCD, DIMCD, CABODES, NROPARES From ATELTRECHOINTER Where ID = 5 Order By TRECHO")
+        Assert.Equal({"T1", "3", "60x60x12", "CI 50x10", "50"}, Rows.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+        Assert.Equal("T2", CStr(Rows.Rows(1)("TRECHO")))
     End Sub
 
     <Fact>

@@ -3,6 +3,7 @@ Imports System.Data.OleDb
 Imports System.Windows.Forms
 Imports Xunit
 Imports Autodesk.AutoCAD.DatabaseServices
+Imports Autodesk.AutoCAD.Geometry
 Imports AutoCADHost
 
 ''' <summary>
@@ -138,6 +139,74 @@ Public Class HostTests
         Dim Linhas As String() = File.ReadAllLines(Arquivo, System.Text.Encoding.Default)
         Assert.Equal("CODSYMB||CLASSE|DESCR|??????|DWGFILE", Linhas(0))
         Assert.Equal("990001|9901|Tomada teste|TUG 100VA|TOM01|TOM01.dwg", Linhas(1))
+    End Sub
+
+    ''' <summary>
+    ''' Draws what the conduit and symbol commands leave in the drawing: a socket block (class 9911, its
+    ''' height in the field Altura) and, in a group, a 5000-long conduit polyline of class 9910 from the
+    ''' socket, 3000 high, carrying circuit C1 of panel Q1; the classes' fields are registered.
+    ''' </summary>
+    Private Shared Function DesenhaTubulacao() As Handle
+        Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')",
+              "INSERT INTO ApwrPropClas (CodClas, Des_Field) VALUES ('9910', 'Quadro|CompV|ObjInicial|ObjFinal|Circuitos')",
+              "INSERT INTO ApwrPropClas (CodClas, Des_Field) VALUES ('9911', 'Altura')")
+        Dim Db As Database = Host.ActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Db), OpenMode.ForWrite)
+            Dim Bloco As New BlockTableRecord With {.Name = "TOM" & Guid.NewGuid.ToString("N")}
+            Dim Tomada As New BlockReference(New Point3d(0, 0, 0), Bt.Add(Bloco))
+            Tr.AddNewlyCreatedDBObject(Bloco, True)
+            Ms.AppendEntity(Tomada)
+            Tr.AddNewlyCreatedDBObject(Tomada, True)
+            Tomada.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9911"), New TypedValue(1000, "990011"), New TypedValue(1000, "300"))
+            Dim Tubo As New Polyline()
+            Tubo.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)
+            Tubo.AddVertexAt(1, New Point2d(5000, 0), 0, 0, 0)
+            Tubo.Layer = "0"
+            Ms.AppendEntity(Tubo)
+            Tr.AddNewlyCreatedDBObject(Tubo, True)
+            Dim Grupo As New Group("", True)
+            CType(Tr.GetObject(Db.GroupDictionaryId, OpenMode.ForWrite), DBDictionary).SetAt("AENGETUB" & Tubo.Handle.ToString, Grupo)
+            Tr.AddNewlyCreatedDBObject(Grupo, True)
+            Grupo.Append(Tubo.ObjectId)
+            Grupo.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9910"), New TypedValue(1000, "990010"), New TypedValue(1000, "Q1"),
+                                           New TypedValue(1000, "3000"), New TypedValue(1000, Tomada.Handle.ToString), New TypedValue(1000, "0"), New TypedValue(1000, "{C1@2F1N1T0R}"))
+            Tr.Commit()
+            Return Tomada.Handle
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Load_ApwrLMat_Retorno_WritesTheDrawingsMaterialsForTheMaterialList()
+        Dim Cfg As String = Path.Combine(Pasta, "Dratevio.cfg")
+        Dim CfgAntes As String = File.ReadAllText(Cfg)
+        Directory.CreateDirectory(Path.Combine(Pasta, "PLMAT"))
+        File.WriteAllText(Cfg, "[AppData]" & vbCrLf & "AENGEPROJ=PLMAT" & vbCrLf & "AENGEDWG=D1" & vbCrLf)
+        Try
+            DesenhaTubulacao()
+            Host.Run("(Load_ApwrLMat_Retorno)")
+        Finally
+            File.WriteAllText(Cfg, CfgAntes)
+        End Try
+
+        ' The lines are read by the material list (APWRMAT) as code|class|side A|side B|section|
+        ' conductors|type|quantity|field1|field2.
+        Dim Linhas As String() = File.ReadAllLines(Path.Combine(Pasta, "PLMAT", "ApwrLMat.txt"))
+        Assert.Contains("990011|9911||||||1||", Linhas)
+        Assert.Contains("990010|9910||||||5000||", Linhas)
+    End Sub
+
+    <Fact>
+    Public Sub Ver3dTubVert_DrawsTheRiseFromTheSocketToTheConduitHeight()
+        DesenhaTubulacao()
+
+        Dim Saida As String = Host.Run("Ver3dTubVert")
+
+        Dim Ms As BlockTableRecord = SymbolUtilityServices.GetBlockModelSpaceId(Host.ActiveDocument.Database).GetObject(OpenMode.ForRead)
+        Dim Linhas As IEnumerable(Of Line) = Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Line)()
+        Assert.Contains("+ Line", Saida)
+        Assert.Contains(Linhas, Function(l) l.StartPoint = New Point3d(0, 0, 300) AndAlso l.EndPoint = New Point3d(0, 0, 3000))
     End Sub
 
 End Class

@@ -11,7 +11,7 @@ Imports Xunit
 Public Class DrawingTests
 
     Shared Sub New()
-        Host.NetLoad(Path.Combine(AppFolder(), "DraviRa.dll"))
+        PluginStart()
     End Sub
 
     ''' <summary>A block of the symbol code, carrying the program's extended data; returns its handle.</summary>
@@ -60,6 +60,21 @@ Public Class DrawingTests
         Exec("APOWER", "Delete From AeleBase Where CodEle In ('990101', '990102')")
         Assert.Equal("PAPEL", Base.Rows(0)("EleEsc"))
         Assert.Equal("Real", Base.Rows(1)("EleEsc"))
+    End Sub
+
+    <Fact>
+    Public Sub ConfiTubEsp3_ReturnsTheLineTypeChosenToLisp()
+        Dim Dialog As New Driver
+        Dialog.On("frmLineType",
+                  Sub(f)
+                      Dim Lista As ListBox = Driver.Ctl(Of ListBox)(f, "lstTipoLinha")
+                      Lista.SelectedIndex = Lista.Items.IndexOf("Continuous")
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        Dim Saida As String = ""
+        Dialog.Run(Sub() Saida = Host.Run("(ConfiTubEsp3)"))
+
+        Assert.Contains("""Continuous""", Saida)
     End Sub
 
 End Class

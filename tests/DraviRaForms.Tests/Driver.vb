@@ -109,9 +109,13 @@ Friend Module Setup
         M.GetField("Dt_ApwrSpda_B2").SetValue(Nothing, New DataTable)
     End Sub
 
-    ''' <summary>The project of DrateVio.cfg read by the plug-in as at its start (Component_Library.Initialize).</summary>
-    Friend Sub PluginReadsProject()
-        GetType(DraviRa.CDialogApwrSpda).Assembly.GetType("DraviRa.Component_Library").GetMethod("Initialize").Invoke(Nothing, Nothing)
+    Private PluginLoaded As Boolean
+
+    ''' <summary>The plug-in started in the CAD as its menu starts it (Load_ApwrIni: connections, project of DrateVio.cfg).</summary>
+    Friend Sub PluginStart()
+        If Not PluginLoaded Then AutoCADHost.Host.NetLoad(Path.Combine(AppFolder(), "DraviRa.dll"))
+        PluginLoaded = True
+        AutoCADHost.Host.Run("(Load_ApwrIni)")
     End Sub
 
     Friend Function Ini(ByVal Section As String, ByVal Key As String, ByVal FileName As String) As String

@@ -9,7 +9,7 @@ Public Class FotoVoltaicoTests
     <Fact>
     Public Sub MediaKwh_SavesTheMonthlyConsumptionOfTheSystemChosen()
         OpenProject(44, "P1", "D1")
-        PluginReadsProject()
+        PluginStart()
         Reset("APOWER", "APWRFOTOV_SIST", "APWRFOTOV_MEDCONS")
         Exec("APOWER", "Insert Into APWRFOTOV_SIST (ID, ID_SIST, DES_SIST) Values (44, 7, 'Residência')")
 

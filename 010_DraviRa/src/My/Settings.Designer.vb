@@ -22,7 +22,7 @@ Namespace My
 
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("APWRPROV.mdb")>
+         Global.System.Configuration.DefaultSettingValueAttribute("APower.mdb")>
         Public ReadOnly Property APWRPROV() As String
             Get
                 Return CType(Me("APWRPROV"), String)
@@ -782,7 +782,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("MemorialFotovoltaico.rdlc")>
+         Global.System.Configuration.DefaultSettingValueAttribute("MemorialFotovoltaico")>
         Public ReadOnly Property FtV_ReportMemorial() As String
             Get
                 Return CType(Me("FtV_ReportMemorial"), String)
@@ -1174,7 +1174,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Altura")>
         Public ReadOnly Property Symbol_PropAltura() As String
             Get
                 Return CType(Me("Symbol_PropAltura"), String)
@@ -1246,7 +1246,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("ObjFinal")>
         Public ReadOnly Property Tub_ObjFinal() As String
             Get
                 Return CType(Me("Tub_ObjFinal"), String)
@@ -1254,7 +1254,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("ObjInicial")>
         Public ReadOnly Property Tub_ObjInicial() As String
             Get
                 Return CType(Me("Tub_ObjInicial"), String)
@@ -1270,7 +1270,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("CompV")>
         Public ReadOnly Property Tub_PropComprVertical() As String
             Get
                 Return CType(Me("Tub_PropComprVertical"), String)

@@ -1,0 +1,61 @@
+Imports Xunit
+
+''' <summary>
+''' 033: the circuits of each board of the current project (CDialogViewQuadros.DoModal).
+''' </summary>
+Public Class VisTests
+
+    <Fact>
+    Public Sub ViewQuadros_ListsTheBoardsAndShowsTheCircuitsOfTheChosenOne()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "TACTUALPROJECT", "AELECIR", "AELESOMA")
+        Exec("APOWER", "Insert Into TACTUALPROJECT (ID) Values (3)")
+        Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD1', '1', 'Iluminação', 1200)")
+        Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD1', '2', 'Tomadas', 1800)")
+        Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD2', '1', 'Chuveiro', 5400)")
+        Dim Boards As Integer, Circuits As String = "", Columns As Integer, Detailed As Integer
+        Dim Dialog As New Driver
+        Dialog.On("frmView",
+                  Sub(f)
+                      Boards = Driver.Ctl(Of ListBox)(f, "lstQuadro").Items.Count
+                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "tdgComp")
+                      Circuits = String.Join(",", DirectCast(Grid.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Circuito"))))
+                      Columns = DirectCast(Grid.DataSource, DataTable).Columns.Count
+                      Driver.Click(f, "cmdDetalhes")
+                      Detailed = DirectCast(Driver.Ctl(Of DataGridView)(f, "tdgComp").DataSource, DataTable).Columns.Count
+                      ' Fechar disposes the modal form, which under Mono leaves ShowDialog waiting.
+                      f.Hide()
+                  End Sub)
+        Dialog.Run(Sub() Call New APWRVIS.CDialogViewQuadros().DoModal())
+
+        Assert.Equal(2, Boards)
+        Assert.Equal("1,2", Circuits)
+        Assert.True(Detailed > Columns)
+    End Sub
+
+End Class
+
+''' <summary>
+''' 034: the lens dialog opened through CDialogVisao with the cameras picked in the drawing.
+''' </summary>
+Public Class VisaoTests
+
+    <Fact>
+    Public Sub Visao_ListsThePickedCameras()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "APWRLENTE", "ATELDADOS")
+        Dim Cameras As New ArrayList From {"(1)|1461|Apwr_tvcammo|Câmera 1", "(2)|145D|Apwr_tvcammo|Câmera 2"}
+        Dim Listed As Integer
+        Dim Dialog As New Driver
+        Dialog.On("frmVisao",
+                  Sub(f)
+                      Listed = Driver.Ctl(Of ComboBox)(f, "cboCamera").Items.Count
+                      ' Sair disposes the modal form, which under Mono leaves ShowDialog waiting.
+                      f.Hide()
+                  End Sub)
+        Dialog.Run(Sub() Call New APWRVISAO.CDialogVisao() With {.ArrayObject = Cameras}.DoModal())
+
+        Assert.Equal(2, Listed)
+    End Sub
+
+End Class
