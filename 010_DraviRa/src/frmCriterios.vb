@@ -32,10 +32,10 @@ Public Class frmCriterios
             If CriterioGeral <> "geral" Then
                 With Frm_Dimens
                     .DrAeleCir.BeginEdit()
-                    .DrAeleCir("CIRCRITQT").Value = Me.chkQuedaTensao.CheckState
-                    .DrAeleCir("CIRCRITPS").Value = Me.chkSobrecarga.CheckState
-                    .DrAeleCir("CIRCRITCC").Value = Me.chkCurtoCircuito.CheckState
-                    .DrAeleCir("CIRCRITCI").Value = Me.chkCIndiretos.CheckState
+                    .DrAeleCir("CIRCRITQT") = Me.chkQuedaTensao.CheckState
+                    .DrAeleCir("CIRCRITPS") = Me.chkSobrecarga.CheckState
+                    .DrAeleCir("CIRCRITCC") = Me.chkCurtoCircuito.CheckState
+                    .DrAeleCir("CIRCRITCI") = Me.chkCIndiretos.CheckState
                     .DrAeleCir.EndEdit()
                 End With
                 sqlFiltro = sqlFiltro & " And CirQdc = ? And CirCod = ?"

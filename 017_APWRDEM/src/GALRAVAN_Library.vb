@@ -322,7 +322,7 @@ L0:     GALRAVAN_ShowError(Err, "41014", True)
         ' Exibe o erro na Aplicacao de acordo com o Err
 
         ' Carrega o Erro original (um numero, como Err.Number, vale pelo Err em tratamento)
-        If Not TypeOf vError Is ErrObject Then vError = Err
+        If Not TypeOf vError Is ErrObject Then Return GALRAVAN_ShowError(Err, sOurErrorNumber, bExit)
         Dim sMsg As String = vError.Description & " (" & vError.Number & ") - " & sOurErrorNumber
         Dim eStyle As MsgBoxStyle = MsgBoxStyle.Critical
         Dim sTitle As String = "Erro"

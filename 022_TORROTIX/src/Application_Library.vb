@@ -455,7 +455,7 @@ trata_Erro:
         Dim num2 As String
         Dim Potencia As String
         Dim i As Int16
-        Dim F As String
+        Dim F As Boolean
         Dim nTam As Int16
         Dim Valor As String
         num1 = ""

@@ -322,7 +322,7 @@ LIMPA_ERRO:
         Dim i As Integer
         Dim nResult As Double = 0
         Dim nCont As Integer = 0
-        Dim lAchei As String = False
+        Dim lAchei As Boolean = False
         Dim bInteiros As String
 
         txt = CStr(nValor)

@@ -289,7 +289,7 @@ GALRAVAN_sGetGALRAVANDataBaseBACKUP_Error:
     ''' </summary>
     Function GALRAVAN_ShowError(ByRef erro As Object, Optional ByRef iD As String = "", Optional ByRef Encerrar As Boolean = False) As Object
 
-        If Not TypeOf erro Is ErrObject Then erro = Err
+        If Not TypeOf erro Is ErrObject Then Return GALRAVAN_ShowError(Err, iD, Encerrar)
         MsgBox("Ocorrência de erro : " & erro.Description & " - " & erro.Number, MsgBoxStyle.Information, "Erro")
         Err.Clear()
         GALRAVAN_ShowError = True

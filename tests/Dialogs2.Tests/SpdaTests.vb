@@ -40,6 +40,7 @@ Public Class SpdaTests
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRPANI.CDialogapwrpani().DoModal())
 
+        Console.WriteLine("MSGS " & String.Join(" | ", Dialog.Messages))
         Assert.Equal(2, Result)
         ' Ng = 0,04 x 40^1,25 = 4,02 -> 4; Ae = 200 + 200 + 100 + 78,5 -> 579; Nd = 4 x 579 x 10^-6;
         ' Nc = Nd x 1 x 0,8 x 1 x 0,5 x 1, between 10^-5 and 10^-3: decided by agreement.

@@ -20,12 +20,17 @@ Public Class HostTests
 
     ''' <summary>Runs the lines while every modal window that opens is read (title and texts) and cancelled.</summary>
     Private Shared Function RunClosingWindows(ByVal Titulos As List(Of String), ParamArray lines() As String) As String
+        Return RunAnsweringWindows(Titulos, DialogResult.Cancel, lines)
+    End Function
+
+    ''' <summary>Runs the lines while every modal window that opens is read and closed with the answer given.</summary>
+    Private Shared Function RunAnsweringWindows(ByVal Titulos As List(Of String), ByVal Resposta As DialogResult, ParamArray lines() As String) As String
         Dim AoOcioso As EventHandler =
             Sub(s, e)
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                     If f.Visible AndAlso f.Modal Then
                         Titulos.Add(f.Text & "|" & String.Join("|", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                        f.DialogResult = DialogResult.Cancel
+                        f.DialogResult = Resposta
                         f.Close()
                     End If
                 Next
@@ -207,6 +212,59 @@ Public Class HostTests
         Dim Linhas As IEnumerable(Of Line) = Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Line)()
         Assert.Contains("+ Line", Saida)
         Assert.Contains(Linhas, Function(l) l.StartPoint = New Point3d(0, 0, 300) AndAlso l.EndPoint = New Point3d(0, 0, 3000))
+    End Sub
+
+    <Fact>
+    Public Sub ValidateQtdCaptor_Spda_StopsTheAirTerminalsWhenTheUserRefuses()
+        Dim Janelas As New List(Of String)
+
+        Dim Saida As String = RunAnsweringWindows(Janelas, DialogResult.No, "(ValidateQtdCaptor_Spda ""5"" ""4"")")
+
+        Assert.Contains(Janelas, Function(j) j.StartsWith("Confirmação de inserção|"))
+        Assert.Contains("""F""", Saida)
+    End Sub
+
+    <Fact>
+    Public Sub CreateTableSample_InsertsATableListingTheDrawingsBlocks()
+        Dim Db As Database = Host.ActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            If Not Bt.Has("QUADRO_TESTE") Then
+                Bt.Add(New BlockTableRecord With {.Name = "QUADRO_TESTE"})
+            End If
+            Tr.Commit()
+        End Using
+
+        Dim Saida As String = Host.Run("(CreateTableSample)", "5,5")
+
+        Dim Ms As BlockTableRecord = SymbolUtilityServices.GetBlockModelSpaceId(Db).GetObject(OpenMode.ForRead)
+        Dim Tabela As Table = Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Table)().Last()
+        Assert.Contains("+ Table", Saida)
+        Assert.Contains("QUADRO_TESTE", Enumerable.Range(1, Tabela.Rows.Count - 1).Select(Function(r) CStr(Tabela.Cells(r, 0).Value)))
+    End Sub
+
+    <Fact>
+    Public Sub Load_FotoVoltaico_ReadTubLegenda_ListsEachPhotovoltaicCableOnce()
+        Dim Db As Database = Host.ActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Db), OpenMode.ForWrite)
+            For Each Ponta As Integer In {0, 100}
+                Dim Tubo As New Polyline()
+                Tubo.AddVertexAt(0, New Point2d(Ponta, 0), 0, 0, 0)
+                Tubo.AddVertexAt(1, New Point2d(Ponta + 50, 0), 0, 0, 0)
+                Ms.AppendEntity(Tubo)
+                Tr.AddNewlyCreatedDBObject(Tubo, True)
+                Tubo.XData = New ResultBuffer({New TypedValue(1001, "APWR_FTVTUB")}.Concat(
+                    {"U1", "CC1", "6mm", "", "25", "P1", "", "C1", "CMD", "BLK"}.Select(Function(v) New TypedValue(1000, v))).ToArray())
+            Next
+            Tr.Commit()
+        End Using
+
+        Dim Saida As String = Host.Run("(Load_FotoVoltaico_ReadTubLegenda)")
+
+        ' One legend row (six texts) for the cable CC1 carried by both conduits.
+        Console.WriteLine(Saida)
+        Assert.Contains("(""CC1"" ""CC1FOTOVOLTAICO"" ""FOTOVOLTAICO"" ""CC1FOTOVOLTAICOFOTOVOLTAICOBYLAYERBYLAYER"" ""BYLAYER"" ""BYLAYER"")", Saida)
     End Sub
 
 End Class

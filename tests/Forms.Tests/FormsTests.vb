@@ -19,7 +19,8 @@ Public Class FormsTests
     End Sub
 
     ''' <param name="Images">Controls whose image the designer loads.</param>
-    ''' <param name="Shows">False where Load always ends the process (009, 013): only built.</param>
+    ''' <param name="Shows">False where Load always ends the process (009, 013) or reads what the
+    ''' dialog's Main sets up before it (031): only built.</param>
     <Theory>
     <InlineData("LibraryObviNix", "Library_ObviNix.frmLiberaSerial", "PictureBox1")>
     <InlineData("GalravanCadSolutionConfiguraCAD", "Galravan.CadSolution.ConfiguraCAD.frmConfigureCad", "PictureBox1 PictureBox2")>
@@ -46,7 +47,7 @@ Public Class FormsTests
     <InlineData("APWRTELA", "APWRTELA.frmContApto", "")>
     <InlineData("APWRTELC", "APWRTELC.frmDimens", "")>
     <InlineData("APWRTELE", "APWRTELE.frmCalcPtos", "")>
-    <InlineData("APWRTELI", "APWRTELI.frmTubInter", "")>
+    <InlineData("APWRTELI", "APWRTELI.frmTubInter", "", False)>
     <InlineData("APWRTELT", "APWRTELT.frmCalculo", "")>
     <InlineData("APWRVIS", "APWRVIS.frmView", "")>
     <InlineData("APWRVISAO", "APWRVISAO.frmImp", "")>
@@ -64,20 +65,20 @@ Public Class FormsTests
         T.Start()
         Try
             Dim Frm As Form = DirectCast(Activator.CreateInstance(FormType, True), Form)
+            Assert.NotEmpty(Frm.Controls)
+            For Each Name As String In Images.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim Ctl As Control = Frm.Controls.Find(Name, True).Single()
+                Assert.True(CallByName(Ctl, "Image", CallType.Get) IsNot Nothing, Name & ".Image")
+            Next
             If Shows Then
                 Frm.Show()
                 For i As Integer = 1 To 10
                     Application.DoEvents()
                     Threading.Thread.Sleep(10)
                 Next
+                ' Load may close the form itself (a licence check refusing it).
+                If Not Frm.IsDisposed Then Frm.Close()
             End If
-            Assert.NotEmpty(Frm.Controls)
-            For Each Name As String In Images.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-                Dim Ctl As Control = Frm.Controls.Find(Name, True).Single()
-                Assert.True(CallByName(Ctl, "Image", CallType.Get) IsNot Nothing, Name & ".Image")
-            Next
-            Frm.Close()
-            Frm.Dispose()
         Finally
             T.Stop()
             T.Dispose()
