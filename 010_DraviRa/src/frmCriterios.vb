@@ -25,7 +25,7 @@ Public Class frmCriterios
     Public Function SaveCriterios()
         Try
             Dim sqlCommand As String
-            sqlCommand = "Update AeleCir "
+            sqlCommand = "Update AeleCir Set "
             Dim sqlFiltro As String = " Where Id = ?"
             ' In "geral" mode every circuit row with this Id is updated; otherwise the in-memory
             ' row is edited and only the current circuit is updated.

@@ -6,7 +6,8 @@ Public Class frmLoading
     Inherits System.Windows.Forms.Form
 
     Public IDForm As String = ""
-    Friend WithEvents txtInfo As New TextBox
+    ''' <summary>RichTextBox: Load_Screen/Update_Screen (ConfigureText_FrmLoading) write only into one.</summary>
+    Friend WithEvents txtInfo As New RichTextBox
     Friend WithEvents PBar As New ProgressBar
     Friend WithEvents Timer1 As New Timer
 
@@ -19,7 +20,7 @@ Public Class frmLoading
         With txtInfo
             .Multiline = True
             .ReadOnly = True
-            .ScrollBars = ScrollBars.Vertical
+            .ScrollBars = RichTextBoxScrollBars.Vertical
             .SetBounds(10, 10, 400, 80)
         End With
         With PBar

@@ -19,3 +19,21 @@ Public MustInherit Class BrazilianCulture
     End Sub
 
 End Class
+
+Friend Module Steps
+
+    ''' <summary>
+    ''' The step, done once the form has finished loading: these forms yield to the message loop
+    ''' (DoEvents) inside their Load, so the driver's step may come while the form is still loading.
+    ''' </summary>
+    Friend Function AfterLoad(ByVal Act As Action(Of Form)) As Action(Of Form)
+        Return Sub(f)
+                   If New StackTrace().GetFrames().Any(Function(Frame) Frame.GetMethod().Name = "OnLoad") Then
+                       AddHandler f.Shown, Sub() f.BeginInvoke(Act, f)
+                   Else
+                       Act(f)
+                   End If
+               End Sub
+    End Function
+
+End Module

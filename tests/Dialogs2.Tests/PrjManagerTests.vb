@@ -20,22 +20,9 @@ Public Class PrjManagerTests
         Next
     End Sub
 
-    ''' <summary>
-    ''' Chooses the drawing in the tree (client\project\drawing) as the mouse does, clicks Excluir
-    ''' desenho and leaves. The form's Load yields to the message loop (DoEvents) before it lists
-    ''' the projects, so the step waits for the list.
-    ''' </summary>
+    ''' <summary>Chooses the drawing in the tree (client\project\drawing) as the mouse does, clicks Excluir desenho and leaves.</summary>
     Private Shared Sub DeleteDrawing(ByVal f As Form, ByVal NodePath As String)
         Dim Tree As TreeView = Driver.Ctl(Of TreeView)(f, "trvProjeto")
-        If Tree.Nodes.Count = 0 Then
-            Dim Later As New Timer With {.Interval = 100}
-            AddHandler Later.Tick, Sub()
-                                       Later.Dispose()
-                                       DeleteDrawing(f, NodePath)
-                                   End Sub
-            Later.Start()
-            Exit Sub
-        End If
         Dim Node As TreeNode = Nothing
         For Each Name As String In NodePath.Split("\"c)
             Node = If(Node Is Nothing, Tree.Nodes, Node.Nodes).Cast(Of TreeNode)().Single(Function(n) n.Text = Name)
@@ -50,7 +37,7 @@ Public Class PrjManagerTests
     Public Sub DoModal_DeletesTheChosenDrawingAndItsFiles()
         Projects()
         Dim Dialog As New Driver
-        Dialog.On("frmGerProjetos", Sub(f) DeleteDrawing(f, "Cliente\P1\D2"))
+        Dialog.On("frmGerProjetos", AfterLoad(Sub(f) DeleteDrawing(f, "Cliente\P1\D2")))
         Dialog.On("", AddressOf AgendaTests.Yes)
         Dialog.Run(Sub() Call New APWRPRJMG.CDialogPrjManager().DoModal())
 
@@ -63,7 +50,7 @@ Public Class PrjManagerTests
     Public Sub DoModal_RefusesToDeleteTheOpenDrawing()
         Projects()
         Dim Dialog As New Driver
-        Dialog.On("frmGerProjetos", Sub(f) DeleteDrawing(f, "Cliente\P1\D1"))
+        Dialog.On("frmGerProjetos", AfterLoad(Sub(f) DeleteDrawing(f, "Cliente\P1\D1")))
         Dialog.Run(Sub() Call New APWRPRJMG.CDialogPrjManager().DoModal())
 
         Assert.Contains(Dialog.Messages, Function(m) m.Contains("desenho atual"))

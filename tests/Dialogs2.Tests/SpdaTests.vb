@@ -31,16 +31,15 @@ Public Class SpdaTests
         File.Delete(Layout)
         Dim Shown As String = ""
         Dim Dialog As New Driver
-        Dialog.On("frmInfo", Sub(f)
-                                 Driver.Click(f, "btnCalc")
-                                 Shown = Driver.Ctl(Of Label)(f, "lblResult").Text
-                                 Driver.Click(f, "btnPrint")
-                             End Sub)
+        Dialog.On("frmInfo", AfterLoad(Sub(f)
+                                           Driver.Click(f, "btnCalc")
+                                           Shown = Driver.Ctl(Of Label)(f, "lblResult").Text
+                                           Driver.Click(f, "btnPrint")
+                                       End Sub))
         Dialog.On("frmImp", Sub(f) Driver.Click(f, "btnInsert"))
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRPANI.CDialogapwrpani().DoModal())
 
-        Console.WriteLine("MSGS " & String.Join(" | ", Dialog.Messages))
         Assert.Equal(2, Result)
         ' Ng = 0,04 x 40^1,25 = 4,02 -> 4; Ae = 200 + 200 + 100 + 78,5 -> 579; Nd = 4 x 579 x 10^-6;
         ' Nc = Nd x 1 x 0,8 x 1 x 0,5 x 1, between 10^-5 and 10^-3: decided by agreement.

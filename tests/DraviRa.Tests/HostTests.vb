@@ -182,18 +182,25 @@ Public Class HostTests
         End Using
     End Function
 
-    <Fact>
-    Public Sub Load_ApwrLMat_Retorno_WritesTheDrawingsMaterialsForTheMaterialList()
+    ''' <summary>Runs the code with project PLMAT (Id 9, drawing D1) current, as the program's Dratevio.cfg names it.</summary>
+    Private Shared Sub EmProjeto(ByVal Codigo As Action)
         Dim Cfg As String = Path.Combine(Pasta, "Dratevio.cfg")
         Dim CfgAntes As String = File.ReadAllText(Cfg)
         Directory.CreateDirectory(Path.Combine(Pasta, "PLMAT"))
-        File.WriteAllText(Cfg, "[AppData]" & vbCrLf & "AENGEPROJ=PLMAT" & vbCrLf & "AENGEDWG=D1" & vbCrLf)
+        File.WriteAllText(Cfg, "[AppData]" & vbCrLf & "AENGEPROJ=PLMAT" & vbCrLf & "AENGEDWG=D1" & vbCrLf & "AENGEPROJID=9" & vbCrLf)
         Try
-            DesenhaTubulacao()
-            Host.Run("(Load_ApwrLMat_Retorno)")
+            Codigo()
         Finally
             File.WriteAllText(Cfg, CfgAntes)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Load_ApwrLMat_Retorno_WritesTheDrawingsMaterialsForTheMaterialList()
+        EmProjeto(Sub()
+                      DesenhaTubulacao()
+                      Host.Run("(Load_ApwrLMat_Retorno)")
+                  End Sub)
 
         ' The lines are read by the material list (APWRMAT) as code|class|side A|side B|section|
         ' conductors|type|quantity|field1|field2.
@@ -249,13 +256,11 @@ Public Class HostTests
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
             Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Db), OpenMode.ForWrite)
             For Each Ponta As Integer In {0, 100}
-                Dim Tubo As New Polyline()
-                Tubo.AddVertexAt(0, New Point2d(Ponta, 0), 0, 0, 0)
-                Tubo.AddVertexAt(1, New Point2d(Ponta + 50, 0), 0, 0, 0)
+                Dim Tubo As New Polyline2d(Poly2dType.SimplePoly, New Point3dCollection({New Point3d(Ponta, 0, 0), New Point3d(Ponta + 50, 0, 0)}), 0, False, 0, 0, Nothing)
                 Ms.AppendEntity(Tubo)
                 Tr.AddNewlyCreatedDBObject(Tubo, True)
                 Tubo.XData = New ResultBuffer({New TypedValue(1001, "APWR_FTVTUB")}.Concat(
-                    {"U1", "CC1", "6mm", "", "25", "P1", "", "C1", "CMD", "BLK"}.Select(Function(v) New TypedValue(1000, v))).ToArray())
+                    {"1004", "U1", "CC1", "6mm", "", "25", "P1", "", "C1", "CMD", "BLK"}.Select(Function(v) New TypedValue(1000, v))).ToArray())
             Next
             Tr.Commit()
         End Using
@@ -263,8 +268,21 @@ Public Class HostTests
         Dim Saida As String = Host.Run("(Load_FotoVoltaico_ReadTubLegenda)")
 
         ' One legend row (six texts) for the cable CC1 carried by both conduits.
-        Console.WriteLine(Saida)
         Assert.Contains("(""CC1"" ""CC1FOTOVOLTAICO"" ""FOTOVOLTAICO"" ""CC1FOTOVOLTAICOFOTOVOLTAICOBYLAYERBYLAYER"" ""BYLAYER"" ""BYLAYER"")", Saida)
+    End Sub
+
+    <Fact>
+    Public Sub APWR_EhSomaUnifilar_TellsWhetherAPanelIsSummedInTheSingleLineDiagram()
+        Dim Saida As String = ""
+        Banco("INSERT INTO AeleSoma (Id, CirQdc, CirSoma) VALUES (9, 'Q1', 'QG')")
+        Try
+            EmProjeto(Sub() Saida = RunClosingWindows(New List(Of String), "(Load_ApwrIni)", "(APWR_EhSomaUnifilar ""QG"" ""Q1"")", "(APWR_EhSomaUnifilar ""QG"" ""Q2"")"))
+        Finally
+            Banco("DELETE FROM AeleSoma WHERE CirSoma = 'QG'")
+        End Try
+
+        Dim Respostas As String() = Saida.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Where(Function(l) l.StartsWith("""")).ToArray()
+        Assert.Equal({"""T""", """F"""}, Respostas)
     End Sub
 
 End Class

@@ -38,4 +38,43 @@ Public Class DimensTests
         Assert.Equal(0, CInt(Cir.Rows(2)("CirCritQt")))
     End Sub
 
+    <Fact>
+    Public Sub DR_SavesTheNewProtectiveDeviceEnteredInTheForm()
+        OpenProject(46, "P1", "D1")
+        PluginStart()
+        Reset("APOWER", "AELEDP", "TOBJ")
+        Exec("APOWER", "Delete From AeleBase Where EleMenu = 'DISJUNTOR TESTE'")
+        Exec("APOWER", "Insert Into TObj (CodEle) Values ('900000')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg) Values ('900000', ?, 'DISJUNTOR TESTE', 'Modelo')", DraviRa.My.MySettings.Default.DispDr_CodClas_Disjuntor)
+
+        Dim Dialog As New Driver
+        Dialog.On("frmDR",
+                  Sub(f) Driver.Click(f, "btnNew"),
+                  Sub(f)
+                      Driver.Ctl(Of ListBox)(f, "lstTipoDisp").SelectedIndex = 0
+                      Driver.Ctl(Of TextBox)(f, "txtDispositivo").Text = "DJ 20A curva C"
+                      Driver.Ctl(Of TextBox)(f, "txtTensao").Text = "220"
+                      Driver.Ctl(Of TextBox)(f, "txtCapacidade").Text = "20"
+                      Driver.Ctl(Of TextBox)(f, "txtRuptura").Text = "5000"
+                      Driver.Ctl(Of TextBox)(f, "txt5seg").Text = "200"
+                      Driver.Ctl(Of TextBox)(f, "txtFatorCaract").Text = "1,5"
+                      Driver.Click(f, "btnSaveDisp")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub()
+                       Dim Dr As New DraviRa.frmDR
+                       Dr.ShowDialog()
+                   End Sub)
+
+        Dim Base As DataTable = Query("APOWER", "Select CodEle, EleLeg From AeleBase Where EleMenu = 'DISJUNTOR TESTE' And EleLeg = 'DJ 20A curva C'")
+        Dim Dp As DataTable = Query("APOWER", "Select * From AeleDp")
+        Exec("APOWER", "Delete From AeleBase Where EleMenu = 'DISJUNTOR TESTE'")
+        Assert.Equal(1, Base.Rows.Count)
+        Assert.Equal("900001", Base.Rows(0)("CodEle"))
+        Assert.Equal(1, Dp.Rows.Count)
+        Assert.Equal("900001", Dp.Rows(0)("DPCOD"))
+        Assert.Equal(220.0, CDbl(Dp.Rows(0)("DPTEN")))
+        Assert.Equal(20.0, CDbl(Dp.Rows(0)("DPIN")))
+    End Sub
+
 End Class

@@ -93,9 +93,9 @@ Friend Module Setup
         Return AppDomain.CurrentDomain.BaseDirectory
     End Function
 
-    ''' <summary>DrateVio.cfg naming the open project, drawing and project id.</summary>
+    ''' <summary>Dratevio.cfg (010's File_Dratevio) naming the open project, drawing and project id.</summary>
     Friend Sub OpenProject(ByVal Id As Integer, ByVal Project As String, ByVal Drawing As String)
-        File.WriteAllText(Path.Combine(AppFolder(), "DrateVio.cfg"),
+        File.WriteAllText(Path.Combine(AppFolder(), "Dratevio.cfg"),
                           "[AppData]" & vbCrLf & "AENGECAPP=APWR" & vbCrLf & "AENGEPROJID=" & Id & vbCrLf &
                           "AENGEPROJ=" & Project & vbCrLf & "AENGEDWG=" & Drawing & vbCrLf)
         Directory.CreateDirectory(Path.Combine(AppFolder(), Project))

@@ -8,7 +8,8 @@ Imports Xunit.Abstractions
 ''' One form of each part that has forms (the one the part's entry point opens), built by its
 ''' constructor and shown as the program shows it: its designer must find its resources (.resx,
 ''' My.Resources) and give the images it loads to its controls. The form's job is not run: boxes
-''' that its Load opens (no database, no licence) are closed as they come.
+''' that its Load opens (no database, no licence) are closed as they come. 001's start opens 035's
+''' frmLiberaSerial.
 ''' </summary>
 Public Class FormsTests
 
