@@ -201,6 +201,7 @@ Public Class HostTests
                       DesenhaTubulacao()
                       Host.Run("(Load_ApwrLMat_Retorno)")
                   End Sub)
+        Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')")
 
         ' The lines are read by the material list (APWRMAT) as code|class|side A|side B|section|
         ' conductors|type|quantity|field1|field2.
@@ -214,6 +215,7 @@ Public Class HostTests
         DesenhaTubulacao()
 
         Dim Saida As String = Host.Run("Ver3dTubVert")
+        Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')")
 
         Dim Ms As BlockTableRecord = SymbolUtilityServices.GetBlockModelSpaceId(Host.ActiveDocument.Database).GetObject(OpenMode.ForRead)
         Dim Linhas As IEnumerable(Of Line) = Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Line)()

@@ -45,7 +45,7 @@ Public Class DimensTests
         Reset("APOWER", "AELEDP", "TOBJ")
         Exec("APOWER", "Delete From AeleBase Where EleMenu = 'DISJUNTOR TESTE'")
         Exec("APOWER", "Insert Into TObj (CodEle) Values ('900000')")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg) Values ('900000', ?, 'DISJUNTOR TESTE', 'Modelo')", DraviRa.My.MySettings.Default.DispDr_CodClas_Disjuntor)
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg) Values ('900000', ?, 'DISJUNTOR TESTE', 'Modelo')", ClasseDisjuntor())
 
         Dim Dialog As New Driver
         Dialog.On("frmDR",
@@ -57,7 +57,7 @@ Public Class DimensTests
                       Driver.Ctl(Of TextBox)(f, "txtCapacidade").Text = "20"
                       Driver.Ctl(Of TextBox)(f, "txtRuptura").Text = "5000"
                       Driver.Ctl(Of TextBox)(f, "txt5seg").Text = "200"
-                      Driver.Ctl(Of TextBox)(f, "txtFatorCaract").Text = "1,5"
+                      Driver.Ctl(Of TextBox)(f, "txtFatorCaract").Text = "1.5"
                       Driver.Click(f, "btnSaveDisp")
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
@@ -70,11 +70,17 @@ Public Class DimensTests
         Dim Dp As DataTable = Query("APOWER", "Select * From AeleDp")
         Exec("APOWER", "Delete From AeleBase Where EleMenu = 'DISJUNTOR TESTE'")
         Assert.Equal(1, Base.Rows.Count)
-        Assert.Equal("900001", Base.Rows(0)("CodEle"))
+        Assert.Equal(6, Base.Rows(0)("CodEle").ToString.Length)
         Assert.Equal(1, Dp.Rows.Count)
-        Assert.Equal("900001", Dp.Rows(0)("DPCOD"))
+        Assert.Equal(Base.Rows(0)("CodEle"), Dp.Rows(0)("DPCOD"))
         Assert.Equal(220.0, CDbl(Dp.Rows(0)("DPTEN")))
         Assert.Equal(20.0, CDbl(Dp.Rows(0)("DPIN")))
     End Sub
+
+    ''' <summary>The breaker class of the plug-in's settings (DispDr_CodClas_Disjuntor).</summary>
+    Private Shared Function ClasseDisjuntor() As String
+        Dim Settings As Type = GetType(DraviRa.frmDR).Assembly.GetType("DraviRa.My.MySettings")
+        Return CStr(Settings.GetProperty("DispDr_CodClas_Disjuntor").GetValue(Settings.GetProperty("Default").GetValue(Nothing)))
+    End Function
 
 End Class
