@@ -1,4 +1,3 @@
-Imports System.IO
 
 Namespace Global.Galravan.Library.Log
 

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports Galravan.Library.Log
 
 ''' <summary>
 ''' Conexão com os bancos de dados da aplicação: o chamador informa o tipo do banco (TypeDb ou PathDb:

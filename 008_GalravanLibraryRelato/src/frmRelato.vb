@@ -1,4 +1,3 @@
-Imports Microsoft.Reporting.WinForms
 
 ''' <summary>
 ''' Janela do relatório: o LibraryRelato configura o RptViewer (relatório, fontes de dados e

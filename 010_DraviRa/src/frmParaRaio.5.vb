@@ -243,6 +243,10 @@ Partial Class frmParaRaio
         Me.Close()
     End Sub
 
+    Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
+        CallHelp()
+    End Sub
+
     Private Sub CommandButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandButton9.Click
         PicDetalhe.Visible = False
     End Sub

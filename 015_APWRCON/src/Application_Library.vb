@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 
 ''' <summary>
 ''' Shared state of the utility dialog: the APOWER connection, the current project and drawing,

@@ -1,4 +1,3 @@
-Imports System.Management
 
 ''' <summary>
 ''' Informações da máquina obtidas pelo WMI (Win32_ComputerSystem e Win32_OperatingSystem)

@@ -1,10 +1,6 @@
 ' Stand-in for the Chart control of System.Windows.Forms.DataVisualization.Charting (Mono has no
 ' working one): it keeps the chart areas, legends and series (with their points) that the code adds
 ' and draws each series' points as plain bars.
-Imports System.Collections.ObjectModel
-Imports System.ComponentModel
-Imports System.Drawing
-Imports System.Windows.Forms
 
 Namespace System.Windows.Forms.DataVisualization.Charting
 

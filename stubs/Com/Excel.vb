@@ -2,9 +2,6 @@
 ' range calls the code makes. A workbook is a grid of cells kept in the file it was opened from, as
 ' comma-separated text (the list separator of the user's culture) that Excel or any spreadsheet
 ' program opens; each change is written to the file at once, the way the user sees it in Excel.
-Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Text
 
 Namespace Excel
 

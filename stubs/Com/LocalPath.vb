@@ -1,5 +1,4 @@
 ' Part of the COM stand-ins: a Windows file name (backslashes, any letter case) as a name of this machine.
-Imports System.IO
 
 Friend Module LocalPath
 

@@ -1,6 +1,5 @@
 ' Stand-in for the Scripting runtime (scrrun.dll): FileSystemObject and Dictionary, with the members
 ' the code calls.
-Imports System.Runtime.InteropServices
 
 Namespace Scripting
 

@@ -1,8 +1,5 @@
 ' Stand-in for Windows Script Host's WScript.Shell (wshom.ocx): special folders, environment strings
 ' and shortcuts, which are written as Windows shell link (.lnk) files.
-Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Text
 
 Namespace WScript
 

@@ -2,11 +2,6 @@
 ' subscription, re-validation, release and update check). It grants nothing: every licence request
 ' gets the refusal answer its caller knows (a "@@" code and a message), and the update check
 ' answers that there is no update. Operations the program does not call answer with a SOAP fault.
-Imports System.Configuration
-Imports System.IO
-Imports System.Net
-Imports System.Text
-Imports System.Xml
 
 Public Module Program
 

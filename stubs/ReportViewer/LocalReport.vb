@@ -2,10 +2,6 @@
 ' ReportViewer control is not served): it reads the RDLC report definition (its parameters, data sets,
 ' text boxes and tables), takes the data sources and parameter values the code gives, and lays the
 ' report out as plain blocks of text and tables, which the viewer shows and Render writes as text/CSV.
-Imports System.IO
-Imports System.Text
-Imports System.Text.RegularExpressions
-Imports System.Xml.Linq
 
 Namespace Microsoft.Reporting.WinForms
 

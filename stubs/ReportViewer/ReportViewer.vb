@@ -2,8 +2,6 @@
 ' processes the local report and shows it in plain controls (a label per text box, a grid per table,
 ' or the processing error as the control does); its toolbar's Exportar writes the report to a file
 ' through LocalReport.Render (Excel as CSV, PDF as plain text).
-Imports System.IO
-Imports System.Windows.Forms
 
 Namespace Microsoft.Reporting.WinForms
 

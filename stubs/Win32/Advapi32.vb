@@ -1,7 +1,6 @@
 ' Stand-in for advapi32.dll registry functions that the code declares (RegOpenKeyExA,
 ' RegSetValueExA, RegDeleteKeyA, RegDeleteValueA, RegCloseKey), over Microsoft.Win32.Registry.
 ' Key handles are numbers that stand for the opened RegistryKey objects.
-Imports Microsoft.Win32
 
 Public Module Advapi32
 

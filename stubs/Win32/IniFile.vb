@@ -3,8 +3,6 @@
 ' values lose surrounding blanks and one pair of enclosing quotes; lines before the first section
 ' and lines starting with ";" are kept but not read; the file's own lines and line ends are kept
 ' when it is written back.
-Imports System.IO
-Imports System.Text
 
 Friend Class IniKey
     Public Key As String

@@ -2,8 +2,6 @@
 ' Each function keeps the Declare's name and parameters; string buffers are ByRef, as a Declare
 ' passes them, and are filled the way the ANSI function fills them (text, a null, then the rest of
 ' the caller's buffer).
-Imports System.IO
-Imports System.Text
 
 Public Module Kernel32
 

@@ -1,6 +1,5 @@
 ' Part of the stand-in for the Windows DLLs: Windows file names (backslashes, any letter case) made
 ' into names of this machine, and the volume facts that kernel32 GetVolumeInformationA answers.
-Imports System.IO
 
 Friend Module WinPath
 

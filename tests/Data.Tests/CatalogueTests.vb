@@ -1,5 +1,3 @@
-Imports JalriRa
-Imports Xunit
 
 ''' <summary>
 ''' The electrical catalogue of the APOWER database, read through the business layer as the plug-in

@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports System.IO
-Imports JalriRa
-Imports Xunit
 
 ''' <summary>
 ''' What the forms rely on when a table is empty or the database cannot be opened: first codes,

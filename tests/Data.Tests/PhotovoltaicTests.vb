@@ -1,5 +1,3 @@
-Imports JalriRa
-Imports Xunit
 
 ''' <summary>
 ''' The photovoltaic simulator's tables (APOWER_ database), saved and read back through the

@@ -1,5 +1,3 @@
-Imports JalriRa
-Imports Xunit
 
 ''' <summary>
 ''' Clients, projects, drawings, follow-up and users of the GALRAVAN database, through the business

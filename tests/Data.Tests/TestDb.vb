@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports Galravan.Library.Db
 
 ' The data layer's shared connections and values make every test depend on the others' order.
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>

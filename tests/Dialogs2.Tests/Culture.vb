@@ -29,7 +29,12 @@ Friend Module Steps
     Friend Function AfterLoad(ByVal Act As Action(Of Form)) As Action(Of Form)
         Return Sub(f)
                    If New StackTrace().GetFrames().Any(Function(Frame) Frame.GetMethod().Name = "OnLoad") Then
-                       AddHandler f.Shown, Sub() f.BeginInvoke(Act, f)
+                       Dim Later As New Timer With {.Interval = 100}
+                       AddHandler Later.Tick, Sub()
+                                                  Later.Dispose()
+                                                  AfterLoad(Act)(f)
+                                              End Sub
+                       Later.Start()
                    Else
                        Act(f)
                    End If

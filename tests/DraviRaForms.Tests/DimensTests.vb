@@ -1,8 +1,7 @@
-Imports Xunit
-
 ''' <summary>
 ''' Panel dimensioning dialogs, opened as frmDimens opens them.
 ''' </summary>
+<Collection("Plugin")>
 Public Class DimensTests
 
     <Fact>

@@ -1,13 +1,7 @@
-Imports System.IO
-Imports Autodesk.AutoCAD.ApplicationServices
-Imports Autodesk.AutoCAD.DatabaseServices
-Imports Autodesk.AutoCAD.Geometry
-Imports AutoCADHost
-Imports Xunit
-
 ''' <summary>
 ''' Forms that work on the open drawing, opened by their commands through the CAD host.
 ''' </summary>
+<Collection("Plugin")>
 Public Class DrawingTests
 
     Shared Sub New()
@@ -16,19 +10,19 @@ Public Class DrawingTests
 
     ''' <summary>A block of the symbol code, carrying the program's extended data; returns its handle.</summary>
     Private Shared Function InsertSymbol(ByVal CodClas As String, ByVal CodEle As String) As String
-        Dim Db As Database = Application.DocumentManager.MdiActiveDocument.Database
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, OpenMode.ForWrite)
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
             Dim Def As New BlockTableRecord With {.Name = "S" & CodEle}
             Bt.Add(Def)
             Tr.AddNewlyCreatedDBObject(Def, True)
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, OpenMode.ForWrite)
+            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
             If Not Rat.Has("APWR") Then
                 Dim App As New RegAppTableRecord With {.Name = "APWR"}
                 Rat.Add(App)
                 Tr.AddNewlyCreatedDBObject(App, True)
             End If
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
             Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId)
             Ms.AppendEntity(Br)
             Tr.AddNewlyCreatedDBObject(Br, True)

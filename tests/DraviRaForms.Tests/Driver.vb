@@ -1,7 +1,3 @@
-Imports System.Data.OleDb
-Imports System.IO
-Imports Galravan.Library.Db
-
 ' The dialogs keep their state in module globals and share the program folder's files.
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -95,7 +91,8 @@ Friend Module Setup
 
     ''' <summary>Dratevio.cfg (010's File_Dratevio) naming the open project, drawing and project id.</summary>
     Friend Sub OpenProject(ByVal Id As Integer, ByVal Project As String, ByVal Drawing As String)
-        File.WriteAllText(Path.Combine(AppFolder(), "Dratevio.cfg"),
+        Dim Cfg As String = Path.Combine(AppFolder(), "Dratevio.cfg")
+        File.WriteAllText(Cfg,
                           "[AppData]" & vbCrLf & "AENGECAPP=APWR" & vbCrLf & "AENGEPROJID=" & Id & vbCrLf &
                           "AENGEPROJ=" & Project & vbCrLf & "AENGEDWG=" & Drawing & vbCrLf)
         Directory.CreateDirectory(Path.Combine(AppFolder(), Project))
@@ -158,3 +155,27 @@ Friend Module Setup
     End Sub
 
 End Module
+
+''' <summary>
+''' The program folder's own Dratevio.cfg, put back when the tests of the plug-in's forms end.
+''' </summary>
+Public Class ProjectFileFixture
+    Implements IDisposable
+
+    Private ReadOnly Cfg As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Dratevio.cfg")
+    Private ReadOnly Original As String
+
+    Public Sub New()
+        If File.Exists(Cfg) Then Original = File.ReadAllText(Cfg)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Original Is Nothing Then File.Delete(Cfg) Else File.WriteAllText(Cfg, Original)
+    End Sub
+
+End Class
+
+<Xunit.CollectionDefinition("Plugin")>
+Public Class PluginCollection
+    Implements Xunit.ICollectionFixture(Of ProjectFileFixture)
+End Class

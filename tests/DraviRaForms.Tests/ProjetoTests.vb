@@ -1,10 +1,7 @@
-Imports System.IO
-Imports AutoCADHost
-Imports Xunit
-
 ''' <summary>
 ''' Clients and projects, opened by their commands through the CAD host.
 ''' </summary>
+<Collection("Plugin")>
 Public Class ProjetoTests
 
     <Fact>

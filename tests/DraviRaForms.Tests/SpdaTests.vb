@@ -1,9 +1,8 @@
-Imports Xunit
-
 ''' <summary>
 ''' SPDA: the memorial of a structure as the plug-in opens it (CDialogApwrSpda.CallForm_Memorial,
 ''' behind the menu's licence check) and, from it, the air-termination sizing (frmParaRaio).
 ''' </summary>
+<Collection("Plugin")>
 Public Class SpdaTests
 
     <Fact>

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports Xunit
-Imports Xunit.Abstractions
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.IO
-Imports Xunit
 
 ''' <summary>
 ''' The code's own Jet statements, sent through OleDbCommand/OleDbDataAdapter as the parts send them, on

@@ -1,7 +1,3 @@
-Imports System.Text
-Imports Galravan.Library.Relato
-Imports Microsoft.Reporting.WinForms
-Imports Xunit
 
 ' LibraryRelato keeps its settings in Shared fields: the tests run one after another.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>

@@ -1,4 +1,3 @@
-Imports Xunit
 
 ''' <summary>
 ''' 014's dialog (the drawing's utility, voltage and system), built once as 010's frmCfgIni and

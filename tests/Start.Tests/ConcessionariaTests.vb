@@ -1,4 +1,3 @@
-Imports Xunit
 
 ''' <summary>
 ''' 015's utility editor, opened as 010's Load_Apwrcon opens it (CDialogConcessionaria.DoModal).

@@ -1,4 +1,3 @@
-Imports Xunit
 
 ''' <summary>
 ''' The suite's start (013 frmInicial) up to its licence check, and the steps behind the check.

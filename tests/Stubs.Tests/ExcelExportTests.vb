@@ -1,4 +1,3 @@
-Imports Xunit
 
 ''' <summary>The material list exported to Excel (021 frmEscolha.RelatoExcel) through the Excel.Application stand-in.</summary>
 Public Class ExcelExportTests

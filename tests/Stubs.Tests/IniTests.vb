@@ -1,5 +1,3 @@
-Imports System.Reflection
-Imports Xunit
 
 ''' <summary>Configuration files read and written through 035's own Galravan Get/SetCfg (kernel32 INI stand-in).</summary>
 Public Class IniTests

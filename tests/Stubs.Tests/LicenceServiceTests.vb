@@ -1,5 +1,3 @@
-Imports Xunit
-Imports Library_ObviNix
 
 ''' <summary>Starts the stand-in licence service of the program folder (unless one already listens) for the tests that call it.</summary>
 Public Class LicenceServiceFixture
