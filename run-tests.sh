@@ -8,7 +8,7 @@ dotnet build APWR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 passed=0; failed=0; status=0
 for t in bin/*.Tests.dll; do
-  out=$(timeout 600 xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1)
+  out=$(timeout 300 xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1)
   rc=$?
   echo "$out" | grep -v '^\s*at '
   line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
