@@ -58,6 +58,9 @@ Public Class LibraryRegister
                 Columns = {"CodEle", "CodClas", "EleNome", "EleMenu", "ClasDes", "CirQdc"}
             Case "curvapolar"
                 Columns = {"CodEle", "Des_FileIes", "Num_AngVert", "Num_AngHor", "Num_Value"}
+            Case "dtobj"
+                ' frmSelObject: handle, text shown, description, flag, position, -, conduit group, size
+                Columns = {"Handle", "BlockName", "Description", "TypeObj", "Location", "Field1", "NameGroupTub", "Size"}
             Case "quadin"
                 Columns = {"quadro", "circuito", "descrição", "qtdfase", "qtdneutro", "qtdterra", "bitola", "protecao", "dr", "fases", "tensao", "In", "CirDps", "condutor", "PotW", "PotVa"}
             Case Else

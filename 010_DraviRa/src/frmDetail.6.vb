@@ -217,9 +217,9 @@ Partial Public Class frmDetail
                 For Each ObjSelected As ObjectId In ObjIdSelection
                     Dim ObjElement As Autodesk.AutoCAD.DatabaseServices.Entity = Trans.GetObject(ObjSelected, OpenMode.ForRead)
                     If ObjElement.GetXDataForApplication(My.Settings.XDataName_Power) Is Nothing Then
-                        ' The line format is flag|ObjectId|Handle|type|minX,minY,minZ, with
+                        ' The line format is flag|Handle|ObjectId|type|minX,minY,minZ, with
                         ' coordinates rounded to 2 places. F marks an entity without Power XData.
-                        ArrayDetail.Add("F|" & ObjSelected.ToString & "|" & ObjElement.Handle.ToString & "|" & ObjElement.GetType().Name.ToString & "|" & Math.Round(ObjElement.Bounds.Value.MinPoint.X, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Y, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Z, 2).ToString)
+                        ArrayDetail.Add("F|" & ObjElement.Handle.ToString & "|" & ObjSelected.ToString & "|" & ObjElement.GetType().Name.ToString & "|" & Math.Round(ObjElement.Bounds.Value.MinPoint.X, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Y, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Z, 2).ToString)
                     Else
                         ' The element table is loaded on first use and reloaded whenever it comes
                         ' back empty.
@@ -239,7 +239,7 @@ Partial Public Class frmDetail
                         ' error is logged and False is returned.
                         CodClass = DtAeleBaseFull.Select(AeleBaseBLL._CODELE + " = '" + CodEleSearch.Replace("'", "''") + "'")(0).Item(AeleBaseBLL._ELELEG).ToString
                         ' T lines put the Detail_IsSymbol prefix plus the class in the type slot.
-                        ArrayDetail.Add("T|" & ObjSelected.ToString & "|" & ObjElement.Handle.ToString & "|" & My.Settings.Detail_IsSymbol & CodClass & "|" & Math.Round(ObjElement.Bounds.Value.MinPoint.X, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Y, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Z, 2).ToString)
+                        ArrayDetail.Add("T|" & ObjElement.Handle.ToString & "|" & ObjSelected.ToString & "|" & My.Settings.Detail_IsSymbol & CodClass & "|" & Math.Round(ObjElement.Bounds.Value.MinPoint.X, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Y, 2).ToString & "," & Math.Round(ObjElement.Bounds.Value.MinPoint.Z, 2).ToString)
                     End If
                 Next
 

@@ -14,6 +14,9 @@ Friend Class Driver
     Private ReadOnly Steps As New Dictionary(Of String, Queue(Of Action(Of Form)))
     Public ReadOnly Messages As New List(Of String)
     Private Pending As Boolean
+    ' Forms whose step is still running: a handler that pumps messages (DoEvents) must not take
+    ' the next step of its own form before it ends.
+    Private ReadOnly Busy As New HashSet(Of Form)
     Private StepError As Exception
 
     ''' <summary>Queues the steps done on the form of that name, each on a later tick.</summary>
@@ -36,6 +39,7 @@ Friend Class Driver
                                If (Now - Started).TotalSeconds > 30 Then
                                    Messages.Add("timeout: " & Top.Name) : Top.Dispose() : Exit Sub
                                End If
+                               If Busy.Contains(Top) Then Exit Sub
                                If Steps.ContainsKey(Top.Name) AndAlso Steps(Top.Name).Count > 0 Then
                                    Dim Act As Action(Of Form) = Steps(Top.Name).Dequeue()
                                    Pending = True
@@ -44,10 +48,13 @@ Friend Class Driver
                                    ' Posted, so a step that opens a modal form does not hold this tick.
                                    Top.BeginInvoke(Sub()
                                                        Pending = False
+                                                       Busy.Add(Top)
                                                        Try
                                                            Act(Top)
                                                        Catch Ex As Exception
                                                            If StepError Is Nothing Then StepError = Ex
+                                                       Finally
+                                                           Busy.Remove(Top)
                                                        End Try
                                                    End Sub)
                                ElseIf Not Steps.ContainsKey(Top.Name) Then

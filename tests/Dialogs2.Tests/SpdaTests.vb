@@ -34,6 +34,7 @@ Public Class SpdaTests
         Dialog.On("frmInfo", AfterLoad(Sub(f)
                                            Driver.Click(f, "btnCalc")
                                            Shown = Driver.Ctl(Of Label)(f, "lblResult").Text
+                                           Console.WriteLine("SHOWN " & Shown & " [" & String.Join("][", {"lblcomp", "lblLarg", "lblAlt", "lblIndice", "lblNg", "lblAe", "lblNd", "lblNc", "Label26"}.Select(Function(n) f.Controls.Find(n, True)(0).Text)) & "]")
                                            Driver.Click(f, "btnPrint")
                                        End Sub))
         Dialog.On("frmImp", Sub(f) Driver.Click(f, "btnInsert"))

@@ -55,7 +55,7 @@ Public Class DimensTests
         Exec("Insert Into AELEESQ (CODESQ, ESQDES, ESQTIPO, ESQSET, ESQNCOND, ESQNEU, ESQTER, ESQFAT, ESQHAR) Values ('T13', 'F+N+T', '1', 'Estrela', 3, 1, 1, 1, 0)")
         Exec("Insert Into AELEMAN (CODMAN, MANDES, MANMAT, MANCAB, MANCAT, MANREF) Values ('913', 'Teste', 'AB', 'C', '1', 'T1')")
         Exec("Insert Into AELEBASE (CODELE, CODCLAS, ELELEG) Values ('913001', '0600', 'Cabo PVC'), ('913101', '1000', 'Disjuntor')")
-        Exec("Insert Into AELEPVAL (CODELE, PROP1, PROP2) Values ('913001', 'PVC', 'Cu'), ('913101', 'DISJUNTOR', '')")
+        Exec("Insert Into AELEPVAL (CODELE, PROP0, PROP1) Values ('913001', 'PVC', 'Cu'), ('913101', 'DISJUNTOR', '')")
         Dim Cap() As Double = {1.5, 17.5, 2.5, 24, 4, 32, 6, 41}
         For i As Integer = 0 To Cap.Length - 1 Step 2
             Exec("Insert Into AELECAP Values ('Cu', 'PVC', 'T1', '2', ?, ?)", Cap(i), Cap(i + 1))

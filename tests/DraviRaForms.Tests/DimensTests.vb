@@ -76,6 +76,37 @@ Public Class DimensTests
         Assert.Equal(20.0, CDbl(Dp.Rows(0)("DPIN")))
     End Sub
 
+    <Fact>
+    Public Sub Lumens_PrintsTheMemorialOfTheRoomsSaved()
+        OpenProject(50, "P1", "D1")
+        PluginStart()
+        Exec("APOWER", "Delete From ApwrLumens Where Id = 50")
+        Exec("APOWER", "Insert Into ApwrLumens (ID, ID_REG, DES_AMBIENTE, NUM_COMPR, NUM_LARG, NUM_ALT, NUM_LUX, DES_LUMINARIA, NUM_LUMINARIA) Values (50, 1, 'Sala de reuniões', 6, 4, 2.8, 500, 'Luminária 2x32W', 6)")
+
+        Dim Relatorio As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmLumens",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "rdoScreen").Checked = True
+                      Driver.Click(f, "btnPrint")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmRelato",
+                  Sub(f)
+                      Dim Viewer As Object = f.Controls.Find("RptViewer", True).Single()
+                      Relatorio = System.Text.Encoding.UTF8.GetString(Viewer.LocalReport.Render("EXCEL"))
+                      f.Close()
+                  End Sub)
+        Dialog.Run(Sub()
+                       Dim Lumens As New DraviRa.frmLumens
+                       Lumens.ShowDialog()
+                   End Sub)
+        Exec("APOWER", "Delete From ApwrLumens Where Id = 50")
+
+        Assert.Contains("Sala de reuniões", Relatorio)
+        Assert.Contains("Luminária 2x32W", Relatorio)
+    End Sub
+
     ''' <summary>The breaker class of the plug-in's settings (DispDr_CodClas_Disjuntor).</summary>
     Private Shared Function ClasseDisjuntor() As String
         Dim Settings As Type = GetType(DraviRa.frmDR).Assembly.GetType("DraviRa.My.MySettings")

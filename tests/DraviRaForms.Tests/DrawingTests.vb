@@ -71,4 +71,45 @@ Public Class DrawingTests
         Assert.Contains("""Continuous""", Saida)
     End Sub
 
+    <Fact>
+    Public Sub Detail_RelatesTheDetailChosenToTheSymbolPicked()
+        Exec("APOWER", "Delete From AeleGrp Where CodGrp = 98")
+        Exec("APOWER", "Delete From AeleClas Where CodClas = '9801'")
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('980001', '980101')")
+        Exec("APOWER", "Insert Into AeleGrp (CodGrp, DesGrp) Values (98, 'Detalhes')")
+        Exec("APOWER", "Insert Into AeleClas (CodClas, ClasDes, CodGrp) Values ('9801', 'Caixas', 98)")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg, EleNome) Values ('980001', '9801', 'CX', 'Caixa 4x2', 'CX42')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg, EleNome) Values ('980101', '9801', 'TOM', 'Tomada', 'TOM')")
+        Dim Handle As String = InsertSymbol("9801", "980101")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmDetail",
+                  Sub(f)
+                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "gridDetail")
+                      Grid.CurrentCell = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("CODELE").Value.ToString = "980001").Cells(4)
+                      Driver.Ctl(Of TextBox)(f, "txtQtd").Text = "2"
+                      Driver.Ctl(Of RadioButton)(f, "rdoObj").Checked = True
+                      Driver.Click(f, "btnSelectObj")
+                  End Sub,
+                  Sub(f) f.Close())
+        Dialog.On("frmSelObject",
+                  Sub(f) Driver.Click(f, "pnlConfirmSel"))
+        Dialog.Run(Sub() Host.Run(Sub()
+                                      Dim Detail As New DraviRa.frmDetail With {.CODGRP = 98, .GRPACTIVATE = False}
+                                      Detail.ShowDialog()
+                                  End Sub, Handle))
+
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Symbol As DBObject = Tr.GetObject(Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Assert.NotNull(Symbol.GetXDataForApplication(XDataDetail() & "_980001"))
+        End Using
+    End Sub
+
+    ''' <summary>The detail XData name of the plug-in's settings (XDataName_Detail).</summary>
+    Private Shared Function XDataDetail() As String
+        Dim Settings As Type = GetType(DraviRa.frmDetail).Assembly.GetType("DraviRa.My.MySettings")
+        Return CStr(Settings.GetProperty("XDataName_Detail").GetValue(Settings.GetProperty("Default").GetValue(Nothing)))
+    End Function
+
 End Class

@@ -10,6 +10,7 @@ Friend Class Driver
     Private ReadOnly Steps As New Dictionary(Of String, Queue(Of Action(Of Form)))
     Public ReadOnly Messages As New List(Of String)
     Private Pending As Boolean
+    Private ReadOnly Seen As New List(Of Form)
     Private StepError As Exception
 
     ''' <summary>Queues the steps done on the form of that name, each on a later tick.</summary>
@@ -29,6 +30,9 @@ Friend Class Driver
                                Dim Open_ As Form() = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToArray()
                                If Open_.Length = 0 Then Exit Sub
                                Dim Top As Form = Open_.Last()
+                               For Each F As Form In Open_
+                                   If Not Seen.Contains(F) Then Seen.Add(F)
+                               Next
                                If (Now - Started).TotalSeconds > 30 Then
                                    Messages.Add("timeout: " & Top.Name) : Top.Dispose() : Exit Sub
                                End If
@@ -57,6 +61,11 @@ Friend Class Driver
         Finally
             T.Stop()
             T.Dispose()
+            ' The dialogs the program closed without disposing are released here: under Mono the
+            ' finalizer of an owned form fails when the runner unloads the test domain.
+            For Each F As Form In Enumerable.Reverse(Seen)
+                If Not F.IsDisposed Then F.Dispose()
+            Next
         End Try
         If StepError IsNot Nothing Then Throw New InvalidOperationException("A step failed: " & StepError.Message, StepError)
         If Messages.Any(Function(m) m.StartsWith("timeout")) Then Throw New TimeoutException(String.Join(" / ", Messages))
