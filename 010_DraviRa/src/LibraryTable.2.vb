@@ -371,13 +371,13 @@ Partial Public Class LibraryTable
                     sFileActual = Component_Library.GetAppInstall & My.Settings.FilePrint.ToString
                     ' Prefixing "0" lets an empty setting parse as zero: "" becomes "0" and "3"
                     ' becomes "03". A non-numeric value throws and is reported by the catch below.
-                    espazos_vazios = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", sFileActual & "IniApp.ini").ToString)
+                    espazos_vazios = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", Diretorio).ToString)
                 Case My.Settings.PrintLayout1
                     sFileActual = Component_Library.GetAppInstall & My.Settings.PrintLayout1.ToString
-                    espazos_vazios = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", sFileActual & "IniApp.ini").ToString)
+                    espazos_vazios = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", Diretorio).ToString)
                 Case My.Settings.PrintLayout4
                     sFileActual = Component_Library.GetAppInstall & My.Settings.PrintLayout4.ToString
-                    espazos_vazios = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio4", sFileActual & "IniApp.ini").ToString)
+                    espazos_vazios = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio4", Diretorio).ToString)
             End Select
 
             ' The loop runs espazos_vazios + 1 times, so a setting of 0 still pads by one space

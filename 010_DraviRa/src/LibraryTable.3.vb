@@ -140,9 +140,8 @@ Partial Public Class LibraryTable
                 table.Columns(1).Width = LenColunaDP
 
                 Dim _Ratio_ As Double = 0.85
-                ' Here Diretorio is treated as a directory and "IniApp.ini" is appended. A missing
-                ' value gives 0 and falls back to 0.85.
-                _Ratio_ = Double.Parse("0" & (ModFramework.Galravan_GetCfg("Layout", "Ratio", Diretorio & "IniApp.ini")))
+                ' A missing value gives 0 and falls back to 0.85.
+                _Ratio_ = Double.Parse("0" & (ModFramework.Galravan_GetCfg("Layout", "Ratio", Diretorio)))
                 If _Ratio_ = 0 Then _Ratio_ = 0.85
                 Dim mtInstance As New MText
                 Dim Unit As Double = 0.0

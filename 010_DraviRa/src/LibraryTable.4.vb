@@ -178,7 +178,7 @@ Partial Public Class LibraryTable
                 ' The leading "0" makes an empty setting parse as 0, which then triggers the 1.25
                 ' default. Text that is not a number throws FormatException, which the Catch below
                 ' does not handle.
-                CalcRow = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio & "IniApp.ini"))
+                CalcRow = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio))
 
                 If CalcRow = 0 Then
                     CalcRow = 1.25

@@ -196,7 +196,7 @@ Partial Public Class LibraryTable
                 TitleText.Contents = MTextTable.Cells(0, 0).TextString
                 ' Prefixing "0" turns an empty entry into "0", which then falls to the 1.25
                 ' default and is written back.
-                Dim RatioF2 As Double = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio & "IniApp.ini"))
+                Dim RatioF2 As Double = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio))
                 If RatioF2 = 0 Then
                     RatioF2 = 1.25
                     Galravan_SetCfg("Layout", "Ratio", 1.25, GetAppInstall() & "IniApp.ini")

@@ -336,6 +336,8 @@ GALRAVAN_ShowError:
         Dim iStyle As Short
         Dim sTitle As String
 
+        ' Um numero (como Err.Number) vale pelo Err em tratamento
+        If Not TypeOf vError Is ErrObject Then Return GALRAVAN_ShowError(Err, sOurErrorNumber, bExit)
         sMsg = vError.Description & " (" & vError.Number & ") - " & sOurErrorNumber
         iStyle = MsgBoxStyle.Critical
         sTitle = "Erro"

@@ -63,7 +63,7 @@ Friend Class frmDif
         ' ************************************************************************
         ' PASSO 4 : CALCULAR OS PONTOS : C, A, B E D
         ' ************************************************************************
-        txtPtoC.Text = CStr(Application_Library.Arredonda(CDbl(txtCotaD.Text) * Tensao, 5))
+        txtPtoC.Text = CStr(Application_Library.Arredonda(CDbl(txtCotaC.Text) * Tensao, 5))
         ' Each point's potential is its cota in metres times Tensao. For example, cota A 40 with
         ' Tensao 61.59 gives 2463.6. Setting txtPtoC above fires txtPtoC_TextChanged, which reads
         ' txtTensao, so step 3 has to run before step 4.
@@ -376,7 +376,7 @@ L0:
         txtPtoC_TextChanged(txtPtoC, New System.EventArgs())
     End Sub
 
-    Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.SelectedIndexChanged
         Select Case List1.Text
             ' These values must match the currents in CalculaTensaoDescida.
             Case "I" : txtRaio.Text = CStr(200)

@@ -5,7 +5,7 @@ Imports Autodesk.AutoCAD.DatabaseServices
 Imports AutoCADHost
 
 ''' <summary>
-''' 003's table jobs run as the CAD runs them: the plug-in NETLOADed by the host, its commands and
+''' The table jobs run as the CAD runs them: the plug-in NETLOADed by the host, its commands and
 ''' Lisp functions dispatched from input lines, the tables read back from the in-memory drawing.
 ''' </summary>
 Public Class TableTests
@@ -13,7 +13,7 @@ Public Class TableTests
     Private Shared ReadOnly Pasta As String = Path.GetDirectoryName(GetType(TableTests).Assembly.Location)
 
     Shared Sub New()
-        Host.NetLoad(Path.Combine(Pasta, "GalravanCadSolutionTable.dll"))
+        Host.NetLoad(Path.Combine(Pasta, "DraviRa.dll"))
     End Sub
 
     ''' <summary>The last table drawn in model space.</summary>
@@ -85,11 +85,11 @@ Public Class TableTests
         File.WriteAllLines(Path.Combine(Pasta, "Layout1.txt"), {"*HEAD*", "RELATORIO DE TESTE", "*BODY*", "Linha um", "Linha dois"}, Text.Encoding.Default)
 
         Host.Run("(setvar ""USERR2"" 1.0)", "(setvar ""USERR3"" 1.0)")
-        Host.Run(Sub() Call New Galravan.CadSolution.Table.LibraryTable().SetFileRTF_PrintLayout1(Nothing), "0,0")
+        Host.Run(Sub() Call New DraviRa.LibraryTable().SetFileRTF_PrintLayout1(Nothing), "0,0")
         Dim Largura As Double = UltimaTabela().Width
 
         Host.Run("(setvar ""USERR2"" 2.0)", "(setvar ""USERR3"" 1.5)")
-        Dim Saida As String = Host.Run(Sub() Call New Galravan.CadSolution.Table.LibraryTable().SetFileRTF_PrintLayout1(Nothing), "5,5")
+        Dim Saida As String = Host.Run(Sub() Call New DraviRa.LibraryTable().SetFileRTF_PrintLayout1(Nothing), "5,5")
 
         Dim Tabela As Table = UltimaTabela()
         Assert.Contains("printlayout1", Saida)
@@ -109,7 +109,7 @@ Public Class TableTests
         Dim Ini As String = Path.Combine(Pasta, "IniApp.ini")
         Kernel32.WritePrivateProfileString("Layout", "EspacoVazio_PrintRelatorio1", "2", Ini)
         Try
-            Dim Linhas As ArrayList = New Galravan.CadSolution.Table.LibraryTable().ReadTxtPrint("Layout1.txt")
+            Dim Linhas As ArrayList = New DraviRa.LibraryTable().ReadTxtPrint("Layout1.txt")
 
             ' The setting plus one space: "2" gives three.
             Assert.Equal({"   TITULO", "   corpo"}, Linhas.Cast(Of String)().ToArray())

@@ -102,6 +102,11 @@ Friend Module Setup
 
     ''' <summary>DrateVio.cfg naming the open project, drawing and project id.</summary>
     Friend Sub OpenProject(ByVal Id As Integer, ByVal Project As String, ByVal Drawing As String)
+        ' The dialogs read it as DrateVio.cfg and as Dratevio.cfg, one file on Windows: a copy under
+        ' another spelling, left by other tests in the folder, would be read instead.
+        For Each Other As String In Directory.GetFiles(AppFolder(), "*.cfg").Where(Function(f) Path.GetFileName(f).Equals("DrateVio.cfg", StringComparison.OrdinalIgnoreCase))
+            File.Delete(Other)
+        Next
         File.WriteAllText(Path.Combine(AppFolder(), "DrateVio.cfg"),
                           "[AppData]" & vbCrLf & "AENGECAPP=APWR" & vbCrLf & "AENGEPROJID=" & Id & vbCrLf &
                           "AENGEPROJ=" & Project & vbCrLf & "AENGEDWG=" & Drawing & vbCrLf)

@@ -28,7 +28,6 @@ Friend Module Steps
     ''' </summary>
     Friend Function AfterLoad(ByVal Act As Action(Of Form)) As Action(Of Form)
         Return Sub(f)
-                   Console.WriteLine("AFTERLOAD " & f.Name & " " & New StackTrace().GetFrames().Any(Function(Frame) Frame.GetMethod().Name = "OnLoad"))
                    If New StackTrace().GetFrames().Any(Function(Frame) Frame.GetMethod().Name = "OnLoad") Then
                        Dim Later As New System.Windows.Forms.Timer With {.Interval = 100}
                        AddHandler Later.Tick, Sub()

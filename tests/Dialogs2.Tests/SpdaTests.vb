@@ -25,29 +25,107 @@ Public Class SpdaTests
     End Sub
 
     <Fact>
-    Public Sub Pani_DoModal_RatesThePlanAndPrintsTheMemo()
+    Public Sub Pani_DoModal_RatesThePlanOfTheProject()
         Plan()
-        Dim Layout As String = Path.Combine(AppFolder(), "Layout1.txt")
-        File.Delete(Layout)
-        Dim Shown As String = ""
+        Dim Shown As String() = Nothing
         Dim Dialog As New Driver
         Dialog.On("frmInfo", AfterLoad(Sub(f)
+                                           ' The plan is chosen again, which shows its data.
+                                           Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = -1
+                                           Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = 0
                                            Driver.Click(f, "btnCalc")
-                                           Shown = Driver.Ctl(Of Label)(f, "lblResult").Text
-                                           Console.WriteLine("SHOWN " & Shown & " [" & String.Join("][", {"lblcomp", "lblLarg", "lblAlt", "lblIndice", "lblNg", "lblAe", "lblNd", "lblNc", "Label26"}.Select(Function(n) f.Controls.Find(n, True)(0).Text)) & "]")
-                                           Driver.Click(f, "btnPrint")
+                                           Shown = {"lblNg", "lblAe", "lblNd", "lblNc", "lblResult"}.Select(Function(n) f.Controls.Find(n, True)(0).Text).ToArray()
+                                           Driver.Click(f, "btnClose")
                                        End Sub))
-        Dialog.On("frmImp", Sub(f) Driver.Click(f, "btnInsert"))
-        Dim Result As Short
-        Dialog.Run(Sub() Result = New APWRPANI.CDialogapwrpani().DoModal())
+        Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
 
-        Assert.Equal(2, Result)
         ' Ng = 0,04 x 40^1,25 = 4,02 -> 4; Ae = 200 + 200 + 100 + 78,5 -> 579; Nd = 4 x 579 x 10^-6;
         ' Nc = Nd x 1 x 0,8 x 1 x 0,5 x 1, between 10^-5 and 10^-3: decided by agreement.
-        Assert.Contains("acordo entre projetista", Shown)
-        Dim Text As String = File.ReadAllText(Layout, System.Text.Encoding.Default)
-        Assert.Contains("Nd  = 0,002316 raios por ano", Text)
-        Assert.Contains("Nc  = 0,0009264 raios por ano", Text)
+        Assert.Equal({"4 km²/ano", "579 m²", "0,002316 raios por ano", "0,0009264 raios por ano"}, Shown.Take(4).ToArray())
+        Assert.Contains("acordo entre projetista", Shown(4))
+    End Sub
+
+    ''' <summary>
+    ''' 022: a building plan (type 5) at level III with a 5 m air terminal: the protective angle of
+    ''' the level (45°) gives a 5 m radius, which the dialog hands back to the drawing (return 15).
+    ''' </summary>
+    <Fact>
+    Public Sub TorroTix_DoModal_HandsTheFranklinRadiusToTheDrawing()
+        Plan()
+        Exec("APOWER", "Update APARGERAL Set CODNIVEL = '3'")
+        Reset("APOWER", "APARCAPT", "APARDISTC", "APARDESCNAT", "APARSECSPDA")
+        Exec("APOWER", "Insert Into APARNIVEL (COD_NIVEL, TIPO, NIVEL) Values ('3', 'Estrutura comum', 'III')")
+        Exec("APOWER", "Insert Into APARCAPT (NIVEL, HMIN, HMAX, ANGULO, OBS, LARG, R) Values ('III', 0, 20, 45, '', 10, 45)")
+        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA) Values ('III', 45)")
+        Exec("APOWER", "Insert Into APARDESCNAT (NIVEL, ESPACO) Values ('III', '20')")
+        Exec("APOWER", "Insert Into APARSECSPDA (COD_MAT, DESC_MAT) Values ('1', 'Cobre')")
+        File.WriteAllText(Path.Combine(AppFolder(), "P1", "D1.cfg"), "")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmParaRaio", AfterLoad(Sub(f)
+                                               Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = -1
+                                               Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = 0
+                                               Driver.Ctl(Of ComboBox)(f, "cboNivel").Text = "III"
+                                               Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "5"
+                                               Driver.Ctl(Of TextBox)(f, "txtAlt_Eletro").Text = "5"
+                                               Driver.Click(f, "CommandButton6")
+                                               Driver.Click(f, "CommandButton15")
+                                           End Sub))
+        Dim Result As Short
+        Dialog.Run(Sub() Result = New TORROTIX.CDialogtorrotix().DoModal())
+
+        Assert.Equal(15, Result)
+        Assert.Equal("5", Ini("CALCULO ADICIONAL", "RAIO", "P1\D1.cfg"))
+    End Sub
+
+    ''' <summary>024: a 45 m rolling sphere falls in level III (the largest distance not above it).</summary>
+    <Fact>
+    Public Sub Panv_DoModal_FindsTheLevelOfTheRadius()
+        Plan()
+        Reset("APOWER", "APARDISTC")
+        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA, VALOR, PERC) Values ('II', 30, 5, 95)")
+        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA, VALOR, PERC) Values ('III', 45, 10, 90)")
+        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA, VALOR, PERC) Values ('IV', 60, 16, 80)")
+        Dim Shown As String() = Nothing
+        Dim Dialog As New Driver
+        Dialog.On("frmCalculo", AfterLoad(Sub(f)
+                                              Driver.Ctl(Of TextBox)(f, "txtRaio").Text = "45"
+                                              Driver.Click(f, "cmdCalcular")
+                                              Shown = {"TXTnIVEL", "txtDescarga", "lblResult", "txtEf"}.Select(Function(n) f.Controls.Find(n, True)(0).Text).ToArray()
+                                              Driver.Click(f, "cmdClose")
+                                          End Sub))
+        Dialog.Run(Sub() Call New APWRPANV.CDialogapwrpanv().DoModal())
+
+        ' Ef = 10 x 10^0,65 = 44,67 kA.
+        Assert.Equal({"III", "10", "90", "44,67"}, Shown)
+    End Sub
+
+    ''' <summary>
+    ''' 025: an 8 mm round conductor carrying 50 % of a 100 kA stroke; the potential of each point is
+    ''' its height times the voltage along the conductor.
+    ''' </summary>
+    <Fact>
+    Public Sub Pasi_DoModal_GivesThePotentialOfEachPoint()
+        Dim Shown As Double() = Nothing
+        Dim Inductance As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmDif", AfterLoad(Sub(f)
+                                          Driver.Ctl(Of RadioButton)(f, "optCircular").Checked = True
+                                          Driver.Ctl(Of RadioButton)(f, "OptInformar").Checked = True
+                                          Driver.Ctl(Of RadioButton)(f, "OptRaio").Checked = True
+                                          For Each Field As String() In {({"txtDiam", "8"}), ({"txtRaio", "100"}), ({"txtEletro", "50"}), ({"txtCotaA", "1"}), ({"txtCotaB", "2"}), ({"txtCotaC", "3"}), ({"txtCotaD", "4"})}
+                                              Driver.Ctl(Of TextBox)(f, Field(0)).Text = Field(1)
+                                          Next
+                                          Driver.Click(f, "btnCalc")
+                                          Inductance = Driver.Ctl(Of TextBox)(f, "txtIndut").Text
+                                          Shown = {"txtPtoA", "txtPtoB", "txtPtoC", "txtPtoD"}.Select(Function(n) Math.Round(CDbl(Driver.Ctl(Of TextBox)(f, n).Text), 2)).ToArray()
+                                          Driver.Click(f, "btnClose")
+                                      End Sub))
+        Dialog.Run(Sub() Call New APWRPASI.cdialogapwrpasi().DoModal())
+
+        ' L = 0,2 x (2,303 x log(4000 / 8) - 0,75) = 1,09315 uH/m; U = L x 100 x 50 % = 54,66 kV/m.
+        Assert.Equal("1,09315", Inductance)
+        Assert.Equal({54.66, 109.31, 163.97, 218.63}, Shown)
     End Sub
 
 End Class

@@ -766,7 +766,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("GalravanCadSolutionTable.dll")>
+         Global.System.Configuration.DefaultSettingValueAttribute("DraviRa.dll")>
         Public ReadOnly Property FrameworkTable() As String
             Get
                 Return CType(Me("FrameworkTable"), String)

@@ -155,7 +155,7 @@ Namespace My
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("GalravanCadSolutionTable.dll")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("DraviRa.dll")>  _
         Public ReadOnly Property FrameworkTable() As String
             Get
                 Return CType(Me("FrameworkTable"),String)
