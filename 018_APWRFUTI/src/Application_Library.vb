@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports Galravan.Library.Db
 
 ''' <summary>
 ''' Estado compartilhado pelos formulários de fator de utilização, fluxo e intensidade luminosa.

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports Galravan.Library.Db
 
 Module APPLICATION_Library
 

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports Galravan.Library.Db
 
 ''' <summary>
 ''' Estado compartilhado da lista de materiais: conexões, projeto aberto, tabelas carregadas por

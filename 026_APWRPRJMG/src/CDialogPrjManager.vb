@@ -1,4 +1,3 @@
-Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Entrada do gerenciador de projetos (copia, restauracao, renomeacao e exclusao de projetos e desenhos).

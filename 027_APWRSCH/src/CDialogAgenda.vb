@@ -1,4 +1,3 @@
-Imports System.Runtime.InteropServices
 
 ''' <summary>
 ''' Entrada do agendamento de tarefas para o AutoCAD: abre frmAgenda (modal quando FormInicial).

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Runtime.InteropServices
 
 <ProgId("CDialogCaixa_NET.CDialogCaixa")> _
 Public Class CDialogCaixa

@@ -1,6 +1,5 @@
 Option Explicit On
 
-Imports System.Data.OleDb
 
 ''' <summary>
 ''' Dimensionamento dos cabos e caixas telefônicas: cabos de entrada geral, da caixa de distribuição

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports Library_ObviNix
 
 ''' <summary>
 ''' Conexao, projeto corrente e tabelas em memoria do calculo de pontos telefonicos da edificacao.

@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Runtime.InteropServices
 
 <ProgId("CDialogEdificacao_NET.CDialogEdificacao")> _
 Public Class CDialogEdificacao

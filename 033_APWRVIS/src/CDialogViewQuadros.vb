@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Runtime.InteropServices
 
 <ProgId("CDialogViewQuadros_NET.CDialogViewQuadros")> _
 Public Class CDialogViewQuadros

@@ -1,4 +1,3 @@
-Imports Xunit
 
 ''' <summary>
 ''' 028-032: the telephony dialogs as 010 opens them (CDialogXxx.DoModal). The building data of

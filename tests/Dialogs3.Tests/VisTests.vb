@@ -1,4 +1,3 @@
-Imports Xunit
 
 ''' <summary>
 ''' 033: the circuits of each board of the current project (CDialogViewQuadros.DoModal).
