@@ -125,7 +125,7 @@ Partial Public Class frmDimens
                 dvSoma.RowFilter = "CirSoma = '" & DrAeleCir("CirQdc").ToString() & "' And CirCod <> 'SOMA'"
                 For Each drSoma As DataRow In TabAeleSoma.Rows
                     If ListaQdc <> "" Then ListaQdc &= ","
-                    If drSoma("CirQdc").ToString() <> "" Then ListaQdc = ListaQdc + drSoma("CirQdc")
+                    If drSoma("CirQdc").ToString() <> "" Then ListaQdc = ListaQdc & "'" & drSoma("CirQdc").ToString() & "'"
                 Next
 
                 dvCir = New DataView(ModFramework.tabAeleCir)

@@ -27,6 +27,8 @@ Public Class JetSqlTests
                 Exec(C, "DELETE FROM [" & T("name").ToString() & "]")
             Next
         Next
+        ' Counters start again too, as in the database the build makes (a new plan is CODPLANO 1).
+        Exec(Conn, "DELETE FROM sqlite_sequence")
         Exec(Conn, "DROP TABLE IF EXISTS APWRSPDA_HASTE")
     End Sub
 
