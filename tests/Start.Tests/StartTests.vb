@@ -56,11 +56,12 @@ Public Class StartTests
                 Console.SetOut(Console_)
             End Try
             Assert.DoesNotContain("no function definition", Linha.ToString())
+            Assert.DoesNotContain("Cannot load assembly", Linha.ToString())
+            Assert.DoesNotContain("defined twice", Linha.ToString())
             Assert.Equal(1, CInt(Cad.ActiveDocument.GetVariable("MENUBAR")))
         End Using
         Dim Carregados = AppDomain.CurrentDomain.GetAssemblies().Select(Function(a) a.GetName().Name).ToList()
         Assert.Contains("DraviRa", Carregados)
-        Assert.Contains("GalravanCadSolutionTable", Carregados)
     End Sub
 
     ''' <summary>

@@ -982,7 +982,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("PrintLayout1.txt")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Layout1.txt")>
         Public ReadOnly Property PrintLayout1() As String
             Get
                 Return CType(Me("PrintLayout1"), String)
@@ -990,7 +990,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("PrintLayout4.txt")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Layout4.txt")>
         Public ReadOnly Property PrintLayout4() As String
             Get
                 Return CType(Me("PrintLayout4"), String)
@@ -1214,7 +1214,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("#CORPO")>
+         Global.System.Configuration.DefaultSettingValueAttribute("*BODY*")>
         Public ReadOnly Property TextoBody() As String
             Get
                 Return CType(Me("TextoBody"), String)

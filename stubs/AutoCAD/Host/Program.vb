@@ -4,7 +4,7 @@
 Module Program
 
     ''' <summary>The plug-ins loaded when none is named.</summary>
-    Private ReadOnly DefaultPlugins As String() = {"DraviRa.dll", "GalravanCadSolutionTable.dll"}
+    Private ReadOnly DefaultPlugins As String() = {"DraviRa.dll"}
 
     <STAThread>
     Function Main(args As String()) As Integer
