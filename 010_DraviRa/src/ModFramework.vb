@@ -508,12 +508,18 @@ Module ModFramework
     ''' Abre o cadastro de tipos de saída ("tsaida") ou o de ambientes.
     ''' </summary>
     Public Sub SelectionSetInfo(ByVal TypeForm As String)
+        ' Os formulários filtram os objetos que o usuário seleciona no desenho (SSetProject)
+        Dim SSetIds As Autodesk.AutoCAD.DatabaseServices.ObjectId() = {}
+        Dim SSetResult As Autodesk.AutoCAD.EditorInput.PromptSelectionResult = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Editor.GetSelection()
+        If SSetResult.Status = Autodesk.AutoCAD.EditorInput.PromptStatus.OK Then SSetIds = SSetResult.Value.GetObjectIds()
         If LCase(TypeForm) = "tsaida" Then
             frm_TSaida = New frmTSaida
+            frm_TSaida.SSetProject = SSetIds
             frm_TSaida.ShowDialog()
             frm_TSaida = Nothing
         Else
             frm_Ambiente = New frmAmbiente
+            frm_Ambiente.SSetProject = SSetIds
             frm_Ambiente.ShowDialog()
             frm_Ambiente = Nothing
         End If
