@@ -112,4 +112,49 @@ Public Class DrawingTests
         Return CStr(Settings.GetProperty("XDataName_Detail").GetValue(Settings.GetProperty("Default").GetValue(Nothing)))
     End Function
 
+    <Fact>
+    Public Sub LegendAuto_InsertsTheSymbolsOfTheDrawingOnTheLegendLayer()
+        OpenProject(62, "P1", "LEG")
+        Dim Cfg As String = Path.Combine(AppFolder(), "P1", "LEG.cfg")
+        File.WriteAllText(Cfg, "[INSERCAO DE LEGENDA]" & vbCrLf & "LAYER=LEGENDA" & vbCrLf & "COR=3" & vbCrLf & "TIPOLINHA=" & vbCrLf)
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('990201', '990202')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleNome, EleLeg) Values ('990201', '9902', 'S990201', 'Tomada baixa')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleNome, EleLeg) Values ('990202', '9902', 'S990202', 'Interruptor')")
+        InsertSymbol("9902", "990201")
+        InsertSymbol("9902", "990202")
+
+        Dim Itens As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmLegenda",
+                  Sub(f)
+                      For Each Item As ListViewItem In Driver.Ctl(Of ListView)(f, "lstSimbolos").Items
+                          Item.Checked = Item.Text.StartsWith("9902")
+                          If Item.Checked Then Itens.Add(Item.Text & " " & Item.SubItems(1).Text)
+                      Next
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        Dialog.Run(Sub() Host.Run("(LegendAuto)", "10,20"))
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('990201', '990202')")
+        File.Delete(Cfg)
+
+        Assert.Equal({"990201 Tomada baixa", "990202 Interruptor"}, Itens.ToArray())
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(Db.CurrentSpaceId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Dim Legenda As Table = Nothing
+            For Each Id As ObjectId In Ms
+                If TypeOf Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead) Is Table Then Legenda = Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Next
+            Assert.NotNull(Legenda)
+            Assert.Equal("LEGENDA", Legenda.Layer)
+            Assert.Equal(New Point3d(10, 20, 0), Legenda.Position)
+            Dim Textos As New List(Of String)
+            For R As Integer = 0 To Legenda.Rows.Count - 1
+                Textos.Add(CStr(Legenda.Cells(R, 1).Value))
+            Next
+            Assert.Contains("Tomada baixa", Textos)
+            Assert.Contains("Interruptor", Textos)
+        End Using
+    End Sub
+
 End Class
