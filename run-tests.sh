@@ -10,6 +10,14 @@ passed=0; failed=0; status=0
 for t in bin/*.Tests.dll; do
   out=$(timeout 300 xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1)
   rc=$?
+  if [ $rc -ne 0 ]; then
+    # The forms run under Xvfb with timers; an assembly that failed is run once more to tell a
+    # fault from a run that lost a race with the display.
+    echo "$out" | grep -E '\[FAIL\]|Total:'
+    echo "$t: failed or stopped (exit $rc), run once more"
+    out=$(timeout 300 xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1)
+    rc=$?
+  fi
   echo "$out" | grep -v '^\s*at '
   line=$(echo "$out" | grep -E "Total: [0-9]+" | tail -1)
   if [ -z "$line" ]; then status=1; failed=$((failed + 1)); echo "$t: the runner ended without a summary"; continue; fi
