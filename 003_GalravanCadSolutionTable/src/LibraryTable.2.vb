@@ -13,6 +13,9 @@ Imports Autodesk.AutoCAD.Colors
 
 Imports Autodesk.AutoCAD
 
+Imports Microsoft.VisualBasic
+Imports Autodesk.AutoCAD.DatabaseServices.Table
+Imports Autodesk.AutoCAD.DatabaseServices.Cell
 
 Partial Public Class LibraryTable
 

@@ -33,16 +33,17 @@ Partial Public Class LibraryTable
                 Case My.Settings.FilePrint
                     LogPath = GetAppInstall() & My.Settings.FilePrint.ToString
                     ' Prefixing "0" lets an empty INI value parse as 0, and "5" becomes "05",
-                    ' which is still 5.
-                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", Diretorio).ToString)
+                    ' which is still 5. The INI path is built by appending to the report file
+                    ' path.
+                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", LogPath & "IniApp.ini").ToString)
 
                 Case My.Settings.PrintLayout1
                     LogPath = GetAppInstall() & My.Settings.PrintLayout1.ToString
-                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", Diretorio).ToString)
+                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", LogPath & "IniApp.ini").ToString)
 
                 Case My.Settings.PrintLayout4
                     LogPath = GetAppInstall() & My.Settings.PrintLayout4.ToString
-                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio4", Diretorio).ToString)
+                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio4", LogPath & "IniApp.ini").ToString)
 
             End Select
 
@@ -303,7 +304,7 @@ Partial Public Class LibraryTable
                 Dim ratio As Double = 0.85
                 ' Double.Parse follows the current culture, so the decimal separator in the INI
                 ' must match it. Empty or zero falls back to 0.85.
-                ratio = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio))
+                ratio = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio & "IniApp.ini"))
                 If ratio = 0 Then ratio = 0.85
 
                 Dim mtex = New MText()

@@ -1,5 +1,6 @@
 Imports Autodesk.AutoCAD
 Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.ApplicationServices.Core
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.Geometry

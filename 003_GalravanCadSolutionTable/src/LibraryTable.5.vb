@@ -236,7 +236,7 @@ Partial Public Class LibraryTable
 
                 ' The "0" prefix makes an empty value parse as 0, which selects the 1.25 default
                 ' and saves it. For example, "1.5" becomes "01.5" and parses to 1.5.
-                iRatio = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio))
+                iRatio = Double.Parse("0" & Galravan_GetCfg("Layout", "Ratio", Diretorio & "IniApp.ini"))
 
                 If iRatio = 0 Then
                     iRatio = 1.25

@@ -1,11 +1,13 @@
 Imports Autodesk.AutoCAD.Geometry, Autodesk.AutoCAD.Colors
 Imports Autodesk.AutoCAD.ApplicationServices
+Imports Autodesk.AutoCAD.ApplicationServices.Core
 Imports Autodesk.AutoCAD.EditorInput
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports Autodesk.AutoCAD.Runtime
 
 Partial Public Class LibraryTable
 
+    <CommandMethod("ChangeTableColumnsWidths")> _
     Public Shared Sub ChangeTableColumnsWidths(ByVal ObjIdTable As ObjectId, ByVal Doc As Document)
         Try
             Dim TableObjId As ObjectId = ObjIdTable

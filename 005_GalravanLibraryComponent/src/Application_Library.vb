@@ -9,9 +9,7 @@ Module Application_Library
 
     'Funcao que retorna o caminho do arquivo de configuracao do framework
     Public Function Return_PathConfigFramework() As String
-        Dim PathExe As String = AppDomain.CurrentDomain.BaseDirectory
-        If Right(PathExe, 1) <> "\" AndAlso Right(PathExe, 1) <> "/" Then PathExe = PathExe & "\"
-        Return PathExe & "IniApp.ini"
+        Return New DraviRa.LibraryReference().ReturnPathApplication() & "IniApp.ini"
     End Function
 
     Public Function Gartetor_GetCfg(ByVal sAppName As String, ByVal sKeyName As String, ByVal sFileName As String) As String

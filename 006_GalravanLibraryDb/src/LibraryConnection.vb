@@ -43,19 +43,13 @@ Public Class LibraryConnection
         Try
             If FileDb = "" Then Throw New ArgumentException("Tipo de banco de dados desconhecido: " & Tipo)
 
-            Dim Conn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & GetAppInstall() & FileDb & ";Persist Security Info=False")
+            Dim Conn As New OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & New DraviRa.LibraryReference().ReturnPathApplication() & FileDb & ";Persist Security Info=False")
             Conn.Open()
             Return Conn
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Erro ao conectar com o banco de dados da aplicação !", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LIBDB001", False, "", "suporte@empresa.example")
             Return Nothing
         End Try
-    End Function
-
-    Private Function GetAppInstall() As String
-        Dim Ok As String = AppDomain.CurrentDomain.BaseDirectory
-        If Right$(Ok, 1) <> "\" AndAlso Right$(Ok, 1) <> "/" Then Ok = Ok & "\"
-        Return Ok
     End Function
 
 End Class

@@ -30,7 +30,8 @@ Friend Class frmDimens
         End If
 
         ' Preenche AtelQuantPtos
-        Rs = New OleDb.OleDbDataAdapter("select * from ATELQUANTPTOS where ID = " & IDProj & "", Conn)
+        Rs = New OleDb.OleDbDataAdapter("select * from ATELQUANTPTOS where ID = ?", Conn)
+        Rs.SelectCommand.Parameters.AddWithValue("@ID", IDProj)
         Rs.Fill(AtelQuantPtos)
 
         ' Preenche AtelTipoCabo
@@ -49,12 +50,12 @@ Friend Class frmDimens
         Rs = Nothing
 
         ' Tipo de edificação e total de pontos do prédio
-        With AtelQuantPtos
-            If .Select("ID = " & IDProj).Length > 0 Then
-                If .Select("ID = " & IDProj)(0).Item("INSTALACAO").ToString.Trim <> "" Then TIPOEDIF = CShort(.Select("ID = " & IDProj)(0).Item("INSTALACAO"))
-                txtPtosEnt.Text = .Select("ID = " & IDProj)(0).Item("TOTAL").ToString.Trim
-            End If
-        End With
+        If AtelQuantPtos.Rows.Count > 0 Then
+            With AtelQuantPtos.Rows(0)
+                If .Item("INSTALACAO").ToString.Trim <> "" Then TIPOEDIF = CShort(.Item("INSTALACAO"))
+                txtPtosEnt.Text = .Item("TOTAL").ToString.Trim
+            End With
+        End If
 
         Select Case TIPOEDIF
             Case 1
@@ -84,7 +85,8 @@ Erro_frmDimens_Load:
         If Not eventSender.Checked Then Exit Sub
 
         AtelCaboInt.Clear()
-        Rs = New OleDb.OleDbDataAdapter("select * from ATELDCABOINT where TIPOEDIFICIO = " & IIf(Option2.Checked, 1, 0) & "", Conn)
+        Rs = New OleDb.OleDbDataAdapter("select * from ATELDCABOINT where TIPOEDIFICIO = ?", Conn)
+        Rs.SelectCommand.Parameters.AddWithValue("@TIPOEDIFICIO", IIf(Option2.Checked, 1, 0))
         Rs.Fill(AtelCaboInt)
         Rs = Nothing
 
