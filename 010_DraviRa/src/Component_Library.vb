@@ -162,12 +162,8 @@ Module Component_Library
     ''' Grava o projeto indicado como corrente e atualiza o Id corrente.
     ''' </summary>
     Public Sub SetIdTactual(ByVal NameProject As String)
-        ValidateConnection("galravan")
-        Dim da As New OleDbDataAdapter("Select Id From GalravanDef Where PrjNome = ?", ConnGalravan)
-        da.SelectCommand.Parameters.AddWithValue("@PrjNome", NameProject)
-        Dim dt As New DataTable
-        da.Fill(dt)
-        If dt.Rows.Count > 0 Then Id_Tactual = CInt(dt.Rows(0).Item("Id"))
+        Dim IdProj As Integer = IDProject(NameProject)
+        If IdProj <> 0 Then Id_Tactual = IdProj
         Galravan_SetCfg("AppData", "AENGEPROJ", NameProject, GetAppInstall() & My.Settings.File_Dratevio)
         Galravan_SetCfg("AppData", "AENGEPROJID", CStr(Id_Tactual), GetAppInstall() & My.Settings.File_Dratevio)
         mVar_NameProjTactual = NameProject

@@ -22,7 +22,7 @@ Module ModDimensionamento
     ''' </summary>
     Public Function LoadDimensData(ByVal CalculaSecao As Boolean) As Boolean
         Try
-            If ConnApower Is Nothing OrElse ConnApower.State <> ConnectionState.Open Then ValidateConnection("apower")
+            ValidateConnection("apower")
 
             Dim CmdCir As New OleDbCommand("Select * From AeleCir Where Id = ? Order By CirQdc, CirCod", ConnApower)
             CmdCir.Parameters.AddWithValue("@Id", Id_Tactual)

@@ -67,11 +67,7 @@ Public Class frmLegenda
             If Selecao.Status <> Autodesk.AutoCAD.EditorInput.PromptStatus.OK Then Exit Sub
 
             'Base elétrica
-            If Component_Library.ConnApower Is Nothing Then
-                Dim conDb As New LibraryConnection With {.TypeDb = "APOWER"}
-                Component_Library.ConnApower = conDb.Galravan_OpenConnectionDB
-                conDb = Nothing
-            End If
+            Component_Library.ValidateConnection("apower")
 
             Using Trans = Doc.Database.TransactionManager.StartTransaction
                 For Each Id As Autodesk.AutoCAD.DatabaseServices.ObjectId In Selecao.Value.GetObjectIds

@@ -11,9 +11,6 @@ Partial Class frmTSaida
     ''' descrição CodValue ou perdem o tipo de saída.
     ''' </summary>
     Public Sub SetAllObjects_TSaida(ByVal TypeAction As String, ByVal CodValue As String, ByVal NameValue As String)
-        Dim DocActive As Autodesk.AutoCAD.ApplicationServices.Document
-        Dim DblAcad As Autodesk.AutoCAD.DatabaseServices.Database
-        Dim ObjectsIds As New ArrayList
         Dim KCount As Integer = 0
 
         Try
@@ -22,57 +19,7 @@ Partial Class frmTSaida
                 Exit Sub
             End If
 
-            DocActive = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument
-            DblAcad = DocActive.Database
-
-            Using DocLock As Autodesk.AutoCAD.ApplicationServices.DocumentLock = DocActive.LockDocument()
-                Using TransactionAutosys As Autodesk.AutoCAD.DatabaseServices.Transaction = DblAcad.TransactionManager.StartTransaction()
-                    'Registra a aplicação dos dados estendidos do tipo de saída
-                    Dim TblApp As Autodesk.AutoCAD.DatabaseServices.RegAppTable = TransactionAutosys.GetObject(DblAcad.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-                    If Not TblApp.Has(XDataName_TSaida) Then
-                        TblApp.UpgradeOpen()
-                        Dim RegApp As New Autodesk.AutoCAD.DatabaseServices.RegAppTableRecord
-                        RegApp.Name = XDataName_TSaida
-                        TblApp.Add(RegApp)
-                        TransactionAutosys.AddNewlyCreatedDBObject(RegApp, True)
-                    End If
-
-                    If TypeAction = "insert" Then
-                        ObjectsIds.AddRange(ArrayFilter)
-                    Else
-                        Dim ModelSpace As Autodesk.AutoCAD.DatabaseServices.BlockTableRecord = TransactionAutosys.GetObject(Autodesk.AutoCAD.DatabaseServices.SymbolUtilityServices.GetBlockModelSpaceId(DblAcad), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-                        For Each ObjectIdActual As Autodesk.AutoCAD.DatabaseServices.ObjectId In ModelSpace
-                            ObjectsIds.Add(ObjectIdActual)
-                        Next
-                    End If
-
-                    For Each ObjectIdActual As Autodesk.AutoCAD.DatabaseServices.ObjectId In ObjectsIds
-                        Dim EntityDBObject As Autodesk.AutoCAD.DatabaseServices.Entity = TransactionAutosys.GetObject(ObjectIdActual, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-                        Dim XdataTSaida As Autodesk.AutoCAD.DatabaseServices.ResultBuffer = EntityDBObject.GetXDataForApplication(XDataName_TSaida)
-
-                        Select Case TypeAction
-                            Case "insert"
-                                EntityDBObject.UpgradeOpen()
-                                EntityDBObject.XData = New Autodesk.AutoCAD.DatabaseServices.ResultBuffer(New Autodesk.AutoCAD.DatabaseServices.TypedValue(1001, XDataName_TSaida), New Autodesk.AutoCAD.DatabaseServices.TypedValue(1000, lstTipoSaida.Text))
-                                KCount += 1
-                            Case "rename", "delete"
-                                If XdataTSaida Is Nothing Then Continue For
-                                If XdataTSaida.AsArray.Length < 2 Then Continue For
-                                If XdataTSaida.AsArray(1).Value.ToString <> NameValue Then Continue For
-                                EntityDBObject.UpgradeOpen()
-                                If TypeAction = "rename" Then
-                                    EntityDBObject.XData = New Autodesk.AutoCAD.DatabaseServices.ResultBuffer(New Autodesk.AutoCAD.DatabaseServices.TypedValue(1001, XDataName_TSaida), New Autodesk.AutoCAD.DatabaseServices.TypedValue(1000, CodValue))
-                                Else
-                                    ' Só o nome da aplicação apaga os dados do tipo de saída do objeto
-                                    EntityDBObject.XData = New Autodesk.AutoCAD.DatabaseServices.ResultBuffer(New Autodesk.AutoCAD.DatabaseServices.TypedValue(1001, XDataName_TSaida))
-                                End If
-                                KCount += 1
-                        End Select
-                    Next
-
-                    TransactionAutosys.Commit()
-                End Using
-            End Using
+            KCount = frmAmbiente.SetAllObjects_XData(XDataName_TSaida, TypeAction, lstTipoSaida.Text, CodValue, NameValue, ArrayFilter)
 
             If TypeAction = "insert" Then
                 MsgBox("Tipo de saída " & lstTipoSaida.Text & " atribuído a " & KCount & " objeto(s) com sucesso !", MsgBoxStyle.Information, "Tipo de saída atribuído")
