@@ -130,7 +130,6 @@ Namespace Autodesk.AutoCAD.ApplicationServices.Core
         Public Shared Sub ShowModelessDialog(owner As System.Windows.Forms.IWin32Window, formToShow As System.Windows.Forms.Form, persistSizeAndPosition As Boolean)
             formToShow.Show(owner)
         End Sub
-        Public Shared ReadOnly Property MainWindow As Windows.Window = New Windows.Window()
         Public Shared ReadOnly Property Version As Version = New Version(18, 0)
         Public Shared ReadOnly Property IsQuiescent As Boolean
             Get
@@ -155,9 +154,6 @@ Namespace Autodesk.AutoCAD.ApplicationServices.Core
         Public Shared Sub Quit()
             OnQuit()
         End Sub
-        Public Shared Function GetSystemVariableFromString(name As String) As Object
-            Return GetSystemVariable(name)
-        End Function
     End Class
 
 End Namespace
@@ -187,28 +183,12 @@ Namespace Autodesk.AutoCAD.ApplicationServices
         Public Shared Sub RemoveObjectContextMenuExtension(rxClass As RXClass, menuExtension As Windows.ContextMenuExtension)
             ObjectMenus.RemoveAll(Function(kv) kv.Key Is rxClass AndAlso kv.Value Is menuExtension)
         End Sub
-        Public Shared Sub AddDefaultContextMenuExtension(menuExtension As Windows.ContextMenuExtension)
-            DefaultMenus.Add(menuExtension)
-        End Sub
-        Public Shared Sub RemoveDefaultContextMenuExtension(menuExtension As Windows.ContextMenuExtension)
-            DefaultMenus.Remove(menuExtension)
-        End Sub
         Public Shared ReadOnly Property StatusBar As Object = Nothing
         Public Shared ReadOnly Property MenuBar As Object = Nothing
         Public Shared ReadOnly Property UserConfigurationManager As UserConfigurationManager = New UserConfigurationManager()
-        Public Shared ReadOnly Property DocumentWindowCollection As DocumentCollection
-            Get
-                Return DocumentManager
-            End Get
-        End Property
     End Class
 
     Public Class UserConfigurationManager
-        Public ReadOnly Property CurrentProfileName As String
-            Get
-                Return CStr(Core.Application.GetSystemVariable("CPROFILE"))
-            End Get
-        End Property
     End Class
 
     Public Enum DocumentLockMode
@@ -245,8 +225,6 @@ Namespace Autodesk.AutoCAD.ApplicationServices
 
     Public Class DocumentBeginCloseEventArgs
         Inherits EventArgs
-        Public Sub Veto()
-        End Sub
     End Class
     Public Delegate Sub DocumentBeginCloseEventHandler(sender As Object, e As DocumentBeginCloseEventArgs)
 
@@ -305,25 +283,11 @@ Namespace Autodesk.AutoCAD.ApplicationServices
                 RaiseEvent DocumentBecameCurrent(Me, New DocumentCollectionEventArgs(value))
             End Set
         End Property
-        Public ReadOnly Property CurrentDocument As Document
-            Get
-                Return _active
-            End Get
-        End Property
         Public ReadOnly Property Count As Integer
             Get
                 Return _docs.Count
             End Get
         End Property
-        Public ReadOnly Property IsApplicationContext As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-        Public Property DocumentActivationEnabled As Boolean = True
-        Public Function GetDocument(db As Database) As Document
-            Return _docs.FirstOrDefault(Function(d) d.Database Is db)
-        End Function
         ''' <summary>Opens a drawing file (a missing file fails as in the real API) and makes it current.</summary>
         Public Function Open(fileName As String, forReadOnly As Boolean, password As String) As Document
             Dim db As New Database(False, True)
@@ -352,24 +316,10 @@ Namespace Autodesk.AutoCAD.ApplicationServices
             RaiseEvent DocumentDestroyed(Me, New DocumentDestroyedEventArgs(d.Name))
             If _active IsNot Nothing Then RaiseEvent DocumentActivated(Me, New DocumentCollectionEventArgs(_active))
         End Sub
-        Public Sub ExecuteInApplicationContext(callback As ExecuteInApplicationContextCallback, userData As Object)
-            callback(userData)
-        End Sub
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return _docs.ToList().GetEnumerator()
         End Function
     End Class
-    Public Delegate Sub ExecuteInApplicationContextCallback(userData As Object)
-
-    Public Module DocumentCollectionExtension
-        <System.Runtime.CompilerServices.Extension>
-        Public Function CloseAll(dc As DocumentCollection) As Boolean
-            For Each d As Document In dc
-                d.CloseAndDiscard()
-            Next
-            Return True
-        End Function
-    End Module
 
     Public Class TransactionManager
         Inherits DatabaseServices.TransactionManager
@@ -407,11 +357,6 @@ Namespace Autodesk.AutoCAD.ApplicationServices
             Editor = New Editor(Me)
             TransactionManager = New TransactionManager(db)
         End Sub
-        Public ReadOnly Property IsActive As Boolean
-            Get
-                Return Core.Application.DocumentManager.MdiActiveDocument Is Me
-            End Get
-        End Property
         Public ReadOnly Property CommandInProgress As String
             Get
                 Return AutoCADHost.Host.CurrentCommand
@@ -458,9 +403,6 @@ Namespace Autodesk.AutoCAD.ApplicationServices
         End Sub
         Friend Sub OnCommandFailed(name As String)
             RaiseEvent CommandFailed(Me, New CommandEventArgs(name))
-        End Sub
-        Friend Sub OnCommandCancelled(name As String)
-            RaiseEvent CommandCancelled(Me, New CommandEventArgs(name))
         End Sub
         Friend Sub OnLispWillStart()
             RaiseEvent LispWillStart(Me, EventArgs.Empty)

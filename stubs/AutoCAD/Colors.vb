@@ -46,9 +46,6 @@ Namespace Autodesk.AutoCAD.Colors
         Public Shared Function FromColor(c As System.Drawing.Color) As Color
             Return FromRgb(c.R, c.G, c.B)
         End Function
-        Public Shared Function FromNames(colorName As String, bookName As String) As Color
-            Return New Color(ColorMethod.ByColor, -1, System.Drawing.Color.Black) With {.ColorName = colorName, .BookName = bookName}
-        End Function
 
         Public ReadOnly Property ColorIndex As Short
             Get
@@ -74,26 +71,6 @@ Namespace Autodesk.AutoCAD.Colors
         Public ReadOnly Property ColorValue As System.Drawing.Color
             Get
                 Return _rgb
-            End Get
-        End Property
-        Public ReadOnly Property IsByLayer As Boolean
-            Get
-                Return ColorMethod = ColorMethod.ByLayer
-            End Get
-        End Property
-        Public ReadOnly Property IsByBlock As Boolean
-            Get
-                Return ColorMethod = ColorMethod.ByBlock
-            End Get
-        End Property
-        Public ReadOnly Property IsByAci As Boolean
-            Get
-                Return ColorMethod = ColorMethod.ByAci
-            End Get
-        End Property
-        Public ReadOnly Property IsByColor As Boolean
-            Get
-                Return ColorMethod = ColorMethod.ByColor
             End Get
         End Property
         Public ReadOnly Property EntityColor As EntityColor

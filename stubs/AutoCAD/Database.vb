@@ -70,45 +70,22 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Ltscale As Double = 1
         Public Property Textsize As Double = 2.5
         Public Property Dimscale As Double = 1
-        Public Property Pdmode As Integer
-        Public Property Pdsize As Double
         Public Property Insunits As UnitsValue = UnitsValue.Millimeters
-        Public Property Insbase As Point3d
         Public Property Extmin As Point3d
         Public Property Extmax As Point3d
-        Public Property Limmin As Point2d
-        Public Property Limmax As Point2d = New Point2d(420, 297)
         Public Property TileMode As Boolean = True
         Public Property Orthomode As Boolean
-        Public Property Filletrad As Double
         Public Property Elevation As Double
         Public Property Thickness As Double
         Public Property Lunits As Integer = 2
         Public Property Luprec As Integer = 4
         Public Property Angbase As Double
-        Public Property Angdir As Boolean
         Public Property Measurement As MeasurementValue = MeasurementValue.Metric
         Public Property Filename As String = ""
         Public Property OriginalFileName As String = ""
         Public Property CurrentSpaceId As ObjectId
-        Public Property Cmljust As Integer
-        Public Property Cmlscale As Double = 1
-        Public Property Surfu As Integer = 6
-        Public Property LineWeightDisplay As Boolean
-        Public Property Celweight As LineWeight = LineWeight.ByLayer
-        Public Property Visretain As Boolean = True
         Public ReadOnly Property LayerStateManager As LayerStateManager
         Public ReadOnly Property TransactionManager As TransactionManager
-        Public ReadOnly Property ApproxNumObjects As Integer
-            Get
-                Return _objects.Count
-            End Get
-        End Property
-        Public ReadOnly Property Handseed As Handle
-            Get
-                Return New Handle(_nextHandle)
-            End Get
-        End Property
 
         Public Event ObjectAppended As ObjectEventHandler
         Public Event ObjectErased As ObjectErasedEventHandler
@@ -236,8 +213,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Sub ReadDwgFile(fileName As String, shareMode As IO.FileShare, allowCPConversion As Boolean, password As String)
             ReadDwgFile(fileName, FileOpenMode.OpenForReadAndAllShare, allowCPConversion, password)
         End Sub
-        Public Sub CloseInput(closeFile As Boolean)
-        End Sub
         ''' <summary>Writes the drawing's listing (one line per object in model space) to the file.</summary>
         Public Sub SaveAs(fileName As String, version As DwgVersion)
             RaiseEvent BeginSave(Me, EventArgs.Empty)
@@ -283,18 +258,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 End If
             Next
         End Sub
-        Public Sub WblockCloneObjects(identifiers As ObjectIdCollection, id As ObjectId, mapping As IdMapping, cloning As DuplicateRecordCloning, deferTranslation As Boolean)
-            Dim owner = TryCast(id.Obj, BlockTableRecord)
-            For Each i In identifiers
-                Dim e = TryCast(i.Obj, Entity)
-                If owner IsNot Nothing AndAlso e IsNot Nothing Then owner.AppendEntity(CType(e.Clone(), Entity))
-            Next
-        End Sub
-        Public Function Wblock() As Database
-            Dim d As New Database(True, True)
-            d.Insert(Matrix3d.Identity, Me, True)
-            Return d
-        End Function
         ''' <summary>Leaves in the collection only the ids that nothing in the drawing refers to.</summary>
         Public Sub Purge(ids As ObjectIdCollection)
             Dim used As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
@@ -450,16 +413,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return If(Db.Transactions.Count > 0, Db.Transactions.Peek(), Nothing)
             End Get
         End Property
-        Public ReadOnly Property TopTransaction As Transaction
-            Get
-                Return Outer
-            End Get
-        End Property
-        Public ReadOnly Property NumberOfActiveTransactions As Integer
-            Get
-                Return Db.Transactions.Count
-            End Get
-        End Property
         Public Function GetObject(id As ObjectId, mode As OpenMode) As DBObject
             Return id.GetObject(mode)
         End Function
@@ -471,12 +424,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Function
         Public Sub AddNewlyCreatedDBObject(obj As DBObject, add As Boolean)
             If Not add AndAlso obj._db IsNot Nothing Then obj._db.RemoveObject(obj)
-        End Sub
-        Public Sub QueueForGraphicsFlush()
-        End Sub
-        Public Sub FlushGraphics()
-        End Sub
-        Public Sub EnableGraphicsFlush(doEnable As Boolean)
         End Sub
     End Class
 
@@ -509,13 +456,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 End If
             Next
         End Sub
-        Public Sub DeleteLayerState(name As String)
-            _states.Remove(name)
-        End Sub
-        Public Sub RenameLayerState(oldName As String, newName As String)
-            _states(newName) = _states(oldName)
-            _states.Remove(oldName)
-        End Sub
         Public Sub ExportLayerState(name As String, fileName As String)
             Dim st = _states(name)
             IO.File.WriteAllLines(fileName, st.Select(Function(kv) kv.Key & "|" & String.Join("|", kv.Value)))
@@ -528,11 +468,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Next
             _states(IO.Path.GetFileNameWithoutExtension(fileName)) = st
         End Sub
-        Public ReadOnly Property LayerStatesDictionaryId(createIfNotPresent As Boolean) As ObjectId
-            Get
-                Return ObjectId.Null
-            End Get
-        End Property
     End Class
 
     <Flags>
@@ -561,27 +496,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             If Not allowVerticalBar AndAlso name.Contains("|") Then Throw New Runtime.Exception(ErrorStatus.InvalidInput)
             Return True
         End Function
-        Public Shared Function IsValidSymbolName(name As String, allowVerticalBar As Boolean) As Boolean
-            Try
-                Return ValidateSymbolName(name, allowVerticalBar)
-            Catch ex As Runtime.Exception
-                Return False
-            End Try
-        End Function
         Public Shared Function GetBlockModelSpaceId(db As Database) As ObjectId
             Return CType(db.BlockTableId.Obj, BlockTable)(BlockTableRecord.ModelSpace)
-        End Function
-        Public Shared Function GetBlockPaperSpaceId(db As Database) As ObjectId
-            Return CType(db.BlockTableId.Obj, BlockTable)(BlockTableRecord.PaperSpace)
-        End Function
-        Public Shared Function GetLinetypeContinuousId(db As Database) As ObjectId
-            Return db.ContinuousLinetype
-        End Function
-        Public Shared Function GetLayerZeroId(db As Database) As ObjectId
-            Return db.LayerZero
-        End Function
-        Public Shared Function IsBlockModelSpaceName(name As String) As Boolean
-            Return String.Equals(name, BlockTableRecord.ModelSpace, StringComparison.OrdinalIgnoreCase)
         End Function
     End Class
 

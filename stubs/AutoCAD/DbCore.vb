@@ -219,21 +219,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return Obj IsNot Nothing AndAlso Obj.IsErased
             End Get
         End Property
-        Public ReadOnly Property IsEffectivelyErased As Boolean
-            Get
-                Return IsErased
-            End Get
-        End Property
-        Public ReadOnly Property IsResident As Boolean
-            Get
-                Return Obj IsNot Nothing
-            End Get
-        End Property
-        Public ReadOnly Property IsWellBehaved As Boolean
-            Get
-                Return Obj IsNot Nothing
-            End Get
-        End Property
         Public ReadOnly Property Handle As Handle
             Get
                 If Obj Is Nothing Then Return New Handle(0)
@@ -250,16 +235,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Get
                 If Obj Is Nothing Then Return Nothing
                 Return RXClass.GetClass(Obj.GetType())
-            End Get
-        End Property
-        Public ReadOnly Property OldIdPtr As IntPtr
-            Get
-                Return New IntPtr(Handle.Value)
-            End Get
-        End Property
-        Public ReadOnly Property OldId As Long
-            Get
-                Return Handle.Value
             End Get
         End Property
         ''' <summary>The object; an erased one only when asked for (else eWasErased, as in the real API).</summary>
@@ -518,51 +493,10 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return _erased
             End Get
         End Property
-        Public ReadOnly Property IsNewObject As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-        Public ReadOnly Property IsWriteEnabled As Boolean
-            Get
-                Return _writeEnabled
-            End Get
-        End Property
-        Public ReadOnly Property IsReadEnabled As Boolean
-            Get
-                Return True
-            End Get
-        End Property
-        Public ReadOnly Property IsNotifyEnabled As Boolean
-            Get
-                Return False
-            End Get
-        End Property
-        Public ReadOnly Property IsModified As Boolean
-            Get
-                Return True
-            End Get
-        End Property
-        Public ReadOnly Property ExtensionDictionary As ObjectId
-            Get
-                Return _extDict
-            End Get
-        End Property
-        Public Sub CreateExtensionDictionary()
-            If _extDict.IsNull AndAlso _db IsNot Nothing Then
-                Dim d As New DBDictionary()
-                _db.AddObject(d, ObjectId)
-                _extDict = d.ObjectId
-            End If
-        End Sub
         Public Sub UpgradeOpen()
             _writeEnabled = True
         End Sub
         Public Sub DowngradeOpen()
-        End Sub
-        Public Sub UpgradeFromNotify()
-        End Sub
-        Public Sub DowngradeToNotify(wasWritable As Boolean)
         End Sub
         Public Sub Close()
         End Sub
@@ -618,20 +552,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function GetPersistentReactorIds() As ObjectIdCollection
             Return New ObjectIdCollection()
         End Function
-        Public Sub AddPersistentReactor(id As ObjectId)
-        End Sub
-        Public Sub RemovePersistentReactor(id As ObjectId)
-        End Sub
         Public Function GetField() As ObjectId
             Return ObjectId.Null
-        End Function
-        Public Sub SwapIdWith(otherId As ObjectId, swapXdata As Boolean, swapExtDict As Boolean)
-        End Sub
-        Public Function HasSaveVersionOverride() As Boolean
-            Return False
-        End Function
-        Public Function DeepClone(owner As DBObject, idMap As IdMapping, isPrimary As Boolean) As DBObject
-            Return CType(Clone(), DBObject)
         End Function
         Public Overrides Function Clone() As Object
             Dim c = CType(MemberwiseClone(), DBObject)
@@ -723,9 +645,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Shared Sub RemoveOverrule(targetClass As RXClass, overrule As Overrule)
             Registered.RemoveAll(Function(kv) kv.Key Is targetClass AndAlso kv.Value Is overrule)
         End Sub
-        Public Shared Function HasOverrule(subject As RXObject, overrideType As RXClass) As Boolean
-            Return Registered.Any(Function(kv) kv.Value.GetRXClass().IsDerivedFrom(overrideType))
-        End Function
         Friend Shared Function Find(o As DBObject) As ObjectOverrule
             If Not Overruling Then Return Nothing
             Dim c = RXClass.GetClass(o.GetType())
@@ -757,11 +676,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public ReadOnly Property Handle As String
             Get
                 Return _o.Handle.ToString()
-            End Get
-        End Property
-        Public ReadOnly Property ObjectName As String
-            Get
-                Return RXClass.GetClass(_o.GetType()).Name
             End Get
         End Property
         Public ReadOnly Property Layer As String
@@ -798,7 +712,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     Public Class Xrecord
         Inherits DBObject
         Public Property Data As ResultBuffer
-        Public Property XlateReferences As Boolean
     End Class
 
     Public Class HostApplicationServices
@@ -814,10 +727,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Property
         Private Shared _working As Database
         Public Shared ReadOnly Property Current As HostApplicationServices = New HostApplicationServices()
-        Public Function FindFile(fileName As String, database As Database, hint As FindFileHint) As String
-            If IO.File.Exists(fileName) Then Return IO.Path.GetFullPath(fileName)
-            Throw New Runtime.Exception(ErrorStatus.FileNotFound)
-        End Function
     End Class
     Public Enum FindFileHint
         [Default] = 0

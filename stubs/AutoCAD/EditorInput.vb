@@ -53,7 +53,6 @@ Namespace Autodesk.AutoCAD.EditorInput
 
     Public Class PromptOptions
         Public Property Message As String = ""
-        Public Property AppendKeywordsToMessage As Boolean = True
         Public Property IsReadOnly As Boolean
         Public ReadOnly Property Keywords As New KeywordCollection()
         Public Sub New()
@@ -63,13 +62,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         End Sub
         Public Sub New(messageAndKeywords As String, globalKeywords As String)
             Me.Message = messageAndKeywords
-            For Each k In globalKeywords.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-                Keywords.Add(k)
-            Next
-        End Sub
-        Public Sub SetMessageAndKeywords(messageAndKeywords As String, globalKeywords As String)
-            Me.Message = messageAndKeywords
-            Keywords.Clear()
             For Each k In globalKeywords.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
                 Keywords.Add(k)
             Next
@@ -102,8 +94,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Property AllowArbitraryInput As Boolean
         Public Property UseBasePoint As Boolean
         Public Property BasePoint As Point3d
-        Public Property UseDashedLine As Boolean
-        Public Property LimitsChecked As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -118,7 +108,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Property AllowZero As Boolean = True
         Public Property DefaultValue As Double
         Public Property UseDefaultValue As Boolean
-        Public Property Only2d As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -191,7 +180,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Friend ReadOnly Allowed As New List(Of Type)
         Friend RejectMessage As String = ""
         Public Property AllowNone As Boolean
-        Public Property AllowObjectOnLockedLayer As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -203,9 +191,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         End Sub
         Public Sub AddAllowedClass(type As Type, match As Boolean)
             Allowed.Add(type)
-        End Sub
-        Public Sub RemoveAllowedClass(type As Type)
-            Allowed.Remove(type)
         End Sub
     End Class
 
@@ -223,17 +208,8 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Property SinglePickInSpace As Boolean
         Public Property AllowDuplicates As Boolean
         Public Property RejectObjectsOnLockedLayers As Boolean
-        Public Property RejectObjectsFromNonCurrentSpace As Boolean
-        Public Property RejectPaperspaceViewport As Boolean
         Public Property AllowSubSelections As Boolean
-        Public Property ForceSubSelections As Boolean
-        Public Property SelectEverythingInAperture As Boolean
         Public ReadOnly Property Keywords As New KeywordCollection()
-        Public Sub SetKeywords(keywords As String, globalKeywords As String)
-            For Each k In globalKeywords.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-                Me.Keywords.Add(k)
-            Next
-        End Sub
     End Class
 
     Public Class PromptFileOptions
@@ -241,11 +217,8 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Property Filter As String = ""
         Public Property FilterIndex As Integer
         Public Property InitialDirectory As String = ""
-        Public Property InitialFileName As String = ""
         Public Property DialogCaption As String = ""
         Public Property DialogName As String = ""
-        Public Property AllowUrls As Boolean
-        Public Property PreferCommandLine As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -253,16 +226,12 @@ Namespace Autodesk.AutoCAD.EditorInput
     Public Class PromptOpenFileOptions
         Inherits PromptFileOptions
         Public Property SearchPath As Boolean
-        Public Property TransferRemoteFiles As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
     End Class
     Public Class PromptSaveFileOptions
         Inherits PromptFileOptions
-        Public Property DeriveInitialFilenameFromDrawingName As Boolean
-        Public Property DisplaySaveOptionsMenuItem As Boolean
-        Public Property ForceOverwriteWarningForScriptsAndLisp As Boolean
         Public Sub New(message As String)
             MyBase.New(message)
         End Sub
@@ -316,9 +285,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Friend Sub New(status As PromptStatus, s As String, id As ObjectId, picked As Point3d)
             MyBase.New(status, s, id, picked)
         End Sub
-        Public Function GetContainers() As ObjectId()
-            Return New ObjectId() {}
-        End Function
         Public ReadOnly Property Transform As Matrix3d = Matrix3d.Identity
     End Class
     Public Class PromptSelectionResult
@@ -330,7 +296,6 @@ Namespace Autodesk.AutoCAD.EditorInput
     End Class
     Public Class PromptFileNameResult
         Inherits PromptResult
-        Public ReadOnly Property ReadOnly_ As Boolean
         Friend Sub New(status As PromptStatus, s As String)
             MyBase.New(status, s)
         End Sub
@@ -353,9 +318,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Sub New(id As ObjectId, method As SelectionMethod, gsMarker As IntPtr)
             ObjectId = id : SelectionMethod = method : GraphicsSystemMarker = gsMarker
         End Sub
-        Public Function GetSubentities() As Object()
-            Return New Object() {}
-        End Function
     End Class
 
     Public Class SelectionSet
@@ -398,9 +360,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Sub New(value() As TypedValue)
             _values = value
         End Sub
-        Public Function GetFilter() As TypedValue()
-            Return _values
-        End Function
         Friend Function Matches(e As Entity) As Boolean
             Dim i = 0
             Return EvalList(e, i, "AND", Nothing)
@@ -478,11 +437,6 @@ Namespace Autodesk.AutoCAD.EditorInput
                 Return AutoCADHost.Host.CurrentCommand = ""
             End Get
         End Property
-        Public ReadOnly Property IsDragging As Boolean
-            Get
-                Return False
-            End Get
-        End Property
         Public Property CurrentUserCoordinateSystem As Matrix3d
             Get
                 Return _ucs
@@ -497,19 +451,9 @@ Namespace Autodesk.AutoCAD.EditorInput
             s = s.Replace("\n", vbLf)
             AutoCADHost.Host.Write(s)
         End Sub
-        Public Sub PostCommandPrompt()
-        End Sub
         Public Sub Regen()
         End Sub
         Public Sub UpdateScreen()
-        End Sub
-        Public Sub UpdateTiledViewportsFromDatabase()
-        End Sub
-        Public Sub UpdateTiledViewportsInDatabase()
-        End Sub
-        Public Sub SwitchToModelSpace()
-        End Sub
-        Public Sub SwitchToPaperSpace()
         End Sub
         Public Function GetCurrentView() As ViewTableRecord
             If _view Is Nothing Then _view = New ViewTableRecord() With {.CenterPoint = New Point2d(210, 148.5), .Height = 297, .Width = 420}
@@ -518,18 +462,11 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Sub SetCurrentView(value As ViewTableRecord)
             _view = value
         End Sub
-        Public Function GetViewportNumber(point As System.Drawing.Point) As Integer
-            Return 2
-        End Function
 
         ''' <summary>Runs a command with its answers, as (command …) does.</summary>
         Public Sub Command(ParamArray parameter() As Object)
             AutoCADHost.Host.RunCommandCall(parameter)
         End Sub
-        Public Function CommandAsync(ParamArray parameter() As Object) As Object
-            AutoCADHost.Host.RunCommandCall(parameter)
-            Return Nothing
-        End Function
 
         ' ---- prompts -------------------------------------------------------------------------
         Private Function Ask(message As String) As String
@@ -778,10 +715,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         Public Function SelectAll(filter As SelectionFilter) As PromptSelectionResult
             Return Result(SpaceEntities(), filter)
         End Function
-        Public Function SelectLast() As PromptSelectionResult
-            Dim e = SpaceEntities().LastOrDefault()
-            Return Result(If(e Is Nothing, New Entity() {}, {e}), Nothing)
-        End Function
         Public Function SelectImplied() As PromptSelectionResult
             If _implied Is Nothing OrElse _implied.Count = 0 Then Return New PromptSelectionResult(PromptStatus.Error, Nothing)
             Return New PromptSelectionResult(PromptStatus.OK, _implied)
@@ -843,9 +776,6 @@ Namespace Autodesk.AutoCAD.EditorInput
         End Function
         Public Function SelectFence(fence As Point3dCollection, filter As SelectionFilter) As PromptSelectionResult
             Return InPolygon(fence, True, filter)
-        End Function
-        Public Function SelectPrevious() As PromptSelectionResult
-            Return SelectImplied()
         End Function
 
         Public Function GetSelection() As PromptSelectionResult

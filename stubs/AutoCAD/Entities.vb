@@ -73,11 +73,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property LinetypeScale As Double = 1
         Public Property LineWeight As LineWeight = LineWeight.ByLayer
         Public Property Visible As Boolean = True
-        Public Property CastShadows As Boolean
-        Public Property ReceiveShadows As Boolean
         Public Property Transparency As Transparency
         Public Property PlotStyleName As String = "ByLayer"
-        Public Property MaterialId As ObjectId
 
         Public Property Layer As String
             Get
@@ -112,16 +109,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                     If Not lt.Has(value) Then Throw New Runtime.Exception(ErrorStatus.KeyNotFound, "eKeyNotFound")
                 End If
                 _linetype = value
-            End Set
-        End Property
-        Public Property LinetypeId As ObjectId
-            Get
-                Dim db = If(Database, HostApplicationServices.WorkingDatabase)
-                Dim lt = CType(db.LinetypeTableId.Obj, LinetypeTable)
-                Return If(lt.Has(_linetype), lt(_linetype), ObjectId.Null)
-            End Get
-            Set(value As ObjectId)
-                _linetype = CType(value.Obj, LinetypeTableRecord).Name
             End Set
         End Property
         Public Property ColorIndex As Integer
@@ -168,11 +155,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
         Public Sub Highlight()
         End Sub
-        Public Sub Unhighlight()
-        End Sub
         Public Sub Draw()
-        End Sub
-        Public Sub RecordGraphicsModified(setModified As Boolean)
         End Sub
         Public Overridable ReadOnly Property GeometricExtents As Extents3d
             Get
@@ -194,26 +177,12 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Function
         Public Overridable Sub TransformBy(transform As Matrix3d)
         End Sub
-        Public Function GetTransformedCopy(transform As Matrix3d) As Entity
-            Dim c = CType(Clone(), Entity)
-            c.TransformBy(transform)
-            Return c
-        End Function
         Public Overridable Sub Explode(entitySet As DBObjectCollection)
             Throw New Runtime.Exception(ErrorStatus.NotApplicable)
         End Sub
         Public Sub List()
             AutoCADHost.Host.Print(Describe())
         End Sub
-        Public Function IntersectWith(entityPointer As Entity, intersectType As Intersect, points As Point3dCollection, thisGraphicSystemMarker As IntPtr, otherGraphicSystemMarker As IntPtr) As Integer
-            Return 0
-        End Function
-        Public Function GetGripPoints(gripPoints As Point3dCollection, snapModes As IntegerCollection, geometryIds As IntegerCollection) As Integer
-            For Each p In KeyPoints()
-                gripPoints.Add(p)
-            Next
-            Return 0
-        End Function
         Friend Overrides Function Describe() As String
             Dim pts = String.Join("-", KeyPoints().Select(Function(p) p.ToString()))
             Return Me.GetType().Name & " layer=" & Layer & If(pts = "", "", " " & pts)
@@ -253,46 +222,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return StartPoint.DistanceTo(EndPoint)
             End Get
         End Property
-        Public ReadOnly Property StartParam As Double
-            Get
-                Return 0
-            End Get
-        End Property
-        Public ReadOnly Property EndParam As Double
-            Get
-                Return Length
-            End Get
-        End Property
-        Public Function GetDistanceAtParameter(value As Double) As Double
-            Return value
-        End Function
-        Public Function GetDistAtPoint(point As Point3d) As Double
-            Return StartPoint.DistanceTo(point)
-        End Function
         Public Function GetPointAtDist(value As Double) As Point3d
             If Length = 0 Then Return StartPoint
             Return StartPoint + StartPoint.GetVectorTo(EndPoint) * (value / Length)
-        End Function
-        Public Function GetPointAtParameter(value As Double) As Point3d
-            Return GetPointAtDist(value)
-        End Function
-        Public Function GetClosestPointTo(givenPoint As Point3d, extend As Boolean) As Point3d
-            Dim v = StartPoint.GetVectorTo(EndPoint)
-            Dim l2 = v.DotProduct(v)
-            If l2 = 0 Then Return StartPoint
-            Dim t = StartPoint.GetVectorTo(givenPoint).DotProduct(v) / l2
-            If Not extend Then t = Math.Max(0, Math.Min(1, t))
-            Return StartPoint + v * t
-        End Function
-        Public Function GetFirstDerivative(point As Point3d) As Vector3d
-            Return StartPoint.GetVectorTo(EndPoint)
-        End Function
-        Public Function GetOffsetCurves(offsetDist As Double) As DBObjectCollection
-            Dim c As New DBObjectCollection()
-            Dim v = StartPoint.GetVectorTo(EndPoint).GetNormal()
-            Dim n = New Vector3d(v.Y, -v.X, 0) * offsetDist
-            c.Add(New Line(StartPoint + n, EndPoint + n))
-            Return c
         End Function
         Friend Overrides Function KeyPoints() As IEnumerable(Of Point3d)
             Return {StartPoint, EndPoint}
@@ -327,7 +259,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     Public Class Ray
         Inherits Curve
         Public Property BasePoint As Point3d
-        Public Property UnitDir As Vector3d
     End Class
 
     Public Class Xline
@@ -489,7 +420,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Elevation As Double
         Public Property Normal As Vector3d = Vector3d.ZAxis
         Public Property Thickness As Double
-        Public Property Plinegen As Boolean
         Public Sub New()
         End Sub
         Public Sub New(vertices As Integer)
@@ -502,67 +432,15 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 _closed = value
             End Set
         End Property
-        Public ReadOnly Property NumberOfVertices As Integer
-            Get
-                Return _v.Count
-            End Get
-        End Property
-        Public ReadOnly Property HasBulges As Boolean
-            Get
-                Return _v.Any(Function(x) x.Bulge <> 0)
-            End Get
-        End Property
-        Public Property ConstantWidth As Double
-            Get
-                Return If(_v.Count = 0, 0, _v(0).SW)
-            End Get
-            Set(value As Double)
-                For i = 0 To _v.Count - 1
-                    Dim x = _v(i) : x.SW = value : x.EW = value : _v(i) = x
-                Next
-            End Set
-        End Property
         Public Sub AddVertexAt(index As Integer, pt As Point2d, bulge As Double, startWidth As Double, endWidth As Double)
             _v.Insert(index, New V With {.P = pt, .Bulge = bulge, .SW = startWidth, .EW = endWidth})
         End Sub
-        Public Sub RemoveVertexAt(index As Integer)
-            _v.RemoveAt(index)
-        End Sub
-        Public Function GetPoint2dAt(index As Integer) As Point2d
-            Return _v(index).P
-        End Function
         Public Function GetPoint3dAt(index As Integer) As Point3d
             Return New Point3d(_v(index).P.X, _v(index).P.Y, Elevation)
         End Function
         Public Sub SetPointAt(index As Integer, pt As Point2d)
             Dim x = _v(index) : x.P = pt : _v(index) = x
         End Sub
-        Public Function GetBulgeAt(index As Integer) As Double
-            Return _v(index).Bulge
-        End Function
-        Public Sub SetBulgeAt(index As Integer, bulge As Double)
-            Dim x = _v(index) : x.Bulge = bulge : _v(index) = x
-        End Sub
-        Public Function GetStartWidthAt(index As Integer) As Double
-            Return _v(index).SW
-        End Function
-        Public Function GetEndWidthAt(index As Integer) As Double
-            Return _v(index).EW
-        End Function
-        Public Sub SetStartWidthAt(index As Integer, w As Double)
-            Dim x = _v(index) : x.SW = w : _v(index) = x
-        End Sub
-        Public Sub SetEndWidthAt(index As Integer, w As Double)
-            Dim x = _v(index) : x.EW = w : _v(index) = x
-        End Sub
-        Public Function GetSegmentType(index As Integer) As SegmentType
-            If _v(index).Bulge <> 0 Then Return SegmentType.Arc
-            Return SegmentType.Line
-        End Function
-        Public Function GetLineSegmentAt(index As Integer) As LineSegment3d
-            Dim n = (index + 1) Mod _v.Count
-            Return New LineSegment3d(GetPoint3dAt(index), GetPoint3dAt(n))
-        End Function
         Public Overrides Property StartPoint As Point3d
             Get
                 Return If(_v.Count = 0, Point3d.Origin, GetPoint3dAt(0))
@@ -751,9 +629,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Sub New(p0 As Point3d, p1 As Point3d, p2 As Point3d, p3 As Point3d)
             _p(0) = p0 : _p(1) = p1 : _p(2) = p2 : _p(3) = p3
         End Sub
-        Public Function GetPointAt(index As Short) As Point3d
-            Return _p(index)
-        End Function
         Public Sub SetPointAt(index As Short, value As Point3d)
             _p(index) = value
         End Sub
@@ -819,14 +694,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Height As Double = 2.5
         Public Property Rotation As Double
         Public Property WidthFactor As Double = 1
-        Public Property Oblique As Double
         Public Property Thickness As Double
         Public Property Normal As Vector3d = Vector3d.ZAxis
         Public Property HorizontalMode As TextHorizontalMode
         Public Property VerticalMode As TextVerticalMode
         Public Property Justify As AttachmentPoint = AttachmentPoint.BaseLeft
-        Public Property IsMirroredInX As Boolean
-        Public Property IsMirroredInY As Boolean
         Public Property TextStyleId As ObjectId
         Public Property TextStyleName As String
             Get
@@ -837,16 +709,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 TextStyleId = CType(db.TextStyleTableId.Obj, TextStyleTable)(value)
             End Set
         End Property
-        Public ReadOnly Property IsDefaultAlignment As Boolean
-            Get
-                Return HorizontalMode = TextHorizontalMode.TextLeft AndAlso VerticalMode = TextVerticalMode.TextBase
-            End Get
-        End Property
-        Public Sub AdjustAlignment(db As Database)
-        End Sub
-        Public Function ConvertFieldToText() As String
-            Return TextString
-        End Function
         Friend Overrides Sub OnAppended()
             MyBase.OnAppended()
             If TextStyleId.IsNull AndAlso Database IsNot Nothing Then TextStyleId = Database.Textstyle
@@ -877,11 +739,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Direction As Vector3d = Vector3d.XAxis
         Public Property Normal As Vector3d = Vector3d.ZAxis
         Public Property LineSpacingFactor As Double = 1
-        Public Property LineSpaceDistance As Double
-        Public Property BackgroundFill As Boolean
-        Public Property UseBackgroundColor As Boolean
-        Public Property BackgroundFillColor As Color
-        Public Property BackgroundScaleFactor As Double = 1.5
         Public Property TextStyleId As ObjectId
         Public Sub New()
         End Sub
@@ -917,12 +774,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return longest * TextHeight * 0.8
             End Get
         End Property
-        Public Sub SetAttachmentMovingLocation(value As AttachmentPoint)
-            Attachment = value
-        End Sub
-        Public Function ExplodeFragments(value As Object) As Object
-            Return Nothing
-        End Function
         Friend Overrides Sub OnAppended()
             MyBase.OnAppended()
             If TextStyleId.IsNull AndAlso Database IsNot Nothing Then TextStyleId = Database.Textstyle
@@ -950,10 +801,8 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Prompt As String = ""
         Public Property Constant As Boolean
         Public Property Invisible As Boolean
-        Public Property Verifiable As Boolean
         Public Property Preset As Boolean
         Public Property LockPositionInBlock As Boolean
-        Public Property IsMTextAttributeDefinition As Boolean
         Public Property FieldLength As Integer
         Public Sub New()
         End Sub
@@ -973,7 +822,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Tag As String = ""
         Public Property Invisible As Boolean
         Public Property LockPositionInBlock As Boolean
-        Public Property IsMTextAttribute As Boolean
         Public Property FieldLength As Integer
         Public ReadOnly Property IsConstant As Boolean
         Public Sub New()
@@ -1067,16 +915,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return False
             End Get
         End Property
-        Public ReadOnly Property DynamicBlockTableRecord As ObjectId
-            Get
-                Return BlockTableRecord
-            End Get
-        End Property
-        Public ReadOnly Property AnonymousBlockTableRecord As ObjectId
-            Get
-                Return ObjectId.Null
-            End Get
-        End Property
         Public ReadOnly Property DynamicBlockReferencePropertyCollection As DynamicBlockReferencePropertyCollection
             Get
                 Return New DynamicBlockReferencePropertyCollection()
@@ -1088,13 +926,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return Matrix3d.Displacement(Position.GetAsVector()) * Matrix3d.Rotation(Rotation, Vector3d.ZAxis, Point3d.Origin) * s
             End Get
         End Property
-        Public ReadOnly Property ScaleFactorsX As Double
-            Get
-                Return ScaleFactors.X
-            End Get
-        End Property
-        Public Sub ResetBlock()
-        End Sub
         Public Overrides Sub TransformBy(transform As Matrix3d)
             Position = Position.TransformBy(transform)
             Dim f = transform.GetScale()
@@ -1122,14 +953,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Dim t As New DBText() With {.Position = a.Position, .TextString = a.TextString, .Height = a.Height, .Rotation = a.Rotation, .TextStyleId = a.TextStyleId}
                 t.SetPropertiesFrom(a)
                 entitySet.Add(t)
-            Next
-        End Sub
-        Public Sub ExplodeToOwnerSpace()
-            Dim c As New DBObjectCollection()
-            Explode(c)
-            Dim owner = TryCast(OwnerId.Obj, BlockTableRecord)
-            For Each o In c
-                owner.AppendEntity(CType(o, Entity))
             Next
         End Sub
         Public Overrides ReadOnly Property GeometricExtents As Extents3d
@@ -1165,7 +988,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Inherits List(Of DynamicBlockReferenceProperty)
     End Class
     Public Class DynamicBlockReferenceProperty
-        Public Property PropertyName As String = ""
         Public Property Value As Object
     End Class
 
@@ -1199,10 +1021,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Private ReadOnly _loops As New List(Of ObjectIdCollection)
         Public ReadOnly Property PatternName As String
         Public ReadOnly Property PatternType As HatchPatternType
-        Public Property PatternScale As Double = 1
-        Public Property PatternAngle As Double
-        Public Property PatternSpace As Double = 1
-        Public Property PatternDouble As Boolean
         Public Property Associative As Boolean
         Public Property HatchStyle As HatchStyle
         Public Property Normal As Vector3d = Vector3d.ZAxis
@@ -1222,8 +1040,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Get
         End Property
         Public Sub EvaluateHatch(underEstimateNumLines As Boolean)
-        End Sub
-        Public Sub SetGradient(type As Integer, name As String)
         End Sub
         ''' <summary>The area of the boundary objects of the loops.</summary>
         Public ReadOnly Property Area As Double
@@ -1256,14 +1072,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     Public Class Region
         Inherits Entity
         Public ReadOnly Property Area As Double
-        Public Shared Function CreateFromCurves(curveSegments As DBObjectCollection) As DBObjectCollection
-            Dim r As New DBObjectCollection()
-            For Each c In curveSegments
-                Dim cv = TryCast(c, Curve)
-                If cv IsNot Nothing AndAlso cv.Closed Then r.Add(New Region() With {._Area = cv.Area})
-            Next
-            Return r
-        End Function
     End Class
 
 End Namespace

@@ -169,9 +169,6 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Function MultiplyBy(d As Double) As Point3d
             Return New Point3d(X * d, Y * d, Z * d)
         End Function
-        Public Function DivideBy(d As Double) As Point3d
-            Return New Point3d(X / d, Y / d, Z / d)
-        End Function
         Public Function Convert2d(plane As Plane) As Point2d
             Dim v = plane.PointOnPlane.GetVectorTo(Me)
             Return New Point2d(v.DotProduct(plane.XAxis), v.DotProduct(plane.YAxis))
@@ -364,12 +361,6 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Function ToArray() As Double()
             Return CType(Els().Clone(), Double())
         End Function
-        Public ReadOnly Property Translation As Vector3d
-            Get
-                Dim a = Els()
-                Return New Vector3d(a(3), a(7), a(11))
-            End Get
-        End Property
         Public Shared Function Displacement(v As Vector3d) As Matrix3d
             Return New Matrix3d({1, 0, 0, v.X, 0, 1, 0, v.Y, 0, 0, 1, v.Z, 0, 0, 0, 1})
         End Function
@@ -387,27 +378,10 @@ Namespace Autodesk.AutoCAD.Geometry
             Dim m As New Matrix3d(r)
             Return Displacement(center.GetAsVector()) * m * Displacement(center.GetAsVector().Negate())
         End Function
-        Public Shared Function Mirroring(plane As Plane) As Matrix3d
-            Dim n = plane.Normal.GetNormal()
-            Dim d = plane.PointOnPlane.GetAsVector().DotProduct(n)
-            Return New Matrix3d({1 - 2 * n.X * n.X, -2 * n.X * n.Y, -2 * n.X * n.Z, 2 * d * n.X,
-                                 -2 * n.X * n.Y, 1 - 2 * n.Y * n.Y, -2 * n.Y * n.Z, 2 * d * n.Y,
-                                 -2 * n.X * n.Z, -2 * n.Y * n.Z, 1 - 2 * n.Z * n.Z, 2 * d * n.Z,
-                                 0, 0, 0, 1})
-        End Function
-        Public Shared Function AlignCoordinateSystem(fromOrigin As Point3d, fromXAxis As Vector3d, fromYAxis As Vector3d, fromZAxis As Vector3d,
-                                                     toOrigin As Point3d, toXAxis As Vector3d, toYAxis As Vector3d, toZAxis As Vector3d) As Matrix3d
-            Dim f = FromAxes(fromOrigin, fromXAxis, fromYAxis, fromZAxis)
-            Dim t = FromAxes(toOrigin, toXAxis, toYAxis, toZAxis)
-            Return t * f.Inverse()
-        End Function
         Public Shared Function PlaneToWorld(normal As Vector3d) As Matrix3d
             Dim n = normal.GetNormal()
             Dim x = n.GetPerpendicularVector().GetNormal()
             Return FromAxes(Point3d.Origin, x, n.CrossProduct(x), n)
-        End Function
-        Public Shared Function WorldToPlane(normal As Vector3d) As Matrix3d
-            Return PlaneToWorld(normal).Inverse()
         End Function
         Private Shared Function FromAxes(o As Point3d, x As Vector3d, y As Vector3d, z As Vector3d) As Matrix3d
             Return New Matrix3d({x.X, y.X, z.X, o.X, x.Y, y.Y, z.Y, o.Y, x.Z, y.Z, z.Z, o.Z, 0, 0, 0, 1})
@@ -421,12 +395,6 @@ Namespace Autodesk.AutoCAD.Geometry
         Public Function GetScale() As Double
             Dim a = Els()
             Return New Vector3d(a(0), a(4), a(8)).Length
-        End Function
-        Public Function PostMultiplyBy(m As Matrix3d) As Matrix3d
-            Return Me * m
-        End Function
-        Public Function PreMultiplyBy(m As Matrix3d) As Matrix3d
-            Return m * Me
         End Function
         Public Function Inverse() As Matrix3d
             ' Gauss-Jordan on the 4x4 matrix.

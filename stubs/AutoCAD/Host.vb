@@ -41,13 +41,6 @@ Namespace AutoCADHost
             End Get
         End Property
 
-        ''' <summary>The assemblies loaded so far.</summary>
-        Public Shared ReadOnly Property LoadedAssemblies As IEnumerable(Of Assembly)
-            Get
-                Return Loaded.ToArray()
-            End Get
-        End Property
-
         Public Shared Function IsCommand(name As String) As Boolean
             Return Commands.ContainsKey(name)
         End Function

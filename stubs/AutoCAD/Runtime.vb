@@ -38,8 +38,6 @@ Namespace Autodesk.AutoCAD.Runtime
         Public ReadOnly Property GlobalName As String
         Public ReadOnly Property LocalizedNameId As String
         Public ReadOnly Property Flags As CommandFlags
-        Public Property HelpFileName As String
-        Public Property HelpTopic As String
         Public Sub New(globalName As String)
             Me.GlobalName = globalName
         End Sub
@@ -239,11 +237,6 @@ Namespace Autodesk.AutoCAD.Runtime
 
     Public Class DisposableWrapper
         Implements IDisposable
-        Public Overridable ReadOnly Property UnmanagedObject As IntPtr
-            Get
-                Return IntPtr.Zero
-            End Get
-        End Property
         Public ReadOnly Property IsDisposed As Boolean
         Public Sub Dispose() Implements IDisposable.Dispose
             _IsDisposed = True
@@ -298,12 +291,6 @@ Namespace Autodesk.AutoCAD.Runtime
                 Return _type.Name.ToUpperInvariant()
             End Get
         End Property
-        Public ReadOnly Property MyParent As RXClass
-            Get
-                If _type.BaseType Is Nothing Then Return Nothing
-                Return GetClass(_type.BaseType)
-            End Get
-        End Property
         Public ReadOnly Property AppName As String
             Get
                 Return "ObjectDBX Classes"
@@ -318,11 +305,6 @@ Namespace Autodesk.AutoCAD.Runtime
         Public Function IsDerivedFrom(other As RXClass) As Boolean
             Return other IsNot Nothing AndAlso other._type.IsAssignableFrom(_type)
         End Function
-        Friend ReadOnly Property ClassType As Type
-            Get
-                Return _type
-            End Get
-        End Property
         Public Overrides Function ToString() As String
             Return Name
         End Function

@@ -95,16 +95,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 _name = value
             End Set
         End Property
-        Public ReadOnly Property IsDependent As Boolean
-            Get
-                Return _name.Contains("|")
-            End Get
-        End Property
-        Public ReadOnly Property IsResolved As Boolean
-            Get
-                Return True
-            End Get
-        End Property
         Friend Overrides Function Describe() As String
             Return Me.GetType().Name & " " & Name
         End Function
@@ -123,13 +113,10 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Origin As Point3d
         Public Property Comments As String = ""
         Public Property PathName As String = ""
-        Public Property Explodable As Boolean = True
         Public Property Units As UnitsValue = UnitsValue.Undefined
         Public Property LayoutId As ObjectId
         Public Property BlockScaling As BlockScaling
         Public Property PreviewIcon As System.Drawing.Bitmap
-        Public Property IsFromExternalReference As Boolean
-        Public Property IsFromOverlayReference As Boolean
         Public Property IsDynamicBlock As Boolean
 
         Public ReadOnly Property IsLayout As Boolean
@@ -140,21 +127,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public ReadOnly Property IsAnonymous As Boolean
             Get
                 Return Name.StartsWith("*") AndAlso Not IsLayout
-            End Get
-        End Property
-        Public ReadOnly Property HasAttributeDefinitions As Boolean
-            Get
-                Return Entities.Any(Function(e) TypeOf e Is AttributeDefinition AndAlso Not e.IsErased)
-            End Get
-        End Property
-        Public ReadOnly Property HasPreviewIcon As Boolean
-            Get
-                Return PreviewIcon IsNot Nothing
-            End Get
-        End Property
-        Public ReadOnly Property IsErasedOrHasNoEntities As Boolean
-            Get
-                Return Not Entities.Any(Function(e) Not e.IsErased)
             End Get
         End Property
 
@@ -169,20 +141,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Function
         Friend Sub RemoveChild(o As DBObject) Implements IOwnerOfChildren.RemoveChild
             Entities.Remove(TryCast(o, Entity))
-        End Sub
-        Public Function GetBlockReferenceIds(directOnly As Boolean, forceValidity As Boolean) As ObjectIdCollection
-            Dim ids As New ObjectIdCollection()
-            If Database Is Nothing Then Return ids
-            For Each o In Database.AllObjects
-                Dim br = TryCast(o, BlockReference)
-                If br IsNot Nothing AndAlso Not br.IsErased AndAlso br.BlockTableRecord = ObjectId Then ids.Add(br.ObjectId)
-            Next
-            Return ids
-        End Function
-        Public Function GetAnonymousBlockIds() As ObjectIdCollection
-            Return New ObjectIdCollection()
-        End Function
-        Public Sub UpdateAnonymousBlocks()
         End Sub
         Public ReadOnly Property IncludingErased As BlockTableRecord
             Get
@@ -225,22 +183,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property IsOff As Boolean
         Public Property IsFrozen As Boolean
         Public Property IsLocked As Boolean
-        Public Property IsPlottable As Boolean = True
-        Public Property IsHidden As Boolean
-        Public Property IsReconciled As Boolean = True
-        Public Property ViewportVisibilityDefault As Boolean
         Public Property LinetypeObjectId As ObjectId
         Public Property LineWeight As LineWeight = LineWeight.ByLineWeightDefault
         Public Property Description As String = ""
         Public Property Transparency As Transparency
         Public Property PlotStyleName As String = "Normal"
-        Public ReadOnly Property IsUsed As Boolean
-            Get
-                Return Database IsNot Nothing AndAlso Database.AllObjects.Any(Function(o) TypeOf o Is Entity AndAlso Not o.IsErased AndAlso String.Equals(CType(o, Entity).Layer, Name, StringComparison.OrdinalIgnoreCase))
-            End Get
-        End Property
-        Public Sub GenerateUsageData()
-        End Sub
     End Class
 
     Public Class TextStyleTable
@@ -275,9 +222,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Inherits SymbolTableRecord
         Public Property AsciiDescription As String = ""
         Public Property Comments As String = ""
-        Public Property PatternLength As Double
-        Public Property NumDashes As Integer
-        Public Property IsScaledToFit As Boolean
     End Class
 
     Public Class RegAppTable
@@ -300,8 +244,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Target As Point3d
         Public Property ViewDirection As Vector3d = Vector3d.ZAxis
         Public Property ViewTwist As Double
-        Public Property LensLength As Double = 50
-        Public Property PerspectiveEnabled As Boolean
     End Class
 
     Public Class ViewTableRecord
@@ -334,23 +276,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     Public Class DimStyleTableRecord
         Inherits SymbolTableRecord
         Public Property Dimscale As Double = 1
-        Public Property Dimtxt As Double = 2.5
-        Public Property Dimasz As Double = 2.5
     End Class
 
     Public Structure DBDictionaryEntry
         Public ReadOnly Property Key As String
         Public ReadOnly Property Value As ObjectId
-        Public ReadOnly Property m_key As String
-            Get
-                Return Key
-            End Get
-        End Property
-        Public ReadOnly Property m_value As ObjectId
-            Get
-                Return Value
-            End Get
-        End Property
         Public Sub New(key As String, value As ObjectId)
             Me.Key = key : Me.Value = value
         End Sub
@@ -440,9 +370,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Sub Remove(id As ObjectId)
             _items.RemoveAll(Function(kv) kv.Value.ObjectId = id)
         End Sub
-        Public Function NameAt(id As ObjectId) As String
-            Return _items.First(Function(kv) kv.Value.ObjectId = id).Key
-        End Function
         Public Sub SetName(oldName As String, newName As String)
             Dim i = IndexOfKey(oldName)
             _items(i) = New KeyValuePair(Of String, DBObject)(newName, _items(i).Value)
@@ -498,8 +425,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return NameInDictionary.StartsWith("*")
             End Get
         End Property
-        Public Sub SetAnonymous()
-        End Sub
         Public ReadOnly Property NumEntities As Integer
             Get
                 Return LiveIds.Count
@@ -543,21 +468,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function IndexOf(id As ObjectId) As Integer
             Return _ids.IndexOf(id)
         End Function
-        Public Sub SetLayer(newLayer As String)
-            For Each i In LiveIds()
-                CType(i.Obj, Entity).Layer = newLayer
-            Next
-        End Sub
-        Public Sub SetColorIndex(color As Integer)
-            For Each i In LiveIds()
-                CType(i.Obj, Entity).ColorIndex = color
-            Next
-        End Sub
-        Public Sub SetVisibility(visible As Boolean)
-            For Each i In LiveIds()
-                CType(i.Obj, Entity).Visible = visible
-            Next
-        End Sub
         Public Sub Reverse()
             _ids.Reverse()
         End Sub
@@ -572,19 +482,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
     Public Class Layout
         Inherits DBObject
         Public Property LayoutName As String = ""
-        Public Property TabOrder As Integer
         Public Property BlockTableRecordId As ObjectId
-        Public Property PlotPaperSize As Point2d
-        Public Property PlotOrigin As Point2d
     End Class
 
     Public Class LayoutManager
         Public Shared ReadOnly Property Current As New LayoutManager()
-        Public Property CurrentLayout As String = "Model"
-        Public Function GetLayoutId(name As String) As ObjectId
-            Dim db = HostApplicationServices.WorkingDatabase
-            Return CType(db.LayoutDictionaryId.Obj, DBDictionary).GetAt(name)
-        End Function
     End Class
 
 End Namespace

@@ -117,8 +117,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             End Set
         End Property
         Public Property Linetype As ObjectId
-        Public Property LineStyle As GridLineStyle = GridLineStyle.Single
-        Public Property DoubleLineSpacing As Double
         Friend Function Copy() As CellBorder
             Return CType(MemberwiseClone(), CellBorder)
         End Function
@@ -209,15 +207,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Rotation As Double
         Public Property Value As Object
         Public Property BlockTableRecordId As ObjectId
-        Public Property IsAutoScale As Boolean
         Public Property Scale As Double = 1
         Public Property ContentColor As Color
         Public Property DataFormat As String = ""
-        Public ReadOnly Property ContentTypes As CellContentTypes
-            Get
-                Return If(BlockTableRecordId.IsNull, CellContentTypes.Value, CellContentTypes.Block)
-            End Get
-        End Property
         ''' <summary>Sets the value; text is kept as typed.</summary>
         Public Sub SetValue(value As Object, option_ As ParseOption)
             Me.Value = value
@@ -447,8 +439,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Next
             End Set
         End Property
-        Public Property ContentLayout As CellContentLayout = CellContentLayout.Flow
-        Public Property IsMergeAllEnabled As Boolean
         Public ReadOnly Property Borders As CellBorders
             Get
                 Return New CellBorders(Me)
@@ -491,11 +481,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public ReadOnly Property IsMerged As Nullable(Of Boolean)
             Get
                 Return First().MergedInto IsNot Nothing
-            End Get
-        End Property
-        Public ReadOnly Property GetMergeRange As CellRange
-            Get
-                Return Me
             End Get
         End Property
         Public ReadOnly Property CellType As CellType
@@ -622,8 +607,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property IsTitleSuppressed As Boolean
         Public Property IsHeaderSuppressed As Boolean
         Public Property Direction As Vector3d = Vector3d.XAxis
-        Public Property BreakEnabled As Boolean
-        Public Property BreakFlowDirection As TableBreakFlowDirection = TableBreakFlowDirection.Right
 
         ''' <summary>A new table has one row and one column.</summary>
         Public Sub New()
@@ -648,12 +631,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Set(value As ObjectId)
                 _tableStyle = value
             End Set
-        End Property
-        Public ReadOnly Property TableStyleName As String
-            Get
-                Dim st = TryCast(TableStyle.Obj, TableStyle)
-                Return If(st Is Nothing, "Standard", st.Name)
-            End Get
         End Property
         Public Property NumRows As Integer
             Get
@@ -710,16 +687,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Next
             End Set
         End Property
-        Public ReadOnly Property MinimumTableWidth As Double
-            Get
-                Return NumColumns * 2 * HorizontalCellMargin
-            End Get
-        End Property
-        Public ReadOnly Property MinimumTableHeight As Double
-            Get
-                Return NumRows * 2 * VerticalCellMargin
-            End Get
-        End Property
 
         Public Sub SetSize(rows As Integer, columns As Integer)
             While ColumnWidths.Count < columns
@@ -747,13 +714,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             For i = 0 To rows - 1
                 _cells.Insert(row, Enumerable.Range(0, NumColumns).Select(Function(c) New CellData()).ToList())
                 RowHeights.Insert(row, height)
-            Next
-        End Sub
-        Public Sub InsertRowsAndInherit(index As Integer, inheritFrom As Integer, numRows As Integer)
-            For i = 0 To numRows - 1
-                Dim src = If(inheritFrom < _cells.Count, _cells(inheritFrom), Nothing)
-                _cells.Insert(index, Enumerable.Range(0, NumColumns).Select(Function(c) If(src Is Nothing, New CellData(), StyleOnly(src(c)))).ToList())
-                RowHeights.Insert(index, If(inheritFrom < RowHeights.Count, RowHeights(inheritFrom), 9))
             Next
         End Sub
         Private Shared Function StyleOnly(d As CellData) As CellData
@@ -819,14 +779,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Sub MergeCells(minRow As Integer, maxRow As Integer, minColumn As Integer, maxColumn As Integer)
             MergeCells(CellRange.Create(Me, minRow, minColumn, maxRow, maxColumn))
         End Sub
-        Public Sub UnmergeCells(range As CellRange)
-            For Each d In range.Datas()
-                d.MergedInto = Nothing
-            Next
-        End Sub
-        Public Function IsMergedCell(row As Integer, column As Integer, ByRef minRow As Integer, ByRef maxRow As Integer, ByRef minColumn As Integer, ByRef maxColumn As Integer) As Boolean
-            Return Data(row, column).MergedInto IsNot Nothing
-        End Function
         ''' <summary>Grows each row to fit the tallest text of its cells (text height plus margins).</summary>
         Public Sub GenerateLayout()
             For r = 0 To NumRows - 1
@@ -843,12 +795,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
         Public Sub RecomputeTableBlock(forceUpdate As Boolean)
             GenerateLayout()
-        End Sub
-        Public Sub SuppressTitleRow(value As Boolean)
-            IsTitleSuppressed = value
-        End Sub
-        Public Sub SuppressHeaderRow(value As Boolean)
-            IsHeaderSuppressed = value
         End Sub
         Public Function RowType(row As Integer) As RowType
             If row = 0 AndAlso Not IsTitleSuppressed Then Return DatabaseServices.RowType.TitleRow
@@ -913,9 +859,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Function TextStyle(row As Integer, column As Integer) As ObjectId
             Return Cells(row, column).TextStyleId
         End Function
-        Public Sub SetTextRotation(row As Integer, column As Integer, angle As RotationAngle)
-            Cells(row, column).Contents(0).Rotation = CInt(angle) * Math.PI / 2
-        End Sub
         Public Sub SetMargin(row As Integer, column As Integer, margin As CellMargins, value As Double)
             Data(row, column).Margins(margin) = value
         End Sub
@@ -932,15 +875,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
         Public Sub SetScale(row As Integer, column As Integer, content As Integer, scale As Double)
             Cells(row, column).Contents(content).Scale = scale
-        End Sub
-        Public Sub SetBlockTableRecordId(row As Integer, column As Integer, blockId As ObjectId, autoFit As Boolean)
-            Cells(row, column).BlockTableRecordId = blockId
-            Data(row, column).AutoScale = autoFit
-        End Sub
-        Public Function GetBlockTableRecordId(row As Integer, column As Integer) As ObjectId
-            Return Cells(row, column).BlockTableRecordId
-        End Function
-        Public Sub SetCellType(row As Integer, column As Integer, type As CellType)
         End Sub
         Public Function CellType(row As Integer, column As Integer) As CellType
             Return Cells(row, column).CellType
@@ -982,9 +916,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Sub SetGridVisibility(visible As Boolean, gridLineTypes As Integer, rowTypes As Integer)
         End Sub
         Public Sub SetGridVisibility(row As Integer, column As Integer, edges As Integer, value As Visibility)
-        End Sub
-        Public Sub SetDataFormat(row As Integer, column As Integer, format As String)
-            Cells(row, column).DataFormat = format
         End Sub
 
         Public Overrides ReadOnly Property GeometricExtents As Extents3d
@@ -1114,10 +1045,6 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
         Public Sub SetGridLineWeight(lineWeight As LineWeight, gridLineTypes As Integer, rowTypes As Integer)
         End Sub
-        Public Function PostTableStyleToDatabase(db As Database, name As String) As ObjectId
-            Me.Name = name
-            Return CType(db.TableStyleDictionaryId.Obj, DBDictionary).SetAt(name, Me)
-        End Function
     End Class
 
 End Namespace

@@ -15,9 +15,6 @@ Namespace Autodesk.AutoCAD.Windows
         Public Property Visible As Boolean = True
         Public Property WindowState As Integer
         Public ReadOnly Property Handle As IntPtr = IntPtr.Zero
-        Public Function GetWindowSize() As System.Drawing.Size
-            Return New System.Drawing.Size(1280, 800)
-        End Function
         Public Property Size As System.Drawing.Size = New System.Drawing.Size(1280, 800)
         Public Property Location As System.Drawing.Point
         Public Sub Focus()
@@ -73,18 +70,14 @@ Namespace Autodesk.AutoCAD.Windows
         Public Property Name As String
         Public Property Style As PaletteSetStyles
         Public Property Dock As DockSides
-        Public Property DockEnabled As DockSides
         Public Property Size As System.Drawing.Size = New System.Drawing.Size(300, 400)
-        Public Property MinimumSize As System.Drawing.Size
         Public Property Location As System.Drawing.Point
         Public Property KeepFocus As Boolean
         Public Property Opacity As Integer = 100
         Public Property Icon As System.Drawing.Icon
-        Public Property TitleBarLocation As Integer
         Public Property AutoRollUp As Boolean
         Public Property RolledUp As Boolean
         Public Property Anchored As Boolean
-        Public Property EnableTransparency As Boolean
         Public Event StateChanged As EventHandler
         Public Event Load As EventHandler
         Public Event Save As EventHandler
@@ -99,11 +92,6 @@ Namespace Autodesk.AutoCAD.Windows
         End Sub
         Public Function Add(name As String, control As System.Windows.Forms.Control) As Palette
             Dim p As New Palette(Me, name, control)
-            _palettes.Add(p)
-            Return p
-        End Function
-        Public Function AddVisual(name As String, control As Object) As Palette
-            Dim p As New Palette(Me, name, Nothing)
             _palettes.Add(p)
             Return p
         End Function
@@ -181,17 +169,12 @@ Namespace Autodesk.AutoCAD.Windows
         Public Property Title As String = ""
         Public ReadOnly Property MenuItems As New MenuItemCollection()
         Public Event Popup As EventHandler
-        Friend Sub OnPopup()
-            RaiseEvent Popup(Me, EventArgs.Empty)
-        End Sub
     End Class
 
     ''' <summary>The AutoCAD colour dialog, over the Windows Forms colour dialog.</summary>
     Public Class ColorDialog
         Public Property Color As Color = Color.FromColorIndex(ColorMethod.ByAci, 7)
         Public Property IncludeByBlockByLayer As Boolean
-        Public Sub SetDialogTabs(value As ColorTabs)
-        End Sub
         Public Function ShowDialog() As System.Windows.Forms.DialogResult
             Using d As New System.Windows.Forms.ColorDialog()
                 d.Color = Color.ColorValue
@@ -199,9 +182,6 @@ Namespace Autodesk.AutoCAD.Windows
                 If r = System.Windows.Forms.DialogResult.OK Then Color = Color.FromColor(d.Color)
                 Return r
             End Using
-        End Function
-        Public Function ShowModal() As Nullable(Of Boolean)
-            Return ShowDialog() = System.Windows.Forms.DialogResult.OK
         End Function
         <Flags>
         Public Enum ColorTabs

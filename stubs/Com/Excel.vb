@@ -15,12 +15,6 @@ Namespace Excel
             Workbooks = New Workbooks(Me)
         End Sub
 
-        Public ReadOnly Property ActiveWorkbook As Workbook
-            Get
-                Return Workbooks.Active
-            End Get
-        End Property
-
         Public ReadOnly Property ActiveSheet As Worksheet
             Get
                 Return If(Workbooks.Active Is Nothing, Nothing, Workbooks.Active.Sheet)

@@ -107,20 +107,11 @@ Namespace AutoCAD
         Public Function GetAcadState() As AcadState
             Return New AcadState()
         End Function
-        Public Sub LoadArx(name As String)
-        End Sub
-        Public Sub ZoomExtents()
-        End Sub
-        Public Sub ZoomAll()
-        End Sub
         Public Sub Update()
         End Sub
         Public Sub Quit()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.Quit()
         End Sub
-        Public Function GetInterfaceObject(progId As String) As Object
-            Return CreateObject(progId)
-        End Function
     End Class
 
     ' The versioned ProgIds (AutoCAD 2004 to 2025) name the same application.
@@ -229,9 +220,6 @@ Namespace AutoCAD
     End Class
 
     Public Class AcadPreferencesFiles
-        Public Property SupportPath As String = ""
-        Public Property TemplateDxfFile As String = ""
-        Public Property QNewTemplateFile As String = ""
     End Class
 
     ''' <summary>Profiles by name; the active one is the CPROFILE system variable.</summary>
@@ -252,15 +240,6 @@ Namespace AutoCAD
         Public Sub CopyProfile(oldProfileName As String, newProfileName As String)
             If Not Names.Contains(oldProfileName, StringComparer.OrdinalIgnoreCase) Then Throw New COMException("Profile not found: " & oldProfileName)
             If Not Names.Contains(newProfileName, StringComparer.OrdinalIgnoreCase) Then Names.Add(newProfileName)
-        End Sub
-        Public Sub DeleteProfile(profileName As String)
-            Names.RemoveAll(Function(n) String.Equals(n, profileName, StringComparison.OrdinalIgnoreCase))
-        End Sub
-        Public Sub RenameProfile(origProfileName As String, newProfileName As String)
-            Dim i = Names.FindIndex(Function(n) String.Equals(n, origProfileName, StringComparison.OrdinalIgnoreCase))
-            If i >= 0 Then Names(i) = newProfileName
-        End Sub
-        Public Sub ResetProfile(profile As String)
         End Sub
     End Class
 
