@@ -1,4 +1,4 @@
-' Stand-ins for the functions the code declares from acad.exe and accore.dll.
+' Stand-ins for the functions the code declares from acad.exe.
 Imports System.Runtime.InteropServices
 
 ''' <summary>acad.exe</summary>
@@ -16,17 +16,6 @@ Public Module AcadExe
         If name = "" Then Return False
         newpattern = Marshal.StringToHGlobalAuto(name)
         Return True
-    End Function
-
-End Module
-
-''' <summary>accore.dll</summary>
-Public Module Accore
-
-    ''' <summary>Runs a command with one argument through the host (RTNORM 5100 when it ran).</summary>
-    Public Function acedCommand(ByVal type1 As Integer, ByVal command As String, ByVal type2 As Integer, ByVal blockName As String, ByVal [end] As Integer) As Integer
-        AutoCADHost.Host.RunCommandCall(New Object() {command, blockName})
-        Return 5100
     End Function
 
 End Module
