@@ -74,4 +74,99 @@ Public Class FotoVoltaicoTests
         Assert.Equal(275.0, CDbl(MedCons.Rows(0)("NUM_CONSUMO")))
     End Sub
 
+    ''' <summary>A conduit polyline carrying the photovoltaic conduit XData (APWR_FTVTUB) with these values; returns its handle.</summary>
+    Private Shared Function DrawConduit(ParamArray Values() As String) As String
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            If Not Rat.Has("APWR_FTVTUB") Then
+                Dim App As New RegAppTableRecord With {.Name = "APWR_FTVTUB"}
+                Rat.Add(App)
+                Tr.AddNewlyCreatedDBObject(App, True)
+            End If
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Pl As New Polyline
+            Pl.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)
+            Pl.AddVertexAt(1, New Point2d(10, 0), 0, 0, 0)
+            Ms.AppendEntity(Pl)
+            Tr.AddNewlyCreatedDBObject(Pl, True)
+            If Values.Length > 0 Then Pl.XData = New ResultBuffer({New TypedValue(1001, "APWR_FTVTUB")}.Concat(Values.Select(Function(v) New TypedValue(1000, v))).ToArray())
+            Tr.Commit()
+            Return Pl.Handle.ToString()
+        End Using
+    End Function
+
+    Private Shared Function Selected() As Reflection.FieldInfo
+        Return GetType(DraviRa.frm_FotoV_Tub).Assembly.GetType("DraviRa.ModFramework2017").GetField("ValorSelecionado")
+    End Function
+
+    <Fact>
+    Public Sub Tub_EditsTheConduitDataThatTheUnifilarListReads()
+        PluginStart()
+        Exec("APOWER", "Delete From AeleBase Where CodEle = '990301'")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('990301', '9903', 'Eletroduto 25 mm', 'ELE25')")
+        Kernel32.WritePrivateProfileString("Fotovoltaico", "ListTubCode", "990301", Path.Combine(AppFolder(), "IniApp.ini"))
+        Dim Stored() As String = {"1", "U1", "CB1", "1,5mm²", "", "990301", "10", "", "F3_N1_T1", "990401", "MAT1"}
+        Dim Handle As String = DrawConduit(Stored)
+
+        Dim Dialog As New Driver
+        Dialog.On("frm_FotoV_Tub",
+                  Sub(f)
+                      Assert.Equal("990301", Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue.ToString)
+                      Driver.Ctl(Of TextBox)(f, "txtComprimento").Text = "12"
+                      Driver.Ctl(Of TextBox)(f, "txtCondutores").Text = "F2_N1_T1"
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        ' As Load_EditTubulacaoFotoVoltaico opens it once past the menu's licence check, and writes what it returns.
+        Dialog.Run(Sub() Host.Run(Sub()
+                                      Dim Info As New ArrayList({"APWR_FTVTUB"}.Concat(Stored).ToList())
+                                      Dim Form As New DraviRa.frm_FotoV_Tub With {.GALRAVAN_ArrayInfoTub = Info, .GALRAVAN_Handle_Tub = Handle, .GALRAVAN_Id_Form = "edit"}
+                                      Form.ShowDialog()
+                                      Call New DraviRa.LibraryCad().GALRAVAN_StringToArrayForXData(Selected().GetValue(Nothing))
+                                  End Sub))
+
+        Dim Lista As String = Host.Run("(Load_FotoVoltaico_ReadTubUnifilar)")
+        Exec("APOWER", "Delete From AeleBase Where CodEle = '990301'")
+        Assert.Contains("CB1|U1|0|0|990301|||12||", Lista)
+        Assert.Contains("990401||||MAT1|1|FASE|24|1,5mm²|0", Lista)
+        Assert.Contains("990401||||MAT1|1|TERRA|12|1,5mm²|0", Lista)
+    End Sub
+
+    <Fact>
+    Public Sub Tub_NewConduit_ReturnsToLispTheDataItsXDataIsWrittenFrom_AndCancelReturnsC()
+        PluginStart()
+        Dim Dialog As New Driver
+        Dialog.On("frm_FotoV_Tub",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtComprimento").Text = "abc"
+                      Driver.Click(f, "btnOk")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnCancel"))
+        Dialog.Run(Sub() Call New DraviRa.frm_FotoV_Tub With {.GALRAVAN_Id_Form = "new"}.ShowDialog())
+        Assert.Equal("@C", Selected().GetValue(Nothing))
+        Assert.Contains(Dialog.Messages, Function(m) m.Contains("Selecione uma tubulação válida"))
+
+        Exec("APOWER", "Delete From AeleBase Where CodEle = '990302'")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('990302', '9903', 'Eletroduto 32 mm', 'ELE32')")
+        Kernel32.WritePrivateProfileString("Fotovoltaico", "ListTubCode", "990302", Path.Combine(AppFolder(), "IniApp.ini"))
+        Dialog = New Driver
+        Dialog.On("frm_FotoV_Tub",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue = "990302"
+                      Driver.Ctl(Of TextBox)(f, "txtChave").Text = "CB2"
+                      Driver.Ctl(Of TextBox)(f, "txtComprimento").Text = "7"
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        Dialog.Run(Sub() Call New DraviRa.frm_FotoV_Tub With {.GALRAVAN_Id_Form = "new"}.ShowDialog())
+        Exec("APOWER", "Delete From AeleBase Where CodEle = '990302'")
+        Dim Returned As String = Selected().GetValue(Nothing)
+        Assert.StartsWith("@D|", Returned)
+
+        ' The Lisp that draws the conduit writes its XData from what it got back.
+        Dim Handle As String = DrawConduit()
+        Host.Run("(GALRAVAN_StringToArrayForXData """ & Returned.Substring(3) & """ """ & Handle & """ ""APWR_FTVTUB"")")
+        Assert.Contains("CB2||0|0|990302|||7||", Host.Run("(Load_FotoVoltaico_ReadTubUnifilar)"))
+    End Sub
+
 End Class
