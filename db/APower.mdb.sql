@@ -1441,6 +1441,12 @@ CREATE TABLE APWRSPDA_ESTRUTADJ (
     ID_A1 INT
 );
 
+-- ID_ESTRUTADJ is the autonumber that frmPlanos reads back with @@Identity: the row's own rowid
+CREATE TRIGGER APWRSPDA_ESTRUTADJ_AUTONUM AFTER INSERT ON APWRSPDA_ESTRUTADJ WHEN NEW.ID_ESTRUTADJ IS NULL
+BEGIN
+    UPDATE APWRSPDA_ESTRUTADJ SET ID_ESTRUTADJ = NEW.rowid WHERE rowid = NEW.rowid;
+END;
+
 -- air-termination sizing of a structure (010 frmParaRaio.SaveDadosGeral)
 CREATE TABLE APWRSPDA_ESTRUTCALC (
     ID INT,
@@ -1488,13 +1494,42 @@ CREATE TABLE APWRSPDA_LINHAS (
     ID_LINHA INT
 );
 
+-- ID_LINHA is the autonumber that frmTipoLinha/frmTipoLinhaTel reads back with @@Identity: the row's own rowid
+CREATE TRIGGER APWRSPDA_LINHAS_AUTONUM AFTER INSERT ON APWRSPDA_LINHAS WHEN NEW.ID_LINHA IS NULL
+BEGIN
+    UPDATE APWRSPDA_LINHAS SET ID_LINHA = NEW.rowid WHERE rowid = NEW.rowid;
+END;
+
+-- zones of a structure (010 frmZonas writes every column)
 CREATE TABLE APWRSPDA_ZONA (
     DES_ZONA TEXT COLLATE NOCASE,
     ID_ESTRUT INT,
     ID_C3 INT,
     ID_B1 INT,
+    ID_B6 INT,
+    NUM_PESSOA DOUBLE,
+    NUM_TEMPO_EXP DOUBLE,
+    ID_C5 INT,
+    ID_C4 INT,
+    NUM_VALMAX DOUBLE,
+    ID_C6 INT,
+    ID_C2_LF INT,
+    ID_C2_LO INT,
+    ID_C2_LF_PUB INT,
+    ID_C2_LO_PUB INT,
+    ID INT,
+    ID_C2_LF_VAL INT,
+    ID_C2_LO_VAL INT,
+    IDT_L2 TEXT COLLATE NOCASE,
+    IDT_L4 TEXT COLLATE NOCASE,
     ID_ZONA INT
 );
+
+-- ID_ZONA is the autonumber that frmZonas reads back with @@Identity: the row's own rowid
+CREATE TRIGGER APWRSPDA_ZONA_AUTONUM AFTER INSERT ON APWRSPDA_ZONA WHEN NEW.ID_ZONA IS NULL
+BEGIN
+    UPDATE APWRSPDA_ZONA SET ID_ZONA = NEW.rowid WHERE rowid = NEW.rowid;
+END;
 
 CREATE TABLE APWRUPDATESYMBOL (
     ID_SYMBOL INT,

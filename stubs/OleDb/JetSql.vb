@@ -1,6 +1,6 @@
 ' Part of the System.Data.OleDb stand-in: turns the Jet SQL that the code sends into SQLite SQL, only
 ' where the two differ: "DELETE * FROM", IsNull(x), & and text + concatenation, #date# literals, "text" literals,
-' Now()/Date(), AUTOINCREMENT/COUNTER columns, a bare table name as the command, and positional "?"
+' Now()/Date(), AUTOINCREMENT/COUNTER columns, @@Identity, a bare table name as the command, and positional "?"
 ' or "@name" parameters (made @p1, @p2 … in the order they stand).
 Imports System.Globalization
 Imports System.Text
@@ -43,6 +43,10 @@ Namespace System.Data.OleDb
                     parameterCount += 1
                     o.Append("@p").Append(parameterCount)
                     i += 1
+                ElseIf c = "@"c AndAlso String.Compare(s, i, "@@IDENTITY", 0, 10, StringComparison.OrdinalIgnoreCase) = 0 Then
+                    ' The autonumber of the connection's last insert.
+                    o.Append("last_insert_rowid()")
+                    i += 10
                 ElseIf c = "@"c Then
                     Dim j As Integer = i + 1
                     While j < n AndAlso IsWordChar(s(j))

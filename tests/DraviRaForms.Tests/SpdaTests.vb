@@ -70,4 +70,27 @@ Public Class SpdaTests
         Assert.Equal(7, CInt(Calc.Rows(0)("INDEX_PLANO")))
     End Sub
 
+    <Fact>
+    Public Sub TipoLinha_SavesThePowerLineOnce_AndUpdatesItOnTheNextSave()
+        OpenProject(43, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_LINHAS")
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT) Values (?, ?, ?)", 43, 8, "Bloco B")
+
+        ' The save that the wizard's Next runs once the user agrees (SaveReg without its own question).
+        Dim Save As Action(Of Form) = Sub(f) CType(f, DraviRa.frmTipoLinha).SaveReg(False)
+        Dim Dialog As New Driver
+        Dialog.On("frmTipoLinha",
+                  Sub(f) Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPRLINHA").Text = "120", Save,
+                  Sub(f) Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPRLINHA").Text = "150", Save,
+                  Sub(f) f.Close())
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_TipoLinha())
+
+        Dim Linhas As DataTable = Query("APOWER", "Select * From APWRSPDA_LINHAS")
+        Assert.Equal(1, Linhas.Rows.Count)
+        Assert.Equal(8, CInt(Linhas.Rows(0)("ID_ESTRUT")))
+        Assert.Equal(150.0, CDbl(Linhas.Rows(0)("NUM_COMPRLINHA")))
+        Assert.False(IsDBNull(Linhas.Rows(0)("ID_LINHA")))
+    End Sub
+
 End Class
