@@ -31,7 +31,7 @@ Partial Public Class LibraryVBA
             Dim strtypeCab As String = ""
             Dim ArrayLayer As String = ""
 
-            MyVar_QtdSymbol = objLibrarySymbolLocal.SelectObject_SelectWithXData(My.Settings.XDataName_FtvTub, "xdata", "LWPOLYLINE")
+            MyVar_QtdSymbol = objLibrarySymbolLocal.SelectObject_SelectWithXData(My.Settings.XDataName_FtvTub, "xdata", "*POLYLINE")
             If MyVar_QtdSymbol Is Nothing = False Then
                 If MyVar_QtdSymbol.length > 0 Then
                     ' The instance is created on first use and kept in the field for later calls.
@@ -112,7 +112,7 @@ Partial Public Class LibraryVBA
             Dim ArrayValor As ArrayList = New ArrayList
             Dim ponteCabo As String = ""
             Dim strtypeCab As String = ""
-            MyVar_QtdSymbol = objLibrarySymbolLocal.SelectObject_SelectWithXData(My.Settings.XDataName_FtvTub, "xdata", "LWPOLYLINE")
+            MyVar_QtdSymbol = objLibrarySymbolLocal.SelectObject_SelectWithXData(My.Settings.XDataName_FtvTub, "xdata", "*POLYLINE")
             If MyVar_QtdSymbol Is Nothing = False Then
                 If MyVar_QtdSymbol.length > 0 Then
                     If LibraryCad Is Nothing Then
