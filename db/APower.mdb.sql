@@ -969,7 +969,8 @@ CREATE TABLE APWRDEFAULT (
 CREATE TABLE APWRSPDA_A1 (
     ID_A1 INT,
     DES_A1 TEXT COLLATE NOCASE,
-    NUM_A1 DOUBLE
+    NUM_A1 DOUBLE,
+    NUM_CD DOUBLE -- location factor Cd (frmPlanos, frmMemorial)
 );
 
 -- lightning risk coefficients table A2 (010 frmImp/frmMemorial)
@@ -1005,14 +1006,17 @@ CREATE TABLE APWRSPDA_B2 (
     ID_B2 INT,
     DES_B2 TEXT COLLATE NOCASE,
     NUM_B2 DOUBLE,
-    DES_CLASSE TEXT COLLATE NOCASE
+    DES_CLASSE TEXT COLLATE NOCASE,
+    NUM_PB DOUBLE -- Pb (frmMemorial)
 );
 
 -- lightning risk coefficients table B3 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B3 (
     ID_B3 INT,
     DES_B3 TEXT COLLATE NOCASE,
-    NUM_B3 DOUBLE
+    NUM_B3 DOUBLE,
+    DES_NP TEXT COLLATE NOCASE, -- frmTipoLinha/frmTipoLinhaTel combo
+    NUM_PSPD DOUBLE -- Pspd (frmMemorial)
 );
 
 -- lightning risk coefficients table B4 (010 frmImp/frmMemorial)
@@ -1021,21 +1025,27 @@ CREATE TABLE APWRSPDA_B4 (
     DES_B4 TEXT COLLATE NOCASE,
     NUM_B4 DOUBLE,
     DES_TLINHA TEXT COLLATE NOCASE,
-    DES_CONENT TEXT COLLATE NOCASE
+    DES_CONENT TEXT COLLATE NOCASE,
+    NUM_CLD DOUBLE, -- Cld and Cli (frmMemorial)
+    NUM_CLI DOUBLE
 );
 
 -- lightning risk coefficients table B5 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B5 (
     ID_B5 INT,
     DES_B5 TEXT COLLATE NOCASE,
-    NUM_B5 DOUBLE
+    NUM_B5 DOUBLE,
+    DES_FIACAOINT TEXT COLLATE NOCASE, -- frmTipoLinha/frmTipoLinhaTel combo
+    KS3 DOUBLE -- Ks3 (frmMemorial)
 );
 
 -- lightning risk coefficients table B6 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B6 (
     ID_B6 INT,
     DES_B6 TEXT COLLATE NOCASE,
-    NUM_B6 DOUBLE
+    NUM_B6 DOUBLE,
+    DES_MEDPROT TEXT COLLATE NOCASE, -- frmZonas combo
+    PTU DOUBLE -- Ptu (frmMemorial)
 );
 
 -- lightning risk coefficients table B7 (010 frmImp/frmMemorial)
@@ -1043,21 +1053,34 @@ CREATE TABLE APWRSPDA_B7 (
     ID_B7 INT,
     DES_B7 TEXT COLLATE NOCASE,
     NUM_B7 DOUBLE,
-    DES_NP TEXT COLLATE NOCASE
+    DES_NP TEXT COLLATE NOCASE,
+    NUM_PEB DOUBLE -- Peb (frmMemorial)
 );
 
 -- lightning risk coefficients table B8 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B8 (
     ID_B8 INT,
     DES_B8 TEXT COLLATE NOCASE,
-    NUM_B8 DOUBLE
+    NUM_B8 DOUBLE,
+    DES_COND TEXT COLLATE NOCASE, -- frmTipoLinha/frmTipoLinhaTel combos
+    DES_CONDRS TEXT COLLATE NOCASE,
+    NUM_TUK1 DOUBLE, -- Pld by withstand voltage 1, 1.5, 2.5, 4, 6 kV (frmMemorial.Calc_Pld)
+    NUM_TUK15 DOUBLE,
+    NUM_TUK25 DOUBLE,
+    NUM_TUK4 DOUBLE,
+    NUM_TUK6 DOUBLE
 );
 
 -- lightning risk coefficients table B9 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B9 (
     ID_B9 INT,
     DES_B9 TEXT COLLATE NOCASE,
-    NUM_B9 DOUBLE
+    NUM_B9 DOUBLE,
+    NUM_UW1 DOUBLE, -- Pli by withstand voltage 1, 1.5, 2.5, 4, 6 kV (frmMemorial.Calc_Pli)
+    NUM_UW15 DOUBLE,
+    NUM_UW25 DOUBLE,
+    NUM_UW4 DOUBLE,
+    NUM_UW6 DOUBLE
 );
 
 -- lightning risk coefficients table C2 (010 frmImp/frmMemorial)
@@ -1065,14 +1088,17 @@ CREATE TABLE APWRSPDA_C2 (
     ID_C2 INT,
     DES_C2 TEXT COLLATE NOCASE,
     NUM_C2 DOUBLE,
-    DES_TIPOESTRUT TEXT COLLATE NOCASE
+    DES_TIPOESTRUT TEXT COLLATE NOCASE,
+    DES_TIPO TEXT COLLATE NOCASE -- LF/LO (frmZonas)
 );
 
 -- lightning risk coefficients table C3 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_C3 (
     ID_C3 INT,
     DES_C3 TEXT COLLATE NOCASE,
-    NUM_C3 DOUBLE
+    NUM_C3 DOUBLE,
+    DES_REST TEXT COLLATE NOCASE, -- frmZonas combo
+    NUM_RT DOUBLE -- rt (frmMemorial)
 );
 
 -- lightning risk coefficients table C4 (010 frmImp/frmMemorial)
@@ -1087,7 +1113,8 @@ CREATE TABLE APWRSPDA_C5 (
     ID_C5 INT,
     DES_C5 TEXT COLLATE NOCASE,
     NUM_C5 DOUBLE,
-    DES_QUANTRISCO TEXT COLLATE NOCASE
+    DES_QUANTRISCO TEXT COLLATE NOCASE,
+    NUM_RF DOUBLE -- rf (frmMemorial)
 );
 
 -- lightning risk coefficients table C6 (010 frmImp/frmMemorial)
@@ -1102,7 +1129,8 @@ CREATE TABLE APWRSPDA_C8 (
     ID_C8 INT,
     DES_C8 TEXT COLLATE NOCASE,
     NUM_C8 DOUBLE,
-    DES_TIPOESTRUT TEXT COLLATE NOCASE
+    DES_TIPOESTRUT TEXT COLLATE NOCASE,
+    DES_TIPO TEXT COLLATE NOCASE -- LF/LO (frmZonas)
 );
 
 -- lightning risk coefficients table C12 (010 frmImp/frmMemorial)
@@ -1110,7 +1138,8 @@ CREATE TABLE APWRSPDA_C12 (
     ID_C12 INT,
     DES_C12 TEXT COLLATE NOCASE,
     NUM_C12 DOUBLE,
-    DES_TIPOESTRUT TEXT COLLATE NOCASE
+    DES_TIPOESTRUT TEXT COLLATE NOCASE,
+    DES_TIPO TEXT COLLATE NOCASE -- LF/LO (frmZonas)
 );
 
 -- telephony design table (028-032)

@@ -63,6 +63,9 @@ Public Class LibraryRegister
                 Columns = {"Handle", "BlockName", "Description", "TypeObj", "Location", "Field1", "NameGroupTub", "Size"}
             Case "quadin"
                 Columns = {"quadro", "circuito", "descrição", "qtdfase", "qtdneutro", "qtdterra", "bitola", "protecao", "dr", "fases", "tensao", "In", "CirDps", "condutor", "PotW", "PotVa"}
+            Case "auditoriaspda"
+                ' frmMemorial.SaveRegAudit: variáveis do cálculo de risco de valor 0 (grid pela posição)
+                Columns = {"TipoR", "Formula", "FieldNorma", "ValorNorma", "Prevenir"}
             Case Else
                 Columns = {}
         End Select
