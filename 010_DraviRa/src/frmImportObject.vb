@@ -288,14 +288,15 @@ Public Class frmImportObject
                     ' default icon. Anonymous block names start with "*".
                     If NameBlock.ToString.Contains("\") = False And NameBlock.ToString.Contains("*") = False And NameBlock.ToString.Contains("/") = False And NameBlock.ToString.Contains("'") = False Then
                         ' The preview is expected as "<block name>.bmp" inside the folder returned
-                        ' by GenerateBlockBmp.
+                        ' by GenerateBlockBmp. GDI+ opens the file by the name given, so the
+                        ' names are passed through GetFullPath, which gives them in the machine's form.
                         If My.Computer.FileSystem.FileExists(PathbmpPreview & NameBlock & ".bmp") Then
-                            row("ImgBlock") = New Bitmap(PathbmpPreview & NameBlock & ".bmp")
+                            row("ImgBlock") = New Bitmap(IO.Path.GetFullPath(PathbmpPreview & NameBlock & ".bmp"))
                         Else
-                            row("ImgBlock") = New Bitmap(Diretorio & My.Settings.IconGalravan.ToString)
+                            row("ImgBlock") = New Bitmap(IO.Path.GetFullPath(Diretorio & My.Settings.IconGalravan.ToString))
                         End If
                     Else
-                        row("ImgBlock") = New Bitmap(Diretorio & My.Settings.IconGalravan.ToString)
+                        row("ImgBlock") = New Bitmap(IO.Path.GetFullPath(Diretorio & My.Settings.IconGalravan.ToString))
                     End If
                     ' Class, scale, line type and the Field columns start empty for the user to
                     ' fill in later.

@@ -119,6 +119,8 @@ Friend Module Setup
 
     ''' <summary>The plug-in started in the CAD as its menu starts it (Load_ApwrIni: connections, project of DrateVio.cfg).</summary>
     Friend Sub PluginStart()
+        ' With no open project the plug-in starts on its new-drawing dialog, which no test drives.
+        If Not File.Exists(Path.Combine(AppFolder(), "Dratevio.cfg")) Then OpenProject(1, "P1", "D1")
         If Not PluginLoaded Then AutoCADHost.Host.NetLoad(Path.Combine(AppFolder(), "DraviRa.dll"))
         PluginLoaded = True
         AutoCADHost.Host.Run("(Load_ApwrIni)")

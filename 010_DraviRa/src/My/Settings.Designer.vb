@@ -1222,7 +1222,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>
         Public ReadOnly Property Tub_CodClas_Eletrica() As String
             Get
                 Return CType(Me("Tub_CodClas_Eletrica"), String)
