@@ -390,7 +390,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>
         Public ReadOnly Property CodGrp_Eletrical() As String
             Get
                 Return CType(Me("CodGrp_Eletrical"), String)
