@@ -3,7 +3,8 @@ Namespace Global.Galravan.Library.Log
 
     ''' <summary>
     ''' Registro de erros das aplicações: grava cada ocorrência no arquivo de log da pasta do programa
-    ''' e, quando pedido, mostra a mensagem ao usuário.
+    ''' e, quando pedido, mostra a mensagem ao usuário. Os métodos são Shared: há chamadores que os usam
+    ''' por um campo que nunca recebe instância (LibraryCad).
     ''' </summary>
     Public Class LibraryError
 
@@ -14,7 +15,7 @@ Namespace Global.Galravan.Library.Log
         End Property
 
         ''' <summary>Grava o erro (objeto Err, Exception ou Nothing) no log e mostra a mensagem se ShowMessage.</summary>
-        Public Sub CreateErrorGalravan(ByVal ErrorObject As Object, ByVal Message As String, ByVal ShowMessage As Boolean,
+        Public Shared Sub CreateErrorGalravan(ByVal ErrorObject As Object, ByVal Message As String, ByVal ShowMessage As Boolean,
                                        ByVal NameApplication As String, ByVal NameOwner As String, ByVal NameClass As String,
                                        ByVal CodeError As String, Optional ByVal SendMail As Boolean = False,
                                        Optional ByVal FileAttach As String = "", Optional ByVal EmailSupport As String = "",
@@ -38,7 +39,7 @@ Namespace Global.Galravan.Library.Log
         End Sub
 
         ''' <summary>Forma usada pelo dimensionamento: sem o indicador de mensagem e com o codigo da biblioteca.</summary>
-        Public Sub CreateErrorGalravan(ByVal ErrorObject As Object, ByVal Message As String, ByVal NameApplication As String,
+        Public Shared Sub CreateErrorGalravan(ByVal ErrorObject As Object, ByVal Message As String, ByVal NameApplication As String,
                                        ByVal NameOwner As String, ByVal NameClass As String, ByVal CodeError As String,
                                        ByVal CodeLibrary As String, Optional ByVal SendMail As Boolean = False,
                                        Optional ByVal FileAttach As String = "", Optional ByVal EmailSupport As String = "",

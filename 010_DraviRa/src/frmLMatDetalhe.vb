@@ -146,11 +146,13 @@ Public Class frmLMatDetalhe
             If Me.mVar_ArrayResult Is Nothing Then Return Nothing
 
             If Me.DtAeleInsu Is Nothing Then
+                Me.DtAeleInsu = New DataTable
                 AeleInsu = New OleDb.OleDbDataAdapter("Select * From AeleInsu", Component_Library.ConnApower)
                 AeleInsu.Fill(Me.DtAeleInsu)
             End If
 
             If Me.DtAeleUnit Is Nothing Then
+                Me.DtAeleUnit = New DataTable
                 AeleInsu = New OleDb.OleDbDataAdapter("Select * From AeleUnit", Component_Library.ConnApower)
                 AeleInsu.Fill(Me.DtAeleUnit)
             End If

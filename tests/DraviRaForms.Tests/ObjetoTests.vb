@@ -1,0 +1,238 @@
+''' <summary>
+''' Drawing objects and their details: the forms that show, edit and remove the details related to
+''' a symbol, and the materials related to it, opened by their commands through the CAD host.
+''' </summary>
+<Collection("Plugin")>
+Public Class ObjetoTests
+
+    Shared Sub New()
+        PluginStart()
+    End Sub
+
+    ''' <summary>The catalogue rows of one detailed symbol (class 9301, symbol 930101, detail 930001).</summary>
+    Private Shared Sub Catalogue()
+        Exec("APOWER", "Delete From AeleClas Where CodClas = '9301'")
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('930001', '930101')")
+        Exec("APOWER", "Insert Into AeleClas (CodClas, ClasDes, ClasPCon, CodGrp) Values ('9301', 'Caixas', 'CEL', 93)")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('930001', '9301', 'Caixa 4x2', 'CX42')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('930101', '9301', 'Tomada', 'TOM')")
+    End Sub
+
+    Private Shared Sub DropCatalogue()
+        Exec("APOWER", "Delete From AeleClas Where CodClas = '9301'")
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('930001', '930101')")
+    End Sub
+
+    ''' <summary>The symbol 930101 carrying the detail 930001 (quantity 3) as the detail form relates it; returns its handle.</summary>
+    Private Shared Function DetailedSymbol() As String
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Def As BlockTableRecord
+            If Bt.Has("S930101") Then
+                Def = Tr.GetObject(Bt("S930101"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Else
+                Def = New BlockTableRecord With {.Name = "S930101"}
+                Bt.Add(Def)
+                Tr.AddNewlyCreatedDBObject(Def, True)
+            End If
+            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            ' The layers of the detail markers, as the drawing has them once details were made.
+            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            For Each Name As String In {"GERENCIADOR_DETALHES", "GERENCIADOR_DETALHESTUB"}
+                If Not Lt.Has(Name) Then
+                    Dim Layer As New LayerTableRecord With {.Name = Name}
+                    Lt.Add(Layer)
+                    Tr.AddNewlyCreatedDBObject(Layer, True)
+                End If
+            Next
+            For Each Name As String In {"APWR", "APWR_DETFULL", "APWR_DET_930001"}
+                If Not Rat.Has(Name) Then
+                    Dim App As New RegAppTableRecord With {.Name = Name}
+                    Rat.Add(App)
+                    Tr.AddNewlyCreatedDBObject(App, True)
+                End If
+            Next
+            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Br As New BlockReference(New Point3d(5, 5, 0), Def.ObjectId)
+            Ms.AppendEntity(Br)
+            Tr.AddNewlyCreatedDBObject(Br, True)
+            Br.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9301"), New TypedValue(1000, "930101"),
+                                        New TypedValue(1001, "APWR_DETFULL"), New TypedValue(1000, "APWR_DET_930001"),
+                                        New TypedValue(1001, "APWR_DET_930001"), New TypedValue(1000, "9301"), New TypedValue(1000, "930001"), New TypedValue(1040, 3.0))
+            Tr.Commit()
+            Return Br.Handle.ToString()
+        End Using
+    End Function
+
+    Private Shared Function XData(ByVal Handle As String, ByVal App As String) As TypedValue()
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Symbol As DBObject = Tr.GetObject(Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Dim Rb As ResultBuffer = Symbol.GetXDataForApplication(App)
+            Return If(Rb Is Nothing, Nothing, Rb.AsArray())
+        End Using
+    End Function
+
+    ''' <summary>A modeless form opened by its Lisp function, driven until it closes.</summary>
+    Private Shared Sub Modeless(ByVal Lisp As String, ByVal FormName As String, ParamArray Picks() As String)
+        Host.Run(Sub()
+                     Host.Execute(Lisp)
+                     While Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Name = FormName AndAlso Not f.IsDisposed)
+                         Application.DoEvents()
+                         Threading.Thread.Sleep(10)
+                     End While
+                 End Sub, Picks)
+    End Sub
+
+    <Fact>
+    Public Sub ObjDetail_ChangesTheQuantityOfTheDetailOfTheObjectPicked()
+        Catalogue()
+        Dim Handle As String = DetailedSymbol()
+
+        Dim Dialog As New Driver
+        Dialog.On("frmObjDetail",
+                  Sub(f)
+                      Dim Tree As TreeView = Driver.Ctl(Of TreeView)(f, "trvData")
+                      Tree.SelectedNode = Tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Tag IsNot Nothing)
+                      Driver.Click(f, "btnUpdateDetail")
+                      Driver.Ctl(Of TextBox)(f, "txtQuant").Text = "7"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Host.Run("PropriedadesObjeto", Handle))
+        DropCatalogue()
+
+        Assert.Equal(7.0, CDbl(XData(Handle, "APWR_DET_930001")(3).Value))
+    End Sub
+
+    <Fact>
+    Public Sub ObjDetail_DeletesTheDetailOfTheObjectPicked()
+        Catalogue()
+        Dim Handle As String = DetailedSymbol()
+
+        Dim Dialog As New Driver
+        Dialog.On("frmObjDetail",
+                  Sub(f)
+                      Dim Tree As TreeView = Driver.Ctl(Of TreeView)(f, "trvData")
+                      Tree.SelectedNode = Tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Tag IsNot Nothing)
+                      Driver.Click(f, "btnUpdateDetail")
+                      Driver.Click(f, "btnDelete")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Host.Run("PropriedadesObjeto", Handle))
+        DropCatalogue()
+
+        Assert.Null(XData(Handle, "APWR_DET_930001"))
+        Assert.Null(XData(Handle, "APWR_DETFULL"))
+        Assert.NotNull(XData(Handle, "APWR"))
+    End Sub
+
+    <Fact>
+    Public Sub VisAllObjectDetail_ListsTheDetailedObjectsOfTheDrawing()
+        Catalogue()
+        DetailedSymbol()
+
+        Dim Itens As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmVisAllObjectDetail",
+                  Sub(f)
+                      Driver.Ctl(Of CheckBox)(f, "chkObj").Checked = True
+                      Driver.Ctl(Of CheckBox)(f, "chkTub").Checked = False
+                      Driver.Click(f, "btnConsult")
+                      For Each Node As TreeNode In Driver.Ctl(Of TreeView)(f, "trvVisObj").Nodes(0).Nodes
+                          Itens.Add(Node.Text)
+                      Next
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnCancelSel"))
+        Dialog.Run(Sub() Host.Run("VisualizaDetalheObjetos"))
+        DropCatalogue()
+
+        Assert.Contains(Itens, Function(t) t.StartsWith("Caixas - Tomada"))
+    End Sub
+
+    <Fact>
+    Public Sub DetailDelete_RemovesTheDetailsOfTheSymbolPicked()
+        Catalogue()
+        Dim Handle As String = DetailedSymbol()
+
+        Dim Dialog As New Driver
+        Dialog.On("frmDetailDelete",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "rdoSingle").Checked = True
+                      Driver.Click(f, "btnSelectObj")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Modeless("(APWR_DETAIL_DeleteObject)", "frmDetailDelete", Handle))
+        DropCatalogue()
+
+        Assert.Null(XData(Handle, "APWR_DET_930001"))
+        Assert.Null(XData(Handle, "APWR_DETFULL"))
+        Assert.NotNull(XData(Handle, "APWR"))
+    End Sub
+
+    <Fact>
+    Public Sub LMatDetalhe_RelatesTheMaterialChosenToTheObjectPicked()
+        Catalogue()
+        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
+        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
+        Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
+        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
+        Dim Handle As String = DetailedSymbol()
+
+        Dim Dialog As New Driver
+        Dialog.On("frmLMatDetalhe",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cboInsumo").SelectedValue = "930201"
+                      Driver.Ctl(Of TextBox)(f, "txtQtdObj").Text = "4"
+                      Driver.Ctl(Of TextBox)(f, "txtDesNota").Text = "Fixação"
+                      Driver.Click(f, "btnAdd")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
+
+        Dim Lista As DataTable = Query("APOWER", "Select * From AeleLMtsC Where CodEle = '930101'")
+        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
+        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
+        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        DropCatalogue()
+        Assert.Equal(1, Lista.Rows.Count)
+        Assert.Equal("930201", Lista.Rows(0)("CodInsu"))
+        Assert.Equal(4.0, CDbl(Lista.Rows(0)("QtdObj")))
+        Assert.Equal(Handle, Lista.Rows(0)("Des_Handle"))
+    End Sub
+
+    <Fact>
+    Public Sub Insumo_SavesTheMaterialEnteredInTheForm()
+        Catalogue()
+        Exec("APOWER", "Delete From AeleInsu Where InsuDes In ('Bucha 6mm', 'Parafuso 4x40')")
+        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
+        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
+        Dim Handle As String = DetailedSymbol()
+
+        Dim Dialog As New Driver
+        Dialog.On("frmLMatDetalhe",
+                  Sub(f) Driver.Click(f, "btnInsumo"),
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmInsumo",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtInsuDes").Text = "Bucha 6mm"
+                      Driver.Ctl(Of TextBox)(f, "txtInsuPrec").Text = "2"
+                      Driver.Ctl(Of ComboBox)(f, "cboCodUnit").SelectedValue = "93"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
+
+        Dim Insumo As DataTable = Query("APOWER", "Select * From AeleInsu Where InsuDes = 'Bucha 6mm'")
+        Exec("APOWER", "Delete From AeleInsu Where InsuDes In ('Bucha 6mm', 'Parafuso 4x40')")
+        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        DropCatalogue()
+        Assert.Equal(1, Insumo.Rows.Count)
+        Assert.Equal("93", Insumo.Rows(0)("CodUnit"))
+        Assert.Equal(2.0, CDbl(Insumo.Rows(0)("InsuPrec")))
+    End Sub
+
+End Class
