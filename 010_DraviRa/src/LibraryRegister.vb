@@ -55,14 +55,18 @@ Public Class LibraryRegister
             Case "apoli"
                 Columns = {"Handle_Obj1", "Handle_Obj2"}
             Case "leituradescricao"
-                Columns = {"CodEle", "CodClas", "EleNome", "EleMenu", "ClasDes", "CirQdc"}
+                Columns = {"CodEle", "CodClas", "EleNome", "EleMenu", "ClasDes", "CirQdc", "CirCod"}
             Case "curvapolar"
                 Columns = {"CodEle", "Des_FileIes", "Num_AngVert", "Num_AngHor", "Num_Value"}
             Case "dtobj"
                 ' frmSelObject: handle, text shown, description, flag, position, -, conduit group, size
                 Columns = {"Handle", "BlockName", "Description", "TypeObj", "Location", "Field1", "NameGroupTub", "Size"}
             Case "quadin"
-                Columns = {"quadro", "circuito", "descrição", "qtdfase", "qtdneutro", "qtdterra", "bitola", "protecao", "dr", "fases", "tensao", "In", "CirDps", "condutor", "PotW", "PotVa"}
+                ' frmEsquema: as grades vão até a coluna 16; CirDps é gravado pelo nome
+                Columns = {"quadro", "circuito", "descrição", "qtdfase", "qtdneutro", "qtdterra", "bitola", "protecao", "dr", "fases", "tensao", "In", "IDr", "condutor", "PotW", "PotVa", "CirDps"}
+            Case "exportatrifilar"
+                ' frmEsquema.GetData_EsquemaTrifilar: colunas do Select de AeleCir, pela posição
+                Columns = {"CirQdc", "CirCod", "CirDesc", "CirEsqTipo", "CirNne", "CirNTe", "CirFas", "CirProt", "CirDr", "CirDps", "CirFa", "CirFb", "CirFc", "CirTen", "CirNeu", "CirTer", "CirPotW", "CirPotVA"}
             Case "auditoriaspda"
                 ' frmMemorial.SaveRegAudit: variáveis do cálculo de risco de valor 0 (grid pela posição)
                 Columns = {"TipoR", "Formula", "FieldNorma", "ValorNorma", "Prevenir"}

@@ -532,11 +532,12 @@ Partial Public Class LibrarySymbol
 
                     With drimStyleNew
 
+                        ' The table takes a record by its name, so the name is set before Add.
+                        .Name = NameStyle
                         If VALIDADOR = True Then
                             acTextStyleTbl.Add(drimStyleNew)
                         Else : acTextStyleTbl.UpgradeOpen()
                         End If
-                        .Name = NameStyle
                         .FileName = fileNamestyle
                         .PriorSize = PriorSize
                         .ObliquingAngle = Obliingangle

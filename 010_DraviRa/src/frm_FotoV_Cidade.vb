@@ -392,7 +392,7 @@ Public Class frm_FotoV_Cidade
                     Call Me.ApwrFotoV_CidadeRadBLL.D_sp_APWRFOTOV_CIDADERAD()
                     Me.DtCidadeRad = Nothing
                     Me.DtCidadeRad = New DataTable
-                    .ID_CIDADE = 0
+                    Me.ApwrFotoV_CidadeRadBLL.ID_CIDADE = 0
                     Me.DtCidadeRad = Me.ApwrFotoV_CidadeRadBLL.S_sp_APWRFOTOV_CIDADERAD()
                 End If
             End With

@@ -502,7 +502,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0001|0003|0004|0005|0006|0011|")>
         Public ReadOnly Property Dimens_ClasDesc() As String
             Get
                 Return CType(Me("Dimens_ClasDesc"), String)
@@ -870,7 +870,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("TILT=")>
         Public ReadOnly Property IES_FieldTitl() As String
             Get
                 Return CType(Me("IES_FieldTitl"), String)
