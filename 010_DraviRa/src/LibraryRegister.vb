@@ -70,6 +70,10 @@ Public Class LibraryRegister
             Case "auditoriaspda"
                 ' frmMemorial.SaveRegAudit: variáveis do cálculo de risco de valor 0 (grid pela posição)
                 Columns = {"TipoR", "Formula", "FieldNorma", "ValorNorma", "Prevenir"}
+            Case "default"
+                ' frm_FotoV_Resultado/frm_FotoV_Print: colunas 0 a MaxColumns, lidas pela posição
+                MaxColumns += 1
+                Columns = Enumerable.Range(0, MaxColumns).Select(Function(i) "Column" & i).ToArray()
             Case Else
                 Columns = {}
         End Select

@@ -193,6 +193,8 @@ Public Class frm_FotoV_DistPlaca
                 cboSistema.SelectedValue = mVar_Id_Sist
                 cboSistema.Enabled = False
             End If
+            ' Binding the combo raises no SelectedValueChanged under Mono, so the system shown is loaded here.
+            Call cboSistema_SelectedValueChanged(cboSistema, EventArgs.Empty)
 
         Catch ex As Exception
             Call LibError.CreateErrorGalravan(ex, "Restrição ao carregar as informações do formulário de distância entre as placas - " & ex.Message, _

@@ -97,6 +97,8 @@ Public Class frm_FotoV_Radiacao
                 cboSistema.Enabled = False
 
             End If
+            ' Binding the combo raises no SelectedValueChanged under Mono, so the system shown is loaded here.
+            Call cboSistema_SelectedValueChanged(cboSistema, EventArgs.Empty)
 
         Catch ex As Exception
             LibError.CreateErrorGalravan(ex, "Restrição ao carregar as informações do formulário de radiação e produção - " & ex.Message, False, mVar_NameApplication, _

@@ -508,6 +508,8 @@ Public Class frm_FotoV_Simulator
                 cboSistema.SelectedValue = mVar_ID_SIST
                 cboSistema.Enabled = False
             End If
+            ' Binding the combo raises no SelectedValueChanged under Mono, so the system shown is loaded here.
+            Call GALRAVAN_GetData(0)
         Catch ex As Exception
             'log de erro Galravan_BaseErro
             LibError.CreateErrorGalravan(ex, "Restrição ao carregar as informações do formulário de simulação de consumo - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frm_FotoV_Simulator008", False, "", "suportetecnico@helpdesk.example", False)
