@@ -193,7 +193,7 @@ Partial Public Class LibraryCad
                                         Luminaria_Map = DrMap("Luminaria"),
                                         CircObj_Original = DrMap("CircObj_Original"),
                                         IsUltimaTub_Map = DrHandle("Flag"),
-                                        IsCircObj_Prox_Map = DrMap("IsCircObj_Prox")
+                                        IsCircObj_Prox_Map = DrMap("CircObj_Prox")
                                        Order By If(IsUltimaTub_Map.ToString = "T", 1, 0) Descending).ToList
 
             '################################################################################

@@ -1,0 +1,92 @@
+''' <summary>
+''' The automatic circuit set-up (frmCircuitoAuto), opened by the Lisp CircuitoAuto_CreatePathTree
+''' once the conduit map (CircuitoAuto_CreateTree) and the circuit of each object (MapCircuit_Object)
+''' are loaded.
+''' </summary>
+<Collection("Plugin")>
+Public Class CircuitoAutoTests
+
+    ''' <summary>A block of the drawing; returns its handle.</summary>
+    Private Shared Function Simbolo(ByVal Tr As Transaction, ByVal Ms As BlockTableRecord) As String
+        Dim Br As New BlockReference(Point3d.Origin, Ms.ObjectId)
+        Ms.AppendEntity(Br)
+        Tr.AddNewlyCreatedDBObject(Br, True)
+        Return Br.Handle.ToString()
+    End Function
+
+    ''' <summary>A conduit: its polyline in a group carrying panel Q1 and the handles of the objects at both ends; returns the group's handle.</summary>
+    Private Shared Function Conduto(ByVal Tr As Transaction, ByVal Ms As BlockTableRecord, ByVal Db As Database, ByVal De As String, ByVal Para As String) As String
+        Dim Tubo As New Polyline()
+        Tubo.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)
+        Tubo.AddVertexAt(1, New Point2d(3000, 0), 0, 0, 0)
+        Ms.AppendEntity(Tubo)
+        Tr.AddNewlyCreatedDBObject(Tubo, True)
+        Dim Grupo As New Group("", True)
+        CType(Tr.GetObject(Db.GroupDictionaryId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), DBDictionary).SetAt("AENGETUB" & Tubo.Handle.ToString, Grupo)
+        Tr.AddNewlyCreatedDBObject(Grupo, True)
+        Grupo.Append(Tubo.ObjectId)
+        Grupo.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9360"), New TypedValue(1000, "936001"), New TypedValue(1000, "Q1"),
+                                       New TypedValue(1005, De), New TypedValue(1005, Para))
+        Return Grupo.Handle.ToString()
+    End Function
+
+    <Fact>
+    Public Sub CreatePathTree_WritesThePhasesGroundAndConductorChosenForTheCircuit()
+        OpenProject(93, "P1", "CIRC")
+        PluginStart()
+        Dim Arquivo As String = Path.Combine(AppFolder(), "P1", "QUAD_TER_CIRC.dat")
+        File.Delete(Arquivo)
+        Exec("APOWER", "Delete From AeleBase Where CodClas = '9361'")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('936101', '9361', 'Cabo 2,5 mm²', 'CB25')")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('936102', '9361', 'Cabo 4 mm²', 'CB40')")
+        ' The conductor classes and the phase/ground choices (settings empty as shipped).
+        Dim Settings As Object = GetType(DraviRa.frmCircuitoAuto).Assembly.GetType("DraviRa.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim Nomes As String() = {"CircAuto_IniCondutor", "CircAuto_EndCondutor", "CircAuto_DefaultCondutor", "CircAuto_ListaFase", "CircAuto_ListaTerra"}
+        Dim Antes As Object() = Nomes.Select(Function(n) Settings.Item(n)).ToArray()
+        Dim Valores As String() = {"9361", "9361", "936101", "Fase-fase|Fase-neutro", "Tomadas|Todos|Nenhum"}
+        For i As Integer = 0 To Nomes.Length - 1
+            Settings.Item(Nomes(i)) = Valores(i)
+        Next
+
+        ' Panel Q feeds socket S1 through conduit G1; S1 feeds socket S2 through G2; all on circuit C1.
+        Dim Db As Database = Host.ActiveDocument.Database
+        Dim Q, S1, S2, G1, G2 As String
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Db), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Q = Simbolo(Tr, Ms) : S1 = Simbolo(Tr, Ms) : S2 = Simbolo(Tr, Ms)
+            G1 = Conduto(Tr, Ms, Db, Q, S1) : G2 = Conduto(Tr, Ms, Db, S1, S2)
+            Tr.Commit()
+        End Using
+
+        Dim Saida As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmCircuitoAuto",
+                  Sub(f)
+                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridRegister")
+                      Assert.Equal("C1", Grid.Rows(0).Cells(1).Value)
+                      Driver.Ctl(Of ComboBox)(f, "cboFase").SelectedIndex = 0
+                      Driver.Ctl(Of ComboBox)(f, "cboTerra").SelectedIndex = 1
+                      Grid.Rows(0).Cells("cboCondutor").Value = "936102"
+                      Driver.Click(f, "btnSave")
+                  End Sub)
+        Try
+            Dialog.Run(Sub() Saida = Host.Run(
+                "(CircuitoAuto_CreateTree ""0"" """ & Q & """ ""C1"" ""T"" ""N|"" """ & G1 & "|C1"")",
+                "(CircuitoAuto_CreateTree ""1"" """ & S1 & """ ""C1"" ""T"" ""N|"" """ & G2 & "|C1"")",
+                "(CircuitoAuto_CreateTree ""1.1"" """ & S2 & """ ""C1"" ""T"" ""N|"")",
+                "(MapCircuit_Object """ & S1 & "@C1"" """ & S2 & "@C1"")",
+                "(CircuitoAuto_CreatePathTree """ & G1 & """ """ & G2 & """)"))
+        Finally
+            For i As Integer = 0 To Nomes.Length - 1
+                Settings.Item(Nomes(i)) = Antes(i)
+            Next
+            Exec("APOWER", "Delete From AeleBase Where CodClas = '9361'")
+        End Try
+
+        Assert.Empty(Dialog.Messages)
+        ' Circuit|phases|section|neutral|section|ground|section|conductor, returned to the drawing script.
+        Assert.Contains("(""C1"" ""2"" ""2.5"" ""0"" ""2.5"" ""1"" ""2.5"" ""936102"")", Saida)
+        Assert.Equal({"Q1|C1|2F|0N|1T|0R|"}, File.ReadAllLines(Arquivo).Where(Function(l) l <> "").ToArray())
+    End Sub
+
+End Class
