@@ -118,7 +118,8 @@ Public Class frmTubDetail
 					LibCad.DelXData(IdObj, My.Settings.XDataName_DetailFull, Nothing)
 					'Verifica se existe algum detalhe com o formato de insert, caso exista...
 					Dim idsObjDetTubIns As ObjectId()
-					idsObjDetTubIns = LibSymbol.SelectObject_SelectWithXData(My.Settings.XDataName_Detail_Tub & "_" & Handle, "xdata", "INSERT")
+					' The marker is named by the conduit's own handle (the group's name without AENGETUB), as frmDetail places it.
+					idsObjDetTubIns = LibSymbol.SelectObject_SelectWithXData(My.Settings.XDataName_Detail_Tub & "_" & CType(ObjDB, Group).Name.Replace("AENGETUB", ""), "xdata", "INSERT")
 					' Only the first INSERT found for this conduit handle is erased.
 					If idsObjDetTubIns.Count > 0 Then LibCad.EraseObjectFromObjectId(idsObjDetTubIns(0))
 
@@ -672,6 +673,9 @@ Public Class frmTubDetail
 		' is shown as 15.35.
 		If Alt_Tub.Count > 0 Then AlturaTub = Alt_Tub(0)
 
+		' The group's XData lists every application's data (details too); the positions below are
+		' those of the conduit's own buffer.
+		ArrayResult(2) = CType(LibCad.ObjectFromHandle(ArrayResult(0), Nothing), DBObject).GetXDataForApplication(mVar_AdsAppName)
 		If Not ArrayResult(2) Is Nothing Then
 			Dim ArrayXdata As New ArrayList
 			Dim Str_DescClass, Str_CodBase, Str_NameApp, Str_Quadro, Tit_Data As String

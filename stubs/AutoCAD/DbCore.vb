@@ -549,8 +549,15 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return New AcadObjectView(Me)
             End Get
         End Property
+        ''' <summary>The groups that hold the object (a group is a persistent reactor of its entities).</summary>
         Public Function GetPersistentReactorIds() As ObjectIdCollection
-            Return New ObjectIdCollection()
+            Dim c As New ObjectIdCollection()
+            If _db Is Nothing OrElse _db.GroupDictionaryId.IsNull Then Return c
+            For Each e As DBDictionaryEntry In CType(_db.GroupDictionaryId.Obj, DBDictionary)
+                Dim g = TryCast(e.Value.Obj, Group)
+                If g IsNot Nothing AndAlso g.IndexOf(ObjectId) >= 0 Then c.Add(g.ObjectId)
+            Next
+            Return c
         End Function
         Public Function GetField() As ObjectId
             Return ObjectId.Null
