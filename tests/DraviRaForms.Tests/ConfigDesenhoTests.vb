@@ -129,7 +129,8 @@ Public Class ConfigDesenhoTests
 
     <Fact>
     Public Sub Unit_FromTheSupplies_SavesTheNewUnitWithTheNextCode()
-        Exec("APOWER", "Delete From AeleUnit Where CodUnit Like '93%'")
+        ' The next unit code follows the highest one: the table holds only this test's rows.
+        Reset("APOWER", "AeleUnit")
         Exec("APOWER", "Insert Into AeleUnit Values ('93000', 'Peça', 1, 'UN', 'NAO', 'un')")
 
         Dim Dialog As New Driver

@@ -206,8 +206,8 @@ Public Class ObjetoTests
     <Fact>
     Public Sub Insumo_SavesTheMaterialEnteredInTheForm()
         Catalogue()
-        Exec("APOWER", "Delete From AeleInsu Where InsuDes In ('Bucha 6mm', 'Parafuso 4x40')")
-        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        ' The next material code follows the highest one: the tables hold only this test's rows.
+        Reset("APOWER", "AeleInsu", "AeleUnit")
         Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
         Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
         Dim Handle As String = DetailedSymbol()
