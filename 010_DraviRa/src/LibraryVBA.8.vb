@@ -61,7 +61,7 @@ Partial Public Class LibraryVBA
                 lstParam.Add(Val(strFluxoHor))
             End If
             If strFluxOver <> "" And CStr(strFluxOver) <> "0" Then
-                strWhere &= " AND FluxoOver = ?"
+                strWhere &= " AND FluxOver = ?"
                 lstParam.Add(Val(strFluxOver))
             End If
 

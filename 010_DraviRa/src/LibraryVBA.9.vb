@@ -50,7 +50,7 @@ Partial Public Class LibraryVBA
                 Parametros.Add(Dt3_CodLuminaria)
             End If
 
-            If Dt3_Lux <> 0 And Dt3_Lux <> "" Then
+            If Dt3_Lux <> "" AndAlso Dt3_Lux <> 0 Then
                 Str_Search = Str_Search & " AND Lux = ?"
                 Parametros.Add(Dt3_Lux)
             End If

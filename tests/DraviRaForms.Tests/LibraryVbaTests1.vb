@@ -1,0 +1,56 @@
+''' <summary>
+''' Lisp functions of LibraryVBA that export the lighting catalogue to GalravanDt3.dll, called through the CAD host.
+''' </summary>
+<Collection("Plugin")>
+Public Class LibraryVbaTests1
+
+    Shared Sub New()
+        PluginStart()
+    End Sub
+
+    Private Shared Function Dt3() As String
+        Return File.ReadAllText(Path.Combine(AppFolder(), "GalravanDt3.dll"))
+    End Function
+
+    <Fact>
+    Public Sub Aengedt3_Full_ExportsIlluminanceAndIntensityRows()
+        Exec("APOWER", "Delete From AeleLux Where CodLux = '93L'")
+        Exec("APOWER", "Delete From TIntensidadeLuminosa Where CodEle = '930101'")
+        Exec("APOWER", "Insert Into AeleLux (CodLux, Descricao, Lux) Values ('93L', 'Sala', 300)")
+        Exec("APOWER", "Insert Into TIntensidadeLuminosa Values ('930101', 10, 100)")
+
+        Dim Saida As String = Host.Run("(Aengedt3_Full)")
+
+        Exec("APOWER", "Delete From AeleLux Where CodLux = '93L'")
+        Exec("APOWER", "Delete From TIntensidadeLuminosa Where CodEle = '930101'")
+        Assert.DoesNotContain("error", Saida)
+        Assert.Contains("93L|Sala|300", Dt3())
+        Assert.Contains("930101|10|100", Dt3())
+    End Sub
+
+    <Fact>
+    Public Sub ReturnData_GalravanDt3_EmptyLuxExportsWithoutThatFilter()
+        Exec("APOWER", "Delete From AeleLux Where CodLux = '93L'")
+        Exec("APOWER", "Insert Into AeleLux (CodLux, Descricao, Lux) Values ('93L', 'Sala', 300)")
+
+        Dim Saida As String = Host.Run("(ReturnData_GalravanDt3 ""tab_aelelux|93L||"")")
+
+        Exec("APOWER", "Delete From AeleLux Where CodLux = '93L'")
+        Assert.DoesNotContain("error", Saida)
+        Assert.Equal("[TAB_AELELUX]|93L|Sala|300|[]", String.Join("|", Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)))
+    End Sub
+
+    <Fact>
+    Public Sub ReturnData_GalravanDt3_Luminoso_FiltersByBothFluxes()
+        Exec("APOWER", "Delete From TFluxoLuminoso Where CodEle = '930101'")
+        Exec("APOWER", "Insert Into TFluxoLuminoso Values ('930101', 10, 20)")
+        Exec("APOWER", "Insert Into TFluxoLuminoso Values ('930101', 10, 30)")
+
+        Dim Saida As String = Host.Run("(ReturnData_GalravanDt3 ""tab_luminoso|930101|10|30"")")
+
+        Exec("APOWER", "Delete From TFluxoLuminoso Where CodEle = '930101'")
+        Assert.DoesNotContain("error", Saida)
+        Assert.Equal("[TAB_LUMINOSO]|930101|10|30", String.Join("|", Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)))
+    End Sub
+
+End Class
