@@ -14,7 +14,7 @@ Module ModFramework
     ' Nome da aplicação nos dados estendidos (XData) dos objetos
     Public mVar_AdsAppName As String = "APWR"
     Public mVar_AdsAppNameComplement As String = "APWR_COMPL"
-    Public mVar_AdsAppApoli As String = "APWR_APOLI"
+    Public mVar_AdsAppApoli As String = "APOLI"
 
     ' Projeto e desenho correntes (Dratevio.cfg, seção AppData)
     Public mVar_NameProjTactual As String = ""
