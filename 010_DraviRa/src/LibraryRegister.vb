@@ -67,6 +67,9 @@ Public Class LibraryRegister
             Case "exportatrifilar"
                 ' frmEsquema.GetData_EsquemaTrifilar: colunas do Select de AeleCir, pela posição
                 Columns = {"CirQdc", "CirCod", "CirDesc", "CirEsqTipo", "CirNne", "CirNTe", "CirFas", "CirProt", "CirDr", "CirDps", "CirFa", "CirFb", "CirFc", "CirTen", "CirNeu", "CirTer", "CirPotW", "CirPotVA"}
+            Case "legenda"
+                ' Load_ApwrLMat_ReadLegenda: um símbolo fotovoltaico por bloco
+                Columns = {"HandleObj", "BlockName", "CodClas", "CodEle", "EleLeg", "Layer"}
             Case "auditoriaspda"
                 ' frmMemorial.SaveRegAudit: variáveis do cálculo de risco de valor 0 (grid pela posição)
                 Columns = {"TipoR", "Formula", "FieldNorma", "ValorNorma", "Prevenir"}

@@ -194,7 +194,7 @@ Partial Public Class LibraryTable
                         If Not IsNumeric(CorTub) Then CorTub = CStr(7)
 
                         For Each var In ArrayInfoObs
-                            TableData.InsertRows(TableData.Rows.Count + 1, 3, 1)
+                            TableData.InsertRows(TableData.Rows.Count, 3, 1)
                             Dim NRowInfoObs As Integer = TableData.Rows.Count - 1
                             Dim cell = TableData.Cells(NRowInfoObs, 0)
                             ' An entry whose field 0 equals "@Tub", in any case, gets a line drawn

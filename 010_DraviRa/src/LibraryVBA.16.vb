@@ -287,7 +287,7 @@ Partial Public Class LibraryVBA
             NomeSelo = Rbf.AsArray(1).Value.ToString
 
             'criando infos 
-            ReDim ArrayInfoAtt(12)
+            ReDim ArrayInfoAtt(11)
             ' Each entry is "TAG|value" and is matched against the attribute tags of the block in
             ' EditBlock_Selo.
             ArrayInfoAtt(0) = "DATA|" & Today.ToShortDateString.ToString

@@ -1,0 +1,102 @@
+''' <summary>
+''' Lisp functions of the plug-in that work on the drawing, run through the CAD host.
+''' </summary>
+<Collection("Plugin")>
+Public Class LibraryVbaTests2
+
+    Shared Sub New()
+        PluginStart()
+    End Sub
+
+    ''' <summary>A block reference of a new block of that name with the attributes given; returns its handle.</summary>
+    Private Shared Function InsertBlock(ByVal Name As String, ByVal XData As ResultBuffer, ParamArray Tags() As String) As String
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Def As New BlockTableRecord With {.Name = Name}
+            Bt.Add(Def)
+            Tr.AddNewlyCreatedDBObject(Def, True)
+            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId)
+            Ms.AppendEntity(Br)
+            Tr.AddNewlyCreatedDBObject(Br, True)
+            If XData IsNot Nothing Then
+                Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+                Dim AppName As String = XData.AsArray()(0).Value.ToString()
+                If Not Rat.Has(AppName) Then
+                    Dim App As New RegAppTableRecord With {.Name = AppName}
+                    Rat.Add(App)
+                    Tr.AddNewlyCreatedDBObject(App, True)
+                End If
+                Br.XData = XData
+            End If
+            For Each Tag As String In Tags
+                Dim Att As New AttributeReference With {.Tag = Tag, .TextString = "-"}
+                Br.AttributeCollection.AppendAttribute(Att)
+                Tr.AddNewlyCreatedDBObject(Att, True)
+            Next
+            Tr.Commit()
+            Return Br.Handle.ToString()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub EditBlock_SeloLsp_FillsTheTitleBlockFromTheDrawingSettings()
+        OpenProject(63, "P1", "SELO")
+        Dim Cfg As String = Path.Combine(AppFolder(), "P1", "SELO.cfg")
+        File.WriteAllText(Cfg, "[GENERAL]" & vbCrLf & "TITULO=Residência Silva" & vbCrLf)
+        PluginStart()
+        ' FOLHA is a tag of the block that the drawing settings do not fill.
+        Dim Handle As String = InsertBlock("SELO93", Nothing, "FOLHA", "TITULO")
+
+        Host.Run("(EditBlock_SeloLsp """ & Handle & """ ""SELO93"")")
+        File.Delete(Cfg)
+
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Selo As BlockReference = Tr.GetObject(Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Dim Titulo As AttributeReference = Selo.AttributeCollection.Cast(Of ObjectId)().Select(Function(i) DirectCast(Tr.GetObject(i, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), AttributeReference)).Single(Function(a) a.Tag = "TITULO")
+            Assert.Equal("Residência Silva", Titulo.TextString)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Load_ApwrLMat_ReadLegenda_DrawsTheLegendOfThePhotovoltaicSymbols()
+        ' The photovoltaic classes come from the plug-in's settings.
+        Dim Settings As Configuration.ApplicationSettingsBase = GetType(DraviRa.LibraryVBA).Assembly.GetType("DraviRa.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim Classes As Object = Settings("FtV_ListClass")
+        Settings("FtV_ListClass") = "9301"
+        Exec("APOWER", "Delete From AeleBase Where CodEle = '930101'")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleNome, EleLeg) Values ('930101', '9301', 'S930101', 'Módulo fotovoltaico')")
+        InsertBlock("S930101", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9301"), New TypedValue(1000, "930101")))
+        ' A photovoltaic conduit adds its note row below the symbols.
+        InsertBlock("T930101", New ResultBuffer(New TypedValue(1001, "APWR_FTVTUB"), New TypedValue(1000, "CB1")))
+
+        Try
+            Host.Run("(Load_ApwrLMat_ReadLegenda)", "50,50")
+        Finally
+            Settings("FtV_ListClass") = Classes
+            Exec("APOWER", "Delete From AeleBase Where CodEle = '930101'")
+        End Try
+
+        Dim Textos As New List(Of String)
+        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            For Each Space As ObjectId In {Bt(BlockTableRecord.ModelSpace), Db.CurrentSpaceId}
+                For Each Id As ObjectId In DirectCast(Tr.GetObject(Space, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), BlockTableRecord)
+                    Dim Tabela As Table = TryCast(Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), Table)
+                    If Tabela Is Nothing Then Continue For
+                    For R As Integer = 0 To Tabela.Rows.Count - 1
+                        For C As Integer = 0 To Tabela.Columns.Count - 1
+                            Textos.Add(Tabela.Cells(R, C).TextString)
+                        Next
+                    Next
+                Next
+            Next
+        End Using
+        Assert.Contains("Módulo fotovoltaico", Textos)
+        Assert.Contains("Representação de tubulação - Fotovoltaico", Textos)
+    End Sub
+
+End Class
