@@ -969,7 +969,6 @@ CREATE TABLE APWRDEFAULT (
 CREATE TABLE APWRSPDA_A1 (
     ID_A1 INT,
     DES_A1 TEXT COLLATE NOCASE,
-    NUM_A1 DOUBLE,
     NUM_CD DOUBLE -- location factor Cd (frmPlanos, frmMemorial)
 );
 
@@ -1005,7 +1004,6 @@ CREATE TABLE APWRSPDA_B1 (
 CREATE TABLE APWRSPDA_B2 (
     ID_B2 INT,
     DES_B2 TEXT COLLATE NOCASE,
-    NUM_B2 DOUBLE,
     DES_CLASSE TEXT COLLATE NOCASE,
     NUM_PB DOUBLE -- Pb (frmMemorial)
 );
@@ -1013,8 +1011,6 @@ CREATE TABLE APWRSPDA_B2 (
 -- lightning risk coefficients table B3 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B3 (
     ID_B3 INT,
-    DES_B3 TEXT COLLATE NOCASE,
-    NUM_B3 DOUBLE,
     DES_NP TEXT COLLATE NOCASE, -- frmTipoLinha/frmTipoLinhaTel combo
     NUM_PSPD DOUBLE -- Pspd (frmMemorial)
 );
@@ -1022,8 +1018,6 @@ CREATE TABLE APWRSPDA_B3 (
 -- lightning risk coefficients table B4 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B4 (
     ID_B4 INT,
-    DES_B4 TEXT COLLATE NOCASE,
-    NUM_B4 DOUBLE,
     DES_TLINHA TEXT COLLATE NOCASE,
     DES_CONENT TEXT COLLATE NOCASE,
     NUM_CLD DOUBLE, -- Cld and Cli (frmMemorial)
@@ -1033,8 +1027,6 @@ CREATE TABLE APWRSPDA_B4 (
 -- lightning risk coefficients table B5 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B5 (
     ID_B5 INT,
-    DES_B5 TEXT COLLATE NOCASE,
-    NUM_B5 DOUBLE,
     DES_FIACAOINT TEXT COLLATE NOCASE, -- frmTipoLinha/frmTipoLinhaTel combo
     KS3 DOUBLE -- Ks3 (frmMemorial)
 );
@@ -1042,8 +1034,6 @@ CREATE TABLE APWRSPDA_B5 (
 -- lightning risk coefficients table B6 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B6 (
     ID_B6 INT,
-    DES_B6 TEXT COLLATE NOCASE,
-    NUM_B6 DOUBLE,
     DES_MEDPROT TEXT COLLATE NOCASE, -- frmZonas combo
     PTU DOUBLE -- Ptu (frmMemorial)
 );
@@ -1051,8 +1041,6 @@ CREATE TABLE APWRSPDA_B6 (
 -- lightning risk coefficients table B7 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B7 (
     ID_B7 INT,
-    DES_B7 TEXT COLLATE NOCASE,
-    NUM_B7 DOUBLE,
     DES_NP TEXT COLLATE NOCASE,
     NUM_PEB DOUBLE -- Peb (frmMemorial)
 );
@@ -1060,8 +1048,6 @@ CREATE TABLE APWRSPDA_B7 (
 -- lightning risk coefficients table B8 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B8 (
     ID_B8 INT,
-    DES_B8 TEXT COLLATE NOCASE,
-    NUM_B8 DOUBLE,
     DES_COND TEXT COLLATE NOCASE, -- frmTipoLinha/frmTipoLinhaTel combos
     DES_CONDRS TEXT COLLATE NOCASE,
     NUM_TUK1 DOUBLE, -- Pld by withstand voltage 1, 1.5, 2.5, 4, 6 kV (frmMemorial.Calc_Pld)
@@ -1074,8 +1060,6 @@ CREATE TABLE APWRSPDA_B8 (
 -- lightning risk coefficients table B9 (010 frmImp/frmMemorial)
 CREATE TABLE APWRSPDA_B9 (
     ID_B9 INT,
-    DES_B9 TEXT COLLATE NOCASE,
-    NUM_B9 DOUBLE,
     NUM_UW1 DOUBLE, -- Pli by withstand voltage 1, 1.5, 2.5, 4, 6 kV (frmMemorial.Calc_Pli)
     NUM_UW15 DOUBLE,
     NUM_UW25 DOUBLE,
@@ -1096,7 +1080,6 @@ CREATE TABLE APWRSPDA_C2 (
 CREATE TABLE APWRSPDA_C3 (
     ID_C3 INT,
     DES_C3 TEXT COLLATE NOCASE,
-    NUM_C3 DOUBLE,
     DES_REST TEXT COLLATE NOCASE, -- frmZonas combo
     NUM_RT DOUBLE -- rt (frmMemorial)
 );

@@ -10,7 +10,7 @@ Public Class SpdaTests
         OpenProject(42, "P1", "D1")
         FreshSpda()
         Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTADJ", "APWRSPDA_B2")
-        Exec("APOWER", "Insert Into APWRSPDA_B2 (ID_B2, DES_B2, NUM_B2, DES_CLASSE) Values (1, 'Estrutura protegida por SPDA', 0.1, 'II')")
+        Exec("APOWER", "Insert Into APWRSPDA_B2 (ID_B2, DES_B2, NUM_PB, DES_CLASSE) Values (1, 'Estrutura protegida por SPDA', 0.1, 'II')")
 
         Dim Dialog As New Driver
         Dialog.On("frmPlanos",
