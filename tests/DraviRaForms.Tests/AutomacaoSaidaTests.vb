@@ -11,38 +11,15 @@ Public Class AutomacaoSaidaTests
 
     ''' <summary>An automation block (class 0005) in model space, with its xdata; its handle.</summary>
     Private Shared Function AutomationBlock(ParamArray XData() As TypedValue) As String
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Bt.Has("SAUT9305") Then
-                Dim Def As New BlockTableRecord With {.Name = "SAUT9305"}
-                Bt.Add(Def)
-                Tr.AddNewlyCreatedDBObject(Def, True)
-            End If
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            For Each App As String In {"APWR", "APWR_TSAIDA"}
-                If Not Rat.Has(App) Then
-                    Dim Rec As New RegAppTableRecord With {.Name = App}
-                    Rat.Add(Rec)
-                    Tr.AddNewlyCreatedDBObject(Rec, True)
-                End If
-            Next
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(Point3d.Origin, Bt("SAUT9305"))
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            RegApp(Tr, "APWR", "APWR_TSAIDA")
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Br As New BlockReference(Point3d.Origin, BlockDef(Tr, "SAUT9305"))
             Ms.AppendEntity(Br)
             Tr.AddNewlyCreatedDBObject(Br, True)
             Br.XData = New ResultBuffer(XData)
             Tr.Commit()
             Return Br.Handle.ToString()
-        End Using
-    End Function
-
-    Private Shared Function XDataOf(ByVal Handle As String, ByVal App As String) As String
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Dim Id As ObjectId = Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0)
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Rb As ResultBuffer = CType(Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), Entity).GetXDataForApplication(App)
-            Return If(Rb Is Nothing OrElse Rb.AsArray.Length < 2, Nothing, Rb.AsArray(1).Value.ToString)
         End Using
     End Function
 
@@ -69,7 +46,7 @@ Public Class AutomacaoSaidaTests
         Dim Tipos As DataTable = Query("APOWER", "Select * From AELETSAIDA Where DES_TSAIDA = 'Saída teste 93'")
         Exec("APOWER", "Delete From AELETSAIDA Where DES_TSAIDA = ?", "Saída teste 93")
         Assert.Equal(93, CInt(Tipos.Rows.Cast(Of DataRow)().Single()("ID")))
-        Assert.Equal("Saída teste 93", XDataOf(Handle, "APWR_TSAIDA"))
+        Assert.Equal("Saída teste 93", CStr(XData(Handle, "APWR_TSAIDA")(1).Value))
     End Sub
 
     <Fact>

@@ -13,27 +13,7 @@ Public Class AutomacaoTests
         OpenProject(61, "P1", "D1")
         Exec("APOWER", "Delete From AELEAMB Where ID = 61")
         Exec("APOWER", "Insert Into AELEAMB (ID, DES_AMB) Values (61, ?)", "Sala automação")
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Dim Handle As String
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Def As New BlockTableRecord With {.Name = "SAUT0005"}
-            Bt.Add(Def)
-            Tr.AddNewlyCreatedDBObject(Def, True)
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Rat.Has("APWR") Then
-                Dim App As New RegAppTableRecord With {.Name = "APWR"}
-                Rat.Add(App)
-                Tr.AddNewlyCreatedDBObject(App, True)
-            End If
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId)
-            Ms.AppendEntity(Br)
-            Tr.AddNewlyCreatedDBObject(Br, True)
-            Br.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0005"), New TypedValue(1000, "000501"))
-            Tr.Commit()
-            Handle = Br.Handle.ToString()
-        End Using
+        Dim Handle As String = InsertBlock("SAUT0005", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0005"), New TypedValue(1000, "000501")))
 
         Dim Dialog As New Driver
         Dialog.On("frmAmbiente",

@@ -9,22 +9,6 @@ Public Class ConfigDesenhoTests
         PluginStart()
     End Sub
 
-    Private Shared Function Drawing() As Database
-        Return Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-    End Function
-
-    Private Shared Sub AddLayer(ByVal Name As String)
-        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
-            Dim Lt As LayerTable = Tr.GetObject(Drawing().LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Lt.Has(Name) Then
-                Dim Layer As New LayerTableRecord With {.Name = Name}
-                Lt.Add(Layer)
-                Tr.AddNewlyCreatedDBObject(Layer, True)
-            End If
-            Tr.Commit()
-        End Using
-    End Sub
-
     ''' <summary>Clicks a node of the tree as the user does (NodeMouseClick).</summary>
     Private Shared Sub ClickNode(ByVal Tree As TreeView, ByVal Node As TreeNode)
         Tree.SelectedNode = Node
@@ -236,12 +220,7 @@ Public Class ConfigDesenhoTests
     Public Sub Audit_ListsTheCircuitGroupWhosePointWasErased()
         Dim GroupName As String = "TUB93"
         Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
-            Dim Rat As RegAppTable = Tr.GetObject(Drawing().RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Rat.Has("APWR") Then
-                Dim App As New RegAppTableRecord With {.Name = "APWR"}
-                Rat.Add(App)
-                Tr.AddNewlyCreatedDBObject(App, True)
-            End If
+            RegApp(Tr, "APWR")
             Dim Groups As DBDictionary = Tr.GetObject(Drawing().GroupDictionaryId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
             If Not Groups.Contains(GroupName) Then
                 Dim Grupo As New Group("Circuito", True)

@@ -241,33 +241,13 @@ Public Class DimensFormsTests
 
     ''' <summary>A symbol block carrying the program's extended data (class, element, panel, circuit …); returns its handle.</summary>
     Private Shared Function InsertSymbol(ByVal CodClas As String, ByVal CodEle As String, ByVal Qdc As String, ByVal Cir As String) As String
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Def As New BlockTableRecord With {.Name = "S" & CodEle}
-            Bt.Add(Def)
-            Tr.AddNewlyCreatedDBObject(Def, True)
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Rat.Has("APWR") Then
-                Dim App As New RegAppTableRecord With {.Name = "APWR"}
-                Rat.Add(App)
-                Tr.AddNewlyCreatedDBObject(App, True)
-            End If
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId)
-            Ms.AppendEntity(Br)
-            Tr.AddNewlyCreatedDBObject(Br, True)
-            Dim Values As String() = {CodClas, CodEle, Qdc, Cir, "", "", "", "", "", ""}
-            Br.XData = New ResultBuffer({New TypedValue(1001, "APWR")}.Concat(Values.Select(Function(v) New TypedValue(1000, v))).ToArray())
-            Tr.Commit()
-            Return Br.Handle.ToString()
-        End Using
+        Dim Values As String() = {CodClas, CodEle, Qdc, Cir, "", "", "", "", "", ""}
+        Return InsertBlock("S" & CodEle, New ResultBuffer({New TypedValue(1001, "APWR")}.Concat(Values.Select(Function(v) New TypedValue(1000, v))).ToArray()))
     End Function
 
     Private Shared Sub EraseEntity(ByVal Handle As String)
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Tr.GetObject(Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite).Erase()
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Tr.GetObject(Drawing().GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite).Erase()
             Tr.Commit()
         End Using
     End Sub

@@ -10,26 +10,7 @@ Public Class DrawingTests
 
     ''' <summary>A block of the symbol code, carrying the program's extended data; returns its handle.</summary>
     Private Shared Function InsertSymbol(ByVal CodClas As String, ByVal CodEle As String) As String
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Def As New BlockTableRecord With {.Name = "S" & CodEle}
-            Bt.Add(Def)
-            Tr.AddNewlyCreatedDBObject(Def, True)
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Rat.Has("APWR") Then
-                Dim App As New RegAppTableRecord With {.Name = "APWR"}
-                Rat.Add(App)
-                Tr.AddNewlyCreatedDBObject(App, True)
-            End If
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId)
-            Ms.AppendEntity(Br)
-            Tr.AddNewlyCreatedDBObject(Br, True)
-            Br.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, CodClas), New TypedValue(1000, CodEle))
-            Tr.Commit()
-            Return Br.Handle.ToString()
-        End Using
+        Return InsertBlock("S" & CodEle, New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, CodClas), New TypedValue(1000, CodEle)))
     End Function
 
     <Fact>
@@ -99,11 +80,7 @@ Public Class DrawingTests
                                       Detail.ShowDialog()
                                   End Sub, Handle))
 
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Symbol As DBObject = Tr.GetObject(Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-            Assert.NotNull(Symbol.GetXDataForApplication(XDataDetail() & "_980001"))
-        End Using
+        Assert.NotNull(XData(Handle, XDataDetail() & "_980001"))
     End Sub
 
     ''' <summary>The detail XData name of the plug-in's settings (XDataName_Detail).</summary>
@@ -138,9 +115,8 @@ Public Class DrawingTests
         File.Delete(Cfg)
 
         Assert.Equal({"990201 Tomada baixa", "990202 Interruptor"}, Itens.ToArray())
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Ms As BlockTableRecord = Tr.GetObject(Db.CurrentSpaceId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(Drawing().CurrentSpaceId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
             Dim Legenda As Table = Nothing
             For Each Id As ObjectId In Ms
                 If TypeOf Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead) Is Table Then Legenda = Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)

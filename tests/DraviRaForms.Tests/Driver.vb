@@ -90,7 +90,7 @@ Friend Class Driver
 End Class
 
 ''' <summary>
-''' The program folder's files and databases as the dialogs find them.
+''' The program folder's files and databases, and the open drawing, as the dialogs find them.
 ''' </summary>
 Friend Module Setup
 
@@ -164,6 +164,83 @@ Friend Module Setup
             Exec(TypeDb, "Delete From " & Table)
         Next
     End Sub
+
+    ''' <summary>The database of the drawing open in the CAD.</summary>
+    Friend Function Drawing() As Database
+        Return Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
+    End Function
+
+    ''' <summary>Registers the application names the drawing does not have yet.</summary>
+    Friend Sub RegApp(ByVal Tr As Transaction, ParamArray Names() As String)
+        Dim Rat As RegAppTable = Tr.GetObject(Drawing().RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+        For Each Name As String In Names
+            If Not Rat.Has(Name) Then
+                Dim App As New RegAppTableRecord With {.Name = Name}
+                Rat.Add(App)
+                Tr.AddNewlyCreatedDBObject(App, True)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Adds the layers the drawing does not have yet.</summary>
+    Friend Sub AddLayer(ParamArray Names() As String)
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Drawing().LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            For Each Name As String In Names
+                If Not Lt.Has(Name) Then
+                    Dim Layer As New LayerTableRecord With {.Name = Name}
+                    Lt.Add(Layer)
+                    Tr.AddNewlyCreatedDBObject(Layer, True)
+                End If
+            Next
+            Tr.Commit()
+        End Using
+    End Sub
+
+    ''' <summary>The block definition of that name, made when the drawing does not have it.</summary>
+    Friend Function BlockDef(ByVal Tr As Transaction, ByVal Name As String) As ObjectId
+        Dim Bt As BlockTable = Tr.GetObject(Drawing().BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+        If Bt.Has(Name) Then Return Bt(Name)
+        Dim Def As New BlockTableRecord With {.Name = Name}
+        Bt.Add(Def)
+        Tr.AddNewlyCreatedDBObject(Def, True)
+        Return Def.ObjectId
+    End Function
+
+    ''' <summary>
+    ''' A reference of the block of that name in model space carrying the XData given (its applications
+    ''' registered), on the layer given (made if new), with the attributes given; returns its handle.
+    ''' </summary>
+    Friend Function InsertBlock(ByVal Name As String, ByVal XData As ResultBuffer, Optional ByVal Layer As String = Nothing,
+                                Optional ByVal Position As Point3d? = Nothing, Optional ByVal Attributes() As AttributeReference = Nothing) As String
+        If Layer IsNot Nothing Then AddLayer(Layer)
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Br As New BlockReference(If(Position, Point3d.Origin), BlockDef(Tr, Name))
+            If Layer IsNot Nothing Then Br.Layer = Layer
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Ms.AppendEntity(Br)
+            Tr.AddNewlyCreatedDBObject(Br, True)
+            If XData IsNot Nothing Then
+                RegApp(Tr, XData.AsArray().Where(Function(v) v.TypeCode = 1001).Select(Function(v) CStr(v.Value)).ToArray())
+                Br.XData = XData
+            End If
+            For Each Att As AttributeReference In If(Attributes, {})
+                Br.AttributeCollection.AppendAttribute(Att)
+                Tr.AddNewlyCreatedDBObject(Att, True)
+            Next
+            Tr.Commit()
+            Return Br.Handle.ToString()
+        End Using
+    End Function
+
+    ''' <summary>The XData of the object of that handle for the application, or Nothing when it has none.</summary>
+    Friend Function XData(ByVal Handle As String, ByVal App As String) As TypedValue()
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Obj As DBObject = Tr.GetObject(Drawing().GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Dim Rb As ResultBuffer = Obj.GetXDataForApplication(App)
+            Return If(Rb Is Nothing, Nothing, Rb.AsArray())
+        End Using
+    End Function
 
 End Module
 

@@ -76,15 +76,9 @@ Public Class FotoVoltaicoTests
 
     ''' <summary>A conduit polyline carrying the photovoltaic conduit XData (APWR_FTVTUB) with these values; returns its handle.</summary>
     Private Shared Function DrawConduit(ParamArray Values() As String) As String
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Rat.Has("APWR_FTVTUB") Then
-                Dim App As New RegAppTableRecord With {.Name = "APWR_FTVTUB"}
-                Rat.Add(App)
-                Tr.AddNewlyCreatedDBObject(App, True)
-            End If
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            RegApp(Tr, "APWR_FTVTUB")
+            Dim Bt As BlockTable = Tr.GetObject(Drawing().BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
             Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
             Dim Pl As New Polyline
             Pl.AddVertexAt(0, New Point2d(0, 0), 0, 0, 0)

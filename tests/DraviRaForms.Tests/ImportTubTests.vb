@@ -6,44 +6,18 @@
 Public Class ImportTubTests
 
     ''' <summary>A block reference on that layer, with one attribute and, if asked, the program's extended data.</summary>
-    Private Shared Sub InsertBlock(ByVal Name As String, ByVal Layer As String, ByVal Symbol As Boolean)
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Def As New BlockTableRecord With {.Name = Name}
-            Bt.Add(Def)
-            Tr.AddNewlyCreatedDBObject(Def, True)
-            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Lt.Has(Layer) Then
-                Dim Lay As New LayerTableRecord With {.Name = Layer}
-                Lt.Add(Lay)
-                Tr.AddNewlyCreatedDBObject(Lay, True)
-            End If
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            If Not Rat.Has("APWR") Then
-                Dim App As New RegAppTableRecord With {.Name = "APWR"}
-                Rat.Add(App)
-                Tr.AddNewlyCreatedDBObject(App, True)
-            End If
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId) With {.Layer = Layer}
-            Ms.AppendEntity(Br)
-            Tr.AddNewlyCreatedDBObject(Br, True)
-            Dim Att As New AttributeReference(Point3d.Origin, "5", "CIRC", ObjectId.Null)
-            Br.AttributeCollection.AppendAttribute(Att)
-            Tr.AddNewlyCreatedDBObject(Att, True)
-            If Symbol Then Br.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9601"), New TypedValue(1000, "960101"))
-            Tr.Commit()
-        End Using
+    Private Shared Sub ImportBlock(ByVal Name As String, ByVal Layer As String, ByVal Symbol As Boolean)
+        Dim Data As ResultBuffer = If(Symbol, New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9601"), New TypedValue(1000, "960101")), Nothing)
+        InsertBlock(Name, Data, Layer, Attributes:={New AttributeReference(Point3d.Origin, "5", "CIRC", ObjectId.Null)})
     End Sub
 
     <Fact>
     Public Sub ImportarDwg_ListsTheBlocksOfTheLayersChosenThatAreNoSymbolsYet()
         OpenProject(72, "P1", "IMP")
         PluginStart()
-        InsertBlock("IMP_A", "IMP_ELE", False)
-        InsertBlock("IMP_B", "IMP_ARQ", False)
-        InsertBlock("IMP_C", "IMP_ELE", True)
+        ImportBlock("IMP_A", "IMP_ELE", False)
+        ImportBlock("IMP_B", "IMP_ARQ", False)
+        ImportBlock("IMP_C", "IMP_ELE", True)
 
         Dim Lidos As DataTable = Nothing
         Dim Dialog As New Driver

@@ -8,38 +8,6 @@ Public Class LibraryVbaTests2
         PluginStart()
     End Sub
 
-    ''' <summary>A block reference of a new block of that name with the attributes given; returns its handle.</summary>
-    Private Shared Function InsertBlock(ByVal Name As String, ByVal XData As ResultBuffer, ParamArray Tags() As String) As String
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Def As New BlockTableRecord With {.Name = Name}
-            Bt.Add(Def)
-            Tr.AddNewlyCreatedDBObject(Def, True)
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(Point3d.Origin, Def.ObjectId)
-            Ms.AppendEntity(Br)
-            Tr.AddNewlyCreatedDBObject(Br, True)
-            If XData IsNot Nothing Then
-                Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-                Dim AppName As String = XData.AsArray()(0).Value.ToString()
-                If Not Rat.Has(AppName) Then
-                    Dim App As New RegAppTableRecord With {.Name = AppName}
-                    Rat.Add(App)
-                    Tr.AddNewlyCreatedDBObject(App, True)
-                End If
-                Br.XData = XData
-            End If
-            For Each Tag As String In Tags
-                Dim Att As New AttributeReference With {.Tag = Tag, .TextString = "-"}
-                Br.AttributeCollection.AppendAttribute(Att)
-                Tr.AddNewlyCreatedDBObject(Att, True)
-            Next
-            Tr.Commit()
-            Return Br.Handle.ToString()
-        End Using
-    End Function
-
     <Fact>
     Public Sub EditBlock_SeloLsp_FillsTheTitleBlockFromTheDrawingSettings()
         OpenProject(63, "P1", "SELO")
@@ -47,14 +15,14 @@ Public Class LibraryVbaTests2
         File.WriteAllText(Cfg, "[GENERAL]" & vbCrLf & "TITULO=Residência Silva" & vbCrLf)
         PluginStart()
         ' FOLHA is a tag of the block that the drawing settings do not fill.
-        Dim Handle As String = InsertBlock("SELO93", Nothing, "FOLHA", "TITULO")
+        Dim Handle As String = InsertBlock("SELO93", Nothing, Attributes:={New AttributeReference With {.Tag = "FOLHA", .TextString = "-"},
+                                                                          New AttributeReference With {.Tag = "TITULO", .TextString = "-"}})
 
         Host.Run("(EditBlock_SeloLsp """ & Handle & """ ""SELO93"")")
         File.Delete(Cfg)
 
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Selo As BlockReference = Tr.GetObject(Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Selo As BlockReference = Tr.GetObject(Drawing().GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
             Dim Titulo As AttributeReference = Selo.AttributeCollection.Cast(Of ObjectId)().Select(Function(i) DirectCast(Tr.GetObject(i, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), AttributeReference)).Single(Function(a) a.Tag = "TITULO")
             Assert.Equal("Residência Silva", Titulo.TextString)
         End Using
@@ -80,10 +48,9 @@ Public Class LibraryVbaTests2
         End Try
 
         Dim Textos As New List(Of String)
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-            For Each Space As ObjectId In {Bt(BlockTableRecord.ModelSpace), Db.CurrentSpaceId}
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Bt As BlockTable = Tr.GetObject(Drawing().BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            For Each Space As ObjectId In {Bt(BlockTableRecord.ModelSpace), Drawing().CurrentSpaceId}
                 For Each Id As ObjectId In DirectCast(Tr.GetObject(Space, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), BlockTableRecord)
                     Dim Tabela As Table = TryCast(Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), Table)
                     If Tabela Is Nothing Then Continue For

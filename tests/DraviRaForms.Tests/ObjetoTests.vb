@@ -25,53 +25,12 @@ Public Class ObjetoTests
 
     ''' <summary>The symbol 930101 carrying the detail 930001 (quantity 3) as the detail form relates it; returns its handle.</summary>
     Private Shared Function DetailedSymbol() As String
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Db.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Def As BlockTableRecord
-            If Bt.Has("S930101") Then
-                Def = Tr.GetObject(Bt("S930101"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-            Else
-                Def = New BlockTableRecord With {.Name = "S930101"}
-                Bt.Add(Def)
-                Tr.AddNewlyCreatedDBObject(Def, True)
-            End If
-            Dim Rat As RegAppTable = Tr.GetObject(Db.RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            ' The layers of the detail markers, as the drawing has them once details were made.
-            Dim Lt As LayerTable = Tr.GetObject(Db.LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            For Each Name As String In {"GERENCIADOR_DETALHES", "GERENCIADOR_DETALHESTUB"}
-                If Not Lt.Has(Name) Then
-                    Dim Layer As New LayerTableRecord With {.Name = Name}
-                    Lt.Add(Layer)
-                    Tr.AddNewlyCreatedDBObject(Layer, True)
-                End If
-            Next
-            For Each Name As String In {"APWR", "APWR_DETFULL", "APWR_DET_930001"}
-                If Not Rat.Has(Name) Then
-                    Dim App As New RegAppTableRecord With {.Name = Name}
-                    Rat.Add(App)
-                    Tr.AddNewlyCreatedDBObject(App, True)
-                End If
-            Next
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(New Point3d(5, 5, 0), Def.ObjectId)
-            Ms.AppendEntity(Br)
-            Tr.AddNewlyCreatedDBObject(Br, True)
-            Br.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9301"), New TypedValue(1000, "930101"),
-                                        New TypedValue(1001, "APWR_DETFULL"), New TypedValue(1000, "APWR_DET_930001"),
-                                        New TypedValue(1001, "APWR_DET_930001"), New TypedValue(1000, "9301"), New TypedValue(1000, "930001"), New TypedValue(1040, 3.0))
-            Tr.Commit()
-            Return Br.Handle.ToString()
-        End Using
-    End Function
-
-    Private Shared Function XData(ByVal Handle As String, ByVal App As String) As TypedValue()
-        Dim Db As Database = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
-            Dim Symbol As DBObject = Tr.GetObject(Db.GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-            Dim Rb As ResultBuffer = Symbol.GetXDataForApplication(App)
-            Return If(Rb Is Nothing, Nothing, Rb.AsArray())
-        End Using
+        ' The layers of the detail markers, as the drawing has them once details were made.
+        AddLayer("GERENCIADOR_DETALHES", "GERENCIADOR_DETALHESTUB")
+        Return InsertBlock("S930101", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9301"), New TypedValue(1000, "930101"),
+                                                       New TypedValue(1001, "APWR_DETFULL"), New TypedValue(1000, "APWR_DET_930001"),
+                                                       New TypedValue(1001, "APWR_DET_930001"), New TypedValue(1000, "9301"), New TypedValue(1000, "930001"), New TypedValue(1040, 3.0)),
+                           Position:=New Point3d(5, 5, 0))
     End Function
 
     ''' <summary>A modeless form opened by its Lisp function, driven until it closes.</summary>

@@ -28,21 +28,6 @@ Public Class TubDetailTests
         Exec("APOWER", "Delete From ApwrPropClas Where CodClas = '9307'")
     End Sub
 
-    Private Shared Function Drawing() As Database
-        Return Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument.Database
-    End Function
-
-    Private Shared Sub RegApp(ByVal Tr As Transaction, ParamArray Names() As String)
-        Dim Rat As RegAppTable = Tr.GetObject(Drawing().RegAppTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-        For Each Name As String In Names
-            If Not Rat.Has(Name) Then
-                Dim App As New RegAppTableRecord With {.Name = Name}
-                Rat.Add(App)
-                Tr.AddNewlyCreatedDBObject(App, True)
-            End If
-        Next
-    End Sub
-
     ''' <summary>
     ''' A conduit 930601 as the drawing holds it: its polyline in the group AENGETUB + handle, whose
     ''' XData carries class, element, panel, title, diameter, lengths and rise, circuits; when a
@@ -73,15 +58,7 @@ Public Class TubDetailTests
                 RegApp(Tr, "APWR_DET_" & Detail, "APWR_DETTUB_" & Pl.Handle.ToString)
                 Data.AddRange({New TypedValue(1001, "APWR_DETFULL"), New TypedValue(1000, "APWR_DET_" & Detail),
                                New TypedValue(1001, "APWR_DET_" & Detail), New TypedValue(1000, "9306"), New TypedValue(1000, Detail), New TypedValue(1040, 2.0)})
-                Dim Def As BlockTableRecord
-                If Bt.Has("DETTUB93") Then
-                    Def = Tr.GetObject(Bt("DETTUB93"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-                Else
-                    Def = New BlockTableRecord With {.Name = "DETTUB93"}
-                    Bt.Add(Def)
-                    Tr.AddNewlyCreatedDBObject(Def, True)
-                End If
-                Marker = New BlockReference(New Point3d(10.06, 0.06, 0), Def.ObjectId)
+                Marker = New BlockReference(New Point3d(10.06, 0.06, 0), BlockDef(Tr, "DETTUB93"))
                 Ms.AppendEntity(Marker)
                 Tr.AddNewlyCreatedDBObject(Marker, True)
                 Marker.XData = New ResultBuffer(New TypedValue(1001, "APWR_DETTUB"), New TypedValue(1000, "9306"), New TypedValue(1000, Detail), New TypedValue(1005, Pl.Handle.ToString),
@@ -90,14 +67,6 @@ Public Class TubDetailTests
             Grupo.XData = New ResultBuffer(Data.ToArray())
             Tr.Commit()
             Return {Pl.Handle.ToString, Grupo.Handle.ToString, Marker.Handle.ToString}
-        End Using
-    End Function
-
-    Private Shared Function XData(ByVal Handle As String, ByVal App As String) As TypedValue()
-        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
-            Dim Obj As DBObject = Tr.GetObject(Drawing().GetObjectId(False, New Handle(Convert.ToInt64(Handle, 16)), 0), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-            Dim Rb As ResultBuffer = Obj.GetXDataForApplication(App)
-            Return If(Rb Is Nothing, Nothing, Rb.AsArray())
         End Using
     End Function
 
@@ -187,19 +156,7 @@ Public Class TubDetailTests
         DropCatalogue()
 
         ' InsertBlockEdit inserts the symbol and hands its handle to EditXDataProp.
-        Dim Symbol As String
-        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
-            Dim Bt As BlockTable = Tr.GetObject(Drawing().BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Def As New BlockTableRecord With {.Name = "RJ45_" & Tub(0)}
-            Bt.Add(Def)
-            Tr.AddNewlyCreatedDBObject(Def, True)
-            Dim Ms As BlockTableRecord = Tr.GetObject(Bt(BlockTableRecord.ModelSpace), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim Br As New BlockReference(New Point3d(10, 0, 0), Def.ObjectId)
-            Ms.AppendEntity(Br)
-            Tr.AddNewlyCreatedDBObject(Br, True)
-            Tr.Commit()
-            Symbol = Br.Handle.ToString
-        End Using
+        Dim Symbol As String = InsertBlock("RJ45_" & Tub(0), Nothing, Position:=New Point3d(10, 0, 0))
         Assert.Contains("""T""", Host.Run("(EditXDataProp """ & Symbol & """)"))
 
         Dim Data() As TypedValue = XData(Symbol, "APWR")
