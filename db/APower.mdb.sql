@@ -101,6 +101,45 @@ CREATE TABLE AELELAY (
     LAYCOR TEXT COLLATE NOCASE
 );
 
+-- Catalogue rows named by the plug-in's settings (010 My.Settings) and IniApp.ini, one each: the
+-- detail groups of the Detalhe* commands (CodGrp_*, and "DETALHES FOTOVOLTAICO" that
+-- DetalheFotoVoltaico looks up) with one class and one detail (block Dwg\Detalhe.dwg) each; the
+-- conductors (class 0600, which the sizing reads: Ftv_CodClasCabo, CircAuto_*), breakers (1000,
+-- DispDr_CodClas_Disjuntor), cameras (CampoVisao_CodClasCam, [CampoVisao] ObjetosCam), captors
+-- (CampoVisao_CodClasCaptor, Captores_CodClasCam, [SPDA] ObjetosCaptor), the logic, telephone,
+-- alarm and CFTV indications (CodClas_*, CodEle_C*, layer LOG of Load_IndicacaoInsert),
+-- photovoltaic modules (FtV_ListClass) and conduits (1004 of the legend, Ftv_ListClasTub,
+-- [Fotovoltaico] ListTubCode); TOBJ holds the codes handed out.
+INSERT INTO AELEGRP (CODGRP, DESGRP) VALUES (1, 'ELÉTRICA'), (2, 'CABEAMENTO'), (3, 'SEGURANÇA'), (4, 'SPDA'), (5, 'FOTOVOLTAICO'),
+    (11, 'DETALHES ELÉTRICOS'), (12, 'DETALHES LÓGICA'), (13, 'DETALHES SEGURANÇA'), (14, 'DETALHES SPDA'),
+    (15, 'DETALHES AUTOMAÇÃO'), (16, 'DETALHES FOTOVOLTAICO');
+INSERT INTO AELECLAS (CODCLAS, CLASDES, CLASPCON, CODGRP) VALUES ('0600', 'Condutores', 'CON', 1), ('1000', 'Disjuntores', 'SYM', 1),
+    ('0205', 'Pontos de lógica', 'SYM', 2), ('0206', 'Pontos de telefone', 'SYM', 2), ('0310', 'Câmeras', 'SYM', 3),
+    ('0311', 'Pontos de alarme', 'SYM', 3), ('0312', 'Pontos de CFTV', 'SYM', 3), ('0400', 'Captores', 'SYM', 4),
+    ('0900', 'Módulos fotovoltaicos', 'SYM', 5), ('1004', 'Tubulações fotovoltaico', 'CEE', 5),
+    ('0801', 'Detalhes elétricos', 'SYM', 11), ('0802', 'Detalhes de lógica', 'SYM', 12), ('0803', 'Detalhes de segurança', 'SYM', 13),
+    ('0804', 'Detalhes de SPDA', 'SYM', 14), ('0805', 'Detalhes de automação', 'SYM', 15), ('0806', 'Detalhes fotovoltaico', 'SYM', 16);
+INSERT INTO AELELAY (CODLAY, LAYNOME, LAYLTYPE, LAYCOR) VALUES ('0001', 'LOG', 'CONTINUOUS', '7');
+INSERT INTO AELEBASE (CODELE, CODCLAS, ELEMENU, ELELEG, ELENOME, CODLAY) VALUES
+    ('000001', '0600', 'CABO 2,5', 'Cabo de cobre 2,5 mm²', '', ''),
+    ('000002', '1000', 'DISJUNTOR', 'Disjuntor termomagnético', '', ''),
+    ('000003', '0310', 'CAMERA', 'Câmera', 'CAM01', ''),
+    ('000004', '0400', 'CAPTOR', 'Captor Franklin', 'CAPT01', ''),
+    ('000005', '0205', 'LOGICA', 'Ponto de lógica (RJ45)', 'RJ45', '0001'),
+    ('000006', '0206', 'TELEFONE', 'Ponto de telefone (RJ11)', 'RJ11', '0001'),
+    ('000007', '0311', 'ALARME', 'Ponto de alarme', 'ALARME', '0001'),
+    ('000008', '0312', 'CFTV', 'Ponto de CFTV', 'CFTV', '0001'),
+    ('000009', '0900', 'MODULO', 'Módulo fotovoltaico', 'FTV01', ''),
+    ('000010', '1004', 'ELETRODUTO', 'Eletroduto 25 mm', '', ''),
+    ('000011', '0801', 'DETALHE', 'Detalhe elétrico', 'Detalhe', ''),
+    ('000012', '0802', 'DETALHE', 'Detalhe de lógica', 'Detalhe', ''),
+    ('000013', '0803', 'DETALHE', 'Detalhe de segurança', 'Detalhe', ''),
+    ('000014', '0804', 'DETALHE', 'Detalhe de SPDA', 'Detalhe', ''),
+    ('000015', '0805', 'DETALHE', 'Detalhe de automação', 'Detalhe', ''),
+    ('000016', '0806', 'DETALHE', 'Detalhe fotovoltaico', 'Detalhe', '');
+INSERT INTO TOBJ (CODELE) VALUES ('000001'), ('000002'), ('000003'), ('000004'), ('000005'), ('000006'), ('000007'), ('000008'),
+    ('000009'), ('000010'), ('000011'), ('000012'), ('000013'), ('000014'), ('000015'), ('000016');
+
 -- conductor properties (AeleClasDAL)
 CREATE TABLE AELEPCONCON (
     ID INT,
@@ -1653,5 +1692,5 @@ CREATE VIEW QRYAELEPVAL AS SELECT * FROM AELEPVAL;
 CREATE VIEW QRYAELESOMA AS SELECT * FROM AELESOMA;
 CREATE VIEW QRYAELECIR AS SELECT ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW, CIRPOTVA, CIRFP, CIRFD, CIRDEM, CIRTEN, CIRNFA, CIRFAS, CIRNNE, CIRNEU, CIRNTE, CIRTER, CIRPROT, CIRFA, CIRFB, CIRFC, CIRCOND, CIRESQ, CIRNCIR, CIRMAN, CIRIP, CIRF1, CIRF2, CIRF3, CIRORDBF, CIRESQTIPO, CIRINTER, CIRLEN, CIRQTMAX, CIRSCRIT, CIRCTESP, CIRESPAC, CIRDIST, CIRDISPO, CIRCAMAD, CIRNROCA, CIRTEMP, CIRMAG, CIRSMIN, CIRSMCOD, CIRNCIRPAR, CIRTIPO, CIRNXFAS, CIRNXNEU, CIRNXTER, CIRFCORIN, CIRCRITQT, CIRCRITPS, CIRCRITCC, CIRCRITCI, CIRSOCC, CIRLOCC, CIRIKOCC, CIRVALCC, CIRMANCOD, CIRCALCONS, CIRCONSDEC, CIRNCARGAS, CIRMANCD, CIRMANREF, CIRNCIRPCAM, CIRNCAMHORIZ, CIRRESISTTERM, CIRQTESPAC, CIRESQATER, CIRHAR, CIRDPKEY, CIRDR, CIRDPS FROM AELECIR;
 
--- Rows a job needs to start: none (the code counter starts from an empty TOBJ).
+-- Rows a job needs to start: the catalogue rows after AELELAY (the code counter goes on from them).
 PRAGMA journal_mode = WAL;

@@ -5,68 +5,48 @@
 ''' </summary>
 Public Class CatalogueTests
 
-    Private Sub SeedGroupsAndClasses()
-        Reset("APOWER", "AELEGRP", "AELECLAS")
-        Exec("APOWER", "Insert Into AELEGRP (CODGRP, DESGRP) Values (?, ?)", 3, "Iluminação")
-        Exec("APOWER", "Insert Into AELEGRP (CODGRP, DESGRP) Values (?, ?)", 7, "Tomadas")
-        Exec("APOWER", "Insert Into AELECLAS (CODCLAS, CLASDES, CLASPCON, CODGRP) Values (?, ?, ?, ?)", "0001", "Luminárias", "", 3)
-        Exec("APOWER", "Insert Into AELECLAS (CODCLAS, CLASDES, CLASPCON, CODGRP) Values (?, ?, ?, ?)", "0002", "Condutores", "Con", 7)
-        Exec("APOWER", "Insert Into AELECLAS (CODCLAS, CLASDES, CLASPCON, CODGRP) Values (?, ?, ?, ?)", "0009", "Quadros", "", 9)
-    End Sub
-
-    Private Sub SeedElement(ByVal Id As String, ByVal CodEle As String, ByVal CodClas As String, ByVal EleLeg As String)
-        Exec("APOWER", "Insert Into AELEBASE (ID, CODELE, CODCLAS, ELEMENU, ELELEG, ELENOME, CODLAY) Values (?, ?, ?, ?, ?, ?, ?)",
-             Id, CodEle, CodClas, EleLeg, EleLeg, EleLeg, "L1")
-    End Sub
-
     <Fact>
     Public Sub AeleBase_GivesNextCodeAndFindsElementsByCodeClassAndGroup()
-        SeedGroupsAndClasses()
-        Reset("APOWER", "TOBJ", "AELEBASE")
-        Exec("APOWER", "Insert Into TOBJ (CODELE) Values (?)", "000042")
-        SeedElement("1", "000042", "0001", "Luminária")
-        SeedElement("2", "000050", "0002", "Cabo")
-
+        Exec("APOWER", "Insert Into TOBJ (CODELE) Values (?)", "999998")
         Dim Base As New AeleBaseBLL
-        Assert.Equal("000043", Base.S_sp_AeleBase_NextCodEle())
-        Base.CODELE = "000050"
-        Assert.Equal("Cabo", Rows(Base.S_sp_AeleBase_CodEle())(0)("ELELEG"))
-        Base.CODGRP = 3
+        Assert.Equal("999999", Base.S_sp_AeleBase_NextCodEle())
+        Exec("APOWER", "Delete From TOBJ Where CODELE = ?", "999998")
+        ' The shipped catalogue: conductor 000001, the detail of the SPDA detail group, the indications.
+        Base.CODELE = "000001"
+        Assert.Equal("Cabo de cobre 2,5 mm²", Rows(Base.S_sp_AeleBase_CodEle())(0)("ELELEG"))
+        Base.CODGRP = 14
         Dim Grupo As DataTable = Base.S_sp_AeleBase_Grupo()
-        Assert.Equal("000042", Rows(Grupo).Single()("CODELE"))
-        Assert.Equal("Iluminação", Grupo.Rows(0)("DESGRP"))
-        Base.CODCLASLIST = "0001,0002"
+        Assert.Equal("000014", Rows(Grupo).Single()("CODELE"))
+        Assert.Equal("DETALHES SPDA", Grupo.Rows(0)("DESGRP"))
+        Base.CODCLASLIST = "0205,0206"
         Base.CODELELIST = ""
         Assert.Equal(2, Base.S_sp_AeleBase_ListCodClas().Rows.Count)
     End Sub
 
     <Fact>
     Public Sub AeleClasAndGrp_FilterClassesByGroupsAndFindGroupByName()
-        SeedGroupsAndClasses()
-
         Dim Clas As New AeleClasBLL
-        Clas.CODGRP = 3
-        Clas.CODGRPAdd = 7
-        Assert.Equal({"Condutores", "Luminárias"}, Rows(Clas.S_sp_AeleBase_CodGrp()).Select(Function(r) r("CLASDES").ToString()))
-        Clas.CODCLAS = "0009"
-        Assert.Equal("Quadros", Rows(Clas.S_sp_AeleBase_CodClas()).Single()("CLASDES"))
+        Clas.CODGRP = 11
+        Clas.CODGRPAdd = 12
+        Assert.Equal({"Detalhes de lógica", "Detalhes elétricos"}, Rows(Clas.S_sp_AeleBase_CodGrp()).Select(Function(r) r("CLASDES").ToString()))
+        Clas.CODCLAS = "0600"
+        Assert.Equal("Condutores", Rows(Clas.S_sp_AeleBase_CodClas()).Single()("CLASDES"))
 
+        ' DetalheFotoVoltaico finds its group by this name.
         Dim Grp As New AeleGrpBLL
-        Grp.DESGRP = "Tomadas"
-        Assert.Equal(7, CInt(Grp.S_sp_AeleBase_DesGrp()))
+        Grp.DESGRP = "DETALHES FOTOVOLTAICO"
+        Assert.Equal(16, CInt(Grp.S_sp_AeleBase_DesGrp()))
     End Sub
 
     <Fact>
     Public Sub Composition_LinksElementToCompositionsAndSavesInputQuantities()
-        SeedGroupsAndClasses()
-        Reset("APOWER", "AELEBASE", "AELEPCONCON", "AELECOMP", "AELECONJ", "AELEINSU")
-        SeedElement("2", "000050", "0002", "Cabo")
-        Exec("APOWER", "Insert Into AELEPCONCON (ID, CODELE, CODCOMP) Values (?, ?, ?)", 1, "000050", "000007")
+        Reset("APOWER", "AELEPCONCON", "AELECOMP", "AELECONJ", "AELEINSU")
+        Exec("APOWER", "Insert Into AELEPCONCON (ID, CODELE, CODCOMP) Values (?, ?, ?)", 1, "000001", "000007")
         Exec("APOWER", "Insert Into AELECOMP (CODCOMP, COMPDES) Values (?, ?)", "000007", "Cabo 2,5 mm²")
         Exec("APOWER", "Insert Into AELEINSU (CODINSU, INSUDES, CODUNIT, INSUPREC) Values (?, ?, ?, ?)", "000011", "Fio de cobre", "m", 1.5)
 
         Dim Comp As New AeleCompBLL
-        Comp.CODELE = "000050"
+        Comp.CODELE = "000001"
         Assert.Equal("Cabo 2,5 mm²", Rows(Comp.S_sp_AeleComp_AeleBase()).Single()("COMPDES"))
         Assert.Equal("000008", Comp.S_sp_AeleComp_NextCodComp())
 
@@ -102,32 +82,26 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub AeleLay_FindsTheLayerByCode()
-        Reset("APOWER", "AELELAY")
-        Exec("APOWER", "Insert Into AELELAY (CODLAY, LAYNOME, LAYLTYPE, LAYCOR) Values (?, ?, ?, ?)", "L1", "ILUMINACAO", "CONTINUOUS", "2")
-        Exec("APOWER", "Insert Into AELELAY (CODLAY, LAYNOME, LAYLTYPE, LAYCOR) Values (?, ?, ?, ?)", "L2", "TOMADAS", "CONTINUOUS", "3")
-
         Dim Lay As New AeleLayBLL
-        Lay.CODLAY = "L2"
-        Assert.Equal("TOMADAS", Rows(Lay.S_sp_AeleBase_CodLay()).Single()("LAYNOME"))
+        Lay.CODLAY = "0001"
+        Assert.Equal("LOG", Rows(Lay.S_sp_AeleBase_CodLay()).Single()("LAYNOME"))
     End Sub
 
     <Fact>
     Public Sub AeleCir_ReadsTheCircuitAndItsSizingMemorial()
-        Reset("APOWER", "AELECIR", "AELEESQ", "AELEBASE")
-        SeedElement("1", "000060", "0002", "Eletroduto 25")
-        SeedElement("2", "000061", "0002", "Cabo 4 mm²")
+        Reset("APOWER", "AELECIR", "AELEESQ")
         Exec("APOWER", "Insert Into AELEESQ (CODESQ, ESQDES) Values (?, ?)", "1", "F+N+T")
         For Each Cod As String In {"1", "2"}
             Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRCOND, CIRINTER, CIRESQ, CIRPOTW) Values (?, ?, ?, ?, ?, ?, ?, ?)",
-                 5, "QD1", Cod, "Circuito " & Cod, "000060", "000061", "1", 1200)
+                 5, "QD1", Cod, "Circuito " & Cod, "000001", "000002", "1", 1200)
         Next
 
         Dim Cir As New AELECIRBLL
         Cir.ID = 5 : Cir.CIRQDC = "QD1" : Cir.CIRCOD = "2"
         Assert.Equal("Circuito 2", Rows(Cir.S_sp_AeleCir_CirCod()).Single()("CIRDESC"))
         Dim Memorial As DataRow = Rows(Cir.S_sp_AeleCir_MemorialDimens()).Single()
-        Assert.Equal("Eletroduto 25", Memorial("DESCOND"))
-        Assert.Equal("Cabo 4 mm²", Memorial("CABO"))
+        Assert.Equal("Cabo de cobre 2,5 mm²", Memorial("DESCOND"))
+        Assert.Equal("Disjuntor termomagnético", Memorial("CABO"))
         Assert.Equal("F+N+T", Memorial("ESQDES"))
         Cir.CIRQDC = ""
         Assert.Equal(2, Cir.S_sp_AeleCir().Rows.Count)

@@ -7,9 +7,8 @@ Public Class ErrorPathTests
 
     <Fact>
     Public Sub EmptyTables_StartCodesAtOneAndLookupsComeBackEmpty()
-        Reset("APOWER", "TOBJ", "AELECOMP")
+        Reset("APOWER", "AELECOMP")
         Reset("GALRAVAN_", "GALRAVANDEF", "GALRAVANDES")
-        Assert.Equal("000001", New AeleBaseBLL().S_sp_AeleBase_NextCodEle())
         Assert.Equal("000001", New AeleCompBLL().S_sp_AeleComp_NextCodComp())
         Dim Cli As New GalravanCliBLL
         Cli.ID = 99

@@ -10,17 +10,19 @@ Public Class FatorUtilizacaoTests
     <Fact>
     Public Sub DoModal_SavesEditedFactorAndExportsDataFile()
         OpenProject(7, "P1", "D1")
-        Reset("APOWER", "AeleUtil", "AeleBase", "AeleClas", "AELELUX", "TFluxoLuminoso", "TIntensidadeLuminosa")
+        Reset("APOWER", "AeleUtil", "AELELUX", "TFluxoLuminoso", "TIntensidadeLuminosa")
+        Exec("APOWER", "Delete From AeleClas Where CODCLAS = '0100'")
+        Exec("APOWER", "Delete From AeleBase Where CODCLAS = '0100'")
         Exec("APOWER", "Insert Into AeleClas (CODCLAS, CLASDES, CODGRP) Values ('0100', 'Luminárias', 33)")
-        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('000001', '0100', 'Luminária A')")
-        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('000002', '0100', 'Luminária B')")
+        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('900001', '0100', 'Luminária A')")
+        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('900002', '0100', 'Luminária B')")
         Dim DataFile As String = Path.Combine(AppFolder(), "Aengedt3.dll")
         File.Delete(DataFile)
 
         Dim Dialog As New Driver
         Dialog.On("frmFatUtil",
                   Sub(f)
-                      Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "000002"
+                      Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "900002"
                   End Sub,
                   Sub(f)
                       ' Shows the reflectance 551 column, as ticking it in the list does.
@@ -36,7 +38,7 @@ Public Class FatorUtilizacaoTests
 
         Dialog.Run(Sub() Call New APWRFUTI.CDialogFatorUtilizacao().DoModal())
 
-        Dim Util As DataTable = Query("APOWER", "Select FatLocal, R551 From AeleUtil Where CodEle = '000002'")
+        Dim Util As DataTable = Query("APOWER", "Select FatLocal, R551 From AeleUtil Where CodEle = '900002'")
         Assert.Equal(10, Util.Rows.Count)
         Assert.Equal(0.45, CDbl(Util.Select("FatLocal = '0.60'").Single()("R551")), 3)
         Assert.Contains("[TAB_AELEUTIL]", File.ReadAllText(DataFile))

@@ -10,17 +10,19 @@ Public Class ListaMaterialTests
     <Fact>
     Public Sub DoModalOther_ComputesTheListAndWritesTheDrawingTable()
         OpenProject(7, "P1", "D1")
-        Reset("APOWER", "AELECLAS", "AELEBASE", "AELEPCONSYM", "AELECOMP", "AELECONJ", "AELEINSU", "AELEUNIT",
+        Exec("APOWER", "Delete From AELECLAS Where CODCLAS = '0001'")
+        Exec("APOWER", "Delete From AELEBASE Where CODELE = '900010'")
+        Reset("APOWER", "AELEPCONSYM", "AELECOMP", "AELECONJ", "AELEINSU", "AELEUNIT",
               "APWRLMAT", "AELELMTSC", "AELELMTS", "AELEMINS")
         Exec("APOWER", "Insert Into AELECLAS (CODCLAS, CLASDES, CLASPCON, CLASCOMP) Values ('0001', 'Tomadas', 'SYM', 'O')")
-        Exec("APOWER", "Insert Into AELEBASE (CODELE, CODCLAS, ELELEG) Values ('000010', '0001', 'Tomada')")
-        Exec("APOWER", "Insert Into AELEPCONSYM (ID, CODELE, CODCOMP) Values (1, '000010', 'C00001')")
+        Exec("APOWER", "Insert Into AELEBASE (CODELE, CODCLAS, ELELEG) Values ('900010', '0001', 'Tomada')")
+        Exec("APOWER", "Insert Into AELEPCONSYM (ID, CODELE, CODCOMP) Values (1, '900010', 'C00001')")
         Exec("APOWER", "Insert Into AELECOMP (CODCOMP, COMPDES, COMPVOL, COMPVOLF, COMPUSER) Values ('C00001', 'Ponto de tomada', '1', '1', 'U')")
         Exec("APOWER", "Insert Into AELECONJ (CODCOMP, CODINSU, INSUQTE) Values ('C00001', 'I00001', 2)")
         Exec("APOWER", "Insert Into AELEINSU (CODINSU, INSUDES, CODUNIT, INSUPREC) Values ('I00001', 'Tomada 10 A', 'UN', 5)")
         Exec("APOWER", "Insert Into AELEUNIT (CODUNIT, UNITDES, UNITCONV, UNITINT) Values ('UN', 'Unidade', 1, 'Sim')")
         ' Three outlets read from the drawing: code|class|side A|side B|section|conductors|type|quantity||
-        File.WriteAllText(Path.Combine(AppFolder(), "P1", "ApwrLMat.txt"), "000010|0001|||||T|3||" & vbCrLf)
+        File.WriteAllText(Path.Combine(AppFolder(), "P1", "ApwrLMat.txt"), "900010|0001|||||T|3||" & vbCrLf)
 
         Dim Dialog As New Driver
         Dialog.On("frmInicial")

@@ -71,6 +71,29 @@ Public Class AutomacaoSaidaTests
     End Sub
 
     <Fact>
+    Public Sub SetTSaida_ExportsTheInputsIntoACopyOfTheShippedModel()
+        OpenProject(93, "P1", "D1")
+        InsertBlock("SAUT9306", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0005"), New TypedValue(1000, "000594")),
+                    Attributes:={New AttributeReference With {.Tag = "009", .TextString = "C93"}, New AttributeReference With {.Tag = "030", .TextString = "r93"}})
+        Dim Pasta As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        Dim Antes As String() = Directory.GetFiles(Pasta, "AutomacaoIn_*.xls")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmSetTSaida",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "optEntrada").Checked = True
+                      Driver.Click(f, "btnExportar")
+                  End Sub)
+        Dialog.Run(Sub() Call New DraviRa.frmSetTSaida().ShowDialog())
+
+        Dim Copia As String = Directory.GetFiles(Pasta, "AutomacaoIn_*.xls").Except(Antes).Single()
+        Dim Linhas As String() = File.ReadAllLines(Copia)
+        File.Delete(Copia)
+        Assert.Equal("Automação - entradas", Linhas(0))
+        Assert.Contains(String.Join(Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator, "r93", "", "C93", "000594", ""), Linhas)
+    End Sub
+
+    <Fact>
     Public Sub ConfigSpda_WritesTheLayersColoursAndHatchesToTheIni()
         Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
         Dim Original As String = File.ReadAllText(IniFile)

@@ -36,18 +36,6 @@ Public Class CircuitoAutoTests
         PluginStart()
         Dim Arquivo As String = Path.Combine(AppFolder(), "P1", "QUAD_TER_CIRC.dat")
         File.Delete(Arquivo)
-        Exec("APOWER", "Delete From AeleBase Where CodClas = '9361'")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('936101', '9361', 'Cabo 2,5 mm²', 'CB25')")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('936102', '9361', 'Cabo 4 mm²', 'CB40')")
-        ' The conductor classes and the phase/ground choices (settings empty as shipped).
-        Dim Settings As Object = GetType(DraviRa.frmCircuitoAuto).Assembly.GetType("DraviRa.My.MySettings").GetProperty("Default").GetValue(Nothing)
-        Dim Nomes As String() = {"CircAuto_IniCondutor", "CircAuto_EndCondutor", "CircAuto_DefaultCondutor", "CircAuto_ListaFase", "CircAuto_ListaTerra"}
-        Dim Antes As Object() = Nomes.Select(Function(n) Settings.Item(n)).ToArray()
-        Dim Valores As String() = {"9361", "9361", "936101", "Fase-fase|Fase-neutro", "Tomadas|Todos|Nenhum"}
-        For i As Integer = 0 To Nomes.Length - 1
-            Settings.Item(Nomes(i)) = Valores(i)
-        Next
-
         ' Panel Q feeds socket S1 through conduit G1; S1 feeds socket S2 through G2; all on circuit C1.
         Dim Db As Database = Host.ActiveDocument.Database
         Dim Q, S1, S2, G1, G2 As String
@@ -64,28 +52,22 @@ Public Class CircuitoAutoTests
                   Sub(f)
                       Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridRegister")
                       Assert.Equal("C1", Grid.Rows(0).Cells(1).Value)
-                      Driver.Ctl(Of ComboBox)(f, "cboFase").SelectedIndex = 0
+                      ' The conductors of the shipped catalogue, the first one as the default.
+                      Assert.Equal("000001", Grid.Rows(0).Cells("cboCondutor").Value)
+                      Assert.Equal({"Fase-Fase", "Fase-Neutro"}, Driver.Ctl(Of ComboBox)(f, "cboFase").Items.Cast(Of String)())
                       Driver.Ctl(Of ComboBox)(f, "cboTerra").SelectedIndex = 1
-                      Grid.Rows(0).Cells("cboCondutor").Value = "936102"
                       Driver.Click(f, "btnSave")
                   End Sub)
-        Try
-            Dialog.Run(Sub() Saida = Host.Run(
-                "(CircuitoAuto_CreateTree ""0"" """ & Q & """ ""C1"" ""T"" ""N|"" """ & G1 & "|C1"")",
-                "(CircuitoAuto_CreateTree ""1"" """ & S1 & """ ""C1"" ""T"" ""N|"" """ & G2 & "|C1"")",
-                "(CircuitoAuto_CreateTree ""1.1"" """ & S2 & """ ""C1"" ""T"" ""N|"")",
-                "(MapCircuit_Object """ & S1 & "@C1"" """ & S2 & "@C1"")",
-                "(CircuitoAuto_CreatePathTree """ & G1 & """ """ & G2 & """)"))
-        Finally
-            For i As Integer = 0 To Nomes.Length - 1
-                Settings.Item(Nomes(i)) = Antes(i)
-            Next
-            Exec("APOWER", "Delete From AeleBase Where CodClas = '9361'")
-        End Try
+        Dialog.Run(Sub() Saida = Host.Run(
+            "(CircuitoAuto_CreateTree ""0"" """ & Q & """ ""C1"" ""T"" ""N|"" """ & G1 & "|C1"")",
+            "(CircuitoAuto_CreateTree ""1"" """ & S1 & """ ""C1"" ""T"" ""N|"" """ & G2 & "|C1"")",
+            "(CircuitoAuto_CreateTree ""1.1"" """ & S2 & """ ""C1"" ""T"" ""N|"")",
+            "(MapCircuit_Object """ & S1 & "@C1"" """ & S2 & "@C1"")",
+            "(CircuitoAuto_CreatePathTree """ & G1 & """ """ & G2 & """)"))
 
         Assert.Empty(Dialog.Messages)
         ' Circuit|phases|section|neutral|section|ground|section|conductor, returned to the drawing script.
-        Assert.Contains("(""C1"" ""2"" ""2.5"" ""0"" ""2.5"" ""1"" ""2.5"" ""936102"")", Saida)
+        Assert.Contains("(""C1"" ""2"" ""2.5"" ""0"" ""2.5"" ""1"" ""2.5"" ""000001"")", Saida)
         Assert.Equal({"Q1|C1|2F|0N|1T|0R|"}, File.ReadAllLines(Arquivo).Where(Function(l) l <> "").ToArray())
     End Sub
 

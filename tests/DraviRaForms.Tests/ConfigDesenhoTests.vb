@@ -20,13 +20,6 @@ Public Class ConfigDesenhoTests
         Return Nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(AllNodes(n.Nodes)))
     End Function
 
-    ''' <summary>A value of the plug-in's settings, set as the installed program's config sets it.</summary>
-    Private Shared Sub PluginSetting(ByVal Name As String, ByVal Value As String)
-        Dim Settings As Type = GetType(DraviRa.frmStyle).Assembly.GetType("DraviRa.My.MySettings")
-        Dim Current As Configuration.ApplicationSettingsBase = Settings.GetProperty("Default").GetValue(Nothing)
-        Current(Name) = Value
-    End Sub
-
     <Fact>
     Public Sub RecArq_SavesTheWallLayersPickedInTheLayerList()
         OpenProject(93, "P1", "ARQ93")
@@ -189,16 +182,15 @@ Public Class ConfigDesenhoTests
 
     <Fact>
     Public Sub SelectCam_SavesTheCameraObjectChosenInTheSettingsFile()
-        PluginSetting("CampoVisao_CodClasCam", "9303")
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '930301'")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleMenu) Values ('930301', '9303', 'Câmera dome', 'CAM')")
-        Dim Antes As String = Ini("CampoVisao", "ObjetosCam", "IniApp.ini")
-        Kernel32.WritePrivateProfileString("CampoVisao", "ObjetosCam", "", Path.Combine(AppFolder(), "IniApp.ini"))
+        ' The cameras listed are those of the shipped camera class; the list saved starts empty here.
+        Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
+        Dim Original As String = File.ReadAllText(IniFile)
+        Kernel32.WritePrivateProfileString("CampoVisao", "ObjetosCam", "", IniFile)
 
         Dim Dialog As New Driver
         Dialog.On("frmSelectCam",
                   Sub(f)
-                      Driver.Ctl(Of ComboBox)(f, "cboObjeto").SelectedValue = "930301"
+                      Driver.Ctl(Of ComboBox)(f, "cboObjeto").SelectedValue = "000003"
                       Driver.Click(f, "btnAdd")
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
@@ -210,10 +202,8 @@ Public Class ConfigDesenhoTests
                                   End Sub))
 
         Dim Objetos As String = Ini("CampoVisao", "ObjetosCam", "IniApp.ini")
-        Kernel32.WritePrivateProfileString("CampoVisao", "ObjetosCam", Antes, Path.Combine(AppFolder(), "IniApp.ini"))
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '930301'")
-        PluginSetting("CampoVisao_CodClasCam", "")
-        Assert.Equal("930301", Objetos)
+        File.WriteAllText(IniFile, Original)
+        Assert.Equal("000003", Objetos)
     End Sub
 
     <Fact>

@@ -41,16 +41,15 @@ Public Class DimensTests
     Public Sub DR_SavesTheNewProtectiveDeviceEnteredInTheForm()
         OpenProject(46, "P1", "D1")
         PluginStart()
-        Reset("APOWER", "AELEDP", "TOBJ")
-        Exec("APOWER", "Delete From AeleBase Where EleMenu = 'DISJUNTOR TESTE'")
-        Exec("APOWER", "Insert Into TObj (CodEle) Values ('900000')")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg) Values ('900000', ?, 'DISJUNTOR TESTE', 'Modelo')", ClasseDisjuntor())
+        Reset("APOWER", "AELEDP")
+        Exec("APOWER", "Delete From AeleBase Where EleLeg = 'DJ 20A curva C'")
 
         Dim Dialog As New Driver
         Dialog.On("frmDR",
                   Sub(f) Driver.Click(f, "btnNew"),
                   Sub(f)
-                      Driver.Ctl(Of ListBox)(f, "lstTipoDisp").SelectedIndex = 0
+                      ' The device type of the shipped breaker class (DispDr_CodClas_Disjuntor).
+                      Driver.Ctl(Of ListBox)(f, "lstTipoDisp").Text = "DISJUNTOR"
                       Driver.Ctl(Of TextBox)(f, "txtDispositivo").Text = "DJ 20A curva C"
                       Driver.Ctl(Of TextBox)(f, "txtTensao").Text = "220"
                       Driver.Ctl(Of TextBox)(f, "txtCapacidade").Text = "20"
@@ -65,9 +64,9 @@ Public Class DimensTests
                        Dr.ShowDialog()
                    End Sub)
 
-        Dim Base As DataTable = Query("APOWER", "Select CodEle, EleLeg From AeleBase Where EleMenu = 'DISJUNTOR TESTE' And EleLeg = 'DJ 20A curva C'")
+        Dim Base As DataTable = Query("APOWER", "Select CodEle, EleLeg From AeleBase Where CodClas = '1000' And EleMenu = 'DISJUNTOR' And EleLeg = 'DJ 20A curva C'")
         Dim Dp As DataTable = Query("APOWER", "Select * From AeleDp")
-        Exec("APOWER", "Delete From AeleBase Where EleMenu = 'DISJUNTOR TESTE'")
+        Exec("APOWER", "Delete From AeleBase Where EleLeg = 'DJ 20A curva C'")
         Assert.Equal(1, Base.Rows.Count)
         Assert.Equal(6, Base.Rows(0)("CodEle").ToString.Length)
         Assert.Equal(1, Dp.Rows.Count)
@@ -106,11 +105,5 @@ Public Class DimensTests
         Assert.Contains("Sala de reuniões", Relatorio)
         Assert.Contains("Luminária 2x32W", Relatorio)
     End Sub
-
-    ''' <summary>The breaker class of the plug-in's settings (DispDr_CodClas_Disjuntor).</summary>
-    Private Shared Function ClasseDisjuntor() As String
-        Dim Settings As Type = GetType(DraviRa.frmDR).Assembly.GetType("DraviRa.My.MySettings")
-        Return CStr(Settings.GetProperty("DispDr_CodClas_Disjuntor").GetValue(Settings.GetProperty("Default").GetValue(Nothing)))
-    End Function
 
 End Class

@@ -54,20 +54,14 @@ Public Class DrawingTests
 
     <Fact>
     Public Sub Detail_RelatesTheDetailChosenToTheSymbolPicked()
-        Exec("APOWER", "Delete From AeleGrp Where CodGrp = 98")
-        Exec("APOWER", "Delete From AeleClas Where CodClas = '9801'")
-        Exec("APOWER", "Delete From AeleBase Where CodEle In ('980001', '980101')")
-        Exec("APOWER", "Insert Into AeleGrp (CodGrp, DesGrp) Values (98, 'Detalhes')")
-        Exec("APOWER", "Insert Into AeleClas (CodClas, ClasDes, CodGrp) Values ('9801', 'Caixas', 98)")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg, EleNome) Values ('980001', '9801', 'CX', 'Caixa 4x2', 'CX42')")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleMenu, EleLeg, EleNome) Values ('980101', '9801', 'TOM', 'Tomada', 'TOM')")
-        Dim Handle As String = InsertSymbol("9801", "980101")
+        ' A logic point of the shipped catalogue, and the detail of the electrical detail group.
+        Dim Handle As String = InsertSymbol("0205", "000005")
 
         Dim Dialog As New Driver
         Dialog.On("frmDetail",
                   Sub(f)
                       Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "gridDetail")
-                      Grid.CurrentCell = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("CODELE").Value.ToString = "980001").Cells(4)
+                      Grid.CurrentCell = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("CODELE").Value.ToString = "000011").Cells(4)
                       Driver.Ctl(Of TextBox)(f, "txtQtd").Text = "2"
                       Driver.Ctl(Of RadioButton)(f, "rdoObj").Checked = True
                       Driver.Click(f, "btnSelectObj")
@@ -76,17 +70,42 @@ Public Class DrawingTests
         Dialog.On("frmSelObject",
                   Sub(f) Driver.Click(f, "pnlConfirmSel"))
         Dialog.Run(Sub() Host.Run(Sub()
-                                      Dim Detail As New DraviRa.frmDetail With {.CODGRP = 98, .GRPACTIVATE = False}
+                                      Dim Detail As New DraviRa.frmDetail With {.CODGRP = CInt(Setting("CodGrp_Eletrical")), .GRPACTIVATE = False}
                                       Detail.ShowDialog()
                                   End Sub, Handle))
 
-        Assert.NotNull(XData(Handle, XDataDetail() & "_980001"))
+        Assert.NotNull(XData(Handle, Setting("XDataName_Detail") & "_000011"))
     End Sub
 
-    ''' <summary>The detail XData name of the plug-in's settings (XDataName_Detail).</summary>
-    Private Shared Function XDataDetail() As String
+    ''' <summary>
+    ''' The detail commands (DetalheEletrico, DetalheLogico, DETALHESEGURANCA, DETALHESPDA,
+    ''' DetalheAutomacao) open the form on the group of their setting once past the menu's licence
+    ''' check: the group is chosen, its class listed and its details in the grid.
+    ''' </summary>
+    <Fact>
+    Public Sub Detail_ListsTheDetailsOfTheGroupOfEachCommand()
+        Dim Listed As New List(Of String)
+        For Each Grupo As String In {"CodGrp_Eletrical", "CodGrp_Logica", "CodGrp_Seguranca", "CodGrp_SPDA", "CodGrp_Automacao"}
+            Dim Dialog As New Driver
+            Dialog.On("frmDetail",
+                      Sub(f)
+                          Dim Classe As ComboBox = Driver.Ctl(Of ComboBox)(f, "cboClasse")
+                          Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "gridDetail")
+                          Listed.Add(Driver.Ctl(Of ComboBox)(f, "cboGrupo").Text & "|" & Classe.GetItemText(Classe.Items(Classe.Items.Count - 1)) & "|" &
+                                     String.Join(",", Grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("ELELEG").Value)))
+                          f.Close()
+                      End Sub)
+            Dialog.Run(Sub() Host.Run(Sub() Call New DraviRa.frmDetail With {.CODGRP = CInt(Setting(Grupo)), .GRPACTIVATE = False}.ShowDialog()))
+        Next
+        Assert.Equal({"DETALHES ELÉTRICOS|Detalhes elétricos|Detalhe elétrico", "DETALHES LÓGICA|Detalhes de lógica|Detalhe de lógica",
+                      "DETALHES SEGURANÇA|Detalhes de segurança|Detalhe de segurança", "DETALHES SPDA|Detalhes de SPDA|Detalhe de SPDA",
+                      "DETALHES AUTOMAÇÃO|Detalhes de automação|Detalhe de automação"}, Listed)
+    End Sub
+
+    ''' <summary>A value of the plug-in's settings.</summary>
+    Private Shared Function Setting(ByVal Name As String) As String
         Dim Settings As Type = GetType(DraviRa.frmDetail).Assembly.GetType("DraviRa.My.MySettings")
-        Return CStr(Settings.GetProperty("XDataName_Detail").GetValue(Settings.GetProperty("Default").GetValue(Nothing)))
+        Return CStr(Settings.GetProperty(Name).GetValue(Settings.GetProperty("Default").GetValue(Nothing)))
     End Function
 
     <Fact>

@@ -138,33 +138,23 @@ Public Class FotoVoltaicoCadastroTests
     <Fact>
     Public Sub ConfigTub_WritesTheConduitsChosenToTheFilterList()
         PluginStart()
-        ' The conduit classes of the installed catalogue (setting Ftv_ListClasTub, empty as shipped).
-        Dim Settings As Object = GetType(DraviRa.frm_FotoV_ConfigTub).Assembly.GetType("DraviRa.My.MySettings").GetProperty("Default").GetValue(Nothing)
-        Dim Classes As String = CStr(Settings.Item("Ftv_ListClasTub"))
-        Settings.Item("Ftv_ListClasTub") = "9931"
-        Exec("APOWER", "Delete From AeleBase Where CodClas = '9931'")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('993101', '9931', 'Eletroduto 25 mm', 'ELE25')")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('993102', '9931', 'Eletroduto 32 mm', 'ELE32')")
-        Kernel32.WritePrivateProfileString("Fotovoltaico", "ListTubCode", "993101", Path.Combine(AppFolder(), "IniApp.ini"))
+        Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
+        Dim Original As String = File.ReadAllText(IniFile)
 
+        ' The shipped list holds the conduit of the shipped photovoltaic conduit class (Ftv_ListClasTub); it is taken off.
         Dim Dialog As New Driver
         Dialog.On("frm_FotoV_ConfigTub",
                   Sub(f)
                       Assert.Equal(1, Driver.Ctl(Of ListBox)(f, "lstTub").Items.Count)
-                      Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue = "993102"
-                      Driver.Click(f, "btnAdd")
-                      Driver.Ctl(Of ListBox)(f, "lstTub").SelectedValue = "993101"
+                      Driver.Ctl(Of ListBox)(f, "lstTub").SelectedValue = "000010"
                       Driver.Click(f, "btnDelete")
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
         ' Nothing in the code opens this form (frm_FotoVConfigTub is never set); it is shown as the other registers are.
-        Try
-            Dialog.Run(Sub() Call New DraviRa.frm_FotoV_ConfigTub().ShowDialog())
-        Finally
-            Settings.Item("Ftv_ListClasTub") = Classes
-            Exec("APOWER", "Delete From AeleBase Where CodClas = '9931'")
-        End Try
-        Assert.Equal("993102", Ini("Fotovoltaico", "ListTubCode", "IniApp.ini"))
+        Dialog.Run(Sub() Call New DraviRa.frm_FotoV_ConfigTub().ShowDialog())
+        Dim Lista As String = Ini("Fotovoltaico", "ListTubCode", "IniApp.ini")
+        File.WriteAllText(IniFile, Original)
+        Assert.Equal("", Lista)
     End Sub
 
 End Class

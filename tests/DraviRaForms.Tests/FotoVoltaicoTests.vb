@@ -98,16 +98,15 @@ Public Class FotoVoltaicoTests
     <Fact>
     Public Sub Tub_EditsTheConduitDataThatTheUnifilarListReads()
         PluginStart()
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '990301'")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('990301', '9903', 'Eletroduto 25 mm', 'ELE25')")
-        Kernel32.WritePrivateProfileString("Fotovoltaico", "ListTubCode", "990301", Path.Combine(AppFolder(), "IniApp.ini"))
-        Dim Stored() As String = {"1", "U1", "CB1", "1,5mm²", "", "990301", "10", "", "F3_N1_T1", "990401", "MAT1"}
+        ' The conduit of the shipped filter list (ListTubCode) and the cable of the shipped cable class.
+        Dim Stored() As String = {"1", "U1", "CB1", "1,5mm²", "", "000010", "10", "", "F3_N1_T1", "000001", "MAT1"}
         Dim Handle As String = DrawConduit(Stored)
 
         Dim Dialog As New Driver
         Dialog.On("frm_FotoV_Tub",
                   Sub(f)
-                      Assert.Equal("990301", Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue.ToString)
+                      Assert.Equal("000010", Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue.ToString)
+                      Assert.Equal("000001", Driver.Ctl(Of ComboBox)(f, "cboCabo").SelectedValue.ToString)
                       Driver.Ctl(Of TextBox)(f, "txtComprimento").Text = "12"
                       Driver.Ctl(Of TextBox)(f, "txtCondutores").Text = "F2_N1_T1"
                       Driver.Click(f, "btnOk")
@@ -121,10 +120,9 @@ Public Class FotoVoltaicoTests
                                   End Sub))
 
         Dim Lista As String = Host.Run("(Load_FotoVoltaico_ReadTubUnifilar)")
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '990301'")
-        Assert.Contains("CB1|U1|0|0|990301|||12||", Lista)
-        Assert.Contains("990401||||MAT1|1|FASE|24|1,5mm²|0", Lista)
-        Assert.Contains("990401||||MAT1|1|TERRA|12|1,5mm²|0", Lista)
+        Assert.Contains("CB1|U1|0|0|000010|||12||", Lista)
+        Assert.Contains("000001|0600|||MAT1|1|FASE|24|1,5mm²|0", Lista)
+        Assert.Contains("000001|0600|||MAT1|1|TERRA|12|1,5mm²|0", Lista)
     End Sub
 
     <Fact>
@@ -141,26 +139,22 @@ Public Class FotoVoltaicoTests
         Assert.Equal("@C", Selected().GetValue(Nothing))
         Assert.Contains(Dialog.Messages, Function(m) m.Contains("Selecione uma tubulação válida"))
 
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '990302'")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome) Values ('990302', '9903', 'Eletroduto 32 mm', 'ELE32')")
-        Kernel32.WritePrivateProfileString("Fotovoltaico", "ListTubCode", "990302", Path.Combine(AppFolder(), "IniApp.ini"))
         Dialog = New Driver
         Dialog.On("frm_FotoV_Tub",
                   Sub(f)
-                      Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue = "990302"
+                      Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue = "000010"
                       Driver.Ctl(Of TextBox)(f, "txtChave").Text = "CB2"
                       Driver.Ctl(Of TextBox)(f, "txtComprimento").Text = "7"
                       Driver.Click(f, "btnOk")
                   End Sub)
         Dialog.Run(Sub() Call New DraviRa.frm_FotoV_Tub With {.GALRAVAN_Id_Form = "new"}.ShowDialog())
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '990302'")
         Dim Returned As String = Selected().GetValue(Nothing)
         Assert.StartsWith("@D|", Returned)
 
         ' The Lisp that draws the conduit writes its XData from what it got back.
         Dim Handle As String = DrawConduit()
         Host.Run("(GALRAVAN_StringToArrayForXData """ & Returned.Substring(3) & """ """ & Handle & """ ""APWR_FTVTUB"")")
-        Assert.Contains("CB2||0|0|990302|||7||", Host.Run("(Load_FotoVoltaico_ReadTubUnifilar)"))
+        Assert.Contains("CB2||0|0|000010|||7||", Host.Run("(Load_FotoVoltaico_ReadTubUnifilar)"))
     End Sub
 
 End Class

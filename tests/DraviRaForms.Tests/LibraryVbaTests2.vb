@@ -30,22 +30,12 @@ Public Class LibraryVbaTests2
 
     <Fact>
     Public Sub Load_ApwrLMat_ReadLegenda_DrawsTheLegendOfThePhotovoltaicSymbols()
-        ' The photovoltaic classes come from the plug-in's settings.
-        Dim Settings As Configuration.ApplicationSettingsBase = GetType(DraviRa.LibraryVBA).Assembly.GetType("DraviRa.My.MySettings").GetProperty("Default").GetValue(Nothing)
-        Dim Classes As Object = Settings("FtV_ListClass")
-        Settings("FtV_ListClass") = "9301"
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '930101'")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleNome, EleLeg) Values ('930101', '9301', 'S930101', 'Módulo fotovoltaico')")
-        InsertBlock("S930101", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9301"), New TypedValue(1000, "930101")))
+        ' A module of the shipped photovoltaic class (FtV_ListClass), drawn as its block.
+        InsertBlock("FTV01", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0900"), New TypedValue(1000, "000009")))
         ' A photovoltaic conduit adds its note row below the symbols.
         InsertBlock("T930101", New ResultBuffer(New TypedValue(1001, "APWR_FTVTUB"), New TypedValue(1000, "CB1")))
 
-        Try
-            Host.Run("(Load_ApwrLMat_ReadLegenda)", "50,50")
-        Finally
-            Settings("FtV_ListClass") = Classes
-            Exec("APOWER", "Delete From AeleBase Where CodEle = '930101'")
-        End Try
+        Host.Run("(Load_ApwrLMat_ReadLegenda)", "50,50")
 
         Dim Textos As New List(Of String)
         Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()

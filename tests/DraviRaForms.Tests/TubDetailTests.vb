@@ -166,4 +166,20 @@ Public Class TubDetailTests
         Assert.Equal(1.2, CDbl(Compl(7).Value))
     End Sub
 
+    ''' <summary>Each indication type queues the insertion of its outlet of the shipped catalogue (settings CodEle_C*), on its element's layer.</summary>
+    <Fact>
+    Public Sub Indicacao_QueuesTheOutletOfEachIndicationType()
+        Dim Saida As String = ""
+        ' The conduit is not picked, so each insertion ends there.
+        Call New Driver().Run(Sub()
+                                  For Each Tipo As String In {"logica", "telefone", "alarme", "cftv"}
+                                      Saida &= Host.Run("(Load_Indicacao """ & Tipo & """)")
+                                  Next
+                              End Sub)
+        For Each Esperado As String In {"000005|RJ45", "000006|RJ11", "000007|ALARME", "000008|CFTV"}
+            Assert.Contains("(Load_IndicacaoInsert """ & Esperado & """)", Saida)
+        Next
+        Assert.Contains("(Command ""CLAYER"" ""LOG"")", Saida)
+    End Sub
+
 End Class

@@ -198,7 +198,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0310")>
         Public ReadOnly Property CampoVisao_CodClasCam() As String
             Get
                 Return CType(Me("CampoVisao_CodClasCam"), String)
@@ -206,7 +206,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0400")>
         Public ReadOnly Property CampoVisao_CodClasCaptor() As String
             Get
                 Return CType(Me("CampoVisao_CodClasCaptor"), String)
@@ -214,7 +214,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0400")>
         Public ReadOnly Property Captores_CodClasCam() As String
             Get
                 Return CType(Me("Captores_CodClasCam"), String)
@@ -230,7 +230,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("000001")>
         Public ReadOnly Property CircAuto_DefaultCondutor() As String
             Get
                 Return CType(Me("CircAuto_DefaultCondutor"), String)
@@ -238,7 +238,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0600")>
         Public ReadOnly Property CircAuto_EndCondutor() As String
             Get
                 Return CType(Me("CircAuto_EndCondutor"), String)
@@ -246,7 +246,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0600")>
         Public ReadOnly Property CircAuto_IniCondutor() As String
             Get
                 Return CType(Me("CircAuto_IniCondutor"), String)
@@ -270,7 +270,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Fase-Fase|Fase-Neutro")>
         Public ReadOnly Property CircAuto_ListaFase() As String
             Get
                 Return CType(Me("CircAuto_ListaFase"), String)
@@ -278,7 +278,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Tomadas|Todos|Nenhum")>
         Public ReadOnly Property CircAuto_ListaTerra() As String
             Get
                 Return CType(Me("CircAuto_ListaTerra"), String)
@@ -302,7 +302,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0311")>
         Public ReadOnly Property CodClas_Alarme() As String
             Get
                 Return CType(Me("CodClas_Alarme"), String)
@@ -310,7 +310,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0205")>
         Public ReadOnly Property CodClas_CLogica() As String
             Get
                 Return CType(Me("CodClas_CLogica"), String)
@@ -318,7 +318,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0312")>
         Public ReadOnly Property CodClas_Cftv() As String
             Get
                 Return CType(Me("CodClas_Cftv"), String)
@@ -334,7 +334,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0206")>
         Public ReadOnly Property CodClas_Telefone() As String
             Get
                 Return CType(Me("CodClas_Telefone"), String)
@@ -342,7 +342,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("000007")>
         Public ReadOnly Property CodEle_CAlarme() As String
             Get
                 Return CType(Me("CodEle_CAlarme"), String)
@@ -350,7 +350,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("000008")>
         Public ReadOnly Property CodEle_CFTV() As String
             Get
                 Return CType(Me("CodEle_CFTV"), String)
@@ -358,7 +358,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("000005")>
         Public ReadOnly Property CodEle_CLogica() As String
             Get
                 Return CType(Me("CodEle_CLogica"), String)
@@ -366,7 +366,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("000006")>
         Public ReadOnly Property CodEle_CTelefone() As String
             Get
                 Return CType(Me("CodEle_CTelefone"), String)
@@ -382,7 +382,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("15")>
         Public ReadOnly Property CodGrp_Automacao() As String
             Get
                 Return CType(Me("CodGrp_Automacao"), String)
@@ -390,7 +390,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("0")>
+         Global.System.Configuration.DefaultSettingValueAttribute("11")>
         Public ReadOnly Property CodGrp_Eletrical() As String
             Get
                 Return CType(Me("CodGrp_Eletrical"), String)
@@ -398,7 +398,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("12")>
         Public ReadOnly Property CodGrp_Logica() As String
             Get
                 Return CType(Me("CodGrp_Logica"), String)
@@ -406,7 +406,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("14")>
         Public ReadOnly Property CodGrp_SPDA() As String
             Get
                 Return CType(Me("CodGrp_SPDA"), String)
@@ -414,7 +414,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("13")>
         Public ReadOnly Property CodGrp_Seguranca() As String
             Get
                 Return CType(Me("CodGrp_Seguranca"), String)
@@ -518,7 +518,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("1000")>
         Public ReadOnly Property DispDr_CodClas_Disjuntor() As String
             Get
                 Return CType(Me("DispDr_CodClas_Disjuntor"), String)
@@ -790,7 +790,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0600")>
         Public ReadOnly Property Ftv_CodClasCabo() As String
             Get
                 Return CType(Me("Ftv_CodClasCabo"), String)
@@ -806,7 +806,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("1004")>
         Public ReadOnly Property Ftv_ListClasTub() As String
             Get
                 Return CType(Me("Ftv_ListClasTub"), String)
@@ -1406,7 +1406,7 @@ Namespace My
             End Get
         End Property
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0900")>
         Public ReadOnly Property FtV_ListClass() As String
             Get
                 Return CType(Me("FtV_ListClass"), String)
