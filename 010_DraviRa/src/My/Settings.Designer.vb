@@ -190,7 +190,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>
         Public ReadOnly Property Calc_Area_Eletroduto_Minima() As String
             Get
                 Return CType(Me("Calc_Area_Eletroduto_Minima"), String)
