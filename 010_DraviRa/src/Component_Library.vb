@@ -61,25 +61,25 @@ Module Component_Library
     End Function
 
     ''' <summary>
-    ''' Monta a árvore cliente / projeto / desenho (tags "C", "P" e "D" seguidas do Id).
+    ''' Monta a árvore cliente / projeto / desenho (tags "C|", "P|" e "D|" seguidas do Id).
     ''' </summary>
     Public Sub FillTreeView_Projeto(ByVal Trv As TreeView, ByVal ClearNodes As Boolean, ByVal DtProjetos As DataTable, Optional ByVal ExpandNodes As String = "", Optional ByVal ShowDrawings As Boolean = True)
         If ClearNodes Then Trv.Nodes.Clear()
         If DtProjetos Is Nothing Then Exit Sub
         For Each row As DataRow In DtProjetos.Rows
-            Dim NodeCliente As TreeNode = FindNode(Trv.Nodes, "C" & row("ID_CLIENTE").ToString)
+            Dim NodeCliente As TreeNode = FindNode(Trv.Nodes, "C|" & row("ID_CLIENTE").ToString)
             If NodeCliente Is Nothing Then
                 NodeCliente = Trv.Nodes.Add(row("DES_NOME").ToString)
-                NodeCliente.Tag = "C" & row("ID_CLIENTE").ToString
+                NodeCliente.Tag = "C|" & row("ID_CLIENTE").ToString
             End If
-            Dim NodeProjeto As TreeNode = FindNode(NodeCliente.Nodes, "P" & row("ID").ToString)
+            Dim NodeProjeto As TreeNode = FindNode(NodeCliente.Nodes, "P|" & row("ID").ToString)
             If NodeProjeto Is Nothing Then
                 NodeProjeto = NodeCliente.Nodes.Add(row("PRJNOME").ToString)
-                NodeProjeto.Tag = "P" & row("ID").ToString
+                NodeProjeto.Tag = "P|" & row("ID").ToString
             End If
             If ShowDrawings AndAlso row("PRJDWGNOME").ToString <> "" Then
                 Dim NodeDesenho As TreeNode = NodeProjeto.Nodes.Add(row("PRJDWGNOME").ToString)
-                NodeDesenho.Tag = "D" & row("ID").ToString
+                NodeDesenho.Tag = "D|" & row("ID").ToString
             End If
         Next
         If ExpandNodes = CStr(True) Then Trv.ExpandAll()
@@ -89,7 +89,7 @@ Module Component_Library
     ''' Seleciona na árvore o projeto do cliente indicado e devolve o nó (Nothing se não existir).
     ''' </summary>
     Public Function SetCurrentNode(ByVal IdCliente As String, ByVal NameProject As String, ByVal NameDrawing As String, ByVal Trv As TreeView) As TreeNode
-        Dim NodeCliente As TreeNode = FindNode(Trv.Nodes, "C" & IdCliente)
+        Dim NodeCliente As TreeNode = FindNode(Trv.Nodes, "C|" & IdCliente)
         If NodeCliente Is Nothing Then Return Nothing
         For Each NodeProjeto As TreeNode In NodeCliente.Nodes
             If NodeProjeto.Text.ToLower = NameProject.ToLower Then

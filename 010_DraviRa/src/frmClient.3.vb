@@ -220,7 +220,7 @@ Partial Public Class frmClient
                 If Not frm_NovoDesenho Is Nothing Then
                     ' This reselects the client shown here on the calling form. An empty ID leaves
                     ' the caller's selection as it was.
-                    If IsNumeric(txtID_CLIENTE.Text) Then frm_NovoDesenho.cboCliente.SelectedValue = txtID_CLIENTE.Text
+                    If IsNumeric(txtID_CLIENTE.Text) Then frm_NovoDesenho.cboCliente.SelectedValue = CInt(txtID_CLIENTE.Text)
                 End If
         End Select
 

@@ -98,7 +98,6 @@ Public Class frmNovoDesenho
     Private Sub frmNovoDesenho_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 
         ' Clears the shared form reference so that the next opening builds a new dialog.
-        frm_NovoDesenho.Dispose(True)
         frm_NovoDesenho = Nothing
 
     End Sub
@@ -1031,11 +1030,10 @@ Public Class frmNovoDesenho
                 vDtAdapter.Fill(vDtTable)
 
                 If vDtTable.Rows.Count > 0 Then
-                    ' A new project gets MAX(Id)+1; for example, a maximum of 41 gives 42. An
-                    ' empty table returns a null MAX, and CStr of a null raises, so nothing is
-                    ' inserted and the error is logged. Because n is a Short, an ID above 32767
-                    ' also raises.
-                    n = CShort(Short.Parse(CStr(vDtTable.Rows(0)("Id"))) + 1)
+                    ' A new project gets MAX(Id)+1; for example, a maximum of 41 gives 42, and the
+                    ' null MAX of an empty table gives 1. Because n is a Short, an ID above 32767
+                    ' raises.
+                    n = CShort(Short.Parse("0" & vDtTable.Rows(0)("Id").ToString) + 1)
                 End If
 
                 If GalravanDefBLL Is Nothing Then GalravanDefBLL = New GalravanDefBLL
