@@ -17,6 +17,7 @@ Namespace Autodesk.AutoCAD.ApplicationServices.Core
             {"USERS1", ""}, {"USERS2", ""}, {"USERS3", ""}, {"USERS4", ""}, {"USERS5", ""},
             {"CMDECHO", CShort(1)}, {"OSMODE", CShort(4133)}, {"SDI", CShort(0)}, {"MENUBAR", CShort(0)},
             {"SECURELOAD", CShort(1)}, {"FILEDIA", CShort(1)}, {"CMDDIA", CShort(1)}, {"ATTREQ", CShort(1)},
+            {"DWGCHECK", CShort(1)},
             {"ATTDIA", CShort(0)}, {"PICKFIRST", CShort(1)}, {"PICKADD", CShort(2)}, {"ORTHOMODE", CShort(0)},
             {"SNAPMODE", CShort(0)}, {"GRIDMODE", CShort(0)}, {"EXPERT", CShort(0)}, {"HIGHLIGHT", CShort(1)},
             {"PEDITACCEPT", CShort(0)}, {"QAFLAGS", CShort(0)}, {"NOMUTT", CShort(0)}, {"TILEMODE", CShort(1)},

@@ -391,6 +391,12 @@ Namespace AutoCADHost
                 Case "REGEN", "REDRAW", "REGENALL"
                 Case "SCALE"
                     ScaleCommand()
+                Case "OPEN"
+                    OpenCommand()
+                Case "SAVEAS"
+                    SaveAsCommand()
+                Case "QSAVE"
+                    ActiveDocument.Database.Save()
                 Case "QUIT", "EXIT"
                     Core.Application.OnQuit()
                 Case Else
@@ -421,6 +427,32 @@ Namespace AutoCADHost
                 Dim e = TryCast(id.GetObject(OpenMode.ForWrite), Entity)
                 If e IsNot Nothing Then e.TransformBy(m)
             Next
+        End Sub
+
+        ''' <summary>OPEN: the drawing file's name; the drawing becomes the active document (the document
+        ''' collection raises its events as it does).</summary>
+        Private Shared Sub OpenCommand()
+            Dim p = NextAnswer("Enter name of drawing to open: ")
+            If String.IsNullOrEmpty(p) Then Return
+            Try
+                Core.Application.DocumentManager.Open(p.Trim(""""c).Replace("\"c, IO.Path.DirectorySeparatorChar))
+            Catch ex As Autodesk.AutoCAD.Runtime.Exception
+                Print("Cannot find the specified drawing file.")
+            End Try
+        End Sub
+
+        ''' <summary>SAVEAS: file format (Enter for the current one), then the file name (Enter for the
+        ''' drawing's own); the drawing's listing is written there and the drawing takes that name.</summary>
+        Private Shared Sub SaveAsCommand()
+            Dim doc = ActiveDocument
+            Dim f = NextAnswer("Enter file format [2018/DXF/Template] <2018>: ")
+            If f Is Nothing Then Return
+            Dim p = NextAnswer("Save drawing as <" & doc.Name & ">: ")
+            If p Is Nothing Then Return
+            If p = "" Then p = doc.Name
+            p = p.Trim(""""c).Replace("\"c, IO.Path.DirectorySeparatorChar)
+            doc.Database.SaveAs(p, DwgVersion.Current)
+            doc.Name = p
         End Sub
 
         ''' <summary>(command name arg …) and Editor.Command: the arguments answer the command's prompts.</summary>
