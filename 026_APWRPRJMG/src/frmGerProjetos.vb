@@ -532,6 +532,7 @@ Public Class frmGerProjetos
         If Dt_GalravanCliProj Is Nothing Then
             Dt_GalravanCliProj = New DataTable
             Dim BLL_GalravanCli As New BLLDados.GalravanCliBLL
+            BLL_GalravanCli.IDT_ATIVO = "T"
             Dt_GalravanCliProj = BLL_GalravanCli.S_sp_GalravanCli_ProjCliente
             BLL_GalravanCli = Nothing
         End If
@@ -560,6 +561,7 @@ Public Class frmGerProjetos
             End If
             If ExistsInDt = True Then
                 Dim BLL_GalravanCli As New BLLDados.GalravanCliBLL
+                BLL_GalravanCli.IDT_ATIVO = "T"
                 Dt_GalravanCliProj = BLL_GalravanCli.S_sp_GalravanCli_ProjCliente
                 BLL_GalravanCli = Nothing
             End If

@@ -12,7 +12,7 @@ Public Class PrjManagerTests
     Private Shared Sub Projects()
         OpenProject(3, "P1", "D1")
         Reset("GALRAVAN", "GalravanDes", "GalravanDef", "GalravanCli")
-        Exec("GALRAVAN", "Insert Into GalravanCli (ID_CLIENTE, DES_NOME, IDT_ATIVO) Values (1, 'Cliente', '')")
+        Exec("GALRAVAN", "Insert Into GalravanCli (ID_CLIENTE, DES_NOME, IDT_ATIVO) Values (1, 'Cliente', 'T')")
         Exec("GALRAVAN", "Insert Into GalravanDef (PrjTipo, PrjNome, Id, Version, Id_Cliente) Values ('apwr', 'P1', 3, '2012', 1)")
         For Each Dwg As String In {"D1", "D2"}
             Exec("GALRAVAN", "Insert Into GalravanDes (PrjNome, PrjTipo, PrjDwg, PrjDwgNome, Id) Values ('P1', 'apwr', ?, ?, 3)", "P1\" & Dwg & ".dwg", Dwg)
