@@ -10,8 +10,6 @@ Public Class ConfigTests
     Public Sub DoModal_SavesColourLineTypeAndTableLayout()
         OpenProject(7, "P1", "D1")
         File.WriteAllText(Path.Combine(AppFolder(), "P1", "D1.cfg"), "")
-        File.WriteAllText(Path.Combine(AppFolder(), "GALRAVAN.LIN"),
-                          "*BYLAYER,ByLayer" & vbCrLf & "*DASHED,Dashed __ __" & vbCrLf & "A,.5,-.25" & vbCrLf)
 
         Dim Dialog As New Driver
         Dialog.On("frmConfig",

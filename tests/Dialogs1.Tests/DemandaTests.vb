@@ -10,7 +10,7 @@ Public Class DemandaTests
     <Fact>
     Public Sub DoModal_ByApartmentArea_WritesDemandAndFeederSize()
         OpenProject(7, "P1", "D1")
-        File.WriteAllText(Path.Combine(AppFolder(), "projeto.cfg"), "[DIMENSIONAMENTO]" & vbCrLf & "CONCESSIONARIA=C1" & vbCrLf)
+        Kernel32.WritePrivateProfileString("DIMENSIONAMENTO", "CONCESSIONARIA", "C1", Path.Combine(AppFolder(), "Projeto.cfg"))
         Reset("APOWER", "AELEAPTO", "AELECONS")
         Exec("APOWER", "Insert Into AELEAPTO (ID, AREA, QUANTIDADE) Values (?, ?, ?)", 7, 80, 4)
         Exec("APOWER", "Insert Into AELEAPTO (ID, AREA, QUANTIDADE) Values (?, ?, ?)", 7, 60, 2)

@@ -100,18 +100,23 @@ Friend Module Setup
         Return AppDomain.CurrentDomain.BaseDirectory
     End Function
 
-    ''' <summary>DrateVio.cfg naming the open project, drawing and project id.</summary>
+    ''' <summary>
+    ''' DrateVio.cfg naming the open project, drawing and project id (the file as installed is put back
+    ''' when the tests end).
+    ''' </summary>
     Friend Sub OpenProject(ByVal Id As Integer, ByVal Project As String, ByVal Drawing As String)
-        ' The dialogs read it as DrateVio.cfg and as Dratevio.cfg, one file on Windows: a copy under
-        ' another spelling, left by other tests in the folder, would be read instead.
-        For Each Other As String In Directory.GetFiles(AppFolder(), "*.cfg").Where(Function(f) Path.GetFileName(f).Equals("DrateVio.cfg", StringComparison.OrdinalIgnoreCase))
-            File.Delete(Other)
-        Next
-        File.WriteAllText(Path.Combine(AppFolder(), "DrateVio.cfg"),
-                          "[AppData]" & vbCrLf & "AENGECAPP=APWR" & vbCrLf & "AENGEPROJID=" & Id & vbCrLf &
-                          "AENGEPROJ=" & Project & vbCrLf & "AENGEDWG=" & Drawing & vbCrLf)
+        Dim Cfg As String = Path.Combine(AppFolder(), "Dratevio.cfg")
+        If Installed Is Nothing Then
+            Installed = File.ReadAllText(Cfg)
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() File.WriteAllText(Cfg, Installed)
+        End If
+        Kernel32.WritePrivateProfileString("AppData", "AENGEPROJID", CStr(Id), Cfg)
+        Kernel32.WritePrivateProfileString("AppData", "AENGEPROJ", Project, Cfg)
+        Kernel32.WritePrivateProfileString("AppData", "AENGEDWG", Drawing, Cfg)
         Directory.CreateDirectory(Path.Combine(AppFolder(), Project))
     End Sub
+
+    Private Installed As String
 
     Friend Function Ini(ByVal Section As String, ByVal Key As String, ByVal FileName As String) As String
         Dim Buffer As String = Space(260)

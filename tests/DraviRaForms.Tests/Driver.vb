@@ -101,9 +101,9 @@ Friend Module Setup
     ''' <summary>Dratevio.cfg (010's File_Dratevio) naming the open project, drawing and project id.</summary>
     Friend Sub OpenProject(ByVal Id As Integer, ByVal Project As String, ByVal Drawing As String)
         Dim Cfg As String = Path.Combine(AppFolder(), "Dratevio.cfg")
-        File.WriteAllText(Cfg,
-                          "[AppData]" & vbCrLf & "AENGECAPP=APWR" & vbCrLf & "AENGEPROJID=" & Id & vbCrLf &
-                          "AENGEPROJ=" & Project & vbCrLf & "AENGEDWG=" & Drawing & vbCrLf)
+        Kernel32.WritePrivateProfileString("AppData", "AENGEPROJID", CStr(Id), Cfg)
+        Kernel32.WritePrivateProfileString("AppData", "AENGEPROJ", Project, Cfg)
+        Kernel32.WritePrivateProfileString("AppData", "AENGEDWG", Drawing, Cfg)
         Directory.CreateDirectory(Path.Combine(AppFolder(), Project))
     End Sub
 
@@ -119,11 +119,16 @@ Friend Module Setup
 
     ''' <summary>The plug-in started in the CAD as its menu starts it (Load_ApwrIni: connections, project of DrateVio.cfg).</summary>
     Friend Sub PluginStart()
-        ' With no open project the plug-in starts on its new-drawing dialog, which no test drives.
-        If Not File.Exists(Path.Combine(AppFolder(), "Dratevio.cfg")) Then OpenProject(1, "P1", "D1")
+        ' With no open project the plug-in opens its new-drawing dialog (the first-run test drives it).
+        If Ini("AppData", "AENGEPROJ", "Dratevio.cfg") = "" Then OpenProject(1, "P1", "D1")
+        PluginLoad()
+        AutoCADHost.Host.Run("(Load_ApwrIni)")
+    End Sub
+
+    ''' <summary>The plug-in NETLOADed in the CAD (once).</summary>
+    Friend Sub PluginLoad()
         If Not PluginLoaded Then AutoCADHost.Host.NetLoad(Path.Combine(AppFolder(), "DraviRa.dll"))
         PluginLoaded = True
-        AutoCADHost.Host.Run("(Load_ApwrIni)")
     End Sub
 
     Friend Function Ini(ByVal Section As String, ByVal Key As String, ByVal FileName As String) As String
@@ -250,15 +255,20 @@ End Module
 Public Class ProjectFileFixture
     Implements IDisposable
 
-    Private ReadOnly Cfg As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Dratevio.cfg")
-    Private ReadOnly Original As String
+    Private Shared ReadOnly Cfg As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Dratevio.cfg")
+    Private Shared Original As String
 
     Public Sub New()
-        If File.Exists(Cfg) Then Original = File.ReadAllText(Cfg)
+        Original = File.ReadAllText(Cfg)
+    End Sub
+
+    ''' <summary>The file as the program folder held it when the tests began (as installed).</summary>
+    Friend Shared Sub PutBack()
+        File.WriteAllText(Cfg, Original)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Original Is Nothing Then File.Delete(Cfg) Else File.WriteAllText(Cfg, Original)
+        PutBack()
     End Sub
 
 End Class

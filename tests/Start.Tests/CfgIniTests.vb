@@ -13,8 +13,8 @@ Public Class CfgIniTests
         Banco.Exec("Insert Into TPADRAO (TENS) Values (?)", 990.0)
         Banco.Exec("Insert Into AELEESQ (CODESQ, ESQDES) Values (?, ?)", "990", "0 Sistema de teste")
         Try
-            ' No current project: the dialog writes the projeto.cfg of the program folder.
-            WritePrivateProfileString("AppData", "AENGEPROJ", "", Pasta & "Dratevio.cfg")
+            ' No current project (Dratevio.cfg as installed): the dialog writes the projeto.cfg of the
+            ' program folder.
             Dim PlugIn As Reflection.Assembly = Reflection.Assembly.LoadFrom(Pasta & "DraviRa.dll")
             Dim CfgIni As Type = PlugIn.GetType("DraviRa.frmCfgIni", True)
             Using d As New Dialogs(Function(f)

@@ -9,7 +9,7 @@ Public Class ConcessionariaTests
     ''' </summary>
     <Fact>
     Public Sub ModoDeProcura_IsSavedInAeleCebr()
-        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "projeto.cfg")
+        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projeto.cfg")
         Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
         Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "990", "0 Concessionária de teste", "N")
         Try
