@@ -517,6 +517,7 @@ Public Class frm_FotoV_InitialData
                 ' The "0" prefix turns an empty box into 0 and "150" into "0150", which is 150. A
                 ' leading minus gives "0-5", which does not parse and lands in the Catch.
                 .NUM_CONSUMOMES = Double.Parse("0" & txtNUM_CONSUMOMES.Text)
+                .NUM_CONSUMOANO = Double.Parse("0" & txtNUM_CONSUMOANO.Text)
 
                 RetId = .IU_sp_APWRFOTOV_SIST()
                 ' Suppresses GALRAVAN_GetData while txtID_SIST is rewritten just below. Otherwise
@@ -542,6 +543,7 @@ Public Class frm_FotoV_InitialData
                 newRow(._IDT_TIPOMEDIA) = _IDT_TIPOMEDIA
                 newRow(._NUM_VALORKWH) = txtNUM_VALORKWH.Text
                 newRow(._NUM_KWP) = txtNUM_KWP.Text
+                newRow(._NUM_CONSUMOMES) = .NUM_CONSUMOMES : newRow(._NUM_CONSUMOANO) = .NUM_CONSUMOANO
                 If IsNumeric(txtNUM_KWP.Text) = True And bolIns = True Then
                     newRow(._NUM_PRECOPERW) = txtNUM_KWP.Text / 1000
                 End If

@@ -606,12 +606,12 @@ Public Class ApwrFotoV_SisDAL
         mVar_NUM_VALCALGERACAO & ", " & mVar_NUM_DEMAISANO & ", " & mVar_NUM_POTKWP & ", ?)"
 
         ' The update path rewrites only DES_SIST, ID_CIDADE, NUM_POTKWP, NUM_VALORKWH,
-        ' IDT_TIPOMEDIA, NUM_KWP and NUM_CONSUMOMES. The other columns keep their stored values
+        ' IDT_TIPOMEDIA, NUM_KWP, NUM_CONSUMOMES and NUM_CONSUMOANO. The other columns keep their stored values
         ' and are written by the U_ methods below.
         Dim sqlA As String = "Update " & _TableName & " Set DES_SIST = ?, ID_CIDADE = " & mVar_ID_CIDADE &
             ", NUM_POTKWP = " & mVar_NUM_POTKWP & ", " &
             " NUM_VALORKWH = " & mVar_NUM_VALORKWH & ", IDT_TIPOMEDIA = ?, NUM_KWP = " & mVar_NUM_KWP &
-            ", NUM_CONSUMOMES = " & mVar_NUM_CONSUMOMES & " Where " & _ID_SIST & " = " & mVar_ID_SIST
+            ", NUM_CONSUMOMES = " & mVar_NUM_CONSUMOMES & ", NUM_CONSUMOANO = " & mVar_NUM_CONSUMOANO & " Where " & _ID_SIST & " = " & mVar_ID_SIST
 
 
         command = New OleDbCommand

@@ -92,6 +92,7 @@ Public Class FotoVoltaicoCalculoTests
         Dim Saved As DataRow = Query("APOWER", "Select * From APWRFOTOV_SIST").Rows(0)
         Assert.Equal(0.8, CDbl(Saved("NUM_CONSUMOVALTARIFA")))
         Assert.Equal(30.0, CDbl(Saved("NUM_CONSUMOMES")))
+        Assert.Equal(360.0, CDbl(Saved("NUM_CONSUMOANO")))
         Assert.Equal("S", Saved("IDT_TIPOMEDIA"))
     End Sub
 
