@@ -413,7 +413,7 @@ Public Class frmTipoLinhaTel
     End Sub
 
     Private Sub cboEstrut_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboEstrut.SelectedIndexChanged
-
+        GetDataReg()
     End Sub
 
     ''' <summary>
@@ -473,8 +473,8 @@ Public Class frmTipoLinhaTel
             ' disabled again only when a record exists and the structure is not marked "SIM".
             cboIdtAdj.Enabled = True
 
-            ' When the structure has no record, the fields keep whatever they already showed. Only
-            ' the first matching row is loaded.
+            ' When the structure has no record, the fields and the ID are cleared, so the next Save
+            ' inserts. Only the first matching row is loaded.
             If DT.Rows.Count > 0 Then
 
                 Dim MyRow As DataRow = DT.Rows(0)
@@ -508,6 +508,8 @@ Public Class frmTipoLinhaTel
                 txt_NUM_WM1.Text = MyRow("NUM_WM1").ToString
                 txt_NUM_WM2.Text = MyRow("NUM_WM2").ToString
 
+            Else
+                ClearFields(False, True)
             End If
 
             Return True

@@ -79,6 +79,33 @@ Public Class SpdaRiscoTests
     End Sub
 
     <Fact>
+    Public Sub TipoLinhaTel_KeepsTheDataLineOfEachStructure()
+        OpenProject(47, "P1", "D1")
+        FreshSpda()
+        FreshSpdaTables()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_LINHAS")
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT) Values (?, ?, ?)", 47, 12, "Bloco D")
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT) Values (?, ?, ?)", 47, 13, "Bloco E")
+
+        Dim Save As Action(Of Form) = Sub(f) CType(f, DraviRa.frmTipoLinhaTel).SaveReg(False)
+        Dim Dialog As New Driver
+        Dialog.On("frmTipoLinhaTel",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPRLINHA").Text = "300"
+                      Driver.Ctl(Of ComboBox)(f, "cboTensao").Text = "1.5"
+                  End Sub, Save,
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cboEstrut").SelectedValue = 13
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPRLINHA").Text = "500"
+                  End Sub, Save,
+                  Sub(f) f.Close())
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_TipoLinhaTel())
+
+        Dim Linhas As DataTable = Query("APOWER", "Select ID_ESTRUT, NUM_COMPRLINHA From APWRSPDA_LINHAS Order By ID_ESTRUT")
+        Assert.Equal({"12|300", "13|500"}, Linhas.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)) & "|" & CDbl(r(1))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub Memorial_CalculatesR1OfTheZone_AndPrintsIt()
         SeedHospital()
         Dim Log As String = LogText()
