@@ -191,20 +191,21 @@ Partial Public Class LibraryCad
         Dim ResultBufferField As ResultBuffer = Nothing
 
         NameQuadro = Rbf.AsArray()(0).Value.ToString
+        Dt_QdcDraw = New LibrarySymbol().SumQDC_Drawing()
 
-        ' If the board table is null or empty, LISP gets nil. Otherwise each row becomes one list
-        ' of circuit, W, VA and voltage.
+        ' If the board table is null or empty, LISP gets nil. Otherwise each row of the board
+        ' becomes one list of circuit, W, VA and voltage.
         If Dt_QdcDraw Is Nothing Then Return Nothing
         If Dt_QdcDraw.Rows.Count <= 0 Then Return Nothing
 
         ResultBufferField = New ResultBuffer
         With ResultBufferField
-            For Each DataRowCABQDC In Dt_QdcDraw.Rows
+            For Each DataRowCABQDC In Dt_QdcDraw.Select("Quadro = '" & NameQuadro & "'")
                 .Add(New TypedValue(LispDataType.ListBegin))
-                .Add(New TypedValue(LispDataType.DottedPair, DataRowCABQDC("Circuito")))
-                .Add(New TypedValue(LispDataType.DottedPair, DataRowCABQDC("PotW")))
-                .Add(New TypedValue(LispDataType.DottedPair, DataRowCABQDC("PotVA")))
-                .Add(New TypedValue(LispDataType.DottedPair, DataRowCABQDC("Tensao")))
+                .Add(New TypedValue(LispDataType.Text, DataRowCABQDC("Circuito")))
+                .Add(New TypedValue(LispDataType.Double, DataRowCABQDC("PotW")))
+                .Add(New TypedValue(LispDataType.Double, DataRowCABQDC("PotVA")))
+                .Add(New TypedValue(LispDataType.Double, DataRowCABQDC("Tensao")))
                 .Add(New TypedValue(LispDataType.ListEnd))
             Next
         End With
@@ -223,6 +224,7 @@ Partial Public Class LibraryCad
         ' A null argument list leaves the board name empty, so the filter below matches only rows
         ' whose Quadro is empty.
         If Rbf Is Nothing Then NameQuadro = "" Else NameQuadro = Rbf.AsArray()(0).Value.ToString
+        Dt_QdcDraw = New LibrarySymbol().SumQDC_Drawing()
 
         If Dt_QdcDraw Is Nothing Then bNullBuffer = True Else If Dt_QdcDraw.Rows.Count <= 0 Then bNullBuffer = True
         ResultBufferField = New ResultBuffer

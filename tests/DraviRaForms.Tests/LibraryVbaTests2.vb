@@ -29,6 +29,23 @@ Public Class LibraryVbaTests2
     End Sub
 
     <Fact>
+    Public Sub ReturnQdc_ListPot_ReturnsTheCircuitsAndPowersOfThePanelNamed()
+        ' The class lists the panel (002), circuit (001), power (004), factor (005) and voltage (007).
+        Exec("APOWER", "Delete From ApwrPropClas Where CodClas = '9312'")
+        Exec("APOWER", "Insert Into ApwrPropClas (CodClas, Des_Field) Values ('9312', '002|001|004|005|007')")
+        For Each Campos As String() In {({"QD9312", "C1", "1000", "0.92", "127"}), ({"QD9312", "C2", "600", "1", "220"}), ({"QD9313", "C1", "1500", "1", "220"})}
+            InsertBlock("S931201", New ResultBuffer({New TypedValue(1001, "APWR"), New TypedValue(1000, "9312"), New TypedValue(1000, "931201")}.Concat(Campos.Select(Function(c) New TypedValue(1000, c))).ToArray()))
+        Next
+
+        Dim Lista As String = Host.Run("(ReturnQdc_ListPot ""QD9312"")")
+        Dim ListaS As String = Host.Run("(ReturnQdc_ListPotS ""QD9312"")")
+        Exec("APOWER", "Delete From ApwrPropClas Where CodClas = '9312'")
+
+        Assert.Contains("((""C1"" 920.0 1000.0 127.0) (""C2"" 600.0 600.0 220.0))", Lista)
+        Assert.Contains("((""C1"" ""920.00"" ""1000.00"" 127.0) (""C2"" ""600.00"" ""600.00"" 220.0))", ListaS)
+    End Sub
+
+    <Fact>
     Public Sub Load_ApwrLMat_ReadLegenda_DrawsTheLegendOfThePhotovoltaicSymbols()
         ' The photovoltaic classes come from the plug-in's settings.
         Dim Settings As Configuration.ApplicationSettingsBase = GetType(DraviRa.LibraryVBA).Assembly.GetType("DraviRa.My.MySettings").GetProperty("Default").GetValue(Nothing)
