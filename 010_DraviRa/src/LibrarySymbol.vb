@@ -1697,7 +1697,7 @@ Partial Public Class LibrarySymbol
         Dim ClassCirc As String = ""
         Dim PositionField As Integer
         Dim RowClass As String
-        Dim PositionAlt As Integer = 1
+        Dim PositionAlt As Integer = 0
         Dim ObjId() As ObjectId
         Try
             ObjId = CType(SelectObject_SelectWithXData(mVar_AdsAppName, "qdc", My.Settings.XData_FilterTypeBlock), ObjectId())
@@ -1717,6 +1717,7 @@ Partial Public Class LibrarySymbol
                     ' on.
                     ObjCentreBlock = oObjcircuit.GetXDataForApplication(My.Settings.XDataName_Power)
                     PositionField = 0
+                    PositionAlt = 0
 
 
                     If Not ObjCentreBlock Is Nothing Then
@@ -1728,14 +1729,15 @@ Partial Public Class LibrarySymbol
                                 Case 1
                                     ClassCirc = CType(ObjCentreBlock.AsArray(1).Value, String).ToString
                                     ft = DtApwrPropClas.Select(ApwrPropClasBLL._CODCLAS & " = '" & ClassCirc & "'")
-                                    If Not ft Is Nothing Then
+                                    If ft.Length > 0 Then
                                         If ft(0)(ApwrPropClasBLL._DES_FIELD).ToString.Contains(My.Settings.APWR_3dFieldAltura) Then
                                             ' The loop advances PositionAlt by one for each
                                             ' non-empty field before the height field. An empty
                                             ' field decrements and then increments, so it does not
-                                            ' count. Starting from 1, "A||B|ALT" gives 3, and the
+                                            ' count. Starting from 0, "A||B|ALT" gives 2, and the
                                             ' height is read where PositionAlt + 3 equals
-                                            ' PositionField, which is item 6. A class without the
+                                            ' PositionField, which is item 5, the item that
+                                            ' ACAD_ReturnAltura_Object reads. A class without the
                                             ' height field is skipped.
                                             Dim ArrayField As String() = ft(0)(ApwrPropClasBLL._DES_FIELD).ToString.Split("|")
                                             For Each itemLocalField As String In ArrayField
@@ -1755,7 +1757,7 @@ Partial Public Class LibrarySymbol
                                     AeleeXt = CType(ObjCentreBlock.AsArray(2).Value, String).ToString
 
                                 Case Else
-                                    If PositionAlt <= 0 Then GoTo NextTypeCurrent
+                                    If PositionAlt < 0 Then GoTo NextTypeCurrent
                                     If PositionAlt + 3 = PositionField Then
                                         ' A non-numeric height becomes 0, which gives a zero
                                         ' displacement.
@@ -1810,7 +1812,7 @@ NextTypeCurrent:
         Dim ClassCirc As String = ""
         Dim PositionField As Integer
         Dim RowClass As String
-        Dim PositionAlt As Integer = 1
+        Dim PositionAlt As Integer = 0
         Dim CountM As Double = 0
         Dim acDoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
         Dim ed As Editor = acDoc.Editor
@@ -1847,6 +1849,7 @@ NextTypeCurrent:
                 CountM += 1
                 CountVertex = 0
                 countEixos = 0
+                PositionAlt = 0
 
                 ' Groups are visited in dictionary order, and only those with XData for
                 ' FolderApp_Name are processed.
@@ -1862,7 +1865,7 @@ NextTypeCurrent:
                             Case 1
                                 DescGroupTUB = CType(Data.AsArray(1).Value, String).ToString
                                 ft = DtApwrPropClas.Select(ApwrPropClasBLL._CODCLAS & " = '" & DescGroupTUB & "'")
-                                If Not ft Is Nothing Then
+                                If ft.Length > 0 Then
                                     If ft(0)(ApwrPropClasBLL._DES_FIELD).ToString.Contains(My.Settings.APWR_3dFieldAlturaTub) Then
                                         Dim ArrayField As String() = ft(0)(ApwrPropClasBLL._DES_FIELD).ToString.Split("|")
                                         For Each itemLocalField As String In ArrayField
@@ -1882,7 +1885,7 @@ NextTypeCurrent:
                                 Tubulacao = CType(Data.AsArray(2).Value, String).ToString
                             Case Else
 
-                                If PositionAlt <= 0 Then GoTo NextTypeCurrent
+                                If PositionAlt < 0 Then GoTo NextTypeCurrent
                                 ' Type3D is the offset of the first property value. The height
                                 ' item is the one where PositionAlt + 3 equals CountVertex.
                                 If PositionAlt + Type3D = CountVertex Then
@@ -1919,8 +1922,8 @@ NextTypeCurrent:
                                     Next
                                 End If
                         End Select
-NextTypeCurrent:
                         CountVertex += 1
+NextTypeCurrent:
                     Next
                 End If
             End While

@@ -492,10 +492,14 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Return Enumerable.Range(0, _v.Count).Select(Function(i) GetPoint3dAt(i)).ToList()
         End Function
         Public Overrides Sub TransformBy(transform As Matrix3d)
+            ' The plane moves with the points: a displacement along Z changes the elevation.
+            Dim z As Double = Elevation
             For i = 0 To _v.Count - 1
                 Dim p = GetPoint3dAt(i).TransformBy(transform)
                 Dim x = _v(i) : x.P = New Point2d(p.X, p.Y) : _v(i) = x
+                z = p.Z
             Next
+            Elevation = z
         End Sub
         Public Overrides Sub Explode(entitySet As DBObjectCollection)
             Dim n = If(_closed, _v.Count, _v.Count - 1)

@@ -224,6 +224,19 @@ Public Class HostTests
     End Sub
 
     <Fact>
+    Public Sub Ver3d_Ver3dTub_RaiseTheSocketAndTheConduitToTheirOwnHeights()
+        Dim Tomada As Handle = DesenhaTubulacao()
+
+        Host.Run("Ver3d", "Ver3dTub")
+        Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')")
+
+        Dim Db As Database = Host.ActiveDocument.Database
+        Dim Ms As BlockTableRecord = SymbolUtilityServices.GetBlockModelSpaceId(Db).GetObject(OpenMode.ForRead)
+        Assert.Equal(300.0, CType(Db.GetObjectId(False, Tomada, 0).GetObject(OpenMode.ForRead), BlockReference).Position.Z)
+        Assert.Equal(3000.0, Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Polyline)().Last().Elevation)
+    End Sub
+
+    <Fact>
     Public Sub ValidateQtdCaptor_Spda_StopsTheAirTerminalsWhenTheUserRefuses()
         Dim Janelas As New List(Of String)
 

@@ -30,7 +30,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Altura")>
         Public ReadOnly Property APWR_3dFieldAltura() As String
             Get
                 Return CType(Me("APWR_3dFieldAltura"), String)
@@ -38,7 +38,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("CompV")>
         Public ReadOnly Property APWR_3dFieldAlturaTub() As String
             Get
                 Return CType(Me("APWR_3dFieldAlturaTub"), String)
