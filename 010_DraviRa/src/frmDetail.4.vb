@@ -213,7 +213,6 @@ Partial Public Class frmDetail
                     AddParam(DescricaoInsu)
                     .ExecuteNonQuery()
                 End With
-                CodInsu = AeleInsuBLL.S_sp_AeleInsu_NextCod_CodInsu
                 CmdText = "Insert Into AeleConj (CODCOMP, CODINSU, INSUQTE) Values " + _
                           "(?, ?, 1)"
                 With CmdSql

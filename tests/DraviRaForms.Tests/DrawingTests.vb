@@ -83,6 +83,39 @@ Public Class DrawingTests
         Assert.NotNull(XData(Handle, XDataDetail() & "_980001"))
     End Sub
 
+    <Fact>
+    Public Sub Detail_SavesANewDetail_WhoseCompositionPointsAtItsSupply()
+        Exec("APOWER", "Delete From AeleGrp Where CodGrp = 98")
+        Exec("APOWER", "Delete From AeleClas Where CodClas = '9801'")
+        Exec("APOWER", "Insert Into AeleGrp (CodGrp, DesGrp) Values (98, 'Detalhes')")
+        Exec("APOWER", "Insert Into AeleClas (CodClas, ClasDes, CodGrp, ClasPCon) Values ('9801', 'Caixas', 98, 'SYM')")
+
+        Dim Codigo As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmDetail",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cboClasse").SelectedValue = "9801"
+                      Driver.Click(f, "btnGDetail")
+                      Driver.Ctl(Of TextBox)(f, "txtDescRes").Text = "CX98"
+                      Driver.Ctl(Of TextBox)(f, "txtDescricaoDet").Text = "Caixa de passagem 98"
+                      Driver.Click(f, "btnSaveDetail")
+                  End Sub,
+                  Sub(f)
+                      Codigo = Driver.Ctl(Of TextBox)(f, "txtCodEleSel").Text
+                      f.Close()
+                  End Sub)
+        Dialog.Run(Sub() Call New DraviRa.frmDetail With {.CODGRP = 98, .GRPACTIVATE = False}.ShowDialog())
+
+        Dim Insumo As DataTable = Query("APOWER", "Select i.INSUDES From AelePConSym p, AeleConj c, AeleInsu i Where c.CODCOMP = p.CODCOMP And i.CODINSU = c.CODINSU And p.CODELE = '" & Codigo & "'")
+        Exec("APOWER", "Delete From AeleConj Where CodComp In (Select CodComp From AelePConSym Where CodEle = ?)", Codigo)
+        For Each Tabela As String In {"AelePConSym", "AeleBase", "TObj"}
+            Exec("APOWER", "Delete From " & Tabela & " Where CodEle = ?", Codigo)
+        Next
+        Exec("APOWER", "Delete From AeleInsu Where InsuDes = 'Caixa de passagem 98'")
+        Exec("APOWER", "Delete From AeleComp Where CompDes = 'Caixa de passagem 98'")
+        Assert.Equal("Caixa de passagem 98", Insumo.Rows.Cast(Of DataRow)().Single()(0))
+    End Sub
+
     ''' <summary>The detail XData name of the plug-in's settings (XDataName_Detail).</summary>
     Private Shared Function XDataDetail() As String
         Dim Settings As Type = GetType(DraviRa.frmDetail).Assembly.GetType("DraviRa.My.MySettings")
