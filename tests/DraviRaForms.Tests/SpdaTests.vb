@@ -37,6 +37,33 @@ Public Class SpdaTests
     End Sub
 
     <Fact>
+    Public Sub InsertSymbol_InsertsTheCaptorFromTheDrawingsFolder()
+        Exec("APOWER", "Delete From AeleBase Where CodEle = '990701'")
+        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome, EleEsc, CodLay) Values ('990701', '9907', 'Captor Franklin', 'CAPT93', 'PAPEL', '')")
+        Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
+        Dim Original As String = File.ReadAllText(IniFile)
+        Kernel32.WritePrivateProfileString("SPDA", "ObjetosCaptor", "990701", IniFile)
+
+        Dim Saida As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmInsertSymbol",
+                  Sub(f)
+                      Driver.Ctl(Of ListBox)(f, "lstSymbol").SelectedIndex = 0
+                      Driver.Ctl(Of TextBox)(f, "txtAltura").Text = "3"
+                      Driver.Click(f, "btnDraw")
+                  End Sub)
+        Try
+            Dialog.Run(Sub() Saida = Host.Run(Sub() Call New DraviRa.frmInsertSymbol With {.TypeForm = "captor"}.ShowDialog()))
+        Finally
+            File.WriteAllText(IniFile, Original)
+            Exec("APOWER", "Delete From AeleBase Where CodEle = '990701'")
+        End Try
+
+        ' The Lisp that inserts the captor gets the block file of the program's Dwg folder.
+        Assert.Contains("\\Dwg\\CAPT93.dwg""", Saida)
+    End Sub
+
+    <Fact>
     Public Sub ParaRaio_FromTheMemorial_SizesByFranklinAndSavesTheCalculation()
         OpenProject(41, "P1", "D1")
         FreshSpda()

@@ -710,7 +710,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Dwg")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Dwg\")>
         Public ReadOnly Property Folder_Dwg() As String
             Get
                 Return CType(Me("Folder_Dwg"), String)
