@@ -263,13 +263,13 @@ Partial Public Class LibraryTable
                 '.......................................................
                 For i As Integer = CountLin To MaxRow - 1
                     CountLin = i + countDelete
-                    ' This stops at the end of the data, so the last value of MaxRow - 1 is never
-                    ' reached.
-                    If ArrayLayoutCab.Rows.Count <= i Then Exit For
+                    ' Table row i (after the title) holds data row i - 1. This stops at the end of
+                    ' the data, so the last value of MaxRow - 1 is never reached.
+                    If ArrayLayoutCab.Rows.Count < i Then Exit For
                     ' CountLinCab still holds the header-only count, so this branch runs only for
                     ' the last header row.
-                    If i = CountLinCab - 1 Then
-                        TextoFormatacaoSup = ArrayLayoutCab.Rows(CountLin)(0).ToString()
+                    If i = CountLinCab Then
+                        TextoFormatacaoSup = ArrayLayoutCab.Rows(i - 1)(0).ToString()
 
                         If LarguraColuna_PrintRelatorio4 = 0 Then
                             LarguraColuna_PrintRelatorio4 = 0.16
@@ -278,11 +278,11 @@ Partial Public Class LibraryTable
                         tb.Rows(CountLin).Height = LarguraColuna_PrintRelatorio4
 
                         DirectCast(tb.Cells(CountLin, 0), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
-                        tb.Cells(CountLin, 0).TextString = ArrayLayoutCab.Rows(CountLin)(0).ToString()
+                        tb.Cells(CountLin, 0).TextString = ArrayLayoutCab.Rows(i - 1)(0).ToString()
                         DirectCast(tb.Cells(CountLin, 1), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
-                        tb.Cells(CountLin, 1).TextString = ArrayLayoutCab.Rows(CountLin)(1).ToString()
+                        tb.Cells(CountLin, 1).TextString = ArrayLayoutCab.Rows(i - 1)(1).ToString()
                         DirectCast(tb.Cells(CountLin, 2), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
-                        tb.Cells(CountLin, 2).TextString = ArrayLayoutCab.Rows(CountLin)(2).ToString()
+                        tb.Cells(CountLin, 2).TextString = ArrayLayoutCab.Rows(i - 1)(2).ToString()
                         CountLin += 1
                         countDelete = 1
                     End If
@@ -340,7 +340,7 @@ Partial Public Class LibraryTable
                             Else
                                 pTextStyle = "Standard"
                             End If
-                            TextoFormatacaoSup = ArrayLayoutCab.Rows(i)(nColuna).ToString
+                            TextoFormatacaoSup = ArrayLayoutCab.Rows(i - 1)(nColuna).ToString
                             If LarguraColuna_PrintRelatorio4 = 0 Then
                                 LarguraColuna_PrintRelatorio4 = 0.16
                             End If

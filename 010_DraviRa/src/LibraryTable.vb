@@ -320,8 +320,8 @@ Partial Public Class LibraryTable
     End Function
 
     ''' <summary>
-    ''' Only makes sure the print layer exists. It always returns True, even after a CAD runtime
-    ''' exception.
+    ''' Makes sure the print layer exists and runs PrintLayout4. It always returns True, even after
+    ''' a CAD runtime exception.
     ''' </summary>
     Public Function SetFileRTF_PrintLayout4(Doc)
         'Imprime Fichas de Materiais -
@@ -357,6 +357,12 @@ Partial Public Class LibraryTable
             If Not VAR_LayerExist Then
                 Call CreateAndAssignALayer(CurrentLayer, CurrentColor)
             End If
+
+            With Doc
+                'Aqui ativar o comando Printlayout4
+                SetCmdEcho(0)
+                .SendStringToExecute("printlayout4" & vbCr, False, False, False)
+            End With
 
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Ocorrência de erro - Impressão - " & ex.Message, MsgBoxStyle.Information, "Erro")

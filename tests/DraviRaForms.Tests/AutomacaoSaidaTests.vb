@@ -63,11 +63,19 @@ Public Class AutomacaoSaidaTests
                       Driver.Ctl(Of TextBox)(f, "txtTitulo").Text = "Saídas 93"
                       Driver.Click(f, "btnPrint")
                   End Sub)
-        Dialog.Run(Sub() Call New DraviRa.frmSetTSaida().ShowDialog())
+        Dialog.Run(Sub() Host.Run(Sub() Call New DraviRa.frmSetTSaida().ShowDialog(), "20,30"))
 
         Dim Lines As String() = File.ReadAllLines(Layout)
         Assert.Equal("Saídas 93", Lines(0))
         Assert.Contains("|Relé 93||000593||", Lines)
+        ' The print draws the file as a table where the user picks.
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(Drawing().CurrentSpaceId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Dim Tabela As Table = Ms.Cast(Of ObjectId)().Select(Function(i) Tr.GetObject(i, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)).OfType(Of Table)().Last()
+            Assert.Equal(New Point3d(20, 30, 0), Tabela.Position)
+            Assert.Equal("Saídas 93", Tabela.Cells(0, 0).TextString.Trim())
+            Assert.Contains("Relé 93", Enumerable.Range(0, Tabela.Rows.Count).Select(Function(r) Tabela.Cells(r, 1).TextString.Trim()))
+        End Using
     End Sub
 
     <Fact>

@@ -300,6 +300,9 @@ Public Class FotoVoltaicoCalculoTests
             ' 10 panels of 330 W (see the result test); January generation 409.2 kWh
             Assert.Contains("Quantidade de placas solares:|10", Textos)
             Assert.Contains("JAN|409.2", Textos)
+            ' Under the title and the memorial's heading, the first line of the memorial; the last month ends the table.
+            Assert.Equal("Sistema:|Residência teste", Textos(2))
+            Assert.Equal("FEV|295.68", Textos.Last())
         End Using
     End Sub
 
