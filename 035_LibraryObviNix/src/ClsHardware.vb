@@ -1,8 +1,14 @@
 #Const Status = "Production"
 
 ''' <summary>
-''' Declares no members, so it adds only a type name to this namespace.
+''' The hard drive records that LibrarySystem.VolumeSerialNumber fills.
 ''' </summary>
 Public Class ClsHardware
+
+    Public Class HardDrive
+        Public Model As String
+        Public Type As String
+        Public serialNo As String
+    End Class
 
 End Class
