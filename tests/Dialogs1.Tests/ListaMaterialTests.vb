@@ -34,7 +34,7 @@ Public Class ListaMaterialTests
                       Next
                       Driver.Click(f, "btnInsertTable")
                   End Sub)
-        Dim Table As String = Path.Combine(AppFolder(), "Layout4.txt")
+        Dim Table As String = Path.Combine(AppFolder(), "layout4.txt")
         File.Delete(Table)
 
         Dim Result As Short

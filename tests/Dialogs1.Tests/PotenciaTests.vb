@@ -45,7 +45,7 @@ Public Class PotenciaTests
         InsertDevice("0001", "QD1", "1", "100")
         InsertDevice("0001", "QD1", "1", "100")
         InsertDevice("0009", "QD1", "2", "500")
-        Dim Table As String = Path.Combine(AppFolder(), "Layout4.txt")
+        Dim Table As String = Path.Combine(AppFolder(), "layout4.txt")
         File.Delete(Table)
 
         Dim Dialog As New Driver

@@ -990,7 +990,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Layout4.txt")>
+         Global.System.Configuration.DefaultSettingValueAttribute("layout4.txt")>
         Public ReadOnly Property PrintLayout4() As String
             Get
                 Return CType(Me("PrintLayout4"), String)
@@ -1420,7 +1420,7 @@ Namespace My
             End Get
         End Property
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Layout4.txt")>
+         Global.System.Configuration.DefaultSettingValueAttribute("layout4.txt")>
         Public ReadOnly Property FileLayout4() As String
             Get
                 Return CType(Me("FileLayout4"), String)

@@ -115,7 +115,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("Layout4.txt")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("layout4.txt")> _
         Public Property PrintLayout4() As String
             Get
                 Return CType(Me("PrintLayout4"), String)
