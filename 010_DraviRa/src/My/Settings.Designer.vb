@@ -30,7 +30,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Altura")>
         Public ReadOnly Property APWR_3dFieldAltura() As String
             Get
                 Return CType(Me("APWR_3dFieldAltura"), String)
@@ -38,7 +38,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("")>
+         Global.System.Configuration.DefaultSettingValueAttribute("CompV")>
         Public ReadOnly Property APWR_3dFieldAlturaTub() As String
             Get
                 Return CType(Me("APWR_3dFieldAlturaTub"), String)
@@ -710,7 +710,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Dwg")>
+         Global.System.Configuration.DefaultSettingValueAttribute("Dwg\")>
         Public ReadOnly Property Folder_Dwg() As String
             Get
                 Return CType(Me("Folder_Dwg"), String)
@@ -990,7 +990,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Layout4.txt")>
+         Global.System.Configuration.DefaultSettingValueAttribute("layout4.txt")>
         Public ReadOnly Property PrintLayout4() As String
             Get
                 Return CType(Me("PrintLayout4"), String)
@@ -1420,7 +1420,7 @@ Namespace My
             End Get
         End Property
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("Layout4.txt")>
+         Global.System.Configuration.DefaultSettingValueAttribute("layout4.txt")>
         Public ReadOnly Property FileLayout4() As String
             Get
                 Return CType(Me("FileLayout4"), String)
