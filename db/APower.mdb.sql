@@ -1361,7 +1361,7 @@ CREATE TABLE APARDESCNAT (
 
 CREATE TABLE APARDESCOCUP (
     COD_TIPO TEXT COLLATE NOCASE,
-    COD_DESC TEXT COLLATE NOCASE,
+    COD_DESC INT, -- a number: 023 filters it as "COD_DESC = 0" & code
     DESCRICAO TEXT COLLATE NOCASE,
     FATOR DOUBLE
 );
@@ -1375,7 +1375,7 @@ CREATE TABLE APARDISTC (
 
 CREATE TABLE APARNIVEL (
     NIVEL TEXT COLLATE NOCASE,
-    COD_NIVEL TEXT COLLATE NOCASE,
+    COD_NIVEL INT, -- a number: 022/023 filter it as "COD_NIVEL = 0" & code
     TIPO TEXT COLLATE NOCASE
 );
 
@@ -1655,3 +1655,214 @@ CREATE VIEW QRYAELECIR AS SELECT ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW, CIRPOTVA,
 
 -- Rows a job needs to start: none (the code counter starts from an empty TOBJ).
 PRAGMA journal_mode = WAL;
+
+-- Reference data: the rows the jobs read from tables that no form of the program writes.
+
+-- Lightning risk analysis (010 frmPlanos, frmTipoLinha/frmTipoLinhaTel, frmZonas, frmMemorial):
+-- tables A.1-A.4, B.1-B.9, C.2-C.6, C.8 and C.12 of ABNT NBR 5419-2:2015.
+INSERT INTO APWRSPDA_A1 (ID_A1, DES_A1, NUM_CD) VALUES
+    (1, 'Estrutura cercada por objetos mais altos', 0.25),
+    (2, 'Estrutura cercada por objetos da mesma altura ou mais baixos', 0.5),
+    (3, 'Estrutura isolada: nenhum outro objeto nas vizinhanças', 1),
+    (4, 'Estrutura isolada no topo de uma colina ou monte', 2);
+INSERT INTO APWRSPDA_A2 (ID_A2, DES_A2, NUM_A2) VALUES
+    (1, 'Aéreo', 1),
+    (2, 'Enterrado', 0.5),
+    (3, 'Cabos enterrados instalados completamente dentro de uma malha de aterramento', 0.01);
+INSERT INTO APWRSPDA_A3 (ID_A3, DES_A3, NUM_A3) VALUES
+    (1, 'Linha de energia ou sinal', 1),
+    (2, 'Linha de energia em AT (com transformador AT/BT)', 0.2);
+INSERT INTO APWRSPDA_A4 (ID_A4, DES_A4, NUM_A4) VALUES
+    (1, 'Rural', 1),
+    (2, 'Suburbano', 0.5),
+    (3, 'Urbano', 0.1),
+    (4, 'Urbano com edifícios mais altos que 20 m', 0.01);
+INSERT INTO APWRSPDA_B1 (ID_B1, DES_B1, NUM_B1) VALUES
+    (1, 'Nenhuma medida de proteção', 1),
+    (2, 'Avisos de alerta', 0.1),
+    (3, 'Isolação elétrica (por exemplo, de pelo menos 3 mm de polietileno reticulado das partes expostas)', 0.01),
+    (4, 'Equipotencialização efetiva do solo', 0.01),
+    (5, 'Restrições físicas ou estrutura do edifício utilizada como subsistema de descida', 0);
+INSERT INTO APWRSPDA_B2 (ID_B2, DES_B2, DES_CLASSE, NUM_PB) VALUES
+    (1, 'Estrutura não protegida por SPDA', '', 1),
+    (2, 'Estrutura protegida por SPDA', 'IV', 0.2),
+    (3, 'Estrutura protegida por SPDA', 'III', 0.1),
+    (4, 'Estrutura protegida por SPDA', 'II', 0.05),
+    (5, 'Estrutura protegida por SPDA', 'I', 0.02),
+    (6, 'Subsistema de captação classe I e estrutura metálica contínua ou de concreto armado como subsistema de descida natural', 'I', 0.01),
+    (7, 'Cobertura metálica e subsistema de captação com proteção completa da cobertura e estrutura metálica contínua ou de concreto armado como subsistema de descida natural', 'I', 0.001);
+INSERT INTO APWRSPDA_B3 (ID_B3, DES_NP, NUM_PSPD) VALUES
+    (1, 'Nenhum sistema de DPS coordenado', 1),
+    (2, 'III-IV', 0.05),
+    (3, 'II', 0.02),
+    (4, 'I', 0.01),
+    (5, 'NOTA 2 (0,005 - 0,001)', 0.005);
+INSERT INTO APWRSPDA_B4 (ID_B4, DES_TLINHA, DES_CONENT, NUM_CLD, NUM_CLI) VALUES
+    (1, 'Linha aérea não blindada', 'Indefinida', 1, 1),
+    (2, 'Linha enterrada não blindada', 'Indefinida', 1, 1),
+    (3, 'Linha de energia com neutro multiaterrado', 'Nenhuma', 1, 0.2),
+    (4, 'Linha enterrada blindada (energia ou sinal)', 'Blindagem não interligada ao mesmo barramento de equipotencialização que o equipamento', 1, 0.3),
+    (5, 'Linha aérea blindada (energia ou sinal)', 'Blindagem não interligada ao mesmo barramento de equipotencialização que o equipamento', 1, 0.1),
+    (6, 'Linha enterrada blindada (energia ou sinal)', 'Blindagem interligada ao mesmo barramento de equipotencialização que o equipamento', 1, 0),
+    (7, 'Linha aérea blindada (energia ou sinal)', 'Blindagem interligada ao mesmo barramento de equipotencialização que o equipamento', 1, 0),
+    (8, 'Cabo protegido contra descargas atmosféricas ou em dutos, eletrodutos ou tubos metálicos', 'Blindagem interligada ao mesmo barramento de equipotencialização que o equipamento', 0, 0),
+    (9, '(Nenhuma linha externa)', 'Sem conexão com linhas externas (sistemas independentes)', 0, 0),
+    (10, 'Qualquer tipo', 'Interfaces isolantes de acordo com a ABNT NBR 5419-4', 0, 0);
+INSERT INTO APWRSPDA_B5 (ID_B5, DES_FIACAOINT, KS3) VALUES
+    (1, 'Cabo não blindado - sem preocupação no roteamento no sentido de evitar laços', 1),
+    (2, 'Cabo não blindado - preocupação no roteamento no sentido de evitar grandes laços', 0.2),
+    (3, 'Cabo não blindado - preocupação no roteamento no sentido de evitar laços', 0.01),
+    (4, 'Cabos blindados e cabos instalados em eletrodutos metálicos', 0.0001);
+INSERT INTO APWRSPDA_B6 (ID_B6, DES_MEDPROT, PTU) VALUES
+    (1, 'Nenhuma medida de proteção', 1),
+    (2, 'Avisos visíveis de alerta', 0.1),
+    (3, 'Isolação elétrica', 0.01),
+    (4, 'Restrições físicas', 0);
+-- B.7: the NOTA 4 row takes the value the user types for the structure (frmPlanos, frmAlteraDPS).
+INSERT INTO APWRSPDA_B7 (ID_B7, DES_NP, NUM_PEB) VALUES
+    (1, 'Sem DPS', 1),
+    (2, 'III-IV', 0.05),
+    (3, 'II', 0.02),
+    (4, 'I', 0.01),
+    (5, 'NOTA 4 (0,005 - 0,001)', NULL);
+INSERT INTO APWRSPDA_B8 (ID_B8, DES_COND, DES_CONDRS, NUM_TUK1, NUM_TUK15, NUM_TUK25, NUM_TUK4, NUM_TUK6) VALUES
+    (1, 'Linha aérea ou enterrada, não blindada ou com a blindagem não interligada ao barramento de equipotencialização do equipamento', '', 1, 1, 1, 1, 1),
+    (2, 'Linha blindada aérea ou enterrada, com a blindagem interligada ao barramento de equipotencialização do equipamento', '5 Ω/km < RS ≤ 20 Ω/km', 1, 1, 0.95, 0.9, 0.8),
+    (3, 'Linha blindada aérea ou enterrada, com a blindagem interligada ao barramento de equipotencialização do equipamento', '1 Ω/km < RS ≤ 5 Ω/km', 0.9, 0.8, 0.6, 0.3, 0.1),
+    (4, 'Linha blindada aérea ou enterrada, com a blindagem interligada ao barramento de equipotencialização do equipamento', 'RS ≤ 1 Ω/km', 0.6, 0.4, 0.2, 0.04, 0.02);
+-- B.9: row 1 for power lines, row 2 for signal lines (frmMemorial.Calc_Pli).
+INSERT INTO APWRSPDA_B9 (ID_B9, NUM_UW1, NUM_UW15, NUM_UW25, NUM_UW4, NUM_UW6) VALUES
+    (1, 1, 0.6, 0.3, 0.16, 0.1),
+    (2, 1, 0.5, 0.2, 0.08, 0.04);
+INSERT INTO APWRSPDA_C2 (ID_C2, DES_C2, NUM_C2, DES_TIPOESTRUT, DES_TIPO) VALUES
+    (1, 'D2', 0.1, 'Risco de explosão', 'LF'),
+    (2, 'D2', 0.1, 'Hospital, hotel, escola, edifício cívico', 'LF'),
+    (3, 'D2', 0.05, 'Entretenimento público, igreja, museu', 'LF'),
+    (4, 'D2', 0.02, 'Industrial, comercial', 'LF'),
+    (5, 'D2', 0.01, 'Outros', 'LF'),
+    (6, 'D3', 0.1, 'Risco de explosão', 'LO'),
+    (7, 'D3', 0.01, 'Unidade de terapia intensiva e bloco cirúrgico de hospital', 'LO'),
+    (8, 'D3', 0.001, 'Outras partes de hospital', 'LO');
+INSERT INTO APWRSPDA_C3 (ID_C3, DES_C3, DES_REST, NUM_RT) VALUES
+    (1, 'Agricultura, concreto', '≤ 1 kΩ', 0.01),
+    (2, 'Mármore, cerâmica', '1 kΩ - 10 kΩ', 0.001),
+    (3, 'Cascalho, tapete, carpete', '10 kΩ - 100 kΩ', 0.0001),
+    (4, 'Asfalto, linóleo, madeira', '≥ 100 kΩ', 0.00001);
+INSERT INTO APWRSPDA_C4 (ID_C4, DES_C4, NUM_C4) VALUES
+    (1, 'Nenhuma providência', 1),
+    (2, 'Uma das seguintes providências: extintores, instalações fixas operadas manualmente, instalações de alarme manuais, hidrantes, compartimentos à prova de fogo, rotas de fuga', 0.5),
+    (3, 'Uma das seguintes providências: instalações fixas operadas automaticamente, instalações de alarme automático', 0.2);
+INSERT INTO APWRSPDA_C5 (ID_C5, DES_C5, DES_QUANTRISCO, NUM_RF) VALUES
+    (1, 'Explosão', 'Zonas 0, 20 e explosivos sólidos', 1),
+    (2, 'Explosão', 'Zonas 1, 21', 0.1),
+    (3, 'Explosão', 'Zonas 2, 22', 0.001),
+    (4, 'Incêndio', 'Alto', 0.1),
+    (5, 'Incêndio', 'Normal', 0.01),
+    (6, 'Incêndio', 'Baixo', 0.001),
+    (7, 'Explosão ou incêndio', 'Nenhum', 0);
+INSERT INTO APWRSPDA_C6 (ID_C6, DES_C6, NUM_C6) VALUES
+    (1, 'Nenhum perigo especial', 1),
+    (2, 'Baixo nível de pânico (estrutura limitada a dois andares e até 100 pessoas)', 2),
+    (3, 'Nível médio de pânico (eventos culturais ou esportivos com 100 a 1 000 pessoas)', 5),
+    (4, 'Dificuldade de evacuação (pessoas imobilizadas, hospitais)', 5),
+    (5, 'Alto nível de pânico (eventos culturais ou esportivos com mais de 1 000 pessoas)', 10);
+INSERT INTO APWRSPDA_C8 (ID_C8, DES_C8, NUM_C8, DES_TIPOESTRUT, DES_TIPO) VALUES
+    (1, 'D2', 0.1, 'Gás, água, fornecimento de energia', 'LF'),
+    (2, 'D2', 0.01, 'TV, linhas de sinais', 'LF'),
+    (3, 'D3', 0.01, 'Gás, água, fornecimento de energia', 'LO'),
+    (4, 'D3', 0.001, 'TV, linhas de sinais', 'LO');
+INSERT INTO APWRSPDA_C12 (ID_C12, DES_C12, NUM_C12, DES_TIPOESTRUT, DES_TIPO) VALUES
+    (1, 'D2', 1, 'Risco de explosão', 'LF'),
+    (2, 'D2', 0.5, 'Hospital, industrial, museu, agricultura', 'LF'),
+    (3, 'D2', 0.2, 'Hotel, escola, escritório, igreja, entretenimento público, comercial', 'LF'),
+    (4, 'D2', 0.1, 'Outros', 'LF'),
+    (5, 'D3', 0.1, 'Risco de explosão', 'LO'),
+    (6, 'D3', 0.01, 'Hospital, industrial, escritório, hotel, comercial', 'LO'),
+    (7, 'D3', 0.001, 'Museu, agricultura, escola, igreja, entretenimento público', 'LO'),
+    (8, 'D3', 0.0001, 'Outros', 'LO');
+
+-- Air terminations, down conductors and risk weighting (022, 023, 024 and 010 frmParaRaio):
+-- ABNT NBR 5419:2005, table 1 (protective angle by height, rolling sphere radius, mesh width),
+-- table 2 (mean spacing of down conductors), table 3 (minimum sections, mm²), annex B tables B.1-B.5
+-- (weighting factors A-E) and B.6 (protection level by kind of structure); the sphere radius,
+-- minimum peak current (kA) and efficiency (%) of each level (APARDISTC).
+INSERT INTO APARNIVEL (COD_NIVEL, TIPO, NIVEL) VALUES
+    (1, 'Residências', 'III'),
+    (2, 'Fazendas, estabelecimentos agropecuários', 'III ou IV'),
+    (3, 'Teatros, escolas, lojas de departamentos, áreas esportivas e igrejas', 'II'),
+    (4, 'Bancos, companhias de seguro, companhias comerciais e outros', 'II'),
+    (5, 'Hospitais, casas de repouso e prisões', 'II'),
+    (6, 'Indústrias', 'III'),
+    (7, 'Museus, locais arqueológicos', 'II'),
+    (8, 'Estações de telecomunicações, usinas elétricas, indústrias (risco confinado)', 'I'),
+    (9, 'Refinarias, postos de combustível, fábricas de fogos, fábricas de munição', 'I'),
+    (10, 'Indústrias químicas, usinas nucleares, laboratórios bioquímicos', 'I');
+INSERT INTO APARCAPT (NIVEL, HMIN, HMAX, ANGULO, OBS, LARG, R) VALUES
+    ('I', 0, 20, 25, '', 5, 20),
+    ('I', 20, 30, 0, 'Aplicam-se somente os métodos eletrogeométrico, malha ou da gaiola de Faraday', 5, 20),
+    ('I', 30, 45, 0, 'Aplicam-se somente os métodos eletrogeométrico, malha ou da gaiola de Faraday', 5, 20),
+    ('I', 45, 60, 0, 'Aplicam-se somente os métodos eletrogeométrico, malha ou da gaiola de Faraday', 5, 20),
+    ('I', 60, 1000, 0, 'Aplica-se somente o método da gaiola de Faraday', 5, NULL),
+    ('II', 0, 20, 35, '', 10, 30),
+    ('II', 20, 30, 25, '', 10, 30),
+    ('II', 30, 45, 0, 'Aplicam-se somente os métodos eletrogeométrico, malha ou da gaiola de Faraday', 10, 30),
+    ('II', 45, 60, 0, 'Aplicam-se somente os métodos eletrogeométrico, malha ou da gaiola de Faraday', 10, 30),
+    ('II', 60, 1000, 0, 'Aplica-se somente o método da gaiola de Faraday', 10, NULL),
+    ('III', 0, 20, 45, '', 10, 45),
+    ('III', 20, 30, 35, '', 10, 45),
+    ('III', 30, 45, 25, '', 10, 45),
+    ('III', 45, 60, 0, 'Aplicam-se somente os métodos eletrogeométrico, malha ou da gaiola de Faraday', 10, 45),
+    ('III', 60, 1000, 0, 'Aplica-se somente o método da gaiola de Faraday', 10, NULL),
+    ('IV', 0, 20, 55, '', 20, 60),
+    ('IV', 20, 30, 45, '', 20, 60),
+    ('IV', 30, 45, 35, '', 20, 60),
+    ('IV', 45, 60, 25, '', 20, 60),
+    ('IV', 60, 1000, 0, 'Aplica-se somente o método da gaiola de Faraday', 20, NULL);
+INSERT INTO APARDISTC (NIVEL, DISTANCIA, VALOR, PERC) VALUES
+    ('I', 20, 3, 98),
+    ('II', 30, 5, 95),
+    ('III', 45, 10, 90),
+    ('IV', 60, 16, 80);
+INSERT INTO APARDESCNAT (NIVEL, ESPACO) VALUES
+    ('I', '10'),
+    ('II', '15'),
+    ('III', '20'),
+    ('IV', '25');
+INSERT INTO APARSECSPDA (COD_MAT, DESC_MAT, CAPTOR, DESCINF, DESCSUP, ELETRO) VALUES
+    ('1', 'Cobre', '35', '16', '35', '50'),
+    ('2', 'Alumínio', '70', '25', '70', NULL),
+    ('3', 'Aço galvanizado a quente ou embutido em concreto', '50', '50', '50', '80');
+INSERT INTO APARDESCOCUP (COD_TIPO, COD_DESC, DESCRICAO, FATOR) VALUES
+    ('1', 1, 'Casas e outras estruturas de porte equivalente', 0.3),
+    ('1', 2, 'Casas e outras estruturas de porte equivalente com antena externa', 0.7),
+    ('1', 3, 'Fábricas, oficinas e laboratórios', 1),
+    ('1', 4, 'Edifícios de escritórios, hotéis e apartamentos e outros edifícios residenciais', 1.2),
+    ('1', 5, 'Locais de afluência de público (igrejas, pavilhões, teatros, museus, exposições, lojas de departamento, correios, estações, aeroportos, estádios)', 1.3),
+    ('1', 6, 'Escolas, hospitais, creches e outras instituições, estruturas de múltiplas atividades', 1.7),
+    ('2', 7, 'Estrutura de aço revestida, com cobertura não metálica', 0.2),
+    ('2', 8, 'Estrutura de concreto armado, com cobertura não metálica', 0.4),
+    ('2', 9, 'Estrutura de aço revestida, ou de concreto armado, com cobertura metálica', 0.8),
+    ('2', 10, 'Estrutura de alvenaria ou concreto simples, com qualquer cobertura, exceto metálica ou de palha', 1),
+    ('2', 11, 'Estrutura de madeira, ou revestida de madeira, com qualquer cobertura, exceto metálica ou de palha', 1.4),
+    ('2', 12, 'Estrutura de madeira, alvenaria ou concreto simples, com cobertura metálica', 1.7),
+    ('2', 13, 'Qualquer estrutura com teto de palha', 2),
+    ('3', 14, 'Residências comuns, edifícios de escritórios, fábricas e oficinas sem objetos de valor ou particularmente suscetíveis a danos', 0.3),
+    ('3', 15, 'Estruturas industriais e agrícolas contendo objetos particularmente suscetíveis a danos', 0.8),
+    ('3', 16, 'Subestações de energia elétrica, usinas de gás, centrais telefônicas, estações de rádio', 1),
+    ('3', 17, 'Indústrias estratégicas, monumentos antigos e prédios históricos, museus, galerias de arte e outras estruturas com objetos de valor especial', 1.3),
+    ('3', 18, 'Escolas, hospitais, creches e outras instituições, locais de afluência de público', 1.7),
+    ('4', 19, 'Estrutura localizada em uma grande área contendo estruturas ou árvores da mesma altura ou mais altas', 0.4),
+    ('4', 20, 'Estrutura localizada em uma área contendo poucas estruturas ou árvores de altura similar', 1),
+    ('4', 21, 'Estrutura completamente isolada, ou que ultrapassa no mínimo duas vezes a altura de estruturas ou árvores próximas', 2),
+    ('5', 22, 'Planície', 0.3),
+    ('5', 23, 'Elevações moderadas, colinas', 1),
+    ('5', 24, 'Montanhas entre 300 m e 900 m', 1.3),
+    ('5', 25, 'Montanhas acima de 900 m', 1.7);
+
+-- Objects each selection of the drawing takes (010 LibraryCad.FilterSelectionSet): 1 the cameras and
+-- 2 the air terminals (block references with the plug-in's XData), 3 the protection areas drawn
+-- around the air terminals (with the SPDA XData).
+INSERT INTO APWRDEFAULT (CODDEFAULT, CODELE_SECURITY, DESLAYER_SECURITY, DESOBJECT_SECURITY) VALUES
+    (1, '', '', 'INSERT'),
+    (2, '', '', 'INSERT'),
+    (3, '', '', 'CIRCLE');

@@ -137,6 +137,7 @@ Partial Friend Class frmParaRaio
         Da = New System.Data.OleDb.OleDbDataAdapter("SELECT distinct NIVEL FROM APARNIVEL", Conn)
         Da.Fill(DtNivel)
         Library.FillCombo(cboNivel, DtNivel, "NIVEL", "NIVEL", False, True)
+        cboNivel.SelectedIndex = -1
         Da = Nothing
 
         ' DtPlano is filled only from the rows for the current ID, so cboPlano lists only those

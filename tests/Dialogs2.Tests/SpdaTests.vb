@@ -9,19 +9,14 @@ Public Class SpdaTests
     Inherits BrazilianCulture
 
     ''' <summary>
-    ''' Project 3 with plan "Bloco" (20 x 10 x 5 m, 40 storm days, level 1, occupancy factors 1, 0,8,
-    ''' 1, 0,5 and 1) and the level table.
+    ''' Project 3 with plan "Bloco" (20 x 10 x 5 m, 40 storm days, a house: level III) and the
+    ''' occupancy factors picked from the shipped tables B.1-B.5: 1 (factory), 0,8 (steel or reinforced
+    ''' concrete with metal roof), 1 (power substation), 0,4 (among taller structures), 1 (hills).
     ''' </summary>
     Private Shared Sub Plan()
         OpenProject(3, "P1", "D1")
-        Reset("APOWER", "APARGERAL", "APARNIVEL", "APARDESCOCUP", "APARINDICE")
-        Exec("APOWER", "Insert Into APARGERAL (ID, NOMEPLANO, COMP, LARG, ALT, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_CONSTR, TIPO_EFE, TIPO_LOC, TIPO_TOP, INDEX_PLANO) Values (3, 'Bloco', 20, 10, 5, 40, '1', '1', '2', '3', '4', '5', 5)")
-        Exec("APOWER", "Insert Into APARNIVEL (COD_NIVEL, TIPO, NIVEL) Values ('1', 'Estrutura comum', 'II')")
-        Exec("APOWER", "Insert Into APARINDICE (IND_CER) Values (40)")
-        For Each Row As Object() In {New Object() {"1", "1", "Residência", 1}, New Object() {"2", "2", "Concreto", 0.8}, New Object() {"3", "3", "Comum", 1},
-                                     New Object() {"4", "4", "Cercada", 0.5}, New Object() {"5", "5", "Planície", 1}}
-            Exec("APOWER", "Insert Into APARDESCOCUP (COD_TIPO, COD_DESC, DESCRICAO, FATOR) Values (?, ?, ?, ?)", Row)
-        Next
+        Reset("APOWER", "APARGERAL")
+        Exec("APOWER", "Insert Into APARGERAL (ID, NOMEPLANO, COMP, LARG, ALT, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_CONSTR, TIPO_EFE, TIPO_LOC, TIPO_TOP, INDEX_PLANO) Values (3, 'Bloco', 20, 10, 5, 40, '1', '3', '9', '16', '19', '23', 5)")
     End Sub
 
     <Fact>
@@ -40,32 +35,24 @@ Public Class SpdaTests
         Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
 
         ' Ng = 0,04 x 40^1,25 = 4,02 -> 4; Ae = 200 + 200 + 100 + 78,5 -> 579; Nd = 4 x 579 x 10^-6;
-        ' Nc = Nd x 1 x 0,8 x 1 x 0,5 x 1, between 10^-5 and 10^-3: decided by agreement.
-        Assert.Equal({"4 km²/ano", "579 m²", "0,002316 raios por ano", "0,0009264 raios por ano"}, Shown.Take(4).ToArray())
+        ' Nc = Nd x 1 x 0,8 x 1 x 0,4 x 1, between 10^-5 and 10^-3: decided by agreement.
+        Assert.Equal({"4 km²/ano", "579 m²", "0,002316 raios por ano", "0,00074112 raios por ano"}, Shown.Take(4).ToArray())
         Assert.Contains("acordo entre projetista", Shown(4))
     End Sub
 
     ''' <summary>
-    ''' 022: a building plan (type 5) at level III with a 5 m air terminal: the protective angle of
-    ''' the level (45°) gives a 5 m radius, which the dialog hands back to the drawing (return 15).
+    ''' 022: a building plan (type 5) of a house, so level III, with a 5 m air terminal: the protective
+    ''' angle of the level (45°) gives a 5 m radius, which the dialog hands back to the drawing (return 15).
     ''' </summary>
     <Fact>
     Public Sub TorroTix_DoModal_HandsTheFranklinRadiusToTheDrawing()
         Plan()
-        Exec("APOWER", "Update APARGERAL Set CODNIVEL = '3'")
-        Reset("APOWER", "APARCAPT", "APARDISTC", "APARDESCNAT", "APARSECSPDA")
-        Exec("APOWER", "Insert Into APARNIVEL (COD_NIVEL, TIPO, NIVEL) Values ('3', 'Estrutura comum', 'III')")
-        Exec("APOWER", "Insert Into APARCAPT (NIVEL, HMIN, HMAX, ANGULO, OBS, LARG, R) Values ('III', 0, 20, 45, '', 10, 45)")
-        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA) Values ('III', 45)")
-        Exec("APOWER", "Insert Into APARDESCNAT (NIVEL, ESPACO) Values ('III', '20')")
-        Exec("APOWER", "Insert Into APARSECSPDA (COD_MAT, DESC_MAT) Values ('1', 'Cobre')")
         File.WriteAllText(Path.Combine(AppFolder(), "P1", "D1.cfg"), "")
 
         Dim Dialog As New Driver
         Dialog.On("frmParaRaio", AfterLoad(Sub(f)
                                                Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = -1
                                                Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = 0
-                                               Driver.Ctl(Of ComboBox)(f, "cboNivel").Text = "III"
                                                Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "5"
                                                Driver.Ctl(Of TextBox)(f, "txtAlt_Eletro").Text = "5"
                                                Driver.Click(f, "CommandButton6")
@@ -82,10 +69,6 @@ Public Class SpdaTests
     <Fact>
     Public Sub Panv_DoModal_FindsTheLevelOfTheRadius()
         Plan()
-        Reset("APOWER", "APARDISTC")
-        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA, VALOR, PERC) Values ('II', 30, 5, 95)")
-        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA, VALOR, PERC) Values ('III', 45, 10, 90)")
-        Exec("APOWER", "Insert Into APARDISTC (NIVEL, DISTANCIA, VALOR, PERC) Values ('IV', 60, 16, 80)")
         Dim Shown As String() = Nothing
         Dim Dialog As New Driver
         Dialog.On("frmCalculo", AfterLoad(Sub(f)

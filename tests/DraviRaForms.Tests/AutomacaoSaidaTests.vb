@@ -101,10 +101,8 @@ Public Class AutomacaoSaidaTests
     Public Sub SelImp_PrintsOnlyTheMethodsChosen()
         OpenProject(94, "P1", "D1")
         FreshSpda()
-        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTCALC", "APARNIVEL", "APARCAPT", "APWRSPDA_ZONA")
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTCALC", "APWRSPDA_ZONA")
         Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT, NUM_COMPR, NUM_LARG, NUM_ALT, ID_DENDES, ID_FATORLOCAL, ID_SPDA) Values (?, ?, ?, ?, ?, ?, ?, ?, ?)", 94, 5, "Galpão", 40, 10, 6, 4, 1, 1)
-        Exec("APOWER", "Insert Into APARNIVEL (NIVEL) Values ('II')")
-        Exec("APOWER", "Insert Into APARCAPT (NIVEL, HMIN, HMAX, ANGULO, OBS) Values ('II', 0, 20, 45, '')")
         ' The location factors as the session holds them once the structures register has been opened.
         GetType(DraviRa.CDialogApwrSpda).Assembly.GetType("DraviRa.ModSpda").GetField("Dt_ApwrSpda_A1").SetValue(Nothing, Query("APOWER", "Select * From APWRSPDA_A1"))
         Dim Summary As String = ""
@@ -134,7 +132,7 @@ Public Class AutomacaoSaidaTests
         Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Memorial())
 
         Assert.Contains("CÁLCULO PELO MÉTODO FRANKLIN", Summary)
-        Assert.Contains("Ângulo de proteção: 45°", Summary)
+        Assert.Contains("Ângulo de proteção: 35°", Summary)
         Assert.DoesNotContain("ELETROGEOMÉTRICO", Summary)
     End Sub
 

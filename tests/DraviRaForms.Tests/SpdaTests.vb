@@ -9,8 +9,7 @@ Public Class SpdaTests
     Public Sub Planos_SavesTheStructureEnteredInTheForm()
         OpenProject(42, "P1", "D1")
         FreshSpda()
-        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTADJ", "APWRSPDA_B2")
-        Exec("APOWER", "Insert Into APWRSPDA_B2 (ID_B2, DES_B2, NUM_PB, DES_CLASSE) Values (1, 'Estrutura protegida por SPDA', 0.1, 'II')")
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTADJ")
 
         Dim Dialog As New Driver
         Dialog.On("frmPlanos",
@@ -20,7 +19,8 @@ Public Class SpdaTests
                       Driver.Ctl(Of TextBox)(f, "txt_NUM_LARG").Text = "12"
                       Driver.Ctl(Of TextBox)(f, "txt_NUM_ALT").Text = "9"
                       Driver.Ctl(Of TextBox)(f, "txt_ID_DENDES").Text = "4"
-                      Driver.Ctl(Of TextBox)(f, "txt_NUM_CD").Text = "1"
+                      Driver.Ctl(Of ComboBox)(f, "cbo_FatorLocal").SelectedValue = 3
+                      Driver.Ctl(Of ComboBox)(f, "cbo_SPDA").SelectedValue = 4
                   End Sub,
                   Sub(f) Driver.Click(f, "btnSave"),
                   Sub(f) f.Close())
@@ -40,11 +40,8 @@ Public Class SpdaTests
     Public Sub ParaRaio_FromTheMemorial_SizesByFranklinAndSavesTheCalculation()
         OpenProject(41, "P1", "D1")
         FreshSpda()
-        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTCALC", "APARNIVEL", "APARCAPT", "APWRSPDA_ZONA")
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTCALC", "APWRSPDA_ZONA")
         Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT, NUM_COMPR, NUM_LARG, NUM_ALT) Values (?, ?, ?, ?, ?, ?)", 41, 5, "Galpão", 40, 10, 6)
-        Exec("APOWER", "Insert Into APARNIVEL (NIVEL) Values ('I')")
-        Exec("APOWER", "Insert Into APARNIVEL (NIVEL) Values ('II')")
-        Exec("APOWER", "Insert Into APARCAPT (NIVEL, HMIN, HMAX, ANGULO, OBS) Values ('II', 0, 20, 45, '')")
 
         Dim Dialog As New Driver
         Dialog.On("frmMemorial", Sub(f) Driver.Click(f, "btnSpda"), Sub(f) f.Close())
@@ -63,9 +60,10 @@ Public Class SpdaTests
         Assert.Equal(1, Calc.Rows.Count)
         Assert.Equal(5, CInt(Calc.Rows(0)("ID_ESTRUT")))
         Assert.Equal(41, CInt(Calc.Rows(0)("ID")))
-        Assert.Equal(11.0, CDbl(Calc.Rows(0)("CAP1")))
-        Assert.Equal("45", Calc.Rows(0)("ANGULO").ToString)
-        ' 11 m terminal on a 6 m roof at 45°: 5 m of protective radius.
+        ' Level II up to 20 m protects at 35° (NBR 5419 table 1): 5 m above the 6 m roof cover 3.5 m, so
+        ' the form raises the 11 m terminal by 0.5 m steps to 12.5 m (6.5 x tan 35° = 4.55, 5 m rounded).
+        Assert.Equal("35", Calc.Rows(0)("ANGULO").ToString)
+        Assert.Equal(12.5, CDbl(Calc.Rows(0)("CAP1")))
         Assert.Equal(5.0, CDbl(Calc.Rows(0)("RCAP1")))
         Assert.Equal(7, CInt(Calc.Rows(0)("INDEX_PLANO")))
     End Sub
