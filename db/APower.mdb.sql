@@ -1866,3 +1866,172 @@ INSERT INTO APWRDEFAULT (CODDEFAULT, CODELE_SECURITY, DESLAYER_SECURITY, DESOBJE
     (1, '', '', 'INSERT'),
     (2, '', '', 'INSERT'),
     (3, '', '', 'CIRCLE');
+
+-- Circuit sizing (010 frmDimensIni/frmDimens/frmDimension, ModDimensionamento; frmCfgIni): ABNT NBR 5410:2004,
+-- table 33 (installation methods whose reference method A1-D has capacities below), tables 36 and 37
+-- (current-carrying capacities, A, copper, PVC 70 °C and EPR/XLPE 90 °C, 2 or 3 loaded conductors,
+-- 1,5-300 mm²), table 41 (soil thermal resistivity, K.m/W) and table 47 (minimum sections of fixed
+-- copper wiring); the circuit systems, the two copper cables whose properties the sizing reads and the
+-- standard low voltages.
+INSERT INTO AELEMAN (CODMAN, MANDES, MANCAT, MANREF) VALUES
+    ('1', '1 - Condutores isolados ou cabos unipolares em eletroduto de seção circular embutido em parede termicamente isolante (A1)', '1', 'A1'),
+    ('2', '2 - Cabo multipolar em eletroduto de seção circular embutido em parede termicamente isolante (A2)', '2', 'A2'),
+    ('3', '3 - Condutores isolados ou cabos unipolares em eletroduto aparente de seção circular sobre parede (B1)', '3', 'B1'),
+    ('4', '4 - Cabo multipolar em eletroduto aparente de seção circular sobre parede (B2)', '4', 'B2'),
+    ('5', '5 - Condutores isolados ou cabos unipolares em eletroduto aparente de seção não circular sobre parede (B1)', '5', 'B1'),
+    ('6', '6 - Cabo multipolar em eletroduto aparente de seção não circular sobre parede (B2)', '6', 'B2'),
+    ('7', '7 - Condutores isolados ou cabos unipolares em eletroduto de seção circular embutido em alvenaria (B1)', '7', 'B1'),
+    ('8', '8 - Cabo multipolar em eletroduto de seção circular embutido em alvenaria (B2)', '8', 'B2'),
+    ('11', '11 - Cabos unipolares ou cabo multipolar sobre parede ou espaçado desta menos de 0,3 vez o diâmetro do cabo (C)', '11', 'C'),
+    ('11A', '11A - Cabos unipolares ou cabo multipolar fixado diretamente no teto (C)', '11A', 'C'),
+    ('11B', '11B - Cabos unipolares ou cabo multipolar afastado do teto mais de 0,3 vez o diâmetro do cabo (C)', '11B', 'C'),
+    ('12', '12 - Cabos unipolares ou cabo multipolar em bandeja não perfurada, perfilado ou prateleira (C)', '12', 'C'),
+    ('51', '51 - Cabo multipolar embutido diretamente em parede termicamente isolante (A1)', '51', 'A1'),
+    ('52', '52 - Cabos unipolares ou cabo multipolar embutido(s) diretamente em alvenaria sem proteção mecânica adicional (C)', '52', 'C'),
+    ('53', '53 - Cabos unipolares ou cabo multipolar embutido(s) diretamente em alvenaria com proteção mecânica adicional (C)', '53', 'C'),
+    ('61', '61 - Cabo multipolar em eletroduto ou em canaleta não ventilada enterrado(a) (D)', '61', 'D'),
+    ('61A', '61A - Cabos unipolares em eletroduto ou em canaleta não ventilada enterrado(a) (D)', '61A', 'D'),
+    ('62', '62 - Cabos unipolares ou cabo multipolar diretamente enterrado(s), sem proteção mecânica adicional (D)', '62', 'D'),
+    ('63', '63 - Cabos unipolares ou cabo multipolar diretamente enterrado(s), com proteção mecânica adicional (D)', '63', 'D'),
+    ('71', '71 - Condutores isolados ou cabos unipolares em moldura (A1)', '71', 'A1'),
+    ('72', '72 - Condutores isolados ou cabos unipolares em canaleta provida de separações sobre parede (B1)', '72', 'B1'),
+    ('72A', '72A - Cabo multipolar em canaleta provida de separações sobre parede (B2)', '72A', 'B2'),
+    ('73', '73 - Condutores isolados em eletroduto, cabos unipolares ou cabo multipolar embutido(s) em caixilho de porta (A1)', '73', 'A1'),
+    ('74', '74 - Condutores isolados em eletroduto, cabos unipolares ou cabo multipolar embutido(s) em caixilho de janela (A1)', '74', 'A1');
+INSERT INTO AELECAP (CAPMAT, CAPISO, CAPMAN, CAPNCOND, CAPSEC, CAPCOR) VALUES
+    ('Cu', 'PVC', 'A1', '2', 1.5, 14.5), ('Cu', 'PVC', 'A1', '2', 2.5, 19.5), ('Cu', 'PVC', 'A1', '2', 4, 26), ('Cu', 'PVC', 'A1', '2', 6, 34), ('Cu', 'PVC', 'A1', '2', 10, 46), ('Cu', 'PVC', 'A1', '2', 16, 61), ('Cu', 'PVC', 'A1', '2', 25, 80), ('Cu', 'PVC', 'A1', '2', 35, 99),
+    ('Cu', 'PVC', 'A1', '2', 50, 119), ('Cu', 'PVC', 'A1', '2', 70, 151), ('Cu', 'PVC', 'A1', '2', 95, 182), ('Cu', 'PVC', 'A1', '2', 120, 210), ('Cu', 'PVC', 'A1', '2', 150, 240), ('Cu', 'PVC', 'A1', '2', 185, 273), ('Cu', 'PVC', 'A1', '2', 240, 321), ('Cu', 'PVC', 'A1', '2', 300, 367),
+    ('Cu', 'PVC', 'A1', '3', 1.5, 13.5), ('Cu', 'PVC', 'A1', '3', 2.5, 18), ('Cu', 'PVC', 'A1', '3', 4, 24), ('Cu', 'PVC', 'A1', '3', 6, 31), ('Cu', 'PVC', 'A1', '3', 10, 42), ('Cu', 'PVC', 'A1', '3', 16, 56), ('Cu', 'PVC', 'A1', '3', 25, 73), ('Cu', 'PVC', 'A1', '3', 35, 89),
+    ('Cu', 'PVC', 'A1', '3', 50, 108), ('Cu', 'PVC', 'A1', '3', 70, 136), ('Cu', 'PVC', 'A1', '3', 95, 164), ('Cu', 'PVC', 'A1', '3', 120, 188), ('Cu', 'PVC', 'A1', '3', 150, 216), ('Cu', 'PVC', 'A1', '3', 185, 245), ('Cu', 'PVC', 'A1', '3', 240, 286), ('Cu', 'PVC', 'A1', '3', 300, 328),
+    ('Cu', 'PVC', 'A2', '2', 1.5, 14), ('Cu', 'PVC', 'A2', '2', 2.5, 18.5), ('Cu', 'PVC', 'A2', '2', 4, 25), ('Cu', 'PVC', 'A2', '2', 6, 32), ('Cu', 'PVC', 'A2', '2', 10, 43), ('Cu', 'PVC', 'A2', '2', 16, 57), ('Cu', 'PVC', 'A2', '2', 25, 75), ('Cu', 'PVC', 'A2', '2', 35, 92),
+    ('Cu', 'PVC', 'A2', '2', 50, 110), ('Cu', 'PVC', 'A2', '2', 70, 139), ('Cu', 'PVC', 'A2', '2', 95, 167), ('Cu', 'PVC', 'A2', '2', 120, 192), ('Cu', 'PVC', 'A2', '2', 150, 219), ('Cu', 'PVC', 'A2', '2', 185, 248), ('Cu', 'PVC', 'A2', '2', 240, 291), ('Cu', 'PVC', 'A2', '2', 300, 334),
+    ('Cu', 'PVC', 'A2', '3', 1.5, 13), ('Cu', 'PVC', 'A2', '3', 2.5, 17.5), ('Cu', 'PVC', 'A2', '3', 4, 23), ('Cu', 'PVC', 'A2', '3', 6, 29), ('Cu', 'PVC', 'A2', '3', 10, 39), ('Cu', 'PVC', 'A2', '3', 16, 52), ('Cu', 'PVC', 'A2', '3', 25, 68), ('Cu', 'PVC', 'A2', '3', 35, 83),
+    ('Cu', 'PVC', 'A2', '3', 50, 99), ('Cu', 'PVC', 'A2', '3', 70, 125), ('Cu', 'PVC', 'A2', '3', 95, 150), ('Cu', 'PVC', 'A2', '3', 120, 172), ('Cu', 'PVC', 'A2', '3', 150, 196), ('Cu', 'PVC', 'A2', '3', 185, 223), ('Cu', 'PVC', 'A2', '3', 240, 261), ('Cu', 'PVC', 'A2', '3', 300, 298),
+    ('Cu', 'PVC', 'B1', '2', 1.5, 17.5), ('Cu', 'PVC', 'B1', '2', 2.5, 24), ('Cu', 'PVC', 'B1', '2', 4, 32), ('Cu', 'PVC', 'B1', '2', 6, 41), ('Cu', 'PVC', 'B1', '2', 10, 57), ('Cu', 'PVC', 'B1', '2', 16, 76), ('Cu', 'PVC', 'B1', '2', 25, 101), ('Cu', 'PVC', 'B1', '2', 35, 125),
+    ('Cu', 'PVC', 'B1', '2', 50, 151), ('Cu', 'PVC', 'B1', '2', 70, 192), ('Cu', 'PVC', 'B1', '2', 95, 232), ('Cu', 'PVC', 'B1', '2', 120, 269), ('Cu', 'PVC', 'B1', '2', 150, 309), ('Cu', 'PVC', 'B1', '2', 185, 353), ('Cu', 'PVC', 'B1', '2', 240, 415), ('Cu', 'PVC', 'B1', '2', 300, 477),
+    ('Cu', 'PVC', 'B1', '3', 1.5, 15.5), ('Cu', 'PVC', 'B1', '3', 2.5, 21), ('Cu', 'PVC', 'B1', '3', 4, 28), ('Cu', 'PVC', 'B1', '3', 6, 36), ('Cu', 'PVC', 'B1', '3', 10, 50), ('Cu', 'PVC', 'B1', '3', 16, 68), ('Cu', 'PVC', 'B1', '3', 25, 89), ('Cu', 'PVC', 'B1', '3', 35, 110),
+    ('Cu', 'PVC', 'B1', '3', 50, 134), ('Cu', 'PVC', 'B1', '3', 70, 171), ('Cu', 'PVC', 'B1', '3', 95, 207), ('Cu', 'PVC', 'B1', '3', 120, 239), ('Cu', 'PVC', 'B1', '3', 150, 275), ('Cu', 'PVC', 'B1', '3', 185, 314), ('Cu', 'PVC', 'B1', '3', 240, 370), ('Cu', 'PVC', 'B1', '3', 300, 426),
+    ('Cu', 'PVC', 'B2', '2', 1.5, 16.5), ('Cu', 'PVC', 'B2', '2', 2.5, 23), ('Cu', 'PVC', 'B2', '2', 4, 30), ('Cu', 'PVC', 'B2', '2', 6, 38), ('Cu', 'PVC', 'B2', '2', 10, 52), ('Cu', 'PVC', 'B2', '2', 16, 69), ('Cu', 'PVC', 'B2', '2', 25, 90), ('Cu', 'PVC', 'B2', '2', 35, 111),
+    ('Cu', 'PVC', 'B2', '2', 50, 133), ('Cu', 'PVC', 'B2', '2', 70, 168), ('Cu', 'PVC', 'B2', '2', 95, 201), ('Cu', 'PVC', 'B2', '2', 120, 232), ('Cu', 'PVC', 'B2', '2', 150, 258), ('Cu', 'PVC', 'B2', '2', 185, 294), ('Cu', 'PVC', 'B2', '2', 240, 344), ('Cu', 'PVC', 'B2', '2', 300, 394),
+    ('Cu', 'PVC', 'B2', '3', 1.5, 15), ('Cu', 'PVC', 'B2', '3', 2.5, 20), ('Cu', 'PVC', 'B2', '3', 4, 27), ('Cu', 'PVC', 'B2', '3', 6, 34), ('Cu', 'PVC', 'B2', '3', 10, 46), ('Cu', 'PVC', 'B2', '3', 16, 62), ('Cu', 'PVC', 'B2', '3', 25, 80), ('Cu', 'PVC', 'B2', '3', 35, 99),
+    ('Cu', 'PVC', 'B2', '3', 50, 118), ('Cu', 'PVC', 'B2', '3', 70, 149), ('Cu', 'PVC', 'B2', '3', 95, 179), ('Cu', 'PVC', 'B2', '3', 120, 206), ('Cu', 'PVC', 'B2', '3', 150, 225), ('Cu', 'PVC', 'B2', '3', 185, 255), ('Cu', 'PVC', 'B2', '3', 240, 297), ('Cu', 'PVC', 'B2', '3', 300, 339),
+    ('Cu', 'PVC', 'C', '2', 1.5, 19.5), ('Cu', 'PVC', 'C', '2', 2.5, 27), ('Cu', 'PVC', 'C', '2', 4, 36), ('Cu', 'PVC', 'C', '2', 6, 46), ('Cu', 'PVC', 'C', '2', 10, 63), ('Cu', 'PVC', 'C', '2', 16, 85), ('Cu', 'PVC', 'C', '2', 25, 112), ('Cu', 'PVC', 'C', '2', 35, 138),
+    ('Cu', 'PVC', 'C', '2', 50, 168), ('Cu', 'PVC', 'C', '2', 70, 213), ('Cu', 'PVC', 'C', '2', 95, 258), ('Cu', 'PVC', 'C', '2', 120, 299), ('Cu', 'PVC', 'C', '2', 150, 344), ('Cu', 'PVC', 'C', '2', 185, 392), ('Cu', 'PVC', 'C', '2', 240, 461), ('Cu', 'PVC', 'C', '2', 300, 530),
+    ('Cu', 'PVC', 'C', '3', 1.5, 17.5), ('Cu', 'PVC', 'C', '3', 2.5, 24), ('Cu', 'PVC', 'C', '3', 4, 32), ('Cu', 'PVC', 'C', '3', 6, 41), ('Cu', 'PVC', 'C', '3', 10, 57), ('Cu', 'PVC', 'C', '3', 16, 76), ('Cu', 'PVC', 'C', '3', 25, 96), ('Cu', 'PVC', 'C', '3', 35, 119),
+    ('Cu', 'PVC', 'C', '3', 50, 144), ('Cu', 'PVC', 'C', '3', 70, 184), ('Cu', 'PVC', 'C', '3', 95, 223), ('Cu', 'PVC', 'C', '3', 120, 259), ('Cu', 'PVC', 'C', '3', 150, 299), ('Cu', 'PVC', 'C', '3', 185, 341), ('Cu', 'PVC', 'C', '3', 240, 403), ('Cu', 'PVC', 'C', '3', 300, 464),
+    ('Cu', 'PVC', 'D', '2', 1.5, 22), ('Cu', 'PVC', 'D', '2', 2.5, 29), ('Cu', 'PVC', 'D', '2', 4, 38), ('Cu', 'PVC', 'D', '2', 6, 47), ('Cu', 'PVC', 'D', '2', 10, 63), ('Cu', 'PVC', 'D', '2', 16, 81), ('Cu', 'PVC', 'D', '2', 25, 104), ('Cu', 'PVC', 'D', '2', 35, 125),
+    ('Cu', 'PVC', 'D', '2', 50, 148), ('Cu', 'PVC', 'D', '2', 70, 183), ('Cu', 'PVC', 'D', '2', 95, 216), ('Cu', 'PVC', 'D', '2', 120, 246), ('Cu', 'PVC', 'D', '2', 150, 278), ('Cu', 'PVC', 'D', '2', 185, 312), ('Cu', 'PVC', 'D', '2', 240, 361), ('Cu', 'PVC', 'D', '2', 300, 408),
+    ('Cu', 'PVC', 'D', '3', 1.5, 18), ('Cu', 'PVC', 'D', '3', 2.5, 24), ('Cu', 'PVC', 'D', '3', 4, 31), ('Cu', 'PVC', 'D', '3', 6, 39), ('Cu', 'PVC', 'D', '3', 10, 52), ('Cu', 'PVC', 'D', '3', 16, 67), ('Cu', 'PVC', 'D', '3', 25, 86), ('Cu', 'PVC', 'D', '3', 35, 103),
+    ('Cu', 'PVC', 'D', '3', 50, 122), ('Cu', 'PVC', 'D', '3', 70, 151), ('Cu', 'PVC', 'D', '3', 95, 179), ('Cu', 'PVC', 'D', '3', 120, 203), ('Cu', 'PVC', 'D', '3', 150, 230), ('Cu', 'PVC', 'D', '3', 185, 258), ('Cu', 'PVC', 'D', '3', 240, 297), ('Cu', 'PVC', 'D', '3', 300, 336),
+    ('Cu', 'EPR', 'A1', '2', 1.5, 19), ('Cu', 'EPR', 'A1', '2', 2.5, 26), ('Cu', 'EPR', 'A1', '2', 4, 35), ('Cu', 'EPR', 'A1', '2', 6, 45), ('Cu', 'EPR', 'A1', '2', 10, 61), ('Cu', 'EPR', 'A1', '2', 16, 81), ('Cu', 'EPR', 'A1', '2', 25, 106), ('Cu', 'EPR', 'A1', '2', 35, 131),
+    ('Cu', 'EPR', 'A1', '2', 50, 158), ('Cu', 'EPR', 'A1', '2', 70, 200), ('Cu', 'EPR', 'A1', '2', 95, 241), ('Cu', 'EPR', 'A1', '2', 120, 278), ('Cu', 'EPR', 'A1', '2', 150, 318), ('Cu', 'EPR', 'A1', '2', 185, 362), ('Cu', 'EPR', 'A1', '2', 240, 424), ('Cu', 'EPR', 'A1', '2', 300, 486),
+    ('Cu', 'EPR', 'A1', '3', 1.5, 17), ('Cu', 'EPR', 'A1', '3', 2.5, 23), ('Cu', 'EPR', 'A1', '3', 4, 31), ('Cu', 'EPR', 'A1', '3', 6, 40), ('Cu', 'EPR', 'A1', '3', 10, 54), ('Cu', 'EPR', 'A1', '3', 16, 73), ('Cu', 'EPR', 'A1', '3', 25, 95), ('Cu', 'EPR', 'A1', '3', 35, 117),
+    ('Cu', 'EPR', 'A1', '3', 50, 141), ('Cu', 'EPR', 'A1', '3', 70, 179), ('Cu', 'EPR', 'A1', '3', 95, 216), ('Cu', 'EPR', 'A1', '3', 120, 249), ('Cu', 'EPR', 'A1', '3', 150, 285), ('Cu', 'EPR', 'A1', '3', 185, 324), ('Cu', 'EPR', 'A1', '3', 240, 380), ('Cu', 'EPR', 'A1', '3', 300, 435),
+    ('Cu', 'EPR', 'A2', '2', 1.5, 18.5), ('Cu', 'EPR', 'A2', '2', 2.5, 25), ('Cu', 'EPR', 'A2', '2', 4, 33), ('Cu', 'EPR', 'A2', '2', 6, 42), ('Cu', 'EPR', 'A2', '2', 10, 57), ('Cu', 'EPR', 'A2', '2', 16, 76), ('Cu', 'EPR', 'A2', '2', 25, 99), ('Cu', 'EPR', 'A2', '2', 35, 121),
+    ('Cu', 'EPR', 'A2', '2', 50, 145), ('Cu', 'EPR', 'A2', '2', 70, 183), ('Cu', 'EPR', 'A2', '2', 95, 220), ('Cu', 'EPR', 'A2', '2', 120, 253), ('Cu', 'EPR', 'A2', '2', 150, 290), ('Cu', 'EPR', 'A2', '2', 185, 329), ('Cu', 'EPR', 'A2', '2', 240, 386), ('Cu', 'EPR', 'A2', '2', 300, 442),
+    ('Cu', 'EPR', 'A2', '3', 1.5, 16.5), ('Cu', 'EPR', 'A2', '3', 2.5, 22), ('Cu', 'EPR', 'A2', '3', 4, 30), ('Cu', 'EPR', 'A2', '3', 6, 38), ('Cu', 'EPR', 'A2', '3', 10, 51), ('Cu', 'EPR', 'A2', '3', 16, 68), ('Cu', 'EPR', 'A2', '3', 25, 89), ('Cu', 'EPR', 'A2', '3', 35, 109),
+    ('Cu', 'EPR', 'A2', '3', 50, 130), ('Cu', 'EPR', 'A2', '3', 70, 164), ('Cu', 'EPR', 'A2', '3', 95, 197), ('Cu', 'EPR', 'A2', '3', 120, 227), ('Cu', 'EPR', 'A2', '3', 150, 259), ('Cu', 'EPR', 'A2', '3', 185, 295), ('Cu', 'EPR', 'A2', '3', 240, 346), ('Cu', 'EPR', 'A2', '3', 300, 396),
+    ('Cu', 'EPR', 'B1', '2', 1.5, 23), ('Cu', 'EPR', 'B1', '2', 2.5, 31), ('Cu', 'EPR', 'B1', '2', 4, 42), ('Cu', 'EPR', 'B1', '2', 6, 54), ('Cu', 'EPR', 'B1', '2', 10, 75), ('Cu', 'EPR', 'B1', '2', 16, 100), ('Cu', 'EPR', 'B1', '2', 25, 133), ('Cu', 'EPR', 'B1', '2', 35, 164),
+    ('Cu', 'EPR', 'B1', '2', 50, 198), ('Cu', 'EPR', 'B1', '2', 70, 253), ('Cu', 'EPR', 'B1', '2', 95, 306), ('Cu', 'EPR', 'B1', '2', 120, 354), ('Cu', 'EPR', 'B1', '2', 150, 407), ('Cu', 'EPR', 'B1', '2', 185, 464), ('Cu', 'EPR', 'B1', '2', 240, 546), ('Cu', 'EPR', 'B1', '2', 300, 628),
+    ('Cu', 'EPR', 'B1', '3', 1.5, 20), ('Cu', 'EPR', 'B1', '3', 2.5, 28), ('Cu', 'EPR', 'B1', '3', 4, 37), ('Cu', 'EPR', 'B1', '3', 6, 48), ('Cu', 'EPR', 'B1', '3', 10, 66), ('Cu', 'EPR', 'B1', '3', 16, 88), ('Cu', 'EPR', 'B1', '3', 25, 117), ('Cu', 'EPR', 'B1', '3', 35, 144),
+    ('Cu', 'EPR', 'B1', '3', 50, 175), ('Cu', 'EPR', 'B1', '3', 70, 222), ('Cu', 'EPR', 'B1', '3', 95, 269), ('Cu', 'EPR', 'B1', '3', 120, 312), ('Cu', 'EPR', 'B1', '3', 150, 358), ('Cu', 'EPR', 'B1', '3', 185, 408), ('Cu', 'EPR', 'B1', '3', 240, 481), ('Cu', 'EPR', 'B1', '3', 300, 553),
+    ('Cu', 'EPR', 'B2', '2', 1.5, 22), ('Cu', 'EPR', 'B2', '2', 2.5, 30), ('Cu', 'EPR', 'B2', '2', 4, 40), ('Cu', 'EPR', 'B2', '2', 6, 51), ('Cu', 'EPR', 'B2', '2', 10, 69), ('Cu', 'EPR', 'B2', '2', 16, 91), ('Cu', 'EPR', 'B2', '2', 25, 119), ('Cu', 'EPR', 'B2', '2', 35, 146),
+    ('Cu', 'EPR', 'B2', '2', 50, 175), ('Cu', 'EPR', 'B2', '2', 70, 221), ('Cu', 'EPR', 'B2', '2', 95, 265), ('Cu', 'EPR', 'B2', '2', 120, 305), ('Cu', 'EPR', 'B2', '2', 150, 334), ('Cu', 'EPR', 'B2', '2', 185, 384), ('Cu', 'EPR', 'B2', '2', 240, 459), ('Cu', 'EPR', 'B2', '2', 300, 532),
+    ('Cu', 'EPR', 'B2', '3', 1.5, 19.5), ('Cu', 'EPR', 'B2', '3', 2.5, 26), ('Cu', 'EPR', 'B2', '3', 4, 35), ('Cu', 'EPR', 'B2', '3', 6, 44), ('Cu', 'EPR', 'B2', '3', 10, 60), ('Cu', 'EPR', 'B2', '3', 16, 80), ('Cu', 'EPR', 'B2', '3', 25, 105), ('Cu', 'EPR', 'B2', '3', 35, 128),
+    ('Cu', 'EPR', 'B2', '3', 50, 154), ('Cu', 'EPR', 'B2', '3', 70, 194), ('Cu', 'EPR', 'B2', '3', 95, 233), ('Cu', 'EPR', 'B2', '3', 120, 268), ('Cu', 'EPR', 'B2', '3', 150, 300), ('Cu', 'EPR', 'B2', '3', 185, 340), ('Cu', 'EPR', 'B2', '3', 240, 398), ('Cu', 'EPR', 'B2', '3', 300, 455),
+    ('Cu', 'EPR', 'C', '2', 1.5, 24), ('Cu', 'EPR', 'C', '2', 2.5, 33), ('Cu', 'EPR', 'C', '2', 4, 45), ('Cu', 'EPR', 'C', '2', 6, 58), ('Cu', 'EPR', 'C', '2', 10, 80), ('Cu', 'EPR', 'C', '2', 16, 107), ('Cu', 'EPR', 'C', '2', 25, 138), ('Cu', 'EPR', 'C', '2', 35, 171),
+    ('Cu', 'EPR', 'C', '2', 50, 209), ('Cu', 'EPR', 'C', '2', 70, 269), ('Cu', 'EPR', 'C', '2', 95, 328), ('Cu', 'EPR', 'C', '2', 120, 382), ('Cu', 'EPR', 'C', '2', 150, 441), ('Cu', 'EPR', 'C', '2', 185, 506), ('Cu', 'EPR', 'C', '2', 240, 599), ('Cu', 'EPR', 'C', '2', 300, 693),
+    ('Cu', 'EPR', 'C', '3', 1.5, 22), ('Cu', 'EPR', 'C', '3', 2.5, 30), ('Cu', 'EPR', 'C', '3', 4, 40), ('Cu', 'EPR', 'C', '3', 6, 52), ('Cu', 'EPR', 'C', '3', 10, 71), ('Cu', 'EPR', 'C', '3', 16, 96), ('Cu', 'EPR', 'C', '3', 25, 119), ('Cu', 'EPR', 'C', '3', 35, 147),
+    ('Cu', 'EPR', 'C', '3', 50, 179), ('Cu', 'EPR', 'C', '3', 70, 229), ('Cu', 'EPR', 'C', '3', 95, 278), ('Cu', 'EPR', 'C', '3', 120, 322), ('Cu', 'EPR', 'C', '3', 150, 371), ('Cu', 'EPR', 'C', '3', 185, 424), ('Cu', 'EPR', 'C', '3', 240, 500), ('Cu', 'EPR', 'C', '3', 300, 576),
+    ('Cu', 'EPR', 'D', '2', 1.5, 26), ('Cu', 'EPR', 'D', '2', 2.5, 34), ('Cu', 'EPR', 'D', '2', 4, 44), ('Cu', 'EPR', 'D', '2', 6, 56), ('Cu', 'EPR', 'D', '2', 10, 73), ('Cu', 'EPR', 'D', '2', 16, 95), ('Cu', 'EPR', 'D', '2', 25, 121), ('Cu', 'EPR', 'D', '2', 35, 146),
+    ('Cu', 'EPR', 'D', '2', 50, 173), ('Cu', 'EPR', 'D', '2', 70, 213), ('Cu', 'EPR', 'D', '2', 95, 252), ('Cu', 'EPR', 'D', '2', 120, 287), ('Cu', 'EPR', 'D', '2', 150, 324), ('Cu', 'EPR', 'D', '2', 185, 363), ('Cu', 'EPR', 'D', '2', 240, 419), ('Cu', 'EPR', 'D', '2', 300, 474),
+    ('Cu', 'EPR', 'D', '3', 1.5, 22), ('Cu', 'EPR', 'D', '3', 2.5, 29), ('Cu', 'EPR', 'D', '3', 4, 37), ('Cu', 'EPR', 'D', '3', 6, 46), ('Cu', 'EPR', 'D', '3', 10, 61), ('Cu', 'EPR', 'D', '3', 16, 79), ('Cu', 'EPR', 'D', '3', 25, 101), ('Cu', 'EPR', 'D', '3', 35, 122),
+    ('Cu', 'EPR', 'D', '3', 50, 144), ('Cu', 'EPR', 'D', '3', 70, 178), ('Cu', 'EPR', 'D', '3', 95, 211), ('Cu', 'EPR', 'D', '3', 120, 240), ('Cu', 'EPR', 'D', '3', 150, 271), ('Cu', 'EPR', 'D', '3', 185, 304), ('Cu', 'EPR', 'D', '3', 240, 351), ('Cu', 'EPR', 'D', '3', 300, 396);
+-- AELEFRES: table 41, read by ModDimensionamento.CalculaFuncResistTerm for buried lines.
+CREATE TABLE AELEFRES (
+    FRESVAL DOUBLE,
+    FRESFAT DOUBLE
+);
+INSERT INTO AELEFRES (FRESVAL, FRESFAT) VALUES
+    (1, 1.18),
+    (1.5, 1.1),
+    (2, 1.05),
+    (2.5, 1),
+    (3, 0.96);
+INSERT INTO AELESMIN (SMINCOD, SMINDESC, SMINVAL) VALUES
+    ('1', 'Circuitos de iluminação', 1.5),
+    ('2', 'Circuitos de força', 2.5),
+    ('3', 'Circuitos de sinalização e circuitos de controle', 0.5);
+-- Circuit systems: phases (ESQTIPO), neutral and protective conductors, phase and neutral conductors
+-- (ESQNCOND), star supply (ESQSET E), third harmonics asked where phases share a neutral (ESQHAR 1).
+INSERT INTO AELEESQ (CODESQ, ESQDES, ESQTIPO, ESQSET, ESQNCOND, ESQNEU, ESQTER, ESQHAR) VALUES
+    ('FN', 'F+N', '1', 'E', 2, 1, 0, 0),
+    ('FNT', 'F+N+T', '1', 'E', 2, 1, 1, 0),
+    ('FF', '2F', '2', 'E', 2, 0, 0, 0),
+    ('FFT', '2F+T', '2', 'E', 2, 0, 1, 0),
+    ('FFN', '2F+N', '2', 'E', 3, 1, 0, 1),
+    ('FFNT', '2F+N+T', '2', 'E', 3, 1, 1, 1),
+    ('FFF', '3F', '3', 'E', 3, 0, 0, 0),
+    ('FFFT', '3F+T', '3', 'E', 3, 0, 1, 0),
+    ('FFFN', '3F+N', '3', 'E', 4, 1, 0, 1),
+    ('FFFNT', '3F+N+T', '3', 'E', 4, 1, 1, 1);
+-- The conductors the sizing lists (class 0600) with their insulation (PROP0) and material (PROP1).
+INSERT INTO AELEBASE (ID, CODELE, CODCLAS, ELEMENU, ELELEG, ELENOME, ERASED) VALUES
+    (0, '060001', '0600', 'CONDUTOR PVC', 'Condutor de cobre isolado em PVC 450/750 V', 'Condutor de cobre isolado em PVC 450/750 V', 0),
+    (0, '060002', '0600', 'CABO EPR', 'Cabo de cobre isolado em EPR 0,6/1 kV', 'Cabo de cobre isolado em EPR 0,6/1 kV', 0);
+INSERT INTO AELEPVAL (ID, CODELE, PROP0, PROP1) VALUES
+    (0, '060001', 'PVC', 'Cu'),
+    (0, '060002', 'EPR', 'Cu');
+INSERT INTO TPADRAO (TENS) VALUES (127), (220), (380);
+
+-- Telephone cables of buildings (029, 031, 032): the forms name no standard. Up to 6 points they lay
+-- FI wires and size a cable from 7 points on (032 frmCalculo), which with the smallest 10-pair cable is
+-- a 70 % pair occupation: each range ends at 70 % of its cable's pairs (CI-50 cables up to 200 pairs,
+-- CTP-APL-50 above, up to the 1 380 points of 032's largest building); residential (0) and commercial
+-- (1) buildings alike.
+INSERT INTO ATELDCABOINT (TIPOEDIFICIO, PTOINI, PTOFIM, ALT1) VALUES
+    ('0', 1, 6, 'FIOS FI'),
+    ('0', 7, 7, '10'),
+    ('0', 8, 14, '20'),
+    ('0', 15, 21, '30'),
+    ('0', 22, 35, '50'),
+    ('0', 36, 52, '75'),
+    ('0', 53, 70, '100'),
+    ('0', 71, 140, '200'),
+    ('0', 141, 210, '300'),
+    ('0', 211, 280, '400'),
+    ('0', 281, 420, '600'),
+    ('0', 421, 630, '900'),
+    ('0', 631, 840, '1200'),
+    ('0', 841, 1260, '1800'),
+    ('0', 1261, 1680, '2400'),
+    ('1', 1, 6, 'FIOS FI'),
+    ('1', 7, 7, '10'),
+    ('1', 8, 14, '20'),
+    ('1', 15, 21, '30'),
+    ('1', 22, 35, '50'),
+    ('1', 36, 52, '75'),
+    ('1', 53, 70, '100'),
+    ('1', 71, 140, '200'),
+    ('1', 141, 210, '300'),
+    ('1', 211, 280, '400'),
+    ('1', 281, 420, '600'),
+    ('1', 421, 630, '900'),
+    ('1', 631, 840, '1200'),
+    ('1', 841, 1260, '1800'),
+    ('1', 1261, 1680, '2400');
+INSERT INTO ATELDTIPOCABO (NROPARES, DESC_CABO) VALUES
+    (10, 'Cabo CI-50 10 pares'),
+    (20, 'Cabo CI-50 20 pares'),
+    (30, 'Cabo CI-50 30 pares'),
+    (50, 'Cabo CI-50 50 pares'),
+    (75, 'Cabo CI-50 75 pares'),
+    (100, 'Cabo CI-50 100 pares'),
+    (200, 'Cabo CI-50 200 pares'),
+    (300, 'Cabo CTP-APL-50 300 pares'),
+    (400, 'Cabo CTP-APL-50 400 pares'),
+    (600, 'Cabo CTP-APL-50 600 pares'),
+    (900, 'Cabo CTP-APL-50 900 pares'),
+    (1200, 'Cabo CTP-APL-50 1200 pares'),
+    (1800, 'Cabo CTP-APL-50 1800 pares'),
+    (2400, 'Cabo CTP-APL-50 2400 pares');

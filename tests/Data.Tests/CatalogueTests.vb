@@ -22,7 +22,8 @@ Public Class CatalogueTests
     <Fact>
     Public Sub AeleBase_GivesNextCodeAndFindsElementsByCodeClassAndGroup()
         SeedGroupsAndClasses()
-        Reset("APOWER", "TOBJ", "AELEBASE")
+        Reset("APOWER", "TOBJ")
+        Exec("APOWER", "Delete From AELEBASE Where CODELE In ('000042', '000050')")
         Exec("APOWER", "Insert Into TOBJ (CODELE) Values (?)", "000042")
         SeedElement("1", "000042", "0001", "Luminária")
         SeedElement("2", "000050", "0002", "Cabo")
@@ -59,7 +60,8 @@ Public Class CatalogueTests
     <Fact>
     Public Sub Composition_LinksElementToCompositionsAndSavesInputQuantities()
         SeedGroupsAndClasses()
-        Reset("APOWER", "AELEBASE", "AELEPCONCON", "AELECOMP", "AELECONJ", "AELEINSU")
+        Exec("APOWER", "Delete From AELEBASE Where CODELE = '000050'")
+        Reset("APOWER", "AELEPCONCON", "AELECOMP", "AELECONJ", "AELEINSU")
         SeedElement("2", "000050", "0002", "Cabo")
         Exec("APOWER", "Insert Into AELEPCONCON (ID, CODELE, CODCOMP) Values (?, ?, ?)", 1, "000050", "000007")
         Exec("APOWER", "Insert Into AELECOMP (CODCOMP, COMPDES) Values (?, ?)", "000007", "Cabo 2,5 mm²")
@@ -113,13 +115,14 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub AeleCir_ReadsTheCircuitAndItsSizingMemorial()
-        Reset("APOWER", "AELECIR", "AELEESQ", "AELEBASE")
+        Reset("APOWER", "AELECIR")
+        Exec("APOWER", "Delete From AELEBASE Where CODELE In ('000060', '000061')")
         SeedElement("1", "000060", "0002", "Eletroduto 25")
         SeedElement("2", "000061", "0002", "Cabo 4 mm²")
-        Exec("APOWER", "Insert Into AELEESQ (CODESQ, ESQDES) Values (?, ?)", "1", "F+N+T")
+        ' The circuit system F+N+T as shipped.
         For Each Cod As String In {"1", "2"}
             Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRCOND, CIRINTER, CIRESQ, CIRPOTW) Values (?, ?, ?, ?, ?, ?, ?, ?)",
-                 5, "QD1", Cod, "Circuito " & Cod, "000060", "000061", "1", 1200)
+                 5, "QD1", Cod, "Circuito " & Cod, "000060", "000061", "FNT", 1200)
         Next
 
         Dim Cir As New AELECIRBLL

@@ -10,7 +10,8 @@ Public Class FatorUtilizacaoTests
     <Fact>
     Public Sub DoModal_SavesEditedFactorAndExportsDataFile()
         OpenProject(7, "P1", "D1")
-        Reset("APOWER", "AeleUtil", "AeleBase", "AeleClas", "AELELUX", "TFluxoLuminoso", "TIntensidadeLuminosa")
+        Exec("APOWER", "Delete From AeleBase Where CodEle In ('000001', '000002')")
+        Reset("APOWER", "AeleUtil", "AeleClas", "AELELUX", "TFluxoLuminoso", "TIntensidadeLuminosa")
         Exec("APOWER", "Insert Into AeleClas (CODCLAS, CLASDES, CODGRP) Values ('0100', 'Luminárias', 33)")
         Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('000001', '0100', 'Luminária A')")
         Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('000002', '0100', 'Luminária B')")

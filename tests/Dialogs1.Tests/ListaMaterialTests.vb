@@ -10,7 +10,8 @@ Public Class ListaMaterialTests
     <Fact>
     Public Sub DoModalOther_ComputesTheListAndWritesTheDrawingTable()
         OpenProject(7, "P1", "D1")
-        Reset("APOWER", "AELECLAS", "AELEBASE", "AELEPCONSYM", "AELECOMP", "AELECONJ", "AELEINSU", "AELEUNIT",
+        Exec("APOWER", "Delete From AELEBASE Where CODELE = '000010'")
+        Reset("APOWER", "AELECLAS", "AELEPCONSYM", "AELECOMP", "AELECONJ", "AELEINSU", "AELEUNIT",
               "APWRLMAT", "AELELMTSC", "AELELMTS", "AELEMINS")
         Exec("APOWER", "Insert Into AELECLAS (CODCLAS, CLASDES, CLASPCON, CLASCOMP) Values ('0001', 'Tomadas', 'SYM', 'O')")
         Exec("APOWER", "Insert Into AELEBASE (CODELE, CODCLAS, ELELEG) Values ('000010', '0001', 'Tomada')")

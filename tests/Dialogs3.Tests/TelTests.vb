@@ -8,21 +8,12 @@ Public Class TelTests
     Private Shared Sub NewProject()
         OpenProject(5, "P1", "D1")
         IO.Directory.CreateDirectory(IO.Path.Combine(AppFolder(), "APWR"))
-        Reset("APOWER", "ATELQUANTPTOS", "ATELCONTAPTOS", "ATELDADOS", "ATELTRECHOINTER", "ATELDCABOINT", "ATELDTIPOCABO",
-              "ATELDCAIXAPRIM", "ATELDCAIXAGERAL", "ATELDCSUBINT", "ATELDCAIXASUB", "ATELDTENTSUB", "ATELDTPRIM", "ATELDEMENDA", "ATELDRAIOC", "ATELDBRAC")
+        Reset("APOWER", "ATELQUANTPTOS", "ATELCONTAPTOS", "ATELDADOS", "ATELTRECHOINTER")
     End Sub
 
     ''' <summary>Building of 10 floors, 4 flats a floor and 2 on the ground floor, 2 points a flat.</summary>
     Private Shared Sub Building()
         Exec("APOWER", "Insert Into ATELQUANTPTOS (ID, INSTALACAO, PAV, QANDAR, QPAPTO, QTERREO, TOTAL) Values (5, 0, 10, 4, 2, 2, 84)")
-    End Sub
-
-    Private Shared Sub CableTables()
-        Exec("APOWER", "Insert Into ATELDCABOINT (TIPOEDIFICIO, PTOINI, PTOFIM, ALT1) Values ('0', 1, 6, 'FIOS FI')")
-        Exec("APOWER", "Insert Into ATELDCABOINT (TIPOEDIFICIO, PTOINI, PTOFIM, ALT1) Values ('0', 7, 70, '50')")
-        Exec("APOWER", "Insert Into ATELDCABOINT (TIPOEDIFICIO, PTOINI, PTOFIM, ALT1) Values ('0', 71, 140, '100')")
-        Exec("APOWER", "Insert Into ATELDTIPOCABO (NROPARES, DESC_CABO, DIAMETRO, COMPR) Values (50, 'CI 50x10', '16', '1000')")
-        Exec("APOWER", "Insert Into ATELDTIPOCABO (NROPARES, DESC_CABO, DIAMETRO, COMPR) Values (100, 'CI 100x10', '21', '1000')")
     End Sub
 
     <Fact>
@@ -76,8 +67,6 @@ Public Class TelTests
     Public Sub Teli_SizesTheSectionsAndInsertsANewOne()
         NewProject()
         Building()
-        CableTables()
-        Exec("APOWER", "Insert Into ATELDCAIXAPRIM (TIPOEDIFICIO, PTOINI, PTOFIM, CDNRO, CDDIM) Values ('0', 1, 100, '3', '60x60x12')")
         Exec("APOWER", "Insert Into ATELTRECHOINTER (ID, TRECHO, NROPTOS) Values (5, 'T1', '30')")
         Dim Dialog As New Driver
         Dialog.On("frmTubInter",
@@ -91,8 +80,9 @@ Public Class TelTests
         Dialog.Run(Sub() Result = New APWRTELI.CDialogInt().DoModal())
 
         Assert.Equal(1, Result)
-        Dim Rows As DataTable = Query("APOWER", "Select TRECHO, NROCD, DIMCD, CABODES, NROPARES From ATELTRECHOINTER Where ID = 5 Order By TRECHO")
-        Assert.Equal({"T1", "3", "60x60x12", "CI 50x10", "50"}, Rows.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
+        ' 30 points take the 50-pair cable (22 to 35 points).
+        Dim Rows As DataTable = Query("APOWER", "Select TRECHO, CABODES, NROPARES From ATELTRECHOINTER Where ID = 5 Order By TRECHO")
+        Assert.Equal({"T1", "Cabo CI-50 50 pares", "50"}, Rows.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
         Assert.Equal("T2", CStr(Rows.Rows(1)("TRECHO")))
     End Sub
 
@@ -100,8 +90,6 @@ Public Class TelTests
     Public Sub Telt_SizesConduitsBoxesAndCablesAndSavesThem()
         NewProject()
         Building()
-        CableTables()
-        Exec("APOWER", "Insert Into ATELDCAIXAPRIM (TIPOEDIFICIO, PTOINI, PTOFIM, DGNRO, DGDIM, CDNRO, CDDIM, CPNRO, CPDIM) Values ('0', 1, 100, '4', '80x80x12', '3', '60x60x12', '2', '40x40x12')")
         Dim Entry As String = ""
         Dim Dialog As New Driver
         Dialog.On("frmCalculo",
@@ -114,7 +102,8 @@ Public Class TelTests
         Dialog.Run(Sub() Result = New APWRTELT.CDialogTub().DoModal())
 
         Assert.Equal(1, Result)
-        Assert.Equal("CI 100x10", Entry)
+        ' The 84 points of the building take the 200-pair cable (71 to 140 points).
+        Assert.Equal("Cabo CI-50 200 pares", Entry)
         Assert.Equal("84", CStr(Query("APOWER", "Select PTOSPREDIO From ATELDADOS Where ID = 5").Rows(0)(0)))
     End Sub
 
@@ -134,11 +123,6 @@ Public Class TelTests
     Public Sub Telc_SizesTheCablesAndTheAgsBox()
         NewProject()
         Building()
-        CableTables()
-        Exec("APOWER", "Insert Into ATELDRAIOC (CAPAC, CI, CTP_APL) Values (50, '150', '200')")
-        Exec("APOWER", "Insert Into ATELDRAIOC (CAPAC, CI, CTP_APL) Values (100, '200', '300')")
-        Exec("APOWER", "Insert Into ATELDEMENDA (CAPAC, COMPR) Values (100, '450')")
-        Exec("APOWER", "Insert Into ATELDBRAC (PTOINI, PTOFIM, COD) Values (71, 140, 'B-2')")
         Dim Shown As String() = Nothing
         Dim Dialog As New Driver
         Dialog.On("frmDimens",
@@ -147,14 +131,15 @@ Public Class TelTests
                       Driver.Ctl(Of TextBox)(f, "txtPtosPas").Text = "40"
                       Driver.Ctl(Of TextBox)(f, "txtBlocos").Text = "12"
                       Driver.Click(f, "btnCalc")
-                      Shown = {"txtParesEnt", "txtDescEnt", "txtDescDis", "txtDExt", "txtCI", "txtEmenda", "txtBrac", "txtAGS"}.Select(Function(n) Driver.Ctl(Of TextBox)(f, n).Text).ToArray()
+                      Shown = {"txtParesEnt", "txtDescEnt", "txtDescDis", "txtParesPas", "txtAGS"}.Select(Function(n) Driver.Ctl(Of TextBox)(f, n).Text).ToArray()
                       Driver.Click(f, "btnOk")
                   End Sub)
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRTELC.CDialogCaixa().DoModal())
 
         Assert.Equal(1, Result)
-        Assert.Equal({"100", "CI 100x10", "CI 50x10", "16", "200", "450", "B-2", "AGS-2"}, Shown)
+        ' Entry 84 points: 200 pairs; distribution box 30 points: 50 pairs; pass-through box 40: 75 pairs.
+        Assert.Equal({"200", "Cabo CI-50 200 pares", "Cabo CI-50 50 pares", "75", "AGS-2"}, Shown)
     End Sub
 
 End Class

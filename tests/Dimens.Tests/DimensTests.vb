@@ -46,20 +46,15 @@ Public Class DimensTests
         Return Dr
     End Function
 
-    ''' <summary>The project 913 of the test below, with its catalogue rows.</summary>
+    ''' <summary>
+    ''' The project 913 of the test below: its breaker (as frmDR saves it) and its circuits on the shipped
+    ''' PVC copper conductor (060001), system F+N+T and installation method 7 (reference B1).
+    ''' </summary>
     Private Shared Sub Semeia()
-        For Each Tabela As String In {"AeleCir Where Id = 913", "AeleSoma Where Id = 913", "AELEESQ Where CODESQ = 'T13'", "AELEMAN Where CODMAN = '913'",
-                                      "AELEBASE Where CODELE Like '913%'", "AELEPVAL Where CODELE Like '913%'", "AELECAP Where CAPMAN = 'T1'", "AeleDp Where DpCod = '913101'"}
+        For Each Tabela As String In {"AeleCir Where Id = 913", "AeleSoma Where Id = 913", "AELEBASE Where CODELE = '913101'", "AeleDp Where DpCod = '913101'"}
             Exec("Delete From " & Tabela)
         Next
-        Exec("Insert Into AELEESQ (CODESQ, ESQDES, ESQTIPO, ESQSET, ESQNCOND, ESQNEU, ESQTER, ESQFAT, ESQHAR) Values ('T13', 'F+N+T', '1', 'Estrela', 3, 1, 1, 1, 0)")
-        Exec("Insert Into AELEMAN (CODMAN, MANDES, MANMAT, MANCAB, MANCAT, MANREF) Values ('913', 'Teste', 'AB', 'C', '1', 'T1')")
-        Exec("Insert Into AELEBASE (CODELE, CODCLAS, ELELEG) Values ('913001', '0600', 'Cabo PVC'), ('913101', '1000', 'Disjuntor')")
-        Exec("Insert Into AELEPVAL (CODELE, PROP0, PROP1) Values ('913001', 'PVC', 'Cu'), ('913101', 'DISJUNTOR', '')")
-        Dim Cap() As Double = {1.5, 17.5, 2.5, 24, 4, 32, 6, 41}
-        For i As Integer = 0 To Cap.Length - 1 Step 2
-            Exec("Insert Into AELECAP Values ('Cu', 'PVC', 'T1', '2', ?, ?)", Cap(i), Cap(i + 1))
-        Next
+        Exec("Insert Into AELEBASE (CODELE, CODCLAS, ELELEG) Values ('913101', '1000', 'Disjuntor')")
         For Each Nominal As Double In {16, 20, 25}
             Exec("Insert Into AeleDp (DpCod, DpTen, DpIn, DpIrup, DpIt5s, DpAlfa, DpDr) Values ('913101', 127, ?, 3, 0, 0, 0)", Nominal)
         Next
@@ -67,7 +62,7 @@ Public Class DimensTests
         For Each C As Object() In {New Object() {"QD1", "SOMA", 0, 0}, New Object() {"QD1", "1", 2540, 20}, New Object() {"QD1", "2", 1270, 0},
                                   New Object() {"QD1", "3", 1000, 0}, New Object() {"QD2", "SOMA", 0, 0}, New Object() {"QD2", "1", 900, 0}}
             Exec("Insert Into AeleCir (ID, CIRQDC, CIRCOD, CIRPOTW, CIRPOTVA, CIRTEN, CIRLEN, CIRCOND, CIRESQ, CIRESQTIPO, CIRINTER, CIRMANCOD) " &
-                 "Values (913, ?, ?, ?, ?, 127, ?, ?, 'T13', '1', '913101', '913')", C(0), C(1), C(2), C(2), C(3), If(C(1) = "SOMA", "", "913001"))
+                 "Values (913, ?, ?, ?, ?, 127, ?, ?, 'FNT', '1', '913101', '7')", C(0), C(1), C(2), C(2), C(3), If(C(1) = "SOMA", "", "060001"))
         Next
     End Sub
 
@@ -80,7 +75,7 @@ Public Class DimensTests
 
     ''' <summary>
     ''' QD1: circuits 1 (2540 VA, 20 m), 2 (1270 VA) and 3 (1000 VA), phase-neutral 127 V, PVC copper,
-    ''' method T1; QD2 (one 900 VA circuit) is grouped into QD1.
+    ''' method B1 (NBR 5410 table 36, 2 loaded conductors); QD2 (one 900 VA circuit) is grouped into QD1.
     ''' Circuit 1: Ip = 2540/127 = 20 A, F1 = F2 = F3 = 1, so 2.5 mm² (24 A) by capacity; its drop
     ''' 2·(1/56)·20·20/2.5/127 = 4.50% exceeds 4%, 4 mm² gives 2.81%: 4 mm², "Queda de tensão";
     ''' breaker In = 20 A (first of 16/20/25 not below 20 A); neutral 4, earth 4 (≤ 16: same).

@@ -195,9 +195,7 @@ Public Class DimensFormsTests
         OpenProject(93, "P1", "D1")
         PluginStart()
         Exec("APOWER", "Delete From AeleCir Where Id = 93")
-        Exec("APOWER", "Delete From AeleEsq Where CodEsq = 'T93'")
-        Exec("APOWER", "Insert Into AeleEsq (CodEsq, EsqDes, EsqTipo, EsqSet, EsqNCond, EsqNeu, EsqTer, EsqFat, EsqHar) Values ('T93', '3F+N+T', '3', 'E', 5, 1, 1, 1, 0)")
-        Exec("APOWER", "Insert Into AeleCir (Id, CirQdc, CirCod, CirEsq, CirTen, CirLen) Values (93, 'QD93', '1', 'T93', 380, 10)")
+        Exec("APOWER", "Insert Into AeleCir (Id, CirQdc, CirCod, CirEsq, CirTen, CirLen) Values (93, 'QD93', '1', 'FFFNT', 380, 10)")
 
         ' frmDimens hands the circuit chosen in its grid.
         Dim Cir As DataTable = Query("APOWER", "Select * From AeleCir Where Id = 93")
@@ -231,7 +229,6 @@ Public Class DimensFormsTests
                        Dimension.ShowDialog()
                    End Sub)
         Exec("APOWER", "Delete From AeleCir Where Id = 93")
-        Exec("APOWER", "Delete From AeleEsq Where CodEsq = 'T93'")
 
         Assert.Empty(Dialog.Messages)
         Assert.Equal(35.0, CDbl(Dimens.DrAeleCir("CIRLEN")))

@@ -10,8 +10,6 @@ Public Class CfgIniTests
         Dim Pasta As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
         Dim Guardados As Dictionary(Of String, String) = Guardar(Pasta, "dratevio.cfg", "projeto.cfg")
         Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "990", "0 Concessionária de teste", "N")
-        Banco.Exec("Insert Into TPADRAO (TENS) Values (?)", 990.0)
-        Banco.Exec("Insert Into AELEESQ (CODESQ, ESQDES) Values (?, ?)", "990", "0 Sistema de teste")
         Try
             ' No current project: the dialog writes the projeto.cfg of the program folder.
             WritePrivateProfileString("AppData", "AENGEPROJ", "", Pasta & "Dratevio.cfg")
@@ -20,9 +18,9 @@ Public Class CfgIniTests
             Using d As New Dialogs(Function(f)
                                        If f.GetType() IsNot CfgIni Then Return True
                                        CType(f.Controls.Find("cbdConcesUtil", True)(0), ComboBox).SelectedValue = "990"
-                                       CType(f.Controls.Find("cbSistema", True)(0), ComboBox).SelectedValue = "990"
+                                       CType(f.Controls.Find("cbSistema", True)(0), ComboBox).SelectedValue = "FNT"
                                        With CType(f.Controls.Find("cbTensao", True)(0), ComboBox)
-                                           .SelectedIndex = .FindStringExact("990")
+                                           .SelectedIndex = .FindStringExact("220")
                                        End With
                                        CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick()
                                        Return False
@@ -31,15 +29,14 @@ Public Class CfgIniTests
                 CType(Activator.CreateInstance(CfgIni), Form).ShowDialog()
             End Using
             Assert.Equal("990", Ler("CONCESSIONARIA", Pasta & "projeto.cfg"))
-            Assert.Equal("990", Ler("TENSAO", Pasta & "projeto.cfg"))
-            Assert.Equal("990", Ler("SISTEMA", Pasta & "projeto.cfg"))
+            ' A standard voltage and the system F+N+T, as shipped.
+            Assert.Equal("220", Ler("TENSAO", Pasta & "projeto.cfg"))
+            Assert.Equal("FNT", Ler("SISTEMA", Pasta & "projeto.cfg"))
         Finally
             For Each Arquivo In Guardados
                 If Arquivo.Value Is Nothing Then IO.File.Delete(Arquivo.Key) Else IO.File.WriteAllText(Arquivo.Key, Arquivo.Value)
             Next
             Banco.Exec("Delete From AeleCebr Where CodCons = ?", "990")
-            Banco.Exec("Delete From TPADRAO Where TENS = ?", 990.0)
-            Banco.Exec("Delete From AELEESQ Where CODESQ = ?", "990")
         End Try
     End Sub
 
