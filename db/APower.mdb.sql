@@ -1361,7 +1361,7 @@ CREATE TABLE APARDESCNAT (
 
 CREATE TABLE APARDESCOCUP (
     COD_TIPO TEXT COLLATE NOCASE,
-    COD_DESC INT, -- a number: 023 filters it as "COD_DESC = 0" & code
+    COD_DESC TEXT COLLATE NOCASE,
     DESCRICAO TEXT COLLATE NOCASE,
     FATOR DOUBLE
 );
@@ -1375,7 +1375,7 @@ CREATE TABLE APARDISTC (
 
 CREATE TABLE APARNIVEL (
     NIVEL TEXT COLLATE NOCASE,
-    COD_NIVEL INT, -- a number: 022/023 filter it as "COD_NIVEL = 0" & code
+    COD_NIVEL TEXT COLLATE NOCASE,
     TIPO TEXT COLLATE NOCASE
 );
 
@@ -1785,18 +1785,19 @@ INSERT INTO APWRSPDA_C12 (ID_C12, DES_C12, NUM_C12, DES_TIPOESTRUT, DES_TIPO) VA
 -- ABNT NBR 5419:2005, table 1 (protective angle by height, rolling sphere radius, mesh width),
 -- table 2 (mean spacing of down conductors), table 3 (minimum sections, mm²), annex B tables B.1-B.5
 -- (weighting factors A-E) and B.6 (protection level by kind of structure); the sphere radius,
--- minimum peak current (kA) and efficiency (%) of each level (APARDISTC).
+-- minimum peak current (kA) and efficiency (%) of each level (APARDISTC). The codes have two digits:
+-- the forms look them up both as text and as numbers ("COD_NIVEL = 0" & code).
 INSERT INTO APARNIVEL (COD_NIVEL, TIPO, NIVEL) VALUES
-    (1, 'Residências', 'III'),
-    (2, 'Fazendas, estabelecimentos agropecuários', 'III ou IV'),
-    (3, 'Teatros, escolas, lojas de departamentos, áreas esportivas e igrejas', 'II'),
-    (4, 'Bancos, companhias de seguro, companhias comerciais e outros', 'II'),
-    (5, 'Hospitais, casas de repouso e prisões', 'II'),
-    (6, 'Indústrias', 'III'),
-    (7, 'Museus, locais arqueológicos', 'II'),
-    (8, 'Estações de telecomunicações, usinas elétricas, indústrias (risco confinado)', 'I'),
-    (9, 'Refinarias, postos de combustível, fábricas de fogos, fábricas de munição', 'I'),
-    (10, 'Indústrias químicas, usinas nucleares, laboratórios bioquímicos', 'I');
+    ('11', 'Residências', 'III'),
+    ('12', 'Fazendas, estabelecimentos agropecuários', 'III ou IV'),
+    ('13', 'Teatros, escolas, lojas de departamentos, áreas esportivas e igrejas', 'II'),
+    ('14', 'Bancos, companhias de seguro, companhias comerciais e outros', 'II'),
+    ('15', 'Hospitais, casas de repouso e prisões', 'II'),
+    ('16', 'Indústrias', 'III'),
+    ('17', 'Museus, locais arqueológicos', 'II'),
+    ('18', 'Estações de telecomunicações, usinas elétricas, indústrias (risco confinado)', 'I'),
+    ('19', 'Refinarias, postos de combustível, fábricas de fogos, fábricas de munição', 'I'),
+    ('20', 'Indústrias químicas, usinas nucleares, laboratórios bioquímicos', 'I');
 INSERT INTO APARCAPT (NIVEL, HMIN, HMAX, ANGULO, OBS, LARG, R) VALUES
     ('I', 0, 20, 25, '', 5, 20),
     ('I', 20, 30, 0, 'Aplicam-se somente os métodos eletrogeométrico, malha ou da gaiola de Faraday', 5, 20),
@@ -1833,31 +1834,31 @@ INSERT INTO APARSECSPDA (COD_MAT, DESC_MAT, CAPTOR, DESCINF, DESCSUP, ELETRO) VA
     ('2', 'Alumínio', '70', '25', '70', NULL),
     ('3', 'Aço galvanizado a quente ou embutido em concreto', '50', '50', '50', '80');
 INSERT INTO APARDESCOCUP (COD_TIPO, COD_DESC, DESCRICAO, FATOR) VALUES
-    ('1', 1, 'Casas e outras estruturas de porte equivalente', 0.3),
-    ('1', 2, 'Casas e outras estruturas de porte equivalente com antena externa', 0.7),
-    ('1', 3, 'Fábricas, oficinas e laboratórios', 1),
-    ('1', 4, 'Edifícios de escritórios, hotéis e apartamentos e outros edifícios residenciais', 1.2),
-    ('1', 5, 'Locais de afluência de público (igrejas, pavilhões, teatros, museus, exposições, lojas de departamento, correios, estações, aeroportos, estádios)', 1.3),
-    ('1', 6, 'Escolas, hospitais, creches e outras instituições, estruturas de múltiplas atividades', 1.7),
-    ('2', 7, 'Estrutura de aço revestida, com cobertura não metálica', 0.2),
-    ('2', 8, 'Estrutura de concreto armado, com cobertura não metálica', 0.4),
-    ('2', 9, 'Estrutura de aço revestida, ou de concreto armado, com cobertura metálica', 0.8),
-    ('2', 10, 'Estrutura de alvenaria ou concreto simples, com qualquer cobertura, exceto metálica ou de palha', 1),
-    ('2', 11, 'Estrutura de madeira, ou revestida de madeira, com qualquer cobertura, exceto metálica ou de palha', 1.4),
-    ('2', 12, 'Estrutura de madeira, alvenaria ou concreto simples, com cobertura metálica', 1.7),
-    ('2', 13, 'Qualquer estrutura com teto de palha', 2),
-    ('3', 14, 'Residências comuns, edifícios de escritórios, fábricas e oficinas sem objetos de valor ou particularmente suscetíveis a danos', 0.3),
-    ('3', 15, 'Estruturas industriais e agrícolas contendo objetos particularmente suscetíveis a danos', 0.8),
-    ('3', 16, 'Subestações de energia elétrica, usinas de gás, centrais telefônicas, estações de rádio', 1),
-    ('3', 17, 'Indústrias estratégicas, monumentos antigos e prédios históricos, museus, galerias de arte e outras estruturas com objetos de valor especial', 1.3),
-    ('3', 18, 'Escolas, hospitais, creches e outras instituições, locais de afluência de público', 1.7),
-    ('4', 19, 'Estrutura localizada em uma grande área contendo estruturas ou árvores da mesma altura ou mais altas', 0.4),
-    ('4', 20, 'Estrutura localizada em uma área contendo poucas estruturas ou árvores de altura similar', 1),
-    ('4', 21, 'Estrutura completamente isolada, ou que ultrapassa no mínimo duas vezes a altura de estruturas ou árvores próximas', 2),
-    ('5', 22, 'Planície', 0.3),
-    ('5', 23, 'Elevações moderadas, colinas', 1),
-    ('5', 24, 'Montanhas entre 300 m e 900 m', 1.3),
-    ('5', 25, 'Montanhas acima de 900 m', 1.7);
+    ('1', '11', 'Casas e outras estruturas de porte equivalente', 0.3),
+    ('1', '12', 'Casas e outras estruturas de porte equivalente com antena externa', 0.7),
+    ('1', '13', 'Fábricas, oficinas e laboratórios', 1),
+    ('1', '14', 'Edifícios de escritórios, hotéis e apartamentos e outros edifícios residenciais', 1.2),
+    ('1', '15', 'Locais de afluência de público (igrejas, pavilhões, teatros, museus, exposições, lojas de departamento, correios, estações, aeroportos, estádios)', 1.3),
+    ('1', '16', 'Escolas, hospitais, creches e outras instituições, estruturas de múltiplas atividades', 1.7),
+    ('2', '17', 'Estrutura de aço revestida, com cobertura não metálica', 0.2),
+    ('2', '18', 'Estrutura de concreto armado, com cobertura não metálica', 0.4),
+    ('2', '19', 'Estrutura de aço revestida, ou de concreto armado, com cobertura metálica', 0.8),
+    ('2', '20', 'Estrutura de alvenaria ou concreto simples, com qualquer cobertura, exceto metálica ou de palha', 1),
+    ('2', '21', 'Estrutura de madeira, ou revestida de madeira, com qualquer cobertura, exceto metálica ou de palha', 1.4),
+    ('2', '22', 'Estrutura de madeira, alvenaria ou concreto simples, com cobertura metálica', 1.7),
+    ('2', '23', 'Qualquer estrutura com teto de palha', 2),
+    ('3', '24', 'Residências comuns, edifícios de escritórios, fábricas e oficinas sem objetos de valor ou particularmente suscetíveis a danos', 0.3),
+    ('3', '25', 'Estruturas industriais e agrícolas contendo objetos particularmente suscetíveis a danos', 0.8),
+    ('3', '26', 'Subestações de energia elétrica, usinas de gás, centrais telefônicas, estações de rádio', 1),
+    ('3', '27', 'Indústrias estratégicas, monumentos antigos e prédios históricos, museus, galerias de arte e outras estruturas com objetos de valor especial', 1.3),
+    ('3', '28', 'Escolas, hospitais, creches e outras instituições, locais de afluência de público', 1.7),
+    ('4', '29', 'Estrutura localizada em uma grande área contendo estruturas ou árvores da mesma altura ou mais altas', 0.4),
+    ('4', '30', 'Estrutura localizada em uma área contendo poucas estruturas ou árvores de altura similar', 1),
+    ('4', '31', 'Estrutura completamente isolada, ou que ultrapassa no mínimo duas vezes a altura de estruturas ou árvores próximas', 2),
+    ('5', '32', 'Planície', 0.3),
+    ('5', '33', 'Elevações moderadas, colinas', 1),
+    ('5', '34', 'Montanhas entre 300 m e 900 m', 1.3),
+    ('5', '35', 'Montanhas acima de 900 m', 1.7);
 
 -- Objects each selection of the drawing takes (010 LibraryCad.FilterSelectionSet): 1 the cameras and
 -- 2 the air terminals (block references with the plug-in's XData), 3 the protection areas drawn

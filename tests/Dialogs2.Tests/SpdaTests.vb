@@ -16,7 +16,7 @@ Public Class SpdaTests
     Private Shared Sub Plan()
         OpenProject(3, "P1", "D1")
         Reset("APOWER", "APARGERAL")
-        Exec("APOWER", "Insert Into APARGERAL (ID, NOMEPLANO, COMP, LARG, ALT, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_CONSTR, TIPO_EFE, TIPO_LOC, TIPO_TOP, INDEX_PLANO) Values (3, 'Bloco', 20, 10, 5, 40, '1', '3', '9', '16', '19', '23', 5)")
+        Exec("APOWER", "Insert Into APARGERAL (ID, NOMEPLANO, COMP, LARG, ALT, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_CONSTR, TIPO_EFE, TIPO_LOC, TIPO_TOP, INDEX_PLANO) Values (3, 'Bloco', 20, 10, 5, 40, '11', '13', '19', '26', '29', '33', 5)")
     End Sub
 
     <Fact>
@@ -38,6 +38,35 @@ Public Class SpdaTests
         ' Nc = Nd x 1 x 0,8 x 1 x 0,4 x 1, between 10^-5 and 10^-3: decided by agreement.
         Assert.Equal({"4 km²/ano", "579 m²", "0,002316 raios por ano", "0,00074112 raios por ano"}, Shown.Take(4).ToArray())
         Assert.Contains("acordo entre projetista", Shown(4))
+    End Sub
+
+    ''' <summary>023: a plan typed in its register, its level and factors picked from the shipped lists.</summary>
+    <Fact>
+    Public Sub Pani_RegistersThePlanTypedInTheForm()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "APARGERAL")
+        Dim Pick As Action(Of Form, String, String) = Sub(f, Name, Item)
+                                                          Dim Cbo As ComboBox = Driver.Ctl(Of ComboBox)(f, Name)
+                                                          Cbo.SelectedIndex = Cbo.FindStringExact(Item)
+                                                      End Sub
+        Dim Dialog As New Driver
+        Dialog.On("frmInfo", AfterLoad(Sub(f) Driver.Click(f, "btnEdit")), Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmDadosGeral",
+                  Sub(f)
+                      For Each Field As String() In {({"txtNome", "Ala B"}), ({"txtComp", "30"}), ({"txtLarg", "12"}), ({"txtAlt", "9"})}
+                          Driver.Ctl(Of TextBox)(f, Field(0)).Text = Field(1)
+                      Next
+                      Driver.Ctl(Of ComboBox)(f, "cboIndice").Text = "40"
+                      Pick(f, "cboNivel", "Hospitais, casas de repouso e prisões")
+                      Pick(f, "cboTipo", "Escolas, hospitais, creches e outras instituições, estruturas de múltiplas atividades")
+                      Pick(f, "cboTop", "Planície")
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
+
+        Dim Row As DataRow = Query("APOWER", "Select NOMEPLANO, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_TOP From APARGERAL Where ID = 3").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"Ala B", "40", "15", "16", "32"}, Row.ItemArray.Select(Function(v) CStr(v)).ToArray())
     End Sub
 
     ''' <summary>

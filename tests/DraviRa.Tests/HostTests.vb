@@ -234,6 +234,31 @@ Public Class HostTests
     End Sub
 
     <Fact>
+    Public Sub DeleteObject_CaptorArea_ErasesTheProtectionAreasOfTheAirTerminalsOnly()
+        ' The protection area drawn around an air terminal (a circle with the SPDA XData) and another circle.
+        Dim Area, Outro As Circle
+        Dim Db As Database = Host.ActiveDocument.Database
+        Using Tr As Transaction = Db.TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Db), OpenMode.ForWrite)
+            Area = New Circle(New Point3d(0, 0, 0), Vector3d.ZAxis, 5)
+            Outro = New Circle(New Point3d(20, 0, 0), Vector3d.ZAxis, 5)
+            For Each C As Circle In {Area, Outro}
+                Ms.AppendEntity(C)
+                Tr.AddNewlyCreatedDBObject(C, True)
+            Next
+            Area.XData = New ResultBuffer(New TypedValue(1001, "SPDA"), New TypedValue(1000, "5"))
+            Tr.Commit()
+        End Using
+        Dim Janelas As New List(Of String)
+
+        RunAnsweringWindows(Janelas, DialogResult.Yes, "(DeleteObject_CaptorArea)")
+
+        Assert.Equal({"Excluir áreas"}, Janelas.Select(Function(j) j.Split("|"c)(0)))
+        Assert.True(Area.IsErased)
+        Assert.False(Outro.IsErased)
+    End Sub
+
+    <Fact>
     Public Sub CreateTableSample_InsertsATableListingTheDrawingsBlocks()
         Dim Db As Database = Host.ActiveDocument.Database
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
