@@ -23,7 +23,7 @@ Public Class CatalogueTests
     Public Sub AeleBase_GivesNextCodeAndFindsElementsByCodeClassAndGroup()
         SeedGroupsAndClasses()
         Reset("APOWER", "TOBJ")
-        Exec("APOWER", "Delete From AELEBASE Where CODELE In ('000042', '000050')")
+        Exec("APOWER", "Delete From AELEBASE Where CODCLAS In ('0001', '0002')")
         Exec("APOWER", "Insert Into TOBJ (CODELE) Values (?)", "000042")
         SeedElement("1", "000042", "0001", "Luminária")
         SeedElement("2", "000050", "0002", "Cabo")
