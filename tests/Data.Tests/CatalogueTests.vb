@@ -11,9 +11,9 @@ Public Class CatalogueTests
         Dim Base As New AeleBaseBLL
         Assert.Equal("999999", Base.S_sp_AeleBase_NextCodEle())
         Exec("APOWER", "Delete From TOBJ Where CODELE = ?", "999998")
-        ' The shipped catalogue: conductor 000001, the detail of the SPDA detail group, the indications.
-        Base.CODELE = "000001"
-        Assert.Equal("Cabo de cobre 2,5 mm²", Rows(Base.S_sp_AeleBase_CodEle())(0)("ELELEG"))
+        ' The shipped catalogue: conductor 060001, the detail of the SPDA detail group, the indications.
+        Base.CODELE = "060001"
+        Assert.Equal("Condutor de cobre isolado em PVC 450/750 V", Rows(Base.S_sp_AeleBase_CodEle())(0)("ELELEG"))
         Base.CODGRP = 14
         Dim Grupo As DataTable = Base.S_sp_AeleBase_Grupo()
         Assert.Equal("000014", Rows(Grupo).Single()("CODELE"))
@@ -41,12 +41,12 @@ Public Class CatalogueTests
     <Fact>
     Public Sub Composition_LinksElementToCompositionsAndSavesInputQuantities()
         Reset("APOWER", "AELEPCONCON", "AELECOMP", "AELECONJ", "AELEINSU")
-        Exec("APOWER", "Insert Into AELEPCONCON (ID, CODELE, CODCOMP) Values (?, ?, ?)", 1, "000001", "000007")
+        Exec("APOWER", "Insert Into AELEPCONCON (ID, CODELE, CODCOMP) Values (?, ?, ?)", 1, "060001", "000007")
         Exec("APOWER", "Insert Into AELECOMP (CODCOMP, COMPDES) Values (?, ?)", "000007", "Cabo 2,5 mm²")
         Exec("APOWER", "Insert Into AELEINSU (CODINSU, INSUDES, CODUNIT, INSUPREC) Values (?, ?, ?, ?)", "000011", "Fio de cobre", "m", 1.5)
 
         Dim Comp As New AeleCompBLL
-        Comp.CODELE = "000001"
+        Comp.CODELE = "060001"
         Assert.Equal("Cabo 2,5 mm²", Rows(Comp.S_sp_AeleComp_AeleBase()).Single()("COMPDES"))
         Assert.Equal("000008", Comp.S_sp_AeleComp_NextCodComp())
 
@@ -89,18 +89,17 @@ Public Class CatalogueTests
 
     <Fact>
     Public Sub AeleCir_ReadsTheCircuitAndItsSizingMemorial()
-        Reset("APOWER", "AELECIR", "AELEESQ")
-        Exec("APOWER", "Insert Into AELEESQ (CODESQ, ESQDES) Values (?, ?)", "1", "F+N+T")
+        Reset("APOWER", "AELECIR")
         For Each Cod As String In {"1", "2"}
             Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRCOND, CIRINTER, CIRESQ, CIRPOTW) Values (?, ?, ?, ?, ?, ?, ?, ?)",
-                 5, "QD1", Cod, "Circuito " & Cod, "000001", "000002", "1", 1200)
+                 5, "QD1", Cod, "Circuito " & Cod, "060001", "000002", "FNT", 1200)
         Next
 
         Dim Cir As New AELECIRBLL
         Cir.ID = 5 : Cir.CIRQDC = "QD1" : Cir.CIRCOD = "2"
         Assert.Equal("Circuito 2", Rows(Cir.S_sp_AeleCir_CirCod()).Single()("CIRDESC"))
         Dim Memorial As DataRow = Rows(Cir.S_sp_AeleCir_MemorialDimens()).Single()
-        Assert.Equal("Cabo de cobre 2,5 mm²", Memorial("DESCOND"))
+        Assert.Equal("Condutor de cobre isolado em PVC 450/750 V", Memorial("DESCOND"))
         Assert.Equal("Disjuntor termomagnético", Memorial("CABO"))
         Assert.Equal("F+N+T", Memorial("ESQDES"))
         Cir.CIRQDC = ""

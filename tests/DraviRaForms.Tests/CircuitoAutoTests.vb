@@ -53,7 +53,7 @@ Public Class CircuitoAutoTests
                       Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridRegister")
                       Assert.Equal("C1", Grid.Rows(0).Cells(1).Value)
                       ' The conductors of the shipped catalogue, the first one as the default.
-                      Assert.Equal("000001", Grid.Rows(0).Cells("cboCondutor").Value)
+                      Assert.Equal("060001", Grid.Rows(0).Cells("cboCondutor").Value)
                       Assert.Equal({"Fase-Fase", "Fase-Neutro"}, Driver.Ctl(Of ComboBox)(f, "cboFase").Items.Cast(Of String)())
                       Driver.Ctl(Of ComboBox)(f, "cboTerra").SelectedIndex = 1
                       Driver.Click(f, "btnSave")
@@ -67,7 +67,7 @@ Public Class CircuitoAutoTests
 
         Assert.Empty(Dialog.Messages)
         ' Circuit|phases|section|neutral|section|ground|section|conductor, returned to the drawing script.
-        Assert.Contains("(""C1"" ""2"" ""2.5"" ""0"" ""2.5"" ""1"" ""2.5"" ""000001"")", Saida)
+        Assert.Contains("(""C1"" ""2"" ""2.5"" ""0"" ""2.5"" ""1"" ""2.5"" ""060001"")", Saida)
         Assert.Equal({"Q1|C1|2F|0N|1T|0R|"}, File.ReadAllLines(Arquivo).Where(Function(l) l <> "").ToArray())
     End Sub
 

@@ -99,14 +99,14 @@ Public Class FotoVoltaicoTests
     Public Sub Tub_EditsTheConduitDataThatTheUnifilarListReads()
         PluginStart()
         ' The conduit of the shipped filter list (ListTubCode) and the cable of the shipped cable class.
-        Dim Stored() As String = {"1", "U1", "CB1", "1,5mm²", "", "000010", "10", "", "F3_N1_T1", "000001", "MAT1"}
+        Dim Stored() As String = {"1", "U1", "CB1", "1,5mm²", "", "000010", "10", "", "F3_N1_T1", "060001", "MAT1"}
         Dim Handle As String = DrawConduit(Stored)
 
         Dim Dialog As New Driver
         Dialog.On("frm_FotoV_Tub",
                   Sub(f)
                       Assert.Equal("000010", Driver.Ctl(Of ComboBox)(f, "cboTub").SelectedValue.ToString)
-                      Assert.Equal("000001", Driver.Ctl(Of ComboBox)(f, "cboCabo").SelectedValue.ToString)
+                      Assert.Equal("060001", Driver.Ctl(Of ComboBox)(f, "cboCabo").SelectedValue.ToString)
                       Driver.Ctl(Of TextBox)(f, "txtComprimento").Text = "12"
                       Driver.Ctl(Of TextBox)(f, "txtCondutores").Text = "F2_N1_T1"
                       Driver.Click(f, "btnOk")
@@ -121,8 +121,8 @@ Public Class FotoVoltaicoTests
 
         Dim Lista As String = Host.Run("(Load_FotoVoltaico_ReadTubUnifilar)")
         Assert.Contains("CB1|U1|0|0|000010|||12||", Lista)
-        Assert.Contains("000001|0600|||MAT1|1|FASE|24|1,5mm²|0", Lista)
-        Assert.Contains("000001|0600|||MAT1|1|TERRA|12|1,5mm²|0", Lista)
+        Assert.Contains("060001|0600|||MAT1|1|FASE|24|1,5mm²|0", Lista)
+        Assert.Contains("060001|0600|||MAT1|1|TERRA|12|1,5mm²|0", Lista)
     End Sub
 
     <Fact>

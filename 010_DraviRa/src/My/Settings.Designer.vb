@@ -230,7 +230,7 @@ Namespace My
         End Property
 
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
-         Global.System.Configuration.DefaultSettingValueAttribute("000001")>
+         Global.System.Configuration.DefaultSettingValueAttribute("060001")>
         Public ReadOnly Property CircAuto_DefaultCondutor() As String
             Get
                 Return CType(Me("CircAuto_DefaultCondutor"), String)
