@@ -73,7 +73,6 @@ Public Class SpdaRiscoTests
     Public Sub TipoLinhaTel_KeepsTheDataLineOfEachStructure()
         OpenProject(47, "P1", "D1")
         FreshSpda()
-        FreshSpdaTables()
         Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_LINHAS")
         Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT) Values (?, ?, ?)", 47, 12, "Bloco D")
         Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT) Values (?, ?, ?)", 47, 13, "Bloco E")
