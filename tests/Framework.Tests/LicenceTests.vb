@@ -10,18 +10,14 @@ Public Class LicenceTests
 
     <Fact>
     Public Sub SerialForm_RefusesASerialOfAnotherInstallation()
-        Dim setup As String = "[SNAP_PRE]" & vbCrLf & "DISKCOST=004" & vbCrLf & "[CMILB]" & vbCrLf & "DISKCOST=005" & vbCrLf &
-                              "[VCREDIST2005SP1ATLX64]" & vbCrLf & "VC_PARAM=x{6}" & vbCrLf
-        WithFile("CadSetup.ini", setup,
-            Sub()
-                Using frm As New frmSerial
-                    frm.Show()
-                    Find(Of MaskedTextBox)(frm, "txtNroSerie").Text = "123-457-45678-10"
-                    Dim titles = CloseModals(Sub() Find(Of Button)(frm, "btnSave").PerformClick())
-                    Assert.Equal({"Número de série inválido"}, titles)
-                    Assert.False(frm.IsDisposed)
-                End Using
-            End Sub)
+        ' The installation data shipped with the program (CadSetup.ini).
+        Using frm As New frmSerial
+            frm.Show()
+            Find(Of MaskedTextBox)(frm, "txtNroSerie").Text = "123-457-45678-10"
+            Dim titles = CloseModals(Sub() Find(Of Button)(frm, "btnSave").PerformClick())
+            Assert.Equal({"Número de série inválido"}, titles)
+            Assert.False(frm.IsDisposed)
+        End Using
     End Sub
 
     <Fact>
