@@ -24,11 +24,11 @@ Module ModSystem
 
         ' Entries have no labels, so readers by position depend on this add order.
         Dim canva As New ArrayList
-        Dim Processor As String = My.Computer.Registry.LocalMachine.OpenSubKey("Hardware\Description\System\CentralProcessor\" & "0").
-            GetValue("Identifier").ToString
+        Dim Processor As String = CStr(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Hardware\Description\System\CentralProcessor\" & "0",
+            "Identifier", ""))
 
         ' Only the first processor's identifier is checked; one containing "x86" is labelled
-        ' 32-bit, any other 64-bit.
+        ' 32-bit, any other (or none, where the key is absent) 64-bit.
         If Processor.Contains("x86") Then
             bit = "32-bit"
         Else

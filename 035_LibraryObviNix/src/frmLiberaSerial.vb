@@ -25,9 +25,6 @@ Public Class frmLiberaSerial
             Dim str_HdSerial As String
             Dim ArrSystem As New ArrayList
 
-            ArrSystem = InfoSystemFull()
-            str_HdSerial = GetHDSerialNo("")
-
             lblDate.Text = DateTime.Today.ToLongDateString
 
             lblSite.Text = GALRAVAN_sGetCfg("Configuration", "website", GetAppInstall() & "Iniapp.ini")
@@ -51,6 +48,9 @@ Public Class frmLiberaSerial
 
             Dim str_Nro As String = GALRAVAN_sGetCfg("GENERAL", "US3", GetAppInstall() & str_Cod)
             Me.lblNroSerieCad.Text = str_Nro
+            ' The machine information is read after the serial, so a failed read leaves the serial in place.
+            ArrSystem = InfoSystemFull()
+            str_HdSerial = GetHDSerialNo("")
             txtHd.Text = str_HdSerial.ToString
             Me.txtUser.Text = Environment.UserName.ToString
             ' An ArrayList with fewer than nine entries throws here, reported by the Catch below.

@@ -93,6 +93,8 @@ Public Class LicenceTests
                     WithLicenceService(Sub() titles = CloseModals(Sub() Find(Of Button)(frm, "btnClear").PerformClick()))
                     Assert.Equal({"Restrição"}, titles)
                     Assert.False(frm.IsDisposed)
+                    ' This machine's serial was sent, though the machine information could not be read.
+                    Assert.Equal("123-457-45678-10", Find(Of Label)(frm, "lblNroSerieCad").Text)
                     Assert.EndsWith("recusada pelo serviço de licenças. - Details (@@F01)", Find(Of Label)(frm, "lblReturn").Text)
                 End Using
             End Sub)
