@@ -31,9 +31,14 @@ Public Class frmCad
         End If
         'Invoca no WebService o Cadstramento
         'Trás : Número de Série | CD_KEY
-        CodeTrial_Response = objOnline.WSTrial_Generator(txtName.Text, txtCpfCnpj.Text, txtDDD.Text, txtPhone.Text, txtMail.Text, _
-                                                         txtHd.Text, txtUser.Text, txtMachine.Text, txtManufact.Text, lblQtdTrial.Text, _
-                                                         "", "", "T", txtOS.Text, Application_Version, FrameworK_Version, Framework_TrialDate)
+        Try
+            CodeTrial_Response = objOnline.WSTrial_Generator(txtName.Text, txtCpfCnpj.Text, txtDDD.Text, txtPhone.Text, txtMail.Text, _
+                                                             txtHd.Text, txtUser.Text, txtMachine.Text, txtManufact.Text, lblQtdTrial.Text, _
+                                                             "", "", "T", txtOS.Text, Application_Version, FrameworK_Version, Framework_TrialDate)
+        Catch ex As Exception
+            Me.lblReturn.Text = "Ocorrência de restrição na validação ONLINE - " & ex.Message & ". Caso persista esta mensagem, entre em contato com nosso departamento de suporte técnico..."
+            Exit Sub
+        End Try
 
         ' The service answers either "serial|key" on success or an error text whose first five
         ' characters are a code; the "|" alone decides which branch runs.
@@ -52,6 +57,7 @@ Public Class frmCad
 
             ' The form closes only on success; on an error it stays open with lblReturn so the
             ' user can correct data and retry.
+            Close()
             Dispose(True)
         Else
             'Resposta do WsAengef
@@ -66,6 +72,7 @@ Public Class frmCad
         End Sub
 
     Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
+        Close()
         Dispose(True)
     End Sub
 

@@ -67,6 +67,7 @@ Public Class frmLiberaSerial
 
 
     Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
+        Me.Close()
         Me.Dispose(True)
     End Sub
 
@@ -128,6 +129,7 @@ Public Class frmLiberaSerial
 
                 ' The form closes only when finalizing succeeds; otherwise it stays open.
                 If Finalize_DataOperation(True, lblNroSerieCad.Text) = True Then
+                    Me.Close()
                     Me.Dispose(True)
                 End If
                 Exit Try

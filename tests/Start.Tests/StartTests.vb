@@ -88,6 +88,47 @@ Public Class StartTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The serial form's trial link: with the licence service down the request shows the form's
+    ''' message and the form stays; Cancelar brings back a usable serial form.
+    ''' </summary>
+    <Fact>
+    Public Sub TrialRequest_WithTheServiceDown_ShowsItsMessageAndLeavesTheSerialFormUsable()
+        Dim Retorno As String = "", Usavel As Boolean
+        Dim Config = CType(GetType(Library_ObviNix.frmCad).Assembly.GetType("Library_ObviNix.My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Dim Url As Object = Config("Library_ObviNix_WsTrial_Service")
+        ' A port of this machine where nothing listens.
+        Dim Livre As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Livre.Start()
+        Config("Library_ObviNix_WsTrial_Service") = "http://127.0.0.1:" & CType(Livre.LocalEndpoint, Net.IPEndPoint).Port & "/"
+        Livre.Stop()
+        Try
+            Using d As New Dialogs(Function(f)
+                                       If TypeOf f Is Library_ObviNix.frmSerial Then
+                                           Dim Link As Control = f.Controls.Find("lbltrial", True)(0)
+                                           GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Link, {EventArgs.Empty})
+                                           Usavel = f.Enabled
+                                           f.DialogResult = DialogResult.Cancel
+                                       ElseIf TypeOf f Is Library_ObviNix.frmCad Then
+                                           For Each Campo As String() In {({"txtName", "Fulano"}), ({"txtCpfCnpj", "52998224725"}), ({"txtDDD", "11"}), ({"txtPhone", "55555555"}), ({"txtMail", "a@b.example"})}
+                                               f.Controls.Find(Campo(0), True)(0).Text = Campo(1)
+                                           Next
+                                           CType(f.Controls.Find("btnSave", True)(0), Button).PerformClick()
+                                           Retorno = f.Controls.Find("lblReturn", True)(0).Text
+                                           CType(f.Controls.Find("btnCancelar", True)(0), Button).PerformClick()
+                                           Return False
+                                       End If
+                                       Return True
+                                   End Function)
+                Assert.False(New Library_ObviNix.LibraryValidation().CF_SN())
+            End Using
+        Finally
+            Config("Library_ObviNix_WsTrial_Service") = Url
+        End Try
+        Assert.StartsWith("Ocorrência de restrição na validação ONLINE - ", Retorno)
+        Assert.True(Usavel)
+    End Sub
+
     Private Shared Function LinhaDeComando(p As Process) As String
         Try
             Return IO.File.ReadAllText("/proc/" & p.Id & "/cmdline")
