@@ -4,8 +4,8 @@ Module ModSetConfiguration
         Dim Ok As String
 
         ' Sempre termina em barra, para que o nome do arquivo seja concatenado direto.
-        If Right$(My.Application.Info.DirectoryPath, 1) <> ("\") Then
-            Ok = My.Application.Info.DirectoryPath & "\"
+        If Right$(My.Application.Info.DirectoryPath, 1) <> IO.Path.DirectorySeparatorChar Then
+            Ok = My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar
         Else
             Ok = My.Application.Info.DirectoryPath
         End If

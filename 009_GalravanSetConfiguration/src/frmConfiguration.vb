@@ -145,10 +145,12 @@ Public Class frmConfiguration
             Dim dDir As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(sDiretorio)
             Dim dSecurity As DirectorySecurity = New DirectorySecurity()
 
-            ' // Seleciona que ação o usuário poderá fazer
-            dSecurity.AddAccessRule(New FileSystemAccessRule(sEnd, FileSystemRights.Modify, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
+            ' // Seleciona que ação o usuário poderá fazer (regras de acesso do Windows; fora dele valem as permissões da própria pasta)
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then
+                dSecurity.AddAccessRule(New FileSystemAccessRule(sEnd, FileSystemRights.Modify, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
 
-            dDir.SetAccessControl(dSecurity)
+                dDir.SetAccessControl(dSecurity)
+            End If
             Galravan_SetCfg("Configuration", "UserCurrent", Environment.UserName.ToString, sDiretorio & "IniApp.ini")
 
 

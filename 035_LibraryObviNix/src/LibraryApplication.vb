@@ -39,11 +39,11 @@ Public Class LibraryApplication
         ''' </comment>
 
         Dim CountExe As String
-        ' The result always ends in a backslash, so callers append names to it directly.
+        ' The result always ends in the folder separator ("\" on Windows), so callers append names to it directly.
         CountExe = Microsoft.VisualBasic.Right(My.Application.Info.DirectoryPath, 1)
 
-        If CountExe <> "\" Then
-            Return_PathExe = My.Application.Info.DirectoryPath & "\"
+        If CountExe <> IO.Path.DirectorySeparatorChar Then
+            Return_PathExe = My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar
         Else
             Return_PathExe = My.Application.Info.DirectoryPath
         End If

@@ -38,4 +38,40 @@ Public Class SetupTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SetConfiguration_RecordsTheUserAndRestartsTheLauncher()
+        Dim ini As String = IO.Path.Combine(AppFolder(), "IniApp.ini")
+        WithFile("IniApp.ini", IO.File.ReadAllText(ini).Replace("UserCurrent=usernotset", "UserCurrent=outro"),
+            Sub()
+                Using frm As New Galravan.SetConfiguration.frmConfiguration
+                    frm.GetInfoMachine()
+                    Dim started As Process = Nothing
+                    Try
+                        Assert.Empty(CloseModals(Sub()
+                                                     frm.SetPermission()
+                                                     frm.ReStartApplication(0)
+                                                 End Sub))
+                        Assert.Contains("UserCurrent=" & Environment.UserName, IO.File.ReadAllText(ini))
+                        ' The launcher the build makes, named as in IniApp.ini, from the program folder.
+                        For i As Integer = 1 To 50
+                            started = Process.GetProcesses().FirstOrDefault(Function(p) CommandLine(p).Contains(IO.Path.Combine(AppFolder(), "APWR.exe")))
+                            If started IsNot Nothing Then Exit For
+                            Threading.Thread.Sleep(100)
+                        Next
+                        Assert.NotNull(started)
+                    Finally
+                        If started IsNot Nothing Then started.Kill()
+                    End Try
+                End Using
+            End Sub)
+    End Sub
+
+    Private Shared Function CommandLine(ByVal p As Process) As String
+        Try
+            Return IO.File.ReadAllText("/proc/" & p.Id & "/cmdline")
+        Catch ex As Exception
+            Return ""
+        End Try
+    End Function
+
 End Class

@@ -77,7 +77,7 @@ Public Class StartTests
             WritePrivateProfileString("Configuration", "UserCurrent", "outro", Ini)
             Assert.False(CBool(New APWR.frmInicial().SetPermission()))
             For Tentativa As Integer = 1 To 50
-                Iniciado = Process.GetProcesses().FirstOrDefault(Function(p) LinhaDeComando(p).Contains("GalravanSetConfiguration.exe"))
+                Iniciado = Process.GetProcesses().FirstOrDefault(Function(p) LinhaDeComando(p).Contains(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GalravanSetConfiguration.exe")))
                 If Iniciado IsNot Nothing Then Exit For
                 Threading.Thread.Sleep(100)
             Next
