@@ -10,10 +10,10 @@ Module ModConfigureCad
     Public Function GetAppInstall() As String
         Dim Ok As String
 
-        ' Always ends in a backslash so a file name can be appended directly, e.g. "C:\App"
+        ' Always ends in the folder separator so a file name can be appended directly, e.g. "C:\App"
         ' becomes "C:\App\".
-        If Right$(My.Application.Info.DirectoryPath, 1) <> ("\") Then
-            Ok = My.Application.Info.DirectoryPath & "\"
+        If Right$(My.Application.Info.DirectoryPath, 1) <> IO.Path.DirectorySeparatorChar Then
+            Ok = My.Application.Info.DirectoryPath & IO.Path.DirectorySeparatorChar
         Else
             Ok = My.Application.Info.DirectoryPath
         End If

@@ -278,7 +278,7 @@ Public Class frmConfigureCad
             If NameApp = "" Then NameApp = My.Settings.NameExe
 
             Dim p As Diagnostics.Process = New Diagnostics.Process
-            p.StartInfo.FileName = GetAppInstall() & NameApp
+            p.StartInfo.FileName = GetAppInstall() & IO.Path.ChangeExtension(NameApp, "exe")
             ' The runas verb takes effect only with UseShellExecute set to True and asks for
             ' elevation. If the user refuses, Start throws and the outer Catch shows the message.
             p.StartInfo.Verb = "runas"
