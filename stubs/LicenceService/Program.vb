@@ -1,7 +1,8 @@
-' Stand-in for the licence/registration SOAP web service (WSCodeAutorization: trial, activation,
-' subscription, re-validation, release and update check). It grants nothing: every licence request
-' gets the refusal answer its caller knows (a "@@" code and a message), and the update check
-' answers that there is no update. Operations the program does not call answer with a SOAP fault.
+' Stand-in for the licence/registration SOAP web services (WSCodeAutorization: trial, activation,
+' subscription, re-validation, release and update check; WSGalravanValidation: authorization-code
+' request). It grants nothing: every licence request gets the refusal answer its caller knows (a "@@"
+' code and a message, or a fault with the message), and the update check answers that there is no
+' update. Operations the program does not call answer with a SOAP fault.
 
 Public Module Program
 
@@ -9,8 +10,9 @@ Public Module Program
     Private Const ServiceNs As String = "http://tempuri.org/"
 
     ' Operation name -> answer (the XML inside the result element); bTyped marks a result the proxy
-    ' declares As Object, which must carry its type (xsi:type string).
-    Private Function Answer(ByVal sOperation As String, ByRef bTyped As Boolean) As String
+    ' declares As Object, which must carry its type (xsi:type string); bFault marks a refusal sent as
+    ' a SOAP fault, for a caller that reads no answer but an error.
+    Private Function Answer(ByVal sOperation As String, ByRef bTyped As Boolean, ByRef bFault As Boolean) As String
         bTyped = sOperation.StartsWith("GetInfo_") OrElse sOperation = "WSTrial_Generator"
         Select Case sOperation
             Case "GetInfo_LastUpdateOnLineApwr2018", "GetInfo_LastUpdateOnLineAhid2018"
@@ -28,6 +30,10 @@ Public Module Program
             Case "WSCodeAutorization_ValAssign"
                 ' Not "@@V<days>": the subscription is not validated.
                 Return "<string>" & Escape("@@F01|Assinatura não validada pelo serviço de licenças.") & "</string>"
+            Case "CreateFileCode_Galravan"
+                ' The code validator (004) shows its "request sent" box for any answer: the refusal is a fault.
+                bFault = True
+                Return Escape("Solicitação de código de autorização recusada pelo serviço de licenças.")
         End Select
         Return Nothing
     End Function
@@ -70,12 +76,12 @@ Public Module Program
         Dim sOperation As String = If(oCall Is Nothing, "", oCall.LocalName)
         Console.WriteLine(DateTime.Now.ToString("s") & " " & sOperation)
 
-        Dim bTyped As Boolean
-        Dim sAnswer As String = Answer(sOperation, bTyped)
+        Dim bTyped As Boolean, bFault As Boolean
+        Dim sAnswer As String = Answer(sOperation, bTyped, bFault)
         Dim sBody As String
-        If sAnswer Is Nothing Then
+        If sAnswer Is Nothing OrElse bFault Then
             oContext.Response.StatusCode = 500
-            sBody = "<soap:Fault><faultcode>soap:Client</faultcode><faultstring>" & Escape("Operação não disponível: " & sOperation) & "</faultstring></soap:Fault>"
+            sBody = "<soap:Fault><faultcode>soap:Client</faultcode><faultstring>" & If(bFault, sAnswer, Escape("Operação não disponível: " & sOperation)) & "</faultstring></soap:Fault>"
         Else
             sBody = "<" & sOperation & "Response xmlns=""" & ServiceNs & """><" & sOperation & "Result" &
                 If(bTyped, " xsi:type=""xsd:string""", "") & ">" & sAnswer & "</" & sOperation & "Result></" & sOperation & "Response>"

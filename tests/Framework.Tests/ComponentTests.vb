@@ -41,6 +41,23 @@ Public Class ComponentTests
     End Sub
 
     <Fact>
+    Public Sub CodeValidator_ShowsTheServiceRefusalOfTheRequest()
+        Using frm As New Galravan.CodeValidator.frmEnterCode
+            frm.Show()
+            For Each field As String() In {({"txtNome", "Fulano"}), ({"txtCnpj", "52998224725"}), ({"txtEmail", "a@b.example"}), ({"txtDdd", "11"}),
+                                           ({"txtTelefone", "55555555"}), ({"txtNumeroSerie", "1230014567810"}), ({"txtInstalacao", "ABC123"})}
+                frm.Controls.Find(field(0), True)(0).Text = field(1)
+            Next
+            Dim btn As Button = CType(frm.Controls.Find("btnCodigo", True)(0), Button)
+            btn.Enabled = True
+            Dim texts As New List(Of String)
+            WithLicenceService(Sub() CloseModals(Sub() btn.PerformClick(),
+                Sub(f) texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))))
+            Assert.Equal({"Ocorrência de erro : Solicitação de código de autorização recusada pelo serviço de licenças. - Entre em contato com o suporte técnico !"}, texts)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LibraryReference_ReadsTheCurrentProjectAndDrawingOfDratevioCfg()
         WithFile("Dratevio.cfg", "[AppData]" & vbCrLf & "AENGEPROJ=P9" & vbCrLf & "AENGEDWG=D9" & vbCrLf & "AENGEPROJID=19" & vbCrLf,
             Sub()
