@@ -25,9 +25,6 @@ Public Class frmLiberaSerial
             Dim str_HdSerial As String
             Dim ArrSystem As New ArrayList
 
-            ArrSystem = InfoSystemFull()
-            str_HdSerial = GetHDSerialNo("")
-
             lblDate.Text = DateTime.Today.ToLongDateString
 
             lblSite.Text = GALRAVAN_sGetCfg("Configuration", "website", GetAppInstall() & "Iniapp.ini")
@@ -51,6 +48,9 @@ Public Class frmLiberaSerial
 
             Dim str_Nro As String = GALRAVAN_sGetCfg("GENERAL", "US3", GetAppInstall() & str_Cod)
             Me.lblNroSerieCad.Text = str_Nro
+            ' The machine information is read after the serial, so a failed read leaves the serial in place.
+            ArrSystem = InfoSystemFull()
+            str_HdSerial = GetHDSerialNo("")
             txtHd.Text = str_HdSerial.ToString
             Me.txtUser.Text = Environment.UserName.ToString
             ' An ArrayList with fewer than nine entries throws here, reported by the Catch below.
@@ -67,6 +67,7 @@ Public Class frmLiberaSerial
 
 
     Private Sub btnCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancelar.Click
+        Me.Close()
         Me.Dispose(True)
     End Sub
 
@@ -128,6 +129,7 @@ Public Class frmLiberaSerial
 
                 ' The form closes only when finalizing succeeds; otherwise it stays open.
                 If Finalize_DataOperation(True, lblNroSerieCad.Text) = True Then
+                    Me.Close()
                     Me.Dispose(True)
                 End If
                 Exit Try
