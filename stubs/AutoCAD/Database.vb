@@ -392,10 +392,9 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Db.Transactions.Push(t)
             Return t
         End Function
+        ''' <summary>Kept off the stack of transactions, as AutoCAD keeps it: later transactions do not nest in it.</summary>
         Public Function StartOpenCloseTransaction() As OpenCloseTransaction
-            Dim t As New OpenCloseTransaction(Me)
-            Db.Transactions.Push(t)
-            Return t
+            Return New OpenCloseTransaction(Me)
         End Function
         Friend Sub Ended(t As Transaction)
             If Db.Transactions.Count > 0 AndAlso Db.Transactions.Peek() Is t Then
@@ -427,10 +426,12 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
     End Class
 
+    ''' <summary>Named layer states: each keeps, per layer, the properties its mask names (on, frozen,
+    ''' locked, colour, line type, line weight, plot style); a restore sets those its own mask names too.</summary>
     Public Class LayerStateManager
         Inherits RXObject
         Private ReadOnly _db As Database
-        Private ReadOnly _states As New Dictionary(Of String, Dictionary(Of String, Boolean()))(StringComparer.OrdinalIgnoreCase)
+        Private ReadOnly _states As New Dictionary(Of String, KeyValuePair(Of LayerStateMasks, Dictionary(Of String, Object())))(StringComparer.OrdinalIgnoreCase)
         Friend Sub New(db As Database)
             _db = db
         End Sub
@@ -438,35 +439,46 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             Return _states.ContainsKey(name)
         End Function
         Public Sub SaveLayerState(name As String, mask As LayerStateMasks, viewportId As ObjectId)
-            Dim st As New Dictionary(Of String, Boolean())(StringComparer.OrdinalIgnoreCase)
+            Dim st As New Dictionary(Of String, Object())(StringComparer.OrdinalIgnoreCase)
             For Each id In CType(_db.LayerTableId.Obj, LayerTable)
                 Dim l = CType(id.Obj, LayerTableRecord)
-                st(l.Name) = {l.IsOff, l.IsFrozen, l.IsLocked}
+                st(l.Name) = {l.IsOff, l.IsFrozen, l.IsLocked, l.Color, l.LinetypeObjectId, l.LineWeight, l.PlotStyleName}
             Next
-            _states(name) = st
+            _states(name) = New KeyValuePair(Of LayerStateMasks, Dictionary(Of String, Object()))(mask, st)
         End Sub
         Public Sub RestoreLayerState(name As String, viewportId As ObjectId, restoreFlags As Integer, mask As LayerStateMasks)
-            Dim st As Dictionary(Of String, Boolean()) = Nothing
+            Dim st As KeyValuePair(Of LayerStateMasks, Dictionary(Of String, Object())) = Nothing
             If Not _states.TryGetValue(name, st) Then Throw New Runtime.Exception(ErrorStatus.KeyNotFound)
+            Dim m = mask And st.Key
             For Each id In CType(_db.LayerTableId.Obj, LayerTable)
                 Dim l = CType(id.Obj, LayerTableRecord)
-                Dim v As Boolean() = Nothing
-                If st.TryGetValue(l.Name, v) Then
-                    l.IsOff = v(0) : l.IsFrozen = v(1) : l.IsLocked = v(2)
-                End If
+                Dim v As Object() = Nothing
+                If Not st.Value.TryGetValue(l.Name, v) Then Continue For
+                If (m And LayerStateMasks.[On]) <> 0 Then l.IsOff = CBool(v(0))
+                If (m And LayerStateMasks.Frozen) <> 0 Then l.IsFrozen = CBool(v(1))
+                If (m And LayerStateMasks.Locked) <> 0 Then l.IsLocked = CBool(v(2))
+                If (m And LayerStateMasks.Color) <> 0 Then l.Color = CType(v(3), Colors.Color)
+                If (m And LayerStateMasks.LineType) <> 0 AndAlso Not CType(v(4), ObjectId).IsNull Then l.LinetypeObjectId = CType(v(4), ObjectId)
+                If (m And LayerStateMasks.LineWeight) <> 0 Then l.LineWeight = CType(v(5), LineWeight)
+                If (m And LayerStateMasks.PlotStyle) <> 0 Then l.PlotStyleName = CStr(v(6))
             Next
         End Sub
+        ''' <summary>The mask on the first line, then one line per layer: name|off|frozen|locked|colour index|line type|line weight|plot style.</summary>
         Public Sub ExportLayerState(name As String, fileName As String)
             Dim st = _states(name)
-            IO.File.WriteAllLines(fileName, st.Select(Function(kv) kv.Key & "|" & String.Join("|", kv.Value)))
+            IO.File.WriteAllLines(fileName, {CInt(st.Key).ToString()}.Concat(st.Value.Select(Function(kv) String.Join("|", kv.Key, kv.Value(0), kv.Value(1), kv.Value(2), CType(kv.Value(3), Colors.Color).ColorIndex,
+                If(CType(kv.Value(4), ObjectId).IsNull, "", CType(CType(kv.Value(4), ObjectId).Obj, LinetypeTableRecord).Name), CInt(kv.Value(5)), kv.Value(6)))))
         End Sub
         Public Sub ImportLayerState(fileName As String)
-            Dim st As New Dictionary(Of String, Boolean())(StringComparer.OrdinalIgnoreCase)
-            For Each line In IO.File.ReadAllLines(fileName)
+            Dim lines = IO.File.ReadAllLines(fileName)
+            Dim lt = CType(_db.LinetypeTableId.Obj, LinetypeTable)
+            Dim st As New Dictionary(Of String, Object())(StringComparer.OrdinalIgnoreCase)
+            For Each line In lines.Skip(1)
                 Dim p = line.Split("|"c)
-                If p.Length = 4 Then st(p(0)) = {CBool(p(1)), CBool(p(2)), CBool(p(3))}
+                If p.Length = 8 Then st(p(0)) = {CBool(p(1)), CBool(p(2)), CBool(p(3)), Colors.Color.FromColorIndex(Colors.ColorMethod.ByAci, CShort(p(4))),
+                                                 If(lt.Has(p(5)), lt(p(5)), ObjectId.Null), CType(CInt(p(6)), LineWeight), p(7)}
             Next
-            _states(IO.Path.GetFileNameWithoutExtension(fileName)) = st
+            _states(IO.Path.GetFileNameWithoutExtension(fileName)) = New KeyValuePair(Of LayerStateMasks, Dictionary(Of String, Object()))(CType(CInt(lines(0)), LayerStateMasks), st)
         End Sub
     End Class
 

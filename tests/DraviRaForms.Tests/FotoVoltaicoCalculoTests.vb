@@ -280,11 +280,14 @@ Public Class FotoVoltaicoCalculoTests
                   Sub(f) Driver.Click(f, "btnDraw"),
                   Sub(f) Driver.Click(f, "btnClose"))
         Dialog.On("frm_FotoV_Print", Sub(f) Driver.Click(f, "btnDraw"))
-        Dialog.Run(Sub() Host.Run(Sub()
-                                      Dim Form As New DraviRa.frm_FotoV_Resultado With {.ID_SIST = Sist}
-                                      Form.ShowDialog()
-                                  End Sub, "30,40"))
+        Dim Saida As String = ""
+        Dialog.Run(Sub() Saida = Host.Run(Sub()
+                                              Dim Form As New DraviRa.frm_FotoV_Resultado With {.ID_SIST = Sist}
+                                              Form.ShowDialog()
+                                          End Sub, "30,40"))
 
+        ' Committed to the drawing (the layer list read on the way opens and leaves an open/close transaction).
+        Assert.Contains("+ Table", Saida)
         Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
             Dim Ms As BlockTableRecord = Tr.GetObject(Drawing().CurrentSpaceId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
             Dim Tabela As Table = Nothing
