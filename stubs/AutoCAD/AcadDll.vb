@@ -4,10 +4,12 @@ Imports System.Runtime.InteropServices
 ''' <summary>acad.exe</summary>
 Public Module AcadExe
 
-    ''' <summary>Shows the colour dialog; True when the user confirms a colour.</summary>
-    Public Function acedSetColorDialog(ByVal color As Long, ByVal bAllowMetaColor As Boolean, ByVal nCurLayerColor As Long) As Boolean
+    ''' <summary>Shows the colour dialog; True when the user confirms a colour, which comes back in color (its ACI index).</summary>
+    Public Function acedSetColorDialog(ByRef color As Long, ByVal bAllowMetaColor As Boolean, ByVal nCurLayerColor As Long) As Boolean
         Dim d As New Autodesk.AutoCAD.Windows.ColorDialog() With {.IncludeByBlockByLayer = bAllowMetaColor}
-        Return d.ShowDialog() = System.Windows.Forms.DialogResult.OK
+        If d.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Return False
+        color = d.Color.ColorIndex
+        Return True
     End Function
 
     ''' <summary>Asks for a hatch pattern name (the current one offered); True with the new name when confirmed.</summary>

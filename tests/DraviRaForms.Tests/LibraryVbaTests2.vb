@@ -66,4 +66,45 @@ Public Class LibraryVbaTests2
         Assert.Contains("Representação de tubulação - Fotovoltaico", Textos)
     End Sub
 
+    Private Shared Function LayerColor(ByVal Name As String, Optional ByVal NewColor As Short = 0) As Short
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Lt As LayerTable = Tr.GetObject(Drawing().LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+            Dim Layer As LayerTableRecord = Tr.GetObject(Lt(Name), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            If NewColor > 0 Then Layer.Color = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, NewColor)
+            Tr.Commit()
+            Return Layer.Color.ColorIndex
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub SaveLayerState_ThenRestoreLayerState_BringsBackTheLayerColours()
+        AddLayer("ESTADO93")
+        LayerColor("ESTADO93", 3)
+
+        Host.Run("(SaveLayerState)")
+        LayerColor("ESTADO93", 5)
+        Host.Run("(RestoreLayerState)")
+
+        Assert.Equal(3S, LayerColor("ESTADO93"))
+    End Sub
+
+    <Fact>
+    Public Sub Color_SelectByUser_ReturnsTheColourPickedInTheDialog()
+        Dim Saida As String = ""
+        Dim Dialog As New Driver
+        ' The colour dialog (no name): the green swatch, then OK.
+        Dialog.On("", Sub(f)
+                          Dim Base As Control = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "BaseColorControl")
+                          Dim Verde As Control = Base.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "SmallColorControl" AndAlso CType(c.GetType().GetProperty("InternalColor").GetValue(c), System.Drawing.Color).ToArgb() = System.Drawing.Color.Lime.ToArgb())
+                          For Each Evento As String In {"OnMouseDown", "OnMouseUp"}
+                              Verde.GetType().GetMethod(Evento, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Verde, {New MouseEventArgs(MouseButtons.Left, 1, 2, 2, 0)})
+                          Next
+                          Verde.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Verde, {EventArgs.Empty})
+                          f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                      End Sub)
+        Dialog.Run(Sub() Saida = Host.Run("(Color_SelectByUser)"))
+
+        Assert.Contains("(Color_SelectByUser)" & vbLf & "3" & vbLf, Saida)
+    End Sub
+
 End Class
