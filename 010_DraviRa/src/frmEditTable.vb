@@ -109,16 +109,17 @@ Public Class frmEditTable
 
                 With mVar_TableCAD
 
-                    ' Grid row r is written to table row r+1 here. An empty cell first gets a
+                    ' Grid row r is written to table row r+2 here, after the title and header
+                    ' rows, as UpdateAllTable writes it. An empty cell first gets a
                     ' content added so that Contents(0) exists. A Nothing value in the table or
                     ' the grid throws into the Catch, and nothing is committed.
-                    If .Cells(GridTable.CurrentCell.RowIndex + 1, GridTable.CurrentCell.ColumnIndex).Value.ToString = "" Then
-                        .Cells(GridTable.CurrentCell.RowIndex + 1, GridTable.CurrentCell.ColumnIndex).Contents.Add()
+                    If .Cells(GridTable.CurrentCell.RowIndex + 2, GridTable.CurrentCell.ColumnIndex).Value.ToString = "" Then
+                        .Cells(GridTable.CurrentCell.RowIndex + 2, GridTable.CurrentCell.ColumnIndex).Contents.Add()
                     End If
 
                     'Altera Valor
                     Dim ContentCell As CellContent
-                    ContentCell = .Cells(GridTable.CurrentCell.RowIndex + 1, GridTable.CurrentCell.ColumnIndex).Contents(0)
+                    ContentCell = .Cells(GridTable.CurrentCell.RowIndex + 2, GridTable.CurrentCell.ColumnIndex).Contents(0)
 
                     ' SetValue with SetDefaultFormat can replace the cell's data format, so the
                     ' format read here is written back after it.

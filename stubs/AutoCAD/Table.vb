@@ -278,8 +278,10 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             c.Margins = New Dictionary(Of CellMargins, Double)(Margins)
             Return c
         End Function
+        ''' <summary>A cell merged into another shows none of its own text: the merged cell's text is its first cell's.</summary>
         Friend Property Text As String
             Get
+                If MergedInto IsNot Nothing Then Return ""
                 Return If(Contents.Count = 0, "", Contents(0).TextString)
             End Get
             Set(value As String)
@@ -334,7 +336,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Public Property Value As Object
             Get
                 Dim f = First()
-                Return If(f.Contents.Count = 0, Nothing, f.Contents(0).Value)
+                Return If(f.Contents.Count = 0 OrElse f.MergedInto IsNot Nothing, Nothing, f.Contents(0).Value)
             End Get
             Set(value As Object)
                 For Each d In Datas()
@@ -709,6 +711,12 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 _cells.RemoveAt(_cells.Count - 1)
                 RowHeights.RemoveAt(RowHeights.Count - 1)
             End While
+            ' The title row of the table style is one cell across the columns, as AutoCAD makes it.
+            If Not IsTitleSuppressed AndAlso _cells.Count > 0 Then
+                For c = 1 To columns - 1
+                    _cells(0)(c).MergedInto = _cells(0)(0)
+                Next
+            End If
         End Sub
         Public Sub InsertRows(row As Integer, height As Double, rows As Integer)
             For i = 0 To rows - 1

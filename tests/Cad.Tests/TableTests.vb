@@ -51,10 +51,11 @@ Public Class TableTests
     End Sub
 
     <Fact>
-    Public Sub AlterarTabela_WritesTheEditedGridBackToTheTable()
+    Public Sub AlterarTabela_ListsTheDataRowsAndWritesTheEditedCellsBackToTheirRows()
         Host.Run("(InsertTable)", "0,0")
         Dim Tabela As Table = UltimaTabela()
         Dim Editor As Form = Nothing
+        Dim Linhas As New List(Of String)
         Dim AoOcioso As EventHandler =
             Sub(s, e)
                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -63,6 +64,13 @@ Public Class TableTests
                     ElseIf f.Name = "frmEditTable" AndAlso Editor Is Nothing Then
                         Editor = f
                         Dim Grade As DataGridView = f.Controls.Find("GridTable", True)(0)
+                        For Each Linha As DataGridViewRow In Grade.Rows
+                            Linhas.Add(String.Join("|", Linha.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value))))
+                        Next
+                        ' A cell edited in the grid goes to its row at once (CellEndEdit), the grid to the table on Atualizar.
+                        Grade.Rows(1).Cells(2).Value = "Granito"
+                        Grade.CurrentCell = Grade.Rows(1).Cells(2)
+                        f.GetType().GetMethod("GridTable_CellEndEdit", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {Grade, New DataGridViewCellEventArgs(2, 1)})
                         Grade.Rows(0).Cells(0).Value = "9999-Z"
                         CType(f.Controls.Find("btnUpdateTable", True)(0), Button).PerformClick()
                     End If
@@ -76,8 +84,15 @@ Public Class TableTests
         End Try
 
         Assert.NotNull(Editor)
+        ' The title row is one cell (the table style's), the header names the columns: the grid lists the three data rows.
+        Assert.Equal({"0985-4|Bolt|Steel", "3476-K|Tile|Ceramic", "8734-3|Robin|Mostly water"}, Linhas.ToArray())
+        Assert.Equal("Part No.", Tabela.Cells(0, 0).TextString)
+        Assert.Equal("Flange", Tabela.Cells(1, 1).TextString)
         Assert.Equal("9999-Z", Tabela.Cells(2, 0).TextString)
+        Assert.Equal("Bolt", Tabela.Cells(2, 1).TextString)
+        Assert.Equal("Granito", Tabela.Cells(3, 2).TextString)
         Assert.Equal("3476-K", Tabela.Cells(3, 0).TextString)
+        Assert.Equal("Mostly water", Tabela.Cells(4, 2).TextString)
     End Sub
 
     <Fact>
