@@ -1,6 +1,7 @@
 ' Stand-in for System.Data.OleDb.OleDbCommand: the Jet SQL is translated (JetSql) and run by SQLite on
 ' the stand-in connection; the parameters are bound by position.
 Imports System.Data.Common
+Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 
 Namespace System.Data.OleDb
@@ -122,7 +123,57 @@ Namespace System.Data.OleDb
                 sp.Value = v
                 c.Parameters.Add(sp)
             Next
+            For Each n As Integer In TextColumnParameters(text)
+                Dim sp As SqliteParameter = c.Parameters(n - 1)
+                If TypeOf sp.Value Is Double OrElse TypeOf sp.Value Is Single OrElse TypeOf sp.Value Is Decimal Then
+                    sp.DbType = DbType.String
+                    sp.Value = Convert.ToString(sp.Value)
+                End If
+            Next
             Return c
+        End Function
+
+        ''' <summary>The parameters (1-based) that an INSERT, UPDATE or DELETE writes into, or compares with,
+        ''' a text column of its table: Jet stores a number there as its text ("4", where SQLite gives "4.0").</summary>
+        Private Function TextColumnParameters(ByVal text As String) As List(Of Integer)
+            Dim found As New List(Of Integer)
+            Dim m As Match = Regex.Match(text, "^\s*(?:INSERT\s+INTO|UPDATE|DELETE\s+FROM)\s+\[?(\w+)\]?", RegexOptions.IgnoreCase)
+            If Not m.Success Then Return found
+            Dim columns As New List(Of String)
+            Dim textColumns As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            Using t As SqliteCommand = mConnection.Inner.CreateCommand()
+                t.CommandText = "PRAGMA table_info([" & m.Groups(1).Value & "])"
+                If mTransaction IsNot Nothing Then t.Transaction = mTransaction.Inner
+                Using r As SqliteDataReader = t.ExecuteReader()
+                    While r.Read()
+                        columns.Add(r("name").ToString())
+                        If Regex.IsMatch(r("type").ToString(), "CHAR|CLOB|TEXT|MEMO", RegexOptions.IgnoreCase) Then textColumns.Add(r("name").ToString())
+                    End While
+                End Using
+            End Using
+            For Each p As Match In Regex.Matches(text, "\[?(\w+)\]?\s*(?:=|<>)\s*@p(\d+)\b")
+                If textColumns.Contains(p.Groups(1).Value) Then found.Add(CInt(p.Groups(2).Value))
+            Next
+            Dim ins As Match = Regex.Match(text, "^\s*INSERT\s+INTO\s+\S+\s*(?:\(([^)]*)\))?\s*VALUES\s*\((.*)\)\s*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+            If ins.Success Then
+                Dim names As List(Of String) = If(ins.Groups(1).Success, ins.Groups(1).Value.Split(","c).Select(Function(x) x.Trim().Trim("["c, "]"c)).ToList(), columns)
+                ' The values split at the commas outside quotes and parentheses.
+                Dim values As New List(Of String)
+                Dim depth As Integer = 0, quoted As Boolean = False, start As Integer = 0
+                Dim list As String = ins.Groups(2).Value
+                For k As Integer = 0 To list.Length - 1
+                    If list(k) = "'"c Then quoted = Not quoted
+                    If Not quoted AndAlso list(k) = "("c Then depth += 1
+                    If Not quoted AndAlso list(k) = ")"c Then depth -= 1
+                    If Not quoted AndAlso depth = 0 AndAlso list(k) = ","c Then values.Add(list.Substring(start, k - start)) : start = k + 1
+                Next
+                values.Add(list.Substring(start))
+                For k As Integer = 0 To Math.Min(names.Count, values.Count) - 1
+                    Dim v As Match = Regex.Match(values(k), "^\s*@p(\d+)\s*$")
+                    If v.Success AndAlso textColumns.Contains(names(k)) Then found.Add(CInt(v.Groups(1).Value))
+                Next
+            End If
+            Return found
         End Function
 
         ''' <summary>Rows changed: a statement on a view (AENGE* names) changes its rows through triggers,

@@ -121,6 +121,18 @@ Public Class JetSqlTests
     End Sub
 
     <Fact>
+    Public Sub NumberIntoATextColumn_IsStoredAndComparedAsJetWritesIt()
+        ' 016 frmLayers saves the colour as Val(...); 010 frmDPS keys its devices by a Double code.
+        Exec(Conn, "Insert Into AELELAY (CODLAY, LAYNOME, LAYLTYPE, LAYCOR) Values ('1', 'ELE-TOMADA', 'CONTINUOUS', '7')")
+        Exec(Conn, "Update AELELAY Set LAYLTYPE = ?, LAYCOR = ? where LAYNOME = ?", "DASHED", Val("0" & "4"), "ELE-TOMADA")
+        Assert.Equal("4", New OleDbCommand("Select LAYCOR From AELELAY", Conn).ExecuteScalar())
+
+        Exec(Conn, "Insert Into AeleDPDps Values (?, ?, ?, ?, ?, ?, 0)", 712.0, "DPS 275V", 0.5, 1.5, 20.0, 40.0)
+        Assert.Equal("712", New OleDbCommand("Select CodDr From AeleDpDps", Conn).ExecuteScalar())
+        Assert.Equal(1, Exec(Conn, "Delete * From AeleDpDps Where CodDr = ?", 712.0))
+    End Sub
+
+    <Fact>
     Public Sub TableNameAlone_FillsTheAdapterWithTheTableRows()
         ' frmInicial (021) fills the work table by its name alone.
         Exec(Conn, "Insert Into TDefApwrAELEPCON (CODELE, SECAO) Values (?, ?)", "000007", 2.5)
