@@ -157,10 +157,10 @@ Public Module Kernel32
 
     ' ------------------------------------------------------------------------------------------
     ' Message DLL (LoadLibraryExA / FreeLibrary): the resource DLL can't be had here; the handle
-    ' stands for the file asked for, and user32 LoadString finds no string in it.
+    ' stands for the file asked for, and user32 LoadString reads the message table shipped for it.
     ' ------------------------------------------------------------------------------------------
 
-    Private ReadOnly Libraries As New Dictionary(Of Integer, String)
+    Friend ReadOnly Libraries As New Dictionary(Of Integer, String)
     Private NextLibrary As Integer = &H10000000
 
     Public Function LoadLibraryEx(ByVal lpLibFileName As String, ByVal hFile As Integer, ByVal dwFlags As Integer) As Integer

@@ -46,4 +46,42 @@ Public Class ConfigTests
         Assert.Equal("5", Ini("Layout", "EspacoVazio_PrintRelatorio1", "IniApp.ini"))
     End Sub
 
+    ''' <summary>Clicks a colour swatch of frmCores (a picture box), then OK.</summary>
+    Private Shared Function Swatch(ByVal Number As Integer) As Action(Of Form)
+        Return Sub(f)
+                   Dim Pic As Control = Driver.Ctl(Of PictureBox)(f, "_Image1_" & Number)
+                   GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Pic, {EventArgs.Empty})
+                   Driver.Click(f, "cmdOk")
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub DoModal_SavesTheColourSwatchesPicked()
+        OpenProject(7, "P1", "D1")
+        File.WriteAllText(Path.Combine(AppFolder(), "P1", "D1.cfg"), "")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmConfig",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "optDesenho").Checked = True
+                      Driver.Click(f, "cmdCorUnif")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "cmdCorLeg"),
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "optTituloCalcDemanda").Checked = True
+                      Driver.Click(f, "cmdCorCalcDemanda")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "cmdOk"))
+        ' The swatches 1 to 7 show the colour's name, which OK reads back as its number.
+        Dialog.On("frmCores", Swatch(3), Swatch(5), Swatch(6))
+
+        Dim Result As Short
+        Dialog.Run(Sub() Result = New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
+
+        Assert.Equal(1, Result)
+        Assert.Equal("3", Ini("ESQUEMA UNIFILAR", "COR", "P1\D1.cfg"))
+        Assert.Equal("5", Ini("INSERCAO DE LEGENDA", "COR", "P1\D1.cfg"))
+        Assert.Equal("6", Ini("CALCULO DEMANDA", "COR_TIT", "P1\D1.cfg"))
+    End Sub
+
 End Class

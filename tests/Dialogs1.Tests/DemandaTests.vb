@@ -49,4 +49,37 @@ Public Class DemandaTests
         Assert.Contains("PROTEÇÃO GERAL : 70A", Text)
     End Sub
 
+    <Fact>
+    Public Sub DoModal_ByPanels_ListsThePanelsSummedAndAddsTheirDemands()
+        OpenProject(7, "P1", "D1")
+        Reset("APOWER", "AELEAPTO")
+        Exec("APOWER", "Delete From AELECIR Where ID = 7")
+        ' The sizing writes a sum row (CIRCOD "SOMA") per panel after its circuits.
+        For Each Row As Object() In {New Object() {"QD1", "SOMA", 12000, 0.8, 9600}, New Object() {"QD1", "1", 2000, 1, 2000}, New Object() {"QD2", "SOMA", 5000, 1, 5000}}
+            Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRPOTVA, CIRFD, CIRDEM) Values (7, ?, ?, ?, ?, ?)", Row)
+        Next
+
+        Dim Quadros As New List(Of String)
+        Dim Demanda As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmCalcDem",
+                  Sub(f)
+                      Dim Lista As ListBox = Driver.Ctl(Of ListBox)(f, "lstQuadros")
+                      Quadros.AddRange(Lista.Items.Cast(Of Object)().Select(Function(i) i.ToString()))
+                      For i As Integer = 0 To Lista.Items.Count - 1
+                          Lista.SelectedIndex = i
+                          Driver.Click(f, "cmdAdicionar")
+                      Next
+                      Driver.Ctl(Of TextBox)(f, "txtFator1Cargas").Text = "1"
+                      Driver.Click(f, "cmdCalcular")
+                      Demanda = Driver.Ctl(Of Label)(f, "lblDemanda").Text
+                      f.Close()
+                  End Sub)
+        Dialog.Run(Sub() Call New APWRDEM.CDialogCalculoDemanda().DoModal())
+        Exec("APOWER", "Delete From AELECIR Where ID = 7")
+
+        Assert.Equal({"QD1", "QD2"}, Quadros.ToArray())
+        Assert.Equal("Demanda : " & String.Format("{0:N2}", 9600 + 5000), Demanda)
+    End Sub
+
 End Class
