@@ -78,7 +78,7 @@ CREATE TABLE AELEUNIT (
     UNITCONV DOUBLE,
     UNITBASE TEXT COLLATE NOCASE,
     UNITINT TEXT COLLATE NOCASE,
-    FIELD1 TEXT COLLATE NOCASE
+    UNIVOL TEXT COLLATE NOCASE
 );
 
 -- help texts (AeleHelpDAL)
@@ -187,6 +187,12 @@ CREATE TABLE AELESMIN (
     SMINCOD TEXT COLLATE NOCASE,
     SMINDESC TEXT COLLATE NOCASE,
     SMINVAL DOUBLE
+);
+
+-- soil thermal resistivity factors F2 (ModDimensionamento: resistivity FRESVAL in K.m/W, factor FRESFAT)
+CREATE TABLE AELEFRES (
+    FRESVAL DOUBLE,
+    FRESFAT DOUBLE
 );
 
 -- circuits of the projects (AeleCirDAL)
@@ -484,18 +490,19 @@ CREATE TABLE AELEDPDPS (
     FIELD1 DOUBLE
 );
 
--- material list items per element (LibraryVBA.13 positional insert of 10)
+-- material list items per element (LibraryVBA.13 positional insert of 10: element, composition,
+-- quantity, descriptions, FIELD2 the drawing, handle, project, supply)
 CREATE TABLE AELELMTSC (
     CODELE TEXT COLLATE NOCASE,
-    CODINSU TEXT COLLATE NOCASE,
+    CODCOMP TEXT COLLATE NOCASE,
     QTDOBJ DOUBLE,
+    DESOBJ TEXT COLLATE NOCASE,
     DESNOTA TEXT COLLATE NOCASE,
     FIELD1 TEXT COLLATE NOCASE,
-    FIELD3 TEXT COLLATE NOCASE,
-    DES_DWG TEXT COLLATE NOCASE,
+    FIELD2 TEXT COLLATE NOCASE,
     DES_HANDLE TEXT COLLATE NOCASE,
     ID_PROJ INT,
-    FIELD2 TEXT COLLATE NOCASE
+    CODINSU TEXT COLLATE NOCASE
 );
 
 -- material list (021; positional insert of 14)
@@ -548,20 +555,21 @@ CREATE TABLE AELEBOM (
     FIELD2 TEXT COLLATE NOCASE
 );
 
--- material list by drawing (LibraryVBA.12 positional insert of 12)
+-- material list of the conduit rises and falls by drawing, laid out as AELEBOM (LibraryVBA.12 positional
+-- insert of 12 and its update by BOMORIGEM/BOMCODELE/BOMCODCLAS; 021 copies it by position into AELEBOMTEMP)
 CREATE TABLE APWRLMAT (
     ID INT,
-    DES_DWG TEXT COLLATE NOCASE,
-    CODELE TEXT COLLATE NOCASE,
-    CODCLAS TEXT COLLATE NOCASE,
+    BOMORIGEM TEXT COLLATE NOCASE,
+    BOMCODELE TEXT COLLATE NOCASE,
+    BOMCODCLAS TEXT COLLATE NOCASE,
     BOMLADOA DOUBLE,
     BOMLADOB DOUBLE,
-    BOMFRACIONADO DOUBLE,
+    BOMSECAO DOUBLE,
+    BOMNCOND DOUBLE,
+    BOMTIPO TEXT COLLATE NOCASE,
     BOMQUANT DOUBLE,
     FIELD1 TEXT COLLATE NOCASE,
-    NUM_COTA DOUBLE,
-    DES_TAGBAR TEXT COLLATE NOCASE,
-    DES_CODTELA TEXT COLLATE NOCASE
+    FIELD2 TEXT COLLATE NOCASE
 );
 
 -- audit log (LibraryVBA.12 positional insert of 8)
@@ -615,20 +623,20 @@ CREATE TABLE TTAREFAS (
     ID INT,
     IDTAREFA INT,
     DATA DATETIME,
-    HORA DATETIME,
+    HORA TEXT COLLATE NOCASE,
     ASSUNTO TEXT COLLATE NOCASE,
     DESCRICAO MEMO COLLATE NOCASE,
     CONCLUIDA BIT,
     DATACONCLUSAO DATETIME
 );
 
--- Jet stores the date and time texts that frmAgenda writes into TTarefas ('MM/dd/yy', 'HH:mm:ss') as
--- Date/Time values; these triggers do the same.
+-- Jet stores the date texts that frmAgenda writes into TTarefas ('MM/dd/yy') as Date/Time values, and a
+-- time value (#HH:mm:ss#) written into the text column HORA as its text 'HH:mm:ss'; these triggers do the same.
 CREATE TRIGGER TTAREFAS_DATES_INSERT AFTER INSERT ON TTAREFAS BEGIN
-    UPDATE TTAREFAS SET DATA = CASE WHEN DATA LIKE '__/__/__' THEN CASE WHEN substr(DATA, 7, 2) < '30' THEN '20' ELSE '19' END || substr(DATA, 7, 2) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' WHEN DATA LIKE '__/__/____' THEN substr(DATA, 7, 4) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' ELSE DATA END, HORA = CASE WHEN HORA LIKE '__:__:__' THEN '1899-12-30 ' || HORA WHEN HORA LIKE '__:__' THEN '1899-12-30 ' || HORA || ':00' ELSE HORA END WHERE rowid = NEW.rowid;
+    UPDATE TTAREFAS SET DATA = CASE WHEN DATA LIKE '__/__/__' THEN CASE WHEN substr(DATA, 7, 2) < '30' THEN '20' ELSE '19' END || substr(DATA, 7, 2) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' WHEN DATA LIKE '__/__/____' THEN substr(DATA, 7, 4) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' ELSE DATA END, HORA = CASE WHEN HORA LIKE '1899-12-30 __:__:__' THEN substr(HORA, 12) ELSE HORA END WHERE rowid = NEW.rowid;
 END;
 CREATE TRIGGER TTAREFAS_DATES_UPDATE AFTER UPDATE OF DATA, HORA ON TTAREFAS BEGIN
-    UPDATE TTAREFAS SET DATA = CASE WHEN DATA LIKE '__/__/__' THEN CASE WHEN substr(DATA, 7, 2) < '30' THEN '20' ELSE '19' END || substr(DATA, 7, 2) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' WHEN DATA LIKE '__/__/____' THEN substr(DATA, 7, 4) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' ELSE DATA END, HORA = CASE WHEN HORA LIKE '__:__:__' THEN '1899-12-30 ' || HORA WHEN HORA LIKE '__:__' THEN '1899-12-30 ' || HORA || ':00' ELSE HORA END WHERE rowid = NEW.rowid;
+    UPDATE TTAREFAS SET DATA = CASE WHEN DATA LIKE '__/__/__' THEN CASE WHEN substr(DATA, 7, 2) < '30' THEN '20' ELSE '19' END || substr(DATA, 7, 2) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' WHEN DATA LIKE '__/__/____' THEN substr(DATA, 7, 4) || '-' || substr(DATA, 1, 2) || '-' || substr(DATA, 4, 2) || ' 00:00:00' ELSE DATA END, HORA = CASE WHEN HORA LIKE '1899-12-30 __:__:__' THEN substr(HORA, 12) ELSE HORA END WHERE rowid = NEW.rowid;
 END;
 
 -- current project id
@@ -1314,8 +1322,10 @@ CREATE TABLE AELEMINS (
     UNITINT TEXT COLLATE NOCASE
 );
 
+-- objects of the drawings (ReturnAllObjects_Galravan reads them by project and drawing)
 CREATE TABLE AELEOBJC (
-    ID INT
+    ID INT,
+    DWG TEXT COLLATE NOCASE
 );
 
 CREATE TABLE AELEPOT (

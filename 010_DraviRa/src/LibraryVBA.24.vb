@@ -39,7 +39,7 @@ Partial Public Class LibraryVBA
             End Using
         End If
 
-        Using cmd As New OleDb.OleDbCommand("Delete From ApwrLMat Where Id = ? And Des_Dwg = ? And CodEle = ?", dbManager)
+        Using cmd As New OleDb.OleDbCommand("Delete From ApwrLMat Where Id = ? And BomOrigem = ? And BomCodEle = ?", dbManager)
             For Each CodEle As String In CodIndicacao.Distinct
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("?", Component_Library.Id_Tactual)

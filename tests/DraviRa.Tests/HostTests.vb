@@ -151,7 +151,7 @@ Public Class HostTests
     ''' height in the field Altura) and, in a group, a 5000-long conduit polyline of class 9910 from the
     ''' socket, 3000 high, carrying circuit C1 of panel Q1; the classes' fields are registered.
     ''' </summary>
-    Private Shared Function DesenhaTubulacao() As Handle
+    Private Shared Function DesenhaTubulacao(Optional ByVal NomeGrupo As String = "AENGETUB") As Handle
         Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')",
               "INSERT INTO ApwrPropClas (CodClas, Des_Field) VALUES ('9910', 'Quadro|CompV|ObjInicial|ObjFinal|Circuitos')",
               "INSERT INTO ApwrPropClas (CodClas, Des_Field) VALUES ('9911', 'Altura')")
@@ -172,7 +172,7 @@ Public Class HostTests
             Ms.AppendEntity(Tubo)
             Tr.AddNewlyCreatedDBObject(Tubo, True)
             Dim Grupo As New Group("", True)
-            CType(Tr.GetObject(Db.GroupDictionaryId, OpenMode.ForWrite), DBDictionary).SetAt("AENGETUB" & Tubo.Handle.ToString, Grupo)
+            CType(Tr.GetObject(Db.GroupDictionaryId, OpenMode.ForWrite), DBDictionary).SetAt(NomeGrupo & Tubo.Handle.ToString, Grupo)
             Tr.AddNewlyCreatedDBObject(Grupo, True)
             Grupo.Append(Tubo.ObjectId)
             Grupo.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9910"), New TypedValue(1000, "990010"), New TypedValue(1000, "Q1"),
@@ -208,6 +208,33 @@ Public Class HostTests
         Dim Linhas As String() = File.ReadAllLines(Path.Combine(Pasta, "PLMAT", "ApwrLMat.txt"))
         Assert.Contains("990011|9911||||||1||", Linhas)
         Assert.Contains("990010|9910||||||5000||", Linhas)
+    End Sub
+
+    <Fact>
+    Public Sub Load_ApwrLMat_SubidaDescida_SumsTheRisesOfTheConduitsOfOneKindInOneRow()
+        ' A drawing of its own holding two conduits, their groups named as the rise/fall list looks for them.
+        Dim Antes As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.Add("")
+        Dim Lista As New DataTable
+        Try
+            EmProjeto(Sub()
+                          DesenhaTubulacao("GALRAVANTUB")
+                          DesenhaTubulacao("GALRAVANTUB")
+                          Banco("DELETE FROM ApwrLMat WHERE BomCodEle = '990010'")
+                          Host.Run("(Load_ApwrLMat_SubidaDescida)")
+                      End Sub)
+        Finally
+            Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument = Antes
+        End Try
+        Using Da As New OleDbDataAdapter("SELECT * FROM ApwrLMat WHERE BomCodEle = '990010'", "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.Combine(Pasta, "APower.mdb"))
+            Da.Fill(Lista)
+        End Using
+        Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')", "DELETE FROM ApwrLMat WHERE BomCodEle = '990010'")
+
+        ' Each conduit rises 3000 - 300 from the socket and falls 3000 at its open end: 5700 each, one row for the kind.
+        Dim Linha As DataRow = Lista.Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"D1", "990010", "9910"}, {CStr(Linha("BOMORIGEM")), CStr(Linha("BOMCODELE")), CStr(Linha("BOMCODCLAS"))})
+        Assert.Equal(2 * 5700.0, CDbl(Linha("BOMQUANT")))
     End Sub
 
     <Fact>

@@ -117,6 +117,7 @@ Public Class ConfigDesenhoTests
         Reset("APOWER", "AeleUnit")
         Exec("APOWER", "Insert Into AeleUnit Values ('93000', 'Peça', 1, 'UN', 'NAO', 'un')")
 
+        Dim Lista As String() = {}
         Dim Dialog As New Driver
         Dialog.On("frmInsumo", Sub(f) Driver.Click(f, "btnUnidade"), Sub(f) f.Close())
         Dialog.On("frmUnit",
@@ -125,7 +126,10 @@ Public Class ConfigDesenhoTests
                       Driver.Ctl(Of TextBox)(f, "txtUnitConv").Text = "100"
                       Driver.Click(f, "btnSave")
                   End Sub,
-                  Sub(f) Driver.Click(f, "btnClose"))
+                  Sub(f)
+                      Lista = Driver.Ctl(Of ComboBox)(f, "cboAeleUnit").Items.Cast(Of Object)().Select(Function(i) Driver.Ctl(Of ComboBox)(f, "cboAeleUnit").GetItemText(i)).ToArray()
+                      Driver.Click(f, "btnClose")
+                  End Sub)
         Dialog.Run(Sub() Host.Run(Sub()
                                       Dim Insumo As New DraviRa.frmInsumo With {.Id_Formatacao = "insumodetalhe"}
                                       Insumo.ShowDialog()
@@ -136,6 +140,8 @@ Public Class ConfigDesenhoTests
         Assert.Equal(1, Unit.Rows.Count)
         Assert.Equal("Metro linear", Unit.Rows(0)("UNITDES"))
         Assert.Equal(100.0, CDbl(Unit.Rows(0)("UNITCONV")))
+        ' The list of the form takes the unit saved.
+        Assert.Contains("Metro linear", Lista)
     End Sub
 
     <Fact>

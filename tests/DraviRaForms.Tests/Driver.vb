@@ -245,6 +245,24 @@ Friend Module Setup
 End Module
 
 ''' <summary>
+''' A new drawing made current for a test's code, as a user opens one; the drawing before is current again when disposed.
+''' </summary>
+Friend Class OwnDrawing
+    Implements IDisposable
+
+    Private ReadOnly Before As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+
+    Public Sub New()
+        Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.Add("")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument = Before
+    End Sub
+
+End Class
+
+''' <summary>
 ''' The program folder's own Dratevio.cfg, put back when the tests of the plug-in's forms end.
 ''' </summary>
 Public Class ProjectFileFixture

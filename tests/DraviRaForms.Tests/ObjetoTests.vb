@@ -194,4 +194,70 @@ Public Class ObjetoTests
         Assert.Equal(2.0, CDbl(Insumo.Rows(0)("InsuPrec")))
     End Sub
 
+    <Fact>
+    Public Sub ListaMaterial_ListsAndDrawsTheMaterialsOfTheSymbolsDrawnAndOfTheirDetails()
+        OpenProject(97, "P1", "LMAT97")
+        PluginStart()
+        ' Sockets (class 0093, composed by AelePConSym), each with a detail of two boxes; each composition has one supply.
+        For Each Tabela As String In {"AeleClas Where CodClas", "AeleBase Where CodClas", "AelePConSym Where CodComp Like", "AeleComp Where CodComp Like", "AeleConj Where CodComp Like", "AeleInsu Where CodUnit", "AeleUnit Where CodUnit"}
+            Exec("APOWER", "Delete From " & Tabela & If(Tabela.EndsWith("Like"), " 'C93%'", If(Tabela.EndsWith("CodClas"), " = '0093'", " = 'U93'")))
+        Next
+        Exec("APOWER", "Insert Into AeleClas (CodClas, ClasDes, ClasPCon, ClasComp, CodGrp) Values ('0093', 'Tomadas', 'SYM', 'O', 93)")
+        Exec("APOWER", "Insert Into AeleUnit Values ('U93', 'Unidade', 1, 'un', 'Sim', 'un')")
+        For Each Item As String() In {New String() {"930301", "C93001", "Ponto de tomada", "I93001", "Tomada 10 A"}, New String() {"930302", "C93002", "Caixa 4x2", "I93002", "Caixa PVC"}}
+            Exec("APOWER", "Insert Into AeleBase (ID, CodEle, CodClas, EleLeg, EleNome) Values (0, ?, '0093', ?, ?)", Item(0), Item(2), "S" & Item(0))
+            Exec("APOWER", "Insert Into AelePConSym (ID, CodEle, CodComp) Values (0, ?, ?)", Item(0), Item(1))
+            Exec("APOWER", "Insert Into AeleComp (CodComp, CompDes, CompVol, CompVolF, CompUser) Values (?, ?, '1', '1', 'U')", Item(1), Item(2))
+            Exec("APOWER", "Insert Into AeleConj (CodComp, CodInsu, InsuQte) Values (?, ?, 1)", Item(1), Item(3))
+            Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values (?, ?, '-', 'U93', 5)", Item(3), Item(4))
+        Next
+        ' A drawing of its own, holding just the three sockets.
+        Dim Propria As New OwnDrawing()
+        For i As Integer = 1 To 3
+            InsertBlock("S930301", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0093"), New TypedValue(1000, "930301"),
+                                                   New TypedValue(1001, "APWR_DETFULL"), New TypedValue(1000, "APWR_DET_930302"),
+                                                   New TypedValue(1001, "APWR_DET_930302"), New TypedValue(1000, "0093"), New TypedValue(1000, "930302"), New TypedValue(1040, 2.0), New TypedValue(1000, "0")),
+                        Position:=New Point3d(10 * i, 0, 0))
+        Next
+        Dim Table As String = Path.Combine(AppFolder(), "Layout4.txt")
+        File.Delete(Table)
+
+        Dim Linhas As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmInicial")
+        Dialog.On("frmListaMat",
+                  Sub(f)
+                      For Each Linha As DataGridViewRow In Driver.Ctl(Of DataGridView)(f, "tdgLmts").Rows
+                          Linhas.Add(String.Join("|", Linha.Cells.Cast(Of DataGridViewCell)().Take(8).Select(Function(c) CStr(c.Value))))
+                      Next
+                      Driver.Click(f, "cmdDesenhar")
+                  End Sub)
+        Dialog.On("frmEscolha",
+                  Sub(f)
+                      ' Columns of the table: code and description of each composition.
+                      For i As Integer = 1 To 2
+                          Driver.Ctl(Of ListBox)(f, "lstInicial").SelectedIndex = 0
+                          Driver.Click(f, "btnAddItem")
+                      Next
+                      Driver.Click(f, "btnInsertTable")
+                  End Sub)
+        Dim Result As Short
+        ' Load_ApwrLMat behind the licence check: the details' totals and the drawing's materials, then the list.
+        Try
+            Dialog.Run(Sub() Host.Run(Sub()
+                                          Host.Execute("(Load_ApwrLMat_Details)")
+                                          Host.Execute("(Load_ApwrLMat_Retorno)")
+                                          Result = New APWRMAT.CDialogListaMaterial().DoModal()
+                                      End Sub))
+        Finally
+            Propria.Dispose()
+        End Try
+
+        Assert.Equal(2, Result)
+        Assert.Equal({"C93001|-1|Ponto de tomada|1|U|0|Un|3", "C93002|-1|Caixa 4x2|1|U|0|Un|6"}, Linhas.OrderBy(Function(l) l).ToArray())
+        Dim Desenho As String = File.ReadAllText(Table, System.Text.Encoding.Default)
+        Assert.Contains("C93001|Ponto de tomada|", Desenho)
+        Assert.Contains("C93002|Caixa 4x2|", Desenho)
+    End Sub
+
 End Class

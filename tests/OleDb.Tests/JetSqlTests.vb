@@ -85,8 +85,11 @@ Public Class JetSqlTests
         Assert.Equal(New Date(2026, 12, 15), CDate(Row("DataConclusao")))
         Assert.True(CBool(Row("Concluida")))
 
-        Dim Abertas As DataTable = Fill(New OleDbDataAdapter("SELECT TTAREFAS.IDTAREFA, TTAREFAS.Data FROM TTAREFAS WHERE Concluida = FALSE", Conn))
+        Dim Abertas As DataTable = Fill(New OleDbDataAdapter("SELECT TTAREFAS.IDTAREFA, TTAREFAS.Data, TTAREFAS.Hora FROM TTAREFAS WHERE Concluida = FALSE", Conn))
         Assert.Equal(New Date(2027, 1, 21), CDate(Abertas.Rows.Cast(Of DataRow).Single()("Data")))
+        ' Hora is text: the edited task's time reads back as the form splits it (hour:minute:second).
+        Assert.Equal("15:00:00", Abertas.Rows(0)("Hora"))
+        Assert.Equal("09:30:00", Row("Hora"))
     End Sub
 
     <Fact>
