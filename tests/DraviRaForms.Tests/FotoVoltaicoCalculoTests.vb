@@ -275,33 +275,36 @@ Public Class FotoVoltaicoCalculoTests
         SeedSystem()
         SeedPanels()
 
-        Dim Dialog As New Driver
-        Dialog.On("frm_FotoV_Resultado",
-                  Sub(f) Driver.Click(f, "btnDraw"),
-                  Sub(f) Driver.Click(f, "btnClose"))
-        Dialog.On("frm_FotoV_Print", Sub(f) Driver.Click(f, "btnDraw"))
-        Dim Saida As String = ""
-        Dialog.Run(Sub() Saida = Host.Run(Sub()
-                                              Dim Form As New DraviRa.frm_FotoV_Resultado With {.ID_SIST = Sist}
-                                              Form.ShowDialog()
-                                          End Sub, "30,40"))
+        ' A drawing of its own: what is committed there is reported.
+        Using New OwnDrawing()
+            Dim Dialog As New Driver
+            Dialog.On("frm_FotoV_Resultado",
+                      Sub(f) Driver.Click(f, "btnDraw"),
+                      Sub(f) Driver.Click(f, "btnClose"))
+            Dialog.On("frm_FotoV_Print", Sub(f) Driver.Click(f, "btnDraw"))
+            Dim Saida As String = ""
+            Dialog.Run(Sub() Saida = Host.Run(Sub()
+                                                  Dim Form As New DraviRa.frm_FotoV_Resultado With {.ID_SIST = Sist}
+                                                  Form.ShowDialog()
+                                              End Sub, "30,40"))
 
-        ' Committed to the drawing (the layer list read on the way opens and leaves an open/close transaction).
-        Assert.Contains("+ Table", Saida)
-        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
-            Dim Ms As BlockTableRecord = Tr.GetObject(Drawing().CurrentSpaceId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-            Dim Tabela As Table = Nothing
-            For Each Id As ObjectId In Ms
-                If TypeOf Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead) Is Table Then Tabela = Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
-            Next
-            Assert.NotNull(Tabela)
-            Dim Textos As New List(Of String)
-            For R As Integer = 0 To Tabela.Rows.Count - 1
-                Textos.Add(CStr(Tabela.Cells(R, 0).Value) & "|" & CStr(Tabela.Cells(R, 1).Value))
-            Next
-            ' 10 panels of 330 W (see the result test); January generation 409.2 kWh
-            Assert.Contains("Quantidade de placas solares:|10", Textos)
-            Assert.Contains("JAN|409.2", Textos)
+            ' Committed (the layer list read on the way opens and leaves an open/close transaction).
+            Assert.Contains("+ Table", Saida)
+            Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+                Dim Ms As BlockTableRecord = Tr.GetObject(Drawing().CurrentSpaceId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+                Dim Tabela As Table = Nothing
+                For Each Id As ObjectId In Ms
+                    If TypeOf Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead) Is Table Then Tabela = Tr.GetObject(Id, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+                Next
+                Assert.NotNull(Tabela)
+                Dim Textos As New List(Of String)
+                For R As Integer = 0 To Tabela.Rows.Count - 1
+                    Textos.Add(CStr(Tabela.Cells(R, 0).Value) & "|" & CStr(Tabela.Cells(R, 1).Value))
+                Next
+                ' 10 panels of 330 W (see the result test); January generation 409.2 kWh
+                Assert.Contains("Quantidade de placas solares:|10", Textos)
+                Assert.Contains("JAN|409.2", Textos)
+            End Using
         End Using
     End Sub
 
