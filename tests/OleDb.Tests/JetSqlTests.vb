@@ -85,8 +85,11 @@ Public Class JetSqlTests
         Assert.Equal(New Date(2026, 12, 15), CDate(Row("DataConclusao")))
         Assert.True(CBool(Row("Concluida")))
 
-        Dim Abertas As DataTable = Fill(New OleDbDataAdapter("SELECT TTAREFAS.IDTAREFA, TTAREFAS.Data FROM TTAREFAS WHERE Concluida = FALSE", Conn))
+        Dim Abertas As DataTable = Fill(New OleDbDataAdapter("SELECT TTAREFAS.IDTAREFA, TTAREFAS.Data, TTAREFAS.Hora FROM TTAREFAS WHERE Concluida = FALSE", Conn))
         Assert.Equal(New Date(2027, 1, 21), CDate(Abertas.Rows.Cast(Of DataRow).Single()("Data")))
+        ' Hora is text: the edited task's time reads back as the form splits it (hour:minute:second).
+        Assert.Equal("15:00:00", Abertas.Rows(0)("Hora"))
+        Assert.Equal("09:30:00", Row("Hora"))
     End Sub
 
     <Fact>
@@ -118,6 +121,18 @@ Public Class JetSqlTests
         Dim Pot As DataRow = Fill(New OleDbDataAdapter("SELECT Quant, (Desc_Obj + '' + Desc_Ilu) AS Desc_Obj, Pot, (Pot * Quant) AS Total, Circ, ClassObj, Qdc, Id, Desc_Ilu FROM AelePot WHERE ID = 7 ORDER BY DESC_OBJ ASC", Conn)).Rows(0)
         Assert.Equal("Tomada 2P+T", Pot("Desc_Obj"))
         Assert.Equal(101.0, CDbl(New OleDbCommand("SELECT Pot + Quant FROM AelePot WHERE ID = 7", Conn).ExecuteScalar()))
+    End Sub
+
+    <Fact>
+    Public Sub NumberIntoATextColumn_IsStoredAndComparedAsJetWritesIt()
+        ' 016 frmLayers saves the colour as Val(...); 010 frmDPS keys its devices by a Double code.
+        Exec(Conn, "Insert Into AELELAY (CODLAY, LAYNOME, LAYLTYPE, LAYCOR) Values ('1', 'ELE-TOMADA', 'CONTINUOUS', '7')")
+        Exec(Conn, "Update AELELAY Set LAYLTYPE = ?, LAYCOR = ? where LAYNOME = ?", "DASHED", Val("0" & "4"), "ELE-TOMADA")
+        Assert.Equal("4", New OleDbCommand("Select LAYCOR From AELELAY", Conn).ExecuteScalar())
+
+        Exec(Conn, "Insert Into AeleDPDps Values (?, ?, ?, ?, ?, ?, 0)", 712.0, "DPS 275V", 0.5, 1.5, 20.0, 40.0)
+        Assert.Equal("712", New OleDbCommand("Select CodDr From AeleDpDps", Conn).ExecuteScalar())
+        Assert.Equal(1, Exec(Conn, "Delete * From AeleDpDps Where CodDr = ?", 712.0))
     End Sub
 
     <Fact>
