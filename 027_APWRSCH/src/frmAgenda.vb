@@ -154,8 +154,8 @@ Public Class frmAgenda
                             If .Item("Hora", e.RowIndex).Value.ToString.Split(":").Count >= 2 Then txtMin.Text = .Item("Hora", e.RowIndex).Value.ToString.Split(":")(1)
                         End If
 
-                        txtIdTarefa.Text = .Item("IdTarefa", e.RowIndex).Value.ToString
-                        cmbProjeto.SelectedValue = .Item("Id", e.RowIndex).Value
+                        txtIdTarefa.Text = .Item("IDTAREFA", e.RowIndex).Value.ToString
+                        cmbProjeto.SelectedValue = .Item("ID", e.RowIndex).Value
                         chkAgendamento.Checked = .Item("Concluida", e.RowIndex).Value
 
                         Dim AssuntoDwg As String = ""
@@ -180,7 +180,7 @@ Public Class frmAgenda
 
                     Case "colend".ToLower
 
-                        txtIdTarefa.Text = .Item("IdTarefa", e.RowIndex).Value.ToString
+                        txtIdTarefa.Text = .Item("IDTAREFA", e.RowIndex).Value.ToString
 
                         Dim CommandEnd As New OleDb.OleDbCommand
 

@@ -33,6 +33,43 @@ Public Class AgendaTests
         Assert.Equal({"3", "1", "(Desenho : D1) - Rever", "Rever quadros"}, Row.ItemArray.Select(Function(v) CStr(v)).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub Consult_EditsAndDeletesTheTaskPicked()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "TTarefas")
+        Exec("APOWER", "Insert Into TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) Values (3, 7, ?, '10:30:00', 'Rever', 'Rever quadros', False)", Date.Today)
+
+        ' The task is listed (all dates) and picked in the grid, as a click on its select cell does.
+        Dim Pick As Action(Of Form) = Sub(f)
+                                          Driver.Ctl(Of RadioButton)(f, "rdoDtTodos").Checked = True
+                                          Driver.Click(f, "btnConsultarFiltro")
+                                          Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridConsult")
+                                          Dim Col As Integer = Grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Name.ToLower = "colselect").Index
+                                          GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Col, 0)})
+                                      End Sub
+        Dim Edited As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmAgenda",
+                  Sub(f)
+                      Driver.Click(f, "cmdConsultarTarefas")
+                      Pick(f)
+                      Driver.Ctl(Of TextBox)(f, "txtAssunto").Text = "Rever já"
+                      Driver.Click(f, "cmdAgendarTarefas")
+                  End Sub,
+                  Sub(f)
+                      Edited = String.Join(",", Query("APOWER", "Select IdTarefa, Assunto From TTarefas").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString))
+                      Driver.Click(f, "cmdConsultarTarefas")
+                      Pick(f)
+                      Driver.Click(f, "btnExcluir")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("", AddressOf Yes, AddressOf Yes, AddressOf Yes, AddressOf Yes, AddressOf Yes, AddressOf Yes)
+        Dialog.Run(Sub() Call New APWRSCH.CDialogAgenda().DoModal(True))
+
+        Assert.Equal("7 Rever já", Edited)
+        Assert.Equal(0, Query("APOWER", "Select * From TTarefas").Rows.Count)
+    End Sub
+
     ''' <summary>Answers Yes to the question box on top (and OK to a notice).</summary>
     Friend Shared Sub Yes(ByVal f As Form)
         f.Controls.OfType(Of Button)().First(Function(b) {"Yes", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
