@@ -543,6 +543,8 @@ Public Class frmFatUtil
 
         'Povoar combo de luminarias
         FillCbo_Luminaria()
+        ' Binding the combo raises no SelectedValueChanged under Mono, so the first luminaire's factors are shown here.
+        Call cbdLuminaria_SelectedValueChanged(cbdLuminaria, EventArgs.Empty)
         ' Enabled only after the first grid build, so that build does not save rows.
         UpdateRowOk = True
     End Sub

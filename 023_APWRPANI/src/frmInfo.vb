@@ -83,6 +83,8 @@ Friend Class frmInfo
             cboPlano.Items.Clear()
             .FillCombo(cboPlano, Dt_APARGERAL, "NOMEPLANO", "CODPLANO", False, True)
         End With
+        ' Binding the combo raises no SelectedValueChanged under Mono, so the plan shown is loaded here.
+        Call cboPlano_SelectedValueChanged(cboPlano, EventArgs.Empty)
 
         PathAPWR = GALRAVAN_Library.GetAppInstall
         PathGalravan = GALRAVAN_Library.GetAppInstall

@@ -19,9 +19,12 @@ Public Class FatorUtilizacaoTests
         Dim DataFile As String = Path.Combine(AppFolder(), "Aengedt3.dll")
         File.Delete(DataFile)
 
+        Dim Opened As String = ""
         Dim Dialog As New Driver
         Dialog.On("frmFatUtil",
                   Sub(f)
+                      ' The first luminaire's factors show on opening.
+                      Opened = CStr(Driver.Ctl(Of DataGridView)(f, "tdgFatUtil").Rows(0).Cells(2).Value)
                       Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "900002"
                   End Sub,
                   Sub(f)
@@ -38,6 +41,7 @@ Public Class FatorUtilizacaoTests
 
         Dialog.Run(Sub() Call New APWRFUTI.CDialogFatorUtilizacao().DoModal())
 
+        Assert.Equal("0.60", Opened)
         Dim Util As DataTable = Query("APOWER", "Select FatLocal, R551 From AeleUtil Where CodEle = '900002'")
         Assert.Equal(10, Util.Rows.Count)
         Assert.Equal(0.45, CDbl(Util.Select("FatLocal = '0.60'").Single()("R551")), 3)

@@ -25,15 +25,13 @@ Public Class SpdaTests
         Dim Shown As String() = Nothing
         Dim Dialog As New Driver
         Dialog.On("frmInfo", AfterLoad(Sub(f)
-                                           ' The plan is chosen again, which shows its data.
-                                           Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = -1
-                                           Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = 0
-                                           Driver.Click(f, "btnCalc")
+                                           ' The plan of the project is shown and rated on opening.
                                            Shown = {"lblNg", "lblAe", "lblNd", "lblNc", "lblResult"}.Select(Function(n) f.Controls.Find(n, True)(0).Text).ToArray()
                                            Driver.Click(f, "btnClose")
                                        End Sub))
         Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
 
+        Assert.Empty(Dialog.Messages)
         ' Ng = 0,04 x 40^1,25 = 4,02 -> 4; Ae = 200 + 200 + 100 + 78,5 -> 579; Nd = 4 x 579 x 10^-6;
         ' Nc = Nd x 1 x 0,8 x 1 x 0,4 x 1, between 10^-5 and 10^-3: decided by agreement.
         Assert.Equal({"4 km²/ano", "579 m²", "0,002316 raios por ano", "0,00074112 raios por ano"}, Shown.Take(4).ToArray())
