@@ -226,11 +226,11 @@ Partial Public Class frmDetail
                     End If
                     If My.Computer.FileSystem.FileExists(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(AeleBaseBLL._ELENOME).ToString & ".png".ToString) Then
 
-                        PicDetailCad.Image = Image.FromFile(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(AeleBaseBLL._ELENOME).ToString & ".png".ToString)
+                        PicDetailCad.Image = Image.FromFile(IO.Path.GetFullPath(Diretorio & My.Settings.Folder_Dwg & "\" & row(0)(AeleBaseBLL._ELENOME).ToString & ".png".ToString))
                     End If
                 Else
                     txtDwgPath.Text = Diretorio & My.Settings.Folder_Dwg & "\" & My.Settings.Detail_BlockDefault.ToString
-                    PicDetailCad.Image = Image.FromFile(Diretorio & My.Settings.Folder_Dwg & "\" & My.Settings.Detail_BlockDefaultPng.ToString)
+                    PicDetailCad.Image = Image.FromFile(IO.Path.GetFullPath(Diretorio & My.Settings.Folder_Dwg & "\" & My.Settings.Detail_BlockDefaultPng.ToString))
                 End If
                 ' The label only switches to editing when a matching row is found.
                 lblinfoDetail.Text = "EDITANDO DETALHE"
@@ -305,7 +305,7 @@ Partial Public Class frmDetail
         ' Only the default preview is checked for existence. The default .dwg path is set even if
         ' the file is absent.
         If My.Computer.FileSystem.FileExists(Diretorio & My.Settings.Folder_Dwg & "\" & My.Settings.Detail_BlockDefaultPng.ToString) Then
-            PicDetailCad.Image = Image.FromFile(Diretorio & My.Settings.Folder_Dwg & "\" & My.Settings.Detail_BlockDefaultPng.ToString)
+            PicDetailCad.Image = Image.FromFile(IO.Path.GetFullPath(Diretorio & My.Settings.Folder_Dwg & "\" & My.Settings.Detail_BlockDefaultPng.ToString))
         End If
 
     End Sub

@@ -79,7 +79,7 @@ Partial Public Class frmDetail
                 If My.Computer.FileSystem.FileExists(Diretorio + My.Settings.Folder_Dwg + "\" + My.Settings.Detail_BlockDefault.ToString) = True Then
                     txtDwgPath.Text = Diretorio + My.Settings.Folder_Dwg + "\" + My.Settings.Detail_BlockDefault.ToString
                     If My.Computer.FileSystem.FileExists(Diretorio + My.Settings.Folder_Dwg + "\" + My.Settings.Detail_BlockDefaultPng.ToString) = True Then
-                        PicDetailCad.Image = Image.FromFile(Diretorio + My.Settings.Folder_Dwg + "\" + My.Settings.Detail_BlockDefaultPng.ToString)
+                        PicDetailCad.Image = Image.FromFile(IO.Path.GetFullPath(Diretorio + My.Settings.Folder_Dwg + "\" + My.Settings.Detail_BlockDefaultPng.ToString))
                     End If
                 End If
             End If
