@@ -58,6 +58,14 @@ Public Class ComponentTests
     End Sub
 
     <Fact>
+    Public Sub CodeValidator_AcceptsAValidCpfAndRejectsAWrongCheckDigit()
+        Using frm As New Galravan.CodeValidator.frmEnterCode
+            Assert.True(CBool(frm.ValidateCnpj_Cpf("52998224725")))
+            Assert.False(CBool(frm.ValidateCnpj_Cpf("52998224724")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LibraryReference_ReadsTheCurrentProjectAndDrawingOfDratevioCfg()
         WithFile("Dratevio.cfg", "[AppData]" & vbCrLf & "AENGEPROJ=P9" & vbCrLf & "AENGEDWG=D9" & vbCrLf & "AENGEPROJID=19" & vbCrLf,
             Sub()
