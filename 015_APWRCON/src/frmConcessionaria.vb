@@ -506,7 +506,7 @@ Public Class frmConcessionaria
                 Return False
             End If
 
-            Dim NewCodCons As String = ""
+            Dim NewCodCons As String = CompleteZero(3, 1)
             Dim CodCons As String = txtCodCons.Text
             ' The description is concatenated into the insert between single quotes. An apostrophe
             ' is therefore swapped for an acute accent and a comma for a dot, e.g. "D'Oeste, Sul"
@@ -526,7 +526,7 @@ Public Class frmConcessionaria
                 drConcessionaria = dvConcessionaria.ToTable().Rows(0)
                 NewCodCons = dvConcessionaria.ToTable().Rows(0)("CodCons")
                 ' The next code is the highest plus one at width 3, e.g. "007" gives 8. With no
-                ' utility in the table, NewCodCons stays empty.
+                ' utility in the table, the first code is "001".
                 NewCodCons = CompleteZero(3, Integer.Parse(NewCodCons) + 1)
 
             End If

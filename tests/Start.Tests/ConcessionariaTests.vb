@@ -33,4 +33,31 @@ Public Class ConcessionariaTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' On an empty table the first utility saved gets the code's first code, "001".
+    ''' </summary>
+    <Fact>
+    Public Sub Nova_OnAnEmptyTableTakesTheFirstCode()
+        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "projeto.cfg")
+        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
+        Banco.Exec("Delete From AeleCebr")
+        Try
+            Using d As New Dialogs(Function(f)
+                                       If f.Name <> "frmConcessionaria" Then Return True
+                                       CType(f.Controls.Find("cmdNova", True)(0), Button).PerformClick()
+                                       CType(f.Controls.Find("txtCONCES", True)(0), TextBox).Text = "Copel"
+                                       CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
+                                       CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
+                                       Return False
+                                   End Function)
+                Call New APWRCON.CDialogConcessionaria().DoModal()
+            End Using
+
+            Assert.Equal("001", Banco.Valor("Select CodCons From AeleCebr Where CebDesc = ?", "Copel"))
+        Finally
+            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
+            Banco.Exec("Delete From AeleCebr")
+        End Try
+    End Sub
+
 End Class
