@@ -131,7 +131,8 @@ Public Class frmEnterCode
                 Me.txtCnpj.Focus()
                 Exit Function
             End If
-            If ValidateCnpj_Cpf(Me.txtCnpj.Text) = False Then
+            ' The check takes the digits alone; the mask's text holds its separators too.
+            If ValidateCnpj_Cpf(New String(Me.txtCnpj.Text.Where(AddressOf Char.IsDigit).ToArray())) = False Then
                 MsgBox("O Cnpj/Cpf informado pelo usuário não é válido. Verifique por favor !", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Cnpj/Cpf inválido")
                 Me.txtCnpj.Focus()
                 Exit Function

@@ -48,7 +48,11 @@ Public Class SpdaTests
                                                           Cbo.SelectedIndex = Cbo.FindStringExact(Item)
                                                       End Sub
         Dim Dialog As New Driver
-        Dialog.On("frmInfo", AfterLoad(Sub(f) Driver.Click(f, "btnEdit")), Sub(f) Driver.Click(f, "btnClose"))
+        ' One step: the form's Load pumps messages, and the close must wait for the edit form.
+        Dialog.On("frmInfo", AfterLoad(Sub(f)
+                                           Driver.Click(f, "btnEdit")
+                                           Driver.Click(f, "btnClose")
+                                       End Sub))
         Dialog.On("frmDadosGeral",
                   Sub(f)
                       For Each Field As String() In {({"txtNome", "Ala B"}), ({"txtComp", "30"}), ({"txtLarg", "12"}), ({"txtAlt", "9"})}
