@@ -925,6 +925,8 @@ Public Class frmConcessionaria
             Ds = dvConces.ToTable
 
             With tdgConces
+                ' Mono's grid throws when it is re-bound while its columns size to their cells.
+                .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
                 .DataSource = Ds
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells
 

@@ -60,4 +60,41 @@ Public Class ConcessionariaTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Two utilities added, the second renamed and the first deleted, the grid painted after each
+    ''' step as the open dialog paints it (Mono's grid throws when re-bound while it sizes its
+    ''' columns to their cells).
+    ''' </summary>
+    <Fact>
+    Public Sub NovaRenomearApagar_WorkWithTheGridPainted()
+        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projeto.cfg")
+        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
+        Banco.Exec("Delete From AeleCebr")
+        Try
+            Using d As New Dialogs(Function(f)
+                                       If f.Name <> "frmConcessionaria" Then Return True
+                                       Dim Clica = Sub(Nome As String) CType(f.Controls.Find(Nome, True)(0), Button).PerformClick()
+                                       Dim Descricao As TextBox = f.Controls.Find("txtCONCES", True)(0)
+                                       Dim Grade As DataGridView = f.Controls.Find("tdgConces", True)(0)
+                                       For Each Nome As String In {"Copel", "Cemig"}
+                                           Clica("cmdNova") : Descricao.Text = Nome : Clica("cmdRenomear") : Grade.Refresh()
+                                       Next
+                                       Descricao.Text = "Cemig MG" : Clica("cmdRenomear") : Grade.Refresh()
+                                       CType(f.Controls.Find("lstCONCES", True)(0), ListBox).SelectedIndex = 0
+                                       Clica("cmdApagarC") : Grade.Refresh()
+                                       Clica("btnClose")
+                                       Return False
+                                   End Function)
+                Call New APWRCON.CDialogConcessionaria().DoModal()
+            End Using
+
+            Assert.Equal("Cemig MG", Banco.Valor("Select CebDesc From AeleCebr Where CodCons = ?", "002"))
+            Assert.Null(Banco.Valor("Select CebDesc From AeleCebr Where CodCons = ?", "001"))
+        Finally
+            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
+            Banco.Exec("Delete From AeleCebr")
+            Banco.Exec("Delete From AeleCons")
+        End Try
+    End Sub
+
 End Class
