@@ -109,6 +109,10 @@ Public Class frmImportObject
     End Sub
     Private Sub gridSymbol_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles gridSymbol.CellContentClick
     End Sub
+    Private Sub gridSymbol_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles gridSymbol.CellFormatting
+        ' An empty picture (the new row's) shows as the style's NullValue, as .NET's grid does and Mono's does not.
+        If IsDBNull(e.Value) And e.DesiredType Is GetType(Image) Then e.Value = TryCast(e.CellStyle.NullValue, Image) : e.FormattingApplied = True
+    End Sub
     ''' <summary>
     ''' Clearing the shared reference makes the next opening build a new form instead of touching a
     ''' disposed one.
@@ -325,7 +329,10 @@ ProximoRegistro:
             dtBlock = Nothing
             ' The grid columns bind by DataPropertyName, so the names written into each row must
             ' match them.
+            ' Mono's grid adds a row to the list when it is re-bound while its new row is current.
+            gridSymbol.AllowUserToAddRows = False
             DtImportBindingSource.DataSource = Dt
+            gridSymbol.AllowUserToAddRows = True
             With gridSymbol
                 .AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.DisplayedCells
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells

@@ -20,6 +20,7 @@ Public Class ImportTubTests
         ImportBlock("IMP_C", "IMP_ELE", True)
 
         Dim Lidos As DataTable = Nothing
+        Dim Linhas As Integer
         Dim Dialog As New Driver
         Dialog.On("frmImportObject",
                   Sub(f)
@@ -27,12 +28,20 @@ Public Class ImportTubTests
                       Driver.Ctl(Of CheckBox)(f, "chkLayerFilter").Checked = True
                       Layers.SetItemChecked(Layers.Items.IndexOf("IMP_ELE"), True)
                       Driver.Click(f, "btnRead")
-                      ' Read and closed in one step: under Mono the grid's new row, which has no picture, fails when painted.
-                      Lidos = DirectCast(DirectCast(Driver.Ctl(Of DataGridView)(f, "gridSymbol").DataSource, BindingSource).DataSource, DataTable)
+                  End Sub,
+                  Sub(f)
+                      ' The grid read is painted, then its new row (an empty picture) is entered and painted.
+                      Dim Grade As DataGridView = Driver.Ctl(Of DataGridView)(f, "gridSymbol")
+                      Grade.Refresh()
+                      Linhas = Grade.Rows.Count
+                      Lidos = DirectCast(DirectCast(Grade.DataSource, BindingSource).DataSource, DataTable).Copy()
+                      Grade.CurrentCell = Grade.Rows(Grade.NewRowIndex).Cells(1)
+                      Grade.Refresh()
                       Driver.Click(f, "btnClose")
                   End Sub)
         Dialog.Run(Sub() Host.Run("ImportarDwg"))
 
+        Assert.Equal(2, Linhas)
         Assert.Equal(1, Lidos.Rows.Count)
         Assert.Equal("IMP_A", Lidos.Rows(0)("NameBlock"))
         Assert.Equal("CIRC|5@", Lidos.Rows(0)("ListaAtt"))
