@@ -232,6 +232,8 @@ Public Class frmLMatDetalhe
     Public Function FillDataGrid_AeleLMtsc()
         Try
             'Carrega dados tabela AeleLMtsC
+            ' Mono's grid throws when it is re-bound while its columns size to their cells.
+            Me.DGridLista.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             Me.DGridLista.DataSource = Nothing
             Me.DGridLista.DataSource = Me.DtAeleLMtsC
 

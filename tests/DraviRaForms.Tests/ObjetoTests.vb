@@ -133,33 +133,38 @@ Public Class ObjetoTests
     <Fact>
     Public Sub LMatDetalhe_RelatesTheMaterialChosenToTheObjectPicked()
         Catalogue()
-        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
+        Exec("APOWER", "Delete From AeleInsu Where CodInsu In ('930201', '930202')")
         Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
         Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
         Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
         Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
+        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930202', 'Bucha 6mm', '-', '93', 0.2)")
         Dim Handle As String = DetailedSymbol()
 
+        ' Two saves in a row, the grid painted after each (Mono's grid throws when re-bound while it sizes its columns to their cells).
+        Dim Salva = Function(Codigo As String, Quantidade As String) As Action(Of Form)
+                        Return Sub(f)
+                                   Driver.Ctl(Of ComboBox)(f, "cboInsumo").SelectedValue = Codigo
+                                   Driver.Ctl(Of TextBox)(f, "txtQtdObj").Text = Quantidade
+                                   Driver.Ctl(Of TextBox)(f, "txtDesNota").Text = "Fixação"
+                                   Driver.Click(f, "btnAdd")
+                                   Driver.Ctl(Of DataGridView)(f, "DGridLista").Refresh()
+                               End Sub
+                    End Function
         Dim Dialog As New Driver
-        Dialog.On("frmLMatDetalhe",
-                  Sub(f)
-                      Driver.Ctl(Of ComboBox)(f, "cboInsumo").SelectedValue = "930201"
-                      Driver.Ctl(Of TextBox)(f, "txtQtdObj").Text = "4"
-                      Driver.Ctl(Of TextBox)(f, "txtDesNota").Text = "Fixação"
-                      Driver.Click(f, "btnAdd")
-                  End Sub,
-                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmLMatDetalhe", Salva("930201", "4"), Salva("930202", "2"), Sub(f) Driver.Click(f, "btnClose"))
         Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
 
-        Dim Lista As DataTable = Query("APOWER", "Select * From AeleLMtsC Where CodEle = '930101'")
+        Dim Lista As DataTable = Query("APOWER", "Select * From AeleLMtsC Where CodEle = '930101' Order By CodInsu")
         Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
-        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
+        Exec("APOWER", "Delete From AeleInsu Where CodInsu In ('930201', '930202')")
         Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
         DropCatalogue()
-        Assert.Equal(1, Lista.Rows.Count)
+        Assert.Equal(2, Lista.Rows.Count)
         Assert.Equal("930201", Lista.Rows(0)("CodInsu"))
         Assert.Equal(4.0, CDbl(Lista.Rows(0)("QtdObj")))
         Assert.Equal(Handle, Lista.Rows(0)("Des_Handle"))
+        Assert.Equal("930202", Lista.Rows(1)("CodInsu"))
     End Sub
 
     <Fact>
