@@ -22,6 +22,7 @@ Public Class FrmInfo
         LibraryError = New LibraryError
     End Sub
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 
@@ -46,6 +47,7 @@ Public Class FrmInfo
                 frm_TSaida.txtTipoSaida.Text = Me.lstReg.Text
         End Select
 
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
     Private Sub FrmInfo_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed

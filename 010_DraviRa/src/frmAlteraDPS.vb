@@ -12,6 +12,7 @@ Public Class frmAlteraDPS
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Disposing raises Disposed, which clears the shared frm_AlteraDPS reference.
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 
@@ -89,6 +90,7 @@ Public Class frmAlteraDPS
             ' The recalculation runs before the dialog is disposed.
             frm_ParaRaio.RecalcularMemorial()
 
+            Me.DialogResult = DialogResult.Cancel
             Dispose(True)
 
         Catch ex As Exception

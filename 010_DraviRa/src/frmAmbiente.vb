@@ -196,6 +196,7 @@ Public Class frmAmbiente
     ''' this form is disposed.
     ''' </summary>
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
         If frm_SetAmbiente Is Nothing Then
             frm_SetAmbiente = New frmSetAmbiente

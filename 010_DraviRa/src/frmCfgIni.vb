@@ -95,6 +95,7 @@ Public Class frmCfgIni
         Call AtualizaCampoAELEPVAL()
 
         'Fecha formulario
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub

@@ -129,6 +129,7 @@ Public Class frmCidade
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 
@@ -152,6 +153,7 @@ Public Class frmCidade
             Galravan_SetCfg("SPDA", "Cidade_Padrao", Id_Register, Diretorio & "Iniapp.ini")
         End If
 
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

@@ -225,6 +225,7 @@ Partial Public Class frmClient
         End Select
 
         ' Dispose closes the form. The caller is updated above, before this line.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

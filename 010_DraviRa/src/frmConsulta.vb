@@ -165,6 +165,7 @@ Public Class frmConsulta
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub
@@ -212,6 +213,7 @@ Public Class frmConsulta
 
 
         ' Every mode ends by disposing this dialog, including after the results form closes.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
 

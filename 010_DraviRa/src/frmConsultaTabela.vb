@@ -565,10 +565,11 @@ Public Class frmConsultaTabela
     End Property
 
     ''' <summary>
-    ''' Disposing instead of closing skips FormClosing and FormClosed. The Disposed handler above
-    ''' still runs and clears frm_ConsultaTabela.
+    ''' The dialog result ends the dialog with its FormClosed (under Mono this gives the form below
+    ''' back its input); the Disposed handler above then clears frm_ConsultaTabela.
     ''' </summary>
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

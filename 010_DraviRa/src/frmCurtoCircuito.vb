@@ -73,6 +73,7 @@ Public Class frmCurtoCircuito
 
             ModFramework2017.Frm_Dimens.DrAeleCir.EndEdit()
 
+            Me.DialogResult = DialogResult.Cancel
             Dispose(True)
 
         Catch ex As Exception

@@ -34,6 +34,7 @@ Friend Class frmDesenho
     End Sub
 
     Private Sub CommandButton1_Click(sender As Object, e As EventArgs) Handles CommandButton1.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 End Class

@@ -288,6 +288,7 @@ Partial Public Class frmDimens
         End With
     End Sub
     Private Sub cmdCancelar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdCancelar.Click
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 #Region "Informações de Seções Mínimas"

@@ -151,6 +151,7 @@ Partial Public Class frmDimension
             ' The configuration is saved before Dispose, which raises Disposed and clears the
             ' global form reference.
             GravaConfigCFG()
+            Me.DialogResult = DialogResult.Cancel
             Me.Dispose(True)
         Catch ex As Exception
 

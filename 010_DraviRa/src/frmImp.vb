@@ -36,6 +36,7 @@ Friend Class frmImp
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         ' Closing disposes only this form. Unlike printing, it writes no file and leaves the other
         ' windows and the global flags unchanged.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 
@@ -469,6 +470,7 @@ Friend Class frmImp
 
             gbReadyToClose = True
 
+            Me.DialogResult = DialogResult.Cancel
             frm_Imp.Dispose()
             frm_ParaRaio.Dispose()
 

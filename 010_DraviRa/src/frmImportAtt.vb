@@ -103,6 +103,7 @@ Public Class frmImportAtt
 
 #Region "Rotinas Públicas (Funções / Sub..."
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

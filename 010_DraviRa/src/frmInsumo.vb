@@ -137,6 +137,7 @@ Public Class frmInsumo
         ' The caller receives "code|description", e.g. "000042|Cimento".
         ModFramework2017.ValorSelecionado = String.Concat(txtCodInsu.Text, "|", txtInsuDes.Text)
 
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 
@@ -208,6 +209,7 @@ Public Class frmInsumo
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

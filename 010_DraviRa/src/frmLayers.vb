@@ -61,11 +61,13 @@ Public Class frmLayers
                         ModFramework2017.frm_RecArq.ListLayer = txtLayerSelected.Text
                     End If
             End Select
+            Me.DialogResult = DialogResult.Cancel
             Dispose(True)
         End If
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 

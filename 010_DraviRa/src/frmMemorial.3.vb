@@ -73,6 +73,7 @@ Partial Public Class frmMemorial
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
 
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub

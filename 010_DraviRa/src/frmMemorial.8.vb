@@ -498,6 +498,7 @@ Partial Public Class frmMemorial
             ' must not touch its controls.
             giReturnDoModal_Class = 2 'Status OK - Close
             gbReadyToClose = True
+            Me.DialogResult = DialogResult.Cancel
             If Not frm_Memorial Is Nothing Then frm_Memorial.Dispose(True)
             Dispose(True)
             Return True
@@ -526,6 +527,7 @@ Partial Public Class frmMemorial
 
             giReturnDoModal_Class = 2 'Status OK - Close
             gbReadyToClose = True
+            Me.DialogResult = DialogResult.Cancel
             If Not frm_Memorial Is Nothing Then frm_Memorial.Dispose(True)
             Dispose(True)
             Return True

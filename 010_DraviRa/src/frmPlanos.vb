@@ -479,6 +479,7 @@ Public Class frmPlanos
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Disposing closes the form, and the Disposed handler clears frm_Planos so the next open
         ' creates a new instance.
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 

@@ -84,6 +84,7 @@ Public Class frmPrint
 
         ' The Aterramento caller is shown again first, so it reappears once this preview goes
         ' away.
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
     Private Sub frmPrint_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
@@ -189,6 +190,7 @@ Public Class frmPrint
 
             ' After inserting, the calling form is disposed for Lumens and ApwrVisao only. An
             ' Aterramento caller is left as it is.
+            Me.DialogResult = DialogResult.Cancel
             Select Case mVar_TypeForm.ToLower
                 Case "Lumens".ToLower
                     frm_Lumens.Dispose()

@@ -80,6 +80,7 @@ Public Class frmReport
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Disposing fires frmReport_Disposed, which clears the module reference to this form.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

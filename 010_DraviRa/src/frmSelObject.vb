@@ -78,11 +78,13 @@ Public Class frmSelObject
         End If
         SelectObjectForUpdate()
         '-- Fecha o frm
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub
     Private Sub btnCancelSel_Click(sender As Object, e As EventArgs) Handles btnCancelSel.Click
 
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub

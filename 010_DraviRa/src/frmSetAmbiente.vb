@@ -274,10 +274,12 @@ Public Class frmSetAmbiente
 
         Application.DoEvents()
         ' Disposing the form also raises Disposed, which clears frm_SetAmbiente.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 
@@ -554,6 +556,7 @@ ErrorHandler:
                 Application.DoEvents()
                 ' The form is closed once the rows are written. Excel is left open and visible
                 ' with the copied workbook.
+                Me.DialogResult = DialogResult.Cancel
                 Me.Dispose(True)
             End If
 
@@ -646,6 +649,7 @@ ErrorHandler:
                     PEx.Visible = False
 
                     Application.DoEvents()
+                    Me.DialogResult = DialogResult.Cancel
                     Me.Dispose(True)
                 End With
 

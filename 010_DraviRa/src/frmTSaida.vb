@@ -88,6 +88,7 @@ Public Class frmTSaida
     End Sub
 
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose()
     End Sub
 

@@ -137,6 +137,7 @@ Public Class frmTipoLinha
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Call Me.Dispose(True)
     End Sub
 

@@ -272,6 +272,7 @@ Public Class frmTipoLinhaTel
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Disposing fires the Disposed handler, which clears frm_TipoLinhaTel so the next open
         ' builds a new form.
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 

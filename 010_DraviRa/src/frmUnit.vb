@@ -49,6 +49,7 @@ Public Class frmUnit
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Dispose fires frmUnit_Disposed, which clears frm_Unit.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose()
     End Sub
 

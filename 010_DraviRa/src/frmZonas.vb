@@ -290,6 +290,7 @@ Public Class frmZonas
     ''' </summary>
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         'Destruição da referência...
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

@@ -110,6 +110,7 @@ Public Class frm_FotoV_Cidade
                     End If
                 End If
         End Select
+        Me.DialogResult = DialogResult.Cancel
         Call Dispose(True)
     End Sub
 

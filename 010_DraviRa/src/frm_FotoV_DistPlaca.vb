@@ -115,6 +115,7 @@ Public Class frm_FotoV_DistPlaca
 
         ' Disposing raises Disposed, which clears ModFramework2017.frm_FotoVDistPlaca so the next
         ' open creates a new form.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

@@ -215,6 +215,7 @@ Public Class frm_FotoV_Inversor
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Disposing the form also raises Disposed, which clears the form reference.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub

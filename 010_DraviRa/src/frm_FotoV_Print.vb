@@ -73,6 +73,7 @@ Public Class frm_FotoV_Print
                 ' Runs only after the table call returns. If that call throws, this form stays
                 ' visible and the error is logged instead. The form is hidden, not disposed, so it
                 ' can be shown again.
+                Me.DialogResult = DialogResult.Cancel
                 Me.Hide()
             End With
 
@@ -87,6 +88,7 @@ Public Class frm_FotoV_Print
 
         ' Dispose instead of Close, so this instance cannot be shown again. The shared tables stay
         ' set for the next instance.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose()
 
     End Sub

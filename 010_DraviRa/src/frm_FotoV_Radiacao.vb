@@ -45,6 +45,7 @@ Public Class frm_FotoV_Radiacao
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Disposing closes the form and raises Disposed, which clears the shared form reference.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

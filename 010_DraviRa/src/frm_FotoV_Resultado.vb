@@ -445,6 +445,7 @@ Public Class frm_FotoV_Resultado
     End Sub
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
         ' Dispose closes the form, and the Disposed handler below then clears frm_FotoVResultado.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 #End Region

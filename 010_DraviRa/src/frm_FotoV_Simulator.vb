@@ -340,6 +340,7 @@ Public Class frm_FotoV_Simulator
                 .txtNUM_CONSUMOANO.Text = txtTotalAno.Text
             End With
         End If
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

@@ -198,6 +198,7 @@ Partial Friend Class frmConfig
         GALRAVAN_Library.gbReadyToClose = True
         ' Dispose closes the form. Any error raised while closing goes to the handler below rather
         ' than out of the event.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
         Exit Sub
 ErrorHandler:
@@ -273,6 +274,7 @@ ErrorHandler:
             ' ready flag before Dispose, so both are in place when the form goes away.
             GALRAVAN_Library.giReturnDoModal_Class = 1
             GALRAVAN_Library.gbReadyToClose = True
+            Me.DialogResult = DialogResult.Cancel
             Me.Dispose(True)
         Catch ex As Exception
             MsgBox("Ocorrência de restrição - Atualizando informações dos projetos - " & ex.Message, MsgBoxStyle.Information, "Restrição de informações")

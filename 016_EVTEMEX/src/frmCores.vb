@@ -498,6 +498,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         ' Cancelling leaves the caller's labels as they were.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
         Exit Sub
 
@@ -519,6 +520,7 @@ ErrorHandler:
         OkCor()
         ' The form is disposed whatever OkCor returns. Nothing is written to the calling form
         ' here; only VerCor's updates to CorSelecionada and PicCorSelecionada take effect.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
     Private Sub _Image1_18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _Image1_18.Click

@@ -368,6 +368,7 @@ TrataErro:
 
     Private Sub cmdCancelar_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancelar.Click
 
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub
@@ -377,6 +378,7 @@ TrataErro:
         ' Dispose runs whatever GravaDesenho returns, so the dialog closes after a failed save as
         ' well.
         GravaDesenho()
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
     End Sub

@@ -206,10 +206,12 @@ Trap:
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         GravaJanelas()
         ' Cancel disposes without writing, so only Ok persists changes.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

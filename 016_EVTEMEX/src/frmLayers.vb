@@ -36,6 +36,7 @@ Friend Class frmLayers
         End With
 
         Application.DoEvents()
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
 
         Exit Sub
@@ -65,6 +66,7 @@ err_:
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

@@ -229,6 +229,7 @@ ErrorHandler:
     End Sub
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)    'Descarrega o formulário
     End Sub
 
@@ -243,6 +244,7 @@ ErrorHandler:
         GravaParedes()
 
         ' Disposing closes the dialog; the settings were already written by GravaParedes.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)    'Descarrega o formulário
     End Sub
 

@@ -285,6 +285,7 @@ TrataErro:
 		On Error GoTo TrataErro
 		
 		' Leaves without writing any label; labels change only through OkTLine.
+		Me.DialogResult = DialogResult.Cancel
 		Me.Dispose()
 		Exit Sub
 TrataErro: 

@@ -475,6 +475,7 @@ ErrorHandler:
 #End Region
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 

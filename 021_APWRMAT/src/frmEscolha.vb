@@ -180,6 +180,7 @@ Public Class frmEscolha
         End If
 
         frm_Escolha = Nothing
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose()
     End Sub
 
@@ -288,6 +289,7 @@ Public Class frmEscolha
             End With
 
             'Fechando o form
+            Me.DialogResult = DialogResult.Cancel
             Me.Dispose()
             If Not frm_ListaMat Is Nothing Then frm_ListaMat.Dispose()
             If Not frm_Inicial Is Nothing Then frm_Inicial.Dispose()

@@ -53,6 +53,7 @@ Friend Class frmDesenho
 	
 	Private Sub CommandButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CommandButton1.Click
 		
+		Me.DialogResult = DialogResult.Cancel
 		Me.Dispose(True)
 		
 	End Sub

@@ -518,6 +518,7 @@ oErr:
 oErr:
 
         MsgBox(Err.Description)
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
         Exit Function
 
@@ -590,6 +591,7 @@ oErr:
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         ' Closes without writing any file or table and without setting the return flags.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

@@ -298,6 +298,7 @@ TrataErro:
     ''' Closes without writing the file or setting the return flags.
     ''' </summary>
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 

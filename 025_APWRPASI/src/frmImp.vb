@@ -13,6 +13,7 @@ Friend Class frmImp
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         ' Dispose closes the window and frees its controls, so it cannot be shown again.
+        Me.DialogResult = DialogResult.Cancel
         Me.Dispose(True)
     End Sub
 
@@ -29,6 +30,7 @@ Friend Class frmImp
         ' other value leaves it open.
         If GALRAVAN_Library.giReturnDoModal_Class = 2 Then  'OK
             GALRAVAN_Library.gbReadyToClose = True
+            Me.DialogResult = DialogResult.Cancel
             Me.Dispose(True)
         End If
 

@@ -12,6 +12,7 @@ Public Class frmRenomear
     ''' Evento para fechar a tela ...
     ''' </summary>
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 
@@ -34,6 +35,7 @@ Public Class frmRenomear
 
         ' The form is disposed after either rename, whatever its result; the return value is not
         ' checked.
+        Me.DialogResult = DialogResult.Cancel
         Dispose(True)
     End Sub
 
@@ -119,6 +121,7 @@ Public Class frmRenomear
                     .RenameFile(PathDesenho + ".dwg", txtNomeNovo.Text + ".dwg")
                 Else
                     MsgBox("O Arquivo .dwg informado é inválido ! Verifique por favor...", MsgBoxStyle.Information, "Arquivo inválido")
+                    Me.DialogResult = DialogResult.Cancel
                     Dispose(True)
                 End If
                 ' PathProjeto is a public field and keeps this trailing backslash after this call.
@@ -260,6 +263,7 @@ Public Class frmRenomear
                 ' Zero affected rows means no AENGEDEF record had the current project name.
                 If Ret = 0 Then
                     MsgBox("Não foi possível renomear. Falha na AENGEDEF", MsgBoxStyle.Information, "Erro ao renomear o projeto")
+                    Me.DialogResult = DialogResult.Cancel
                     Dispose(True)
                 End If
                 Achei = True
