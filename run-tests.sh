@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Builds the whole suite (APWR.sln) and runs every test project under Mono in Xvfb,
+# Builds the whole suite (APWR.sln) and runs every test project under Mono in Xvfb (run-x.sh),
 # each test assembly in its own process (the parts keep shared state).
 set -uo pipefail
 cd "$(dirname "$0")"
@@ -8,14 +8,14 @@ dotnet build APWR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 passed=0; failed=0; status=0
 for t in bin/*.Tests.dll; do
-  out=$(timeout 300 xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1)
+  out=$(timeout 300 ./run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
   rc=$?
   if [ $rc -ne 0 ]; then
     # The forms run under Xvfb with timers; an assembly that failed is run once more to tell a
     # fault from a run that lost a race with the display.
     echo "$out" | grep -E '\[FAIL\]|Total:'
     echo "$t: failed or stopped (exit $rc), run once more"
-    out=$(timeout 300 xvfb-run -a mono "$runner" "$t" -noshadow -parallel none 2>&1)
+    out=$(timeout 300 ./run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
     rc=$?
   fi
   echo "$out" | grep -v '^\s*at '
