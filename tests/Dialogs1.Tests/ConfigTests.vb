@@ -9,12 +9,20 @@ Public Class ConfigTests
     <Fact>
     Public Sub DoModal_SavesColourLineTypeAndTableLayout()
         OpenProject(7, "P1", "D1")
-        File.WriteAllText(Path.Combine(AppFolder(), "P1", "D1.cfg"), "")
+        File.WriteAllText(Path.Combine(AppFolder(), "P1", "D1.cfg"), "[INSERCAO DE LEGENDA]" & vbCrLf & "COR=4" & vbCrLf)
+        File.WriteAllText(Path.Combine(AppFolder(), "P1", "Projeto.cfg"), "[INSERCAO DE LEGENDA]" & vbCrLf & "COR=2" & vbCrLf)
 
         Dim Dialog As New Driver
+        Dim Shown As New List(Of String)
         Dialog.On("frmConfig",
                   Sub(f)
+                      ' Activated (raised once the window manager activates the form) checks the
+                      ' drawing scope; each scope then reads its own file.
+                      Shown.Add(CStr(Driver.Ctl(Of RadioButton)(f, "optDesenho").Checked))
+                      Driver.Ctl(Of RadioButton)(f, "optProjeto").Checked = True
+                      Shown.Add(Driver.Ctl(Of Label)(f, "labCorLeg").Text)
                       Driver.Ctl(Of RadioButton)(f, "optDesenho").Checked = True
+                      Shown.Add(Driver.Ctl(Of Label)(f, "labCorLeg").Text)
                       Driver.Click(f, "cmdCorLeg")
                   End Sub,
                   Sub(f) Driver.Click(f, "cmdTLinLeg"),
@@ -37,6 +45,7 @@ Public Class ConfigTests
         Dialog.Run(Sub() Result = New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
 
         Assert.Equal(1, Result)
+        Assert.Equal({"True", "2", "4"}, Shown)
         ' Both save paths (Gravar and SetValueCFG) write the legend colour and line type each to its
         ' own key.
         Assert.Equal("3", Ini("INSERCAO DE LEGENDA", "COR", "P1\D1.cfg"))

@@ -12,6 +12,8 @@ Imports Galravan.Library.Db
 Friend Class Driver
 
     Private ReadOnly Steps As New Dictionary(Of String, Queue(Of Action(Of Form)))
+    ' Set by Mono's form when it raises Activated.
+    Private Shared ReadOnly IsActive As Reflection.PropertyInfo = GetType(Form).GetProperty("IsActive", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     Public ReadOnly Messages As New List(Of String)
     Private Pending As Boolean
     ' Forms whose step is still running: a handler that pumps messages (DoEvents) must not take
@@ -30,6 +32,7 @@ Friend Class Driver
 
     Public Sub Run(ByVal Open As Action)
         Dim Started As DateTime = Now
+        Dim Shown As Form = Nothing, ShownAt As DateTime
         Dim T As New Timer With {.Interval = 50}
         AddHandler T.Tick, Sub()
                                If Pending Then Exit Sub
@@ -40,11 +43,13 @@ Friend Class Driver
                                    Messages.Add("timeout: " & Top.Name) : Top.Dispose() : Exit Sub
                                End If
                                If Busy.Contains(Top) Then Exit Sub
+                               ' As a user clicks into a window before using it, the window manager activates it and
+                               ' the form raises Activated (with none, nothing is active: the step goes on after a second).
+                               If Top IsNot Shown Then Shown = Top : ShownAt = Now
+                               If Not CBool(IsActive.GetValue(Top)) AndAlso (Form.ActiveForm IsNot Nothing OrElse (Now - ShownAt).TotalSeconds < 1) Then Top.Activate() : Exit Sub
                                If Steps.ContainsKey(Top.Name) AndAlso Steps(Top.Name).Count > 0 Then
                                    Dim Act As Action(Of Form) = Steps(Top.Name).Dequeue()
                                    Pending = True
-                                   ' Under Mono a modal form that disposes itself leaves the form below it disabled.
-                                   If Not Top.Enabled Then Top.Enabled = True
                                    ' Posted, so a step that opens a modal form does not hold this tick.
                                    Top.BeginInvoke(Sub()
                                                        Pending = False

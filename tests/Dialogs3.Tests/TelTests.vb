@@ -52,11 +52,11 @@ Public Class TelTests
                       Shown = String.Join(",", {"Text1", "Text2", "Text3", "Text4"}.Select(Function(n) Driver.Ctl(Of TextBox)(f, n).Text))
                       Driver.Click(f, "btnCalcular")
                   End Sub,
-                  Sub(f) f.Hide())
-        ' Ok and Sair dispose the modal form, which under Mono leaves ShowDialog waiting: the
-        ' dialog is left by hiding it, after the job has written its rows.
-        Dialog.Run(Sub() Call New APWRTELA.CDialogApto().DoModal())
+                  Sub(f) Driver.Click(f, "btnOk"))
+        Dim Result As Short
+        Dialog.Run(Sub() Result = New APWRTELA.CDialogApto().DoModal())
 
+        Assert.Equal(1, Result)
         Assert.Equal("10,4,2,2", Shown)
         Dim Rows As DataTable = Query("APOWER", "Select NROPAV, NROAPTO, NROPTOAPTO From ATELCONTAPTOS Where ID = 5")
         Assert.Equal(42, Rows.Rows.Count)

@@ -22,8 +22,7 @@ Public Class VisTests
                       Columns = DirectCast(Grid.DataSource, DataTable).Columns.Count
                       Driver.Click(f, "cmdDetalhes")
                       Detailed = DirectCast(Driver.Ctl(Of DataGridView)(f, "tdgComp").DataSource, DataTable).Columns.Count
-                      ' Fechar disposes the modal form, which under Mono leaves ShowDialog waiting.
-                      f.Hide()
+                      Driver.Click(f, "btnClose")
                   End Sub)
         Dialog.Run(Sub() Call New APWRVIS.CDialogViewQuadros().DoModal())
 
@@ -49,8 +48,7 @@ Public Class VisaoTests
         Dialog.On("frmVisao",
                   Sub(f)
                       Listed = Driver.Ctl(Of ComboBox)(f, "cboCamera").Items.Count
-                      ' Sair disposes the modal form, which under Mono leaves ShowDialog waiting.
-                      f.Hide()
+                      Driver.Click(f, "btnClose")
                   End Sub)
         Dialog.Run(Sub() Call New APWRVISAO.CDialogVisao() With {.ArrayObject = Cameras}.DoModal())
 
