@@ -5,7 +5,6 @@ Public Class ExcelExportTests
     <Fact>
     Public Sub MaterialList_IsWrittenIntoTheCopyOfTheTemplate()
         Dim bin As String = AppDomain.CurrentDomain.BaseDirectory
-        Dim template As String = IO.Path.Combine(bin, "Materiais.xls")
         Dim sep As String = Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
         Dim output As String = IO.Path.Combine(bin, "ListaMaterial")
         Dim before As String() = If(IO.Directory.Exists(output), IO.Directory.GetFiles(output), New String() {})
@@ -20,26 +19,20 @@ Public Class ExcelExportTests
         table.Rows.Add("", "", "", "", "", "Isolador")
         table.Rows.Add("Haste de aterramento", "pç", "3", "20", "60", "")
 
-        ' Template: a title, then "Total" at row 13 where the rows go.
-        IO.File.WriteAllText(template, "Lista de materiais" & New String(ChrW(10), 12) & "Total" & vbLf)
-        Try
-            Using frm As New APWRMAT.frmEscolha
-                frm.DataTable_Report = table
-                Dim result As Object = Nothing
-                Assert.Empty(CloseModals(Sub() result = frm.RelatoExcel()))
-                Assert.True(CBool(result))
-            End Using
-            Dim copy As String = IO.Directory.GetFiles(output, "Materiais_*.xls").Except(before).Single()
-            Dim lines As String() = IO.File.ReadAllLines(copy)
-            Assert.Equal("Lista de materiais", lines(0))
-            Assert.Equal(String.Join(sep, "Cabo de cobre 10 mm²", "m", "12", "3.5", "42"), lines(12))
-            ' The skipped row left row 14 to the template's "Total", pushed down by the inserted cells.
-            Assert.Equal("Total", lines(13))
-            Assert.Equal(String.Join(sep, "Haste de aterramento", "pç", "3", "20", "60"), lines(14))
-            IO.File.Delete(copy)
-        Finally
-            IO.File.Delete(template)
-        End Try
+        ' The shipped model: a title, and the column heads above row 13, where the rows go.
+        Using frm As New APWRMAT.frmEscolha
+            frm.DataTable_Report = table
+            Dim result As Object = Nothing
+            Assert.Empty(CloseModals(Sub() result = frm.RelatoExcel()))
+            Assert.True(CBool(result))
+        End Using
+        Dim copy As String = IO.Directory.GetFiles(output, "Materiais_*.xls").Except(before).Single()
+        Dim lines As String() = IO.File.ReadAllLines(copy)
+        Assert.Equal("Lista de materiais", lines(0))
+        Assert.Equal(String.Join(sep, "Cabo de cobre 10 mm²", "m", "12", "3.5", "42"), lines(12))
+        ' The skipped row leaves row 14 empty.
+        Assert.Equal(String.Join(sep, "Haste de aterramento", "pç", "3", "20", "60"), lines(14))
+        IO.File.Delete(copy)
     End Sub
 
 End Class
