@@ -856,14 +856,13 @@ Public Class frmInicial
 
                 SQLInserts += valorComparacao + ")"
 
+                If SQLInserts <> "" Then
+                    With Comando
+                        .CommandText = SQLInserts
+                        .ExecuteNonQuery()
+                    End With
+                End If
             Next
-
-            If SQLInserts <> "" Then
-                With Comando
-                    .CommandText = SQLInserts
-                    .ExecuteNonQuery()
-                End With
-            End If
 
             vLinha = "Trch4"
 
