@@ -1639,6 +1639,7 @@ ChkErr:
                 If fetched = True Then
                     Dim da As OleDbDataAdapter
                     da = New OleDbDataAdapter(("Select * From AeleMins"), Conn)
+                    tabAeleMIns.Clear()
                     da.Fill(tabAeleMIns)
                     da = Nothing
                 End If

@@ -30,6 +30,9 @@ Public Class ListaMaterialTests
         Exec("APOWER", "Insert Into AELECOMP (CODCOMP, COMPDES, COMPVOL, COMPVOLF, COMPUSER) Values ('C00003', 'Ponto de interruptor duplo', '1', '1', 'U')")
         Exec("APOWER", "Insert Into AELECONJ (CODCOMP, CODINSU, INSUQTE) Values ('C00002', 'I00002', 1)")
         Exec("APOWER", "Insert Into AELECONJ (CODCOMP, CODINSU, INSUQTE) Values ('C00003', 'I00003', 1)")
+        ' An input that three compositions share is summed over all three.
+        Exec("APOWER", "Insert Into AELECONJ (CODCOMP, CODINSU, INSUQTE) Values ('C00002', 'I00001', 1)")
+        Exec("APOWER", "Insert Into AELECONJ (CODCOMP, CODINSU, INSUQTE) Values ('C00003', 'I00001', 1)")
         Exec("APOWER", "Insert Into AELEINSU (CODINSU, INSUDES, CODUNIT, INSUPREC) Values ('I00002', 'Interruptor simples', 'UN', 4)")
         Exec("APOWER", "Insert Into AELEINSU (CODINSU, INSUDES, CODUNIT, INSUPREC) Values ('I00003', 'Interruptor duplo', 'UN', 7)")
         Exec("APOWER", "Insert Into APWRLMAT Values (7, 'PROJETO', '900011', '0001', 0, 0, 0, 0, 'T', 4, '', '')")
@@ -59,8 +62,9 @@ Public Class ListaMaterialTests
         Assert.Contains("C00001|Ponto de tomada|", File.ReadAllText(Table, System.Text.Encoding.Default))
         Dim Insumos As String() = Query("APOWER", "Select CODINSU, INSUQTE, INSUPREC From AELEMINS Order By CODINSU").Rows.Cast(Of DataRow) _
             .Select(Function(r) CStr(r("CODINSU")) & "|" & CDbl(r("INSUQTE")) & "|" & CDbl(r("INSUPREC"))).ToArray()
-        ' 2 inputs per outlet x 3 outlets at 5 each; the switches of the rise/fall list, 4 at 4 and 1 at 7.
-        Assert.Equal({"I00001|6|30", "I00002|4|16", "I00003|1|7"}, Insumos)
+        ' 2 inputs per outlet x 3 outlets and 1 per switch x (4 + 1) switches at 5 each; the switches of
+        ' the rise/fall list, 4 at 4 and 1 at 7.
+        Assert.Equal({"I00001|11|55", "I00002|4|16", "I00003|1|7"}, Insumos)
     End Sub
 
 End Class
