@@ -868,8 +868,9 @@ CREATE TABLE APARGERAL (
     TIPO_EFE TEXT COLLATE NOCASE,
     TIPO_LOC TEXT COLLATE NOCASE,
     TIPO_TOP TEXT COLLATE NOCASE,
-    -- air-termination results of 022 (frmParaRaio.GetDadosPlano/SaveDadosGeral)
-    INDEX_PLANO INT,
+    -- air-termination results of 022 (frmParaRaio.GetDadosPlano/SaveDadosGeral); a plan registered in 023
+    -- gets type 0 (isolated area), the type 023 takes for a plan without one
+    INDEX_PLANO INT DEFAULT 0,
     CAP1 DOUBLE,
     ANGULO DOUBLE,
     RCAP1 DOUBLE,

@@ -67,8 +67,9 @@ Public Class SpdaTests
                   Sub(f) Driver.Click(f, "btnClose"))
         Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
 
-        Dim Row As DataRow = Query("APOWER", "Select NOMEPLANO, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_TOP From APARGERAL Where ID = 3").Rows.Cast(Of DataRow).Single()
-        Assert.Equal({"Ala B", "40", "15", "16", "32"}, Row.ItemArray.Select(Function(v) CStr(v)).ToArray())
+        ' The plan gets type 0 (isolated area), which 022 calculates on.
+        Dim Row As DataRow = Query("APOWER", "Select NOMEPLANO, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_TOP, INDEX_PLANO From APARGERAL Where ID = 3").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({"Ala B", "40", "15", "16", "32", "0"}, Row.ItemArray.Select(Function(v) CStr(v)).ToArray())
     End Sub
 
     ''' <summary>
