@@ -334,7 +334,7 @@ Erro_ExcluiTrecho:
 		Dim CaboDesign As String
 		Dim Comprimento As Double
 		Dim Quant As Double
-        Dim Pares As String
+        Dim Pares As String = ""
 		
 		' Variável para ser usado na análise das informações existentes
 		Dim InsertSql As String

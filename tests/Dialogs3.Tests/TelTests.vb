@@ -69,21 +69,23 @@ Public Class TelTests
         Building()
         Exec("APOWER", "Insert Into ATELTRECHOINTER (ID, TRECHO, NROPTOS) Values (5, 'T1', '30')")
         Dim Dialog As New Driver
+        ' The section included (no points yet) comes first, and the sections after it are still sized.
         Dialog.On("frmTubInter",
-                  Sub(f) Driver.Click(f, "cmdCalcular"),
                   Sub(f)
-                      Driver.Ctl(Of TextBox)(f, "Text2").Text = "T2"
+                      Driver.Ctl(Of TextBox)(f, "Text2").Text = "T0"
                       Driver.Click(f, "Incluir")
                   End Sub,
+                  Sub(f) Driver.Click(f, "cmdCalcular"),
                   Sub(f) Driver.Click(f, "cmdOk"))
         Dim Result As Short
         Dialog.Run(Sub() Result = New APWRTELI.CDialogInt().DoModal())
 
         Assert.Equal(1, Result)
+        Assert.DoesNotContain(Dialog.Messages, Function(m) m.Contains("3706"))
         ' 30 points take the 50-pair cable (22 to 35 points).
         Dim Rows As DataTable = Query("APOWER", "Select TRECHO, CABODES, NROPARES From ATELTRECHOINTER Where ID = 5 Order By TRECHO")
-        Assert.Equal({"T1", "Cabo CI-50 50 pares", "50"}, Rows.Rows(0).ItemArray.Select(Function(v) CStr(v)).ToArray())
-        Assert.Equal("T2", CStr(Rows.Rows(1)("TRECHO")))
+        Assert.Equal("T0", CStr(Rows.Rows(0)("TRECHO")))
+        Assert.Equal({"T1", "Cabo CI-50 50 pares", "50"}, Rows.Rows(1).ItemArray.Select(Function(v) CStr(v)).ToArray())
     End Sub
 
     <Fact>
