@@ -137,6 +137,8 @@ INSERT INTO AELEBASE (CODELE, CODCLAS, ELEMENU, ELELEG, ELENOME, CODLAY) VALUES
     ('000014', '0804', 'DETALHE', 'Detalhe de SPDA', 'Detalhe', ''),
     ('000015', '0805', 'DETALHE', 'Detalhe de automação', 'Detalhe', ''),
     ('000016', '0806', 'DETALHE', 'Detalhe fotovoltaico', 'Detalhe', '');
+-- the captor's scale type, which the captor insertion (frmInsertSymbol) reads as text; PAPEL as the detail register writes it
+UPDATE AELEBASE SET ELEESC = 'PAPEL' WHERE CODELE = '000004';
 INSERT INTO TOBJ (CODELE) VALUES ('000002'), ('000003'), ('000004'), ('000005'), ('000006'), ('000007'), ('000008'),
     ('000009'), ('000010'), ('000011'), ('000012'), ('000013'), ('000014'), ('000015'), ('000016');
 

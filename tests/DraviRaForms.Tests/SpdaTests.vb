@@ -38,11 +38,9 @@ Public Class SpdaTests
 
     <Fact>
     Public Sub InsertSymbol_InsertsTheCaptorFromTheDrawingsFolder()
-        Exec("APOWER", "Delete From AeleBase Where CodEle = '990701'")
-        Exec("APOWER", "Insert Into AeleBase (CodEle, CodClas, EleLeg, EleNome, EleEsc, CodLay) Values ('990701', '9907', 'Captor Franklin', 'CAPT93', 'PAPEL', '')")
+        ' The shipped captor of IniApp.ini's [SPDA] ObjetosCaptor.
         Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
         Dim Original As String = File.ReadAllText(IniFile)
-        Kernel32.WritePrivateProfileString("SPDA", "ObjetosCaptor", "990701", IniFile)
 
         Dim Saida As String = ""
         Dim Dialog As New Driver
@@ -56,11 +54,10 @@ Public Class SpdaTests
             Dialog.Run(Sub() Saida = Host.Run(Sub() Call New DraviRa.frmInsertSymbol With {.TypeForm = "captor"}.ShowDialog()))
         Finally
             File.WriteAllText(IniFile, Original)
-            Exec("APOWER", "Delete From AeleBase Where CodEle = '990701'")
         End Try
 
         ' The Lisp that inserts the captor gets the block file of the program's Dwg folder.
-        Assert.Contains("\\Dwg\\CAPT93.dwg""", Saida)
+        Assert.Contains("\\Dwg\\CAPT01.dwg""", Saida)
     End Sub
 
     <Fact>
