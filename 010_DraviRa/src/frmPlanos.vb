@@ -1012,7 +1012,7 @@ Public Class frmPlanos
             cboTemAdj.Text = dr("IDT_ADJA").ToString : txt_ID_DENS.Text = dr("ID_DENS").ToString
             txt_ID_DENDES.Text = dr("ID_DENDES").ToString
 
-            cbo_FatorLocal.SelectedValue = dr("ID_FATORLOCAL").ToString
+            cbo_FatorLocal.SelectedValue = dr("ID_FATORLOCAL")
 
             If dr("NUM_QUANTZONA").ToString = "0" Then
                 rdoZonaUnica.Checked = True
@@ -1040,7 +1040,7 @@ Public Class frmPlanos
                     txt_NUM_COMPR_ADJ.Text = Dt_ApwrC.Rows(0)("NUM_COMPRADJ").ToString
                     txt_NUM_LARG_ADJ.Text = Dt_ApwrC.Rows(0)("NUM_LARGADJ").ToString
                     txt_NUM_ALT_ADJ.Text = Dt_ApwrC.Rows(0)("NUM_ALTADJ").ToString
-                    cbo_FatorLocal_Adj.SelectedValue = Dt_ApwrC.Rows(0)("ID_A1").ToString
+                    cbo_FatorLocal_Adj.SelectedValue = Dt_ApwrC.Rows(0)("ID_A1")
                 End If
             End If
 

@@ -23,6 +23,7 @@ Public Class SpdaTests
                       Driver.Ctl(Of ComboBox)(f, "cbo_SPDA").SelectedValue = 4
                   End Sub,
                   Sub(f) Driver.Click(f, "btnSave"),
+                  Sub(f) Driver.Click(f, "btnSave"),
                   Sub(f) f.Close())
         Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Estrutura(New ArrayList))
 
@@ -32,6 +33,8 @@ Public Class SpdaTests
         Assert.Equal(42, CInt(Estrut.Rows(0)("ID")))
         Assert.Equal(9.0, CDbl(Estrut.Rows(0)("NUM_ALT")))
         Assert.Equal(4.0, CDbl(Estrut.Rows(0)("ID_DENDES")))
+        ' The form re-reads the structure saved, so the second save keeps its location factor.
+        Assert.Equal(3, CInt(Estrut.Rows(0)("ID_FATORLOCAL")))
         Assert.Equal("II", Estrut.Rows(0)("DES_NIVELPROT"))
         Assert.False(IsDBNull(Estrut.Rows(0)("ID_ESTRUT")))
     End Sub
