@@ -68,7 +68,7 @@ Public Class frmDimensIni
 
             ' This window is closed before the sizing screen opens, so only the modal dialog stays
             ' on screen while the rest of this handler runs.
-            Me.Dispose()
+            Me.Close()
 
             If Not frm_Loading Is Nothing Then frm_Loading.Dispose()
             frm_Loading = Nothing

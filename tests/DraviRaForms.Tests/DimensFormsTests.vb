@@ -236,6 +236,27 @@ Public Class DimensFormsTests
         Assert.Equal(3.5, CDbl(Dimens.DrAeleCir("CIRVALCC")))
     End Sub
 
+    <Fact>
+    Public Sub DimensIni_OpensTheSizingScreenOnThePanelsOfTheProject()
+        OpenProject(93, "P1", "D1")
+        PluginStart()
+        Exec("APOWER", "Delete From AeleCir Where Id = 93")
+        Exec("APOWER", "Insert Into AeleCir (Id, CirQdc, CirCod, CirPotW, CirPotVA, CirTen) Values (93, 'QD93', '1', 1000, 1000, 127)")
+
+        ' Opened modally, as (Load_ApwrDimens) opens it; it closes itself and opens the sizing screen.
+        Dim Quadro As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmDimens",
+                  Sub(f)
+                      Quadro = Driver.Ctl(Of TreeView)(f, "lstQuadro").Nodes(0).Text
+                      f.Close()
+                  End Sub)
+        Dialog.Run(Sub() Call New DraviRa.frmDimensIni().ShowDialog())
+        Exec("APOWER", "Delete From AeleCir Where Id = 93")
+
+        Assert.Equal("QD93", Quadro)
+    End Sub
+
     ''' <summary>A symbol block carrying the program's extended data (class, element, panel, circuit …); returns its handle.</summary>
     Private Shared Function InsertSymbol(ByVal CodClas As String, ByVal CodEle As String, ByVal Qdc As String, ByVal Cir As String) As String
         Dim Values As String() = {CodClas, CodEle, Qdc, Cir, "", "", "", "", "", ""}
