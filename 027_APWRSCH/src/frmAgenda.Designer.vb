@@ -714,6 +714,7 @@ Partial Class frmAgenda
         'GridConsult
         '
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.GridConsult.AllowUserToAddRows = False
         Me.GridConsult.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
         Me.GridConsult.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.GridConsult.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize

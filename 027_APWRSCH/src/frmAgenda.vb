@@ -227,6 +227,8 @@ Public Class frmAgenda
     End Sub
     Private Sub ClearFields()
         txtData.Clear()
+        ' Mono's masked box keeps the caret after the date cleared, where the digits typed are refused.
+        txtData.SelectionStart = 0
         txtAssunto.Text = ""
         txtMin.Value = Date.Now.Minute
         txtHor.Value = IIf(Date.Now.Hour.ToString.Length <= 1, "0" & Date.Now.Hour, Date.Now.Hour)

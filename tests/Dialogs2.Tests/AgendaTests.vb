@@ -70,6 +70,40 @@ Public Class AgendaTests
         Assert.Equal(0, Query("APOWER", "Select * From TTarefas").Rows.Count)
     End Sub
 
+    ''' <summary>
+    ''' Two tasks keyed in as a user types them (the date into the masked field that New clears),
+    ''' the list consulted before (empty: no row to pick) and after.
+    ''' </summary>
+    <Fact>
+    Public Sub DoModal_SavesTheTasksTypedAndListsThem()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "TTarefas")
+
+        Dim Listed As New List(Of Integer)
+        Dim Consult As Action(Of Form) = Sub(f)
+                                             Driver.Click(f, "cmdConsultarTarefas")
+                                             Driver.Ctl(Of RadioButton)(f, "rdoDtTodos").Checked = True
+                                             Driver.Click(f, "btnConsultarFiltro")
+                                             Listed.Add(Driver.Ctl(Of DataGridView)(f, "GridConsult").Rows.Count)
+                                             Driver.Click(f, "btnCloseConsult")
+                                         End Sub
+        Dim Clear As Action(Of Form) = Sub(f) Driver.Click(f, "btnNew")
+        Dim Task As Func(Of String, Action(Of Form)) = Function(Keys) Sub(f)
+                                                                          Driver.Ctl(Of MaskedTextBox)(f, "txtData").Focus()
+                                                                          SendKeys.SendWait(Keys)
+                                                                          Driver.Ctl(Of TextBox)(f, "txtAssunto").Text = "Rever"
+                                                                          Driver.Ctl(Of RichTextBox)(f, "txtDescricao").Text = "Rever quadros"
+                                                                          Driver.Click(f, "cmdAgendarTarefas")
+                                                                      End Sub
+        Dim Dialog As New Driver
+        Dialog.On("frmAgenda", Consult, Clear, Task("21122026"), Clear, Task("22122026"), Consult, Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("", AddressOf Yes, AddressOf Yes, AddressOf Yes, AddressOf Yes, AddressOf Yes, AddressOf Yes)
+        Dialog.Run(Sub() Call New APWRSCH.CDialogAgenda().DoModal(True))
+
+        Assert.Equal({0, 2}, Listed)
+        Assert.Equal({#12/21/2026#, #12/22/2026#}, Query("APOWER", "Select Data From TTarefas Order By Data").Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0))).ToArray())
+    End Sub
+
     ''' <summary>Answers Yes to the question box on top (and OK to a notice).</summary>
     Friend Shared Sub Yes(ByVal f As Form)
         f.Controls.OfType(Of Button)().First(Function(b) {"Yes", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
