@@ -53,6 +53,25 @@ Public Class ConfigTests
         Assert.Equal("5", Ini("Layout", "EspacoVazio_PrintRelatorio1", "IniApp.ini"))
     End Sub
 
+    ''' <summary>The windows form of a new drawing, whose .cfg is a copy of the program's Projeto.cfg (010's new drawing).</summary>
+    <Fact>
+    Public Sub Janelas_OpensWithTheColourOfANewDrawing()
+        OpenProject(7, "P1", "D1")
+        File.Copy(Path.Combine(AppFolder(), "Projeto.cfg"), Path.Combine(AppFolder(), "P1", "D1.cfg"), True)
+
+        Dim Dialog As New Driver
+        Dim Colour As String = ""
+        Dialog.On("frmConfig", Sub(f) Driver.Click(f, "Command2"), Sub(f) Driver.Click(f, "cmdCancelar"))
+        Dialog.On("frmJanelas", Sub(f)
+                                    Colour = Driver.Ctl(Of Label)(f, "labCorJanela").Text
+                                    Driver.Click(f, "cmdCancelar")
+                                End Sub)
+        Dialog.Run(Sub() Call New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
+
+        Assert.Empty(Dialog.Messages)
+        Assert.Equal("1", Colour)
+    End Sub
+
     ''' <summary>Clicks a colour swatch of frmCores (a picture box), then OK.</summary>
     Private Shared Function Swatch(ByVal Number As Integer) As Action(Of Form)
         Return Sub(f)
