@@ -886,7 +886,7 @@ Public Class frmConcessionaria
 
     ''' <summary>
     ''' Binds lstCONCES and cbdConcesUtil to tabAeleCEBr, showing CEBDESC with CODCONS as the value.
-    ''' With an empty table, SelectedIndex = 0 throws, and the callers' Try blocks log it.
+    ''' An empty list (the last utility deleted) selects none, so the delete goes on to clear the form.
     ''' </summary>
     Function FillConcessionaria()
         Dim Lib_ As New LibraryComponent
@@ -899,7 +899,7 @@ Public Class frmConcessionaria
 
         If Not codCons_Default = "" Then
             lstCONCES.SelectedValue = codCons_Default
-        Else
+        ElseIf lstCONCES.Items.Count > 0 Then
             lstCONCES.SelectedIndex = 0
         End If
         Return (True)

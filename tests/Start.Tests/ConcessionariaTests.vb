@@ -97,4 +97,35 @@ Public Class ConcessionariaTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Deleting the last utility empties the form: its name and its grid (the list left empty).
+    ''' </summary>
+    <Fact>
+    Public Sub Apagar_TheLastUtilityClearsTheForm()
+        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projeto.cfg")
+        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
+        Banco.Exec("Delete From AeleCebr")
+        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
+        Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
+        Try
+            Dim Restam As String = Nothing
+            Using d As New Dialogs(Function(f)
+                                       If f.Name <> "frmConcessionaria" Then Return True
+                                       CType(f.Controls.Find("cmdApagarC", True)(0), Button).PerformClick()
+                                       Restam = f.Controls.Find("txtCONCES", True)(0).Text & "|" & CType(f.Controls.Find("tdgConces", True)(0), DataGridView).Rows.Count
+                                       CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
+                                       Return False
+                                   End Function)
+                Call New APWRCON.CDialogConcessionaria().DoModal()
+            End Using
+
+            Assert.Equal("|0", Restam)
+            Assert.Null(Banco.Valor("Select CebDesc From AeleCebr Where CodCons = ?", "001"))
+        Finally
+            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
+            Banco.Exec("Delete From AeleCebr")
+            Banco.Exec("Delete From AeleCons")
+        End Try
+    End Sub
+
 End Class
