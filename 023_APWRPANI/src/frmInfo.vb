@@ -548,7 +548,8 @@ LIMPA_ERRO:
         frm_DadosGeral = New frmDadosGeral
         With frm_DadosGeral
             .ShowDialog()
-            .txtCodProj.Text = cboPlano.SelectedValue
+            ' Sair disposes the form; under Mono its list holds no selected plan and its box raises TextChanged for Nothing.
+            If Not .IsDisposed Then .txtCodProj.Text = cboPlano.SelectedValue
         End With
         frm_DadosGeral = Nothing
     End Sub

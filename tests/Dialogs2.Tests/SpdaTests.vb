@@ -38,6 +38,21 @@ Public Class SpdaTests
         Assert.Contains("acordo entre projetista", Shown(4))
     End Sub
 
+    ''' <summary>023: the plan register opened on a plan and closed without saving gives the form back.</summary>
+    <Fact>
+    Public Sub Pani_EditClosedWithoutSaving()
+        Plan()
+        Dim Dialog As New Driver
+        Dialog.On("frmInfo", AfterLoad(Sub(f)
+                                           Driver.Click(f, "btnEdit")
+                                           Driver.Click(f, "btnClose")
+                                       End Sub))
+        Dialog.On("frmDadosGeral", Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
+
+        Assert.Empty(Dialog.Messages)
+    End Sub
+
     ''' <summary>023: a plan typed in its register, its level and factors picked from the shipped lists.</summary>
     <Fact>
     Public Sub Pani_RegistersThePlanTypedInTheForm()
