@@ -377,8 +377,8 @@ Public Class frmInsumo
                 OleDb.Fill(DtTemp)
                 ' Next code is the highest existing code plus one, because the query sorts
                 ' descending. E.g. "000041" gives 42 and is padded to "000042". With no rows,
-                ' Rows(0) throws and the handler returns False.
-                Dim dblCod As Double = Double.Parse(DtTemp.Rows(0)("Codigo")) + 1
+                ' the first code is "000001".
+                Dim dblCod As Double = If(DtTemp.Rows.Count = 0, 0, Double.Parse(DtTemp.Rows(0)("Codigo"))) + 1
                 strID = dblCod.ToString
                 ' Pads to six digits. Codes of 1000000 and above keep their full length.
                 Do While (strID.Length < 6)

@@ -108,10 +108,10 @@ Public Class frmUnit
             Dim DvAeleUnit As New DataView(DtAeleUnit)
             DvAeleUnit.Sort = "CodUnit Desc"
             ' The new code is the highest CodUnit plus one, left-padded with zeros to five
-            ' characters. For example, a highest code of 00012 gives 13, which becomes 00013. An
-            ' empty table makes Rows(0) throw, so the save ends in the Catch block. The code is
+            ' characters. For example, a highest code of 00012 gives 13, which becomes 00013. With
+            ' no unit in the table, the first code is 00001. The code is
             ' worked out on updates too, but it is used only for inserts.
-            Dim CodUnit As String = DvAeleUnit.ToTable.Rows(0).Item("CodUnit") + 1
+            Dim CodUnit As String = If(DvAeleUnit.Count = 0, 0, DvAeleUnit.ToTable.Rows(0).Item("CodUnit")) + 1
             For K = CodUnit.ToString.Length To 4
                 CodUnit = "0" & CodUnit
             Next

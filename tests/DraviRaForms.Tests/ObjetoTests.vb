@@ -200,6 +200,39 @@ Public Class ObjetoTests
     End Sub
 
     <Fact>
+    Public Sub Insumo_SavesTheFirstUnitAndMaterialOfEmptyTables()
+        Catalogue()
+        Reset("APOWER", "AeleUnit", "AeleInsu")
+        Dim Handle As String = DetailedSymbol()
+
+        Dim Dialog As New Driver
+        Dialog.On("frmLMatDetalhe", Sub(f) Driver.Click(f, "btnInsumo"), Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmInsumo",
+                  Sub(f) Driver.Click(f, "btnUnidade"),
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtInsuDes").Text = "Bucha 6mm"
+                      Driver.Ctl(Of ComboBox)(f, "cboCodUnit").SelectedValue = "00001"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmUnit",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtUnitDes").Text = "Peça"
+                      Driver.Ctl(Of TextBox)(f, "txtUnitConv").Text = "1"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
+
+        Dim Unit As DataTable = Query("APOWER", "Select CodUnit, UnitDes From AeleUnit")
+        Dim Insumo As DataTable = Query("APOWER", "Select CodInsu, CodUnit From AeleInsu")
+        Reset("APOWER", "AeleUnit", "AeleInsu")
+        DropCatalogue()
+        Assert.Equal({"00001|Peça"}, Unit.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Equal({"000001|00001"}, Insumo.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub ListaMaterial_ListsAndDrawsTheMaterialsOfTheSymbolsDrawnAndOfTheirDetails()
         OpenProject(97, "P1", "LMAT97")
         PluginStart()
