@@ -8,7 +8,8 @@ Public Class CfgIniTests
     <Fact>
     Public Sub Ok_StoresTheDrawingDefaultsInTheProjectCfg()
         Dim Pasta As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
-        Dim Guardados As Dictionary(Of String, String) = Guardar(Pasta, "dratevio.cfg", "projeto.cfg")
+        ' ".cfg": the drawing's settings, named after no project and no drawing.
+        Dim Guardados As Dictionary(Of String, String) = Guardar(Pasta, "dratevio.cfg", "projeto.cfg", ".cfg")
         Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "990", "0 Concessionária de teste", "N")
         Try
             ' No current project (Dratevio.cfg as installed): the dialog writes the projeto.cfg of the
