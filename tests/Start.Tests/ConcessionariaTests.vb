@@ -5,30 +5,43 @@
 Public Class ConcessionariaTests
 
     ''' <summary>
-    ''' Ticking "tensão" stores the utility's search mode "T" in AeleCebr.
+    ''' Opens the editor, does Act on it and closes it with Fechar, which writes the project's
+    ''' utility into the Projeto.cfg of the program folder: that file is put back afterwards.
     ''' </summary>
-    <Fact>
-    Public Sub ModoDeProcura_IsSavedInAeleCebr()
+    Private Shared Sub Abrir(ByVal Act As Action(Of Form))
         Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projeto.cfg")
         Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
-        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "990", "0 Concessionária de teste", "N")
         Try
-            Dim Selecionada As Object = Nothing
             Using d As New Dialogs(Function(f)
                                        If f.Name <> "frmConcessionaria" Then Return True
-                                       Selecionada = CType(f.Controls.Find("lstCONCES", True)(0), ListBox).SelectedValue
-                                       Dim Tensao As CheckBox = f.Controls.Find("chkTensao", True)(0)
-                                       GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tensao, {EventArgs.Empty})
+                                       Act(f)
                                        CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
                                        Return False
                                    End Function)
                 Call New APWRCON.CDialogConcessionaria().DoModal()
             End Using
+        Finally
+            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ticking "tensão" stores the utility's search mode "T" in AeleCebr.
+    ''' </summary>
+    <Fact>
+    Public Sub ModoDeProcura_IsSavedInAeleCebr()
+        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "990", "0 Concessionária de teste", "N")
+        Try
+            Dim Selecionada As Object = Nothing
+            Abrir(Sub(f)
+                      Selecionada = CType(f.Controls.Find("lstCONCES", True)(0), ListBox).SelectedValue
+                      Dim Tensao As CheckBox = f.Controls.Find("chkTensao", True)(0)
+                      GetType(CheckBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tensao, {EventArgs.Empty})
+                  End Sub)
 
             Assert.Equal("990", Selecionada)
             Assert.Equal("T", Banco.Valor("Select CebProc From AeleCebr Where CodCons = ?", "990"))
         Finally
-            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
             Banco.Exec("Delete From AeleCebr Where CodCons = ?", "990")
         End Try
     End Sub
@@ -38,24 +51,16 @@ Public Class ConcessionariaTests
     ''' </summary>
     <Fact>
     Public Sub Nova_OnAnEmptyTableTakesTheFirstCode()
-        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "projeto.cfg")
-        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
         Banco.Exec("Delete From AeleCebr")
         Try
-            Using d As New Dialogs(Function(f)
-                                       If f.Name <> "frmConcessionaria" Then Return True
-                                       CType(f.Controls.Find("cmdNova", True)(0), Button).PerformClick()
-                                       CType(f.Controls.Find("txtCONCES", True)(0), TextBox).Text = "Copel"
-                                       CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
-                                       CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
-                                       Return False
-                                   End Function)
-                Call New APWRCON.CDialogConcessionaria().DoModal()
-            End Using
+            Abrir(Sub(f)
+                      CType(f.Controls.Find("cmdNova", True)(0), Button).PerformClick()
+                      CType(f.Controls.Find("txtCONCES", True)(0), TextBox).Text = "Copel"
+                      CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
+                  End Sub)
 
             Assert.Equal("001", Banco.Valor("Select CodCons From AeleCebr Where CebDesc = ?", "Copel"))
         Finally
-            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
             Banco.Exec("Delete From AeleCebr")
         End Try
     End Sub
@@ -67,31 +72,23 @@ Public Class ConcessionariaTests
     ''' </summary>
     <Fact>
     Public Sub NovaRenomearApagar_WorkWithTheGridPainted()
-        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projeto.cfg")
-        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
         Banco.Exec("Delete From AeleCebr")
         Try
-            Using d As New Dialogs(Function(f)
-                                       If f.Name <> "frmConcessionaria" Then Return True
-                                       Dim Clica = Sub(Nome As String) CType(f.Controls.Find(Nome, True)(0), Button).PerformClick()
-                                       Dim Descricao As TextBox = f.Controls.Find("txtCONCES", True)(0)
-                                       Dim Grade As DataGridView = f.Controls.Find("tdgConces", True)(0)
-                                       For Each Nome As String In {"Copel", "Cemig"}
-                                           Clica("cmdNova") : Descricao.Text = Nome : Clica("cmdRenomear") : Grade.Refresh()
-                                       Next
-                                       Descricao.Text = "Cemig MG" : Clica("cmdRenomear") : Grade.Refresh()
-                                       CType(f.Controls.Find("lstCONCES", True)(0), ListBox).SelectedIndex = 0
-                                       Clica("cmdApagarC") : Grade.Refresh()
-                                       Clica("btnClose")
-                                       Return False
-                                   End Function)
-                Call New APWRCON.CDialogConcessionaria().DoModal()
-            End Using
+            Abrir(Sub(f)
+                      Dim Clica = Sub(Nome As String) CType(f.Controls.Find(Nome, True)(0), Button).PerformClick()
+                      Dim Descricao As TextBox = f.Controls.Find("txtCONCES", True)(0)
+                      Dim Grade As DataGridView = f.Controls.Find("tdgConces", True)(0)
+                      For Each Nome As String In {"Copel", "Cemig"}
+                          Clica("cmdNova") : Descricao.Text = Nome : Clica("cmdRenomear") : Grade.Refresh()
+                      Next
+                      Descricao.Text = "Cemig MG" : Clica("cmdRenomear") : Grade.Refresh()
+                      CType(f.Controls.Find("lstCONCES", True)(0), ListBox).SelectedIndex = 0
+                      Clica("cmdApagarC") : Grade.Refresh()
+                  End Sub)
 
             Assert.Equal("Cemig MG", Banco.Valor("Select CebDesc From AeleCebr Where CodCons = ?", "002"))
             Assert.Null(Banco.Valor("Select CebDesc From AeleCebr Where CodCons = ?", "001"))
         Finally
-            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
             Banco.Exec("Delete From AeleCebr")
             Banco.Exec("Delete From AeleCons")
         End Try
@@ -102,27 +99,19 @@ Public Class ConcessionariaTests
     ''' </summary>
     <Fact>
     Public Sub Apagar_TheLastUtilityClearsTheForm()
-        Dim Projeto As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Projeto.cfg")
-        Dim Antes As String = If(IO.File.Exists(Projeto), IO.File.ReadAllText(Projeto), Nothing)
         Banco.Exec("Delete From AeleCebr")
         Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
         Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
         Try
             Dim Restam As String = Nothing
-            Using d As New Dialogs(Function(f)
-                                       If f.Name <> "frmConcessionaria" Then Return True
-                                       CType(f.Controls.Find("cmdApagarC", True)(0), Button).PerformClick()
-                                       Restam = f.Controls.Find("txtCONCES", True)(0).Text & "|" & CType(f.Controls.Find("tdgConces", True)(0), DataGridView).Rows.Count
-                                       CType(f.Controls.Find("btnClose", True)(0), Button).PerformClick()
-                                       Return False
-                                   End Function)
-                Call New APWRCON.CDialogConcessionaria().DoModal()
-            End Using
+            Abrir(Sub(f)
+                      CType(f.Controls.Find("cmdApagarC", True)(0), Button).PerformClick()
+                      Restam = f.Controls.Find("txtCONCES", True)(0).Text & "|" & CType(f.Controls.Find("tdgConces", True)(0), DataGridView).Rows.Count
+                  End Sub)
 
             Assert.Equal("|0", Restam)
             Assert.Null(Banco.Valor("Select CebDesc From AeleCebr Where CodCons = ?", "001"))
         Finally
-            If Antes Is Nothing Then IO.File.Delete(Projeto) Else IO.File.WriteAllText(Projeto, Antes)
             Banco.Exec("Delete From AeleCebr")
             Banco.Exec("Delete From AeleCons")
         End Try
