@@ -2084,3 +2084,7 @@ INSERT INTO ATELDTIPOCABO (NROPARES, DESC_CABO) VALUES
     (1200, 'Cabo CTP-APL-50 1200 pares'),
     (1800, 'Cabo CTP-APL-50 1800 pares'),
     (2400, 'Cabo CTP-APL-50 2400 pares');
+
+-- The current project (010 LibraryCad ActivatedAcadDocument updates its one row with the id of the
+-- project whose drawing is activated; 019, 032 and 033 read it): 0 until then.
+INSERT INTO TACTUALPROJECT (ID) VALUES (0);

@@ -40,8 +40,8 @@ Public Class PotenciaTests
 
     <Fact>
     Public Sub DoModal_CountsDevicesPerBoardAndWritesLoadTable()
-        Reset("APOWER", "TactualProject", "AeleGer", "AelePot")
-        Exec("APOWER", "Insert Into TactualProject (ID) Values (?)", 7)
+        Reset("APOWER", "AeleGer", "AelePot")
+        Exec("APOWER", "Update TactualProject Set Id = ?", 7)
         InsertDevice("0001", "QD1", "1", "100")
         InsertDevice("0001", "QD1", "1", "100")
         InsertDevice("0009", "QD1", "2", "500")
@@ -63,6 +63,42 @@ Public Class PotenciaTests
         Assert.Equal(2, CInt(Pot("QUANT")))
         Assert.Equal(100, CDbl(Pot("POT")))
         Assert.Contains("200 W", File.ReadAllText(Table, System.Text.Encoding.Default))
+    End Sub
+
+    ''' <summary>
+    ''' The current project's id, as the plug-in writes it into the shipped TactualProject row when the
+    ''' project's drawing is activated: the powers of two panels are totalled and saved with that id.
+    ''' </summary>
+    <Fact>
+    Public Sub DoModal_TotalsEachPanelAndSavesItWithTheCurrentProjectId()
+        Reset("APOWER", "AeleGer", "AelePot")
+        Exec("APOWER", "Update TactualProject Set Id = ?", 8)
+        Dim Drawing As Document = Application.DocumentManager.MdiActiveDocument
+        Application.DocumentManager.Add("")
+        InsertDevice("0001", "QDA", "1", "600")
+        InsertDevice("0001", "QDA", "2", "1000")
+        InsertDevice("0001", "QDB", "1", "1500")
+
+        Dim Totals As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmPot",
+                  Sub(f) Driver.Click(f, "btnCalc"),
+                  Sub(f)
+                      For Each Panel As String In {"QDA", "QDB"}
+                          Driver.Ctl(Of ListBox)(f, "lstQUADRO").Text = Panel
+                          Totals.Add(Driver.Ctl(Of Label)(f, "lblTotal").Text)
+                      Next
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Try
+            Dialog.Run(Sub() Call New APWRIPOT.cDialogIPot().DoModal())
+        Finally
+            Application.DocumentManager.MdiActiveDocument = Drawing
+        End Try
+
+        Assert.Empty(Dialog.Messages)
+        Assert.Equal({"1600 W", "1500 W"}, Totals)
+        Assert.Equal({"QDA", "QDB"}, Query("APOWER", "Select Distinct QDC From AelePot Where ID = 8 Order By QDC").Rows.Cast(Of DataRow).Select(Function(r) r("QDC").ToString))
     End Sub
 
 End Class

@@ -7,8 +7,8 @@ Public Class VisTests
     <Fact>
     Public Sub ViewQuadros_ListsTheBoardsAndShowsTheCircuitsOfTheChosenOne()
         OpenProject(3, "P1", "D1")
-        Reset("APOWER", "TACTUALPROJECT", "AELECIR", "AELESOMA")
-        Exec("APOWER", "Insert Into TACTUALPROJECT (ID) Values (3)")
+        Reset("APOWER", "AELECIR", "AELESOMA")
+        Exec("APOWER", "Update TACTUALPROJECT Set ID = 3")
         Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD1', '1', 'Iluminação', 1200)")
         Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD1', '2', 'Tomadas', 1800)")
         Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD2', '1', 'Chuveiro', 5400)")
