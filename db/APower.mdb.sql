@@ -2088,3 +2088,14 @@ INSERT INTO ATELDTIPOCABO (NROPARES, DESC_CABO) VALUES
 -- The current project (010 LibraryCad ActivatedAcadDocument updates its one row with the id of the
 -- project whose drawing is activated; 019, 032 and 033 read it): 0 until then.
 INSERT INTO TACTUALPROJECT (ID) VALUES (0);
+-- The shipped breaker's ratings (000002, read by the sizing, ModDimensionamento Dispositivo): the
+-- standard rated currents of ABNT NBR NM 60898 (IEC 60898-1) at the shipped voltages; curve C: the
+-- current sure to trip it within 5 s is 10 In (its instantaneous limit, read by the contact check);
+-- Icn 3000 A and the conventional tripping factor 1,45 (I2 = 1,45 In).
+INSERT INTO AELEDP (DPCOD, DPTEN, DPIN, DPIRUP, DPIT5S, DPALFA, DPDR) VALUES
+    ('000002', 127, 6, 3000, 60, 1.45, NULL), ('000002', 127, 8, 3000, 80, 1.45, NULL), ('000002', 127, 10, 3000, 100, 1.45, NULL), ('000002', 127, 13, 3000, 130, 1.45, NULL), ('000002', 127, 16, 3000, 160, 1.45, NULL), ('000002', 127, 20, 3000, 200, 1.45, NULL), ('000002', 127, 25, 3000, 250, 1.45, NULL),
+    ('000002', 127, 32, 3000, 320, 1.45, NULL), ('000002', 127, 40, 3000, 400, 1.45, NULL), ('000002', 127, 50, 3000, 500, 1.45, NULL), ('000002', 127, 63, 3000, 630, 1.45, NULL), ('000002', 127, 80, 3000, 800, 1.45, NULL), ('000002', 127, 100, 3000, 1000, 1.45, NULL), ('000002', 127, 125, 3000, 1250, 1.45, NULL),
+    ('000002', 220, 6, 3000, 60, 1.45, NULL), ('000002', 220, 8, 3000, 80, 1.45, NULL), ('000002', 220, 10, 3000, 100, 1.45, NULL), ('000002', 220, 13, 3000, 130, 1.45, NULL), ('000002', 220, 16, 3000, 160, 1.45, NULL), ('000002', 220, 20, 3000, 200, 1.45, NULL), ('000002', 220, 25, 3000, 250, 1.45, NULL),
+    ('000002', 220, 32, 3000, 320, 1.45, NULL), ('000002', 220, 40, 3000, 400, 1.45, NULL), ('000002', 220, 50, 3000, 500, 1.45, NULL), ('000002', 220, 63, 3000, 630, 1.45, NULL), ('000002', 220, 80, 3000, 800, 1.45, NULL), ('000002', 220, 100, 3000, 1000, 1.45, NULL), ('000002', 220, 125, 3000, 1250, 1.45, NULL),
+    ('000002', 380, 6, 3000, 60, 1.45, NULL), ('000002', 380, 8, 3000, 80, 1.45, NULL), ('000002', 380, 10, 3000, 100, 1.45, NULL), ('000002', 380, 13, 3000, 130, 1.45, NULL), ('000002', 380, 16, 3000, 160, 1.45, NULL), ('000002', 380, 20, 3000, 200, 1.45, NULL), ('000002', 380, 25, 3000, 250, 1.45, NULL),
+    ('000002', 380, 32, 3000, 320, 1.45, NULL), ('000002', 380, 40, 3000, 400, 1.45, NULL), ('000002', 380, 50, 3000, 500, 1.45, NULL), ('000002', 380, 63, 3000, 630, 1.45, NULL), ('000002', 380, 80, 3000, 800, 1.45, NULL), ('000002', 380, 100, 3000, 1000, 1.45, NULL), ('000002', 380, 125, 3000, 1250, 1.45, NULL);

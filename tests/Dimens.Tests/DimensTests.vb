@@ -247,4 +247,37 @@ Public Class DimensTests
         Assert.Equal({1600.0, 0.9, 4.0, 0.0, 0.0, 1.0, 1.0, 30.0, 1.0}, {Dr("CIRDEM"), Dr("CIRFP"), Dr("CIRQTMAX"), Dr("CIRLEN"), Dr("CIRCRITQT"), Dr("CIRCRITPS"), Dr("CIRNCIR"), Dr("CIRTEMP"), Dr("CIRFCORIN")}.Select(Function(v) CDbl(v)))
     End Sub
 
+    ''' <summary>
+    ''' Project 914 in panel QD1 on the shipped breaker (000002) and PVC copper conductor
+    ''' (060001), method 7 (B1): the feeder (SOMA) and circuits given as quadro, code, VA, volts,
+    ''' system, metres; sized as frmDimensIni sizes them, the rows read back.
+    ''' </summary>
+    Private Shared Function Dimensiona(ByVal Id As Integer, ParamArray Circuitos As Object()()) As DataTable
+        Exec("Delete From AeleCir Where Id = ?", Id)
+        For Each C As Object() In Circuitos
+            Exec("Insert Into AeleCir (ID, CIRQDC, CIRCOD, CIRPOTW, CIRPOTVA, CIRTEN, CIRESQ, CIRESQTIPO, CIRLEN, CIRCOND, CIRINTER, CIRMANCOD) " &
+                 "Values (?, 'QD1', ?, ?, ?, ?, ?, ?, ?, '060001', '000002', '7')", Id, C(0), C(1), C(1), C(2), C(3), C(4), C(5))
+        Next
+        Id_Tactual = Id
+        AddHandler Application.Idle, AddressOf Fechar
+        Try
+            Frm_DimensIni = New frmDimensIni
+            Frm_DimensIni.Show()
+        Finally
+            RemoveHandler Application.Idle, AddressOf Fechar
+            Frm_DimensIni = Nothing
+        End Try
+        Return Le("Select * From AeleCir Where Id = " & Id & " Order By CirCod")
+    End Function
+
+    ''' <summary>
+    ''' 1778 VA at 127 V: Ip = 14 A takes the shipped 16 A rating (13 A is below), 1.5 mm² (17.5 A).
+    ''' </summary>
+    <Fact>
+    Public Sub FrmDimensIni_GivesTheCircuitTheSmallestShippedBreakerRatingNotBelowItsCurrent()
+        Dim C1 As DataRow = Dimensiona(914, {"1", 1778, 127, "FNT", "1", 10}).Rows(0)
+
+        Assert.Equal({14.0, 16.0, 1.5}, {C1("CIRIP"), C1("CIRPROT"), C1("CIRFAS")}.Select(Function(v) CDbl(v)))
+    End Sub
+
 End Class

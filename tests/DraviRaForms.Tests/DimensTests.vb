@@ -41,7 +41,7 @@ Public Class DimensTests
     Public Sub DR_SavesTheNewProtectiveDeviceEnteredInTheForm()
         OpenProject(46, "P1", "D1")
         PluginStart()
-        Reset("APOWER", "AELEDP")
+        Exec("APOWER", "Delete From AeleDp Where DpCod In (Select CodEle From AeleBase Where EleLeg = 'DJ 20A curva C')")
         Exec("APOWER", "Delete From AeleBase Where EleLeg = 'DJ 20A curva C'")
 
         Dim Dialog As New Driver
@@ -65,7 +65,8 @@ Public Class DimensTests
                    End Sub)
 
         Dim Base As DataTable = Query("APOWER", "Select CodEle, EleLeg From AeleBase Where CodClas = '1000' And EleMenu = 'DISJUNTOR' And EleLeg = 'DJ 20A curva C'")
-        Dim Dp As DataTable = Query("APOWER", "Select * From AeleDp")
+        Dim Dp As DataTable = Query("APOWER", "Select * From AeleDp Where DpCod In (Select CodEle From AeleBase Where EleLeg = 'DJ 20A curva C')")
+        Exec("APOWER", "Delete From AeleDp Where DpCod In (Select CodEle From AeleBase Where EleLeg = 'DJ 20A curva C')")
         Exec("APOWER", "Delete From AeleBase Where EleLeg = 'DJ 20A curva C'")
         Assert.Equal(1, Base.Rows.Count)
         Assert.Equal(6, Base.Rows(0)("CodEle").ToString.Length)
