@@ -158,4 +158,24 @@ Public Class SpdaTests
         Assert.Equal({54.66, 109.31, 163.97, 218.63}, Shown)
     End Sub
 
+    <Fact>
+    Public Sub Pasi_DoModal_WithItsDefaults_TakesTheShippedInductanceOfThe16mm2Conductor()
+        Dim Shown As Double() = Nothing
+        Dim Inductance As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmDif", AfterLoad(Sub(f)
+                                          Driver.Click(f, "btnCalc")
+                                          Inductance = Driver.Ctl(Of TextBox)(f, "txtIndut").Text
+                                          Shown = {"txtPtoA", "txtPtoB", "txtPtoC", "txtPtoD"}.Select(Function(n) Math.Round(CDbl(Driver.Ctl(Of TextBox)(f, n).Text), 2)).ToArray()
+                                          Driver.Click(f, "btnClose")
+                                      End Sub))
+        Dialog.Run(Sub() Call New APWRPASI.cdialogapwrpasi().DoModal())
+
+        ' 16 mm²: d = √(4 x 16 / π) = 4,514 mm, L = 0,2 x (2,303 x log(4000 / 4,514) - 0,75) = 1,20764 uH/m;
+        ' level III (100 kA), 50 %: U = 60,382 kV/m at the cotas 40, 1, 3 and 20 m.
+        Assert.Empty(Dialog.Messages)
+        Assert.Equal("1,20764", Inductance)
+        Assert.Equal({2415.28, 60.38, 181.15, 1207.64}, Shown)
+    End Sub
+
 End Class
