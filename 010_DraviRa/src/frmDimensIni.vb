@@ -58,6 +58,9 @@ Public Class frmDimensIni
                 'Faz novamente o cálculo dos quadros agrupados
                 CalculoQuadrosAgrupados()
                 '---------------------------------------------------------------------------------------------------------------------------------
+
+                'Calcula novamente a seção geral: os alimentadores (SOMA) com as somas dos quadros
+                CalculaSecaoGeral()
             Else
                 If tabAeleCir.Rows.Count > 0 Then
                     For Each mRowAeleCir As DataRow In tabAeleCir.Rows

@@ -248,7 +248,7 @@ Public Class DimensTests
     End Sub
 
     ''' <summary>
-    ''' Project 914 in panel QD1 on the shipped breaker (000002) and PVC copper conductor
+    ''' Project 914 (or 915) in panel QD1 on the shipped breaker (000002) and PVC copper conductor
     ''' (060001), method 7 (B1): the feeder (SOMA) and circuits given as quadro, code, VA, volts,
     ''' system, metres; sized as frmDimensIni sizes them, the rows read back.
     ''' </summary>
@@ -278,6 +278,19 @@ Public Class DimensTests
         Dim C1 As DataRow = Dimensiona(914, {"1", 1778, 127, "FNT", "1", 10}).Rows(0)
 
         Assert.Equal({14.0, 16.0, 1.5}, {C1("CIRIP"), C1("CIRPROT"), C1("CIRFAS")}.Select(Function(v) CDbl(v)))
+    End Sub
+
+    ''' <summary>
+    ''' Circuits of 4400, 2540 and 2270 VA: the feeder (3F+N+T, 220 V, 15 m) is sized from the panel's
+    ''' 9210 VA on the first sizing: Ip = 9210/(√3·220) = 24.17 A, 4 mm² (28 A, 3 loaded conductors),
+    ''' breaker 25 A.
+    ''' </summary>
+    <Fact>
+    Public Sub FrmDimensIni_SizesTheFeederFromThePanelTotalOnTheFirstSizing()
+        Dim Soma As DataRow = Dimensiona(915, {"SOMA", 0, 220, "FFFNT", "3", 15}, {"1", 4400, 127, "FNT", "1", 0},
+                                         {"2", 2540, 127, "FNT", "1", 0}, {"3", 2270, 127, "FNT", "1", 0}).Select("CIRCOD = 'SOMA'")(0)
+
+        Assert.Equal({9210.0, 24.17, 4.0, 25.0}, {Soma("CIRPOTVA"), Soma("CIRIP"), Soma("CIRFAS"), Soma("CIRPROT")}.Select(Function(v) CDbl(v)))
     End Sub
 
 End Class
