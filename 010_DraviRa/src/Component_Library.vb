@@ -164,6 +164,11 @@ Module Component_Library
     Public Sub SetIdTactual(ByVal NameProject As String)
         Dim IdProj As Integer = IDProject(NameProject)
         If IdProj <> 0 Then Id_Tactual = IdProj
+        ValidateConnection("apower")
+        Using Cmd As New OleDbCommand("Update TactualProject Set Id = ?", ConnApower)
+            Cmd.Parameters.AddWithValue("@Id", Id_Tactual)
+            Cmd.ExecuteNonQuery()
+        End Using
         Galravan_SetCfg("AppData", "AENGEPROJ", NameProject, GetAppInstall() & My.Settings.File_Dratevio)
         Galravan_SetCfg("AppData", "AENGEPROJID", CStr(Id_Tactual), GetAppInstall() & My.Settings.File_Dratevio)
         mVar_NameProjTactual = NameProject

@@ -38,6 +38,7 @@ Public Class ProjetoTests
     Public Sub LoadApwrIni_FirstRun_CreatesTheFirstProjectAndItsDrawings()
         ProjectFileFixture.PutBack()
         Reset("GALRAVAN", "GALRAVANDES", "GALRAVANDEF", "GALRAVANCLI")
+        Exec("APOWER", "Update TactualProject Set Id = 0")
         PluginLoad()
 
         Dim Dialog As New Driver
@@ -69,6 +70,7 @@ Public Class ProjetoTests
         Assert.Contains("Command: ApwrInicial", Saida)
         Assert.True(File.Exists(Path.Combine(AppFolder(), "OBRA1", "PLANTA1.cfg")))
         Assert.Equal("1", Ini("AppData", "AENGEPROJID", "Dratevio.cfg"))
+        Assert.Equal(1, CInt(Query("APOWER", "Select Id From TactualProject").Rows(0)(0)))
 
         Host.Run("(Apwr_Open)", Path.Combine(AppFolder(), "OBRA1", "PLANTA1.dwg"))
         Assert.Equal("PLANTA1.dwg", Host.ActiveDocument.Database.Filename.Split("/"c).Last())
