@@ -379,7 +379,7 @@ Erro:
     ''' Two-step lookup. The inclusive PTOINI..PTOFIM range that holds nroptos gives the pair count
     ''' as text (ALT1). That count then selects DESC_CABO, DIAMETRO and COMPR in rsTipo. A blank
     ''' ALT1 sets "-1" and returns at once, leaving the other outputs untouched. If no range
-    ''' matches, NroPares keeps the value the caller passed in.
+    ''' matches (a section with no points), NroPares is blank and so are the other outputs.
     ''' </summary>
     Public Sub CalculaCabo(ByRef Rs As DataTable, ByRef rsTipo As DataTable, ByRef nroptos As Double, ByRef Designacao As String, ByRef diametroex As Double, ByRef NroPares As String, ByRef ComprBobina As Double)
         Dim Ponto As Double
@@ -388,6 +388,7 @@ Erro:
 
         On Error GoTo Erro
 
+        NroPares = ""
         With Rs
             If .Rows.Count > 0 Then
                 For Each rec In .Rows
@@ -418,7 +419,7 @@ Erro:
             If .Rows.Count > 0 Then
                 ' This text is checked before CDbl because CDbl would raise on it. The comparison
                 ' is case-sensitive, because this file has no Option Compare Text.
-                If NroPares = "FIOS FI" Then
+                If NroPares = "FIOS FI" Or NroPares = "" Then
                     Designacao = ""
                     diametroex = 0
                     ComprBobina = 0

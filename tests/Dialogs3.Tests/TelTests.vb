@@ -5,14 +5,14 @@
 ''' </summary>
 Public Class TelTests
 
-    Private Shared Sub NewProject()
+    Friend Shared Sub NewProject()
         OpenProject(5, "P1", "D1")
         IO.Directory.CreateDirectory(IO.Path.Combine(AppFolder(), "APWR"))
         Reset("APOWER", "ATELQUANTPTOS", "ATELCONTAPTOS", "ATELDADOS", "ATELTRECHOINTER")
     End Sub
 
     ''' <summary>Building of 10 floors, 4 flats a floor and 2 on the ground floor, 2 points a flat.</summary>
-    Private Shared Sub Building()
+    Friend Shared Sub Building()
         Exec("APOWER", "Insert Into ATELQUANTPTOS (ID, INSTALACAO, PAV, QANDAR, QPAPTO, QTERREO, TOTAL) Values (5, 0, 10, 4, 2, 2, 84)")
     End Sub
 
