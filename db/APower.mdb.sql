@@ -2033,14 +2033,14 @@ INSERT INTO AELEPVAL (ID, CODELE, PROP0, PROP1) VALUES
     (0, '060002', 'EPR', 'Cu');
 INSERT INTO TPADRAO (TENS) VALUES (127), (220), (380);
 
--- Telephone cables of buildings (029, 031, 032): the forms name no standard. Up to 6 points they lay
--- FI wires and size a cable from 7 points on (032 frmCalculo), which with the smallest 10-pair cable is
--- a 70 % pair occupation: each range ends at 70 % of its cable's pairs (CI-50 cables up to 200 pairs,
--- CTP-APL-50 above, up to the 1 380 points of 032's largest building); residential (0) and commercial
--- (1) buildings alike.
+-- Telephone cables of buildings (029, 031, 032): the forms name no standard. 032 lays FI wires up to
+-- 6 points (its own rule, before it reads the ranges) and sizes a cable from 7 points on, which with the
+-- smallest 10-pair cable is a 70 % pair occupation: each range ends at 70 % of its cable's pairs (CI-50
+-- cables up to 200 pairs, CTP-APL-50 above, up to the 1 380 points of 032's largest building). The first
+-- range starts at 1 point, as 029 reads a pair count in each range; residential (0) and commercial (1)
+-- buildings alike.
 INSERT INTO ATELDCABOINT (TIPOEDIFICIO, PTOINI, PTOFIM, ALT1) VALUES
-    ('0', 1, 6, 'FIOS FI'),
-    ('0', 7, 7, '10'),
+    ('0', 1, 7, '10'),
     ('0', 8, 14, '20'),
     ('0', 15, 21, '30'),
     ('0', 22, 35, '50'),
@@ -2054,8 +2054,7 @@ INSERT INTO ATELDCABOINT (TIPOEDIFICIO, PTOINI, PTOFIM, ALT1) VALUES
     ('0', 631, 840, '1200'),
     ('0', 841, 1260, '1800'),
     ('0', 1261, 1680, '2400'),
-    ('1', 1, 6, 'FIOS FI'),
-    ('1', 7, 7, '10'),
+    ('1', 1, 7, '10'),
     ('1', 8, 14, '20'),
     ('1', 15, 21, '30'),
     ('1', 22, 35, '50'),

@@ -22,4 +22,24 @@ Public Class TelRangeTests
         Assert.Equal({"", "50", "", "200"}, Pairs)
     End Sub
 
+    <Fact>
+    Public Sub Telc_FivePassPointsGetTheirCable()
+        TelTests.NewProject()
+        TelTests.Building()
+        Dim Shown As String() = Nothing
+        Dim Dialog As New Driver
+        Dialog.On("frmDimens",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtPtosDist").Text = "30"
+                      Driver.Ctl(Of TextBox)(f, "txtPtosPas").Text = "5"
+                      Driver.Click(f, "btnCalc")
+                      Shown = {"txtParesPas", "txtDescPas"}.Select(Function(n) Driver.Ctl(Of TextBox)(f, n).Text).ToArray()
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        Dialog.Run(Sub() Call New APWRTELC.CDialogCaixa().DoModal())
+
+        Assert.Empty(Dialog.Messages)
+        Assert.Equal({"10", "Cabo CI-50 10 pares"}, Shown)
+    End Sub
+
 End Class
