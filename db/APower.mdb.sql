@@ -2068,18 +2068,133 @@ INSERT INTO ATELDCABOINT (TIPOEDIFICIO, PTOINI, PTOFIM, ALT1) VALUES
     ('1', 631, 840, '1200'),
     ('1', 841, 1260, '1800'),
     ('1', 1261, 1680, '2400');
-INSERT INTO ATELDTIPOCABO (NROPARES, DESC_CABO) VALUES
-    (10, 'Cabo CI-50 10 pares'),
-    (20, 'Cabo CI-50 20 pares'),
-    (30, 'Cabo CI-50 30 pares'),
-    (50, 'Cabo CI-50 50 pares'),
-    (75, 'Cabo CI-50 75 pares'),
-    (100, 'Cabo CI-50 100 pares'),
-    (200, 'Cabo CI-50 200 pares'),
-    (300, 'Cabo CTP-APL-50 300 pares'),
-    (400, 'Cabo CTP-APL-50 400 pares'),
-    (600, 'Cabo CTP-APL-50 600 pares'),
-    (900, 'Cabo CTP-APL-50 900 pares'),
-    (1200, 'Cabo CTP-APL-50 1200 pares'),
-    (1800, 'Cabo CTP-APL-50 1800 pares'),
-    (2400, 'Cabo CTP-APL-50 2400 pares');
+-- The cables' outer diameters (mm) are those of a core of n pairs of 0.50 mm conductors and its sheath,
+-- 1.7 mm x sqrt(n) + 3 mm rounded, and each comes on a reel of 500 m (plain rows).
+INSERT INTO ATELDTIPOCABO (NROPARES, DESC_CABO, DIAMETRO, COMPR) VALUES
+    (10, 'Cabo CI-50 10 pares', '8', '500'),
+    (20, 'Cabo CI-50 20 pares', '11', '500'),
+    (30, 'Cabo CI-50 30 pares', '12', '500'),
+    (50, 'Cabo CI-50 50 pares', '15', '500'),
+    (75, 'Cabo CI-50 75 pares', '18', '500'),
+    (100, 'Cabo CI-50 100 pares', '20', '500'),
+    (200, 'Cabo CI-50 200 pares', '27', '500'),
+    (300, 'Cabo CTP-APL-50 300 pares', '32', '500'),
+    (400, 'Cabo CTP-APL-50 400 pares', '37', '500'),
+    (600, 'Cabo CTP-APL-50 600 pares', '45', '500'),
+    (900, 'Cabo CTP-APL-50 900 pares', '54', '500'),
+    (1200, 'Cabo CTP-APL-50 1200 pares', '62', '500'),
+    (1800, 'Cabo CTP-APL-50 1800 pares', '75', '500'),
+    (2400, 'Cabo CTP-APL-50 2400 pares', '86', '500');
+
+-- Telephone boxes, conduits, bends, splices and clamps of buildings (029, 031, 032), on the cable ranges
+-- above. Boxes: one box (N) of the sizes (D, in mm) of the internal boxes No. 2 to 8 of building
+-- telephone tubing practice (20x20x12 to 200x200x20 cm), the distribution and pass boxes one number up
+-- per cable band and the DG box one number above them; the underground boxes R1, R2 and R3 of that
+-- practice (length, width, depth in cm) up to 35, 140 and 500 points (556 commercial), above them the
+-- type I that 032 gives. Plain rows for the rest: entry and underground ducts, two (the cable's and a
+-- spare) of 50 mm up to the 100-pair cable, 75 mm up to 400 pairs, 100 mm above; internal conduits, two
+-- of the smallest of 25, 32, 50, 60, 75 and 85 mm at least 1.5 times the diameter of the range's cable.
+INSERT INTO ATELDCAIXAPRIM (TIPOEDIFICIO, PTOINI, PTOFIM, DGNRO, DGDIM, CDNRO, CDDIM, CPNRO, CPDIM) VALUES
+    ('0', 1, 7, '1', '400x400x120', '1', '200x200x120', '1', '200x200x120'),
+    ('0', 8, 35, '1', '600x600x120', '1', '400x400x120', '1', '400x400x120'),
+    ('0', 36, 70, '1', '800x800x120', '1', '600x600x120', '1', '600x600x120'),
+    ('0', 71, 140, '1', '1200x1200x120', '1', '800x800x120', '1', '800x800x120'),
+    ('0', 141, 280, '1', '1500x1500x150', '1', '1200x1200x120', '1', '1200x1200x120'),
+    ('0', 281, 432, '1', '2000x2000x200', '1', '1500x1500x150', '1', '1500x1500x150'),
+    ('0', 433, 1680, '1', '2000x2000x200', '1', '2000x2000x200', '1', '2000x2000x200'),
+    ('1', 1, 7, '1', '400x400x120', '1', '200x200x120', '1', '200x200x120'),
+    ('1', 8, 35, '1', '600x600x120', '1', '400x400x120', '1', '400x400x120'),
+    ('1', 36, 70, '1', '800x800x120', '1', '600x600x120', '1', '600x600x120'),
+    ('1', 71, 140, '1', '1200x1200x120', '1', '800x800x120', '1', '800x800x120'),
+    ('1', 141, 280, '1', '1500x1500x150', '1', '1200x1200x120', '1', '1200x1200x120'),
+    ('1', 281, 432, '1', '2000x2000x200', '1', '1500x1500x150', '1', '1500x1500x150'),
+    ('1', 433, 1680, '1', '2000x2000x200', '1', '2000x2000x200', '1', '2000x2000x200');
+INSERT INTO ATELDCAIXASUB (TIPOEDIFICIO, PTOINI, PTOFIM, TIPOC, COMPR, LARG, PROFUN) VALUES
+    ('0', 1, 35, 'R1', '60', '35', '50'),
+    ('0', 36, 140, 'R2', '107', '52', '50'),
+    ('0', 141, 500, 'R3', '120', '120', '130'),
+    ('1', 1, 35, 'R1', '60', '35', '50'),
+    ('1', 36, 140, 'R2', '107', '52', '50'),
+    ('1', 141, 556, 'R3', '120', '120', '130');
+INSERT INTO ATELDCAIXAGERAL (TIPOEDIFICIO, PTOINI, PTOFIM, TIPOC) VALUES
+    ('0', 1, 35, 'R1'),
+    ('0', 36, 140, 'R2'),
+    ('0', 141, 500, 'R3'),
+    ('0', 501, 1680, 'I'),
+    ('1', 1, 35, 'R1'),
+    ('1', 36, 140, 'R2'),
+    ('1', 141, 556, 'R3'),
+    ('1', 557, 1680, 'I');
+INSERT INTO ATELDTENTSUB (TIPOEDIFICIO, PTOINI, PTOFIM, NRODUTOS, DIAMETRO) VALUES
+    ('0', 1, 70, '2', '50'),
+    ('0', 71, 280, '2', '75'),
+    ('0', 281, 1680, '2', '100'),
+    ('1', 1, 70, '2', '50'),
+    ('1', 71, 280, '2', '75'),
+    ('1', 281, 1680, '2', '100');
+INSERT INTO ATELDCSUBINT (TIPOEDIFICIO, PTOINI, PTOFIM, DNOM, QUANTELE) VALUES
+    ('0', 1, 70, '50', '2'),
+    ('0', 71, 280, '75', '2'),
+    ('0', 281, 1680, '100', '2'),
+    ('1', 1, 70, '50', '2'),
+    ('1', 71, 280, '75', '2'),
+    ('1', 281, 1680, '100', '2');
+INSERT INTO ATELDTPRIM (TIPOEDIFICIO, PTOINI, PTOFIM, NRODUTOS, DIAMETRO) VALUES
+    ('0', 1, 35, '2', '25'),
+    ('0', 36, 70, '2', '32'),
+    ('0', 71, 210, '2', '50'),
+    ('0', 211, 280, '2', '60'),
+    ('0', 281, 420, '2', '75'),
+    ('0', 421, 432, '2', '85'),
+    ('1', 1, 35, '2', '25'),
+    ('1', 36, 70, '2', '32'),
+    ('1', 71, 210, '2', '50'),
+    ('1', 211, 280, '2', '60'),
+    ('1', 281, 420, '2', '75');
+-- The entry cable (029): bend radii of 6 (CI) and 10 (CTP-APL) outer diameters, splices of 300 to
+-- 750 mm and clamps named after the largest diameter they hold, by the bands of the cables up to 100,
+-- 400, 1200 and 2400 pairs (plain rows).
+INSERT INTO ATELDRAIOC (CAPAC, CI, CTP_APL) VALUES
+    (100, '120', '200'),
+    (400, '222', '370'),
+    (1200, '372', '620'),
+    (2400, '516', '860');
+INSERT INTO ATELDEMENDA (CAPAC, COMPR) VALUES
+    (100, '300'),
+    (400, '450'),
+    (1200, '600'),
+    (2400, '750');
+INSERT INTO ATELDBRAC (PTOINI, PTOFIM, COD) VALUES
+    (1, 70, 'BR-20'),
+    (71, 280, 'BR-37'),
+    (281, 840, 'BR-62'),
+    (841, 1680, 'BR-86');
+
+-- Conduits for UTP cables (020): the TIA-569 conduit sizing table for cables of 6.1 mm, 3 to 40 cables
+-- in one conduit of 21 to 78 mm, then two of 78 mm; a run with one or two bends takes 15 % fewer
+-- cables per bend, rounded down (a plain rule).
+INSERT INTO ATELELETRODUTO (COD, CABOINI, CABOFIM, TIPO, QUANT, DIMENSAO) VALUES
+    (1, 1, 3, 'Lance reto', 1, 21),
+    (2, 4, 6, 'Lance reto', 1, 27),
+    (3, 7, 10, 'Lance reto', 1, 35),
+    (4, 11, 15, 'Lance reto', 1, 41),
+    (5, 16, 20, 'Lance reto', 1, 53),
+    (6, 21, 30, 'Lance reto', 1, 63),
+    (7, 31, 40, 'Lance reto', 1, 78),
+    (8, 41, 80, 'Lance reto', 2, 78),
+    (9, 1, 2, 'Com uma curva', 1, 21),
+    (10, 3, 5, 'Com uma curva', 1, 27),
+    (11, 6, 8, 'Com uma curva', 1, 35),
+    (12, 9, 12, 'Com uma curva', 1, 41),
+    (13, 13, 17, 'Com uma curva', 1, 53),
+    (14, 18, 25, 'Com uma curva', 1, 63),
+    (15, 26, 34, 'Com uma curva', 1, 78),
+    (16, 35, 68, 'Com uma curva', 2, 78),
+    (17, 1, 2, 'Com duas curvas', 1, 21),
+    (18, 3, 4, 'Com duas curvas', 1, 27),
+    (19, 5, 7, 'Com duas curvas', 1, 35),
+    (20, 8, 10, 'Com duas curvas', 1, 41),
+    (21, 11, 14, 'Com duas curvas', 1, 53),
+    (22, 15, 21, 'Com duas curvas', 1, 63),
+    (23, 22, 28, 'Com duas curvas', 1, 78),
+    (24, 29, 56, 'Com duas curvas', 2, 78);

@@ -5,13 +5,6 @@ Imports Xunit
 ''' </summary>
 Public Class EletroDutoTests
 
-    Private Shared Sub SeedTable()
-        Reset("APOWER", "ATELELETRODUTO", "ATELDADOS")
-        Exec("APOWER", "Insert Into ATELELETRODUTO (COD, CABOINI, CABOFIM, TIPO, QUANT, DIMENSAO) Values (1, 1, 10, 'Lance reto', 1, 25)")
-        Exec("APOWER", "Insert Into ATELELETRODUTO (COD, CABOINI, CABOFIM, TIPO, QUANT, DIMENSAO) Values (2, 11, 20, 'Lance reto', 2, 32)")
-        Exec("APOWER", "Insert Into ATELELETRODUTO (COD, CABOINI, CABOFIM, TIPO, QUANT, DIMENSAO) Values (3, 11, 20, 'Com uma curva', 3, 40)")
-    End Sub
-
     Private Shared Function SavedCount() As Object
         Return Query("APOWER", "Select NRODUTOS From ATELDADOS Where ID = 7").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).SingleOrDefault()
     End Function
@@ -19,17 +12,19 @@ Public Class EletroDutoTests
     <Fact>
     Public Sub DoModal_SizesTheRunAndSavesTheCableCount()
         OpenProject(7, "P1", "D1")
-        SeedTable()
-        Dim Quant As String = "", Dimensao As String = ""
+        Reset("APOWER", "ATELDADOS")
+        Dim Straight As String = "", Bend As String = ""
 
+        ' On the shipped table: 5 cables in a straight run, then 2 in a run with one bend.
         Dim Dialog As New Driver
         Dialog.On("frmEletroDuto",
                   Sub(f)
-                      Driver.Ctl(Of TextBox)(f, "Text1").Text = "12"
+                      Driver.Ctl(Of TextBox)(f, "Text1").Text = "5"
+                      Driver.Click(f, "btnCalc")
+                      Straight = Driver.Ctl(Of TextBox)(f, "Text2").Text & " x " & Driver.Ctl(Of TextBox)(f, "Text3").Text
+                      Driver.Ctl(Of TextBox)(f, "Text1").Text = "2"
                       Driver.Ctl(Of RadioButton)(f, "Check2").Checked = True
-                      Driver.Ctl(Of RadioButton)(f, "Check1").Checked = True
-                      Quant = Driver.Ctl(Of TextBox)(f, "Text2").Text
-                      Dimensao = Driver.Ctl(Of TextBox)(f, "Text3").Text
+                      Bend = Driver.Ctl(Of TextBox)(f, "Text2").Text & " x " & Driver.Ctl(Of TextBox)(f, "Text3").Text
                       Driver.Click(f, "btnOk")
                   End Sub)
 
@@ -37,15 +32,15 @@ Public Class EletroDutoTests
         Dialog.Run(Sub() Result = New APWRLOGDUT.CDialogEletroDuto().DoModal())
 
         Assert.Equal(1, Result)
-        Assert.Equal("2", Quant)
-        Assert.Equal("32", Dimensao)
-        Assert.Equal(12, SavedCount())
+        Assert.Equal("1 x 27", Straight)
+        Assert.Equal("1 x 21", Bend)
+        Assert.Equal(2, SavedCount())
     End Sub
 
     <Fact>
     Public Sub DoModal_EmptyCount_KeepsTheSavedCount()
         OpenProject(7, "P1", "D1")
-        SeedTable()
+        Reset("APOWER", "ATELDADOS")
         Exec("APOWER", "Insert Into ATELDADOS (ID, NRODUTOS) Values (7, 4)")
 
         Dim Shown As String = ""
