@@ -456,7 +456,7 @@ Public Class GalravanACompDAL
             & "'" & EscapeSql(mVar_DES_ACOMP) & "', " _
             & "'" & EscapeSql(mVar_DT_ACOMP) & "', " _
             & "'" & EscapeSql(mVar_DES_RESP) & "', " _
-            & mVar_NUM_HORAS & ", " _
+            & Str(mVar_NUM_HORAS) & ", " _
             & mVar_ID & " ," _
             & "'" & EscapeSql(mVar_DES_FIELD1) & "', " _
             & "'" & EscapeSql(mVar_DES_FIELD2) & "', " _
@@ -470,7 +470,7 @@ Public Class GalravanACompDAL
             & "DES_ACOMP = '" & EscapeSql(mVar_DES_ACOMP) & "', " _
             & "DT_ACOMP = '" & EscapeSql(mVar_DT_ACOMP) & "', " _
             & "DES_RESP = '" & EscapeSql(mVar_DES_RESP) & "', " _
-            & "NUM_HORAS = '" & mVar_NUM_HORAS & "', " _
+            & "NUM_HORAS = '" & Str(mVar_NUM_HORAS) & "', " _
             & "DES_FIELD1 = '" & EscapeSql(mVar_DES_FIELD1) & "', " _
             & _ID_CLIENTE & "=" & mVar_ID_CLIENTE & " ," _
             & "DES_FIELD2 = '" & EscapeSql(mVar_DES_FIELD2) & "', " _
