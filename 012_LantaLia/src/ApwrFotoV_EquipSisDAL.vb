@@ -254,30 +254,30 @@ Public Class ApwrFotoV_EquipSisDAL
         _TableName + " Values (" & _
         mVar_ID_EQUIP & ", " & _
         mVar_ID_FTV_SISTEMA & ", " & _
-        mVar_NUM_POT & ", " & _
-        mVar_NUM_QTDAP & ", " & _
-        mVar_NUM_HORASDIA & "," & _
-        mVar_NUM_USOMES
+        Str(mVar_NUM_POT) & ", " & _
+        Str(mVar_NUM_QTDAP) & ", " & _
+        Str(mVar_NUM_HORASDIA) & "," & _
+        Str(mVar_NUM_USOMES)
 
         sqlLabel = sqlLabel & _
-        ", " & mVar_NUM_CONSUMO & "," & _
-        mVar_NUM_VALORMES & ", " & _
-        mVar_NUM_TENSAO & ", ?)"
+        ", " & Str(mVar_NUM_CONSUMO) & "," & _
+        Str(mVar_NUM_VALORMES) & ", " & _
+        Str(mVar_NUM_TENSAO) & ", ?)"
 
         ' The update matches on both ID_EQUIP and ID_FTV_SISTEMA, the same pair the existence
         ' check uses. It never changes either key.
         sqlLabel2 = "Update " + _
-        _TableName + " Set NUM_POT = " & mVar_NUM_POT & _
-        ", NUM_QTDAP = " & mVar_NUM_QTDAP
+        _TableName + " Set NUM_POT = " & Str(mVar_NUM_POT) & _
+        ", NUM_QTDAP = " & Str(mVar_NUM_QTDAP)
 
         sqlLabel2 = sqlLabel2 & _
-        ", NUM_HORASDIA = " & mVar_NUM_HORASDIA & _
-        ", NUM_USOMES = " & mVar_NUM_USOMES
+        ", NUM_HORASDIA = " & Str(mVar_NUM_HORASDIA) & _
+        ", NUM_USOMES = " & Str(mVar_NUM_USOMES)
 
         sqlLabel2 = sqlLabel2 & _
-        ", NUM_CONSUMO = " & mVar_NUM_CONSUMO & _
-        ", NUM_VALORMES = " & mVar_NUM_VALORMES & _
-        ", NUM_TENSAO = " & mVar_NUM_TENSAO & _
+        ", NUM_CONSUMO = " & Str(mVar_NUM_CONSUMO) & _
+        ", NUM_VALORMES = " & Str(mVar_NUM_VALORMES) & _
+        ", NUM_TENSAO = " & Str(mVar_NUM_TENSAO) & _
         ",  IDT_PADRAO = ? "
 
         sqlLabel2 = sqlLabel2 & _

@@ -415,20 +415,19 @@ Public Class ApwrFotoV_PlacaInstDAL
             ' The insert gives no column list, so its 27 values are matched by position to the
             ' table's columns and must stay in that order. Four text values are sent as "?"
             ' placeholders; the numbers are written straight into the SQL text.
-            SqlIn = "Insert Into " & _TableName & " Values (" & mVar_ID_SIST & ", " & mVar_NUM_H & ", " & mVar_NUM_ALFA & ","
-            ' Double values turned into text by concatenation follow the current culture's number
-            ' format.
-            SqlIn &= mVar_NUM_BREAL & ", " & mVar_NUM_C & "," & mVar_NUM_D1 & "," & mVar_NUM_D2 & ", " & mVar_NUM_D & ", " & mVar_NUM_POTPAINEL & ", " & mVar_NUM_POTGERADO & ", " & mVar_NUM_TPLACA & ", " & mVar_NUM_FIELD1 & ", ?, ?, " & _
-                mVar_NUM_PLACASTRING & ", " & mVar_NUM_STRINGINV & ", " & mVar_NUM_INVERSOR & ", " & mVar_NUM_QTENSAOSTRING & ", " & mVar_NUM_QTENSAOINV & ", " & mVar_NUM_DISTSTRING & ", " & mVar_NUM_DISTINV & ", ?, ?, " & mVar_NUM_SECAOINV & ", " & mVar_NUM_SECAOSTRING & ", " & mVar_NUM_QT1 & ", " & mVar_NUM_QT2 & ")"
+            SqlIn = "Insert Into " & _TableName & " Values (" & mVar_ID_SIST & ", " & Str(mVar_NUM_H) & ", " & Str(mVar_NUM_ALFA) & ","
+            ' Str writes the Double values with a decimal point, whatever the culture.
+            SqlIn &= Str(mVar_NUM_BREAL) & ", " & Str(mVar_NUM_C) & "," & Str(mVar_NUM_D1) & "," & Str(mVar_NUM_D2) & ", " & Str(mVar_NUM_D) & ", " & Str(mVar_NUM_POTPAINEL) & ", " & Str(mVar_NUM_POTGERADO) & ", " & Str(mVar_NUM_TPLACA) & ", " & Str(mVar_NUM_FIELD1) & ", ?, ?, " & _
+                Str(mVar_NUM_PLACASTRING) & ", " & Str(mVar_NUM_STRINGINV) & ", " & Str(mVar_NUM_INVERSOR) & ", " & Str(mVar_NUM_QTENSAOSTRING) & ", " & Str(mVar_NUM_QTENSAOINV) & ", " & Str(mVar_NUM_DISTSTRING) & ", " & Str(mVar_NUM_DISTINV) & ", ?, ?, " & Str(mVar_NUM_SECAOINV) & ", " & Str(mVar_NUM_SECAOSTRING) & ", " & Str(mVar_NUM_QT1) & ", " & Str(mVar_NUM_QT2) & ")"
 
             ' The update writes only the columns listed here. NUM_PLACASTRING, NUM_STRINGINV,
             ' NUM_INVERSOR, NUM_QTENSAOSTRING, NUM_QTENSAOINV, NUM_DISTSTRING, NUM_DISTINV and the
             ' two cable codes keep their stored values.
-            SqlUp = "Update " & _TableName & " Set NUM_H = " & mVar_NUM_H & ", NUM_ALFA = " & mVar_NUM_ALFA & ", NUM_BREAL = "
-            SqlUp &= mVar_NUM_BREAL & ", NUM_C = " & mVar_NUM_C & ", NUM_D1 = " & mVar_NUM_D1 & ", NUM_D2 = " & mVar_NUM_D2 & ", NUM_D = " & mVar_NUM_D & ", "
-            SqlUp &= " NUM_POTPAINEL = " & mVar_NUM_POTPAINEL & ", NUM_POTGERADO = " & mVar_NUM_POTGERADO & ", NUM_TPLACA = " & mVar_NUM_TPLACA & ", NUM_FIELD1 = " & mVar_NUM_FIELD1 & ", "
-            SqlUp &= " NUM_FIELD2 = ?, NUM_FIELD3 = ?, NUM_SECAOINV = " & mVar_NUM_SECAOINV & ", NUM_SECAOSTRING = " & mVar_NUM_SECAOSTRING & ", "
-            SqlUp &= " NUM_QT1 = " & mVar_NUM_QT1 & ", NUM_QT2 = " & mVar_NUM_QT2
+            SqlUp = "Update " & _TableName & " Set NUM_H = " & Str(mVar_NUM_H) & ", NUM_ALFA = " & Str(mVar_NUM_ALFA) & ", NUM_BREAL = "
+            SqlUp &= Str(mVar_NUM_BREAL) & ", NUM_C = " & Str(mVar_NUM_C) & ", NUM_D1 = " & Str(mVar_NUM_D1) & ", NUM_D2 = " & Str(mVar_NUM_D2) & ", NUM_D = " & Str(mVar_NUM_D) & ", "
+            SqlUp &= " NUM_POTPAINEL = " & Str(mVar_NUM_POTPAINEL) & ", NUM_POTGERADO = " & Str(mVar_NUM_POTGERADO) & ", NUM_TPLACA = " & Str(mVar_NUM_TPLACA) & ", NUM_FIELD1 = " & Str(mVar_NUM_FIELD1) & ", "
+            SqlUp &= " NUM_FIELD2 = ?, NUM_FIELD3 = ?, NUM_SECAOINV = " & Str(mVar_NUM_SECAOINV) & ", NUM_SECAOSTRING = " & Str(mVar_NUM_SECAOSTRING) & ", "
+            SqlUp &= " NUM_QT1 = " & Str(mVar_NUM_QT1) & ", NUM_QT2 = " & Str(mVar_NUM_QT2)
             SqlUp &= " WHERE " & _ID_SIST & " = " & mVar_ID_SIST
 
 

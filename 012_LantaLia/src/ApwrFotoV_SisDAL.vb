@@ -590,28 +590,27 @@ Public Class ApwrFotoV_SisDAL
         If mVar_IDT_TIPOMEDIA = "" Then mVar_IDT_TIPOMEDIA = "C"
         ' No column list is given, so the values must follow the table's physical column order,
         ' the same order as the SELECT in S_sp_APWRFOTOV_SIST. Numbers are written into the text
-        ' through the current culture's Double formatting, so the decimal separator must be one
-        ' the database reads as part of a numeric literal. The five string columns go through ?
-        ' placeholders instead.
+        ' with Str, which always writes a decimal point, whatever the culture. The five string
+        ' columns go through ? placeholders instead.
         Dim sql As String = "Insert Into " & _TableName & " Values (" & mVar_ID_SIST &
-        ", ?, ?, " & mVar_ID_CIDADE & ", " & mVar_NUM_CONSUMOMES & "," & mVar_NUM_CONSUMOANO &
-        ", " & mVar_NUM_PUS & "," & mVar_NUM_PLACA & ", " & mVar_NUM_PTOPAINEL & ", " & mVar_NUM_ENERGANO & ", " & mVar_NUM_POTSEL & ", " & mVar_NUM_VALOR &
-        ", " & mVar_NUM_KWP & ", " & mVar_NUM_SUPINCLINADA & "," &
-        " " & mVar_NUM_SUPPLANO & ", ?, ?, " & mVar_NUM_INCLIDEAL & ", " & mVar_NUM_PALT &
-        ", " & mVar_NUM_PCOMP & ", " & mVar_NUM_PALFA & "," &
-        mVar_NUM_PBETA & ", " & mVar_NUM_PBETAUSO & ", " & mVar_NUM_PD & ", " & mVar_NUM_PD1 &
-        ", " & mVar_NUM_PD2 & ", " & mVar_ID & ", " & mVar_NUM_CONSUMOVALTARIFA & ", " & mVar_NUM_VALORKWH & "," &
-        mVar_NUM_REAJ1 & "," & mVar_NUM_REAJ2 & "," & mVar_NUM_BVERM & ", " & mVar_NUM_PRECOPERW & ", " & mVar_NUM_VALCALC &
-        ", " & mVar_NUM_PERDAEF & ", " & mVar_NUM_TXAA & ", " &
-        mVar_NUM_VALCALGERACAO & ", " & mVar_NUM_DEMAISANO & ", " & mVar_NUM_POTKWP & ", ?)"
+        ", ?, ?, " & mVar_ID_CIDADE & ", " & Str(mVar_NUM_CONSUMOMES) & "," & Str(mVar_NUM_CONSUMOANO) &
+        ", " & Str(mVar_NUM_PUS) & "," & Str(mVar_NUM_PLACA) & ", " & Str(mVar_NUM_PTOPAINEL) & ", " & Str(mVar_NUM_ENERGANO) & ", " & Str(mVar_NUM_POTSEL) & ", " & Str(mVar_NUM_VALOR) &
+        ", " & Str(mVar_NUM_KWP) & ", " & Str(mVar_NUM_SUPINCLINADA) & "," &
+        " " & Str(mVar_NUM_SUPPLANO) & ", ?, ?, " & Str(mVar_NUM_INCLIDEAL) & ", " & Str(mVar_NUM_PALT) &
+        ", " & Str(mVar_NUM_PCOMP) & ", " & Str(mVar_NUM_PALFA) & "," &
+        Str(mVar_NUM_PBETA) & ", " & Str(mVar_NUM_PBETAUSO) & ", " & Str(mVar_NUM_PD) & ", " & Str(mVar_NUM_PD1) &
+        ", " & Str(mVar_NUM_PD2) & ", " & mVar_ID & ", " & Str(mVar_NUM_CONSUMOVALTARIFA) & ", " & Str(mVar_NUM_VALORKWH) & "," &
+        Str(mVar_NUM_REAJ1) & "," & Str(mVar_NUM_REAJ2) & "," & Str(mVar_NUM_BVERM) & ", " & Str(mVar_NUM_PRECOPERW) & ", " & Str(mVar_NUM_VALCALC) &
+        ", " & Str(mVar_NUM_PERDAEF) & ", " & Str(mVar_NUM_TXAA) & ", " &
+        Str(mVar_NUM_VALCALGERACAO) & ", " & Str(mVar_NUM_DEMAISANO) & ", " & Str(mVar_NUM_POTKWP) & ", ?)"
 
         ' The update path rewrites only DES_SIST, ID_CIDADE, NUM_POTKWP, NUM_VALORKWH,
         ' IDT_TIPOMEDIA, NUM_KWP, NUM_CONSUMOMES and NUM_CONSUMOANO. The other columns keep their stored values
         ' and are written by the U_ methods below.
         Dim sqlA As String = "Update " & _TableName & " Set DES_SIST = ?, ID_CIDADE = " & mVar_ID_CIDADE &
-            ", NUM_POTKWP = " & mVar_NUM_POTKWP & ", " &
-            " NUM_VALORKWH = " & mVar_NUM_VALORKWH & ", IDT_TIPOMEDIA = ?, NUM_KWP = " & mVar_NUM_KWP &
-            ", NUM_CONSUMOMES = " & mVar_NUM_CONSUMOMES & ", NUM_CONSUMOANO = " & mVar_NUM_CONSUMOANO & " Where " & _ID_SIST & " = " & mVar_ID_SIST
+            ", NUM_POTKWP = " & Str(mVar_NUM_POTKWP) & ", " &
+            " NUM_VALORKWH = " & Str(mVar_NUM_VALORKWH) & ", IDT_TIPOMEDIA = ?, NUM_KWP = " & Str(mVar_NUM_KWP) &
+            ", NUM_CONSUMOMES = " & Str(mVar_NUM_CONSUMOMES) & ", NUM_CONSUMOANO = " & Str(mVar_NUM_CONSUMOANO) & " Where " & _ID_SIST & " = " & mVar_ID_SIST
 
 
         command = New OleDbCommand
@@ -649,14 +648,14 @@ Public Class ApwrFotoV_SisDAL
     Public Function U_sp_APWRFOTOV_RESULTADO()
         Dim Resultado As Integer
         Try
-            Dim sSQL As String = "Update " & _TableName & " Set NUM_POTKWP = " & mVar_NUM_POTKWP &
-                ", NUM_PLACA = " & mVar_NUM_PLACA & ", " &
-                "NUM_SUPINCLINADA = " & mVar_NUM_SUPINCLINADA & ", " &
-                " NUM_SUPPLANO = " & mVar_NUM_SUPPLANO & ", DES_ORIDEAL = ?" &
-                ", NUM_INCLIDEAL = " & mVar_NUM_INCLIDEAL & ", NUM_VALORKWH = " & mVar_NUM_VALORKWH & ", " &
-                " NUM_CONSUMOMES = " & mVar_NUM_CONSUMOMES & ", NUM_CONSUMOANO = " & mVar_NUM_CONSUMOANO & ", NUM_PUS = " & mVar_NUM_PUS &
-                ", NUM_PTOPAINEL = " & mVar_NUM_PTOPAINEL & "," &
-                " NUM_ENERGANO = " & mVar_NUM_ENERGANO & ", NUM_KWP = " & mVar_NUM_KWP & ", NUM_VALOR = " & mVar_NUM_VALOR &
+            Dim sSQL As String = "Update " & _TableName & " Set NUM_POTKWP = " & Str(mVar_NUM_POTKWP) &
+                ", NUM_PLACA = " & Str(mVar_NUM_PLACA) & ", " &
+                "NUM_SUPINCLINADA = " & Str(mVar_NUM_SUPINCLINADA) & ", " &
+                " NUM_SUPPLANO = " & Str(mVar_NUM_SUPPLANO) & ", DES_ORIDEAL = ?" &
+                ", NUM_INCLIDEAL = " & Str(mVar_NUM_INCLIDEAL) & ", NUM_VALORKWH = " & Str(mVar_NUM_VALORKWH) & ", " &
+                " NUM_CONSUMOMES = " & Str(mVar_NUM_CONSUMOMES) & ", NUM_CONSUMOANO = " & Str(mVar_NUM_CONSUMOANO) & ", NUM_PUS = " & Str(mVar_NUM_PUS) &
+                ", NUM_PTOPAINEL = " & Str(mVar_NUM_PTOPAINEL) & "," &
+                " NUM_ENERGANO = " & Str(mVar_NUM_ENERGANO) & ", NUM_KWP = " & Str(mVar_NUM_KWP) & ", NUM_VALOR = " & Str(mVar_NUM_VALOR) &
                 ", IDT_TIPOMEDIA = ?" &
                 " Where " & _ID_SIST & " = " & mVar_ID_SIST
             Dim command As New OleDbCommand
@@ -695,7 +694,7 @@ Public Class ApwrFotoV_SisDAL
         Dim Resultado As Integer
 
         Try
-            Dim sSQL As String = "Update " & _TableName & " Set NUM_CONSUMOVALTARIFA = " & mVar_NUM_CONSUMOVALTARIFA &
+            Dim sSQL As String = "Update " & _TableName & " Set NUM_CONSUMOVALTARIFA = " & Str(mVar_NUM_CONSUMOVALTARIFA) &
                 " Where " & _ID_SIST & " = " & mVar_ID_SIST
             Dim command As New OleDbCommand
             With command
@@ -729,12 +728,12 @@ Public Class ApwrFotoV_SisDAL
         Try
             ' IDT_TIPOMEDIA is always forced to 'C' here, whatever the property holds. The
             ' vbNewLine inside the statement is plain whitespace to SQL.
-            Dim sSQL As String = "Update " & _TableName & " Set NUM_CONSUMOMES = " & mVar_NUM_CONSUMOMES & ", NUM_CONSUMOANO = " & mVar_NUM_CONSUMOANO &
-                ", NUM_VALORKWH = " & mVar_NUM_VALORKWH & ", NUM_REAJ1 = " & mVar_NUM_REAJ1 & ", " &
-                "NUM_REAJ2 = " & mVar_NUM_REAJ2 & ", NUM_BVERM = " & mVar_NUM_BVERM & ", " &
-                " NUM_PRECOPERW = " & mVar_NUM_PRECOPERW & ", NUM_VALCALC = " & mVar_NUM_VALCALC & ", " &
-                "NUM_PERDAEF = " & mVar_NUM_PERDAEF & ", NUM_TXAA = " & mVar_NUM_TXAA & vbNewLine &
-                ", NUM_VALCALGERACAO = " & mVar_NUM_VALCALGERACAO & ", NUM_DEMAISANO = " & mVar_NUM_DEMAISANO & ", IDT_TIPOMEDIA = 'C'" &
+            Dim sSQL As String = "Update " & _TableName & " Set NUM_CONSUMOMES = " & Str(mVar_NUM_CONSUMOMES) & ", NUM_CONSUMOANO = " & Str(mVar_NUM_CONSUMOANO) &
+                ", NUM_VALORKWH = " & Str(mVar_NUM_VALORKWH) & ", NUM_REAJ1 = " & Str(mVar_NUM_REAJ1) & ", " &
+                "NUM_REAJ2 = " & Str(mVar_NUM_REAJ2) & ", NUM_BVERM = " & Str(mVar_NUM_BVERM) & ", " &
+                " NUM_PRECOPERW = " & Str(mVar_NUM_PRECOPERW) & ", NUM_VALCALC = " & Str(mVar_NUM_VALCALC) & ", " &
+                "NUM_PERDAEF = " & Str(mVar_NUM_PERDAEF) & ", NUM_TXAA = " & Str(mVar_NUM_TXAA) & vbNewLine &
+                ", NUM_VALCALGERACAO = " & Str(mVar_NUM_VALCALGERACAO) & ", NUM_DEMAISANO = " & Str(mVar_NUM_DEMAISANO) & ", IDT_TIPOMEDIA = 'C'" &
                 " Where " & _ID_SIST & " = " & mVar_ID_SIST
             Dim command As New OleDbCommand
             With command

@@ -32,4 +32,34 @@ Public Class BrazilianNumbersTests
         Assert.Equal({3.0, 1.5}, Rows(AComp.S_sp_GalravanAComp_ProjDwg()).Select(Function(r) CDbl(r("NUM_HORAS"))).OrderByDescending(Function(h) h))
     End Sub
 
+    <Fact>
+    Public Sub FotoV_SavesTheSystemsTariffsThePanelDistanceAndTheSimulation()
+        Reset("APOWER_", "APWRFOTOV_SIST", "APWRFOTOV_PLACASINST", "APWRFOTOV_EQUIPSIS")
+        ' As frm_FotoV_InitialData saves two systems.
+        Dim Sist As New ApwrFotoV_SistBLL
+        Dim IdSist As Double
+        For Each Tarifa As String In {"0,85", "0,92"}
+            Sist.ID_SIST = 0 : Sist.ID = 10 : Sist.DES_SIST = "Casa " & Tarifa : Sist.ID_CIDADE = 1
+            Sist.NUM_VALORKWH = CDbl(Tarifa) : Sist.NUM_KWP = 4.5
+            IdSist = Sist.IU_sp_APWRFOTOV_SIST()
+        Next
+        ' As frm_FotoV_Simulator saves the tariff and an appliance of the second.
+        Sist.ID_SIST = IdSist : Sist.NUM_CONSUMOVALTARIFA = 0.92
+        Assert.True(CBool(Sist.U_sp_APWRFOTOV_SIST_TARIFA()))
+        Dim Equip As New ApwrFotoV_EquipSisBLL
+        Equip.ID_FTV_SISTEMA = IdSist : Equip.ID_EQUIP = 1 : Equip.NUM_POT = 180.5 : Equip.NUM_HORASDIA = 2.5 : Equip.IDT_PADRAO = "F"
+        Equip.IU_sp_APWRFOTOV_EQUIPSIS()
+        ' As frm_FotoV_DistPlaca saves its panel row.
+        Dim Placas As New ApwrFotoV_PlacasInstBLL
+        Placas.ID_SIST = IdSist : Placas.NUM_D = 1366.04 : Placas.NUM_FIELD1 = 8.5
+        Assert.True(CBool(Placas.IU_sp_APWRFOTOV_PLACASINST()))
+
+        Dim Sistemas As DataRow() = Rows(Sist.S_sp_APWRFOTOV_SIST())
+        Sist.ID_SIST = 0
+        Assert.Equal({0.85, 0.92}, Rows(Sist.S_sp_APWRFOTOV_SIST()).Select(Function(r) CDbl(r("NUM_VALORKWH"))).OrderBy(Function(v) v))
+        Assert.Equal(0.92, CDbl(Sistemas.Single()("NUM_CONSUMOVALTARIFA")))
+        Assert.Equal(2.5, CDbl(Rows(Equip.S_sp_APWRFOTOV_EQUIPSIS_Id_Ftv_Sistema()).Single()("NUM_HORASDIA")))
+        Assert.Equal(1366.04, CDbl(Rows(Placas.S_sp_APWRFOTOV_PLACASINST()).Single()("NUM_D")))
+    End Sub
+
 End Class
