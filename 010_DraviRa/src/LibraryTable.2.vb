@@ -189,7 +189,7 @@ Partial Public Class LibraryTable
                     """scale"" " &
                     "(handent """ & TabInserted & """)" & " """" " &
                     "(cdr(assoc 10(entget(handent """ & TabInserted & """)))) " &
-                    scale & ")"
+                    scale.ToString(Globalization.CultureInfo.InvariantCulture) & ")"
         ' The command is queued and runs only after this Lisp function returns, so the table has
         ' to be committed first for handent to find it.
         docCurent.SendStringToExecute(script & vbCr, True, False, False)
