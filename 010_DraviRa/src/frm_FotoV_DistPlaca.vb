@@ -152,6 +152,7 @@ Public Class frm_FotoV_DistPlaca
                 DtCidade = .FillCbo_Cidade(cboCidade, True)
             End With
             With ApwrFotoV_CidadeRadBLL
+                .ID_CIDADE = 0
                 dtCidadeRad = .S_sp_APWRFOTOV_CIDADERAD()
             End With
             With ApwrFotoV_PlacasInstBLL
