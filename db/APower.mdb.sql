@@ -2198,8 +2198,8 @@ INSERT INTO ATELELETRODUTO (COD, CABOINI, CABOFIM, TIPO, QUANT, DIMENSAO) VALUES
     (22, 15, 21, 'Com duas curvas', 1, 63),
     (23, 22, 28, 'Com duas curvas', 1, 78),
     (24, 29, 56, 'Com duas curvas', 2, 78);
--- The current project (010 LibraryCad ActivatedAcadDocument updates its one row with the id of the
--- project whose drawing is activated; 019, 032 and 033 read it): 0 until then.
+-- The current project (010 updates its one row with the id of the project made or picked in the
+-- new-drawing dialog or whose drawing is activated; 019, 032 and 033 read it): 0 until then.
 INSERT INTO TACTUALPROJECT (ID) VALUES (0);
 -- The shipped breaker's ratings (000002, read by the sizing, ModDimensionamento Dispositivo): the
 -- standard rated currents of ABNT NBR NM 60898 (IEC 60898-1) at the shipped voltages; curve C: the
