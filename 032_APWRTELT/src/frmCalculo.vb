@@ -318,16 +318,15 @@ Friend Class frmCalculo
         Dim TabTempTipoCaixaPas As New DataTable
 
         If CalcCaboCaixaDist Then
-            ' DataTable.Clone copies the columns and constraints but no rows. The distribution-box
-            ' and pass-through-box cable routines therefore get their own tables, separate from
-            ' TabCaboInt and TabTipoCabo.
-            TabTempCaboEntGer = TabCaboInt.Clone
-            TabTempTipoEntGer = TabTipoCabo.Clone
+            ' The distribution-box and pass-through-box cable routines get their own copies (rows
+            ' included) of TabCaboInt and TabTipoCabo.
+            TabTempCaboEntGer = TabCaboInt.Copy
+            TabTempTipoEntGer = TabTipoCabo.Copy
         End If
 
         If CalcCaboCaixaPas Then
-            TabTempCaboCaixaPas = TabCaboInt.Clone
-            TabTempTipoCaixaPas = TabTipoCabo.Clone
+            TabTempCaboCaixaPas = TabCaboInt.Copy
+            TabTempTipoCaixaPas = TabTipoCabo.Copy
         End If
 
         ' Boxes are sized first, then conduits, then cables. Each routine writes into the text

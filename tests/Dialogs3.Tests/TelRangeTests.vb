@@ -87,7 +87,7 @@ Public Class TelRangeTests
     Public Sub Telt_SizesTheBoxesAndConduits()
         TelTests.NewProject()
         TelTests.Building()
-        Dim Fields As String() = {"Text5", "Text16", "Text4", "Text17", "Text7", "Text14", "Text9", "Text10", "Text18", "Text19", "Text6", "Text15", "Text8", "Text20", "Text21", "Text23"}
+        Dim Fields As String() = {"Text5", "Text16", "Text4", "Text17", "Text7", "Text14", "Text9", "Text10", "Text18", "Text19", "Text6", "Text15", "Text8", "Text20", "Text21", "Text22", "Text23"}
         Dim Shown As New List(Of String)
         Dim Dialog As New Driver
         Dialog.On("frmCalculo",
@@ -105,8 +105,8 @@ Public Class TelRangeTests
         Dialog.Run(Sub() Call New APWRTELT.CDialogTub().DoModal())
 
         Assert.Empty(Dialog.Messages)
-        Assert.Equal({"1 1200x1200x120 1 400x400x120 1 600x600x120 R2 107 52 50 25 2 75 2 Cabo CI-50 200 pares ",
-                      "1 400x400x120 1 200x200x120 1 200x200x120 R1 60 35 50 25 2 50 2 FIOS FI FIOS FI"}, Shown)
+        Assert.Equal({"1 1200x1200x120 1 400x400x120 1 600x600x120 R2 107 52 50 25 2 75 2 Cabo CI-50 200 pares Cabo CI-50 50 pares Cabo CI-50 75 pares",
+                      "1 400x400x120 1 200x200x120 1 200x200x120 R1 60 35 50 25 2 50 2 FIOS FI FIOS FI FIOS FI"}, Shown)
     End Sub
 
 End Class
