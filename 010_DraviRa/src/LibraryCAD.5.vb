@@ -27,7 +27,7 @@ Partial Public Class LibraryCad
         Dim db As Autodesk.AutoCAD.DatabaseServices.Database = Doc.Database
         Dim ed As Editor = Application.DocumentManager.MdiActiveDocument.Editor
         Dim Tag As String = ""
-        Dim Tags(9) As String
+        Dim Tags() As String = {"", "", "", "", "", "", "", "", "", ""}
         Dim Count As Integer
         Dim handle As String
         Dim rbfAttr As ResultBuffer = Nothing
@@ -59,10 +59,10 @@ Partial Public Class LibraryCad
             Nome_Bloco = Rbf.AsArray(0).Value
 
             Dim FirstTag As Integer
-            ' FirstTag counts every part, Tag included, so "T|a|b" gives 3.
-            FirstTag = Nome_Bloco.Split("|"c).Count
+            ' FirstTag counts the parts after Tag, so "T|a|b" gives 2.
+            FirstTag = Nome_Bloco.Split("|"c).Count - 1
             Tag = Nome_Bloco.Split("|"c)(0)
-            ' Part 0 of the text goes to Tag, and parts 1 to 10 fill Tags(0) to Tags(9).
+            ' Part 0 of the text goes to Tag, and parts 1 to 10 fill Tags(0) to Tags(9) (blank when not given).
             ' Tags(k) is always taken from part k+1. With eleven parts, as in
             ' "T|a|b|c|d|e|f|g|h|i|j", Tags(0) is "a", Tags(6) is "g" and Tags(9) is "j".
             ' Tags(0) to Tags(5) feed both the xdata and the visible attributes. Tags(6) to
