@@ -95,7 +95,7 @@ ErrorHandler:
 
       'Só configura pé direito no config se for numérico
       If IsNumeric(txtPeDireito.Text) Then
-          lValor = GALRAVAN_Library.Galravan_SetCfg(SecaoParedes, "PEDIREITO", txtPeDireito.Text.Trim(), sArquivoCFG)
+          lValor = GALRAVAN_Library.Galravan_SetCfg(SecaoGeneral, "PEDIREITO", txtPeDireito.Text.Trim(), sArquivoCFG)
       End If
 
       ' Each Galravan_SetCfg result is overwritten by the next, so none of them affects this value.
