@@ -118,8 +118,8 @@ INSERT INTO AELECLAS (CODCLAS, CLASDES, CLASPCON, CODGRP) VALUES ('0600', 'Condu
     ('0205', 'Pontos de lógica', 'SYM', 2), ('0206', 'Pontos de telefone', 'SYM', 2), ('0310', 'Câmeras', 'SYM', 3),
     ('0311', 'Pontos de alarme', 'SYM', 3), ('0312', 'Pontos de CFTV', 'SYM', 3), ('0400', 'Captores', 'SYM', 4),
     ('0900', 'Módulos fotovoltaicos', 'SYM', 5), ('1004', 'Tubulações fotovoltaico', 'CEE', 5),
-    ('0801', 'Detalhes elétricos', 'SYM', 11), ('0802', 'Detalhes de lógica', 'SYM', 12), ('0803', 'Detalhes de segurança', 'SYM', 13),
-    ('0804', 'Detalhes de SPDA', 'SYM', 14), ('0805', 'Detalhes de automação', 'SYM', 15), ('0806', 'Detalhes fotovoltaico', 'SYM', 16);
+    ('0291', 'Detalhes elétricos', 'SYM', 11), ('0292', 'Detalhes de lógica', 'SYM', 12), ('0293', 'Detalhes de segurança', 'SYM', 13),
+    ('0294', 'Detalhes de SPDA', 'SYM', 14), ('0295', 'Detalhes de automação', 'SYM', 15), ('0296', 'Detalhes fotovoltaico', 'SYM', 16);
 INSERT INTO AELELAY (CODLAY, LAYNOME, LAYLTYPE, LAYCOR) VALUES ('0001', 'LOG', 'CONTINUOUS', '7');
 INSERT INTO AELEBASE (CODELE, CODCLAS, ELEMENU, ELELEG, ELENOME, CODLAY) VALUES
     ('000002', '1000', 'DISJUNTOR', 'Disjuntor termomagnético', '', ''),
@@ -131,12 +131,12 @@ INSERT INTO AELEBASE (CODELE, CODCLAS, ELEMENU, ELELEG, ELENOME, CODLAY) VALUES
     ('000008', '0312', 'CFTV', 'Ponto de CFTV', 'CFTV', '0001'),
     ('000009', '0900', 'MODULO', 'Módulo fotovoltaico', 'FTV01', ''),
     ('000010', '1004', 'ELETRODUTO', 'Eletroduto 25 mm', '', ''),
-    ('000011', '0801', 'DETALHE', 'Detalhe elétrico', 'Detalhe', ''),
-    ('000012', '0802', 'DETALHE', 'Detalhe de lógica', 'Detalhe', ''),
-    ('000013', '0803', 'DETALHE', 'Detalhe de segurança', 'Detalhe', ''),
-    ('000014', '0804', 'DETALHE', 'Detalhe de SPDA', 'Detalhe', ''),
-    ('000015', '0805', 'DETALHE', 'Detalhe de automação', 'Detalhe', ''),
-    ('000016', '0806', 'DETALHE', 'Detalhe fotovoltaico', 'Detalhe', '');
+    ('000011', '0291', 'DETALHE', 'Detalhe elétrico', 'Detalhe', ''),
+    ('000012', '0292', 'DETALHE', 'Detalhe de lógica', 'Detalhe', ''),
+    ('000013', '0293', 'DETALHE', 'Detalhe de segurança', 'Detalhe', ''),
+    ('000014', '0294', 'DETALHE', 'Detalhe de SPDA', 'Detalhe', ''),
+    ('000015', '0295', 'DETALHE', 'Detalhe de automação', 'Detalhe', ''),
+    ('000016', '0296', 'DETALHE', 'Detalhe fotovoltaico', 'Detalhe', '');
 -- the captor's scale type, which the captor insertion (frmInsertSymbol) reads as text; PAPEL as the detail register writes it
 UPDATE AELEBASE SET ELEESC = 'PAPEL' WHERE CODELE = '000004';
 INSERT INTO TOBJ (CODELE) VALUES ('000002'), ('000003'), ('000004'), ('000005'), ('000006'), ('000007'), ('000008'),
@@ -2084,3 +2084,10 @@ INSERT INTO ATELDTIPOCABO (NROPARES, DESC_CABO) VALUES
     (1200, 'Cabo CTP-APL-50 1200 pares'),
     (1800, 'Cabo CTP-APL-50 1800 pares'),
     (2400, 'Cabo CTP-APL-50 2400 pares');
+
+-- 021's material list (frmInicial.ListaDeMateriais) lists a class of CLASCOMP 'O' or 'F' only, and takes
+-- the classes 0001-0299 (symbols, its first family) by their code alone, as the symbols' AelePConSym
+-- holds it; the detail classes and the logic and telephone indications are listed so. Unit 0003 is the
+-- one frmDetail gives each detail's input (a whole unit).
+UPDATE AELECLAS SET CLASCOMP = 'O' WHERE CODCLAS IN ('0205', '0206', '0291', '0292', '0293', '0294', '0295', '0296');
+INSERT INTO AELEUNIT (CODUNIT, UNITDES, UNITCONV, UNITBASE, UNITINT, UNIVOL) VALUES ('0003', 'Unidade', 1, 'UNIDADE', 'Sim', 'un');

@@ -12,7 +12,8 @@ Public Class ListaMaterialTests
         OpenProject(7, "P1", "D1")
         Exec("APOWER", "Delete From AELECLAS Where CODCLAS = '0001'")
         Exec("APOWER", "Delete From AELEBASE Where CODELE In ('900010', '900011', '900012')")
-        Reset("APOWER", "AELEPCONSYM", "AELECOMP", "AELECONJ", "AELEINSU", "AELEUNIT",
+        Exec("APOWER", "Delete From AELEUNIT Where CODUNIT = 'UN'")
+        Reset("APOWER", "AELEPCONSYM", "AELECOMP", "AELECONJ", "AELEINSU",
               "APWRLMAT", "AELELMTSC", "AELELMTS", "AELEMINS")
         Exec("APOWER", "Insert Into AELECLAS (CODCLAS, CLASDES, CLASPCON, CLASCOMP) Values ('0001', 'Tomadas', 'SYM', 'O')")
         Exec("APOWER", "Insert Into AELEBASE (CODELE, CODCLAS, ELELEG) Values ('900010', '0001', 'Tomada')")

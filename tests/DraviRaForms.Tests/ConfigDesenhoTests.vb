@@ -107,6 +107,7 @@ Public Class ConfigDesenhoTests
     <Fact>
     Public Sub Unit_FromTheSupplies_SavesTheNewUnitWithTheNextCode()
         ' The next unit code follows the highest one: the table holds only this test's rows.
+        Dim Installed As DataTable = Query("APOWER", "Select * From AeleUnit")
         Reset("APOWER", "AeleUnit")
         Exec("APOWER", "Insert Into AeleUnit Values ('93000', 'Peça', 1, 'UN', 'NAO', 'un')")
 
@@ -129,7 +130,11 @@ Public Class ConfigDesenhoTests
                                   End Sub))
 
         Dim Unit As DataTable = Query("APOWER", "Select * From AeleUnit Where CodUnit = '93001'")
-        Exec("APOWER", "Delete From AeleUnit Where CodUnit Like '93%'")
+        Reset("APOWER", "AeleUnit")
+        ' The units installed are put back.
+        For Each Row As DataRow In Installed.Rows
+            Exec("APOWER", "Insert Into AeleUnit Values (?, ?, ?, ?, ?, ?)", Row.ItemArray)
+        Next
         Assert.Equal(1, Unit.Rows.Count)
         Assert.Equal("Metro linear", Unit.Rows(0)("UNITDES"))
         Assert.Equal(100.0, CDbl(Unit.Rows(0)("UNITCONV")))

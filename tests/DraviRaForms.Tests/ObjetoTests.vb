@@ -170,8 +170,8 @@ Public Class ObjetoTests
     <Fact>
     Public Sub Insumo_SavesTheMaterialEnteredInTheForm()
         Catalogue()
-        ' The next material code follows the highest one: the tables hold only this test's rows.
-        Reset("APOWER", "AeleInsu", "AeleUnit")
+        ' The next material code follows the highest one: the table holds only this test's rows.
+        Reset("APOWER", "AeleInsu")
         Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
         Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
         Dim Handle As String = DetailedSymbol()
@@ -202,6 +202,7 @@ Public Class ObjetoTests
     <Fact>
     Public Sub Insumo_SavesTheFirstUnitAndMaterialOfEmptyTables()
         Catalogue()
+        Dim Installed As DataTable = Query("APOWER", "Select * From AeleUnit")
         Reset("APOWER", "AeleUnit", "AeleInsu")
         Dim Handle As String = DetailedSymbol()
 
@@ -227,6 +228,10 @@ Public Class ObjetoTests
         Dim Unit As DataTable = Query("APOWER", "Select CodUnit, UnitDes From AeleUnit")
         Dim Insumo As DataTable = Query("APOWER", "Select CodInsu, CodUnit From AeleInsu")
         Reset("APOWER", "AeleUnit", "AeleInsu")
+        ' The units installed are put back.
+        For Each Row As DataRow In Installed.Rows
+            Exec("APOWER", "Insert Into AeleUnit Values (?, ?, ?, ?, ?, ?)", Row.ItemArray)
+        Next
         DropCatalogue()
         Assert.Equal({"00001|Peça"}, Unit.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
         Assert.Equal({"000001|00001"}, Insumo.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())

@@ -1,0 +1,81 @@
+''' <summary>
+''' 021's material list (Load_ApwrLMat) from what the drawing holds: the steps the entry runs after
+''' its licence check (the indications' and details' totals, the drawing's materials), then the list.
+''' </summary>
+<Collection("Plugin")>
+Public Class ListaMaterialTests
+
+    Shared Sub New()
+        PluginStart()
+    End Sub
+
+    ''' <summary>Load_ApwrLMat behind its check; the inputs the list shows (description|unit|quantity).</summary>
+    Private Shared Function Lista() As String()
+        Dim Linhas As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmInicial")
+        Dialog.On("frmListaMat",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "optIns").Checked = True
+                      For Each Linha As DataGridViewRow In Driver.Ctl(Of DataGridView)(f, "tdgLmts").Rows
+                          Linhas.Add(Linha.Cells(1).Value & "|" & Linha.Cells(3).Value & "|" & CDbl(Linha.Cells(4).Value))
+                      Next
+                      Driver.Click(f, "cmdCancelar")
+                  End Sub)
+        Dim Result As Short
+        Dialog.Run(Sub() Host.Run(Sub()
+                                      Call New DraviRa.LibraryVBA().Load_ApwrLMat_Indicacao(Nothing)
+                                      Host.Execute("(Load_ApwrLMat_Details)")
+                                      Host.Execute("(Load_ApwrLMat_Retorno)")
+                                      Result = New APWRMAT.CDialogListaMaterial().DoModal()
+                                  End Sub))
+        Assert.Equal(0, Result)
+        Return Linhas.OrderBy(Function(l) l).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ListsTheInputOfADetailRegisteredAndRelatedToTwoObjects()
+        OpenProject(96, "P1", "LMAT96")
+        PluginStart()
+        ' The compositions and inputs the user registered (the detail's take the codes after the highest).
+        Reset("APOWER", "AelePConSym", "AeleComp", "AeleConj", "AeleInsu")
+        Dim Propria As New OwnDrawing()
+        Dim Codigo As String = ""
+        Try
+            ' Two logic points drawn, the electrical detail's class chosen in the detail form.
+            Dim Pontos As String() = Enumerable.Range(1, 2).Select(Function(i) InsertBlock("RJ45", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0205"), New TypedValue(1000, "000005")), Position:=New Point3d(10 * i, 0, 0))).ToArray()
+            Dim Dialog As New Driver
+            Dim Relaciona As Action(Of Form) = Sub(f)
+                                                   Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "gridDetail")
+                                                   Grid.CurrentCell = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("CODELE").Value.ToString = Codigo).Cells(4)
+                                                   Driver.Ctl(Of TextBox)(f, "txtQtd").Text = "2"
+                                                   Driver.Ctl(Of RadioButton)(f, "rdoObj").Checked = True
+                                                   Driver.Click(f, "btnSelectObj")
+                                               End Sub
+            Dialog.On("frmDetail",
+                      Sub(f)
+                          Driver.Ctl(Of ComboBox)(f, "cboClasse").SelectedValue = "0291"
+                          Driver.Click(f, "btnGDetail")
+                          Driver.Ctl(Of TextBox)(f, "txtDescRes").Text = "CX44"
+                          Driver.Ctl(Of TextBox)(f, "txtDescricaoDet").Text = "Caixa de passagem 4x4"
+                          Driver.Click(f, "btnSaveDetail")
+                      End Sub,
+                      Sub(f)
+                          Codigo = Driver.Ctl(Of TextBox)(f, "txtCodEleSel").Text
+                          Driver.Click(f, "btnCloseCad")
+                      End Sub,
+                      Relaciona, Relaciona, Sub(f) f.Close())
+            Dialog.On("frmSelObject", Sub(f) Driver.Click(f, "pnlConfirmSel"), Sub(f) Driver.Click(f, "pnlConfirmSel"))
+            Dialog.Run(Sub() Host.Run(Sub() Call New DraviRa.frmDetail With {.CODGRP = 11, .GRPACTIVATE = False}.ShowDialog(), Pontos))
+
+            ' The detail's input, one per detail: 2 on each of the two points.
+            Assert.Equal({"Caixa de passagem 4x4|Unidade|4"}, Lista())
+        Finally
+            Propria.Dispose()
+            Reset("APOWER", "AelePConSym", "AeleComp", "AeleConj", "AeleInsu")
+            Exec("APOWER", "Delete From AeleBase Where CodEle = ?", Codigo)
+            Exec("APOWER", "Delete From TObj Where CodEle = ?", Codigo)
+        End Try
+    End Sub
+
+End Class
