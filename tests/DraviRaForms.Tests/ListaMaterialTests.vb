@@ -78,4 +78,31 @@ Public Class ListaMaterialTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CountsEachIndicationDrawnOnce()
+        OpenProject(96, "P1", "LMAT96")
+        PluginStart()
+        ' The logic and telephone points composed as the user registers them: one connector each.
+        For Each Item As String() In {New String() {"000005", "C94005", "I94005", "Conector RJ45"}, New String() {"000006", "C94006", "I94006", "Conector RJ11"}}
+            Exec("APOWER", "Insert Into AelePConSym (ID, CodEle, CodComp) Values (0, ?, ?)", Item(0), Item(1))
+            Exec("APOWER", "Insert Into AeleComp (CodComp, CompDes, CompVol, CompVolF, CompUser) Values (?, ?, '1', '1', 'U')", Item(1), Item(3))
+            Exec("APOWER", "Insert Into AeleConj (CodComp, CodInsu, InsuQte) Values (?, ?, 1)", Item(1), Item(2))
+            Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values (?, ?, '-', '0003', 10)", Item(2), Item(3))
+        Next
+        Dim Propria As New OwnDrawing()
+        Try
+            For Each Ponto As String() In {New String() {"0205", "000005"}, New String() {"0205", "000005"}, New String() {"0206", "000006"}}
+                InsertBlock("RJ", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, Ponto(0)), New TypedValue(1000, Ponto(1))))
+            Next
+
+            Assert.Equal({"Conector RJ11|Unidade|1", "Conector RJ45|Unidade|2"}, Lista())
+        Finally
+            Propria.Dispose()
+            For Each Tabela As String In {"AelePConSym", "AeleComp", "AeleConj"}
+                Exec("APOWER", "Delete From " & Tabela & " Where CodComp Like 'C94%'")
+            Next
+            Exec("APOWER", "Delete From AeleInsu Where CodInsu Like 'I94%'")
+        End Try
+    End Sub
+
 End Class
