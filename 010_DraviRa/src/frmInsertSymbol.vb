@@ -371,7 +371,7 @@ Public Class frmInsertSymbol
                     ' slot.
                     input = "(InsertBlock_Generic " & Chr(34) & caminho & Chr(34) & " " & Chr(34) & lay & Chr(34) & " " & Chr(34) & input & Chr(34)
 
-                    input = input & " " & Chr(34) & altura & Chr(34) & " " & Chr(34) & descricao & Chr(34) & " " & Chr(34) & Quantidade & Chr(34) & " " & Chr(34) & ConstKeyV & Chr(34) & " " & Chr(34) & NameLay & Chr(34)
+                    input = input & " " & Chr(34) & altura & Chr(34) & " " & Chr(34) & descricao & Chr(34) & " " & Chr(34) & Quantidade & Chr(34) & " " & Chr(34) & ConstKeyV.ToString(Globalization.CultureInfo.InvariantCulture) & Chr(34) & " " & Chr(34) & NameLay & Chr(34)
 
                     input = input & " " & Chr(34) & codele & Chr(34) & ") "
 

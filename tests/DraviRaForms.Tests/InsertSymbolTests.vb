@@ -5,8 +5,10 @@
 Public Class InsertSymbolTests
 
     <Fact>
-    Public Sub Load_InsertSymbol_QueuesTheHeightTypedForTheFirstCaptor()
+    Public Sub Load_InsertSymbol_QueuesTheHeightTypedForTheFirstCaptor_UnderBrazilianSettings()
         PluginLoad()
+        Dim Previous As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
         Dim Original As String = File.ReadAllText(IniFile)
         ' Desenhar with the first captor of the list as the form opens, at heights 3 and 5.
@@ -22,13 +24,16 @@ Public Class InsertSymbolTests
             Dialog.Run(Sub() Saida = Host.Run("(Load_InsertSymbol)", "(Load_InsertSymbol)"))
         Finally
             File.WriteAllText(IniFile, Original)
+            Threading.Thread.CurrentThread.CurrentCulture = Previous
         End Try
 
-        ' The InsertBlock_Generic call queued gives the block file, layer, input and height first.
-        Dim Alturas As IEnumerable(Of String) = Text.RegularExpressions.Regex.Matches(Saida, "\(InsertBlock_Generic ""[^""]*"" ""[^""]*"" ""[^""]*"" ""([^""]*)""").
-            Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value)
+        ' The InsertBlock_Generic call queued gives the block file, layer, input, height, description,
+        ' quantity and scale, the scale with a decimal point as the CAD reads it.
+        Dim Calls As Text.RegularExpressions.Match() = Text.RegularExpressions.Regex.Matches(Saida, "\(InsertBlock_Generic ""[^""]*"" ""[^""]*"" ""[^""]*"" ""([^""]*)"" ""[^""]*"" ""[^""]*"" ""([^""]*)""").
+            Cast(Of Text.RegularExpressions.Match)().ToArray()
         Assert.Empty(Dialog.Messages)
-        Assert.Equal({"3", "5"}, Alturas)
+        Assert.Equal({"3", "5"}, Calls.Select(Function(m) m.Groups(1).Value))
+        Assert.Equal({"0.05", "0.05"}, Calls.Select(Function(m) m.Groups(2).Value))
     End Sub
 
 End Class
