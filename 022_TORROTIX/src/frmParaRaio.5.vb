@@ -190,6 +190,9 @@ Partial Friend Class frmParaRaio
         Da = New System.Data.OleDb.OleDbDataAdapter("SELECT * FROM APARSECSPDA", Conn)
         Da.Fill(DtSecspda)
         Library.FillCombo(cboMat, DtSecspda, "DESC_MAT", "COD_MAT", False, True)
+        ' Binding the plan combo raises no SelectedValueChanged under Mono, so the plan shown is
+        ' loaded here, once the lists it sets are filled.
+        Call cboPlano_SelectedValueChanged(cboPlano, EventArgs.Empty)
 
         Library = Nothing
 

@@ -98,8 +98,6 @@ Public Class SpdaTests
 
         Dim Dialog As New Driver
         Dialog.On("frmParaRaio", AfterLoad(Sub(f)
-                                               Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = -1
-                                               Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = 0
                                                Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "5"
                                                Driver.Ctl(Of TextBox)(f, "txtAlt_Eletro").Text = "5"
                                                Driver.Click(f, "CommandButton6")
@@ -156,6 +154,36 @@ Public Class SpdaTests
         ' L = 0,2 x (2,303 x log(4000 / 8) - 0,75) = 1,09315 uH/m; U = L x 100 x 50 % = 54,66 kV/m.
         Assert.Equal("1,09315", Inductance)
         Assert.Equal({54.66, 109.31, 163.97, 218.63}, Shown)
+    End Sub
+
+    ''' <summary>
+    ''' 022 on a project with two building plans, a house (level III, 45°) and a school (level II, 35°)
+    ''' with a 5 m air terminal: the plan shown on opening is calculated with no pick, the other once picked.
+    ''' </summary>
+    <Fact>
+    Public Sub TorroTix_CalculatesThePlanShownOnOpening()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "APARGERAL")
+        Exec("APOWER", "Insert Into APARGERAL (ID, NOMEPLANO, COMP, LARG, ALT, IND_CER, CODNIVEL, INDEX_PLANO) Values (3, 'Casa', 20, 10, 5, 40, '11', 5)")
+        Exec("APOWER", "Insert Into APARGERAL (ID, NOMEPLANO, COMP, LARG, ALT, IND_CER, CODNIVEL, INDEX_PLANO) Values (3, 'Escola', 20, 10, 5, 40, '13', 5)")
+
+        Dim Radii As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmParaRaio", AfterLoad(Sub(f)
+                                               Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "5"
+                                               Driver.Ctl(Of TextBox)(f, "txtAlt_Eletro").Text = "5"
+                                               Driver.Click(f, "CommandButton6")
+                                               Radii.Add(Driver.Ctl(Of TextBox)(f, "txtC1").Text)
+                                               Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = 1
+                                               Driver.Click(f, "CommandButton6")
+                                               Radii.Add(Driver.Ctl(Of TextBox)(f, "txtC1").Text)
+                                               Driver.Click(f, "CommandButton1")
+                                           End Sub))
+        Dialog.Run(Sub() Call New TORROTIX.CDialogtorrotix().DoModal())
+
+        Assert.Empty(Dialog.Messages)
+        ' 5 x tan 45° = 5; 5 x tan 35° = 3,5, rounded to 4.
+        Assert.Equal({"5", "4"}, Radii)
     End Sub
 
 End Class
