@@ -108,8 +108,8 @@ Public Class frmLMatDetalhe
                 ValidateTables_LMatDetalhe(mVar_CodEle)
             Else
                 MsgBox("O objeto selecionado não é válido. Verifique se foi selecionado um objeto correspondente ao projeto...", MsgBoxStyle.Information, "Objeto inválido")
-                ' Disposing inside Load ends the dialog before it is shown to the user.
-                Me.Dispose(True)
+                ' Closing inside Load ends the dialog before it is shown to the user.
+                Me.Close()
                 Exit Sub
             End If
 

@@ -298,4 +298,50 @@ Public Class ObjetoTests
         Assert.Contains("C93002|Caixa 4x2|", Desenho)
     End Sub
 
+    ''' <summary>
+    ''' The material detail on a plain line says the object is not one of the project's and gives the
+    ''' CAD back; the one opened next on the symbol saves.
+    ''' </summary>
+    <Fact>
+    Public Sub LMatDetalhe_OnAPlainLineSaysSoAndTheNextOneSaves()
+        Catalogue()
+        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
+        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
+        Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
+        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
+        Dim Handle As String = DetailedSymbol()
+        Dim Linha As String
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim L As New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0))
+            Ms.AppendEntity(L)
+            Tr.AddNewlyCreatedDBObject(L, True)
+            Tr.Commit()
+            Linha = L.Handle.ToString()
+        End Using
+        ' No object picked yet in this CAD session.
+        GetType(DraviRa.frmLMatDetalhe).GetField("mVar_CodEle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, "")
+
+        Dim Saida As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmLMatDetalhe",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cboInsumo").SelectedValue = "930201"
+                      Driver.Ctl(Of TextBox)(f, "txtQtdObj").Text = "4"
+                      Driver.Click(f, "btnAdd")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Saida = Host.Run("(Load_ApwrDetailMat)", Linha, "(Load_ApwrDetailMat)", Handle))
+
+        Dim Lista As DataTable = Query("APOWER", "Select * From AeleLMtsC Where CodEle = '930101'")
+        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
+        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
+        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        DropCatalogue()
+        Assert.StartsWith("Objeto inválido: ", Dialog.Messages(0))
+        Assert.DoesNotContain("; error", Saida)
+        Assert.Equal(Handle, Lista.Rows.Cast(Of DataRow)().Single()("Des_Handle"))
+    End Sub
+
 End Class
