@@ -557,7 +557,7 @@ ErrorHandler:
                 ' The form is closed once the rows are written. Excel is left open and visible
                 ' with the copied workbook.
                 Me.DialogResult = DialogResult.Cancel
-                Me.Dispose(True)
+                Me.Close()
             End If
 
             RsExcel = Nothing
@@ -650,7 +650,7 @@ ErrorHandler:
 
                     Application.DoEvents()
                     Me.DialogResult = DialogResult.Cancel
-                    Me.Dispose(True)
+                    Me.Close()
                 End With
 
                 Return True

@@ -32,4 +32,56 @@ Public Class AutomacaoTests
         Assert.Equal("Sala automação", Rs.Select("Handle = '" & Handle & "'").Single()("Ambiente"))
     End Sub
 
+    ''' <summary>
+    ''' The report by room as Apwr_AuRel opens it exports the outputs, then the inputs, into copies of
+    ''' the shipped models: each export closes the dialog and the CAD takes the next command.
+    ''' </summary>
+    <Fact>
+    Public Sub SetAmbiente_ExportsAndGivesTheCadBack()
+        OpenProject(61, "P1", "D1")
+        InsertBlock("SAUT6101", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0005"), New TypedValue(1000, "006101"), New TypedValue(1001, "APWR_TSAIDA"), New TypedValue(1000, "Relé 61")),
+                    Attributes:={New AttributeReference With {.Tag = "009", .TextString = "C61"}, New AttributeReference With {.Tag = "030", .TextString = "r61"}})
+        InsertBlock("SAUT6102", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0005"), New TypedValue(1000, "006102")),
+                    Attributes:={New AttributeReference With {.Tag = "009", .TextString = "C62"}, New AttributeReference With {.Tag = "030", .TextString = "r62"}})
+        Dim Pasta As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        Dim Antes As String() = Directory.GetFiles(Pasta, "Automacao*_*.xls")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmSetAmbiente",
+                  Sub(f) Driver.Click(f, "btnExportar"),
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "optEntrada").Checked = True
+                      Driver.Click(f, "btnExportar")
+                  End Sub)
+        Dim Saida As String = ""
+        ' A dialog whose loop would wait for ever (the CAD taking no further command) is ended, so the test fails instead.
+        Dim Parado As Boolean = False
+        Dim Marca As New Control
+        Marca.CreateControl()
+        Dim Fim As Action = Sub()
+                                Parado = True
+                                Dim Msg As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Msg")
+                                GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), Msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {Marca.Handle, [Enum].ToObject(Msg, &H12), IntPtr.Zero, IntPtr.Zero})
+                            End Sub
+        Dim Espera As New Threading.Timer(Sub(x) Marca.BeginInvoke(Fim), Nothing, 20000, 20000)
+        Dialog.Run(Sub() Saida = Host.Run(Sub()
+                                              For Each Vez As Integer In {1, 2}
+                                                  Call New DraviRa.frmSetAmbiente With {.UpdateLst_AmbienteSaida = False}.ShowDialog()
+                                              Next
+                                          End Sub, "(getvar ""CLAYER"")"))
+        Espera.Dispose()
+        Marca.Dispose()
+
+        Dim Copias As String() = Directory.GetFiles(Pasta, "Automacao*_*.xls").Except(Antes).ToArray()
+        Dim Linhas = Copias.ToDictionary(Function(c) Path.GetFileName(c).Split("_"c)(0), Function(c) File.ReadAllLines(c))
+        For Each Copia As String In Copias
+            File.Delete(Copia)
+        Next
+        Assert.False(Parado)
+        Assert.Contains("(getvar ""CLAYER"")" & vbLf & """0""", Saida)
+        Dim Sep As String = Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
+        Assert.Contains(String.Join(Sep, "r61", "Relé 61", "C61", "006101", ""), Linhas("AutomacaoOut"))
+        Assert.Contains(String.Join(Sep, "r62", "", "C62", "006102", ""), Linhas("AutomacaoIn"))
+    End Sub
+
 End Class
