@@ -349,10 +349,10 @@ Public Class frmSetTSaida
             ' The date and time parts are not zero-padded. CopyFile below is called with overwrite
             ' True, so two exports that build the same name replace the earlier file without
             ' warning.
-            FileDestinySave = LocalDestiny & "AutomacaoOut_" & System.DateTime.Now.Day & System.DateTime.Now.Month & System.DateTime.Now.Year & "_" & System.DateTime.Now.Hour & System.DateTime.Now.Minute & System.DateTime.Now.Minute & ".xls"
+            FileDestinySave = LocalDestiny & "AutomacaoOut_" & System.DateTime.Now.Day & System.DateTime.Now.Month & System.DateTime.Now.Year & "_" & System.DateTime.Now.Hour & System.DateTime.Now.Minute & System.DateTime.Now.Second & ".xls"
         Else
             FileMode = Path & "automacaoIn.xls"
-            FileDestinySave = LocalDestiny & "AutomacaoIn_" & System.DateTime.Now.Day & System.DateTime.Now.Month & System.DateTime.Now.Year & "_" & System.DateTime.Now.Hour & System.DateTime.Now.Minute & System.DateTime.Now.Minute & ".xls"
+            FileDestinySave = LocalDestiny & "AutomacaoIn_" & System.DateTime.Now.Day & System.DateTime.Now.Month & System.DateTime.Now.Year & "_" & System.DateTime.Now.Hour & System.DateTime.Now.Minute & System.DateTime.Now.Second & ".xls"
         End If
 
         '############################################################

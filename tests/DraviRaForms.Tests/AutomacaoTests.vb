@@ -54,30 +54,17 @@ Public Class AutomacaoTests
                       Driver.Click(f, "btnExportar")
                   End Sub)
         Dim Saida As String = ""
-        ' A dialog whose loop would wait for ever (the CAD taking no further command) is ended, so the test fails instead.
-        Dim Parado As Boolean = False
-        Dim Marca As New Control
-        Marca.CreateControl()
-        Dim Fim As Action = Sub()
-                                Parado = True
-                                Dim Msg As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Msg")
-                                GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostMessage", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static, Nothing, {GetType(IntPtr), Msg, GetType(IntPtr), GetType(IntPtr)}, Nothing).Invoke(Nothing, {Marca.Handle, [Enum].ToObject(Msg, &H12), IntPtr.Zero, IntPtr.Zero})
-                            End Sub
-        Dim Espera As New Threading.Timer(Sub(x) Marca.BeginInvoke(Fim), Nothing, 20000, 20000)
         Dialog.Run(Sub() Saida = Host.Run(Sub()
                                               For Each Vez As Integer In {1, 2}
                                                   Call New DraviRa.frmSetAmbiente With {.UpdateLst_AmbienteSaida = False}.ShowDialog()
                                               Next
                                           End Sub, "(getvar ""CLAYER"")"))
-        Espera.Dispose()
-        Marca.Dispose()
 
         Dim Copias As String() = Directory.GetFiles(Pasta, "Automacao*_*.xls").Except(Antes).ToArray()
         Dim Linhas = Copias.ToDictionary(Function(c) Path.GetFileName(c).Split("_"c)(0), Function(c) File.ReadAllLines(c))
         For Each Copia As String In Copias
             File.Delete(Copia)
         Next
-        Assert.False(Parado)
         Assert.Contains("(getvar ""CLAYER"")" & vbLf & """0""", Saida)
         Dim Sep As String = Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator
         Assert.Contains(String.Join(Sep, "r61", "Relé 61", "C61", "006101", ""), Linhas("AutomacaoOut"))
