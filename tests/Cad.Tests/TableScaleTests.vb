@@ -1,6 +1,4 @@
-Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 Imports Xunit
 Imports Autodesk.AutoCAD.DatabaseServices
 Imports AutoCADHost
@@ -9,6 +7,7 @@ Imports AutoCADHost
 ''' The table scale queued to the CAD under the Brazilian settings (decimal comma) the plug-in runs with.
 ''' </summary>
 Public Class TableScaleTests
+    Inherits BrazilianCulture
 
     Shared Sub New()
         Host.NetLoad(Path.Combine(Path.GetDirectoryName(GetType(TableScaleTests).Assembly.Location), "DraviRa.dll"))
@@ -16,19 +15,13 @@ Public Class TableScaleTests
 
     <Fact>
     Public Sub CreateTableSample_ScalesItsTableByUserR2TimesUserR3_UnderBrazilianSettings()
-        Dim Previous As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-        Try
-            Host.Run("(setvar ""USERR2"" 2.0)", "(setvar ""USERR3"" 0.75)")
-            Host.Run("(CreateTableSample)", "0,0")
+        Host.Run("(setvar ""USERR2"" 2.0)", "(setvar ""USERR3"" 0.75)")
+        Host.Run("(CreateTableSample)", "0,0")
 
-            Dim Ms As BlockTableRecord = SymbolUtilityServices.GetBlockModelSpaceId(Host.ActiveDocument.Database).GetObject(OpenMode.ForRead)
-            Dim Tabela As Table = Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Table)().Last()
-            ' Columns of 5 units scaled by 2 × 0,75 = 1,5.
-            Assert.Equal(Tabela.Columns.Count * 5 * 1.5, Tabela.Width, 6)
-        Finally
-            Thread.CurrentThread.CurrentCulture = Previous
-        End Try
+        Dim Ms As BlockTableRecord = SymbolUtilityServices.GetBlockModelSpaceId(Host.ActiveDocument.Database).GetObject(OpenMode.ForRead)
+        Dim Tabela As Table = Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Table)().Last()
+        ' Columns of 5 units scaled by 2 × 0,75 = 1,5.
+        Assert.Equal(Tabela.Columns.Count * 5 * 1.5, Tabela.Width, 6)
     End Sub
 
 End Class

@@ -1,22 +1,9 @@
-Imports System.Globalization
-Imports System.Threading
-
 ''' <summary>
 ''' Numbers with decimals saved through the business layer as the forms save them, under the
 ''' Brazilian settings (decimal comma) the program runs with.
 ''' </summary>
 Public Class BrazilianNumbersTests
-    Implements IDisposable
-
-    Private ReadOnly Previous As CultureInfo = Thread.CurrentThread.CurrentCulture
-
-    Public Sub New()
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = Previous
-    End Sub
+    Inherits BrazilianCulture
 
     <Fact>
     Public Sub AComp_KeepsTheEntriesWithFractionalHours()

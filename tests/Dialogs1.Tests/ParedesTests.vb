@@ -1,6 +1,4 @@
-Imports System.Globalization
 Imports System.IO
-Imports System.Threading
 Imports Xunit
 
 ''' <summary>
@@ -8,6 +6,7 @@ Imports Xunit
 ''' under the Brazilian settings the form is written for.
 ''' </summary>
 Public Class ParedesTests
+    Inherits BrazilianCulture
 
     <Fact>
     Public Sub Paredes_ReopensWithTheCeilingHeightSaved()
@@ -27,13 +26,7 @@ Public Class ParedesTests
         Dialog.On("frmConfig", Sub(f) Driver.Click(f, "Command3"), Sub(f) Driver.Click(f, "Command3"),
                   Sub(f) Driver.Click(f, "Command3"), Sub(f) Driver.Click(f, "cmdCancelar"))
         Dialog.On("frmParedes", Save("2,8"), Save("3,1"), Save("3,1"))
-        Dim Previous As CultureInfo = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR")
-        Try
-            Dialog.Run(Sub() Call New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
-        Finally
-            Thread.CurrentThread.CurrentCulture = Previous
-        End Try
+        Dialog.Run(Sub() Call New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
 
         Assert.Equal({"3", "2,8", "3,1"}, Shown)
     End Sub

@@ -129,51 +129,54 @@ Public Class SpdaTests
     End Sub
 
     ''' <summary>
+    ''' 025 opened as the plug-in opens it, its fields filled, Calcular: the inductance and the potentials
+    ''' of the four points shown, and the messages on the way.
+    ''' </summary>
+    Private Shared Function Pasi(ByVal Preenche As Action(Of Form)) As (Inductance As String, Shown As Double(), Messages As List(Of String))
+        Dim Shown As Double() = Nothing
+        Dim Inductance As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmDif", AfterLoad(Sub(f)
+                                          Preenche(f)
+                                          Driver.Click(f, "btnCalc")
+                                          Inductance = Driver.Ctl(Of TextBox)(f, "txtIndut").Text
+                                          Shown = {"txtPtoA", "txtPtoB", "txtPtoC", "txtPtoD"}.Select(Function(n) Math.Round(CDbl(Driver.Ctl(Of TextBox)(f, n).Text), 2)).ToArray()
+                                          Driver.Click(f, "btnClose")
+                                      End Sub))
+        Dialog.Run(Sub() Call New APWRPASI.cdialogapwrpasi().DoModal())
+        Return (Inductance, Shown, Dialog.Messages)
+    End Function
+
+    ''' <summary>
     ''' 025: an 8 mm round conductor carrying 50 % of a 100 kA stroke; the potential of each point is
     ''' its height times the voltage along the conductor.
     ''' </summary>
     <Fact>
     Public Sub Pasi_DoModal_GivesThePotentialOfEachPoint()
-        Dim Shown As Double() = Nothing
-        Dim Inductance As String = ""
-        Dim Dialog As New Driver
-        Dialog.On("frmDif", AfterLoad(Sub(f)
-                                          Driver.Ctl(Of RadioButton)(f, "optCircular").Checked = True
-                                          Driver.Ctl(Of RadioButton)(f, "OptInformar").Checked = True
-                                          Driver.Ctl(Of RadioButton)(f, "OptRaio").Checked = True
-                                          For Each Field As String() In {({"txtDiam", "8"}), ({"txtRaio", "100"}), ({"txtEletro", "50"}), ({"txtCotaA", "1"}), ({"txtCotaB", "2"}), ({"txtCotaC", "3"}), ({"txtCotaD", "4"})}
-                                              Driver.Ctl(Of TextBox)(f, Field(0)).Text = Field(1)
-                                          Next
-                                          Driver.Click(f, "btnCalc")
-                                          Inductance = Driver.Ctl(Of TextBox)(f, "txtIndut").Text
-                                          Shown = {"txtPtoA", "txtPtoB", "txtPtoC", "txtPtoD"}.Select(Function(n) Math.Round(CDbl(Driver.Ctl(Of TextBox)(f, n).Text), 2)).ToArray()
-                                          Driver.Click(f, "btnClose")
-                                      End Sub))
-        Dialog.Run(Sub() Call New APWRPASI.cdialogapwrpasi().DoModal())
+        Dim Result = Pasi(Sub(f)
+                              Driver.Ctl(Of RadioButton)(f, "optCircular").Checked = True
+                              Driver.Ctl(Of RadioButton)(f, "OptInformar").Checked = True
+                              Driver.Ctl(Of RadioButton)(f, "OptRaio").Checked = True
+                              For Each Field As String() In {({"txtDiam", "8"}), ({"txtRaio", "100"}), ({"txtEletro", "50"}), ({"txtCotaA", "1"}), ({"txtCotaB", "2"}), ({"txtCotaC", "3"}), ({"txtCotaD", "4"})}
+                                  Driver.Ctl(Of TextBox)(f, Field(0)).Text = Field(1)
+                              Next
+                          End Sub)
 
         ' L = 0,2 x (2,303 x log(4000 / 8) - 0,75) = 1,09315 uH/m; U = L x 100 x 50 % = 54,66 kV/m.
-        Assert.Equal("1,09315", Inductance)
-        Assert.Equal({54.66, 109.31, 163.97, 218.63}, Shown)
+        Assert.Equal("1,09315", Result.Inductance)
+        Assert.Equal({54.66, 109.31, 163.97, 218.63}, Result.Shown)
     End Sub
 
     <Fact>
     Public Sub Pasi_DoModal_WithItsDefaults_TakesTheShippedInductanceOfThe16mm2Conductor()
-        Dim Shown As Double() = Nothing
-        Dim Inductance As String = ""
-        Dim Dialog As New Driver
-        Dialog.On("frmDif", AfterLoad(Sub(f)
-                                          Driver.Click(f, "btnCalc")
-                                          Inductance = Driver.Ctl(Of TextBox)(f, "txtIndut").Text
-                                          Shown = {"txtPtoA", "txtPtoB", "txtPtoC", "txtPtoD"}.Select(Function(n) Math.Round(CDbl(Driver.Ctl(Of TextBox)(f, n).Text), 2)).ToArray()
-                                          Driver.Click(f, "btnClose")
-                                      End Sub))
-        Dialog.Run(Sub() Call New APWRPASI.cdialogapwrpasi().DoModal())
+        Dim Result = Pasi(Sub(f)
+                          End Sub)
 
         ' 16 mm²: d = √(4 x 16 / π) = 4,514 mm, L = 0,2 x (2,303 x log(4000 / 4,514) - 0,75) = 1,20764 uH/m;
         ' level III (100 kA), 50 %: U = 60,382 kV/m at the cotas 40, 1, 3 and 20 m.
-        Assert.Empty(Dialog.Messages)
-        Assert.Equal("1,20764", Inductance)
-        Assert.Equal({2415.28, 60.38, 181.15, 1207.64}, Shown)
+        Assert.Empty(Result.Messages)
+        Assert.Equal("1,20764", Result.Inductance)
+        Assert.Equal({2415.28, 60.38, 181.15, 1207.64}, Result.Shown)
     End Sub
 
     ''' <summary>

@@ -5,19 +5,25 @@
 ''' </summary>
 Public Class TelRangeTests
 
-    <Fact>
-    Public Sub Teli_ASectionWithoutPointsGetsNoCable()
+    ''' <summary>031 sizes the sections (name, points) of the building's project 5 and saves them; the messages shown.</summary>
+    Private Shared Function Teli(ParamArray Sections As String()()) As List(Of String)
         TelTests.NewProject()
         TelTests.Building()
-        For Each Section As String() In {({"T0", "0"}), ({"T1", "30"}), ({"T2", "0"}), ({"T3", "120"})}
+        For Each Section As String() In Sections
             Exec("APOWER", "Insert Into ATELTRECHOINTER (ID, TRECHO, NROPTOS) Values (5, ?, ?)", Section(0), Section(1))
         Next
         Dim Dialog As New Driver
         Dialog.On("frmTubInter", Sub(f) Driver.Click(f, "cmdCalcular"), Sub(f) Driver.Click(f, "cmdOk"))
         Dialog.Run(Sub() Call New APWRTELI.CDialogInt().DoModal())
+        Return Dialog.Messages
+    End Function
+
+    <Fact>
+    Public Sub Teli_ASectionWithoutPointsGetsNoCable()
+        Dim Messages As List(Of String) = Teli({"T0", "0"}, {"T1", "30"}, {"T2", "0"}, {"T3", "120"})
 
         ' The section sorted first has no points, and no error stops the sizing.
-        Assert.Empty(Dialog.Messages)
+        Assert.Empty(Messages)
         Dim Pairs As String() = Query("APOWER", "Select NROPARES From ATELTRECHOINTER Where ID = 5 Order By TRECHO").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray()
         Assert.Equal({"", "50", "", "200"}, Pairs)
     End Sub
@@ -70,15 +76,7 @@ Public Class TelRangeTests
 
     <Fact>
     Public Sub Teli_SizesTheBoxesConduitAndCableOfTheSections()
-        TelTests.NewProject()
-        TelTests.Building()
-        Exec("APOWER", "Insert Into ATELTRECHOINTER (ID, TRECHO, NROPTOS) Values (5, 'T1', '10')")
-        Exec("APOWER", "Insert Into ATELTRECHOINTER (ID, TRECHO, NROPTOS) Values (5, 'T2', '200')")
-        Dim Dialog As New Driver
-        Dialog.On("frmTubInter", Sub(f) Driver.Click(f, "cmdCalcular"), Sub(f) Driver.Click(f, "cmdOk"))
-        Dialog.Run(Sub() Call New APWRTELI.CDialogInt().DoModal())
-
-        Assert.Empty(Dialog.Messages)
+        Assert.Empty(Teli({"T1", "10"}, {"T2", "200"}))
         Dim Rows As String() = Query("APOWER", "Select NROCD, DIMCD, TIPOCAIXA, DNOMINAL, QUANT, NROPARES, DIAMETRO, COMPR From ATELTRECHOINTER Where ID = 5 Order By TRECHO").Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)).ToArray()
         Assert.Equal({"1 400x400x120 R1 50 2 20 11 500", "1 1200x1200x120 R3 75 2 300 32 500"}, Rows)
     End Sub

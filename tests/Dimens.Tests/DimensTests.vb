@@ -66,6 +66,19 @@ Public Class DimensTests
         Next
     End Sub
 
+    ''' <summary>Sizes the project's circuits as frmDimensIni does when it opens.</summary>
+    Private Shared Sub AbreDimensionamento(ByVal Id As Integer)
+        Id_Tactual = Id
+        AddHandler Application.Idle, AddressOf Fechar
+        Try
+            Frm_DimensIni = New frmDimensIni
+            Frm_DimensIni.Show()
+        Finally
+            RemoveHandler Application.Idle, AddressOf Fechar
+            Frm_DimensIni = Nothing
+        End Try
+    End Sub
+
     ''' <summary>Closes the modal windows (the sizing screen, message boxes) once they wait.</summary>
     Private Shared Sub Fechar(ByVal s As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -85,16 +98,7 @@ Public Class DimensTests
     <Fact>
     Public Sub FrmDimensIni_SizesCircuits_BalancesPhases_AndSumsGroupedPanels()
         Semeia()
-        Id_Tactual = Projeto
-
-        AddHandler Application.Idle, AddressOf Fechar
-        Try
-            Frm_DimensIni = New frmDimensIni
-            Frm_DimensIni.Show()
-        Finally
-            RemoveHandler Application.Idle, AddressOf Fechar
-            Frm_DimensIni = Nothing
-        End Try
+        AbreDimensionamento(Projeto)
 
         Assert.True(gbCalcSecao_Class)
         Dim Cir As DataTable = Le("Select * From AeleCir Where Id = 913 Order By CirQdc, CirCod")
@@ -258,15 +262,7 @@ Public Class DimensTests
             Exec("Insert Into AeleCir (ID, CIRQDC, CIRCOD, CIRPOTW, CIRPOTVA, CIRTEN, CIRESQ, CIRESQTIPO, CIRLEN, CIRCOND, CIRINTER, CIRMANCOD) " &
                  "Values (?, 'QD1', ?, ?, ?, ?, ?, ?, ?, '060001', '000002', '7')", Id, C(0), C(1), C(1), C(2), C(3), C(4), C(5))
         Next
-        Id_Tactual = Id
-        AddHandler Application.Idle, AddressOf Fechar
-        Try
-            Frm_DimensIni = New frmDimensIni
-            Frm_DimensIni.Show()
-        Finally
-            RemoveHandler Application.Idle, AddressOf Fechar
-            Frm_DimensIni = Nothing
-        End Try
+        AbreDimensionamento(Id)
         Return Le("Select * From AeleCir Where Id = " & Id & " Order By CirCod")
     End Function
 

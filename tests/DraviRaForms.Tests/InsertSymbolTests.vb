@@ -3,12 +3,11 @@
 ''' </summary>
 <Collection("Plugin")>
 Public Class InsertSymbolTests
+    Inherits BrazilianCulture
 
     <Fact>
     Public Sub Load_InsertSymbol_QueuesTheHeightTypedForTheFirstCaptor_UnderBrazilianSettings()
         PluginLoad()
-        Dim Previous As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
         Dim Original As String = File.ReadAllText(IniFile)
         ' Desenhar with the first captor of the list as the form opens, at heights 3 and 5.
@@ -24,7 +23,6 @@ Public Class InsertSymbolTests
             Dialog.Run(Sub() Saida = Host.Run("(Load_InsertSymbol)", "(Load_InsertSymbol)"))
         Finally
             File.WriteAllText(IniFile, Original)
-            Threading.Thread.CurrentThread.CurrentCulture = Previous
         End Try
 
         ' The InsertBlock_Generic call queued gives the block file, layer, input, height, description,

@@ -33,6 +33,21 @@ Public Class ObjetoTests
                            Position:=New Point3d(5, 5, 0))
     End Function
 
+    ''' <summary>The catalogue, the material 930201 (unit 93) and the symbol 930101 with no material; its handle.</summary>
+    Private Shared Function MaterialSymbol() As String
+        Catalogue()
+        DropMaterials()
+        Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
+        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
+        Return DetailedSymbol()
+    End Function
+
+    Private Shared Sub DropMaterials()
+        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
+        Exec("APOWER", "Delete From AeleInsu Where CodInsu Like '9302%'")
+        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+    End Sub
+
     ''' <summary>A modeless form opened by its Lisp function, driven until it closes.</summary>
     Private Shared Sub Modeless(ByVal Lisp As String, ByVal FormName As String, ParamArray Picks() As String)
         Host.Run(Sub()
@@ -132,14 +147,8 @@ Public Class ObjetoTests
 
     <Fact>
     Public Sub LMatDetalhe_RelatesTheMaterialChosenToTheObjectPicked()
-        Catalogue()
-        Exec("APOWER", "Delete From AeleInsu Where CodInsu In ('930201', '930202')")
-        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
-        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
-        Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
-        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
+        Dim Handle As String = MaterialSymbol()
         Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930202', 'Bucha 6mm', '-', '93', 0.2)")
-        Dim Handle As String = DetailedSymbol()
 
         ' Two saves in a row, the grid painted after each (Mono's grid throws when re-bound while it sizes its columns to their cells).
         Dim Salva = Function(Codigo As String, Quantidade As String) As Action(Of Form)
@@ -156,9 +165,7 @@ Public Class ObjetoTests
         Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
 
         Dim Lista As DataTable = Query("APOWER", "Select * From AeleLMtsC Where CodEle = '930101' Order By CodInsu")
-        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
-        Exec("APOWER", "Delete From AeleInsu Where CodInsu In ('930201', '930202')")
-        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        DropMaterials()
         DropCatalogue()
         Assert.Equal(2, Lista.Rows.Count)
         Assert.Equal("930201", Lista.Rows(0)("CodInsu"))
@@ -309,13 +316,7 @@ Public Class ObjetoTests
     ''' </summary>
     <Fact>
     Public Sub LMatDetalhe_OnAPlainLineSaysSoAndTheNextOneSaves()
-        Catalogue()
-        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
-        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
-        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
-        Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
-        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
-        Dim Handle As String = DetailedSymbol()
+        Dim Handle As String = MaterialSymbol()
         Dim Linha As String
         Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
             Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
@@ -340,9 +341,7 @@ Public Class ObjetoTests
         Dialog.Run(Sub() Saida = Host.Run("(Load_ApwrDetailMat)", Linha, "(Load_ApwrDetailMat)", Handle))
 
         Dim Lista As DataTable = Query("APOWER", "Select * From AeleLMtsC Where CodEle = '930101'")
-        Exec("APOWER", "Delete From AeleLMtsC Where CodEle = '930101'")
-        Exec("APOWER", "Delete From AeleInsu Where CodInsu = '930201'")
-        Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
+        DropMaterials()
         DropCatalogue()
         Assert.StartsWith("Objeto inválido: ", Dialog.Messages(0))
         Assert.DoesNotContain("; error", Saida)
