@@ -1,21 +1,24 @@
 #!/usr/bin/env bash
 # Builds the whole suite (APWR.sln) and runs every test project under Mono in Xvfb (run-x.sh),
-# each test assembly in its own process (the parts keep shared state).
+# each test assembly in its own process (the parts keep shared state), in a copy of the build output
+# (tests/run/), so bin/ stays as the build makes it.
 set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build APWR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
+rm -rf tests/run && cp -a bin tests/run || exit 1
+cd tests/run
 passed=0; failed=0; status=0
-for t in bin/*.Tests.dll; do
-  out=$(timeout 300 ./run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
+for t in *.Tests.dll; do
+  out=$(timeout 300 ../../run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
   rc=$?
   if [ $rc -ne 0 ]; then
     # The forms run under Xvfb with timers; an assembly that failed is run once more to tell a
     # fault from a run that lost a race with the display.
     echo "$out" | grep -E '\[FAIL\]|Total:'
     echo "$t: failed or stopped (exit $rc), run once more"
-    out=$(timeout 300 ./run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
+    out=$(timeout 300 ../../run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
     rc=$?
   fi
   echo "$out" | grep -v '^\s*at '
