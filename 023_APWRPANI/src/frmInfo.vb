@@ -511,7 +511,7 @@ LIMPA_ERRO:
                 MsgBox("Cálculos não efetuados para os tipos de planos selecionados !", MsgBoxStyle.Information, "Cálculos não válidos")
                 Return False
             End If
-            If cboPlano.SelectedValue.ToString.Trim = "" Then
+            If Trim(cboPlano.SelectedValue & "") = "" Then
                 MsgBox("Informe um plano válido primeiro !", MsgBoxStyle.Information, "Plano inválido")
                 cboPlano.Focus()
                 Return False

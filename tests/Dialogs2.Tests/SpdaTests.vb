@@ -53,6 +53,25 @@ Public Class SpdaTests
         Assert.Empty(Dialog.Messages)
     End Sub
 
+    ''' <summary>023: Calcular with no plan picked asks for one and calculates nothing.</summary>
+    <Fact>
+    Public Sub Pani_CalcWithNoPlanPicked_AsksForAPlan()
+        Plan()
+        Dim Ng As String = Nothing
+        Dim Dialog As New Driver
+        Dialog.On("frmInfo", AfterLoad(Sub(f)
+                                           Driver.Ctl(Of ComboBox)(f, "cboPlano").SelectedIndex = -1
+                                           Driver.Click(f, "btnCalc")
+                                           Ng = Driver.Ctl(Of TextBox)(f, "lblNg").Text
+                                           Driver.Click(f, "btnClose")
+                                       End Sub))
+        Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
+
+        Assert.Contains("Informe um plano válido primeiro !", Assert.Single(Dialog.Messages))
+        ' The plan's Ng of opening stays: a calculation on the cleared fields would give 0.
+        Assert.Equal("4 km²/ano", Ng)
+    End Sub
+
     ''' <summary>023: a plan typed in its register, its level and factors picked from the shipped lists.</summary>
     <Fact>
     Public Sub Pani_RegistersThePlanTypedInTheForm()
