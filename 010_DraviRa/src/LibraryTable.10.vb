@@ -314,7 +314,7 @@ Partial Public Class LibraryTable
             Dim comando_Local As String = "(command " & Chr(34).ToString & "scale" & Chr(34).ToString + " " +
                                            "(handent " + Chr(34).ToString & Handle_Table & Chr(34).ToString + ") " + Chr(34).ToString & Chr(34).ToString + " " +
                                            "(cdr(assoc 10(entget(handent " & Chr(34).ToString & Handle_Table & Chr(34).ToString + ")))) " &
-                                           ValorScalaZ & ")"
+                                           ValorScalaZ.ToString.Replace(",", ".") & ")"
 
             ' The command is queued to the editor, so it runs only after this method returns. The
             ' table is committed before this, so handent can find it by its handle.

@@ -346,7 +346,7 @@ Partial Public Class LibraryTable
                     If Not Escala = 0.001 Then
                         ' The table is scaled by handle about its own insertion point (group code
                         ' 10 of entget) by FatorEscala, using the LISP SCALE command.
-                        Dim CommandString As String = "(command ""scale"" (handent """ & HandleTable & """) """" (cdr(assoc 10(entget(handent """ & HandleTable & """)))) " & FatorEscala & ")"
+                        Dim CommandString As String = "(command ""scale"" (handent """ & HandleTable & """) """" (cdr(assoc 10(entget(handent """ & HandleTable & """)))) " & FatorEscala.ToString.Replace(",", ".") & ")"
 
                         ' SendStringToExecute only queues the command, so it runs after this
                         ' function returns and the transaction has committed, when the table

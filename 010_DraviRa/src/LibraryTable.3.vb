@@ -396,7 +396,7 @@ Partial Public Class LibraryTable
             ' The LISP command scales the table about its own insertion point, read from group
             ' code 10 of its entity data. It is queued to run after this method returns, once the
             ' table has been committed.
-            Dim sring1 As String = "(command ""scale"" (handent """ & returnhandle & """) """" (cdr(assoc 10(entget(handent """ & returnhandle & """)))) " & ScalaSaveY & ")"
+            Dim sring1 As String = "(command ""scale"" (handent """ & returnhandle & """) """" (cdr(assoc 10(entget(handent """ & returnhandle & """)))) " & ScalaSaveY.ToString.Replace(",", ".") & ")"
             '-----------------------------------3
             doc.SendStringToExecute(sring1 & vbCr, True, False, False)
         End Using

@@ -540,7 +540,7 @@ Partial Public Class LibraryTable
                     ' The LISP string scales the table by its handle. The empty string ends object
                     ' selection. The base point is group code 10 from entget, the table's
                     ' insertion point, so the table stays anchored where the user picked.
-                    Dim cmd = "(command ""scale"" (handent """ & HandleTable & """) """" (cdr(assoc 10(entget(handent """ & HandleTable & """)))) " & CalcScale & ")"
+                    Dim cmd = "(command ""scale"" (handent """ & HandleTable & """) """" (cdr(assoc 10(entget(handent """ & HandleTable & """)))) " & CalcScale.ToString.Replace(",", ".") & ")"
                     ' The string is only queued. It runs after this method returns and the lock is
                     ' released, which is why the table must already be committed under its final
                     ' handle.

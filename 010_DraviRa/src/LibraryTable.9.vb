@@ -484,7 +484,7 @@ Partial Public Class LibraryTable
                 End If
                 ' The base point is the table's own insertion point, taken from DXF group 10 of
                 ' the entity.
-                Dim ScaleByViewport As String = "(command ""scale"" (handent """ & CurrentHandleImage & """) """" (cdr(assoc 10(entget(handent """ & CurrentHandleImage & """)))) " & ImageProp & ")"
+                Dim ScaleByViewport As String = "(command ""scale"" (handent """ & CurrentHandleImage & """) """" (cdr(assoc 10(entget(handent """ & CurrentHandleImage & """)))) " & ImageProp.ToString.Replace(",", ".") & ")"
                 ' The string runs as a command after this method returns. That is why it must
                 ' follow the commit, so the handle can be resolved.
                 doc.SendStringToExecute(ScaleByViewport & vbCr, True, False, False)

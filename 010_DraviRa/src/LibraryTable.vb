@@ -250,7 +250,7 @@ Partial Public Class LibraryTable
                         ' (group code 10) by USERR2 × USERR3, so the table is drawn at unit size
                         ' and scaled afterwards. For example, USERR2 = 0.001 and USERR3 = 50 give
                         ' a factor of 0.05.
-                        Dim SCALE_LGD = "(command " & """scale"" (handent " & """" & handle & """) """" (cdr(assoc 10(entget(handent " & """" & handle & """)))) " & DWUSERR2R3 & ")"
+                        Dim SCALE_LGD = "(command " & """scale"" (handent " & """" & handle & """) """" (cdr(assoc 10(entget(handent " & """" & handle & """)))) " & DWUSERR2R3.ToString.Replace(",", ".") & ")"
                         docCurrent.SendStringToExecute(SCALE_LGD & vbCr, True, False, False)
 
                     Else
