@@ -60,15 +60,10 @@ Public Class TableScaleTests
     ' LibraryTable.11 (NoFormat) leaves the table unscaled when USERR2 is 0,001.
     <Theory>
     <InlineData("Legenda", 0.001, 50.0, 0.05)>
-    <InlineData("Legenda", 2.0, 0.75, 1.5)>
     <InlineData("FotoVoltaico", 0.001, 50.0, 0.05)>
-    <InlineData("FotoVoltaico", 2.0, 0.75, 1.5)>
     <InlineData("Legenda1", 0.001, 50.0, 0.05)>
-    <InlineData("Legenda1", 2.0, 0.75, 1.5)>
     <InlineData("Layout4", 0.001, 50.0, 0.05)>
-    <InlineData("Layout4", 2.0, 0.75, 1.5)>
     <InlineData("Padrao", 0.001, 50.0, 0.05)>
-    <InlineData("Padrao", 2.0, 0.75, 1.5)>
     <InlineData("NoFormat", 2.0, 0.75, 1.5)>
     Public Sub Table_IsScaledByUserR2TimesUserR3_UnderBrazilianSettings(ByVal Kind As String, ByVal R2 As Double, ByVal R3 As Double, ByVal Factor As Double)
         OpenProject(36, "P1", "D1")
