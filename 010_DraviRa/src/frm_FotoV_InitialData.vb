@@ -506,6 +506,8 @@ Public Class frm_FotoV_InitialData
                 ' The per-watt price is derived only on insert, so edits keep the stored value.
                 ' Example: 4500.00 per kWp gives 4.5.
                 If IsNumeric(txtNUM_KWP.Text) = True And bolIns = True Then .NUM_PRECOPERW = txtNUM_KWP.Text / 1000
+                ' The update rewrites NUM_POTKWP, so an edit sends the system's stored kWp (the result sets it).
+                If bolIns = False Then .NUM_POTKWP = "0" & .S_sp_APWRFOTOV_SIST().Rows(0)(._NUM_POTKWP).ToString
 
                 If rdoMedia.Checked = True Then
                     .IDT_TIPOMEDIA = "C"

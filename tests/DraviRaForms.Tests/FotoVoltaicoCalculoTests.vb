@@ -97,6 +97,33 @@ Public Class FotoVoltaicoCalculoTests
     End Sub
 
     <Fact>
+    Public Sub InitialData_EditingTheTariffKeepsTheSystemsKwp()
+        SeedSystem()
+        Exec("APOWER", "Update APWRFOTOV_SIST Set NUM_POTKWP = 3.63")
+        ' As in a new process: no result saved yet, so the systems' shared kWp is at its default.
+        Dim Sistemas As New JalriRa.ApwrFotoV_SistBLL With {.NUM_POTKWP = 0}
+
+        Dim Dialog As New Driver
+        Dialog.On("frm_FotoV_InitialData",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtNUM_VALORKWH").Text = "0.95"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        ' As FotoVoltaico_CadastroSistema opens the register (the project's one system is chosen).
+        Dialog.Run(Sub()
+                       Dim Form As New DraviRa.frm_FotoV_InitialData
+                       SetGlobal("frm_FotoVInitialData", Form)
+                       Form.ShowDialog()
+                       SetGlobal("frm_FotoVInitialData", Nothing)
+                   End Sub)
+
+        Dim Saved As DataRow = Query("APOWER", "Select * From APWRFOTOV_SIST").Rows(0)
+        Assert.Equal(0.95, CDbl(Saved("NUM_VALORKWH")))
+        Assert.Equal(3.63, CDbl(Saved("NUM_POTKWP")))
+    End Sub
+
+    <Fact>
     Public Sub DistPlaca_ComputesTheRowDistanceAndYearlyGeneration_AndSavesThePanel()
         SeedSystem()
         Dim Log As String = LogText()
