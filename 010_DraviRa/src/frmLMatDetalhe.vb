@@ -4,7 +4,7 @@ Imports Autodesk.AutoCAD.DatabaseServices
 ''' <summary>
 ''' Dialog that links materials from AeleInsu to one drawing object through AeleLMtsC rows keyed by
 ''' element code, object handle and current project. The selection state is kept in Shared fields,
-''' so it outlives a single instance of the form.
+''' which each pick sets anew.
 ''' </summary>
 Public Class frmLMatDetalhe
     Private Shared mVar_NameClass As String = "frmLMatDetalhe"
@@ -12,7 +12,7 @@ Public Class frmLMatDetalhe
     Shared mVar_ArrayResult As ArrayList
 
     Private LibComponent As LibraryComponent
-    Private Shared mVar_DtAeleInsu As New DataTable
+    Private mVar_DtAeleInsu As New DataTable
     Private DtAeleBase As New DataTable
     Private DtAeleLMtsC As New DataTable
     Private DtAeleInsu As DataTable = Nothing
@@ -157,8 +157,8 @@ Public Class frmLMatDetalhe
                 AeleInsu.Fill(Me.DtAeleUnit)
             End If
 
-            ' With fewer than four items the Shared handle, id and code are not reassigned and
-            ' keep whatever they already held.
+            ' Each pick starts with no handle, id or code; with fewer than four items they stay empty.
+            mVar_HandleObject = "" : mVar_ObjectId = "" : mVar_CodEle = ""
             If mVar_ArrayResult.Count >= 4 Then
                 mVar_HandleObject = Me.mVar_ArrayResult(0)
                 mVar_ObjectId = Me.mVar_ArrayResult(1)

@@ -48,6 +48,18 @@ Public Class ObjetoTests
         Exec("APOWER", "Delete From AeleUnit Where CodUnit = '93'")
     End Sub
 
+    ''' <summary>A line of the drawing, no object of the project; returns its handle.</summary>
+    Private Shared Function PlainLine() As String
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim L As New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0))
+            Ms.AppendEntity(L)
+            Tr.AddNewlyCreatedDBObject(L, True)
+            Tr.Commit()
+            Return L.Handle.ToString()
+        End Using
+    End Function
+
     ''' <summary>A modeless form opened by its Lisp function, driven until it closes.</summary>
     Private Shared Sub Modeless(ByVal Lisp As String, ByVal FormName As String, ParamArray Picks() As String)
         Host.Run(Sub()
@@ -317,17 +329,7 @@ Public Class ObjetoTests
     <Fact>
     Public Sub LMatDetalhe_OnAPlainLineSaysSoAndTheNextOneSaves()
         Dim Handle As String = MaterialSymbol()
-        Dim Linha As String
-        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
-            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
-            Dim L As New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0))
-            Ms.AppendEntity(L)
-            Tr.AddNewlyCreatedDBObject(L, True)
-            Tr.Commit()
-            Linha = L.Handle.ToString()
-        End Using
-        ' No object picked yet in this CAD session.
-        GetType(DraviRa.frmLMatDetalhe).GetField("mVar_CodEle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, "")
+        Dim Linha As String = PlainLine()
 
         Dim Saida As String = ""
         Dim Dialog As New Driver
@@ -346,6 +348,38 @@ Public Class ObjetoTests
         Assert.StartsWith("Objeto inválido: ", Dialog.Messages(0))
         Assert.DoesNotContain("; error", Saida)
         Assert.Equal(Handle, Lista.Rows.Cast(Of DataRow)().Single()("Des_Handle"))
+    End Sub
+
+    <Fact>
+    Public Sub LMatDetalhe_OnAPlainLinePickedAfterTheSymbolSaysSo()
+        Dim Handle As String = MaterialSymbol()
+        Dim Linha As String = PlainLine()
+
+        Dim Dialog As New Driver
+        ' The second close stands for the form that would open on the line.
+        Dialog.On("frmLMatDetalhe", Sub(f) Driver.Click(f, "btnClose"), Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle, "(Load_ApwrDetailMat)", Linha))
+        DropMaterials()
+        DropCatalogue()
+        Assert.StartsWith("Objeto inválido: ", Dialog.Messages.Single())
+    End Sub
+
+    <Fact>
+    Public Sub LMatDetalhe_ListsEachMaterialOnceOnItsThirdOpening()
+        Dim Handle As String = MaterialSymbol()
+
+        Dim Materiais As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmLMatDetalhe", Sub(f) Driver.Click(f, "btnClose"), Sub(f) Driver.Click(f, "btnClose"),
+                  Sub(f)
+                      Materiais.AddRange(Driver.Ctl(Of ComboBox)(f, "cboInsumo").Items.Cast(Of DataRowView)().Select(Function(r) CStr(r("CodInsu"))))
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle, "(Load_ApwrDetailMat)", Handle, "(Load_ApwrDetailMat)", Handle))
+        DropMaterials()
+        DropCatalogue()
+        Assert.Contains("930201", Materiais)
+        Assert.Equal(Materiais.Distinct(), Materiais)
     End Sub
 
 End Class
