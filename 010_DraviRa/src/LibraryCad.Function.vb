@@ -179,11 +179,11 @@ Partial Public Class LibraryCad
                             ' New circuits start with zero conductors of each kind and 2.5
                             ' sections. The user edits these in the dialog.
                             CircuitoNewRow("Fase") = "0"
-                            CircuitoNewRow("SecaoFase") = "2.5"
+                            CircuitoNewRow("SecaoFase") = CStr(2.5)
                             CircuitoNewRow("Neutro") = "0"
-                            CircuitoNewRow("SecaoNeutro") = "2.5"
+                            CircuitoNewRow("SecaoNeutro") = CStr(2.5)
                             CircuitoNewRow("Terra") = "0"
-                            CircuitoNewRow("SecaoTerra") = "2.5"
+                            CircuitoNewRow("SecaoTerra") = CStr(2.5)
                             CircuitoNewRow("CodEle") = My.Settings.CircAuto_DefaultCondutor
                             TabCircuitTemp.Rows.Add(CircuitoNewRow) 'Adiciona o novo registro a tabela
                         End If

@@ -30,13 +30,11 @@ Public Class CircuitoAutoTests
         Return Grupo.Handle.ToString()
     End Function
 
-    <Fact>
-    Public Sub CreatePathTree_WritesThePhasesGroundAndConductorChosenForTheCircuit()
-        OpenProject(93, "P1", "CIRC")
-        PluginStart()
-        Dim Arquivo As String = Path.Combine(AppFolder(), "P1", "QUAD_TER_CIRC.dat")
-        File.Delete(Arquivo)
-        ' Panel Q feeds socket S1 through conduit G1; S1 feeds socket S2 through G2; all on circuit C1.
+    ''' <summary>
+    ''' Panel Q feeds socket S1 through conduit G1, S1 feeds socket S2 through G2, all on circuit C1: the
+    ''' Lisp maps them and opens the dialog, which takes the step given; returns what goes back to the script.
+    ''' </summary>
+    Friend Shared Function Traca(ByVal Passo As Action(Of Form)) As String
         Dim Db As Database = Host.ActiveDocument.Database
         Dim Q, S1, S2, G1, G2 As String
         Using Tr As Transaction = Db.TransactionManager.StartTransaction()
@@ -48,16 +46,7 @@ Public Class CircuitoAutoTests
 
         Dim Saida As String = ""
         Dim Dialog As New Driver
-        Dialog.On("frmCircuitoAuto",
-                  Sub(f)
-                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridRegister")
-                      Assert.Equal("C1", Grid.Rows(0).Cells(1).Value)
-                      ' The conductors of the shipped catalogue, the first one as the default.
-                      Assert.Equal("060001", Grid.Rows(0).Cells("cboCondutor").Value)
-                      Assert.Equal({"Fase-Fase", "Fase-Neutro"}, Driver.Ctl(Of ComboBox)(f, "cboFase").Items.Cast(Of String)())
-                      Driver.Ctl(Of ComboBox)(f, "cboTerra").SelectedIndex = 1
-                      Driver.Click(f, "btnSave")
-                  End Sub)
+        Dialog.On("frmCircuitoAuto", Passo)
         Dialog.Run(Sub() Saida = Host.Run(
             "(CircuitoAuto_CreateTree ""0"" """ & Q & """ ""C1"" ""T"" ""N|"" """ & G1 & "|C1"")",
             "(CircuitoAuto_CreateTree ""1"" """ & S1 & """ ""C1"" ""T"" ""N|"" """ & G2 & "|C1"")",
@@ -66,9 +55,51 @@ Public Class CircuitoAutoTests
             "(CircuitoAuto_CreatePathTree """ & G1 & """ """ & G2 & """)"))
 
         Assert.Empty(Dialog.Messages)
+        Return Saida
+    End Function
+
+    <Fact>
+    Public Sub CreatePathTree_WritesThePhasesGroundAndConductorChosenForTheCircuit()
+        OpenProject(93, "P1", "CIRC")
+        PluginStart()
+        Dim Arquivo As String = Path.Combine(AppFolder(), "P1", "QUAD_TER_CIRC.dat")
+        File.Delete(Arquivo)
+        Dim Saida As String = Traca(Sub(f)
+                                        Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridRegister")
+                                        Assert.Equal("C1", Grid.Rows(0).Cells(1).Value)
+                                        ' The conductors of the shipped catalogue, the first one as the default.
+                                        Assert.Equal("060001", Grid.Rows(0).Cells("cboCondutor").Value)
+                                        Assert.Equal({"Fase-Fase", "Fase-Neutro"}, Driver.Ctl(Of ComboBox)(f, "cboFase").Items.Cast(Of String)())
+                                        Driver.Ctl(Of ComboBox)(f, "cboTerra").SelectedIndex = 1
+                                        Driver.Click(f, "btnSave")
+                                    End Sub)
+
         ' Circuit|phases|section|neutral|section|ground|section|conductor, returned to the drawing script.
         Assert.Contains("(""C1"" ""2"" ""2.5"" ""0"" ""2.5"" ""1"" ""2.5"" ""060001"")", Saida)
         Assert.Equal({"Q1|C1|2F|0N|1T|0R|"}, File.ReadAllLines(Arquivo).Where(Function(l) l <> "").ToArray())
+    End Sub
+
+End Class
+
+''' <summary>
+''' The same dialog under Brazilian settings, as its users run it.
+''' </summary>
+<Collection("Plugin")>
+Public Class CircuitoAutoBrazilianTests
+    Inherits BrazilianCulture
+
+    ''' <summary>The ground's default section comes back as 2,5, the phase's and neutral's typed 4 and 1,5 as typed.</summary>
+    <Fact>
+    Public Sub CreatePathTree_ReturnsTheDefaultAndTypedSections_UnderBrazilianSettings()
+        OpenProject(93, "P1", "CIRC")
+        PluginStart()
+        Dim Saida As String = CircuitoAutoTests.Traca(Sub(f)
+                                                          Dim Linha As DataGridViewRow = Driver.Ctl(Of DataGridView)(f, "GridRegister").Rows(0)
+                                                          Linha.Cells(3).Value = "4" : Linha.Cells(5).Value = "1,5"
+                                                          Driver.Click(f, "btnSave")
+                                                      End Sub)
+
+        Assert.Contains("(""C1"" ""2"" ""4"" ""0"" ""1,5"" ""1"" ""2,5"" ""060001"")", Saida)
     End Sub
 
 End Class
