@@ -107,8 +107,8 @@ Public Class frmDimensIni
             adpAeleBase.Fill(tabAeleSmin)
 
             '-----------------------------------------------------------------------------------------------
-            'Calcula seção geral de todos os circuitos
-            For Each mRowCirc As DataRow In tabAeleCir.Rows
+            'Calcula seção geral de todos os circuitos: os alimentadores (SOMA) primeiro, pois a queda deles entra na dos circuitos
+            For Each mRowCirc As DataRow In tabAeleCir.Select("CIRCOD = 'SOMA'").Concat(tabAeleCir.Select("CIRCOD <> 'SOMA'"))
                 ' Results are cleared first so each circuit is rebuilt only from the steps below.
                 ZeraResultados(mRowCirc)
 

@@ -279,14 +279,18 @@ Public Class DimensTests
     ''' <summary>
     ''' Circuits of 4400, 2540 and 2270 VA: the feeder (3F+N+T, 220 V, 15 m) is sized from the panel's
     ''' 9210 VA on the first sizing: Ip = 9210/(√3·220) = 24.17 A, 4 mm² (28 A, 3 loaded conductors),
-    ''' breaker 25 A.
+    ''' breaker 25 A; its drop √3·(1/56)·15·24.17/4/220 = 1.27% goes into its circuits' drop on that
+    ''' sizing too. Circuit 1 (127 V, 23 m): Ip = 34.65 A, breaker 40 A, 6 mm² (41 A) by capacity;
+    ''' its drop 2·(1/56)·23·34.65/6/127 = 3.74% + 1.27% exceeds 4%, 10 mm² gives 2.24% + 1.27%: 10 mm².
     ''' </summary>
     <Fact>
-    Public Sub FrmDimensIni_SizesTheFeederFromThePanelTotalOnTheFirstSizing()
-        Dim Soma As DataRow = Dimensiona(915, {"SOMA", 0, 220, "FFFNT", "3", 15}, {"1", 4400, 127, "FNT", "1", 0},
-                                         {"2", 2540, 127, "FNT", "1", 0}, {"3", 2270, 127, "FNT", "1", 0}).Select("CIRCOD = 'SOMA'")(0)
+    Public Sub FrmDimensIni_SizesTheFeederFromThePanelTotalOnTheFirstSizing_AndAddsItsDropToItsCircuits()
+        Dim Cir As DataTable = Dimensiona(915, {"SOMA", 0, 220, "FFFNT", "3", 15}, {"1", 4400, 127, "FNT", "1", 23},
+                                          {"2", 2540, 127, "FNT", "1", 0}, {"3", 2270, 127, "FNT", "1", 0})
+        Dim Soma As DataRow = Cir.Select("CIRCOD = 'SOMA'")(0)
 
         Assert.Equal({9210.0, 24.17, 4.0, 25.0}, {Soma("CIRPOTVA"), Soma("CIRIP"), Soma("CIRFAS"), Soma("CIRPROT")}.Select(Function(v) CDbl(v)))
+        Assert.Equal(10.0, CDbl(Cir.Select("CIRCOD = '1'")(0)("CIRFAS")))
     End Sub
 
 End Class
