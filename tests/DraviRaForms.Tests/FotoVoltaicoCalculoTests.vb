@@ -43,6 +43,14 @@ Public Class FotoVoltaicoCalculoTests
         GetType(DraviRa.frm_FotoV_DistPlaca).Assembly.GetType("DraviRa.ModFramework2017").GetField(Name).SetValue(Nothing, Value)
     End Sub
 
+    ''' <summary>As FotoVoltaico_CadastroSistema opens the register.</summary>
+    Private Shared Sub OpenRegister()
+        Dim Form As New DraviRa.frm_FotoV_InitialData
+        SetGlobal("frm_FotoVInitialData", Form)
+        Form.ShowDialog()
+        SetGlobal("frm_FotoVInitialData", Nothing)
+    End Sub
+
     Private Shared Function LogText() As String
         Dim LogFile As String = Galravan.Library.Log.LibraryError.LogFile
         Return If(File.Exists(LogFile), File.ReadAllText(LogFile), "")
@@ -75,13 +83,7 @@ Public Class FotoVoltaicoCalculoTests
                       Driver.Click(f, "btnSave")
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
-        ' As FotoVoltaico_CadastroSistema opens the register.
-        Dialog.Run(Sub()
-                       Dim Form As New DraviRa.frm_FotoV_InitialData
-                       SetGlobal("frm_FotoVInitialData", Form)
-                       Form.ShowDialog()
-                       SetGlobal("frm_FotoVInitialData", Nothing)
-                   End Sub)
+        Dialog.Run(AddressOf OpenRegister)
 
         Assert.Equal("", LogText().Substring(Log.Length))
         ' 2 × (100 W / 1000 × 5 h × 60 × 30 days) / 60 = 30 kWh/month; at 0.8 R$/kWh = 24 R$/month
@@ -110,13 +112,7 @@ Public Class FotoVoltaicoCalculoTests
                       Driver.Click(f, "btnSave")
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
-        ' As FotoVoltaico_CadastroSistema opens the register (the project's one system is chosen).
-        Dialog.Run(Sub()
-                       Dim Form As New DraviRa.frm_FotoV_InitialData
-                       SetGlobal("frm_FotoVInitialData", Form)
-                       Form.ShowDialog()
-                       SetGlobal("frm_FotoVInitialData", Nothing)
-                   End Sub)
+        Dialog.Run(AddressOf OpenRegister)
 
         Dim Saved As DataRow = Query("APOWER", "Select * From APWRFOTOV_SIST").Rows(0)
         Assert.Equal(0.95, CDbl(Saved("NUM_VALORKWH")))
