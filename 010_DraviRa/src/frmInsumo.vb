@@ -394,13 +394,13 @@ Public Class frmInsumo
             ' The price is written into the statement text, so only four placeholders are bound.
             ' OleDb binds "?" by position, so the insert parameters follow the table's column
             ' order: code, description, volume, unit.
-            strSql = "Insert Into AeleInsu Values (?,?,?,?, " & strPrec & ")"
+            strSql = "Insert Into AeleInsu Values (?,?,?,?, " & CDbl(strPrec).ToString.Replace(",", ".") & ")"
 
             Dim OleDbCmm As New OleDb.OleDbCommand
             If txtCodInsu.Text <> "" Then
                 ' Parameters are added in placeholder order: description, volume, unit, then the
                 ' code for the Where clause.
-                strSql = "Update AeleInsu Set InsuDes = ?,INSUVOL = ?,CODUNIT = ?, INSUPREC = " & strPrec & " Where CODINSU = ?"
+                strSql = "Update AeleInsu Set InsuDes = ?,INSUVOL = ?,CODUNIT = ?, INSUPREC = " & CDbl(strPrec).ToString.Replace(",", ".") & " Where CODINSU = ?"
                 OleDbCmm.Parameters.AddWithValue("@InsuDes", strDes)
                 OleDbCmm.Parameters.AddWithValue("@InsuVol", strVol)
                 ' A missing unit is sent as an empty string.

@@ -320,7 +320,7 @@ Public Class frmLMatDetalhe
                     ' name.
                     .Parameters.AddWithValue("@CodEle", mVar_CodEle)
                     .Parameters.AddWithValue("@CodInsu", CStr(cboInsumo.SelectedValue))
-                    .Parameters.AddWithValue("@QtdObj", Val(txtQtdObj.Text))
+                    .Parameters.AddWithValue("@QtdObj", CDbl(txtQtdObj.Text))
                     .Parameters.AddWithValue("@DesNota", txtDesNota.Text)
                     .Parameters.AddWithValue("@Field1", mVar_ObjectId)
                     .Parameters.AddWithValue("@Des_Handle", mVar_HandleObject)
@@ -328,7 +328,7 @@ Public Class frmLMatDetalhe
                     .Parameters.AddWithValue("@Field2", mVar_NameDgwTactual)
                 Else
                     .CommandText = Cmd_Update
-                    .Parameters.AddWithValue("@QtdObj", Val(Me.txtQtdObj.Text))
+                    .Parameters.AddWithValue("@QtdObj", CDbl(Me.txtQtdObj.Text))
                     .Parameters.AddWithValue("@DesNota", txtDesNota.Text)
                     .Parameters.AddWithValue("@CodEle", Me.mVar_CodEle)
                     .Parameters.AddWithValue("@CodInsu", CStr(cboInsumo.SelectedValue))

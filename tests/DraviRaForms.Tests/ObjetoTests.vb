@@ -1,9 +1,11 @@
 ''' <summary>
 ''' Drawing objects and their details: the forms that show, edit and remove the details related to
-''' a symbol, and the materials related to it, opened by their commands through the CAD host.
+''' a symbol, and the materials related to it, opened by their commands through the CAD host, under
+''' Brazilian settings (decimal comma), as their users run them.
 ''' </summary>
 <Collection("Plugin")>
 Public Class ObjetoTests
+    Inherits BrazilianCulture
 
     Shared Sub New()
         PluginStart()
@@ -172,8 +174,9 @@ Public Class ObjetoTests
                                    Driver.Ctl(Of DataGridView)(f, "DGridLista").Refresh()
                                End Sub
                     End Function
+        ' The second quantity of 930201 edits its relation.
         Dim Dialog As New Driver
-        Dialog.On("frmLMatDetalhe", Salva("930201", "4"), Salva("930202", "2"), Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmLMatDetalhe", Salva("930201", "4"), Salva("930202", "2,5"), Salva("930201", "12,5"), Sub(f) Driver.Click(f, "btnClose"))
         Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
 
         Dim Lista As DataTable = Query("APOWER", "Select * From AeleLMtsC Where CodEle = '930101' Order By CodInsu")
@@ -181,20 +184,25 @@ Public Class ObjetoTests
         DropCatalogue()
         Assert.Equal(2, Lista.Rows.Count)
         Assert.Equal("930201", Lista.Rows(0)("CodInsu"))
-        Assert.Equal(4.0, CDbl(Lista.Rows(0)("QtdObj")))
+        Assert.Equal(12.5, CDbl(Lista.Rows(0)("QtdObj")))
         Assert.Equal(Handle, Lista.Rows(0)("Des_Handle"))
         Assert.Equal("930202", Lista.Rows(1)("CodInsu"))
+        Assert.Equal(2.5, CDbl(Lista.Rows(1)("QtdObj")))
     End Sub
 
     <Fact>
     Public Sub Insumo_SavesTheMaterialEnteredInTheForm()
         Catalogue()
-        ' The next material code follows the highest one: the table holds only this test's rows.
+        ' The next material code follows the highest one: the table holds only this test's rows, and
+        ' the form reads them as in a new CAD session.
         Reset("APOWER", "AeleInsu")
+        GetType(DraviRa.frmInsumo).GetField("mVar_DtAeleInsu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
         Exec("APOWER", "Insert Into AeleUnit (CodUnit, UnitDes, UnitBase) Values ('93', 'Peça', 'pç')")
         Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('930201', 'Parafuso 4x40', '-', '93', 0.5)")
         Dim Handle As String = DetailedSymbol()
 
+        ' Saved with no price (0,00), then edited to 0,50, then picked again.
+        Dim Preco As String = ""
         Dim Dialog As New Driver
         Dialog.On("frmLMatDetalhe",
                   Sub(f) Driver.Click(f, "btnInsumo"),
@@ -202,9 +210,19 @@ Public Class ObjetoTests
         Dialog.On("frmInsumo",
                   Sub(f)
                       Driver.Ctl(Of TextBox)(f, "txtInsuDes").Text = "Bucha 6mm"
-                      Driver.Ctl(Of TextBox)(f, "txtInsuPrec").Text = "2"
                       Driver.Ctl(Of ComboBox)(f, "cboCodUnit").SelectedValue = "93"
                       Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtInsuPrec").Text = "0,50"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f)
+                      Driver.Click(f, "btnNew")
+                      Driver.Click(f, "btnSearch")
+                      Driver.Ctl(Of ComboBox)(f, "cboInsu").SelectedValue = "930202"
+                      Driver.Click(f, "btnSelect")
+                      Preco = Driver.Ctl(Of TextBox)(f, "txtInsuPrec").Text
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
         Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
@@ -215,7 +233,8 @@ Public Class ObjetoTests
         DropCatalogue()
         Assert.Equal(1, Insumo.Rows.Count)
         Assert.Equal("93", Insumo.Rows(0)("CodUnit"))
-        Assert.Equal(2.0, CDbl(Insumo.Rows(0)("InsuPrec")))
+        Assert.Equal(0.5, CDbl(Insumo.Rows(0)("InsuPrec")))
+        Assert.Equal(0.5, CDbl(Preco))
     End Sub
 
     <Fact>
