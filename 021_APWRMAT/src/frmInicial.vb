@@ -1917,11 +1917,11 @@ ChkErr:
                 If tabAeleLMtS.Select(sSQL).Length > 0 Then
 
                     Dr = tabAeleLMtS.Select(sSQL)(0)
-                    cmUpdate = "Update AeleLMts Set PRECOUNT = " & CTwoC(TotalUnit)
+                    cmUpdate = "Update AeleLMts Set PRECOUNT = " & CTwoC(TotalUnit).ToString.Replace(",", ".")
                     TotalUnit = TotalUnit * TotalRows
 
-                    cmUpdate = cmUpdate & ", QUANT = " & CTwoC(TotalRows * TotalPorcentagemSeguranca)
-                    cmUpdate = cmUpdate & ", QUANTOLD = " & CTwoC(TotalRows)
+                    cmUpdate = cmUpdate & ", QUANT = " & CTwoC(TotalRows * TotalPorcentagemSeguranca).ToString.Replace(",", ".")
+                    cmUpdate = cmUpdate & ", QUANTOLD = " & CTwoC(TotalRows).ToString.Replace(",", ".")
                     cmUpdate = cmUpdate & ", PRECO = " & (Dr("PRECO") + (CTwoC(TotalUnit * TotalPorcentagemSeguranca))).ToString.Replace(",", ".")
 
                     cmUpdate = cmUpdate & " WHERE " & sSQL

@@ -1,24 +1,33 @@
 ''' <summary>
 ''' 021's material list (Load_ApwrLMat) from what the drawing holds: the steps the entry runs after
-''' its licence check (the indications' and details' totals, the drawing's materials), then the list.
+''' its licence check (the indications' and details' totals, the drawing's materials), then the list,
+''' under Brazilian settings (decimal comma), as its users run it.
 ''' </summary>
 <Collection("Plugin")>
 Public Class ListaMaterialTests
+    Inherits BrazilianCulture
 
     Shared Sub New()
         PluginStart()
     End Sub
 
-    ''' <summary>Load_ApwrLMat behind its check; the inputs the list shows (description|unit|quantity).</summary>
-    Private Shared Function Lista() As String()
+    ''' <summary>
+    ''' Load_ApwrLMat behind its check; the inputs the list shows (description|unit|quantity), or its
+    ''' compositions (description|quantity|unit price|price).
+    ''' </summary>
+    Private Shared Function Lista(Optional ByVal Composicoes As Boolean = False) As String()
         Dim Linhas As New List(Of String)
         Dim Dialog As New Driver
         Dialog.On("frmInicial")
         Dialog.On("frmListaMat",
                   Sub(f)
-                      Driver.Ctl(Of RadioButton)(f, "optIns").Checked = True
+                      Driver.Ctl(Of RadioButton)(f, If(Composicoes, "optComp", "optIns")).Checked = True
                       For Each Linha As DataGridViewRow In Driver.Ctl(Of DataGridView)(f, "tdgLmts").Rows
-                          Linhas.Add(Linha.Cells(1).Value & "|" & Linha.Cells(3).Value & "|" & CDbl(Linha.Cells(4).Value))
+                          If Composicoes Then
+                              Linhas.Add(Linha.Cells(2).Value & "|" & CDbl(Linha.Cells(7).Value) & "|" & CDbl(Linha.Cells(8).Value) & "|" & CDbl(Linha.Cells(9).Value))
+                          Else
+                              Linhas.Add(Linha.Cells(1).Value & "|" & Linha.Cells(3).Value & "|" & CDbl(Linha.Cells(4).Value))
+                          End If
                       Next
                       Driver.Click(f, "cmdCancelar")
                   End Sub)
@@ -78,24 +87,28 @@ Public Class ListaMaterialTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub CountsEachIndicationDrawnOnce()
+    ''' <summary>
+    ''' The points composed as the user registers them (composition, input, its description, quantity
+    ''' and price, the points it is on), two RJ45 points (000005) and an RJ11 point (000006) drawn: the
+    ''' list's inputs or compositions; the rows are removed after.
+    ''' </summary>
+    Private Shared Function ListaDosPontos(ByVal Composicoes As Boolean, ParamArray Itens As Object()()) As String()
         OpenProject(96, "P1", "LMAT96")
         PluginStart()
-        ' The logic and telephone points composed as the user registers them: one connector each.
-        For Each Item As String() In {New String() {"000005", "C94005", "I94005", "Conector RJ45"}, New String() {"000006", "C94006", "I94006", "Conector RJ11"}}
-            Exec("APOWER", "Insert Into AelePConSym (ID, CodEle, CodComp) Values (0, ?, ?)", Item(0), Item(1))
-            Exec("APOWER", "Insert Into AeleComp (CodComp, CompDes, CompVol, CompVolF, CompUser) Values (?, ?, '1', '1', 'U')", Item(1), Item(3))
-            Exec("APOWER", "Insert Into AeleConj (CodComp, CodInsu, InsuQte) Values (?, ?, 1)", Item(1), Item(2))
-            Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values (?, ?, '-', '0003', 10)", Item(2), Item(3))
+        For Each Item As Object() In Itens
+            For Each CodEle As String In Item(5)
+                Exec("APOWER", "Insert Into AelePConSym (ID, CodEle, CodComp) Values (0, ?, ?)", CodEle, Item(0))
+            Next
+            Exec("APOWER", "Insert Into AeleComp (CodComp, CompDes, CompVol, CompVolF, CompUser) Values (?, ?, '1', '1', 'U')", Item(0), Item(2))
+            Exec("APOWER", "Insert Into AeleConj (CodComp, CodInsu, InsuQte) Values (?, ?, ?)", Item(0), Item(1), Item(3))
+            Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values (?, ?, '-', '0003', ?)", Item(1), Item(2), Item(4))
         Next
         Dim Propria As New OwnDrawing()
         Try
             For Each Ponto As String() In {New String() {"0205", "000005"}, New String() {"0205", "000005"}, New String() {"0206", "000006"}}
                 InsertBlock("RJ", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, Ponto(0)), New TypedValue(1000, Ponto(1))))
             Next
-
-            Assert.Equal({"Conector RJ11|Unidade|1", "Conector RJ45|Unidade|2"}, Lista())
+            Return Lista(Composicoes)
         Finally
             Propria.Dispose()
             For Each Tabela As String In {"AelePConSym", "AeleComp", "AeleConj"}
@@ -103,6 +116,20 @@ Public Class ListaMaterialTests
             Next
             Exec("APOWER", "Delete From AeleInsu Where CodInsu Like 'I94%'")
         End Try
+    End Function
+
+    <Fact>
+    Public Sub CountsEachIndicationDrawnOnce()
+        ' One connector each.
+        Assert.Equal({"Conector RJ11|Unidade|1", "Conector RJ45|Unidade|2"},
+                     ListaDosPontos(False, New Object() {"C94005", "I94005", "Conector RJ45", 1, 10, New String() {"000005"}},
+                                    New Object() {"C94006", "I94006", "Conector RJ11", 1, 10, New String() {"000006"}}))
+    End Sub
+
+    ''' <summary>One composition on the three points, of 0,5 of an input priced 0,20 each.</summary>
+    <Fact>
+    Public Sub PricesACompositionOfInputsWithDecimals()
+        Assert.Equal({"Bucha|1,5|0,1|0,15"}, ListaDosPontos(True, New Object() {"C94007", "I94007", "Bucha", 0.5, 0.2, New String() {"000005", "000006"}}))
     End Sub
 
 End Class
