@@ -198,7 +198,7 @@ Partial Public Class LibraryVBA
                         'adiciono ao valor do comprimento <> mm um novo valor de uma outra bandeja afim de otimmizar o tempo de processamento , e escrever uma string mais light
                         CotaSuportesQuedasA += DataRowAlter.Item("LenTub")
                         'Escrevo o sql para atualizar este valor da lista de materias
-                        SqlCmd = "Update ApwrLMat Set BomQuant = " & CotaSuportesQuedasA & BomLadoAdd & BomLadoAddB & " Where Id = " & Component_Library.Id_Tactual & " And BomOrigem = ? And BomCodEle = ? And BomCodClas = ?"
+                        SqlCmd = "Update ApwrLMat Set BomQuant = " & CotaSuportesQuedasA.ToString.Replace(",", ".") & BomLadoAdd & BomLadoAddB & " Where Id = " & Component_Library.Id_Tactual & " And BomOrigem = ? And BomCodEle = ? And BomCodClas = ?"
                         SqlParams = New Object() {FileNameTacual, CodEle, CodClas}
                         'Atualizo o Datatable
                         With DataRowAlter
@@ -216,7 +216,7 @@ Partial Public Class LibraryVBA
                         RowNew.Item(3) = CotaSuportesQuedasA
                         dtrLista.Rows.Add(RowNew)
                         'Sql para inerir uma linha nova no sistema ! 
-                        SqlCmd = "Insert Into ApwrLMat Values (" & Component_Library.Id_Tactual & ", ?, ?, ?, " & BomLadoA & ", " & BomLadoB & ", " & BomFracionado & ", 0, '', " & CotaSuportesQuedasA & ", ?, ?)"
+                        SqlCmd = "Insert Into ApwrLMat Values (" & Component_Library.Id_Tactual & ", ?, ?, ?, " & BomLadoA.ToString.Replace(",", ".") & ", " & BomLadoB.ToString.Replace(",", ".") & ", " & BomFracionado & ", 0, '', " & CotaSuportesQuedasA.ToString.Replace(",", ".") & ", ?, ?)"
                         SqlParams = New Object() {FileNameTacual, CodEle, CodClas, TagBar, CodTela}
 
                     End If

@@ -212,18 +212,24 @@ Public Class HostTests
 
     <Fact>
     Public Sub Load_ApwrLMat_SubidaDescida_SumsTheRisesOfTheConduitsOfOneKindInOneRow()
-        ' A drawing of its own holding two conduits, their groups named as the rise/fall list looks for them.
+        ' A drawing of its own holding two conduits, their groups named as the rise/fall list looks for them,
+        ' drawn in millimetres (as the settings' Desenho page writes it), under Brazilian settings.
         Dim Antes As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.Add("")
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Dim Lista As New DataTable
         Try
             EmProjeto(Sub()
+                          File.WriteAllText(Path.Combine(Pasta, "PLMAT", "D1.cfg"), "[DRAWING]" & vbCrLf & "UNIDADE_MEDIDA=MM" & vbCrLf)
                           DesenhaTubulacao("GALRAVANTUB")
                           DesenhaTubulacao("GALRAVANTUB")
                           Banco("DELETE FROM ApwrLMat WHERE BomCodEle = '990010'")
                           Host.Run("(Load_ApwrLMat_SubidaDescida)")
                       End Sub)
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            File.Delete(Path.Combine(Pasta, "PLMAT", "D1.cfg"))
             Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument = Antes
         End Try
         Using Da As New OleDbDataAdapter("SELECT * FROM ApwrLMat WHERE BomCodEle = '990010'", "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Path.Combine(Pasta, "APower.mdb"))
@@ -231,10 +237,10 @@ Public Class HostTests
         End Using
         Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')", "DELETE FROM ApwrLMat WHERE BomCodEle = '990010'")
 
-        ' Each conduit rises 3000 - 300 from the socket and falls 3000 at its open end: 5700 each, one row for the kind.
+        ' Each conduit rises 3000 - 300 mm from the socket and falls 3000 mm at its open end: 5,7 m each, one row for the kind.
         Dim Linha As DataRow = Lista.Rows.Cast(Of DataRow).Single()
         Assert.Equal({"D1", "990010", "9910"}, {CStr(Linha("BOMORIGEM")), CStr(Linha("BOMCODELE")), CStr(Linha("BOMCODCLAS"))})
-        Assert.Equal(2 * 5700.0, CDbl(Linha("BOMQUANT")))
+        Assert.Equal(2 * 5.7, CDbl(Linha("BOMQUANT")), 6)
     End Sub
 
     <Fact>
