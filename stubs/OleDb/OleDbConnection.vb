@@ -1,6 +1,7 @@
 ' Stand-in for System.Data.OleDb.OleDbConnection (Mono has no OLE DB): the Access database named by the
 ' connection string's Data Source is opened as an SQLite file through Mono.Data.Sqlite. Provider,
-' password and Jet OLEDB options are not needed and are ignored.
+' password and Jet OLEDB options are not needed and are ignored. Text columns (COLLATE NOCASE) compare
+' as Jet's do: letter case and trailing spaces are ignored.
 Imports System.Data.Common
 Imports System.IO
 Imports Mono.Data.Sqlite
@@ -13,6 +14,10 @@ Namespace System.Data.OleDb
 
         Private mConnectionString As String = ""
         Friend Inner As SqliteConnection
+
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(JetTextCollation))
+        End Sub
 
         Public Sub New()
         End Sub
@@ -146,6 +151,22 @@ Namespace System.Data.OleDb
                 cur = nextPath
             Next
             Return cur
+        End Function
+
+    End Class
+
+    ''' <summary>SQLite's NOCASE (ASCII letters folded to lower case) made to ignore trailing spaces, as
+    ''' Jet's text comparison does: "QD1 " = "qd1".</summary>
+    <SqliteFunction(Name:="NOCASE", FuncType:=FunctionType.Collation)>
+    Friend NotInheritable Class JetTextCollation
+        Inherits SqliteFunction
+
+        Public Overrides Function Compare(ByVal param1 As String, ByVal param2 As String) As Integer
+            Return String.CompareOrdinal(Fold(param1), Fold(param2))
+        End Function
+
+        Private Shared Function Fold(ByVal text As String) As String
+            Return New String(text.TrimEnd(" "c).Select(Function(c) If(c >= "A"c AndAlso c <= "Z"c, Char.ToLowerInvariant(c), c)).ToArray())
         End Function
 
     End Class

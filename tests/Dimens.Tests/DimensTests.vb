@@ -293,4 +293,48 @@ Public Class DimensTests
         Assert.Equal(10.0, CDbl(Cir.Select("CIRCOD = '1'")(0)("CIRFAS")))
     End Sub
 
+    ''' <summary>
+    ''' Project 916: QDA groups QDB, QDC stands alone. The sizing screen's grid on the panel picked
+    ''' (the screen looks the panel up with a trailing space, which Jet's comparison ignores).
+    ''' </summary>
+    <Fact>
+    Public Sub FrmDimens_ListsThePanelPickedWithTheFeedersGroupedIntoIt()
+        Exec("Delete From AeleSoma Where Id = 916")
+        Exec("Insert Into AeleSoma (ID, CIRQDC, CIRSOMA, CIRCOD) Values (916, 'QDB', 'QDA', 'SOMA')")
+        Exec("Delete From AeleCir Where Id = 916")
+        For Each C As String() In {New String() {"QDA", "SOMA"}, New String() {"QDA", "1"}, New String() {"QDB", "SOMA"}, New String() {"QDB", "1"}, New String() {"QDC", "SOMA"}, New String() {"QDC", "1"}}
+            Exec("Insert Into AeleCir (ID, CIRQDC, CIRCOD, CIRPOTW, CIRPOTVA, CIRTEN, CIRESQ, CIRESQTIPO, CIRLEN, CIRCOND, CIRINTER, CIRMANCOD) " &
+                 "Values (916, ?, ?, 1000, 1000, 127, 'FNT', '1', 0, '060001', '000002', '7')", C(0), C(1))
+        Next
+
+        Dim Grade As New Dictionary(Of String, String())
+        Dim Escolhe As EventHandler =
+            Sub(s, e)
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If Not (f.Visible AndAlso f.Modal) Then Continue For
+                    If TypeOf f Is frmDimens AndAlso Grade.Count = 0 Then
+                        Dim Quadros As TreeView = DirectCast(f.Controls.Find("lstQuadro", True)(0), TreeView)
+                        For Each Quadro As String In {"QDC", "QDA"}
+                            Quadros.SelectedNode = Quadros.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = Quadro)
+                            Grade(Quadro) = DirectCast(f.Controls.Find("tdbGeral", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow) _
+                                .Select(Function(r) CStr(r.Cells("CIRQDC").Value & "|" & r.Cells("CIRCOD").Value)).OrderBy(Function(l) l).ToArray()
+                        Next
+                    End If
+                    f.Close()
+                Next
+            End Sub
+        Id_Tactual = 916
+        AddHandler Application.Idle, Escolhe
+        Try
+            Frm_DimensIni = New frmDimensIni
+            Frm_DimensIni.Show()
+        Finally
+            RemoveHandler Application.Idle, Escolhe
+            Frm_DimensIni = Nothing
+        End Try
+
+        Assert.Equal({"QDA|1", "QDA|SOMA", "QDB|SOMA"}, Grade("QDA"))
+        Assert.Equal({"QDC|1", "QDC|SOMA"}, Grade("QDC"))
+    End Sub
+
 End Class
