@@ -15,10 +15,6 @@ Namespace System.Data.OleDb
         Private mConnectionString As String = ""
         Friend Inner As SqliteConnection
 
-        Shared Sub New()
-            SqliteFunction.RegisterFunction(GetType(JetTextCollation))
-        End Sub
-
         Public Sub New()
         End Sub
 
@@ -156,7 +152,8 @@ Namespace System.Data.OleDb
     End Class
 
     ''' <summary>SQLite's NOCASE (ASCII letters folded to lower case) made to ignore trailing spaces, as
-    ''' Jet's text comparison does: "QD1 " = "qd1".</summary>
+    ''' Jet's text comparison does: "QD1 " = "qd1". Mono.Data.Sqlite finds it by its attribute in the
+    ''' loaded assemblies and binds it to each connection it opens.</summary>
     <SqliteFunction(Name:="NOCASE", FuncType:=FunctionType.Collation)>
     Friend NotInheritable Class JetTextCollation
         Inherits SqliteFunction

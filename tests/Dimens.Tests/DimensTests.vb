@@ -66,15 +66,19 @@ Public Class DimensTests
         Next
     End Sub
 
-    ''' <summary>Sizes the project's circuits as frmDimensIni does when it opens.</summary>
-    Private Shared Sub AbreDimensionamento(ByVal Id As Integer)
+    ''' <summary>
+    ''' Sizes the project's circuits as frmDimensIni does when it opens; the modal windows are closed
+    ''' (or handled by the step given) once they wait.
+    ''' </summary>
+    Private Shared Sub AbreDimensionamento(ByVal Id As Integer, Optional ByVal AoEsperar As EventHandler = Nothing)
+        If AoEsperar Is Nothing Then AoEsperar = AddressOf Fechar
         Id_Tactual = Id
-        AddHandler Application.Idle, AddressOf Fechar
+        AddHandler Application.Idle, AoEsperar
         Try
             Frm_DimensIni = New frmDimensIni
             Frm_DimensIni.Show()
         Finally
-            RemoveHandler Application.Idle, AddressOf Fechar
+            RemoveHandler Application.Idle, AoEsperar
             Frm_DimensIni = Nothing
         End Try
     End Sub
@@ -310,28 +314,18 @@ Public Class DimensTests
         Dim Grade As New Dictionary(Of String, String())
         Dim Escolhe As EventHandler =
             Sub(s, e)
-                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If Not (f.Visible AndAlso f.Modal) Then Continue For
-                    If TypeOf f Is frmDimens AndAlso Grade.Count = 0 Then
-                        Dim Quadros As TreeView = DirectCast(f.Controls.Find("lstQuadro", True)(0), TreeView)
-                        For Each Quadro As String In {"QDC", "QDA"}
-                            Quadros.SelectedNode = Quadros.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = Quadro)
-                            Grade(Quadro) = DirectCast(f.Controls.Find("tdbGeral", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow) _
-                                .Select(Function(r) CStr(r.Cells("CIRQDC").Value & "|" & r.Cells("CIRCOD").Value)).OrderBy(Function(l) l).ToArray()
-                        Next
-                    End If
-                    f.Close()
-                Next
+                Dim Tela As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) TypeOf f Is frmDimens AndAlso f.Visible AndAlso f.Modal)
+                If Tela IsNot Nothing AndAlso Grade.Count = 0 Then
+                    Dim Quadros As TreeView = DirectCast(Tela.Controls.Find("lstQuadro", True)(0), TreeView)
+                    For Each Quadro As String In {"QDC", "QDA"}
+                        Quadros.SelectedNode = Quadros.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = Quadro)
+                        Grade(Quadro) = DirectCast(Tela.Controls.Find("tdbGeral", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow) _
+                            .Select(Function(r) CStr(r.Cells("CIRQDC").Value & "|" & r.Cells("CIRCOD").Value)).OrderBy(Function(l) l).ToArray()
+                    Next
+                End If
+                Fechar(s, e)
             End Sub
-        Id_Tactual = 916
-        AddHandler Application.Idle, Escolhe
-        Try
-            Frm_DimensIni = New frmDimensIni
-            Frm_DimensIni.Show()
-        Finally
-            RemoveHandler Application.Idle, Escolhe
-            Frm_DimensIni = Nothing
-        End Try
+        AbreDimensionamento(916, Escolhe)
 
         Assert.Equal({"QDA|1", "QDA|SOMA", "QDB|SOMA"}, Grade("QDA"))
         Assert.Equal({"QDC|1", "QDC|SOMA"}, Grade("QDC"))
