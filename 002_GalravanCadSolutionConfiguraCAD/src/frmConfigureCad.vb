@@ -102,8 +102,12 @@ Public Class frmConfigureCad
 
                 ' Registry key names are not case sensitive, so the lowercased product name still
                 ' matches.
-                If Registry.CurrentUser.OpenSubKey(KeyCad) IsNot Nothing Then Registry.CurrentUser.DeleteSubKey(KeyCad)
-                If Registry.CurrentUser.OpenSubKey(RegistryCad) IsNot Nothing Then Registry.CurrentUser.DeleteSubKey(RegistryCad)
+                Using KeyExists As RegistryKey = Registry.CurrentUser.OpenSubKey(KeyCad)
+                    If KeyExists IsNot Nothing Then Registry.CurrentUser.DeleteSubKey(KeyCad)
+                End Using
+                Using KeyExists As RegistryKey = Registry.CurrentUser.OpenSubKey(RegistryCad)
+                    If KeyExists IsNot Nothing Then Registry.CurrentUser.DeleteSubKey(RegistryCad)
+                End Using
 
             Next 'Próximo item selecionad do list
 
@@ -217,6 +221,7 @@ Public Class frmConfigureCad
 
                 'Finaliza as retiradas de inicializacao
                 DeleteInitial()
+                GALRAVAN_RegCADApplications()
 
             Catch ex As Exception
 
@@ -345,6 +350,7 @@ Public Class frmConfigureCad
             Dim RegistrySource As String = "SOFTWARE\Autodesk\AutoCAD"
             Dim reg As RegistryKey = Registry.CurrentUser.OpenSubKey(RegistrySource, True)
             Dim RegistryInfo As String() = reg.GetSubKeyNames()
+            reg.Close()
             Dim IdCad As Integer = 0
 
             'Percorre o registro de sistema para definir quais versões do Autocad estão instaladas
@@ -469,6 +475,7 @@ Public Class frmConfigureCad
                     Else : Process.Kill() : KillProcess = True
                     End If
                 Next
+                If Not KillProcess Then Exit For
             Next
 
             Return KillProcess
@@ -682,9 +689,9 @@ Public Class frmConfigureCad
                 ' with a backslash, so the new key is a child of Applications. For example
                 ' "Autopower 10.0" becomes "autopower10.0". DeleteInitial builds the same name, so
                 ' both places must change together.
-                If Registry.CurrentUser.OpenSubKey(VersaoCadChave & AenginePruduct.Replace(" ", "").Trim) Is Nothing Then
-                    Registry.CurrentUser.CreateSubKey(VersaoCadChave & AenginePruduct.Replace(" ", "").Trim)
-                End If
+                Using KeyExists As RegistryKey = Registry.CurrentUser.OpenSubKey(VersaoCadChave & AenginePruduct.Replace(" ", "").Trim)
+                    If KeyExists Is Nothing Then Registry.CurrentUser.CreateSubKey(VersaoCadChave & AenginePruduct.Replace(" ", "").Trim).Close()
+                End Using
 
                 'Define qual o nome do diretório correto para esta localização do produto
                 Dim regKey = Registry.CurrentUser.OpenSubKey(VersaoCadChave & AenginePruduct.Replace(" ", "").Trim, RegistryKeyPermissionCheck.ReadWriteSubTree, RegistryRights.FullControl)
@@ -694,6 +701,7 @@ Public Class frmConfigureCad
                 ' FrameWorkName setting.
                 regKey.SetValue("LOADER", Diretorio & My.Settings.FrameWorkName, RegistryValueKind.String)
                 regKey.SetValue("MANAGED", ManagedValue, RegistryValueKind.DWord)
+                regKey.Close()
             End If
 
             Return True
