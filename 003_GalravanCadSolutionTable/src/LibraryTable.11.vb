@@ -261,9 +261,9 @@ Partial Public Class LibraryTable
                                 If ConsiderarEstilo.Trim = "T" Then
                                     If Not acadTextStyleTableSubTitulo.Has(SubTitulo) Then
                                         DWG.Editor.WriteMessage("Estilo padrão foi selecionado para a tabela - " + EstiloPadrao + vbCrLf)
-                                        myTable.Cells(0, 0).Contents(0).TextStyleId = acadTextStyleTableSubTitulo(EstiloPadrao)
+                                        myTable.Cells(1, j).Contents(0).TextStyleId = acadTextStyleTableSubTitulo(EstiloPadrao)
                                     Else
-                                        myTable.Cells(0, 0).Contents(0).TextStyleId = acadTextStyleTableSubTitulo(SubTitulo)
+                                        myTable.Cells(1, j).Contents(0).TextStyleId = acadTextStyleTableSubTitulo(SubTitulo)
                                     End If
                                 End If
 
@@ -285,9 +285,9 @@ Partial Public Class LibraryTable
 
                                         DWG.Editor.WriteMessage("Estilo padrão foi selecionado para a tabela - " + EstiloPadrao + vbCrLf)
 
-                                        myTable.Cells(0, 0).Contents(0).TextStyleId = acadTextStyleTableCorpo(EstiloPadrao)
+                                        myTable.Cells(i, j).Contents(0).TextStyleId = acadTextStyleTableCorpo(EstiloPadrao)
                                     Else
-                                        myTable.Cells(0, 0).Contents(0).TextStyleId = acadTextStyleTableCorpo(Corpo)
+                                        myTable.Cells(i, j).Contents(0).TextStyleId = acadTextStyleTableCorpo(Corpo)
                                     End If
                                 End If
 
@@ -377,7 +377,7 @@ Partial Public Class LibraryTable
                         ' Builds a LISP "scale" call. It finds the table by handle, the empty
                         ' string ends object selection, the base point is the table's DXF group 10
                         ' insertion point, and the factor is textScaleDWG.
-                        Dim strcomandScale As String = "(command " + Chr(34) + "scale" + Chr(34) + " " + "(handent " + Chr(34) + tamTexto + Chr(34) + ")" + " " + Chr(34) + Chr(34) + " (cdr(assoc 10(entget(handent " + Chr(34) + tamTexto + Chr(34) + ")))) " & textScaleDWG & ")"
+                        Dim strcomandScale As String = "(command " + Chr(34) + "scale" + Chr(34) + " " + "(handent " + Chr(34) + tamTexto + Chr(34) + ")" + " " + Chr(34) + Chr(34) + " (cdr(assoc 10(entget(handent " + Chr(34) + tamTexto + Chr(34) + ")))) " & textScaleDWG.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                         ' The command is only queued. It runs after this method returns, once the
                         ' transaction is closed, so it must find the table by handle rather than
                         ' through any object held here.
