@@ -269,7 +269,7 @@ Partial Public Class LibraryTable
 
                     'Step 2 setting the Table width --------------------------------------------
                     tbl.Width = valueList.Sum()
-                    tbl.UpgradeOpen()
+                    If Not tbl.IsWriteEnabled Then tbl.UpgradeOpen()
                     '----------------------------------------------------------------------------
 
 
@@ -398,7 +398,7 @@ Partial Public Class LibraryTable
         ScaleScript = "(command ""scale"" (handent """ _
                         & tableObjID & """) """" " _
                         & "(cdr(assoc 10(entget(handent """ _
-                        & tableObjID & """)))) " & dScale & ")"
+                        & tableObjID & """)))) " & dScale.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
         ' The string is queued and runs after this function returns, once the transaction above is
         ' committed and handent can find the table.
@@ -442,15 +442,12 @@ Partial Public Class LibraryTable
                     Dim acTransactionManager As Transaction = db.TransactionManager.StartTransaction
                     Dim acDBObjectFound As DatabaseServices.DBObject
                     Dim acTabela As DatabaseServices.Table
+                    Dim arrRegistros As New ArrayList
 
                     Using acTransactionManager
                         acDBObjectFound = acTransactionManager.GetObject(CType(acObjEntidade, PromptEntityResult).ObjectId,
                                                                     OpenMode.ForWrite)
                         acTabela = acDBObjectFound
-                        acTransactionManager.Commit()
-                    End Using
-
-                    acTransactionManager = Nothing
 
 
                     strCompleteBlockID = acTabela.Handle.ToString
@@ -461,7 +458,6 @@ Partial Public Class LibraryTable
                     If acTabela.IsTitleSuppressed = True Then MostraTitulo = False
 
                     ' carrega o array de retorno
-                    Dim arrRegistros As New ArrayList
                     Dim strLinha As String
                     Dim inColumn = acTabela.Columns.Count
                     Dim inRows = acTabela.Rows.Count
@@ -481,6 +477,11 @@ Partial Public Class LibraryTable
                         arrRegistros.Add(strLinha)
 
                     Next
+
+                        acTransactionManager.Commit()
+                    End Using
+
+                    acTransactionManager = Nothing
 
 
                     ' Only a table with no rows reaches this message.
