@@ -33,17 +33,16 @@ Partial Public Class LibraryTable
                 Case My.Settings.FilePrint
                     LogPath = GetAppInstall() & My.Settings.FilePrint.ToString
                     ' Prefixing "0" lets an empty INI value parse as 0, and "5" becomes "05",
-                    ' which is still 5. The INI path is built by appending to the report file
-                    ' path.
-                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", LogPath & "IniApp.ini").ToString)
+                    ' which is still 5. The INI file is read from the install folder.
+                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", GetAppInstall() & "IniApp.ini").ToString)
 
                 Case My.Settings.PrintLayout1
                     LogPath = GetAppInstall() & My.Settings.PrintLayout1.ToString
-                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", LogPath & "IniApp.ini").ToString)
+                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio1", GetAppInstall() & "IniApp.ini").ToString)
 
                 Case My.Settings.PrintLayout4
                     LogPath = GetAppInstall() & My.Settings.PrintLayout4.ToString
-                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio4", LogPath & "IniApp.ini").ToString)
+                    TamTextoAjuste = Integer.Parse("0" & Galravan_GetCfg("Layout", "EspacoVazio_PrintRelatorio4", GetAppInstall() & "IniApp.ini").ToString)
 
             End Select
 
@@ -64,7 +63,7 @@ Partial Public Class LibraryTable
 
                 If TypeFile = My.Settings.PrintLayout1.ToString Then
 
-                Else
+                ElseIf line IsNot Nothing Then
                     al.Add(line.ToString())
 
                 End If
@@ -91,6 +90,9 @@ Partial Public Class LibraryTable
             End Using
 
         Catch Ex As Autodesk.AutoCAD.Runtime.Exception
+            MsgBox("Erro de leitura de arquivo - Impressão - " & Ex.Message, MsgBoxStyle.Information, "Erro")
+            Return Nothing
+        Catch Ex As System.Exception
             MsgBox("Erro de leitura de arquivo - Impressão - " & Ex.Message, MsgBoxStyle.Information, "Erro")
             Return Nothing
         Finally
@@ -309,10 +311,9 @@ Partial Public Class LibraryTable
 
                 Dim mtex = New MText()
 
-                ' SizeTemp holds the longest cell text seen so far and is never reset between
-                ' cells or rows, so every column from index 2 on is sized from the longest text up
-                ' to that point, including text in columns 0 and 1. For example, 45 characters
-                ' with ActualHeight 1 and ratio 0.85 give a width of 38.25.
+                ' TabColsize holds the longest cell text seen so far in each column, so every
+                ' column from index 2 on is sized from the longest text in that column. For
+                ' example, 45 characters with ActualHeight 1 and ratio 0.85 give a width of 38.25.
                 Dim SizeTemp As Double = 0
                 Dim WidthBufferColSize As Double = 0
 
@@ -325,9 +326,11 @@ Partial Public Class LibraryTable
                         mtex.Contents = acTable.Cells.Item(RowIndex, ColIndex).TextString
                         WidthBufferColSize = mtex.ActualHeight * ratio
 
+                        SizeTemp = CDbl(TabColsize(ColIndex))
                         If SizeTemp < acTable.Cells.Item(RowIndex, ColIndex).TextString.Length Then
 
                             SizeTemp = acTable.Cells.Item(RowIndex, ColIndex).TextString.Length
+                            TabColsize(ColIndex) = SizeTemp
 
                         End If
 
@@ -350,7 +353,7 @@ Partial Public Class LibraryTable
                     ColuRedux = 0
                 Next
 
-                acTable.DeleteRows(3, 1)
+                acTable.DeleteRows(dr, 1)
 
 
                 If FcolorTable = "" Then FcolorTable = "7"
