@@ -146,7 +146,7 @@ Partial Public Class LibraryTable
                 End If
                 ' The empty string ends object selection. The base point is the table's own
                 ' insertion point (DXF group 10), so the table scales in place.
-                Dim Comando As String = "(command ""scale"" (handent " & """" & VbrString & """) """" (cdr(assoc 10(entget(handent " & """" & VbrString & """)))) " & scale & ")"
+                Dim Comando As String = "(command ""scale"" (handent " & """" & VbrString & """) """" (cdr(assoc 10(entget(handent " & """" & VbrString & """)))) " & scale.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ' This is queued and runs after the method returns, not immediately.
                 doc.SendStringToExecute(Comando & vbCr, True, False, False)
             End Using
