@@ -229,7 +229,8 @@ Partial Public Class LibraryTable
 
                 Dim TextHeight As Double = 0
 
-                text.Contents = objTab.Cells(0, 0).TextString
+                text.SetDatabaseDefaults(objDB)
+                text.Contents = ArrayInfoTexto(0).ToString.Split("|")(0)
 
 
                 Dim iRatio As Double
@@ -308,6 +309,8 @@ Partial Public Class LibraryTable
                     objTab.Position = ResPoint.Value
                 Else
                     ed.WriteMessage("Comando cancelado pelo usuário...")
+                    text.Dispose()
+                    objTab.Dispose()
                     Exit Sub
                 End If
 
@@ -429,7 +432,7 @@ Partial Public Class LibraryTable
 
                 ' The AutoLISP expression selects the table by handle, ends the selection with "",
                 ' and uses the table's insertion point (DXF group 10) as the scale base point.
-                CmdScale = "(command " & Chr(34) & "scale" & Chr(34) & " " & "(handent " & Chr(34) & Hndl & Chr(34) & ") " & Chr(34) & Chr(34) & " (cdr(assoc 10(entget(handent " & Chr(34) & Hndl & Chr(34) & ")))) " & Resultado & ")"
+                CmdScale = "(command " & Chr(34) & "scale" & Chr(34) & " " & "(handent " & Chr(34) & Hndl & Chr(34) & ") " & Chr(34) & Chr(34) & " (cdr(assoc 10(entget(handent " & Chr(34) & Hndl & Chr(34) & ")))) " & Resultado.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ' The string is queued and runs only after this method returns, so it acts on the
                 ' committed table.
                 Doc.SendStringToExecute(CmdScale & vbCr, True, False, False)
