@@ -205,12 +205,12 @@ Partial Public Class LibraryTable
 
                         If Ratio_TITULOVARIAVEL = 0 Then
                             Ratio_TITULOVARIAVEL = 1.15
-                            Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                            Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() & "IniApp.ini")
                         End If
                         '....e nós setamos o tamanho delegal agora...
                         ALTURATITULO = MTextoTit.ActualHeight * Ratio_TITULOVARIAVEL
-                        ' A title height of 2.5 gives 0.25, which later becomes the header row
-                        ' height.
+                        ' A title height of 2.5 gives 0.25, which later becomes the height of
+                        ' the body rows.
                         ALTURATEXTOMAX = ALTURATITULO / 10
                         AcadTable.Cells(0, 0).TextHeight = ALTURATITULO
 
@@ -266,7 +266,7 @@ Partial Public Class LibraryTable
                     Ratio_TEXTOVARIAVELPADRAO = Double.Parse("0" & Galravan_GetCfg("Layout", "RatioTit", GetAppInstall() & "IniApp.ini"))
                     If Ratio_TEXTOVARIAVELPADRAO = 0 Then
                         Ratio_TEXTOVARIAVELPADRAO = 1.15
-                        Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                        Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() & "IniApp.ini")
                     End If
                     Dim NomeEstiloTexto As String
                     NomeEstiloTexto = EstiloTexto_SubTitulo
@@ -365,10 +365,9 @@ Partial Public Class LibraryTable
                                             ALTURATEXTOMAX = 0.16
                                         End If
 
-                                        ' Sets row 1, the header row, not row y, to
-                                        ' ALTURATEXTOMAX. That is 0.16 without a title, otherwise
-                                        ' a tenth of the title height.
-                                        AcadTable.Rows(1).Height = ALTURATEXTOMAX
+                                        ' Sets row y to ALTURATEXTOMAX. That is 0.16 without a
+                                        ' title, otherwise a tenth of the title height.
+                                        AcadTable.Rows(y).Height = ALTURATEXTOMAX
                                         Dim TipoTexto As String
                                         TipoTexto = ArrayInfoTexto(y).ToString.Split("|")(x).ToString.Substring(0, 1)
 
@@ -481,10 +480,10 @@ Partial Public Class LibraryTable
                             If MaiorAltura < AcadTable.Cells(z, y).TextString.Length Then
                                 MaiorAltura = AcadTable.Cells(z, y).TextString.Length
                             End If
-                            If MaiorAltura > 0 Then
+                            If MaiorAltura > 0 And ALTURATITULO > 0 Then
                                 ' The width is the longest text length so far times the height
-                                ' measured for the current row, and it is reassigned on every row.
-                                ' For example, 12 characters at 0.2 give 2.4.
+                                ' measured for the current row, and it is reassigned on every row
+                                ' whose text has a height. For example, 12 characters at 0.2 give 2.4.
                                 AcadTable.Columns(y).Width = MaiorAltura * ALTURATITULO
                             End If
                         Next
@@ -552,7 +551,7 @@ Partial Public Class LibraryTable
                     ' group 10 read through entget, by FatorEscala. The empty string ends object
                     ' selection. For handle "2A4" and factor 0.5 it runs (command "scale" (handent
                     ' "2A4") "" (cdr(assoc 10(entget(handent "2A4")))) 0.5).
-                    CmdScale = "(command " & Chr(34) & "scale" & Chr(34) & " " & "(handent " & Chr(34) & HandleItem & Chr(34) & ") " & Chr(34) & Chr(34) & " (cdr(assoc 10(entget(handent " & Chr(34) & HandleItem & Chr(34) & ")))) " & FatorEscala & ")"
+                    CmdScale = "(command " & Chr(34) & "scale" & Chr(34) & " " & "(handent " & Chr(34) & HandleItem & Chr(34) & ") " & Chr(34) & Chr(34) & " (cdr(assoc 10(entget(handent " & Chr(34) & HandleItem & Chr(34) & ")))) " & FatorEscala.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     ' The string is queued and runs only after this method returns, so the table
                     ' must already be committed for handent to find it.
                     doc.SendStringToExecute(CmdScale & vbCr, True, False, False)
