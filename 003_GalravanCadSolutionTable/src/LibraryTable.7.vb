@@ -233,7 +233,7 @@ Partial Public Class LibraryTable
                         VersionTit = Double.Parse("0" & Galravan_GetCfg("Layout", "RatioTit", GetAppInstall() & "IniApp.ini"))
                         If VersionTit = 0 Then
                             VersionTit = 1.15
-                            Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                            Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() & "IniApp.ini")
                         End If
 
                         AuxDouble = TextHeightCell
@@ -285,7 +285,7 @@ Partial Public Class LibraryTable
                     VersionTit_2 = Double.Parse("0" & Galravan_GetCfg("Layout", "RatioTit", GetAppInstall() & "IniApp.ini"))
                     If VersionTit_2 = 0 Then
                         VersionTit_2 = 1.15
-                        Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                        Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() & "IniApp.ini")
                     End If
 
                     EstilosTextoTitulo = StyleCabecalho
@@ -558,7 +558,7 @@ Partial Public Class LibraryTable
                     ' 10 (entget (handent "H")))) F), which scales about the table's insertion
                     ' point (group 10). With factor 0.05 the table is scaled to a twentieth around
                     ' its own position.
-                    StaticX = "(command " + Chr(34) & "scale" & Chr(34) & " " + "(handent " & Chr(34) & HandleTable & Chr(34) + ")" & " " & Chr(34) & Chr(34) & " " + "(cdr(assoc 10(entget(handent " & Chr(34) & HandleTable & Chr(34) + ")))) " & MultScale_Factor & ")"
+                    StaticX = "(command " + Chr(34) & "scale" & Chr(34) & " " + "(handent " & Chr(34) & HandleTable & Chr(34) + ")" & " " & Chr(34) & Chr(34) & " " + "(cdr(assoc 10(entget(handent " & Chr(34) & HandleTable & Chr(34) + ")))) " & MultScale_Factor.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                     ' The string is queued and runs only after this method returns, when the
                     ' transaction is committed and the document lock released. At that point the
