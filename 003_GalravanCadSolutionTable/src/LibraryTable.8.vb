@@ -137,7 +137,7 @@ Partial Public Class LibraryTable
                 RatioTit = Double.Parse("0" & Galravan_GetCfg("Layout", "RatioTit", GetAppInstall() & "IniApp.ini"))
                 If RatioTit = 0 Then
                     RatioTit = 1.15
-                    Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                    Galravan_SetCfg("Layout", "RatioTit", RatioTit, GetAppInstall() & "IniApp.ini")
                 End If
                 ' The title text height is the measured MText height times RatioTit, and the
                 ' insert row height is a tenth of that. For example, 2.5 × 1.15 = 2.875, giving a
@@ -178,7 +178,7 @@ Partial Public Class LibraryTable
                 RatioTit = Double.Parse("0" & Galravan_GetCfg("Layout", "RatioTit", GetAppInstall() & "IniApp.ini"))
                 If RatioTit = 0 Then
                     RatioTit = 1.15
-                    Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                    Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() & "IniApp.ini")
                 End If
                 Estilo = CfgEstiloTabelaSub
 
@@ -240,7 +240,7 @@ Partial Public Class LibraryTable
                             'Verificando se realizada rotação.
                             If TextRato.ToString.Length > 0 AndAlso TextRato.ToString.Substring(0, 1) = "¹" Then
                                 'Realizando a rotação no texto 90°
-                                acTable.Cells(iRowTemp, si).Contents.Item(0).Rotation = 1.5707963267948966
+                                acTable.Cells(dAltRowTab, si).Contents.Item(0).Rotation = 1.5707963267948966
                             End If
                             ' A leading "¹" marks the text for a 90° rotation (π/2 radians). The
                             ' markers ¹, ² and ³ are removed before the text is shown.
@@ -268,7 +268,7 @@ Partial Public Class LibraryTable
                             If dAlturaRowInsert = 0 Then
                                 dAlturaRowInsert = 0.16
                             End If
-                            acTable.Rows(1).Height = dAlturaRowInsert
+                            acTable.Rows(dAltRowTab).Height = dAlturaRowInsert
                             acTable.Cells(dAltRowTab, si).Alignment = Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft
                             TextRato = TextRato.ToString.Replace("¹", "").Replace("²", "").Replace("³", "")
                             acTable.Cells(dAltRowTab, si).TextString = TextRato
@@ -363,7 +363,7 @@ Partial Public Class LibraryTable
                 End If
                 ' The base point is DXF group 10 of the table, its insertion point, so scaling
                 ' keeps the table anchored where the user clicked.
-                oCommand = "(command ""scale"" (handent """ & oHandle & """) """" (cdr(assoc 10(entget(handent """ & oHandle & """)))) " & FatorTextoFinal & ")"
+                oCommand = "(command ""scale"" (handent """ & oHandle & """) """" (cdr(assoc 10(entget(handent """ & oHandle & """)))) " & FatorTextoFinal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
                 ' SendStringToExecute queues the command, so the scaling happens after this method
                 ' returns and after the transaction has closed. The trailing carriage return
