@@ -22,7 +22,7 @@ Partial Public Class LibraryTable
                 Galravan_SetCfg("Layout", "RatioColumn", strRatioColumn, GetAppInstall() & "IniApp.ini")
             End If
             If IsNumeric(strRatioColumn) = False Then
-                strRatioColumn = "1.25"
+                strRatioColumn = CStr(1.25)
             End If
 
             Using tr
@@ -83,7 +83,7 @@ Partial Public Class LibraryTable
                 Next
                 ' The table width is kept equal to the sum of the new column widths.
                 MyTable.Width = ListaLarguraColunas.Sum
-                MyTable.UpgradeOpen()
+                If Not MyTable.IsWriteEnabled Then MyTable.UpgradeOpen()
                 tr.Commit()
             End Using
 
@@ -151,8 +151,8 @@ Partial Public Class LibraryTable
                 MyTable.UpgradeOpen()
 
                 MyTable.Columns(1).Width = ListaLarguraColunas(0)
-                MyTable.Width = ListaLarguraColunas.Sum
-                MyTable.UpgradeOpen()
+                MyTable.Width = MyTable.Columns(0).Width + ListaLarguraColunas.Sum
+                If Not MyTable.IsWriteEnabled Then MyTable.UpgradeOpen()
                 tr.Commit()
             End Using
 
@@ -315,9 +315,10 @@ Partial Public Class LibraryTable
                     If largAux < TableEnt.Cells(i, j).TextString.Length Then
                         largAux = TableEnt.Cells(i, j).TextString.Length
                     End If
-                    If largAux > 0.0 Then
+                    If largAux > 0.0 And articleHead > 0.0 Then
                         ' Width is the longest text so far times the current cell's MText height
-                        ' times 1.25. It is reassigned each row, so the last row's height wins.
+                        ' times 1.25. It is reassigned each row whose text has a height, so the
+                        ' last such row's height wins.
                         ' For example, 10 characters at height 1 give 12.5.
                         TableEnt.Columns(j).Width = largAux * articleHead
                     End If
