@@ -98,9 +98,9 @@ Partial Public Class LibraryTable
             If ForeColorPRint = "" Then ForeColorPRint = "10"
 
             Dim acDocLayo As Document = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument
+            If acDocLayo Is Nothing Then Return False
             Dim acCurDb As Database = acDocLayo.Database
             Dim acCurEd As Editor = acDocLayo.Editor
-            If acDocLayo Is Nothing Then Return False
             Using tr As Transaction = acDocLayo.TransactionManager.StartTransaction()
                 Dim btLayo As BlockTable = tr.GetObject(acCurDb.BlockTableId, OpenMode.ForRead)
                 '*********************************************************************************
@@ -198,7 +198,7 @@ Partial Public Class LibraryTable
                 ' A non-numeric CorTub setting falls back to ACI 7.
                 If Not IsNumeric(corTub) Then corTub = 7
                 For Each item In ArrayInfoObs
-                    acTable.InsertRows(acTable.Rows.Count + 1, 3, 1)
+                    acTable.InsertRows(acTable.Rows.Count, 3, 1)
 
                     Dim er = acTable.Rows.Count - 1
                     Dim cellObs = acTable.Cells(er, 0)
@@ -255,7 +255,7 @@ Partial Public Class LibraryTable
                 ' Builds an AutoLISP SCALE call on the table found by its handle. The base
                 ' point is the entity's group code 10, its insertion point. Example: USERR2 =
                 ' 2 and USERR3 = 0.5 give a factor of 1.
-                Dim cmd As String = "(command """ & "scale" & """ (handent """ & acHandText & """) """" (cdr(assoc 10(entget(handent """ & acHandText & """))" & ")) " & vScalePersonalizado & ")"
+                Dim cmd As String = "(command """ & "scale" & """ (handent """ & acHandText & """) """" (cdr(assoc 10(entget(handent """ & acHandText & """))" & ")) " & vScalePersonalizado.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                 ' The string is queued and runs only after this method returns. That is why
                 ' the table must already be committed, since the command looks it up through
                 ' the handle.
