@@ -106,15 +106,15 @@ Partial Public Class frmEditTable
 
                     With mVar_TableCAD
 
-                        ' Grid row r is written to table row r + 1. An empty cell first gets a
+                        ' Grid row r is written to table row r + 2. An empty cell first gets a
                         ' content added so that Contents.Item(0) below exists.
-                        If (.Cells(Me.GridTable.CurrentCell.RowIndex + 1, Me.GridTable.CurrentCell.ColumnIndex).Value.ToString = "") Then
+                        If (.Cells(Me.GridTable.CurrentCell.RowIndex + 2, Me.GridTable.CurrentCell.ColumnIndex).Value.ToString = "") Then
 
-                            .Cells(Me.GridTable.CurrentCell.RowIndex + 1, Me.GridTable.CurrentCell.ColumnIndex).Contents.Add()
+                            .Cells(Me.GridTable.CurrentCell.RowIndex + 2, Me.GridTable.CurrentCell.ColumnIndex).Contents.Add()
 
                         End If
 
-                        TextContent = .Cells(Me.GridTable.CurrentCell.RowIndex + 1, Me.GridTable.CurrentCell.ColumnIndex).Contents.Item(0)
+                        TextContent = .Cells(Me.GridTable.CurrentCell.RowIndex + 2, Me.GridTable.CurrentCell.ColumnIndex).Contents.Item(0)
                         ' SetValue with SetDefaultFormat resets the cell format, so the previous
                         ' DataFormat is saved here and restored afterwards.
                         Me.FormatGeneral = TextContent.DataFormat
@@ -576,13 +576,14 @@ Partial Public Class frmEditTable
                 For Col = 0 To Me.GridTable.ColumnCount - 1
                     ' Measures the widest header text among the chosen columns. The MText is never
                     ' added to the drawing.
-                    If (Me.lstRotacionar.Items.Contains(mVar_TableCAD.Cells(1, Col).Value.ToString)) Then
+                    If (Not mVar_TableCAD.Cells(1, Col).Value Is Nothing AndAlso Me.lstRotacionar.Items.Contains(mVar_TableCAD.Cells(1, Col).Value.ToString)) Then
                         Dim txtColum As New MText()
                         txtColum.Contents = CStr(mVar_TableCAD.Cells(1, col).TextString).Trim
 
                         If (WidthColumn < txtColum.ActualWidth) Then
                             WidthColumn = txtColum.ActualWidth
                         End If
+                        txtColum.Dispose()
                     End If
 
                 Next
@@ -599,8 +600,8 @@ Partial Public Class frmEditTable
                 End If
 
                 If (WidthColumn > 0) Then
-                    ' Width as a percentage of 858.9. For example, a width of 85.89 becomes 10.
-                    WidthColumn = (WidthColumn * 100 / 858.9)
+                    ' Width as a percentage of widthTable. With the default 858.9, a width of 85.89 becomes 10.
+                    WidthColumn = (WidthColumn * 100 / widthTable)
                 End If
 
                 'Se as direções verticais
@@ -754,10 +755,9 @@ Partial Public Class frmEditTable
 
                             With mVar_TableCAD
                                 ' Grid row y goes to table row y + 2, past the title and header
-                                ' rows. A cell whose value was never set is Nothing, so ToString
-                                ' throws here. Commit is then never reached, the transaction is
-                                ' aborted, and none of the rows are written.
-                                .SetTextString(linha, Col, Me.GridTable.Rows(y).Cells(Col).Value.ToString)
+                                ' rows. A cell whose value was never set is Nothing and is
+                                ' written as an empty string.
+                                .SetTextString(linha, Col, Convert.ToString(Me.GridTable.Rows(y).Cells(Col).Value))
                             End With
                         Next
 
