@@ -339,12 +339,12 @@ Public Class LibraryComponent
         Dim VarNoInform As String = "Não informado"
         Dim Flag As Boolean = False
         Dim Drv As Boolean = False
+        Dim drTrv As DataTableReader = Nothing
 
         Try
 
             Trv.ResetText()
 
-            Dim drTrv As DataTableReader
             drTrv = Dt.CreateDataReader()
 
             Dim MyNode As System.Windows.Forms.TreeNode = Nothing
@@ -406,6 +406,7 @@ Public Class LibraryComponent
                         MyNodeSec.Tag = "NODE1|" & drTrv.Item(ArrayColumns(2))
                         MyNodeSec.ToolTipText = IIf(drTrv.Item(ArrayColumns(4)) Is DBNull.Value, "", drTrv.Item(ArrayColumns(4)))
 
+                        VarColumn3 = drTrv.Item(ArrayColumns(3))
                         Drv = True
 
                     End If
@@ -421,7 +422,7 @@ Public Class LibraryComponent
 
             End While
 
-            If Flag Then
+            If drTrv IsNot Nothing Then
 
                 drTrv.Close()
 
@@ -429,6 +430,7 @@ Public Class LibraryComponent
 
             Return True
         Catch ex As Exception
+            If drTrv IsNot Nothing Then drTrv.Close()
             LibraryError.CreateErrorGalravan(ex, "Erro ao povoar as informações do componente Treeview !", False, Application_Library.mVar_NameAplication, Application_Library.mVar_NameOwner, mVar_NameClass, "COMTHO001", False, "", "suportetecnico@fornecedor.example", False)
 
             Return False
