@@ -37,7 +37,7 @@ Public Class LibraryApplication
 
         Catch Ex As Exception
             'Gera log de erro
-            LibraryError.CreateErrorGalravan(Err(), "Erro ao setar as informações do Cfg !", False, mVar_NameApplication, "Empresa Exemplo Ltda", mVar_NameClass, mVar_NameOwner, "LIBAPP002", "", "suporte@empresa.example")
+            LibraryError.CreateErrorGalravan(Err(), "Erro ao setar as informações do Cfg !", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LIBAPP002", False, "", "suporte@empresa.example")
         End Try
     End Function
 
