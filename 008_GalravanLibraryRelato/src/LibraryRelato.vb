@@ -255,7 +255,7 @@ Public Class LibraryRelato
                 .Columns.Add("LS_PLI")
 
                 .Columns.Add("Z_RT")
-                .Columns.Add("Z_PTA ")
+                .Columns.Add("Z_PTA")
                 .Columns.Add("Z_PTU")
                 .Columns.Add("Z_RF")
                 .Columns.Add("Z_RP")
@@ -320,6 +320,7 @@ Public Class LibraryRelato
     ''' title. Returns True once the dialog closes, or False after a message if any step throws.
     ''' </summary>
     Public Function FillReport_DataSource_DtRelato(ByVal ReportName As String)
+        Dim myDataset As New DataSet
         Try
 
             ' VB treats Nothing as equal to "", so an unset name also takes this default. Because
@@ -336,7 +337,6 @@ Public Class LibraryRelato
             ' or dot must already be part of those values.
             Dim strPath As String = GetAppInstall() & Settings.FolderReport & ReportName & mVar_TypeReport
 
-            Dim myDataset As New DataSet
             Dim ReportDataSource1 As New ReportDataSource
             Dim myRptParameters As New ReportParameter
 
@@ -379,12 +379,16 @@ Public Class LibraryRelato
             ' ShowDialog blocks until the user closes the form, so True is returned only after the
             ' report window is closed.
             frm_Relato.ShowDialog()
+            frm_Relato.Dispose()
 
             frm_Relato = Nothing
+
+            myDataset.Tables.Remove(Dt_Source)
 
             FillReport_DataSource_DtRelato = True
         Catch ex As Exception
             MsgBox("Restrição ao carregar as informações do relatório padrão - " & ex.Message, MsgBoxStyle.Information, "Restrição de relatório")
+            myDataset.Tables.Clear()
             FillReport_DataSource_DtRelato = False
         End Try
     End Function
@@ -395,6 +399,7 @@ Public Class LibraryRelato
     ''' txtReportTitle is set only for a non-empty TitleReport, and txtDataTitle is never set.
     ''' </summary>
     Public Function FillReport_DataSource(ByVal ReportName As String)
+        Dim myDataset As New DataSet
         Try
 
             If mVar_Table_Report = "" Then mVar_Table_Report = "DtApwrLumens"
@@ -403,7 +408,6 @@ Public Class LibraryRelato
 
             Dim strPath As String = GetAppInstall() & Settings.FolderReport & ReportName & mVar_TypeReport
 
-            Dim myDataset As New DataSet
             Dim ReportDataSource1 As New ReportDataSource
             Dim myRptParameters As New ReportParameter
 
@@ -429,12 +433,16 @@ Public Class LibraryRelato
             End With
 
             frm_Relato.ShowDialog()
+            frm_Relato.Dispose()
 
             frm_Relato = Nothing
+
+            myDataset.Tables.Remove(Dt_Source)
 
             FillReport_DataSource = True
         Catch ex As Exception
             MsgBox("Erro ao carregar as informações de relatório - " & ex.Message, MsgBoxStyle.Information, "Erro relatório")
+            myDataset.Tables.Clear()
             FillReport_DataSource = False
         End Try
     End Function
@@ -444,6 +452,7 @@ Public Class LibraryRelato
     ''' table from the local DataSet.
     ''' </summary>
     Public Function FillReport_DataSource_SubReport(ByVal ReportName As String, ByVal SubReportName As String, ByVal QtdSubReport As Integer)
+        Dim myDataset As New DataSet
         Try
             If mVar_Table_Report = "" Then mVar_Table_Report = "DtDefault"
 
@@ -451,7 +460,6 @@ Public Class LibraryRelato
 
             Dim strPath As String = GetAppInstall() & Settings.FolderReport & ReportName & mVar_TypeReport
 
-            Dim myDataset As New DataSet
             Dim ReportDataSource1 As New ReportDataSource, ReportDataSource2 As New ReportDataSource
             Dim ReportDataSource3 As New ReportDataSource, ReportDataSource4 As New ReportDataSource
             Dim ReportDataSource5 As New ReportDataSource, myRptParameters, myRptParameters2 As New ReportParameter
@@ -534,6 +542,7 @@ Public Class LibraryRelato
             End With
 
             frm_Relato.ShowDialog()
+            frm_Relato.Dispose()
 
             ' The dialog has closed by this point, so the tables below can be detached. Removing
             ' them frees the same DataTable objects to be added to a new DataSet on the next call.
@@ -552,6 +561,7 @@ Public Class LibraryRelato
             FillReport_DataSource_SubReport = True
         Catch ex As Exception
             MsgBox("Erro ao carregar as informações de relatório - " & ex.Message, MsgBoxStyle.Information, "Erro relatório")
+            myDataset.Tables.Clear()
             FillReport_DataSource_SubReport = False
         End Try
     End Function
@@ -562,6 +572,7 @@ Public Class LibraryRelato
     ''' be set, distinct and outside any other DataSet, or Add throws and False is returned.
     ''' </summary>
     Public Function FillReport_DataSource_WithSubReport(ByVal ReportName As String, ByVal SubReportName As String)
+        Dim myDataset As New DataSet
         Try
 
             If mVar_Table_Report = "" Then mVar_Table_Report = "DtApwrEstrut"
@@ -570,7 +581,6 @@ Public Class LibraryRelato
 
             Dim strPath As String = GetAppInstall() & Settings.FolderReport & ReportName & mVar_TypeReport
 
-            Dim myDataset As New DataSet
             Dim ReportDataSource1 As New ReportDataSource
             Dim myRptParameters As New ReportParameter
 
@@ -608,6 +618,7 @@ Public Class LibraryRelato
             End With
 
             frm_Relato.ShowDialog()
+            frm_Relato.Dispose()
 
             ' The dialog has closed by this point, so the five tables can be detached and added to
             ' another DataSet on a later call.
@@ -627,6 +638,7 @@ Public Class LibraryRelato
             FillReport_DataSource_WithSubReport = True
         Catch ex As Exception
             MsgBox("Erro ao carregar as informações de relatório - " & ex.Message, MsgBoxStyle.Information, "Erro relatório")
+            myDataset.Tables.Clear()
             FillReport_DataSource_WithSubReport = False
         End Try
     End Function
@@ -851,7 +863,7 @@ Public Class LibraryRelato
                         .Columns.Add("CR_ADJP_T")
 
                         .Columns.Add("Z_DES_KS3_T")
-                        .Columns.Add("Z_DES_PSPD_T'")
+                        .Columns.Add("Z_DES_PSPD_T")
                         .Columns.Add("EP_NLP_E")
                         .Columns.Add("EP_NIP_E")
                         .Columns.Add("EP_NDJP_E")
