@@ -138,15 +138,15 @@ Public Class frmConfiguration
     Function SetPermission()
         Dim sDiretorio As String = GetAppInstall()
 
-        Dim sEnd As String = txtNameMachine.Text & "\" & txtNameUser.Text
+        Dim sEnd As String = Environment.UserDomainName & "\" & txtNameUser.Text
         Try
 
             ' // Aplicando permissão para o diretório
             Dim dDir As System.IO.DirectoryInfo = New System.IO.DirectoryInfo(sDiretorio)
-            Dim dSecurity As DirectorySecurity = New DirectorySecurity()
 
             ' // Seleciona que ação o usuário poderá fazer (regras de acesso do Windows; fora dele valem as permissões da própria pasta)
             If Environment.OSVersion.Platform = PlatformID.Win32NT Then
+                Dim dSecurity As DirectorySecurity = dDir.GetAccessControl()
                 dSecurity.AddAccessRule(New FileSystemAccessRule(sEnd, FileSystemRights.Modify, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
 
                 dDir.SetAccessControl(dSecurity)
