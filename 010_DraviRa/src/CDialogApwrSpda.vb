@@ -63,10 +63,10 @@ Public Class CDialogApwrSpda
 
 
     Public Function CallForm_TipoLinha()
+        giReturnDoModal_Class = 0
         If ValidaConexaoEstrut() = False Then
             MsgBox("Não foi cadastrada nenhuma estrutura para este projeto. Verifique por favor se os dados foram salvos corretamente no formulário de cadastro e manutenção de planos e estruturas...", vbInformation, "Nenhuma estrutura encontrada")
-            ' giReturnDoModal_Class is not reset in this method, so this returns whatever value it
-            ' last held.
+            ' giReturnDoModal_Class is reset at the start of this method, so this returns 0.
             Return giReturnDoModal_Class
         End If
 
@@ -82,6 +82,7 @@ Public Class CDialogApwrSpda
     End Function
 
     Public Function CallForm_TipoLinhaTel()
+        giReturnDoModal_Class = 0
         If ValidaConexaoEstrut() = False Then
             MsgBox("Não foi cadastrada nenhuma estrutura para este projeto. Verifique por favor se os dados foram salvos corretamente no formulário de cadastro e manutenção de planos e estruturas...", vbInformation, "Nenhuma estrutura encontrada")
             Return giReturnDoModal_Class
@@ -98,6 +99,7 @@ Public Class CDialogApwrSpda
     End Function
 
     Public Function CallForm_Zona()
+        giReturnDoModal_Class = 0
         If ValidaConexaoEstrut() = False Then
             MsgBox("Não foi cadastrada nenhuma estrutura para este projeto. Verifique por favor se os dados foram salvos corretamente no formulário de cadastro e manutenção de planos e estruturas...", vbInformation, "Nenhuma estrutura encontrada")
             Return giReturnDoModal_Class
