@@ -183,11 +183,11 @@ Public Class LibraryFComponent
                 If TypeC = "textbox".ToLower Then
                     If OnlyComp = ct.GetType.Name.ToLower Or OnlyComp = "" Then CType(ct, TextBox).Text = ""
                 ElseIf TypeC = "checkbox".ToLower Then
-                    ' Clearing leaves every checkbox checked, not unchecked.
-                    If OnlyComp = ct.GetType.Name.ToLower Or OnlyComp = "" Then CType(ct, CheckBox).Checked = True
+                    ' Clearing leaves every checkbox unchecked.
+                    If OnlyComp = ct.GetType.Name.ToLower Or OnlyComp = "" Then CType(ct, CheckBox).Checked = False
                 ElseIf TypeC = "combobox".ToLower Then
                     If OnlyComp = ct.GetType.Name.ToLower Or OnlyComp = "" Then
-                        If CType(ct, ComboBox).Items.Count > 0 Then CType(ct, ComboBox).SelectedValue = -1
+                        If CType(ct, ComboBox).Items.Count > 0 Then CType(ct, ComboBox).SelectedIndex = -1
                     End If
                 End If
             End If
@@ -213,7 +213,7 @@ Public Class LibraryFComponent
                 Dim ps As New ProcessStartInfo()
                 ps.FileName = "runas"
                 ps.Arguments = "/env /user:Administrador " & _
-                    My.Computer.FileSystem.GetFileInfo(FileNameBat).Name
+                    Chr(34) & My.Computer.FileSystem.GetFileInfo(FileNameBat).FullName & Chr(34)
                 Process.Start(ps)
             Else
                 Dim proc As New Process
