@@ -30,9 +30,9 @@ Public Class FrmInfo
         ' Only "ambiente" and "tsaida" apply the choice; any other FormId just closes the form.
         Select Case FormId
             Case "ambiente"
-                ' FindString matches a prefix, ignoring case, so the name is saved only when no
-                ' listed entry starts with it.
-                If frm_Ambiente.lstAmbiente.FindString(Me.lstReg.Text) = -1 Then
+                ' FindStringExact ignores case, as the database compares names, so the name is
+                ' saved only when no listed entry has the same whole text.
+                If frm_Ambiente.lstAmbiente.FindStringExact(Me.lstReg.Text) = -1 Then
                     frm_Ambiente.Text = Me.lstReg.Text
                     frm_Ambiente.Save_Ambiente(Me.lstReg.Text)
                     Application.DoEvents()
@@ -110,7 +110,7 @@ Public Class FrmInfo
                             ''***********
                             'identifica se ManTxt já existe, com o mesmo conteudo ou seja o Mtext
                             'se não existir inclui um novo register
-                            If lstReg.FindString(acEnt.TextString) = -1 Then
+                            If Not lstReg.Items.Contains(acEnt.TextString) Then
                                 lstReg.Items.Add(acEnt.TextString)
                             End If
                         End If

@@ -32,6 +32,39 @@ Public Class AutomacaoTests
         Assert.Equal("Sala automação", Rs.Select("Handle = '" & Handle & "'").Single()("Ambiente"))
     End Sub
 
+    ''' <summary>A text of the drawing picked as a room's name is saved, also where a listed room starts with it.</summary>
+    <Fact>
+    Public Sub Textos_SavesTheRoomNamedByTheTextPicked()
+        OpenProject(61, "P1", "D1")
+        Exec("APOWER", "Delete From AELEAMB Where ID = 61")
+        Exec("APOWER", "Insert Into AELEAMB (ID, DES_AMB) Values (61, ?)", "Sala automação")
+        Dim Handle As String
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Texto As New DBText With {.TextString = "Sala"}
+            Ms.AppendEntity(Texto)
+            Tr.AddNewlyCreatedDBObject(Texto, True)
+            Tr.Commit()
+            Handle = Texto.Handle.ToString()
+        End Using
+
+        Dim Dialog As New Driver
+        Dialog.On("frmAmbiente",
+                  Sub(f) Driver.Ctl(Of ToolStrip)(f, "ToolStrip1").Items("btnTextos1").PerformClick(),
+                  Sub(f) f.Close())
+        Dialog.On("FrmInfo",
+                  Sub(f)
+                      Driver.Ctl(Of ListBox)(f, "lstReg").Text = "Sala"
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        Dim Selection = GetType(DraviRa.frmSetAmbiente).Assembly.GetType("DraviRa.ModFramework").GetMethod("SelectionSetInfo")
+        Dialog.Run(Sub() Host.Run(Sub() Selection.Invoke(Nothing, {""}), Handle))
+
+        Dim Salas As DataTable = Query("APOWER", "Select DES_AMB From AELEAMB Where ID = 61")
+        Exec("APOWER", "Delete From AELEAMB Where ID = 61")
+        Assert.Contains("Sala", Salas.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))))
+    End Sub
+
     ''' <summary>
     ''' The report by room as Apwr_AuRel opens it exports the outputs, then the inputs, into copies of
     ''' the shipped models: each export closes the dialog and the CAD takes the next command.
