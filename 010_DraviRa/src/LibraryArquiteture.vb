@@ -107,6 +107,7 @@ Public Class LibraryArquiteture
                             Case 50
                                 'Aplicando a substring para TAMANHO DE GRANULAÇÃO PARCIAL
                                 Dim lg As Integer = busca.Length / 2
+                                If lg = 0 Then lg = busca.Length
                                 busca = busca.Substring(0, lg)
                         End Select
 
@@ -119,22 +120,22 @@ Public Class LibraryArquiteture
                                 'Neste caso, será executado a checagem de qual ambientação possui área total superior a apresentada para a forma selecionada
                                 Dim dataview As New DataView(dt)
                                 ' Rows with zero area take no part in the area comparison below.
-                                dataview.RowFilter = "Num_AreaTotal > 0"
+                                dataview.RowFilter = "Num_AreaTotal > 0 AND Des_ChaveBusca Like '%" & busca.Replace("'", "''") & "%'"
 
                                 'Para corrigir algumas distorções de cálculos e de percentuais de piso, a correção de ambientação nessa etapa será menos restritiva
                                 If dataview.ToTable.Rows.Count > 0 Then
 
                                     'Percorrendo o in
                                     For Each tmpRow As DataRow In dataview.ToTable.Rows
-                                        ' The view holds every catalog row with a positive area,
-                                        ' not only the rows matched by the key. The last such row
+                                        ' The view holds the rows matched by the key that have a
+                                        ' positive area. The last such row
                                         ' in table order whose area is below the measured area
                                         ' wins. If no row qualifies, the id stays 0.
                                         If tmpRow("Num_AreaTotal") < TotalAreaMQuad Then idambiente = CInt(tmpRow("Id_Ambiente"))
                                     Next
 
                                 Else
-                                    idambiente = dataview.ToTable.Rows(0)("Id_Ambiente")
+                                    idambiente = dt.Select("Des_ChaveBusca Like '%" & busca.Replace("'", "''") & "%'")(0)("Id_Ambiente")
                                 End If
                             Else
                                 'Neste caso, pegamos o código do ambiente relacionado a string de descrição
@@ -326,7 +327,7 @@ Public Class LibraryArquiteture
         Dim tmpListLayer As New List(Of String)
 
         Dim LayerAtivo As Object = ""
-        ' Each layer adds "name\IsFrozen|", for example "Walls\False|". AutoCAD layer names cannot
+        ' Each layer adds "name\IsOff|", for example "Walls\False|". AutoCAD layer names cannot
         ' contain '\' or '|', so both separators are unambiguous. The list is saved in Finally, so
         ' an error during the loop stores a partial list.
         Dim lstLayerOff As String = ""
@@ -364,16 +365,20 @@ Public Class LibraryArquiteture
                 'Consulta no arquivo de configuração do AutoCAD se os layers de consulta, caso for encontrado, será atribuído o layer corrente de acordo com o primeiro layer encontrado
                 Try
                     For Each LayerOpt As String In OpcoesLayer
-                        If LayerOpt.ToString.Trim <> "" Then
-                            If LayerTbl.Has(LayerOpt.ToString.Trim) = True Then
-                                'Setando o layer corrente
-                                db.Clayer = LayerTbl.Item(LayerOpt.ToString)
-                                hasLayerParede = LayerOpt.ToString
-                                opFinal = True
-                                Exit For
+                        ' A layer that cannot be made current (a frozen one, say) is skipped
+                        ' and the next listed layer is tried.
+                        Try
+                            If LayerOpt.ToString.Trim <> "" Then
+                                If LayerTbl.Has(LayerOpt.ToString.Trim) = True Then
+                                    'Setando o layer corrente
+                                    db.Clayer = LayerTbl.Item(LayerOpt.ToString)
+                                    hasLayerParede = LayerOpt.ToString
+                                    opFinal = True
+                                    Exit For
+                                End If
                             End If
-                        End If
-
+                        Catch exOpt As Exception
+                        End Try
                     Next
                 Catch ex As Exception
                 End Try
@@ -393,17 +398,17 @@ Public Class LibraryArquiteture
                     Dim layer_Id As LayerTableRecord = TryCast(tr.GetObject(layerId, OpenMode.ForWrite), LayerTableRecord)
 
                     'Armazenando a lista de layers off
-                    lstLayerOff &= layer_Id.Name & "\" & layer_Id.IsFrozen.ToString & "|"
+                    lstLayerOff &= layer_Id.Name & "\" & layer_Id.IsOff.ToString & "|"
 
                     'Testando para desbloquear os layers necessários
-                    If ListLayerActivated.ToLower.Contains(layer_Id.Name.ToLower & ";") = True Then
+                    If (";" & ListLayerActivated.ToLower).Contains(";" & layer_Id.Name.ToLower & ";") = True Then
                         'Retirando o layer do estado de bloqueio
                         layer_Id.IsLocked = False
 
                         'Resolvendo o conflito do layer de parede corrente na habilitação dos layers
                         If hasLayerParede.ToLower <> layer_Id.Name.ToLower Then layer_Id.IsOff = False
                     Else
-                        ' Membership is a case-insensitive substring test for the name plus ';'.
+                        ' Membership is a case-insensitive substring test for ';' plus the name plus ';'.
                         ' Listed layers are unlocked and turned on, except the new current layer,
                         ' whose on/off state is left as it was. Unlisted layers are turned off and
                         ' keep their lock state.
@@ -501,6 +506,9 @@ Public Class LibraryArquiteture
                     Next
 
                 Next
+
+                'Restaurando o layer corrente
+                If layerCurrente <> "" AndAlso LayerTbl.Has(layerCurrente) Then db.Clayer = LayerTbl.Item(layerCurrente)
 
                 'Salvando as operações
                 tr.Commit()
@@ -789,6 +797,10 @@ Public Class LibraryArquiteture
                 'Commitar as modificações feitas na transação
                 tr.Commit()
             End Using
+            For Each tmpDbo As DBObject In DB_Objects
+                If tmpDbo.ObjectId.IsNull Then tmpDbo.Dispose()
+            Next
+            Return DB_Objects.Count > 0
         Catch ex As Exception
             MsgBox("Restrição de seleção automática de áreas - " & ex.Message, MsgBoxStyle.Information, "Restrição de seleção")
         End Try

@@ -51,6 +51,40 @@ Public Class ConfigDesenhoTests
         Assert.Equal("T", Def.Rows(0)("IDT_DECTAMB"))
     End Sub
 
+    ''' <summary>
+    ''' Room recognition (ReconhecerAmbiente) shows only the wall layers while the room is picked, then
+    ''' puts the layers back: a layer that was off stays off and the layer current before is current again.
+    ''' </summary>
+    <Fact>
+    Public Sub ReconhecerAmbiente_PutsTheLayersBackAsTheyWere_AfterShowingTheWallsOnly()
+        Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
+        Dim IniBefore As String = File.ReadAllText(IniFile)
+        Using New OwnDrawing()
+            AddLayer("ARQ-PAREDE", "ARQ-COTA")
+            Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+                Dim Lt As LayerTable = Tr.GetObject(Drawing().LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+                CType(Tr.GetObject(Lt("ARQ-COTA"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), LayerTableRecord).IsOff = True
+                Tr.Commit()
+            End Using
+            Try
+                Host.Run(Sub()
+                             Dim Arquitetura As New DraviRa.LibraryArquiteture
+                             Arquitetura.IsolateLayers("ARQ-PAREDE;")
+                             Arquitetura.ReturnLayers()
+                         End Sub)
+            Finally
+                File.WriteAllText(IniFile, IniBefore)
+            End Try
+
+            Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+                Dim Lt As LayerTable = Tr.GetObject(Drawing().LayerTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
+                Assert.True(CType(Tr.GetObject(Lt("ARQ-COTA"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), LayerTableRecord).IsOff)
+                Assert.False(CType(Tr.GetObject(Lt("0"), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), LayerTableRecord).IsOff)
+            End Using
+            Assert.Equal("0", Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("CLAYER"))
+        End Using
+    End Sub
+
     Private Shared Function StyleFile() As String
         Return Path.Combine(AppFolder(), "Estilos", "Estilos.txt")
     End Function
