@@ -29,7 +29,7 @@ Partial Public Class LibraryCad
         Dim listOfIds_ As Object = Nothing
         ' A single argument replaces the default type "camera". With more than one argument the
         ' default stays.
-        If Rbf.AsArray.Count <= 1 Then
+        If Rbf IsNot Nothing AndAlso Rbf.AsArray.Count = 1 Then
             TypeSel = Rbf.AsArray(0).Value.ToString
         End If
 
@@ -80,7 +80,7 @@ Partial Public Class LibraryCad
                     Using acTrans
                         listOfIds_ = New ArrayList()
                         For Each objCamId As ObjectId In selCams.GetObjectIds
-                            objCamRegId = CType(acTrans.GetObject(objCamId, OpenMode.ForWrite), BlockReference)
+                            objCamRegId = CType(acTrans.GetObject(objCamId, OpenMode.ForRead), BlockReference)
                             blkName = objCamRegId.Name.ToString
                             blkHandle = objCamRegId.Handle.ToString
 
@@ -161,10 +161,12 @@ Partial Public Class LibraryCad
 
         Try
 
-            With ConnApwr
-                .PathDb = "APOWER_"
-                ConnApwr_ = .ReturnConn_DB_New()
-            End With
+            If Not TypeOf (ConnApwr_) Is OleDbConnection Then
+                With ConnApwr
+                    .PathDb = "APOWER_"
+                    ConnApwr_ = .ReturnConn_DB_New()
+                End With
+            End If
             ' Returns Nothing when no OleDbConnection was obtained, so callers must handle a
             ' Nothing result.
             If Not TypeOf (ConnApwr_) Is OleDbConnection Then
@@ -219,29 +221,37 @@ Partial Public Class LibraryCad
 
             If Not ListObjDefault Is Nothing Then
                 UpperLimit = UpperLimit + ListObjDefault.Count
+                If ListObjDefault.Count > 1 Then UpperLimit = UpperLimit + 2
             End If
             If Not ListLayerArea Is Nothing Then
                 UpperLimit = UpperLimit + ListLayerArea.Count
+                If ListLayerArea.Count > 1 Then UpperLimit = UpperLimit + 2
             End If
             If Not LityBlk Is Nothing Then
                 UpperLimit = UpperLimit + LityBlk.Count
+                If LityBlk.Count > 1 Then UpperLimit = UpperLimit + 2
             End If
             If XDataApwr <> "" Then
                 UpperLimit = UpperLimit + 1
             End If
 
 
-            ' The array is sized to exactly the entries written below. Example: 2 object names, 1
-            ' layer, 3 block names and an XData app give 7 entries.
+            ' The array is sized to exactly the entries written below. Each list of two or more
+            ' items is wrapped in an OR group. Example: 2 object names, 1 layer, 3 block names and
+            ' an XData app give 11 entries.
             Dim FilterList1(0) As TypedValue
             Select Case TypeFilter
                 Case "areacaptor"
-                    ReDim FilterList1(1)
+                    ReDim FilterList1(If(XDataApwr <> "", 1, 0))
                 Case Else
                     ReDim FilterList1(UpperLimit - 1)
             End Select
 
 
+            If ListObjDefault.Count > 1 AndAlso TypeFilter <> "areacaptor" Then
+                FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.Operator), "<OR")
+                FilterPosition = FilterPosition + 1
+            End If
             For Each item As String In ListObjDefault
                 ' DXF code 0 matches the entity type name.
                 FilterList1(FilterPosition) = New TypedValue(CInt(0), item.ToString())
@@ -252,15 +262,35 @@ Partial Public Class LibraryCad
                     GoTo SelectionObjects
                 End If
             Next
+            If ListObjDefault.Count > 1 Then
+                FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.Operator), "OR>")
+                FilterPosition = FilterPosition + 1
+            End If
 
+            If ListLayerArea.Count > 1 Then
+                FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.Operator), "<OR")
+                FilterPosition = FilterPosition + 1
+            End If
             For Each item2 As String In ListLayerArea
                 FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.LayerName), item2.ToString())
                 FilterPosition = FilterPosition + 1
             Next
+            If ListLayerArea.Count > 1 Then
+                FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.Operator), "OR>")
+                FilterPosition = FilterPosition + 1
+            End If
+            If LityBlk.Count > 1 Then
+                FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.Operator), "<OR")
+                FilterPosition = FilterPosition + 1
+            End If
             For Each item1 As String In LityBlk
                 FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.BlockName), item1.ToString())
                 FilterPosition = FilterPosition + 1
             Next
+            If LityBlk.Count > 1 Then
+                FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.Operator), "OR>")
+                FilterPosition = FilterPosition + 1
+            End If
 SelectionObjects:
             If XDataApwr <> "" Then
                 FilterList1(FilterPosition) = New TypedValue(CInt(DxfCode.ExtendedDataRegAppName), XDataApwr)
@@ -359,7 +389,7 @@ Skip:
             trans.Commit()
         End Using
 
-        MsgBox(vbLf + "{0} block icons saved to ""{1}"". - NumIcons : " & iconCount & "    IconPath : " & Path, MsgBoxStyle.Information, "Informação")
+        MsgBox(String.Format(vbLf + "{0} block icons saved to ""{1}"".", iconCount, Path), MsgBoxStyle.Information, "Informação")
         Return Nothing
 
     End Function
@@ -426,7 +456,7 @@ Skip:
         If ScaleE = 0 Then
             ScaleE = 0.05
         End If
-        strAllLine = "(InsertBlockEdit " & Chr(34) & PathDwg & Chr(34) & " " & X & " " & Y & " " & Z & " " & Chr(34) & BlkName & Chr(34) & " " & Chr(34) & TagName & Chr(34) & " " & Chr(34) & TypeInsert & Chr(34) & " " & Chr(34) & HandleTub & Chr(34) & " " & ScaleE & ")"
+        strAllLine = "(InsertBlockEdit " & Chr(34) & PathDwg & Chr(34) & " " & X.ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & Y.ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & Z.ToString(System.Globalization.CultureInfo.InvariantCulture) & " " & Chr(34) & BlkName & Chr(34) & " " & Chr(34) & TagName & Chr(34) & " " & Chr(34) & TypeInsert & Chr(34) & " " & Chr(34) & HandleTub & Chr(34) & " " & ScaleE.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
         ' The trailing carriage return submits the queued Lisp expression as if Enter were
         ' pressed.
         strAllLine = strAllLine & vbCr

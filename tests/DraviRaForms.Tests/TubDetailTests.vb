@@ -166,6 +166,35 @@ Public Class TubDetailTests
         Assert.Equal(1.2, CDbl(Compl(7).Value))
     End Sub
 
+    ''' <summary>Under Brazilian settings (decimal comma) the insertion queued for the CAD gives its scale with a decimal point.</summary>
+    <Fact>
+    Public Sub Prop_QueuesTheIndicationsScaleWithADecimalPoint_UnderBrazilianSettings()
+        Catalogue()
+        Exec("APOWER", "Insert Into ApwrPropClas (CodClas, Des_Field, Des_XData) Values ('9307', 'I93', '1000')")
+        Exec("APOWER", "Insert Into ApwrProp (Des_Att, Des_Description) Values ('I93', 'Identificação')")
+        Dim Tub() As String = Conduit("")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmProp",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "Txt1").Text = "SW1-P02"
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        Dim Saida As String = ""
+        Dim Previous As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Dialog.Run(Sub() Saida = Host.Run("(Load_IndicacaoInsert ""930603|RJ45"")", Tub(0)))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Previous
+            DropCatalogue()
+        End Try
+
+        ' The conduit's handle, then the scale: here the fallback 0.05, as USERR2 times USERR3 gives 0.
+        Assert.Contains("(InsertBlockEdit ", Saida)
+        Assert.Contains("""" & Tub(0) & """ 0.05)", Saida)
+    End Sub
+
     ''' <summary>Each indication type queues the insertion of its outlet of the shipped catalogue (settings CodEle_C*), on its element's layer.</summary>
     <Fact>
     Public Sub Indicacao_QueuesTheOutletOfEachIndicationType()
