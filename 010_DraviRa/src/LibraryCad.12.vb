@@ -52,7 +52,18 @@ Partial Public Class LibraryCad
                 If tPosicao = 1040 Then
                     If ItemLisp = "" Then ItemLisp = "0"
                 End If
-                RbfXdata.Add(New TypedValue(tPosicao, ItemLisp))
+                ' Real and integer codes are stored as numbers, read in the user's number format as
+                ' the forms write them (for example "2,5" under Brazilian settings).
+                Select Case tPosicao
+                    Case 1040, 1041, 1042
+                        RbfXdata.Add(New TypedValue(tPosicao, CDbl(ItemLisp)))
+                    Case 1070
+                        RbfXdata.Add(New TypedValue(tPosicao, CShort(ItemLisp)))
+                    Case 1071
+                        RbfXdata.Add(New TypedValue(tPosicao, CInt(ItemLisp)))
+                    Case Else
+                        RbfXdata.Add(New TypedValue(tPosicao, ItemLisp))
+                End Select
             Next
             Return RbfXdata
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
@@ -113,8 +124,7 @@ Partial Public Class LibraryCad
         lckDoc = ed.Document.LockDocument()
         Try
             Using lckDoc
-                Using db
-                    Obj = TrTmp.GetObject(Id, OpenMode.ForWrite)
+                    Obj = TrTmp.GetObject(Id, OpenMode.ForRead)
                     Dim rbfEnt As New ResultBuffer
                     rbfEnt = Obj.GetXDataForApplication(adsAppName)
                     If rbfEnt IsNot Nothing Then
@@ -126,7 +136,6 @@ Partial Public Class LibraryCad
                         rbfEnt.Dispose()
                     End If
                     TrTmp.Commit()
-                End Using
             End Using
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             LibraryError.CreateErrorGalravan(ex, "Erro dLXDT - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryCad033", False, "", "suporte@empresa.example", Nothing)
@@ -154,7 +163,7 @@ Partial Public Class LibraryCad
                 tr = db.TransactionManager.StartTransaction()
                 Using tr
                     Obj = tr.GetObject(Id, OpenMode.ForWrite)
-                    TblApp = tr.GetObject(db.RegAppTableId, OpenMode.ForWrite)
+                    TblApp = tr.GetObject(db.RegAppTableId, OpenMode.ForRead)
                     TblRecApp = New RegAppTableRecord
                     TblRecApp.Name = adsAppName
                     ' The name must be in the RegAppTable before XData that starts with it can be
@@ -193,11 +202,15 @@ Partial Public Class LibraryCad
         Try
             Dim Handle As String = Rbf.AsArray(0).Value
 
-            Dim Ent = ObjectFromHandle(Handle, Nothing)
-            Dim ID = DirectCast(Ent, AttributeReference).ObjectId
             If Handle = "" Then
                 Return Nothing
             End If
+            Dim Ent = ObjectFromHandle(Handle, Nothing)
+            Dim AttEnt = TryCast(Ent, AttributeReference)
+            If AttEnt Is Nothing Then
+                Return Nothing
+            End If
+            Dim ID = AttEnt.ObjectId
             doc = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
 
             db = doc.Database
