@@ -57,7 +57,7 @@ Partial Public Class LibraryCad
 
             With _UsrC_General
                 .Id_Form = "apwrsch"
-                .FillTreeView_Agendamento(.trvInfo, "", True, DtAgendamento, "", Nothing, "dd/mm/yyyy", Nothing)
+                .FillTreeView_Agendamento(.trvInfo, "", True, DtAgendamento, "", Nothing, "dd/MM/yyyy", Nothing)
                 .Focus()
             End With
 
@@ -78,10 +78,17 @@ Partial Public Class LibraryCad
                 .KeepFocus = True
                 .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                ' Only the first two tabs are checked: the first is activated when its name
-                ' contains Text_PaletteAgenda, otherwise the second when there are at least two.
-                If ModFramework.MyPaletteObjectType(0).Name.Contains(My.Settings.Text_PaletteAgenda) Then
-                    .Activate(0)
+                ' The first tab whose name contains Text_PaletteAgenda is activated, otherwise
+                ' the second when there are at least two.
+                Dim TabIndex As Integer = -1
+                For i As Integer = 0 To .Count - 1
+                    If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteAgenda) Then
+                        TabIndex = i
+                        Exit For
+                    End If
+                Next
+                If TabIndex >= 0 Then
+                    .Activate(TabIndex)
                 Else
                     If .Count >= 2 Then .Activate(1)
                 End If
@@ -97,7 +104,7 @@ Partial Public Class LibraryCad
 
             With _UsrC_General
                 .Id_Form = "apwrsch"
-                .FillTreeView_Agendamento(.trvInfo, "", True, DtAgendamento, "", Nothing, "dd/mm/yyyy", Nothing)
+                .FillTreeView_Agendamento(.trvInfo, "", True, DtAgendamento, "", Nothing, "dd/MM/yyyy", Nothing)
                 .Focus()
             End With
 
@@ -116,8 +123,15 @@ Partial Public Class LibraryCad
                 .KeepFocus = True
                 .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                If ModFramework.MyPaletteObjectType(0).Name.Contains(My.Settings.Text_PaletteAgenda) Then
-                    .Activate(0)
+                Dim TabIndex As Integer = -1
+                For i As Integer = 0 To .Count - 1
+                    If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteAgenda) Then
+                        TabIndex = i
+                        Exit For
+                    End If
+                Next
+                If TabIndex >= 0 Then
+                    .Activate(TabIndex)
                 Else
                     If .Count >= 2 Then .Activate(1)
                 End If
@@ -186,10 +200,17 @@ Partial Public Class LibraryCad
                     .Visible = True
                     .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                    ' As with the task panel, a project tab at index two or later is never
-                    ' activated by name; the second tab is activated instead.
-                    If ModFramework.MyPaletteObjectType(0).Name.Contains(My.Settings.Text_PaletteProject) Then
-                        .Activate(0)
+                    ' The first tab whose name contains Text_PaletteProject is activated,
+                    ' otherwise the second when there are at least two.
+                    Dim TabIndex As Integer = -1
+                    For i As Integer = 0 To .Count - 1
+                        If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteProject) Then
+                            TabIndex = i
+                            Exit For
+                        End If
+                    Next
+                    If TabIndex >= 0 Then
+                        .Activate(TabIndex)
                     Else
                         If .Count >= 2 Then .Activate(1)
                     End If
@@ -227,8 +248,15 @@ Partial Public Class LibraryCad
                     .Visible = True
                     .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                    If ModFramework.MyPaletteObjectType(0).Name.Contains(My.Settings.Text_PaletteProject) Then
-                        .Activate(0)
+                    Dim TabIndex As Integer = -1
+                    For i As Integer = 0 To .Count - 1
+                        If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteProject) Then
+                            TabIndex = i
+                            Exit For
+                        End If
+                    Next
+                    If TabIndex >= 0 Then
+                        .Activate(TabIndex)
                     Else
                         If .Count >= 2 Then .Activate(1)
                     End If

@@ -358,4 +358,19 @@ Public Class HostTests
         Assert.Equal({"""T""", """F"""}, Respostas)
     End Sub
 
+    ''' <summary>The pending tasks of the project (Agenda) are shown in the task palette with their dates as day/month/year.</summary>
+    <Fact>
+    Public Sub Agenda_ShowsTheTasksOfTheProjectWithTheirDates()
+        Banco("DELETE FROM TTarefas WHERE Id = 9", "INSERT INTO TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) VALUES (9, 1, '2026-03-05 00:00:00', '10:30:00', 'Rever', 'Rever quadros', False)")
+        Try
+            EmProjeto(Sub() Host.Run("(Agenda)"))
+        Finally
+            Banco("DELETE FROM TTarefas WHERE Id = 9")
+        End Try
+
+        Dim Painel As Object = GetType(DraviRa.LibraryCad).Assembly.GetType("DraviRa.ModFramework").GetField("_UsrC_General").GetValue(Nothing)
+        Dim Arvore As TreeView = Painel.GetType().GetField("_trvInfo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Painel)
+        Assert.Contains("05/03/2026", Arvore.Nodes(0).Text)
+    End Sub
+
 End Class
