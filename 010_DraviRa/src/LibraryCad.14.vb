@@ -87,7 +87,7 @@ Partial Public Class LibraryCad
 				End Select
 
 			End If
-			Return True
+			Return False
 		Catch ex As Autodesk.AutoCAD.Runtime.Exception
 			Return Nothing
 		End Try
@@ -99,7 +99,7 @@ Partial Public Class LibraryCad
 		Dim i As Int16 = 0
 		Try
 			' An empty argument list returns nil to LISP.
-			If rbf.AsArray.Count <= 0 Then
+			If rbf Is Nothing OrElse rbf.AsArray.Count <= 0 Then
 				Return Nothing
 			Else
 
