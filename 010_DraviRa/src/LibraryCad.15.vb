@@ -43,7 +43,7 @@ Partial Public Class LibraryCad
                 For Each item As String In listClass
                     Dim a_Object As Object = ObjectFromHandle(item, Nothing)
                     Dim valuesAPWR As Object = Nothing
-                    If TypeOf (a_Object) Is BlockReference Then
+                    If TypeOf (a_Object) Is BlockReference AndAlso CType(a_Object, BlockReference).GetXDataForApplication("APWR") IsNot Nothing Then
                         If CType(a_Object, BlockReference).GetXDataForApplication("APWR").AsArray.Count > 0 Then
                             valuesAPWR = CType(a_Object, BlockReference).GetXDataForApplication("APWR").AsArray
                             Dim v_count_App = CType(a_Object, BlockReference).GetXDataForApplication("APWR").AsArray.Count
@@ -68,7 +68,7 @@ Partial Public Class LibraryCad
 
                         v_index = 3
                         ' The panel value is taken from index 3 before the subclass check, so
-                        ' every block reference needs at least four xdata items.
+                        ' every block reference with APWR xdata needs at least four xdata items.
                         Dim v_qdc As String = valuesAPWR(v_index).Value
                         Dim v_subClass As String = valuesAPWR(1).Value.ToString
 
@@ -209,9 +209,9 @@ Partial Public Class LibraryCad
                     End If
                     .Add(New TypedValue(LispDataType.Text, rowView.Item("Retorno").ToString))
                 Next
-                ' Closes the last group; with no rows at all, this end marker is the only item in
-                ' the buffer.
-                .Add(New TypedValue(5017))
+                ' Closes the last group; with no rows at all, nothing is added and the buffer
+                ' stays empty.
+                If Not qdc = "" Then .Add(New TypedValue(5017))
             End With
             Return listaFilter
 
@@ -235,12 +235,13 @@ Partial Public Class LibraryCad
             With listaFilter
                 .Add(New TypedValue(5016))
                 For Each str As String In My.Settings.Auto_ListClass_LocRetorno.Split(";")
-                    ' Entries longer than two characters are tagged as text (5005); shorter ones
-                    ' are tagged as short integers (5003).
-                    If str.ToString.Length > 2 Then
+                    ' Entries longer than two characters, or that are not whole numbers, are tagged
+                    ' as text (5005); the others are tagged as short integers (5003).
+                    Dim v_short As Short
+                    If str.ToString.Length > 2 OrElse Not Short.TryParse(str, v_short) Then
                         .Add(New TypedValue(5005, str.ToString))
                     Else
-                        .Add(New TypedValue(5003, str))
+                        .Add(New TypedValue(5003, v_short))
                     End If
                 Next
                 .Add(New TypedValue(5017))
