@@ -71,7 +71,7 @@ Partial Public Class LibraryCad
                     Blks.Add(VarDps & itens & ".dwg")
                     BlksDps = BlksDps & VarDps & itens & "|"
                     Blks.Add(VarDr & itens & ".dwg")
-                    BlksDr = BlksDr & VarDps & itens & "|"
+                    BlksDr = BlksDr & VarDr & itens & "|"
                     Blks.Add(VarFase & itens & ".dwg")
                 End If
             Next
@@ -147,6 +147,7 @@ Partial Public Class LibraryCad
                             If TypeOf (ent) Is BlockReference Then
                                 If CType(ent, BlockReference).Name.ToString.ToLower.Replace(".dwg".ToLower, "").Contains(lInst.ToString.ToLower.Replace(".dwg".ToLower, "")) Then
                                     blkPnl = ent
+                                    ent.Dispose()
                                     GoTo NextEnt
                                 End If
                             End If
@@ -161,7 +162,7 @@ NextEnt:
                 Dim lFasesE As String = ""
                 If dr("fases").ToString.Trim <> "" Then
                     For Each itemFase As Char In dr("fases").ToString
-                        If itemFase.ToString.ToLower <> "N" And itemFase.ToString.ToLower <> "T" Then lFasesE &= itemFase.ToString
+                        If itemFase.ToString.ToUpper <> "N" And itemFase.ToString.ToUpper <> "T" Then lFasesE &= itemFase.ToString
                     Next
                 End If
 
