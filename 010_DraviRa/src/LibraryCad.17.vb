@@ -83,7 +83,7 @@ Partial Public Class LibraryCad
                     arrNameBlock_Complement_.Add(Pasta_Dps & c & ".dwg")
                     FasesValidated_ = FasesValidated_ & (Pasta_Dps & c) & "|"
                     arrNameBlock_Complement_.Add(Pasta_Dr & c & ".dwg")
-                    FasesValidated_DR = FasesValidated_DR & (Pasta_Dps & c) & "|"
+                    FasesValidated_DR = FasesValidated_DR & (Pasta_Dr & c) & "|"
                     arrNameBlock_Complement_.Add(Pasta_Dps_Drs & c & ".dwg")
 
                 End If
@@ -149,6 +149,7 @@ Partial Public Class LibraryCad
                             ' is kept.
                             If CType(objnew_, BlockReference).Name.ToString.ToLower.Replace(".dwg".ToLower, "").Contains(NameBlock.ToString.ToLower.Replace(".dwg".ToLower, "")) Then
                                 Trifilar_ = objnew_
+                                objnew_.Dispose()
                                 GoTo NextObject
                             End If
                         End If
@@ -278,6 +279,8 @@ NextObject:
             ' The dialog is modal. The empty buffer below is returned whatever the user does, and
             ' nil only when the reserve file does not exist.
             Homolog.ShowDialog()
+            Homolog.Dispose()
+            rChkBoxSel.Dispose()
 
             Return strArr_teste
 
