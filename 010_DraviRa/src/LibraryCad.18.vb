@@ -24,6 +24,7 @@ Partial Public Class LibraryCad : Implements IExtensionApplication
 
         Dim p1Res As PromptEntityResult
         p1Res = ed.GetEntity("Selecione o quadro principal : ")
+        If p1Res.Status <> PromptStatus.OK Then Exit Sub
 
         ' This rebuilds DtTub from the drawing's current groups before the panel is looked up.
         getGroupIds()
@@ -76,7 +77,7 @@ Partial Public Class LibraryCad : Implements IExtensionApplication
                     MsgBox("Não achou")
                 End If
             Catch ex As Exception
-
+                ed.WriteMessage(vbLf & ex.Message)
             End Try
             trans.Commit()
         End Using
@@ -139,8 +140,8 @@ Partial Public Class LibraryCad : Implements IExtensionApplication
 
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MsgBox(ex.Message)
-            tx.Dispose()
         Finally
+            tx.Dispose()
         End Try
     End Sub
 
@@ -364,9 +365,9 @@ Partial Public Class LibraryCad : Implements IExtensionApplication
                     End If
                     .Add(New TypedValue(5005, row("Handle").ToString))
                 Next
-                ' The first marker closes the last circuit's sublist, and the second closes the
+                ' When a sublist is open, the first marker closes it, and the second closes the
                 ' outer list.
-                .Add(New TypedValue(5017))
+                If strCirc <> "" Then .Add(New TypedValue(5017))
                 .Add(New TypedValue(5017))
             End With
             Return rb
