@@ -51,9 +51,9 @@ Partial Public Class LibraryCad
                 _chaveOriginal = linha("Luminaria").ToString.Replace("L|", "").Trim
                 Dim _arrayOj As Object
                 _arrayOj = linha("Chave").ToString.Split(".")
-                ' This drops (digits of the last index + 1) trailing characters. "1.2.3" splits
-                ' into 3 parts with UBound 2, so 2 characters go and the parent key is "1.2".
-                _chave = linha("Chave").ToString.Substring(0, linha("Chave").ToString.Length - (UBound(_arrayOj).ToString.Length + 1))
+                ' This drops the last dot and the segment after it, so "1.2.3" gives the parent
+                ' key "1.2". A key with no dot gives an empty parent key.
+                _chave = linha("Chave").ToString.Substring(0, Math.Max(linha("Chave").ToString.LastIndexOf("."), 0))
                 If DtMapeamento.Select("Chave = '" & _chave & "'").Length > 0 Then
                     Dim _linhaAlterar As DataRow = DtMapeamento.Select("Chave = '" & _chave & "'")(0)
 
@@ -247,7 +247,7 @@ Partial Public Class LibraryCad
                     End If
                 Next
 
-                .Add(New TypedValue(5017))
+                If Not _CircObj = "" Then .Add(New TypedValue(5017))
                 .Add(New TypedValue(5017))
             End With
 
