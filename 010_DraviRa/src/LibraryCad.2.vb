@@ -72,7 +72,7 @@ Partial Public Class LibraryCad
         vlFileNameCfgDwg = Component_Library.GetAppInstall & xDataObj.Return_TactualProject & "\" & xDataObj.Return_TactualDrawing & ".cfg"
         'mudança para mm
         Dim vlMeasure As String
-        Dim vlFactor As String = ""
+        Dim vlFactor As String = "0"
         If My.Computer.FileSystem.FileExists(vlFileNameCfgDwg) Then
             vlMeasure = Galravan_GetCfg("DRAWING", "UNIDADE_MEDIDA", vlFileNameCfgDwg).ToString.Trim.ToLower
 
@@ -97,7 +97,6 @@ Partial Public Class LibraryCad
             ' The transaction is never committed. The entities are only read, and disposing it
             ' discards the transaction.
             Dim acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
-            Using (acCurDb)
                 Using (acTrans)
 
                     acArray = Nothing
@@ -203,7 +202,6 @@ Partial Public Class LibraryCad
                     ' The last argument differs from the one passed in SelSet_Galravan_Old.
                     SaveText_To_File(listXdata, PathFile + IniName_FileMaterialSelection + Name_File + ".dat", "", True)
                 End Using
-            End Using
         Catch objException As Autodesk.AutoCAD.Runtime.Exception
             objEd.WriteMessage(vbLf & "Unable to read drawing file selection. " _
                                & "Error type : " + objException.Message)
@@ -265,7 +263,6 @@ Partial Public Class LibraryCad
 
             acCurDb = acDoc.Database
 
-            Using (acCurDb)
                 Using acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
                     Dim acBlkRef As Entity
                     Dim selectedObjectId As ObjectId
@@ -301,7 +298,6 @@ Partial Public Class LibraryCad
                         End If
                     End If
                 End Using
-            End Using
         Catch objException As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Restrição de objeto do Autopower" & " - " & objException.Message, vbInformation + vbOKOnly, "Restrição de objetos")
         End Try
@@ -330,6 +326,11 @@ Partial Public Class LibraryCad
         Dim Name_File As String = ""
         Dim vlDwgDirPath As String = ""
 
+        PathFile = Mid(acDoc.Name, 1, acDoc.Name.Length - Dir(acDoc.Name, FileAttribute.Normal).ToString.Length)
+        Name_File = Dir(acDoc.Name.ToString, FileAttribute.Normal)
+        Name_File = Name_File.ToUpper
+        Name_File = Name_File.Replace(".DWG", "")
+
         acSSPrompt = New PromptSelectionOptions()
 
         Try
@@ -341,11 +342,13 @@ Partial Public Class LibraryCad
 
             acSSPrompt2 = objEd.GetSelection(acSSPrompt)
             selectionSet = acSSPrompt2.Value()
+            If selectionSet Is Nothing Then
+                Return New ResultBuffer(New TypedValue(5005, False.ToString()))
+            End If
 
             Dim acCurDb As Database
             acCurDb = acDoc.Database
 
-            Using (acCurDb)
                 Using acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
 
                     Dim acArray As Array = Nothing
@@ -388,6 +391,7 @@ Partial Public Class LibraryCad
                     '*********************************************************************
                     Dim longueur As Decimal = 0
                     Dim userR2 As String = acApp.GetSystemVariable("USERR2").ToString
+                    Dim processedGroups As New ObjectIdCollection
 
                     ' Polylines are collected in a second pass over the same selection, after all
                     ' blocks.
@@ -406,7 +410,7 @@ Partial Public Class LibraryCad
                                     If reactorId.ObjectClass = Autodesk.AutoCAD.Runtime.RXObject.GetClass(GetType(Group)) Then
                                         Dim groupObj As DBObject = acTrans.GetObject(reactorId, OpenMode.ForRead)
 
-                                        If Not groupObj.GetXDataForApplication("APWR") Is Nothing Then
+                                        If Not groupObj.GetXDataForApplication("APWR") Is Nothing AndAlso Not processedGroups.Contains(reactorId) Then
                                             acArray = groupObj.GetXDataForApplication("APWR").AsArray()
 
                                             Dim ids As ObjectId() = DirectCast(groupObj, Group).GetAllEntityIds()
@@ -444,19 +448,19 @@ Partial Public Class LibraryCad
                                                 ' Here the group line is added even when no member
                                                 ' is a polyline, as long as the group has entities.
                                                 displayNameString += idString
+                                                processedGroups.Add(reactorId)
                                                 listXdata.Add(displayNameString)
                                             End If
                                         End If
                                     End If
                                 Next
 
-                                acTrans.Commit()
                             End If
                         End If
                     Next
+                    acTrans.Commit()
                     SaveText_To_File(listXdata, PathFile + IniName_FileMaterialSelection + Name_File + ".dat", "", False)
                 End Using
-            End Using
         Catch objException As Autodesk.AutoCAD.Runtime.Exception
             objEd.WriteMessage(vbLf & "Unable to read drawing file selection. " _
                                & "Error type : " + objException.Message)
