@@ -124,7 +124,7 @@ Partial Public Class LibraryCad
 
                 ' Keys are dotted paths, so this prefix keeps only the keys below the switch's own
                 ' key.
-                txtSegmento = " AND Chave LIKE '" + txtCodChave + "%'"
+                txtSegmento = " AND Chave LIKE '" + txtCodChave + ".%'"
                 dVwAux = New DataView(DtMapeamento)
                 dVwAux.RowFilter = "CircObj_Original = '" + txtCodChaveOriginal + "' AND Luminaria LIKE 'L|%'" + txtSegmento
                 ' PosChaveInt indexes the rows of this sort, and ToTable is called again later
@@ -242,8 +242,9 @@ Partial Public Class LibraryCad
                     txtChaveInt = Mid(txtChaveInt, 1, txtChaveInt.Length - (txtChaveInt.Split(".")(UBound(txtChaveInt.Split("."))).Length + 1))
 
                     If txtCodChaveIntOrigem.Length > txtChaveInt.Length Then
+                        Dim txtChaveTroca As String = txtChaveInt
                         txtChaveInt = txtCodChaveIntOrigem
-                        txtCodChaveIntOrigem = txtCodChave
+                        txtCodChaveIntOrigem = txtChaveTroca
                     End If
 
                 End If
@@ -260,6 +261,7 @@ Partial Public Class LibraryCad
                         ' Handles are joined with "|", which leaves a trailing empty entry that is
                         ' skipped below.
                         If dtRowsPath("HandleTub").ToString().ToLower() <> "ULTIMO".ToLower() Then strHandles += dtRowsPath("HandleTub") & "|"
+                        If Not txtChaveInt.Contains(".") Then Exit While
                         txtChaveInt = Mid(txtChaveInt, 1, txtChaveInt.Length - (txtChaveInt.Split(".")(UBound(txtChaveInt.Split("."))).Length + 1))
 
                     End While
