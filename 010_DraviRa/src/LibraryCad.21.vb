@@ -91,7 +91,7 @@ Partial Public Class LibraryCad
         Dim Interruptor As String = ""
 
         Dim VarTempCircSucess As Boolean = False
-        ' Counts rows across every switch and light. Past 32767 the increment raises
+        ' Counts the rows added for the current light. Past 32767 the increment raises
         ' OverflowException.
         Dim NumRegs As Int16 = 0
 
@@ -147,6 +147,8 @@ Partial Public Class LibraryCad
                     lastPath = ""
                     next_retorno = ""
                     IsRetPath = False
+                    NumRegs = 0
+                    ArrKeys = Nothing
 
                     If Not IsNothing(dvLastRet) Then
                         If dvLastRet.Count > 0 Then
@@ -177,11 +179,11 @@ Partial Public Class LibraryCad
                                         ' below.
                                         drReturn = DtMapeamento.Select("Chave = '" & KeyCurrent & "'")(0)
 
-                                        KeyCurrent = Mid(KeyCurrent, 1, KeyCurrent.Length - (KeyCurrent.Split(".")(UBound(KeyCurrent.Split("."))).Length + 1))
                                         If drReturn("HandleObj") = HandleInterruptor Then
                                             IsRetPath = True
                                             Exit While
                                         End If
+                                        KeyCurrent = Mid(KeyCurrent, 1, KeyCurrent.Length - (KeyCurrent.Split(".")(UBound(KeyCurrent.Split("."))).Length + 1))
                                     End While
                                 End If
 
@@ -231,8 +233,8 @@ Partial Public Class LibraryCad
                                 If Not IsSamePath(KeyCurrent, PathAtuante) Then
                                     If Not IsNothing(ArrKeys) Then
                                         If lastPath.Length > ArrKeys(0).ToString.Split("|")(0).ToString.Length Then
-                                            lastPath = ArrKeys(0).ToString.Split("|")(0).ToString.Length
-                                            Retorno = ArrKeys(0).ToString.Split("|")(2).ToString.Length
+                                            lastPath = ArrKeys(0).ToString.Split("|")(0).ToString
+                                            Retorno = ArrKeys(0).ToString.Split("|")(1).ToString
                                         End If
                                     End If
                                 End If
