@@ -123,6 +123,7 @@ Partial Public Class LibraryCad
                     .Add(New TypedValue(LispDataType.ListEnd))
 
                     Chave = ""
+                    ListaTubsChave.Clear()
 
                 Next
 
@@ -176,7 +177,7 @@ Partial Public Class LibraryCad
 
             If ChaveObjValidate.StartsWith(valChaveMenor) Then
 
-                If valChaveMaior.Contains(ChaveObjValidate) = True Then
+                If valChaveMaior = ChaveObjValidate OrElse valChaveMaior.StartsWith(ChaveObjValidate & ".") Then
                     Return True
                 End If
 
@@ -228,7 +229,7 @@ Partial Public Class LibraryCad
             ChaveAnterior = ChaveMaiorParalelo.Substring(0, TamChvMaior - tamanhoDigitos)
 
             'Verificando se a chave existe obtendo informações
-            DtTubPaths = DtMapeamento.Select("Chave = '" & ChaveMaiorParalelo & "'")
+            DtTubPaths = DtMapeamento.Select("Chave = '" & ChaveAnterior & "'")
 
             If DtTubPaths.Count > 0 Then
                 Handle_TubAnterior = DtTubPaths(0)("HandleTub").ToString()
@@ -236,10 +237,10 @@ Partial Public Class LibraryCad
 
                 'Podemos encontrar 1 linha com o mesmo obj line OU então 2 que é o caso de um DISJUNTOR OU então esta linha anterior é um single sem nada
 
-                Dim selTubs As DataRow() = DtInfoAllTubs.Select("ListaHandleObjLigado Like '%" & Handle_ObjAnterior & "%'")
+                Dim selTubs As DataRow() = DtInfoAllTubs.Select("ListaHandleObjLigado Like '%|" & Handle_ObjAnterior & "|%'")
 
                 ' Counts the groups whose pipe-separated list of linked objects contains this
-                ' handle as a substring.
+                ' handle as a whole entry.
                 Select Case selTubs.Count
                     Case 1
                         'Está ligado a uma linha, possivelmente é o primeiro path, ou um path ANTERIOR 
@@ -288,7 +289,7 @@ Partial Public Class LibraryCad
             ' Reached when the key has no row or the group rows matched at least two mapping rows.
             Return ChaveMaiorParalelo
         Catch es As Autodesk.AutoCAD.Runtime.Exception
-            Return False
+            Return ChaveMaiorParalelo
         End Try
     End Function
 
@@ -425,7 +426,7 @@ Partial Public Class LibraryCad
                     If Not myGroupMetadata Is Nothing Then
                         Dim valLine = DtGrupo.NewRow()
                         ' Handles are stored as "|h1|h2|" so other functions can match them with
-                        ' LIKE '%handle%'.
+                        ' LIKE '%|handle|%'.
                         Dim ValMetadato As String = "|"
 
                         valLine("NameGroup") = myGroup.Name.ToString
@@ -445,6 +446,7 @@ Partial Public Class LibraryCad
                         valLine("Field2") = ""
 
                         DtGrupo.Rows.Add(valLine)
+                        DirectCast(myGroupMetadata, ResultBuffer).Dispose()
                     End If
 
                 Next
