@@ -207,11 +207,8 @@ Public Partial Class LibraryCad
                                 objDt("Chave") = mHandlePar
                                 objDt("Campo1") = mCaminhoPar
 
-                                If mHandleInter.ToString.Length >= 3 Then
-                                    objDt("Campo2") = Mid(CStr(mHandleInter("Retorno")), 2, mHandleInter("Retorno").ToString.Length - 2).Replace("|", "")
-                                Else
-                                    objDt("Campo2") = mHandleInter.ToString
-                                End If
+                                ' Each piece of the split is one return, with no pipes around it.
+                                objDt("Campo2") = mHandleInter.ToString
 
                                 objDt("CircObj") = mObjetoPath("CircObj").ToString
                                 objDt("Flag") = "F"
@@ -335,11 +332,8 @@ Public Partial Class LibraryCad
                                 objDt("Chave") = mHandlePar
                                 objDt("Campo1") = mCaminhoPar
 
-                                If mHandleInter.ToString.Length >= 3 Then
-                                    objDt("Campo2") = Mid(CStr(mHandleInter("Retorno")), 2, mHandleInter("Retorno").ToString.Length - 2).Replace("|", "")
-                                Else
-                                    objDt("Campo2") = mHandleInter.ToString
-                                End If
+                                ' Each piece of the split is one return, with no pipes around it.
+                                objDt("Campo2") = mHandleInter.ToString
 
                                 objDt("CircObj") = mObjetoPath("CircObj").ToString
                                 objDt("Flag") = "F"
