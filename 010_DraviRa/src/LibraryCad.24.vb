@@ -107,9 +107,9 @@ Partial Public Class LibraryCad
                         If DtMapeamento.Select("HandleObj = '" & rowInter("Handle") & "'").Length > 0 Then
                             Dim caminhoArray As Object = DtMapeamento.Select("HandleObj = '" & rowInter("Handle") & "'")
                             llExistePathPai = False
-                            ' UBound > 1 means three or more matching rows. With one or two rows,
-                            ' the first row is taken as is.
-                            If UBound(caminhoArray, 1) > 1 Then
+                            ' UBound > 0 means two or more matching rows. With one row, that row
+                            ' is taken as is.
+                            If UBound(caminhoArray, 1) > 0 Then
                                 For i As Short = 0 To UBound(caminhoArray, 1)
                                     If IsSamePath(llLumPath, caminhoArray(i).ItemArray(1)) Then
                                         llRowFaixa = caminhoArray(i)
@@ -193,7 +193,7 @@ Partial Public Class LibraryCad
                                     llDtHandles.Rows.Add(llAddRow)
                                     ' Restores the start key for the next return row, since
                                     ' llLumPath is set from llLumLuminaria only once per point.
-                                    If llUsoCaminho_Anterior = True Then llLumPath = llLumLuminaria
+                                    llLumPath = llLumLuminaria
                                     llUsoCaminho_Anterior = False
                                     ' Continue For jumps to the next return row in the enclosing
                                     ' For, so it also leaves this While. In this branch at most
@@ -201,10 +201,13 @@ Partial Public Class LibraryCad
                                     Continue For
                                 End If
                             End While
+                            llLumPath = llLumLuminaria
 
                         Else
                             llLumChildContSub += 1
-                            Dim rowDatamap As DataRow = DtMapeamento.Select("HandleObj = '" & rowInter("Handle") & "'")(0)
+                            Dim rowsDatamap As DataRow() = DtMapeamento.Select("HandleObj = '" & rowInter("Handle") & "'")
+                            If rowsDatamap.Length = 0 Then Continue For
+                            Dim rowDatamap As DataRow = rowsDatamap(0)
                             llLumCaminho = rowDatamap("Chave")
 
                             Dim llCampos_arr As New ArrayList
