@@ -255,7 +255,7 @@ Partial Public Class LibraryCad
                                 While nomeKeyNeutro.Length >= NomeChaveNeutro.Length
 
                                     'Verifica se o select retorna resultado, somente em caso de status LAMP.
-                                    If PathIn.ToLower = "NOC".ToLower And ItemIterFase = "" Then
+                                    If PathIn.ToLower = "NOC".ToLower And nomeKeyNeutro = NomeChaveFase Then
                                         ' In NOC state the walk starts at the parent of the longer
                                         ' key, so the key's own tube is not collected.
                                         nomeKeyNeutro = NomeChaveFase.Substring(0, NomeChaveFase.Length - 2)
