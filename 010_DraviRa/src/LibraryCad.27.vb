@@ -102,10 +102,6 @@ Partial Public Class LibraryCad
 
                 FirstTomada_Circuito = "T"
 
-                ' Skips a row already copied, so the same handle and circuit are never added
-                ' twice.
-                If DtParalelo.Select("HandleObj = '" & DrFilterParalelo("HandleObj") & "' AND CircObj = '" & DrFilterParalelo("CircObj") & "' AND Luminaria = '" & DrFilterParalelo("Luminaria") & "'").Length > 0 Then Continue For
-
                 Chave = DrFilterParalelo("Chave").ToString
                 ' The trailing "." is dropped to look up the owning row, e.g. "1.2." becomes
                 ' "1.2".
@@ -113,6 +109,10 @@ Partial Public Class LibraryCad
                 ' A row with that key must exist. If none does, indexing (0) throws, and that
                 ' exception type is not the one caught below.
                 Dim DrMapeametoParalelo = DtMapeamento.Select("Chave = '" & Chave & "'")(0)
+
+                ' Skips a row already copied, so the same handle and circuit are never added
+                ' twice.
+                If DtParalelo.Select("HandleObj = '" & DrMapeametoParalelo("HandleObj") & "' AND CircObj = '" & DrMapeametoParalelo("CircObj") & "' AND Luminaria = '" & DrMapeametoParalelo("Luminaria") & "'").Length > 0 Then Continue For
 
                 Dim DrParalelo As DataRow = DtParalelo.NewRow
 
@@ -360,9 +360,8 @@ Partial Public Class LibraryCad
                 For Each DrEncontrados As DataRow In ArrayEncontrados
                     ' The parent row must exist, or (0) throws.
                     Dim DrtoBuscarHandle = DtMapeamento.Select("Chave = '" & DrEncontrados("Chave").ToString.Split(".")(0).ToString & "'")(0)
-                    ' IsCircObj_Prox here is the value left by the last selected row, not one read
-                    ' from DrEncontrados.
-                    If Not IsCircObj_Prox = "0" Then
+                    ' A row whose own CircObj_Prox is "0" adds no segment.
+                    If Not DrEncontrados("CircObj_Prox").ToString = "0" Then
                         ' The same five "@"-separated fields as above, but without the trailing
                         ' "|".
                         pathTree = DrEncontrados("Chave").ToString.Split(".")(0) & "@" & DrtoBuscarHandle("HandleTub").ToString & "@" & DrEncontrados("CircObj_Prox").ToString & "@" & DrEncontrados("HandleObj").ToString & "@" & DrEncontrados("EhTomada").ToString
