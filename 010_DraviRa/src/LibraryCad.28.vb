@@ -14,7 +14,7 @@ Partial Public Class LibraryCad
     <LispFunction("ExistTerra")>
     Public Function ExistTerra(rbf As ResultBuffer) As ResultBuffer
         If rbf Is Nothing Then Return Nothing
-        If rbf.AsArray(0).ToString = "" Then Return Nothing
+        If rbf.AsArray(0).TypeCode <> 5016 AndAlso Convert.ToString(rbf.AsArray(0).Value) = "" Then Return Nothing
 
         Dim ArrayValues As New ArrayList
         Dim Rb As New ResultBuffer
@@ -40,7 +40,7 @@ Partial Public Class LibraryCad
                 If Item.ToString.Split("@").Count >= 2 Then
                     Parts = Item.ToString.Split("@")
                     If Parts(1).ToString.Contains("T") Then
-                        If IsNumeric(Parts(1).ToString.Split("N")(1).ToString.Substring(0, 1)) Then
+                        If Parts(1).ToString.Split("N").Length >= 2 AndAlso Parts(1).ToString.Split("N")(1).ToString <> "" AndAlso IsNumeric(Parts(1).ToString.Split("N")(1).ToString.Substring(0, 1)) Then
                             If Short.Parse(Parts(1).ToString.Split("N")(1).ToString.Substring(0, 1)) > 0 Then
                                 Exist = True
                                 Exit For
@@ -182,12 +182,7 @@ Partial Public Class LibraryCad
             If ScaleFactor = -1 Then ScaleFactor = 0.05
 
             Using sourceDb
-                ' Database.Insert is given the full path as the block name; the definition only
-                ' receives blockname further down. The third argument True leaves the source
-                ' database intact, and the Using block disposes it.
                 sourceDb.ReadDwgFile(path, IO.FileShare.Read, True, "")
-                '--actually insert the block
-                objId = db.Insert(path, sourceDb, True)
 
                 Using acTrans As Transaction = doc.TransactionManager.StartTransaction
                     Dim acBlkTbl As BlockTable
@@ -202,6 +197,12 @@ Partial Public Class LibraryCad
                         ''+returns nothing
                         Return Nothing
                     End If
+
+                    '--actually insert the block
+                    ' Database.Insert is given a name made from the full path; the definition only
+                    ' receives blockname further down. The third argument True leaves the source
+                    ' database intact, and the Using block disposes it.
+                    objId = db.Insert(SymbolUtilityServices.RepairSymbolName(path, False), sourceDb, True)
 
                     acBlkTbl.UpgradeOpen()
 
@@ -233,7 +234,7 @@ Partial Public Class LibraryCad
                             'Explicity set the initial transform
                             acBlkRef.TransformBy(Matrix3d.Identity)
 
-                            acBlkRef.ScaleFactors = New Scale3d(ArrayScale, ArrayScale, ArrayScale)
+                            acBlkRef.ScaleFactors = New Scale3d(If(ArrayScale = -1, ScaleFactor, ArrayScale))
 
                             '--define the jig to track the mouse cursor, when the block is dragged
                             '++which involves just defining the point styles and
@@ -428,7 +429,7 @@ Partial Public Class LibraryCad
             ArrayObjects.Add(My.Settings.FolderApp_Name)
             ArrayObjects.Add(OutputText.ToString.Split("|")(0))
             ArrayObjects.Add(HandleLegenda)
-            ArrayObjects.Add(OutputText.ToString.Split("|")(1))
+            ArrayObjects.Add(If(OutputText.ToString.Split("|").Length >= 2, OutputText.ToString.Split("|")(1), ""))
             LibraryArquiteture.SetXData_Ambiente(IdObject, ArrayObjects)
 
             Dim PointInsert As Point3d = DirectCast(AreaPointCollection(4), Point3d) 'PONTO DO OBJECT SELECIONADO
