@@ -300,7 +300,7 @@ Partial Public Class LibraryCad
     <CommandMethod("CriaArco", "cra3p", CommandFlags.UsePickSet Or CommandFlags.Redraw)>
     Public Sub CreateArcByThreePoints()
         ' OSMODE is set to 0 so object snaps cannot move the picked points. Every exit path, the
-        ' three early returns and the Finally, puts the saved value back.
+        ' three early returns, a failed arc construction and the Finally, puts the saved value back.
         Dim editorOsmodeValue As Short = Application.GetSystemVariable("osmode")
         Application.SetSystemVariable("osmode", 0)
 
@@ -335,18 +335,23 @@ Partial Public Class LibraryCad
         ' CircularArc3d measures its start and end angles from its own reference vector, while Arc
         ' measures them from the X axis of its plane. Adding the reference vector's angle on that
         ' plane keeps the drawn arc on the three picked points.
-        Dim carc As CircularArc3d = New CircularArc3d(p1, p2, p3)
         Dim pArc As Arc = Nothing
+        Try
+            Dim carc As CircularArc3d = New CircularArc3d(p1, p2, p3)
 
-        Dim c1 As Point3d = carc.Center
-        Dim n1 As Vector3d = carc.Normal
-        Dim x1 As Vector3d = carc.ReferenceVector
-        Dim p As Plane = New Plane(c1, n1)
-        Dim angle As Double = x1.AngleOnPlane(p)
-        pArc = New Arc(c1, n1, carc.Radius, carc.StartAngle + angle, carc.EndAngle + angle)
-        ' Gives the arc the current layer, colour and other defaults of the active drawing.
-        pArc.SetDatabaseDefaults()
-        carc.Dispose()
+            Dim c1 As Point3d = carc.Center
+            Dim n1 As Vector3d = carc.Normal
+            Dim x1 As Vector3d = carc.ReferenceVector
+            Dim p As Plane = New Plane(c1, n1)
+            Dim angle As Double = x1.AngleOnPlane(p)
+            pArc = New Arc(c1, n1, carc.Radius, carc.StartAngle + angle, carc.EndAngle + angle)
+            ' Gives the arc the current layer, colour and other defaults of the active drawing.
+            pArc.SetDatabaseDefaults()
+            carc.Dispose()
+        Catch
+            Application.SetSystemVariable("osmode", editorOsmodeValue)
+            Throw
+        End Try
 
         Using tr As Transaction = dbCurDwg.TransactionManager.StartTransaction
             Try
@@ -378,7 +383,8 @@ Partial Public Class LibraryCad
         ' vbCr ends the command as if Enter were pressed. The last argument turns off echo of the
         ' command string.
         acadApp.SendStringToExecute(Comm & vbCr, True, False, False)
-        LibVBA.SetCmdEcho(VarTmp)
+        ' CMDECHO is set back by a string queued after the command, as the command runs only later.
+        acadApp.SendStringToExecute("(setvar ""CMDECHO"" " & CStr(VarTmp) & ")" & vbCr, True, False, False)
 
         LibVBA = Nothing
 
