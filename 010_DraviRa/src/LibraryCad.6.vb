@@ -148,12 +148,12 @@ Partial Public Class LibraryCad
 
             Circuit = StrSplit.Split("|")(0)
 
-            If PhCount >= 1 Then ATCType(0) = StrSplit.Split("|")(1).ToString
-            If PhCount >= 1 Then ATCType(1) = StrSplit.Split("|")(2).ToString
-            If PhCount >= 1 Then ATCType(2) = StrSplit.Split("|")(3).ToString
-            If PhCount >= 1 Then ATCType(3) = StrSplit.Split("|")(4).ToString
-            If PhCount >= 1 Then ATCType(4) = StrSplit.Split("|")(5).ToString
-            If PhCount >= 1 Then ATCType(5) = StrSplit.Split("|")(6).ToString
+            If PhCount >= 2 Then ATCType(0) = StrSplit.Split("|")(1).ToString
+            If PhCount >= 3 Then ATCType(1) = StrSplit.Split("|")(2).ToString
+            If PhCount >= 4 Then ATCType(2) = StrSplit.Split("|")(3).ToString
+            If PhCount >= 5 Then ATCType(3) = StrSplit.Split("|")(4).ToString
+            If PhCount >= 6 Then ATCType(4) = StrSplit.Split("|")(5).ToString
+            If PhCount >= 7 Then ATCType(5) = StrSplit.Split("|")(6).ToString
 
 
             Dim iindice As Integer = 2
@@ -173,6 +173,7 @@ Partial Public Class LibraryCad
 
                     If TypeOf (obj) Is BlockReference Then
 
+                        If CType(obj, BlockReference).GetXDataForApplication("APWR") Is Nothing Then Continue For
                         If CType(obj, BlockReference).GetXDataForApplication("APWR").AsArray.Count > 0 Then
                             tpVl = CType(obj, BlockReference).GetXDataForApplication("APWR").AsArray
                             i = CType(obj, BlockReference).GetXDataForApplication("APWR").AsArray.Count
@@ -241,15 +242,18 @@ Partial Public Class LibraryCad
 
                         Entity.XData.Dispose()
 
+                        For k As Integer = 0 To i - 1
+                            FinalResult.Add(New TypedValue(CShort(LenghtXdata(k)), ValueXdata(k)))
+                        Next
 
-                        Entity.XData.Add(FinalResult)
-
-                        Tr.Commit()
+                        Entity.UpgradeOpen()
+                        Entity.XData = FinalResult
 
                     End If
 
                 Next
 
+                Tr.Commit()
 
             End Using
 
@@ -294,7 +298,7 @@ Partial Public Class LibraryCad
 
         Try
 
-            objIdProjXData = ObjectFromHandle(HandleObj, Nothing)
+            objIdProjXData = ObjectFromHandle(HandleObj, Nothing).ObjectId
 
             ' Opened for notify so Highlight can be called on the entity.
             entXProj = acTrans.GetObject(objIdProjXData, OpenMode.ForNotify)
@@ -327,6 +331,8 @@ Partial Public Class LibraryCad
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             LibraryError.CreateErrorGalravan(Err, "Error setting highlight object - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryCad021", False, "", "suporte@example.com", Nothing)
             objNone = False
+        Finally
+            If Not acTrans.IsDisposed Then acTrans.Dispose()
         End Try
 
         ' True when highlight and zoom succeed, False on an AutoCAD runtime error.
@@ -423,6 +429,7 @@ Partial Public Class LibraryCad
 
             [lib] = Nothing
 
+            imgPrev.Dispose()
             imgPrev = Nothing
             LibComp = Nothing
 
