@@ -620,7 +620,7 @@ Partial Public Class LibraryCad
         Dim AplicationName As String = My.Settings.Application
         ' Encoding.UTF8 makes StreamWriter write a UTF-8 byte order mark at the start of the file.
         Dim StrEncod As Encoding = Encoding.UTF8
-        Dim Writer As IO.StreamWriter
+        Dim Writer As IO.StreamWriter = Nothing
 
         Dim pm As New ProgressMeter
 
@@ -673,11 +673,12 @@ Partial Public Class LibraryCad
 
             End With
 
-            pm.Stop()
-
         Catch e As Autodesk.AutoCAD.Runtime.Exception
             ' Only an AutoCAD runtime exception is caught here. In that case Result stays False.
             ErrInfo = e.Message
+        Finally
+            If Writer IsNot Nothing Then Writer.Close()
+            pm.Stop()
         End Try
 
         Return Result
