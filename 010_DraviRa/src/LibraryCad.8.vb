@@ -127,7 +127,7 @@ Partial Public Class LibraryCad
                     For Each proc As System.Diagnostics.Process In System.Diagnostics.Process.GetProcesses()
                         ' Matching is by case-insensitive substring, so any process whose name
                         ' contains the configured text is killed.
-                        If proc.ProcessName.ToLower.Contains(nmprocess.ToLower) Then proc.Kill()
+                        If nmprocess.Trim <> "" AndAlso proc.ProcessName.ToLower.Contains(nmprocess.ToLower) Then proc.Kill()
                         Erro = True
                     Next
                 End With
@@ -460,20 +460,21 @@ Partial Public Class LibraryCad
                 If IsNumeric(Acad.GetSystemVariable("USERR3")) = True Then Factor_User2 = Acad.GetSystemVariable("USERR3")
                 Scale = Factor_User1 * Factor_User2
                 If Scale = 0 Then Scale = 0.05
+            Else
+                Scale = ArrayScale
             End If
 
-            ' Scale is still -1 here only when ArrayScale was supplied, and the result is then
-            ' 0.05.
+            ' A product of -1 also falls back to 0.05.
             If Scale = -1 Then Scale = 0.05
 
             Using block
-                ' read the drawing file selected into a Database object
-                block.ReadDwgFile(PathDwgBlock, System.IO.FileShare.Read, True, "")
-
-                'Insert the drawing block into the BlockTable of the current database
-
-                ObjBref = dwgdb.Insert(PathDwgBlock, block, True)
                 Using tr
+                    ' read the drawing file selected into a Database object
+                    block.ReadDwgFile(PathDwgBlock, System.IO.FileShare.Read, True, "")
+
+                    'Insert the drawing block into the BlockTable of the current database
+
+                    ObjBref = dwgdb.Insert(SymbolUtilityServices.RepairSymbolName(PathDwgBlock, False), block, True)
 
                     Dim bt As BlockTable = DirectCast(tr.GetObject(dwgdb.BlockTableId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead), BlockTable)
                     ' An existing block of the target name stops the insertion and returns Nothing

@@ -508,6 +508,13 @@ Namespace Autodesk.AutoCAD.DatabaseServices
             If Not allowVerticalBar AndAlso name.Contains("|") Then Throw New Runtime.Exception(ErrorStatus.InvalidInput)
             Return True
         End Function
+        ''' <summary>The name with each character that a symbol name can't hold replaced by an underscore.</summary>
+        Public Shared Function RepairSymbolName(name As String, allowVerticalBar As Boolean) As String
+            For Each c In "<>/\"":;?*=`" & If(allowVerticalBar, "", "|")
+                name = name.Replace(c, "_"c)
+            Next
+            Return name
+        End Function
         Public Shared Function GetBlockModelSpaceId(db As Database) As ObjectId
             Return CType(db.BlockTableId.Obj, BlockTable)(BlockTableRecord.ModelSpace)
         End Function
