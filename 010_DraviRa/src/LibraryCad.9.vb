@@ -29,6 +29,7 @@ Partial Public Class LibraryCad
                         End If
                     Catch
                         aEd.WriteMessage(vbLf & "A descrição do símbolo do Trifilar está inválida. Verifique por favor !")
+                        Exit Do
                     End Try
                 Loop While blkName = ""
 
@@ -87,7 +88,16 @@ Partial Public Class LibraryCad
             ' does not fit adds Nothing.
             For Each id As ObjectId In oEnt.AttributeCollection
                 Dim oAttribRef As AttributeReference = TryCast(id.GetObject(OpenMode.ForRead, False), AttributeReference)
-                Dim oAttribRefDef As AttributeDefinition = TryCast(id.GetObject(OpenMode.ForRead, False), AttributeDefinition)
+                Dim oAttribRefDef As AttributeDefinition = Nothing
+                If oAttribRef IsNot Nothing Then
+                    For Each defId As ObjectId In CType(oEnt.BlockTableRecord.GetObject(OpenMode.ForRead, False), BlockTableRecord)
+                        Dim oDef As AttributeDefinition = TryCast(defId.GetObject(OpenMode.ForRead, False), AttributeDefinition)
+                        If oDef IsNot Nothing AndAlso oDef.Tag = oAttribRef.Tag Then
+                            oAttribRefDef = oDef
+                            Exit For
+                        End If
+                    Next
+                End If
 
                 AttColObj.Add(oAttribRef)
                 AttColObjDef.Add(oAttribRefDef)
@@ -153,11 +163,11 @@ Partial Public Class LibraryCad
         Dim aEd As Editor = aDoc.Editor
         Dim aDb As Database = aDoc.Database
         Try
-            Dim aTr As Transaction = aDoc.TransactionManager.StartTransaction()
-            Dim obj_Erase As DBObject = aTr.GetObject(ObjId_Entity, OpenMode.ForWrite)
-            obj_Erase.Erase()
-            aTr.Commit()
-            aTr.Dispose()
+            Using aTr As Transaction = aDoc.TransactionManager.StartTransaction()
+                Dim obj_Erase As DBObject = aTr.GetObject(ObjId_Entity, OpenMode.ForWrite)
+                obj_Erase.Erase()
+                aTr.Commit()
+            End Using
         Catch ex As System.Exception
             aEd.WriteMessage(("Exception: " + ex.ToString()))
         End Try
@@ -173,11 +183,11 @@ Partial Public Class LibraryCad
             Dim BHANDLE As Int64 = Convert.ToInt64(HandleObj, 16)
             Dim BH_Ent As New Handle(BHANDLE)
             Dim BC_Ent As ObjectId = aDb.GetObjectId(False, BH_Ent, 0)
-            Dim aTr As Transaction = aDoc.TransactionManager.StartTransaction()
-            Dim obj_Erase As DBObject = aTr.GetObject(BC_Ent, OpenMode.ForWrite)
-            obj_Erase.Erase()
-            aTr.Commit()
-            aTr.Dispose()
+            Using aTr As Transaction = aDoc.TransactionManager.StartTransaction()
+                Dim obj_Erase As DBObject = aTr.GetObject(BC_Ent, OpenMode.ForWrite)
+                obj_Erase.Erase()
+                aTr.Commit()
+            End Using
         Catch ex As System.Exception
             aEd.WriteMessage(("Exception: " + ex.ToString()))
         End Try
