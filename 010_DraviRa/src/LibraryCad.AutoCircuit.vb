@@ -130,13 +130,14 @@ Partial Public Class LibraryCad
                 End If
             Next
 
-            Dim FrmDiag As New frmDiagnostic
-            With FrmDiag
-                .DataTable_Diagnostic = dtmapeamentotemp
-                .TypeFunction = "circuitoauto"
-                .ShowDialog()
-                frm_CircuitoInfo = Nothing
-            End With
+            Using FrmDiag As New frmDiagnostic
+                With FrmDiag
+                    .DataTable_Diagnostic = dtmapeamentotemp
+                    .TypeFunction = "circuitoauto"
+                    .ShowDialog()
+                    frm_CircuitoInfo = Nothing
+                End With
+            End Using
             ' Returning Nothing gives the LISP caller nil.
             Return Nothing
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
