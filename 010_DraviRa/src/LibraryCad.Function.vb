@@ -68,7 +68,7 @@ Partial Public Class LibraryCad
                 HandleQdc = Nothing
                 CircObjOld = ""
                 HandleNext = ""
-                HandleNextAux = Nothing
+                HandleNextAux = ""
 
                 'Separa cada linha pela quantidade de objetos existentes
                 ItemCircTree = row("PathTree").ToString.Split("|")
@@ -155,7 +155,7 @@ Partial Public Class LibraryCad
 
 
                 'Criar tabela com variaveis reservadas do sistema
-                TipoCircuito = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERS5").ToString.ToLower
+                TipoCircuito = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERS5").ToString
                 Dim CircFilha As String = ""
                 If CStr(TipoCircuito).ToString.Split("|").Count > 1 Then
                     CircFilha = CStr(TipoCircuito).ToString.Split("|")(1).ToString.Trim
@@ -224,8 +224,10 @@ Partial Public Class LibraryCad
                 .DtGrid_DataSource = dv.ToTable
                 .ShowDialog()
             End With
-            ' Clearing the field makes the next call build a new form instead of reusing this
-            ' one's state.
+            ' Save and Cancel dispose the form, and its Disposed handler clears the field; a form
+            ' closed from its title bar is disposed here. Clearing the field makes the next call
+            ' build a new form instead of reusing this one's state.
+            If frm_CircuitoAuto IsNot Nothing Then frm_CircuitoAuto.Dispose()
             frm_CircuitoAuto = Nothing
 
             ' When ArrayReturnGeneral is Nothing, the caller gets Nothing rather than a buffer

@@ -79,6 +79,26 @@ Public Class CircuitoAutoTests
         Assert.Equal({"Q1|C1|2F|0N|1T|0R|"}, File.ReadAllLines(Arquivo).Where(Function(l) l <> "").ToArray())
     End Sub
 
+    ''' <summary>In selection mode (USERS5 "SELECAO|circuit", as the drawing script sets it) the dialog lists the circuit named.</summary>
+    <Fact>
+    Public Sub CreatePathTree_ListsTheCircuitNamed_InSelectionMode()
+        OpenProject(93, "P1", "CIRC")
+        PluginStart()
+        Dim Users5 As Object = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERS5")
+        Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("USERS5", "SELECAO|C1")
+        Dim Circuitos As String() = Nothing
+        Try
+            Traca(Sub(f)
+                      Circuitos = Driver.Ctl(Of DataGridView)(f, "GridRegister").Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value)).ToArray()
+                      Driver.Click(f, "btnCancel")
+                  End Sub)
+        Finally
+            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("USERS5", Users5)
+        End Try
+
+        Assert.Equal({"C1"}, Circuitos)
+    End Sub
+
 End Class
 
 ''' <summary>
