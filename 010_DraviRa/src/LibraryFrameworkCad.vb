@@ -24,7 +24,7 @@ Public Class LibraryFrameworkCad
             Dim SelColor As New ColorDialog
             Dim ColorValues As New ArrayList
             Dim ColorDialogResult = SelColor.ShowDialog()
-            If SelColor.Color Is Nothing Then
+            If ColorDialogResult <> System.Windows.Forms.DialogResult.OK OrElse SelColor.Color Is Nothing Then
                 MsgBox("Não foi selecionada uma cor válida! Permanecerá o valor padrão anterior para a cor...", MsgBoxStyle.Information, "Cor não selecionada")
                 Return Nothing
             Else
@@ -119,7 +119,8 @@ Public Class LibraryFrameworkCad
                                 Return Nothing
                             End If
                         Catch
-                            ed.WriteMessage(vbLf & "Não foi possível criar os relacionamentos do objeto!")
+                            ed.WriteMessage(vbLf & "Nome de group inválido: " & grpName)
+                            Return Nothing
                         End Try
                     Loop While grpName = ""
                     'Cria o group
