@@ -240,7 +240,7 @@ Public Class LibraryInitial
 
                     shortcut = WshShell.CreateShortcut(desktop_path & "\Seleção de versões CAD - Autopower.lnk")
                     shortcut.TargetPath = WshShell.ExpandEnvironmentStrings(Diretorio & My.Settings.Exe_VersionCad)
-                    shortcut.WorkingDirectory = WshShell.ExpandEnvironmentStrings(Diretorio & My.Settings.Exe_VersionCad.Replace(".exe", ""))
+                    shortcut.WorkingDirectory = WshShell.ExpandEnvironmentStrings(Diretorio)
                     shortcut.WindowStyle = 4 'Normal window 1, Maximized = 3, Minimized = 7
                     shortcut.Save()
 
@@ -335,6 +335,13 @@ Public Class LibraryInitial
                 Dim VarEMCsD As Boolean = False
                 ' Carregar um formulário com usuário e senha apropriados
                 ' Caso o usuário possua EM_CS abortar funções e retornar deu tudo certo
+                ' ValidateProvider disposes the form when it starts the provider installer; a new
+                ' one is made as above, its timer off so that it does not close itself.
+                If frm_Config Is Nothing Then
+                    frm_Config = New frmConfig
+                    frm_Config.Timer1.Enabled = False
+                    frm_Config.pnlInfoLoad.Visible = True
+                End If
                 frm_Config.Visible = False
                 frm_Config.Refresh()
 
@@ -648,6 +655,7 @@ Public Class LibraryInitial
                     If TypeOf DataConnectionProvider Is OleDb.OleDbConnection = False Then
                         ConnectionProviderError = True
                     Else
+                        DirectCast(DataConnectionProvider, OleDb.OleDbConnection).Dispose()
                         Return False
                     End If
                 Catch ex As Exception
@@ -681,7 +689,10 @@ Public Class LibraryInitial
                         FileProcess.StartInfo.Arguments = "/passive"
                         FileProcess.StartInfo.UseShellExecute = True
                         FileProcess.Start()
-                        If frm_Config Is Nothing = False Then frm_Config.Dispose()
+                        If frm_Config Is Nothing = False Then
+                            frm_Config.Dispose()
+                            frm_Config = Nothing
+                        End If
                         Return False
                     End If
                     wFileSystem = Nothing
