@@ -128,7 +128,7 @@ Public Class LibraryReport
                 ' This default stays when the circuit has no cable code or no AeleMan row matches
                 ' it.
                 TmpRow("DES_CABO") = "Não informado"
-                CodMan = cRow(AeleCirBLL._CIRMANCOD)
+                CodMan = cRow(AeleCirBLL._CIRMANCOD).ToString
                 If Not CodMan = "" Then
                     If Not tabAeleMan Is Nothing Then
                         ' Single quotes are doubled so that a code containing an apostrophe does
@@ -156,7 +156,7 @@ Public Class LibraryReport
 
                     If Not DtAeleBase Is Nothing Then
                         If DtAeleBase.Rows.Count > 0 Then
-                            TmpRow("DES_DISPPROT") = DtAeleBase(0).Item(AeleBaseBLL._ELELEG).ToString
+                            TmpRow("DES_DISPPROT") = DtAeleBase.Rows(0).Item(AeleBaseBLL._ELELEG).ToString
                         End If
                     End If
 
