@@ -37,7 +37,8 @@ Partial Public Class LibraryTable
         Dim countColumn As Integer
 
         'Obter escala
-        Dim tscale As Decimal = Decimal.Parse("0" & Application.GetSystemVariable("USERR2").ToString)
+        Dim tscale As Decimal
+        Decimal.TryParse(Application.GetSystemVariable("USERR2").ToString, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.CurrentCulture, tscale)
 
         'Caso não existirmos valor de escala inicial será 1
         'Inserindo escala de 1:1 para inserção (Escala inicial)
@@ -176,6 +177,9 @@ Partial Public Class LibraryTable
                     acTrans.Commit()
 
                 End Using
+            Else
+                acTable.Dispose()
+                Exit Sub
             End If
 
             'Definindo todos valores X/Y/Z : 1,0
@@ -247,6 +251,8 @@ Partial Public Class LibraryTable
                     End If
                     thisMText.Contents = acTable.GetTextString(row, col, 0)
                     thisMText.Height = acTable.TextHeight(row, col)
+                    MinPoint = thisMText.GeometricExtents.MinPoint
+                    MaxPoint = thisMText.GeometricExtents.MaxPoint
                     thisTextWidth = MaxPoint(0) - MinPoint(0) + acTable.GetMargin(row, col, 0) + acTable.GetMargin(row, col, 0)
                     If thisTextWidth > ColWidths(col) Then
                         ColWidths(col) = thisTextWidth
@@ -258,17 +264,18 @@ Partial Public Class LibraryTable
                     acTable.SetColumnWidth(col, ColWidths(col))
                     col = col + 1
                 Loop
-                row = 2
-                Do Until acTable.Rows.Count <= row
-                    If acTable.RowHeight(row) <> 3 Then
-                        acTable.SetRowHeight(row, 3)
+                Dim hRow As Integer = 2
+                Do Until acTable.Rows.Count <= hRow
+                    If acTable.RowHeight(hRow) <> 3 Then
+                        acTable.SetRowHeight(hRow, 3)
                     End If
-                    row = row + 1
+                    hRow = hRow + 1
                 Loop
                 acTable.RecomputeTableBlock(True)
             End If
             row = row + 1
         Loop
+        thisMText.Erase()
         thisMText = Nothing
         Return ReturnFunction
     End Function
@@ -397,8 +404,8 @@ Module ModLibraryTable
     ''' These are ANSI entry points, so their strings pass through the system code page.
     ''' </summary>
     Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Long, ByVal wID As Long, ByVal lpBuffer As String, ByVal nBufferMax As Long) As Long
-    Public Declare Function GetSystemMenu Lib "User" (ByVal hWnd As Integer, ByVal bRevert As Integer) As Integer
-    Public Declare Function ModifyMenu Lib "User" (ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer, ByVal wIDNewItem As Integer, ByVal lpNewItem As VariantType) As Integer
+    Public Declare Function GetSystemMenu Lib "user32" (ByVal hWnd As Integer, ByVal bRevert As Integer) As Integer
+    Public Declare Function ModifyMenu Lib "user32" (ByVal hMenu As Integer, ByVal nPosition As Integer, ByVal wFlags As Integer, ByVal wIDNewItem As Integer, ByVal lpNewItem As VariantType) As Integer
 
     ''' <summary>
     ''' Only "dtaeleobjc" defines columns. Any other value returns a DataTable with no columns, and
