@@ -91,7 +91,7 @@ Partial Public Class LibraryTable
             End If
 
             If Not IsNumeric(TextoEntreLinhas) Then
-                AlturaTextoPrintRelatorio1_Titulo = 1
+                TextoEntreLinhas = 1
             End If
 
             If Not IsNumeric(EspessuraBorda) Then
@@ -181,10 +181,12 @@ Partial Public Class LibraryTable
                 ' The single value read from MargemDireita is used for all four margins of cell
                 ' (0,0).
                 Margin = Galravan_GetCfg("Layout", "MargemDireita", GetAppInstall() & "IniApp.ini").ToString()
-                MTextTable.SetMargin(0, 0, CellMargins.Right, Margin)
-                MTextTable.SetMargin(0, 0, CellMargins.Left, Margin)
-                MTextTable.SetMargin(0, 0, CellMargins.Top, Margin)
-                MTextTable.SetMargin(0, 0, CellMargins.Bottom, Margin)
+                If IsNumeric(Margin) Then
+                    MTextTable.SetMargin(0, 0, CellMargins.Right, Margin)
+                    MTextTable.SetMargin(0, 0, CellMargins.Left, Margin)
+                    MTextTable.SetMargin(0, 0, CellMargins.Top, Margin)
+                    MTextTable.SetMargin(0, 0, CellMargins.Bottom, Margin)
+                End If
 
                 '===================================================================
                 ' Inserindo o Título
@@ -268,12 +270,14 @@ Partial Public Class LibraryTable
                     'já a opção avesso, exibe o texto falado e finaliza a rotina
                 Else
                     ed.WriteMessage("Comando cancelado pelo usuário...")
+                    TitleText.Dispose()
+                    MTextTable.Dispose()
                     Exit Sub
                 End If
 
                 MTextTable.Position = centerPoint
 
-                MTextTable.Cells.Item(1, 0).TextHeight = AlturaTextoPrintRelatorio1_Titulo
+                MTextTable.Cells.Item(1, 0).TextHeight = AlturaTextoPrintRelatorio1_Corpo
 
                 'Justificação da linha
                 MTextTable.Cells.Item(1, 0).Alignment = CellAlignment.TopLeft
