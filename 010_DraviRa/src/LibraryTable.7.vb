@@ -165,7 +165,7 @@ Partial Public Class LibraryTable
 
                         If ratioTit = 0 Then
                             ratioTit = 1.15
-                            Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                            Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() & "IniApp.ini")
                         End If
 
                         doubleMaxWidthCelula = celText.ActualHeight * ratioTit
@@ -208,6 +208,7 @@ Partial Public Class LibraryTable
                         Tbl.Position = ptInsertView.Value
                     Else
                         ed.WriteMessage("Comando cancelado pelo usuário...")
+                        Tbl.Dispose()
                         Exit Sub
                     End If
 
@@ -218,7 +219,7 @@ Partial Public Class LibraryTable
 
                     If ratiotittab = 0 Then
                         ratiotittab = 1.15
-                        Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() & "IniApp.ini")
+                        Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() & "IniApp.ini")
                     End If
 
                     Dim EstiloTexto2 As String = Estilo_PrintRelatorio4_SubTitulo
@@ -363,12 +364,12 @@ Partial Public Class LibraryTable
 
 
                     If ArrayLayoutTabela(4).ToString <> "N" Then
-                        Dim gMerge As CellRange = CellRange.Create(Tbl, 0, 0, 0, intQtColunas)
+                        Dim gMerge As CellRange = CellRange.Create(Tbl, 0, 0, 0, intQtColunas - 1)
                         Tbl.MergeCells(gMerge)
                     End If
 
                     'LINHA DE ARREMATE
-                    Tbl.DeleteRows(intQtLinhas, 1)
+                    If Tbl.NumRows > intQtLinhas Then Tbl.DeleteRows(intQtLinhas, 1)
 
                     Dim cel As MText = New MText
 
@@ -400,7 +401,7 @@ Partial Public Class LibraryTable
 
                     Dim ValidadorTitulo As Integer = 1
 
-                    For y As Integer = 0 To intQtColunas
+                    For y As Integer = 0 To intQtColunas - 1
 
                         desMaxwidthfinal = 0
                         doubleMaxWidthCelula = 0
@@ -422,16 +423,16 @@ Partial Public Class LibraryTable
                             If x = 1 Then Tbl.Cells(1, y).ContentColor = Color.FromColorIndex(ColorMethod.ByAci, CType(1, Short))
 
                             ' Width is the longest text in characters times the height of the row
-                            ' just measured times Ratio. For example, 12 characters at height 1
-                            ' with Ratio 0.95 give 11.4.
+                            ' just measured times Ratio; a row whose text has no height leaves it.
+                            ' For example, 12 characters at height 1 with Ratio 0.95 give 11.4.
                             If desMaxwidthfinal < Tbl.Cells(x, y).TextString.Length Then
                                 desMaxwidthfinal = Tbl.Cells(x, y).TextString.Length
                             End If
 
                             ' This colours the row below x, so the header colour also reaches the
                             ' body rows.
-                            Tbl.Cells(x + 1, y).ContentColor = Color.FromColorIndex(ColorMethod.ByAci, CType(ccSub, Short))
-                            If desMaxwidthfinal > 0 Then
+                            If x + 1 < intQtLinhas Then Tbl.Cells(x + 1, y).ContentColor = Color.FromColorIndex(ColorMethod.ByAci, CType(ccSub, Short))
+                            If desMaxwidthfinal > 0 And doubleMaxWidthCelula > 0 Then
                                 Tbl.Columns(y).Width = CType(desMaxwidthfinal, Double) * CType(doubleMaxWidthCelula, Double)
                             End If
 
