@@ -106,7 +106,7 @@ Partial Public Class LibraryTable
                     y.SetColumnWidth(LarguraColuna)
 
                     y.Width = LarguraColuna
-                    y.SetColumnWidth(3)
+                    y.SetColumnWidth(LarguraColuna)
 
                     ''BORDAS
                     If BordaTabela = "" Then
@@ -209,8 +209,8 @@ Partial Public Class LibraryTable
                         RatioTextTit = Double.Parse("0" & ModFramework.Galravan_GetCfg("Layout", "RatioTit", GetAppInstall() + "IniApp.ini"))
                         If RatioTextTit = 0 Then
                             RatioTextTit = 1.15
-                            ' This run uses 1.15, but 1.25 is stored, so later runs read 1.25.
-                            ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() + "IniApp.ini")
+                            ' The default 1.15 is used now and stored for later runs.
+                            ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() + "IniApp.ini")
                         End If
 
                         h = Tit_TextHeight.ActualHeight * RatioTextTit
@@ -220,6 +220,7 @@ Partial Public Class LibraryTable
 
                         ' The title column is sized from the measured width of the title text.
                         y.Columns(0).Width = Tit_TextHeight.ActualWidth * RatioTextTit
+                        Tit_TextHeight.Dispose()
 
                         ''Estilo de texto da linha superior ao cabeçalho - Titulo da tabela
                         Dim Estilo_Corpo As String = Estilo_PrintRelatorio4_Titulo
@@ -257,6 +258,7 @@ Partial Public Class LibraryTable
                         y.Position = ptRes.Value
                     Else
                         ed.WriteMessage("Comando cancelado pelo usuário...")
+                        y.Dispose()
                         ' Leaving here disposes the transaction without Commit, so the table is
                         ' never added to the drawing.
                         Exit Sub
@@ -270,8 +272,8 @@ Partial Public Class LibraryTable
                     RatioText_Array = Double.Parse("0" & ModFramework.Galravan_GetCfg("Layout", "RatioTit", GetAppInstall() + "IniApp.ini"))
                     If RatioText_Array = 0 Then
                         RatioText_Array = 1.15
-                        ' Same rule as the title: 1.15 now, 1.25 stored for later runs.
-                        ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.25, GetAppInstall() + "IniApp.ini")
+                        ' Same rule as the title: 1.15 now and for later runs.
+                        ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.15, GetAppInstall() + "IniApp.ini")
                     End If
 
                     Dim Estilo_SubTitulo As String = Estilo_PrintRelatorio4_SubTitulo
@@ -364,7 +366,7 @@ Partial Public Class LibraryTable
                                         If AlturaLinha = 0 Then
                                             AlturaLinha = 0.16
                                         End If
-                                        y.Rows(1).Height = AlturaLinha
+                                        y.Rows(iCol).Height = AlturaLinha
                                         ' The first character is the alignment marker: ¹ left
                                         ' (prefixed with My.Settings.SpaceBefore), ² centre, ³
                                         ' right. Anything else is centred.
@@ -392,6 +394,8 @@ Partial Public Class LibraryTable
                                     y.Columns(iRow).Width = GetTamanhoTabela
                                     y.SetColumnWidth(2)
 
+                                Else
+                                    y.Cells(iCol, iRow).TextString = ""
                                 End If
 
                             End If
