@@ -885,6 +885,7 @@ Partial Public Class LibraryTubulacao
 
         Dim ArrayList_Sel As New ArrayList
         ArrayList_Sel = APWR_SPDA_LinesGaiolaFaraday(ArrayPoint, QtdLinhaComprimento, QtdLinhaLargura, LenComprimento, LenLargura, LenAltura, CodEle_Tub, XDataTub, NroDescidas)
+        If ArrayList_Sel Is Nothing Then Exit Sub
         ' Element 0 holds the corner points and element 1 holds the inner mesh line end points.
         ' Clearing element 1 places air terminals at the corners only.
         If InsertCaptorLateral = False Then ArrayList_Sel(1) = Nothing
@@ -1035,7 +1036,7 @@ Partial Public Class LibraryTubulacao
                     End If
                 Next
             End If
-            CurrentTypeL = My.Settings.SPDA_LineTypeDefault
+            If CurrentTypeL <> My.Settings.SPDA_LineTypeDescida Then CurrentTypeL = My.Settings.SPDA_LineTypeDefault
 
             Dim AugiBL As New AeleBaseBLL
             Dim AugiLY As New AeleLayBLL
