@@ -159,6 +159,7 @@ Partial Public Class LibraryVBA
         With New frmSelectCam
             .TypeForm = "captor"
             .ShowDialog()
+            .Dispose()
         End With
         Return Nothing
     End Function
@@ -190,7 +191,7 @@ Partial Public Class LibraryVBA
             If psrResult.Status = PromptStatus.OK Then
                 'Retorna o conjunto de objetos selecionados
                 Dim SSet As SelectionSet = psrResult.Value
-                Dim trX As Transaction = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Database.TransactionManager.StartTransaction()
+                Using trX As Transaction = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Database.TransactionManager.StartTransaction()
                 Dim Valor As String = ""
                 For Each idObj As Object In SSet
                     'Abro o conteúdo do registro e trabalho no mesmo
@@ -204,9 +205,9 @@ Partial Public Class LibraryVBA
                             Valor = ResBuff.AsArray(1).Value.ToString
                             If Valor.ToLower = "AreaProt".ToLower Then
 
-                                ' cont is not reset per entity. This only works because the loop
-                                ' leaves after the first matching entity, so the index counts that
-                                ' entity's xdata items alone.
+                                ' cont is reset per entity, so the index counts that entity's
+                                ' xdata items alone.
+                                cont = 0
                                 For Each idx As Object In ResBuff.asArray
                                     ' Xdata layout as written by UpdateXdata_ProtSpda: 0 app name
                                     ' (1001), 1 identifier (1000), 2 numeric id stored as real
@@ -221,21 +222,26 @@ Partial Public Class LibraryVBA
                                             End If
 
                                         Case 3
-                                            desc = CType(idx, TypedValue).Value.ToString()
+                                            Valor = CType(idx, TypedValue).Value.ToString()
                                     End Select
                                     cont = cont + 1
 
                                 Next
-                                Identificador = objX.Handle.ToString
-                                ObjectId = objX.ObjectId
-                                Exit For
+                                ' Id 0 names no structure, so the first area of any structure is
+                                ' taken.
+                                If Id_Estrut = 0 OrElse qtd = Id_Estrut Then
+                                    desc = Valor
+                                    Identificador = objX.Handle.ToString
+                                    ObjectId = objX.ObjectId
+                                    Exit For
+                                End If
 
                             End If
                         End If
                     End Using
                 Next
                 trX.Commit()
-                trX = Nothing
+                End Using
 
             Else
                 Return Nothing

@@ -40,6 +40,58 @@ Public Class SpdaTests
     End Sub
 
     <Fact>
+    Public Sub Planos_DrawsTheAreaOfTheStructure_KeepingTheAreaOfAnother()
+        OpenProject(44, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTADJ")
+        ' The view layers saved as the SPDA settings (frmConfigSpda) offer them.
+        Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
+        Dim Original As String = File.ReadAllText(IniFile)
+        Dim Config As New Driver
+        Config.On("frmConfigSpda", Sub(f) Driver.Click(f, "btnSave"), Sub(f) Driver.Click(f, "btnClose"))
+        Config.Run(Sub() Call New DraviRa.frmConfigSpda().ShowDialog())
+        Dim Propria As New OwnDrawing()
+        ' The area to protect drawn for another structure (99), as UpdateXdata_ProtSpda marks it.
+        Dim Outra As New Polyline()
+        Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
+            Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+            Dim Cantos As Point2d() = {New Point2d(0, 0), New Point2d(30, 0), New Point2d(30, 12), New Point2d(0, 12)}
+            For i As Integer = 0 To Cantos.Length - 1
+                Outra.AddVertexAt(i, Cantos(i), 0, 0, 0)
+            Next
+            Outra.Closed = True
+            Ms.AppendEntity(Outra)
+            Tr.AddNewlyCreatedDBObject(Outra, True)
+            Outra.XData = New ResultBuffer(New TypedValue(1001, "APWR_SPDA"), New TypedValue(1000, "AreaProt"), New TypedValue(1040, 99.0), New TypedValue(1000, "Bloco B"))
+            Tr.Commit()
+        End Using
+
+        Dim Dialog As New Driver
+        Dialog.On("frmPlanos",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txt_DES_ESTRUT").Text = "Bloco A"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPR").Text = "30"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_LARG").Text = "12"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_ALT").Text = "9"
+                      Driver.Ctl(Of TextBox)(f, "txt_ID_DENDES").Text = "4"
+                      Driver.Ctl(Of ComboBox)(f, "cbo_FatorLocal").SelectedValue = 3
+                      Driver.Ctl(Of ComboBox)(f, "cbo_SPDA").SelectedValue = 4
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnArea"))
+        Try
+            Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Estrutura(New ArrayList))
+        Finally
+            Propria.Dispose()
+            File.WriteAllText(IniFile, Original)
+        End Try
+
+        ' The structure saved has no area yet: nothing is asked and the other structure's area stays.
+        Assert.DoesNotContain(Dialog.Messages, Function(m) m.Contains("Já existe uma área a proteger"))
+        Assert.False(Outra.IsErased)
+    End Sub
+
+    <Fact>
     Public Sub InsertSymbol_InsertsTheCaptorFromTheDrawingsFolder()
         ' The shipped captor of IniApp.ini's [SPDA] ObjetosCaptor.
         Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
