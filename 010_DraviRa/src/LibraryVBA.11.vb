@@ -273,6 +273,7 @@ Partial Public Class LibraryVBA
                     .ShowDialog()
 
                 End With
+                frmBloco.Dispose()
 
             Case "16" 'bloco spda Franklin
 
@@ -325,6 +326,7 @@ Partial Public Class LibraryVBA
                     .ShowDialog()
 
                 End With
+                frmBloco.Dispose()
 
             Case "17"
 
