@@ -151,14 +151,14 @@ Partial Public Class LibraryVBA
                 End If
 
 
-                Dim TrxManager As Autodesk.AutoCAD.DatabaseServices.Transaction = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Database.TransactionManager.StartTransaction()
+                Using TrxManager As Autodesk.AutoCAD.DatabaseServices.Transaction = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Database.TransactionManager.StartTransaction()
                 Dim TheObj As Autodesk.AutoCAD.DatabaseServices.DBObject
                 Dim Area_double As Object = ""
                 Dim Width_ As Double = 0.0
                 Dim Height_ As Double = 0.0
                 Dim Comp_Double As Double = 1.0
                 Dim Area_Total As Decimal = 0.0
-                Dim Qtd_Ele As Integer = 1
+                Dim Qtd_Ele As Double = 1
                 Dim InsertTypeCalc As Decimal = 0.001
                 InsertTypeCalc = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("UserR2")
                 Dim Qtd_Total As Decimal = 0.0
@@ -234,16 +234,17 @@ Partial Public Class LibraryVBA
                                     ' component code repeated across details or objects adds to
                                     ' one row.
                                     With DtCalcLMat
-                                        Dim DcRmt As DataRow() = .Select("CODCOMP = '" & Compr_Code & "' and ID_PROJ = '" & Component_Library.Id_Tactual & "' And Field2 = '" & mVar_NameDgwTactual & "'")
+                                        Dim DcRmt As DataRow() = .Select("CODCOMP = '" & Compr_Code.Replace("'", "''") & "' and ID_PROJ = '" & Component_Library.Id_Tactual & "' And Field2 = '" & If(mVar_NameDgwTactual, "").Replace("'", "''") & "'")
 
                                         If DcRmt.Length > 0 Then
-                                            ' The stored quantity and this detail's quantity are
-                                            ' summed, for example 4 + 3 = 7. The sum goes to both
-                                            ' the database and the table row, so the next match
-                                            ' adds to 7.
-                                            Qtd_Ele = Qtd_Ele + DcRmt(0)("QTDOBJ")
+                                            ' The stored quantity and this detail's quantity,
+                                            ' times the coefficient, are summed, for example 4 + 3
+                                            ' = 7 with coefficient 1. The sum goes to both the
+                                            ' database and the table row, so the next match adds
+                                            ' to 7.
+                                            Qtd_Ele = Qtd_Ele * Coeficiente + DcRmt(0)("QTDOBJ")
 
-                                            Command_Full = "UPDATE AeleLMtsC Set QTDOBJ = " & Qtd_Ele & " Where ID_PROJ = " & Component_Library.Id_Tactual & " And CODCOMP = ? AND FIELD2 = ?"
+                                            Command_Full = "UPDATE AeleLMtsC Set QTDOBJ = " & Qtd_Ele.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where ID_PROJ = " & Component_Library.Id_Tactual & " And CODCOMP = ? AND FIELD2 = ?"
                                             Command_Params = New String() {Compr_Code, mVar_NameDgwTactual}
 
                                             DcRmt(0).BeginEdit()
@@ -272,7 +273,7 @@ Partial Public Class LibraryVBA
                                             ' AeleLMtsC must be CODELE, CODCOMP, QTDOBJ, DESOBJ,
                                             ' DESNOTA, FIELD1, FIELD2, DES_HANDLE, ID_PROJ,
                                             ' CODINSU. This is the order filled in the row above.
-                                            Command_Full = "Insert Into AeleLMtsC Values (?, ?," & Qtd_Ele & ",'','','', ?, '', " & Component_Library.Id_Tactual & ", '')"
+                                            Command_Full = "Insert Into AeleLMtsC Values (?, ?," & (Qtd_Ele * Coeficiente).ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'','','', ?, '', " & Component_Library.Id_Tactual & ", '')"
                                             ' OleDb binds "?" markers by order, not by name, so
                                             ' this array must follow the placeholders from left to
                                             ' right.
@@ -325,6 +326,7 @@ Partial Public Class LibraryVBA
 
                 End If
 
+                End Using
 
             End With
             Return Nothing

@@ -637,7 +637,7 @@ Public Class frmInicial
                 sSQL = "INSERT INTO AELEBOM (ID, BOMORIGEM, BOMCODELE, BOMCODCLAS, BOMLADOA, BOMLADOB, BOMSECAO, BOMNCOND, BOMTIPO, BOMQUANT) "
 
                 sSQL = sSQL & " VALUES (" & Id_Tactual & ", '" & DwgTactual & "', '" & drSeccionador("CODCOMP").ToString & "', '" & sClas & "', 0, 0, 0, 0, '',"
-                sSQL = sSQL & drSeccionador("QTDOBJ").ToString & ")"
+                sSQL = sSQL & drSeccionador("QTDOBJ").ToString.Replace(",", ".") & ")"
 
                 With Cmd
                     .CommandText = sSQL

@@ -126,6 +126,36 @@ Public Class ListaMaterialTests
                                     New Object() {"C94006", "I94006", "Conector RJ11", 1, 10, New String() {"000006"}}))
     End Sub
 
+    ''' <summary>A detail of 1,5 conduits on each of three sockets: 4,5 conduits in the list.</summary>
+    <Fact>
+    Public Sub SumsTheFractionalQuantityOfADetailOnThreeObjects()
+        OpenProject(96, "P1", "LMAT96")
+        PluginStart()
+        Exec("APOWER", "Insert Into AeleBase (ID, CodEle, CodClas, EleLeg, EleNome) Values (0, '950301', '0291', 'Eletroduto 3/4', 'S950301')")
+        Exec("APOWER", "Insert Into AelePConSym (ID, CodEle, CodComp) Values (0, '950301', 'C95001')")
+        Exec("APOWER", "Insert Into AeleComp (CodComp, CompDes, CompVol, CompVolF, CompUser) Values ('C95001', 'Eletroduto 3/4', '1', '1', 'U')")
+        Exec("APOWER", "Insert Into AeleConj (CodComp, CodInsu, InsuQte) Values ('C95001', 'I95001', 1)")
+        Exec("APOWER", "Insert Into AeleInsu (CodInsu, InsuDes, InsuVol, CodUnit, InsuPrec) Values ('I95001', 'Eletroduto PVC 3/4', '-', '0003', 5)")
+        Dim Propria As New OwnDrawing()
+        Try
+            For i As Integer = 1 To 3
+                InsertBlock("RJ45", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0205"), New TypedValue(1000, "000005"),
+                                                    New TypedValue(1001, "APWR_DETFULL"), New TypedValue(1000, "APWR_DET_950301"),
+                                                    New TypedValue(1001, "APWR_DET_950301"), New TypedValue(1000, "0291"), New TypedValue(1000, "950301"), New TypedValue(1040, 1.5), New TypedValue(1000, "0")),
+                            Position:=New Point3d(10 * i, 0, 0))
+            Next
+            Assert.Equal({"Eletroduto PVC 3/4|Unidade|4,5"}, Lista())
+        Finally
+            Propria.Dispose()
+            Exec("APOWER", "Delete From AeleBase Where CodEle = '950301'")
+            For Each Tabela As String In {"AelePConSym", "AeleComp", "AeleConj"}
+                Exec("APOWER", "Delete From " & Tabela & " Where CodComp = 'C95001'")
+            Next
+            Exec("APOWER", "Delete From AeleInsu Where CodInsu = 'I95001'")
+            Exec("APOWER", "Delete From AeleLMtsC Where CodComp = '950301'")
+        End Try
+    End Sub
+
     ''' <summary>One composition on the three points, of 0,5 of an input priced 0,20 each.</summary>
     <Fact>
     Public Sub PricesACompositionOfInputsWithDecimals()
