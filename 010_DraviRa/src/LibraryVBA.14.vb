@@ -56,10 +56,10 @@ Partial Public Class LibraryVBA
                                     ponteCabo = CType(objXData1.asarray(), TypedValue())(9).Value.ToString()
                                     comandList = CType(objXData1.asarray(), TypedValue())(10).Value.ToString()
                                     blkMyterial = CType(objXData1.asarray(), TypedValue())(11).Value.ToString()
-                                    ' The duplicate test is a substring search on the comma-joined
-                                    ' keys, so a key that appears inside an earlier key also
-                                    ' counts as already seen and gets no legend row.
-                                    If Not ArrayLayer.Contains(keyCab) Then
+                                    ' The duplicate test looks for the whole key between commas in
+                                    ' the comma-joined keys, so only an equal key counts as seen. An
+                                    ' empty key is always found, so it gets no legend row.
+                                    If Not ("," & ArrayLayer & ",").Contains("," & keyCab & ",") Then
                                         ArrayLayer &= "," & keyCab
 
                                         ' Each distinct key adds six strings in a fixed order, so
