@@ -59,13 +59,13 @@ Partial Public Class LibraryVBA
                 Using YA_Trans As Transaction = YA_db.TransactionManager.StartTransaction
                     ' Carregando referências 
                     For Each YB_Id As ObjectId In YE_SelectAll.GetObjectIds
-                        Dim YA_Blc As BlockReference = YA_Trans.GetObject(YB_Id, OpenMode.ForWrite)
+                        Dim YA_Blc As BlockReference = YA_Trans.GetObject(YB_Id, OpenMode.ForRead)
                         Dim YB_SymNome As String = YA_Blc.Name.ToString
                         'Pesquisando dados associados com a descrição 
-                        YC_SearchRows = YC_tblLege.Select(YB_CodBase._ELENOME + " = '" + YB_SymNome + "'")
+                        YC_SearchRows = YC_tblLege.Select(YB_CodBase._ELENOME + " = '" + Replace(YB_SymNome, "'", "''") + "'")
                         If YC_SearchRows.Count > 0 Then
                             'Filtrando somente uma inserção de cada bloco
-                            If YE_tblLege.Select("BlockName = '" + YB_SymNome + "'").Length <= 0 Then
+                            If YE_tblLege.Select("BlockName = '" + Replace(YB_SymNome, "'", "''") + "'").Length <= 0 Then
                                 Dim YC_Lege As DataRow = YE_tblLege.NewRow
                                 YC_Lege("HandleObj") = YA_Blc.Handle.ToString
                                 YC_Lege("BlockName") = YB_SymNome
@@ -85,7 +85,7 @@ Partial Public Class LibraryVBA
                 For Each YC_Row As DataRow In YE_tblLege.Rows
                     ' Each legend entry has the form "BlockName|CodClas|EleLeg", using the legend
                     ' text of the first matching element.
-                    Dim YD_SearchRows() As DataRow = YC_tblLege.Select(YB_CodBase._ELENOME + " = '" & YC_Row.Item("BlockName") & "'")
+                    Dim YD_SearchRows() As DataRow = YC_tblLege.Select(YB_CodBase._ELENOME + " = '" & Replace(CStr(YC_Row.Item("BlockName")), "'", "''") & "'")
                     If YD_SearchRows.Count > 0 Then
                         YE_tblBloLeg.Add(YC_Row.Item("BlockName") & "|" & YC_Row.Item("CodClas") & "|" & YD_SearchRows(0).Item(YB_CodBase._ELELEG))
                     End If
@@ -164,6 +164,7 @@ Partial Public Class LibraryVBA
             YA_LibSymb.InsertApoliTemp(Rbf)
             YA_LibSymb = Nothing
         Catch ex As Exception
+            LibraryError.CreateErrorGalravan(ex, "Error settings InsertApoliTemp - " + ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "InsertApoliTemp", False, "", "support@vendor.example", Nothing)
         End Try
         Return Nothing
     End Function
@@ -181,10 +182,11 @@ Partial Public Class LibraryVBA
         Try
             Dim YC_RowsSearch As DataRow
             YB_AedAc = LibraryConnection.Galravan_OpenConnectionDB
-            ' Keeps rows whose Diametro is at least the square of the inner diameter. For example,
-            ' DiametroExt 25 and Espessura 2 give an inner diameter of 21, so the threshold is
-            ' 441. With no ORDER BY, the row used is whichever the provider returns first.
-            YB_AedDa = New OleDb.OleDbDataAdapter("SELECT * FROM AELEPCONCEE WHERE Diametro >= (DiametroExt - (2 * Espessura)) * (DiametroExt - (2 * Espessura))", YB_AedAc)
+            ' Keeps rows whose squared inner diameter is at least the configured minimum area. For
+            ' example, DiametroExt 25 and Espessura 2 give an inner diameter of 21, so the squared
+            ' value is 441. With no ORDER BY, the row used is whichever the provider returns first.
+            YB_AedDa = New OleDb.OleDbDataAdapter("SELECT * FROM AELEPCONCEE WHERE (DiametroExt - (2 * Espessura)) * (DiametroExt - (2 * Espessura)) >= ?", YB_AedAc)
+            YB_AedDa.SelectCommand.Parameters.AddWithValue("@AreaMinima", YB_Area)
             YB_AedDa.Fill(YB_tblDial)
             If YB_tblDial.Rows.Count > 0 Then
                 YC_RowsSearch = YB_tblDial.Rows(0)
@@ -197,6 +199,7 @@ Partial Public Class LibraryVBA
             With YB_Rbf
                 .Add(New TypedValue(LispDataType.Double, YB_ReturnDiameter))
             End With
+            Return YB_ReturnDiameter
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(Err, "Error settings BlockAtt - " + ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA005", False, "", "support@vendor.example", Nothing)
             Return 0
@@ -229,12 +232,13 @@ Partial Public Class LibraryVBA
     ' Rotina para retornar os dados do circuito 
     Public Function ReturnData_Circuit(Optional ByVal TReturn As String = "diametroext",
                                        Optional ByVal Rbf As ResultBuffer = Nothing) As Object
+        Dim YC_AedAc As OleDb.OleDbConnection = Nothing
         Try
             Dim YB_Data As New DataTable
 
             If LibraryConnection Is Nothing Then LibraryConnection = New Galravan.Library.Db.LibraryConnection
             LibraryConnection.TypeDb = "APOWER"
-            Dim YC_AedAc As OleDb.OleDbConnection = LibraryConnection.Galravan_OpenConnectionDB
+            YC_AedAc = LibraryConnection.Galravan_OpenConnectionDB
 
 
             Dim YB_ActSplit As Object = Split(Rbf.AsArray(0).Value.ToString, "|")
@@ -267,6 +271,7 @@ Partial Public Class LibraryVBA
                     Return YB_RetornoDiametro
             End Select
         Catch ex As Exception
+            If YC_AedAc IsNot Nothing Then YC_AedAc.Close()
             LibraryError.CreateErrorGalravan(Err, "Error settings ReturnData_Circuit - " + ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA008", False, "", "support@vendor.example", Nothing)
             Return Nothing
         End Try
@@ -315,9 +320,9 @@ Partial Public Class LibraryVBA
     ''' </summary>
     Public Function ReturnData_Tubulacao(Optional ByVal TReturn As String = "diametroext",
                                          Optional ByVal Rbf As ResultBuffer = Nothing) As Object
+        Dim YB_AedAc As OleDb.OleDbConnection = Nothing
         Try
             Dim YB_Data As New DataTable
-            Dim YB_AedAc As OleDb.OleDbConnection
 
             If LibraryConnection Is Nothing Then LibraryConnection = New Galravan.Library.Db.LibraryConnection
             LibraryConnection.TypeDb = "APOWER"
@@ -352,6 +357,7 @@ Partial Public Class LibraryVBA
             End Select
 
         Catch ex As Exception
+            If YB_AedAc IsNot Nothing Then YB_AedAc.Close()
             LibraryError.CreateErrorGalravan(Err, "Error settings ReturnData_Tubulacao - " + ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA010", False, "", "support@vendor.example", Nothing)
             Return Nothing
         End Try
