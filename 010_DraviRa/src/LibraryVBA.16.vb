@@ -152,6 +152,7 @@ Partial Public Class LibraryVBA
             'db galravan
             Me.LibraryConnection.TypeDb = "APOWER"
             Dim Conn As OleDbConnection = Me.LibraryConnection.Galravan_OpenConnectionDB
+            Try
 
             TbName = CStr(rBf.AsArray(0).Value.ToString)
             ' Only the first field of a "CodEle|..." string is used as the key.
@@ -173,11 +174,12 @@ Partial Public Class LibraryVBA
                 Return_Result.Add(New TypedValue(LispDataType.Text, CStr(dr("EleDline"))))
             End If
 
-            Conn.Close()
-            Conn = Nothing
-
             rs = Nothing
             Return Return_Result
+            Finally
+                If Conn IsNot Nothing Then Conn.Close()
+                Conn = Nothing
+            End Try
         Catch Ex As Autodesk.AutoCAD.Runtime.Exception
             LibraryError.CreateErrorGalravan(Err, "Error settings ReturnData_GalravanTipoCurva - " & Ex.Message, False,
                             mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA012", False, "", "suporte@empresa.example", Nothing)
@@ -206,6 +208,7 @@ Partial Public Class LibraryVBA
             'db galravan
             Me.LibraryConnection.TypeDb = "APOWER"
             Dim Conn As OleDbConnection = Me.LibraryConnection.Galravan_OpenConnectionDB
+            Try
 
             Dim Arry As Object
 
@@ -232,6 +235,9 @@ Partial Public Class LibraryVBA
             End If
 
             Return Return_Result
+            Finally
+                If Conn IsNot Nothing Then Conn.Close()
+            End Try
 
         Catch Ex As Autodesk.AutoCAD.Runtime.Exception
             LibraryError.CreateErrorGalravan(Err, "Error settings ReturnData_GalravanCurva - " & Ex.Message, False,
@@ -388,7 +394,7 @@ Partial Public Class LibraryVBA
                                 ' in the array is ignored. Entries without a "|" are skipped, and
                                 ' an empty tag never matches.
                                 For Each Str As Object In ArrayInfoAtt
-                                    If Str.ToString.Split("|").Count >= 2 Then
+                                    If Str IsNot Nothing AndAlso Str.ToString.Split("|").Count >= 2 Then
                                         Tag = Str.ToString.Split("|")(0)
                                         TextTextStr = Str.ToString.Split("|")(1)
                                         If Att.Tag = Tag And Tag <> "" Then
