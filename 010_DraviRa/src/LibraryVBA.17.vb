@@ -19,7 +19,7 @@ Partial Public Class LibraryVBA
 
     <LispFunction("EditXDataProp")> _
     Public Function EditXDataProp(ByVal rBf As ResultBuffer) As ResultBuffer
-        If (rBf.AsArray().Count <= 0) Then
+        If rBf Is Nothing OrElse (rBf.AsArray().Count <= 0) Then
             Return Nothing
         End If
         Dim resbufc As ResultBuffer
@@ -120,7 +120,7 @@ Partial Public Class LibraryVBA
 
             objXDt = objXd.ObjectFromHandle(cHnd, Nothing)
 
-            Do While TypeOf (ArrayReturnForm.Item(i)) Is ResultBuffer
+            Do While Not TypeOf (ArrayReturnForm.Item(Co)) Is ResultBuffer
                 Co += 1
             Loop
             If Not TypeOf ArrayReturnForm.Item(Co) Is ResultBuffer And Not TypeOf ArrayReturnForm.Item(Co + 1) Is ResultBuffer Then
@@ -132,7 +132,7 @@ Partial Public Class LibraryVBA
             End If
             If TypeOf (objXDt) Is BlockReference Then
                 objXd.SetXData(objXDt.ObjectId, mVar_AdsAppName, xProp, True, Nothing)
-                objXd.SetXData(objXDt.ObjectId, mVar_AdsAppName, xPropCompl, True, Nothing)
+                objXd.SetXData(objXDt.ObjectId, mVar_AdsAppNameComplement, xPropCompl, True, Nothing)
             End If
             objXd = Nothing
         Catch ex As Exception
