@@ -69,7 +69,7 @@ Partial Public Class LibraryVBA
                 ' Passing False means a handle that is not in this drawing is not created here.
                 Dim ObjectId As Autodesk.AutoCAD.DatabaseServices.ObjectId = adoDb.GetObjectId(False, Handle, 0)
 
-                bRef = DirectCast(tr.GetObject(ObjectId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), Autodesk.AutoCAD.DatabaseServices.BlockReference)
+                bRef = TryCast(tr.GetObject(ObjectId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite), Autodesk.AutoCAD.DatabaseServices.BlockReference)
 
                 If Not bRef Is Nothing Then
                     If TypeOf bRef Is BlockReference Then
@@ -169,7 +169,7 @@ Partial Public Class LibraryVBA
                         ' Both the exclusion list and the class value are wrapped in pipes so only
                         ' whole entries match. With the setting "VALVE|PUMP", the list becomes
                         ' "|VALVE|PUMP|", which contains "|PUMP|" but not "|PUM|".
-                        If (("|" & My.Settings.ClassExclude_EditAtt_Ang & "|").ToString).Contains("|" & ObjectHandle.asarray()(1).Value.ToString & "|") = False Then
+                        If ObjectHandle Is Nothing OrElse (("|" & My.Settings.ClassExclude_EditAtt_Ang & "|").ToString).Contains("|" & ObjectHandle.asarray()(1).Value.ToString & "|") = False Then
 
                             For Each ArId As ObjectId In obj1.AttributeCollection
 
@@ -263,8 +263,11 @@ Partial Public Class LibraryVBA
                     Else
 
                         With acadApp.ActiveDocument
-                            Dim obj As Object = .HandleToObject(Handle)
-                            obj.color = Var_Key
+                            Try
+                                Dim obj As Object = .HandleToObject(Handle)
+                                obj.color = Var_Key
+                            Catch exCom As COMException
+                            End Try
                         End With
 
                     End If
@@ -309,6 +312,15 @@ Partial Public Class LibraryVBA
 
     End Function
 
+    ''' <summary>
+    ''' The Lisp that sets CMDECHO back to its present value. The queued strings run after the
+    ''' caller returns, so it goes in one expression with the queued routine: it runs once that
+    ''' routine ends and is never read as an answer to the routine's prompts.
+    ''' </summary>
+    Private Function CmdEchoRestore() As String
+        Return "(setvar ""CMDECHO"" " & Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("CMDECHO").ToString & ")"
+    End Function
+
     <LispFunctionAttribute("LType1")>
     Public Function LType1(ByVal rbf As ResultBuffer) As ResultBuffer
 
@@ -317,12 +329,12 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             SetCmdEcho(0)
             ' The leading apostrophe runs Linetype as a transparent command. The queued strings
             ' run in order, so the linetype step comes before the LISP routine.
             .SendStringToExecute("'Linetype" & vbCr, False, False, False)
-            .SendStringToExecute("(APWR_TUB)" & vbCr, False, False, False)
-            SetCmdEcho(1)
+            .SendStringToExecute("(progn (APWR_TUB) " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
 
         End With
@@ -341,10 +353,10 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             .SendStringToExecute("'Linetype" & vbCr, False, False, False)
-            .SendStringToExecute("(C:INDRW_TUB)" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn (C:INDRW_TUB) " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
         End With
 
@@ -362,10 +374,10 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             .SendStringToExecute("'Linetype" & vbCr, False, False, False)
-            .SendStringToExecute("(C:TVDRW_TUB)" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn (C:TVDRW_TUB) " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
         End With
 
@@ -383,10 +395,10 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             .SendStringToExecute("'Linetype" & vbCr, False, False, False)
-            .SendStringToExecute("(C:OUDRW_TUB)" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn (C:OUDRW_TUB) " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
         End With
 
@@ -404,10 +416,10 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             .SendStringToExecute("'Linetype" & vbCr, False, False, False)
-            .SendStringToExecute("(C:INC_TUB)" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn (C:INC_TUB) " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
         End With
 
@@ -424,10 +436,10 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             .SendStringToExecute("'Linetype" & vbCr, False, False, False)
-            .SendStringToExecute("(C:GAS_TUB)" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn (C:GAS_TUB) " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
         End With
 
@@ -448,10 +460,10 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             .SendStringToExecute("'Linetype" & vbCr, False, False, False)
-            .SendStringToExecute(Var_Command & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn " & Var_Command & " " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
         End With
 
@@ -467,11 +479,11 @@ Partial Public Class LibraryVBA
         Dim ActiveDocument As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
 
         With ActiveDocument
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             ' DDCOLOR runs first and the piping routine runs after it, in queue order.
             .SendStringToExecute("'DDCOLOR" & vbCr, False, False, False)
-            .SendStringToExecute("(APWR_TUB)" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn (APWR_TUB) " & Var_EchoRestore & ")" & vbCr, False, False, False)
         End With
 
 
@@ -502,9 +514,9 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
-            .SendStringToExecute("(C:CONFITUBESP4)" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute("(progn (C:CONFITUBESP4) " & Var_EchoRestore & ")" & vbCr, False, False, False)
 
         End With
 
@@ -521,9 +533,10 @@ Partial Public Class LibraryVBA
 
         With ActiveDocument
 
+            Dim Var_EchoRestore As String = CmdEchoRestore()
             Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 0)
             .SendStringToExecute("'DDCOLOR" & vbCr, False, False, False)
-            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("CMDECHO", 1)
+            .SendStringToExecute(Var_EchoRestore & vbCr, False, False, False)
 
 
         End With
@@ -543,6 +556,7 @@ Partial Public Class LibraryVBA
         With ModFramework.frm_LineType
 
             .ShowDialog()
+            .Dispose()
 
         End With
 
