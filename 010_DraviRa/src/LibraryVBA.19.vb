@@ -47,7 +47,7 @@ Partial Public Class LibraryVBA
             Dim oObject = LibraryCad.ObjectFromHandle_Interop(handle)
             ' Only an object whose type name is exactly "Polyline" goes on to be copied; otherwise
             ' the empty buffer is returned.
-            If Not CType(oObject, Polyline).GetType.Name.ToString.ToLower = "polyline".ToLower Then
+            If oObject Is Nothing OrElse Not oObject.GetType.Name.ToString.ToLower = "polyline".ToLower Then
                 Return vrBf
             End If
 
@@ -141,6 +141,8 @@ Partial Public Class LibraryVBA
             SetCmdEcho(0)
 
             Dim vResult As Object = LibraryCad.ObjectFromHandle_Interop(Handle)
+
+            If vResult Is Nothing Then Return Nothing
 
             ' Unlike ReturnLenTubGroup, a non-polyline object returns an empty string here rather
             ' than nil, and the whole argument is used as the handle.
@@ -289,7 +291,7 @@ Partial Public Class LibraryVBA
                 ' SendStringToExecute only queues the SetVar expression, with Chr(34) around the
                 ' variable name and Chr(13) as Enter. The variable changes after this function
                 ' returns, not before.
-                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute("(SetVar " & Chr(34) & "UserR2" & Chr(34) & " " & vFMetro & ")" & Chr(13), True, False, False)
+                Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.SendStringToExecute("(SetVar " & Chr(34) & "UserR2" & Chr(34) & " " & vFMetro.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")" & Chr(13), True, False, False)
             End If
 
             'LayerWeight 
@@ -321,10 +323,11 @@ Partial Public Class LibraryVBA
         'Validação de lista invalida enviada
         If Rbf.AsArray(0).Value.ToString = "" Then Return Nothing
 
+        Dim cnx As System.Data.OleDb.OleDbConnection = Nothing
+
         Try
             Dim infCode As String
             Dim vString As String = "ELEESC"
-            Dim cnx As System.Data.OleDb.OleDbConnection
 
             Dim objTable As DataTable = New DataTable
             Dim vrBf = New ResultBuffer
@@ -370,7 +373,8 @@ Partial Public Class LibraryVBA
 
             Return vrBf
 
-        Catch oEx As Autodesk.AutoCAD.Runtime.Exception
+        Catch oEx As System.Exception
+            If cnx IsNot Nothing Then cnx.Close()
             Call LibraryError.CreateErrorGalravan(Err, "Error settings RDta_FAeleB - " & oEx.Message, _
                                                 False, mVar_NameApplication, mVar_NameOwner, _
                                                 mVar_NameClass, "LibraryVBA0026")

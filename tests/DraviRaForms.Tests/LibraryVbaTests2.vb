@@ -29,6 +29,30 @@ Public Class LibraryVbaTests2
     End Sub
 
     <Fact>
+    Public Sub ValidateUsers_SetsTheUnitFactorOfTheDrawingInCentimetres_UnderBrazilianSettings()
+        OpenProject(63, "P1", "UNID")
+        Dim Cfg As String = Path.Combine(AppFolder(), "P1", "UNID.cfg")
+        File.WriteAllText(Cfg, "[DRAWING]" & vbCrLf & "UNIDADE_MEDIDA=CM" & vbCrLf & "ESCALA=50" & vbCrLf)
+        Dim R2 As Object = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
+        Dim R3 As Object = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR3")
+        Host.Run("(setvar ""USERR2"" 0.0)", "(setvar ""USERR3"" 0.0)")
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Dim Fator As Object
+        Try
+            Host.Run("(ValidateUsers)")
+            Fator = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERR2")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("USERR2", R2)
+            Autodesk.AutoCAD.ApplicationServices.Core.Application.SetSystemVariable("USERR3", R3)
+            File.Delete(Cfg)
+        End Try
+
+        Assert.Equal(0.1, CDbl(Fator), 6)
+    End Sub
+
+    <Fact>
     Public Sub ReturnQdc_ListPot_ReturnsTheCircuitsAndPowersOfThePanelNamed()
         ' The class lists the panel (002), circuit (001), power (004), factor (005) and voltage (007).
         Exec("APOWER", "Delete From ApwrPropClas Where CodClas = '9312'")
