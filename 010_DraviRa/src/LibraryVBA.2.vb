@@ -202,38 +202,40 @@ Partial Public Class LibraryVBA
 
                 ' The file is read in the system default ANSI encoding, not UTF-8.
                 Dim Apoli_Thom As New StreamReader(FilePaht_Aux, System.Text.Encoding.Default) 'Arquivo que contém as informações
-                While Apoli_Thom.Peek <> -1
-                    Gravar = True
-                    Dim HLamp$ = ""
-                    Dim HDisp$ = ""
-                    stLinha = Apoli_Thom.ReadLine
-                    ' Each line must hold "lampHandle|deviceHandle". A line without "|" makes
-                    ' index (1) raise IndexOutOfRangeException, which the Catch below does not
-                    ' handle because it takes only Autodesk exceptions.
-                    HLamp = stLinha.Split("|")(0).ToString
-                    HDisp = stLinha.Split("|")(1).ToString
-                    If dtbRestore.Rows.Count > 0 Then
-                        ' A lamp/device pair already in the table is skipped, so a line repeated
-                        ' in the file produces one XData write.
-                        If dtbRestore.Select("Handle_Obj1 = '" & HLamp & "' And Handle_Obj2 = '" & HDisp & "'").Length > 0 Then
-                            Gravar = False
+                Try
+                    While Apoli_Thom.Peek <> -1
+                        Gravar = True
+                        Dim HLamp$ = ""
+                        Dim HDisp$ = ""
+                        stLinha = Apoli_Thom.ReadLine
+                        ' Each line must hold "lampHandle|deviceHandle". A line without "|" leaves
+                        ' HDisp empty, so it is dropped below.
+                        HLamp = stLinha.Split("|")(0).ToString
+                        If stLinha.Contains("|") Then HDisp = stLinha.Split("|")(1).ToString
+                        If dtbRestore.Rows.Count > 0 Then
+                            ' A lamp/device pair already in the table is skipped, so a line repeated
+                            ' in the file produces one XData write.
+                            If dtbRestore.Select("Handle_Obj1 = '" & HLamp & "' And Handle_Obj2 = '" & HDisp & "'").Length > 0 Then
+                                Gravar = False
+                            End If
                         End If
-                    End If
 
-                    ' Lines with either handle empty are dropped, including a trailing "|" with
-                    ' nothing after it.
-                    If Gravar = True And HLamp <> "" And HDisp <> "" Then
+                        ' Lines with either handle empty are dropped, including a trailing "|" with
+                        ' nothing after it.
+                        If Gravar = True And HLamp <> "" And HDisp <> "" Then
 
-                        Dim drwRestore As System.Data.DataRow = dtbRestore.NewRow()
-                        drwRestore.Item(0) = HLamp
-                        drwRestore.Item(1) = HDisp
-                        dtbRestore.Rows.Add(drwRestore)
+                            Dim drwRestore As System.Data.DataRow = dtbRestore.NewRow()
+                            drwRestore.Item(0) = HLamp
+                            drwRestore.Item(1) = HDisp
+                            dtbRestore.Rows.Add(drwRestore)
 
-                    End If
-                End While
+                        End If
+                    End While
 
-                Apoli_Thom.Close()
-                Apoli_Thom = Nothing
+                Finally
+                    Apoli_Thom.Close()
+                    Apoli_Thom = Nothing
+                End Try
             End With
 
             ' With no usable pairs the file is left untouched and nothing in the drawing changes.
@@ -570,23 +572,27 @@ Partial Public Class LibraryVBA
         End With
 
 
-        If Not obj Is Nothing Then
-            ' obj must be enumerable, since each element's text is treated as one SQL statement.
-            ' Statements run in the order returned, outside any transaction. If one fails, the
-            ' exception stops the loop and leaves the earlier statements applied.
-            For Each item As Object In obj
-                If Not item Is Nothing Then
-                    ' Blank or Nothing entries are skipped so ExecuteNonQuery never gets an empty
-                    ' CommandText.
-                    If item.ToString.Trim <> "" Then
-                        With objDeclar
-                            .CommandText = item.ToString
-                            .ExecuteNonQuery()
-                        End With
+        Try
+            If Not obj Is Nothing Then
+                ' obj must be enumerable, since each element's text is treated as one SQL statement.
+                ' Statements run in the order returned, outside any transaction. If one fails, the
+                ' exception stops the loop and leaves the earlier statements applied.
+                For Each item As Object In obj
+                    If Not item Is Nothing Then
+                        ' Blank or Nothing entries are skipped so ExecuteNonQuery never gets an empty
+                        ' CommandText.
+                        If item.ToString.Trim <> "" Then
+                            With objDeclar
+                                .CommandText = item.ToString
+                                .ExecuteNonQuery()
+                            End With
+                        End If
                     End If
-                End If
-            Next
-        End If
+                Next
+            End If
+        Finally
+            objDeclar.Dispose()
+        End Try
 
         Return Nothing
     End Function
