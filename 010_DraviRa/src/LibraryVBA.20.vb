@@ -94,32 +94,34 @@ Partial Public Class LibraryVBA
                         If LibraryCad Is Nothing Then : LibraryCad = New LibraryCad : End If
                         XLine = LibraryCad.ObjectFromHandle(AInfoLine(2), Nothing)
                     End If
-                    Dim l_linha As Polyline = XLine
-                    ' H2 is the handle of the resolved entity, which can differ from the picked
-                    ' ObjectId passed to the form as GALRAVAN_ObjID_Tub.
-                    H2 = l_linha.Handle
+                    Dim l_linha As Polyline = TryCast(XLine, Polyline)
+                    If l_linha IsNot Nothing AndAlso Not l_linha.IsErased Then
+                        ' H2 is the handle of the resolved entity, which can differ from the picked
+                        ' ObjectId passed to the form as GALRAVAN_ObjID_Tub.
+                        H2 = l_linha.Handle
 
-                    Dim SpdAr As ResultBuffer = XLine.GetXDataForApplication(My.Settings.XDataName_FtvTub)
-                    If SpdAr IsNot Nothing Then
-                        ' Index 0 of an xdata buffer is the registered application name, so stored
-                        ' values start at index 1. At most 14 entries are copied in order. With
-                        ' the name plus 20 values, only the name and the first 13 values reach
-                        ' aInfo2.
-                        aInfo2.Add(SpdAr.AsArray()(0).Value.ToString)
-                        If SpdAr.AsArray().Count >= 2 Then : aInfo2.Add(SpdAr.AsArray()(1).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 3 Then : aInfo2.Add(SpdAr.AsArray()(2).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 4 Then : aInfo2.Add(SpdAr.AsArray()(3).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 5 Then : aInfo2.Add(SpdAr.AsArray()(4).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 6 Then : aInfo2.Add(SpdAr.AsArray()(5).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 7 Then : aInfo2.Add(SpdAr.AsArray()(6).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 8 Then : aInfo2.Add(SpdAr.AsArray()(7).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 9 Then : aInfo2.Add(SpdAr.AsArray()(8).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 10 Then : aInfo2.Add(SpdAr.AsArray()(9).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 11 Then : aInfo2.Add(SpdAr.AsArray()(10).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 12 Then : aInfo2.Add(SpdAr.AsArray()(11).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 13 Then : aInfo2.Add(SpdAr.AsArray()(12).Value.ToString) : End If
-                        If SpdAr.AsArray().Count >= 14 Then : aInfo2.Add(SpdAr.AsArray()(13).Value.ToString) : End If
-                        bFoundSpdAr = True
+                        Dim SpdAr As ResultBuffer = XLine.GetXDataForApplication(My.Settings.XDataName_FtvTub)
+                        If SpdAr IsNot Nothing Then
+                            ' Index 0 of an xdata buffer is the registered application name, so stored
+                            ' values start at index 1. At most 14 entries are copied in order. With
+                            ' the name plus 20 values, only the name and the first 13 values reach
+                            ' aInfo2.
+                            aInfo2.Add(SpdAr.AsArray()(0).Value.ToString)
+                            If SpdAr.AsArray().Count >= 2 Then : aInfo2.Add(SpdAr.AsArray()(1).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 3 Then : aInfo2.Add(SpdAr.AsArray()(2).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 4 Then : aInfo2.Add(SpdAr.AsArray()(3).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 5 Then : aInfo2.Add(SpdAr.AsArray()(4).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 6 Then : aInfo2.Add(SpdAr.AsArray()(5).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 7 Then : aInfo2.Add(SpdAr.AsArray()(6).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 8 Then : aInfo2.Add(SpdAr.AsArray()(7).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 9 Then : aInfo2.Add(SpdAr.AsArray()(8).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 10 Then : aInfo2.Add(SpdAr.AsArray()(9).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 11 Then : aInfo2.Add(SpdAr.AsArray()(10).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 12 Then : aInfo2.Add(SpdAr.AsArray()(11).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 13 Then : aInfo2.Add(SpdAr.AsArray()(12).Value.ToString) : End If
+                            If SpdAr.AsArray().Count >= 14 Then : aInfo2.Add(SpdAr.AsArray()(13).Value.ToString) : End If
+                            bFoundSpdAr = True
+                        End If
                     End If
                 End If
             End Using
@@ -177,7 +179,7 @@ Partial Public Class LibraryVBA
             Dim Str_TypeInfo As String = ""
             ' Only the first two characters choose the reply. For "@D|abc" the Lisp caller gets
             ' "abc"; "@C" gives "END"; any other prefix or an empty value returns an empty buffer.
-            If Not (ValorSelecionado.ToString = "") Then : Str_TypeInfo = ValorSelecionado.ToString.Substring(0, 2) : End If
+            If Not (ValorSelecionado Is Nothing) AndAlso ValorSelecionado.ToString.Length >= 2 Then : Str_TypeInfo = ValorSelecionado.ToString.Substring(0, 2) : End If
 
             ' The comparison ignores case, but the Replace below removes only the exact upper-case
             ' "@D|".
