@@ -85,6 +85,7 @@ Partial Public Class LibraryVBA
     <LispFunction("Load_ApwrDimens")>
     Function Load_ApwrDimens(Rbf As ResultBuffer) As ResultBuffer
         Dim RbfType As Object
+        If Not Rbf Is Nothing AndAlso Rbf.AsArray().Length > 0 Then RbfType = Rbf.AsArray()(0).Value
         Try
             If IsMenuValid("ele") = False Then Return Nothing
             Dim Doc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
@@ -142,6 +143,7 @@ Partial Public Class LibraryVBA
                 ' ShowDialog blocks until that loading form closes itself, so the dimensioning
                 ' form opens only after the initial data is loaded.
                 .ShowDialog()
+                .Dispose()
                 frm_Loading = Nothing
             End With
             System.Windows.Forms.Application.DoEvents()
@@ -175,11 +177,10 @@ Partial Public Class LibraryVBA
 
             With My.Computer.FileSystem
                 ' The conductor file is applied to the drawing and then deleted, so its contents
-                ' are applied once and later runs skip this step; if Update_CondutorDwg throws,
+                ' are applied once and later runs skip this step; if Update_CondutorDwg fails,
                 ' the file stays and is applied again next time.
                 If .FileExists(GetAppInstall() & My.Settings.File_Condutor) = True Then
-                    Update_CondutorDwg(GetAppInstall() & My.Settings.File_Condutor)
-                    .DeleteFile(GetAppInstall() & My.Settings.File_Condutor)
+                    If CBool(Update_CondutorDwg(GetAppInstall() & My.Settings.File_Condutor)) Then .DeleteFile(GetAppInstall() & My.Settings.File_Condutor)
                 End If
             End With
             Return Nothing
