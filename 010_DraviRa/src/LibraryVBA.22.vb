@@ -105,6 +105,23 @@ Partial Public Class LibraryVBA
             mVar_FileCFG = Component_Library.GetAppInstall() &
                 My.Settings.File_ProjectCfg
 
+            '' SE ESTA FOR A PRIMEIRA EXECUÇÃO PARA BUSCA DO NOME O CORRENTE
+            If (mVar_NameProjTactual = "") Then _
+                mVar_NameProjTactual = Galravan_GetCfg("AppData",
+                    "AENGEPROJ",
+                     mVar_DirectoryFolder _
+                    & My.Settings.File_Dratevio)
+
+            ' Like the project name above, the drawing name is looked up in
+            ' File_Dratevio only while it is still empty. Neither name is a local of
+            ' this method, so a value set here stays for later calls and is not read
+            ' again.
+            If (mVar_NameDgwTactual = "") Then _
+                mVar_NameDgwTactual = Galravan_GetCfg("AppData",
+                    "AENGEDWG",
+                     mVar_DirectoryFolder _
+                    & My.Settings.File_Dratevio)
+
             '' LOCALIZANDO ARQUIVO DE CONFIG DO PROJETO CORRENTE
             mVar_FileCFG_Tactual = Component_Library.GetAppInstall() &
                 mVar_NameProjTactual &
@@ -277,23 +294,6 @@ Partial Public Class LibraryVBA
                 '' VERIFICAÇÃO DA PRESENÇA DO ARQUIVO
                 If .FileExists(mVar_DirectoryFolder &
                     My.Settings.FileCFG_Model) Then
-
-                    '' SE ESTA FOR A PRIMEIRA EXECUÇÃO PARA BUSCA DO NOME O CORRENTE
-                    If (mVar_NameProjTactual = "") Then _
-                        mVar_NameProjTactual = Galravan_GetCfg("AppData",
-                            "AENGEPROJ",
-                             mVar_DirectoryFolder _
-                            & My.Settings.File_Dratevio)
-
-                    ' Like the project name above, the drawing name is looked up in
-                    ' File_Dratevio only while it is still empty. Neither name is a local of
-                    ' this method, so a value set here stays for later calls and is not read
-                    ' again.
-                    If (mVar_NameDgwTactual = "") Then _
-                        mVar_NameDgwTactual = Galravan_GetCfg("AppData",
-                            "AENGEDWG",
-                             mVar_DirectoryFolder _
-                            & My.Settings.File_Dratevio)
 
                     '' MODIFICAÇÃO DO DIRETÓRIO
                     mVar_FolderProjeto = mVar_DirectoryFolder _
@@ -649,7 +649,7 @@ Partial Public Class LibraryVBA
                     '' ATRIBUIÇÃO DO FLAG PARA ALTERAÇÕES
                     .Id_Cliente = mVar_IdCliente
                     ' ShowDialog blocks until the form closes, so frm_Client is cleared only
-                    ' after that. It is set to Nothing without Dispose, so the next call
+                    ' after that. It is disposed and set to Nothing, so the next call
                     ' builds a new form. A form left set by an earlier call that ended in an
                     ' exception is reused as it is.
                     .Id_Formatacao = "acomp"
@@ -659,6 +659,7 @@ Partial Public Class LibraryVBA
 
                 '' SE FOR NECESSÁRIO ZERAR O OBJETO, PODE-SE ADD. A ROTINA
                 '' DE DISPOSE, POREM ISTO DeStRoI O OBJETO ANTES CRIADO
+                frm_Client.Dispose()
                 frm_Client = Nothing
             End With
 
@@ -733,20 +734,18 @@ Partial Public Class LibraryVBA
             End If
         End With
 
-        Using dbCurrent
-            '' START ACAD TRANSACTION
-            Using acTrans As Transaction = dbCurrent.TransactionManager.StartTransaction()
+        '' START ACAD TRANSACTION
+        Using acTrans As Transaction = dbCurrent.TransactionManager.StartTransaction()
 
-                '' GET BLOCK TABLE 
-                acBlkTbl = acTrans.GetObject(dbCurrent.BlockTableId, OpenMode.ForRead)
+            '' GET BLOCK TABLE 
+            acBlkTbl = acTrans.GetObject(dbCurrent.BlockTableId, OpenMode.ForRead)
 
-                ' The block table is opened for read only and passed with the open
-                ' transaction. Nothing is written, and Commit then ends the transaction.
-                imOk = ExtractThumbnails(scBmPath, acTrans, acBlkTbl)
+            ' The block table is opened for read only and passed with the open
+            ' transaction. Nothing is written, and Commit then ends the transaction.
+            imOk = ExtractThumbnails(scBmPath, acTrans, acBlkTbl)
 
-                ' END TRANSACTION
-                acTrans.Commit()
-            End Using
+            ' END TRANSACTION
+            acTrans.Commit()
         End Using
 
         ' RETORNA VALOR DE STATUS
