@@ -204,10 +204,10 @@ Partial Public Class LibraryVBA
         Codigo_Trecho = ""
 
         Try
-            ' With no arguments, LISP gets back a buffer holding one DBNull value, and the conduit
+            ' With no arguments, LISP gets back a buffer holding one nil value, and the conduit
             ' library is not called.
-            If System.Linq.Enumerable.Count(Rbf.AsArray) <= 0 Then
-                Return_Values.Add(New TypedValue(TypeCode.DBNull))
+            If Rbf Is Nothing OrElse System.Linq.Enumerable.Count(Rbf.AsArray) <= 0 Then
+                Return_Values.Add(New TypedValue(LispDataType.Nil))
             Else
 
                 ' Only the first argument is read, and it is converted to text whatever its LISP
@@ -391,7 +391,7 @@ Partial Public Class LibraryVBA
 
         Try
 
-            If System.Linq.Enumerable.Count(Rbf.AsArray) <= 0 Then
+            If Rbf Is Nothing OrElse System.Linq.Enumerable.Count(Rbf.AsArray) <= 0 Then
                 Return Nothing
             End If
 
