@@ -83,6 +83,7 @@ Partial Public Class LibraryVBA
                 .IDForm = "apwrvis"
                 .InfoText = "Carregando dados iniciais dos quadros. Aguarde por favor..."
                 .ShowDialog()
+                .Dispose()
                 frm_Loading = Nothing
             End With
             System.Windows.Forms.Application.DoEvents()
@@ -92,6 +93,8 @@ Partial Public Class LibraryVBA
             Return Nothing
 
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
+
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
 
         Finally
 
@@ -324,29 +327,29 @@ Partial Public Class LibraryVBA
 
                                             Case "0003"
 
-                                                TxDescricao = objEle.asarray(10).value
+                                                If objEle.AsArray.Length > 10 Then TxDescricao = objEle.asarray(10).value
 
                                             Case "0004"
 
-                                                TxDescricao = objEle.asarray(10).value
+                                                If objEle.AsArray.Length > 10 Then TxDescricao = objEle.asarray(10).value
 
                                                 TxDescricao = "Tomadas"
 
                                             Case "0011"
 
-                                                TxDescricao = objEle.asarray(10).value
+                                                If objEle.AsArray.Length > 10 Then TxDescricao = objEle.asarray(10).value
 
                                                 TxDescricao = "Motores"
 
                                             Case "0005"
 
-                                                TxDescricao = objEle.asarray(11).value
+                                                If objEle.AsArray.Length > 11 Then TxDescricao = objEle.asarray(11).value
 
                                                 TxDescricao = "Iluminação"
 
                                             Case "0006"
 
-                                                TxDescricao = objEle.asarray(11).value
+                                                If objEle.AsArray.Length > 11 Then TxDescricao = objEle.asarray(11).value
 
                                                 TxDescricao = "Iluminação"
 
@@ -357,7 +360,7 @@ Partial Public Class LibraryVBA
                                             ' Keeps one row per panel/circuit pair. A later block
                                             ' with a description not already contained in EleNome
                                             ' replaces it rather than adding to it.
-                                            If dtBlocos.Select("CirQdc = '" & qdc & "' AND CirCod = '" & TxCirCod & "'").Length <= 0 Then
+                                            If dtBlocos.Select("CirQdc = '" & Replace(CStr(qdc), "'", "''") & "' AND CirCod = '" & Replace(TxCirCod, "'", "''") & "'").Length <= 0 Then
 
                                                 Dim ds As DataRow
 
@@ -367,7 +370,7 @@ Partial Public Class LibraryVBA
 
                                             Else
 
-                                                Dim dr As DataRow = dtBlocos.Select("CirQdc = '" & qdc & "' AND CirCod = '" & TxCirCod & "'")(0)
+                                                Dim dr As DataRow = dtBlocos.Select("CirQdc = '" & Replace(CStr(qdc), "'", "''") & "' AND CirCod = '" & Replace(TxCirCod, "'", "''") & "'")(0)
 
                                                 If Not dr("EleNome").ToString.Contains(TxDescricao) Then
 
@@ -434,7 +437,7 @@ Partial Public Class LibraryVBA
                         Case "V"
 
                             'Atualizar todos menos os que já foram atualizados
-                            ds_ACir = dtTableOld.Select("CirCod = '" & CompleteString(row.Item("CirCod").ToString, 6, " ", True) & "' And CirQdc = '" & row.Item("CirQdc").ToString & "'")
+                            ds_ACir = dtTableOld.Select("CirCod = '" & Replace(CompleteString(row.Item("CirCod").ToString, 6, " ", True), "'", "''") & "' And CirQdc = '" & Replace(row.Item("CirQdc").ToString, "'", "''") & "'")
 
                             If ds_ACir.Length > 0 Then
 
@@ -455,7 +458,7 @@ Partial Public Class LibraryVBA
                         Case Else
 
                             'Atualiza todos
-                            ds_ACir = dtTableOld.Select("CirCod = '" & CompleteString(row.Item("CirCod").ToString, 6, " ", True) & "' And CirQdc = '" & row.Item("CirQdc").ToString & "'")
+                            ds_ACir = dtTableOld.Select("CirCod = '" & Replace(CompleteString(row.Item("CirCod").ToString, 6, " ", True), "'", "''") & "' And CirQdc = '" & Replace(row.Item("CirQdc").ToString, "'", "''") & "'")
 
                             If ds_ACir.Length > 0 Then
 
@@ -499,9 +502,16 @@ Partial Public Class LibraryVBA
 
                     Catch ox As Autodesk.AutoCAD.Runtime.Exception
 
+                    Catch oxDb As OleDbException
+
+                        LibraryError.CreateErrorGalravan(oxDb, "Restrição de leitura de descrições (" & intCount & ")" & " - " & oxDb.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "Filter_DescriptionObject", False, "", "suporte@suporte.example", Nothing)
+
                     End Try
 
                 Next row
+
+                ocmdUpd.Dispose()
+                adpUpd.Dispose()
 
                 '---------------------------------------------------------
 

@@ -181,7 +181,12 @@ Namespace System.Data.OleDb
         Public Overrides Function ExecuteNonQuery() As Integer
             Using c As SqliteCommand = MakeInner()
                 Dim before As Long = TotalChanges()
-                Dim n As Integer = c.ExecuteNonQuery()
+                Dim n As Integer
+                Try
+                    n = c.ExecuteNonQuery()
+                Catch ex As SqliteException
+                    Throw New OleDbException(ex.Message, ex)
+                End Try
                 If n <= 0 Then
                     Dim changed As Long = TotalChanges() - before
                     If changed > 0 Then n = CInt(changed)

@@ -161,6 +161,31 @@ Public Class DimensFormsTests
     End Sub
 
     <Fact>
+    Public Sub DescriptionObject_FillsTheEmptyDescriptionOfAPanelNamedWithAnApostrophe()
+        OpenProject(93, "P1", "D1")
+        PluginStart()
+        Kernel32.WritePrivateProfileString("DimenQuadro", "SalvarConfigDescricao", "1", Path.Combine(AppFolder(), "IniApp.ini"))
+        Exec("APOWER", "Delete From AeleCir Where Id = 93")
+        Exec("APOWER", "Insert Into AeleCir (Id, CirQdc, CirCod, CirDesc) Values (93, ?, ?, '')", "QD D'AGUA", "1".PadLeft(6))
+        ' Tomada (classe 0001) do circuito 1 do quadro QD D'AGUA.
+        Dim Handle As String = InsertSymbol("0001", "000193", "QD D'AGUA", "1")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmDimensConfigDes",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "rdoManterDes").Checked = True
+                      Driver.Ctl(Of CheckBox)(f, "chkAway").Checked = True
+                      Driver.Click(f, "btnOk")
+                  End Sub)
+        Dialog.Run(Sub() Host.Run("(Filter_DescriptionObject)"))
+        EraseEntity(Handle)
+
+        Dim Cir As DataTable = Query("APOWER", "Select CirDesc From AeleCir Where Id = 93")
+        Exec("APOWER", "Delete From AeleCir Where Id = 93")
+        Assert.Equal("Tomadas", Cir.Rows(0)("CirDesc"))
+    End Sub
+
+    <Fact>
     Public Sub Esquema_WritesTheThreePhaseDataFileOfThePanelChosen()
         OpenProject(93, "P1", "D1")
         PluginStart()
