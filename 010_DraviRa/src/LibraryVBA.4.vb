@@ -78,20 +78,24 @@ Partial Public Class LibraryVBA
                                     Case "0001" '"Tomada"
                                         EleNameCir = "Tomadas"
                                     Case "0003"
-                                        EleNameCir = Data.asarray(10).Value
+                                        If Data.AsArray.Length > 10 Then EleNameCir = Data.asarray(10).Value
                                     Case "0004"
-                                        EleNameCir = Data.asarray(10).Value : EleNameCir = "Tomadas"
+                                        If Data.AsArray.Length > 10 Then EleNameCir = Data.asarray(10).Value
+                                        EleNameCir = "Tomadas"
                                     Case "0011"
-                                        EleNameCir = Data.asarray(10).Value : EleNameCir = "Motores"
+                                        If Data.AsArray.Length > 10 Then EleNameCir = Data.asarray(10).Value
+                                        EleNameCir = "Motores"
                                     Case "0005"
-                                        EleNameCir = Data.asarray(11).Value : EleNameCir = "Iluminação"
+                                        If Data.AsArray.Length > 11 Then EleNameCir = Data.asarray(11).Value
+                                        EleNameCir = "Iluminação"
                                     Case "0006"
-                                        EleNameCir = Data.asarray(11).Value : EleNameCir = "Iluminação"
+                                        If Data.AsArray.Length > 11 Then EleNameCir = Data.asarray(11).Value
+                                        EleNameCir = "Iluminação"
                                 End Select
                                 If EleNameCir <> "" Then
                                     ' There is one row per CirQdc and EleMenu pair. The first
                                     ' block creates it and later blocks only add their load kind.
-                                    If Tbl_Description.Select("CirQdc = '" & Data_Swap & "' AND EleMenu = '" & BlkEle & "'").Length <= 0 Then
+                                    If Tbl_Description.Select("CirQdc = '" & Replace(CStr(Data_Swap), "'", "''") & "' AND EleMenu = '" & Replace(BlkEle, "'", "''") & "'").Length <= 0 Then
                                         Dim newRow As Data.DataRow = Tbl_Description.NewRow()
                                         newRow("CodEle") = BlkTag
                                         newRow("CodClas") = BlkCod
@@ -103,7 +107,7 @@ Partial Public Class LibraryVBA
                                     Else
                                         'Faz Update do Circuito
 
-                                        Dim RowRebuild As Data.DataRow = Tbl_Description.[Select]("CirQdc = '" & Data_Swap & "' AND EleMenu = '" & BlkEle & "'")(0)
+                                        Dim RowRebuild As Data.DataRow = Tbl_Description.[Select]("CirQdc = '" & Replace(CStr(Data_Swap), "'", "''") & "' AND EleMenu = '" & Replace(BlkEle, "'", "''") & "'")(0)
                                         ' This keeps a kind from repeating. Two sockets and one
                                         ' lamp on the same circuit give "Tomadas - Iluminação".
                                         If Not RowRebuild("EleNome").ToString.Contains(EleNameCir) Then
@@ -175,7 +179,8 @@ Partial Public Class LibraryVBA
     ''' Nothing.
     ''' </summary>
     Public Function Filter_Circuito(ByVal ArrayCircUpdate As ArrayList) As Object
-        ' Both arrays hold up to 1000 entries and are filled in step at the same index by nUpdate.
+        ' Both arrays start with 1000 entries, grow together when full, and are filled in step at
+        ' the same index by nUpdate.
         Dim BlksId(999) As Object
         Dim BufferData(999) As Object
 
@@ -269,6 +274,7 @@ Partial Public Class LibraryVBA
                                     ' chosen position gets BlkData, so the label must suit that
                                     ' position's type.
                                     Dim resultBuffer As ResultBuffer = New ResultBuffer
+                                    index = 0
 
                                     For Each bfrV As Object In Data
                                         If index = Posic_Data_Swap_Dimension_Variable Then
@@ -280,6 +286,10 @@ Partial Public Class LibraryVBA
                                     Next
                                     ' Writes wait until the read transaction has ended; SetXData
                                     ' is called afterwards for each stored id.
+                                    If nUpdate > BlksId.GetUpperBound(0) Then
+                                        ReDim Preserve BlksId(nUpdate + 999)
+                                        ReDim Preserve BufferData(nUpdate + 999)
+                                    End If
                                     BlksId.SetValue(OBREF.ObjectId, nUpdate)
                                     BufferData.SetValue(resultBuffer, nUpdate)
                                     nUpdate += 1
