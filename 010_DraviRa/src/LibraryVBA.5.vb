@@ -67,6 +67,7 @@ Partial Public Class LibraryVBA
                                         ' marker (case-insensitive). Blocks whose APWR xdata has
                                         ' fewer than 10 values are skipped.
                                         If Item_Dimens.AsArray.Length >= 10 Then
+                                            Dim Soma_Total As Object = Nothing
                                             ItemLine = CType(Item_Dimens.asarray, TypedValue())(3).Value
                                             If CType(Item_Dimens.asarray, TypedValue())(4).Value.ToString.ToLower = "SOMA".ToLower Then
                                                 Dim_LocateSoma = True
@@ -78,11 +79,12 @@ Partial Public Class LibraryVBA
                                                 ' field. The others are ignored.
                                                 If Arry.Contains("F") And Arry.Contains("N") And Arry.Contains("T") Then
                                                     Item_Total = CType(Item_Dimens.asarray, TypedValue())(Pos).Value
+                                                    Soma_Total = Item_Total
                                                     Exit For
                                                 End If
                                             Next
 
-                                            If Dim_LocateSoma = True Then
+                                            If Dim_LocateSoma = True AndAlso Soma_Total IsNot Nothing Then
                                                 ' Record layout is line|SOMA|four 2-character slices
                                                 ' of the matched value. For example, line "Q1" with
                                                 ' value "F01N02T0" gives "Q1|SOMA|F0|1N|02|T0". The
@@ -203,6 +205,7 @@ Partial Public Class LibraryVBA
                 ' ShowDialog blocks until the loading form closes itself, so the sizing dialog
                 ' below only starts after initial loading is done.
                 .ShowDialog()
+                .Dispose()
                 frm_Loading = Nothing
             End With
             System.Windows.Forms.Application.DoEvents()
@@ -215,10 +218,11 @@ Partial Public Class LibraryVBA
             cdaVba = Nothing
 
             If My.Computer.FileSystem.FileExists(Component_Library.GetAppInstall & My.Settings.File_Condutor) = True Then
-                Update_CondutorDwg(Component_Library.GetAppInstall & My.Settings.File_Condutor)
-                ' The conductor file is deleted after it is applied, so each file updates the
-                ' drawing only once.
-                My.Computer.FileSystem.DeleteFile(Component_Library.GetAppInstall & My.Settings.File_Condutor)
+                If CBool(Update_CondutorDwg(Component_Library.GetAppInstall & My.Settings.File_Condutor)) Then
+                    ' The conductor file is deleted after it is applied, so each file updates the
+                    ' drawing only once.
+                    My.Computer.FileSystem.DeleteFile(Component_Library.GetAppInstall & My.Settings.File_Condutor)
+                End If
             End If
             ResultBf_Default = Nothing
 
