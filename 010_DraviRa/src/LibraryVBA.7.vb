@@ -109,6 +109,7 @@ Partial Public Class LibraryVBA
         LibraryConnection.TypeDb = "APOWER"
         Dim oConn As System.Data.OleDb.OleDbConnection = LibraryConnection.Galravan_OpenConnectionDB()
         Dim sPath As System.String = LibraryReference.ReturnPathApplication()
+        Dim sw As StreamWriter = Nothing
 
         Try
 
@@ -120,7 +121,7 @@ Partial Public Class LibraryVBA
             da.Fill(dt)
             ' False overwrites any earlier export. Encoding.Default is the system ANSI code page,
             ' so the reader must use the same code page.
-            Dim sw As StreamWriter = New StreamWriter(sAeDt3Dll, False, System.Text.Encoding.Default)
+            sw = New StreamWriter(sAeDt3Dll, False, System.Text.Encoding.Default)
             ' Section headers are the dispatch keys in upper case, and each section's rows follow
             ' until the next header.
             sw.WriteLine("[TAB_AELELUX]")
@@ -245,8 +246,8 @@ Partial Public Class LibraryVBA
                 Dim i As Double = 0
 
                 ' The loop runs 0 To 7 inclusive, which gives 8 rows per element, each with
-                ' intensity 0. The first element gets angles 10, 20 … 80. After the reset below,
-                ' every later element gets 0, 10 … 70.
+                ' intensity 0. Every element gets angles 10, 20 … 80, since the reset below
+                ' restores the starting angle.
                 For i = 0 To 7
 
                     'Campos
@@ -256,7 +257,7 @@ Partial Public Class LibraryVBA
 
                 Next
 
-                Int = 0
+                Int = 10
             Next
 
             ' The end marker from settings goes last, after all sections.
@@ -267,6 +268,8 @@ Partial Public Class LibraryVBA
 
             Call LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3Full - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA0018", False, "", "suporte@fornecedor.example", Nothing)
 
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
 
         Return Nothing
@@ -284,13 +287,14 @@ Partial Public Class LibraryVBA
         Dim sP As New List(Of Object)
 
         If LibraryReference Is Nothing Then LibraryReference = New LibraryReference
+        Dim sw As StreamWriter = Nothing
 
         Try
 
             Dim sPath As System.String = LibraryReference.ReturnPathApplication()
             Dim sAeDt3Dll As System.String = sPath & "GalravanDt3.dll"
             ' The file is overwritten with only the intensity section and no end marker.
-            Dim sw As StreamWriter = New StreamWriter(sAeDt3Dll, False, System.Text.Encoding.Default)
+            sw = New StreamWriter(sAeDt3Dll, False, System.Text.Encoding.Default)
             sw.WriteLine("[TAB_INTENSIDADE]")
 
             ' ArrayInfo needs at least four elements.
@@ -344,6 +348,8 @@ Partial Public Class LibraryVBA
 
             Call LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_Intensidade - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA0019", False, "", "suporte@fornecedor.example", Nothing)
 
+        Finally
+            If sw IsNot Nothing Then sw.Close()
         End Try
 
         ' Returns True even when an error was caught.

@@ -29,6 +29,24 @@ Public Class LibraryVbaTests1
     End Sub
 
     <Fact>
+    Public Sub Aengedt3_Full_GivesEveryLuminaireWithoutIntensitiesTheSameAngles()
+        Exec("APOWER", "Delete From TFluxoLuminoso Where CodEle In ('930101', '930102')")
+        Exec("APOWER", "Delete From TIntensidadeLuminosa Where CodEle In ('930101', '930102')")
+        Exec("APOWER", "Insert Into TFluxoLuminoso Values ('930101', 10, 20)")
+        Exec("APOWER", "Insert Into TFluxoLuminoso Values ('930102', 10, 20)")
+
+        Dim Saida As String = Host.Run("(Aengedt3_Full)")
+
+        Exec("APOWER", "Delete From TFluxoLuminoso Where CodEle In ('930101', '930102')")
+        Assert.DoesNotContain("error", Saida)
+        Dim Linhas As String() = Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        For Each CodEle As String In {"930101", "930102"}
+            Assert.Equal({10, 20, 30, 40, 50, 60, 70, 80}.Select(Function(a) CodEle & "|" & a & "|0"),
+                         Linhas.Where(Function(l) l.StartsWith(CodEle & "|") AndAlso l.EndsWith("|0")))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ReturnData_GalravanDt3_EmptyLuxExportsWithoutThatFilter()
         Exec("APOWER", "Delete From AeleLux Where CodLux = '93L'")
         Exec("APOWER", "Insert Into AeleLux (CodLux, Descricao, Lux) Values ('93L', 'Sala', 300)")
