@@ -218,7 +218,7 @@ Partial Public Class LibraryVBA
             ' The kept text is split on "|" and each piece becomes its own line, so "Step 1|Step
             ' 2" appends "Step 1" and "Step 2" on separate lines. Field types other than
             ' RichTextBox are ignored.
-            If Not (ResultText.ToString = "") Then
+            If ResultText IsNot Nothing AndAlso Not (ResultText.ToString = "") Then
                 Dim CLD As String = ResultText.ToString
                 Dim ArString = CLD.Split("|")
                 For Each Value_CLD As String In ArString
@@ -267,6 +267,7 @@ Partial Public Class LibraryVBA
         Dim Config As Object = Nothing
         ' Each call builds a new loading form. It is shown modeless so the calling LISP code keeps
         ' running, and Refresh paints it at once because no message loop runs in between.
+        If frm_Loading IsNot Nothing Then : frm_Loading.Dispose() : End If
         frm_Loading = New frmLoading
         frm_Loading.Show()
 
@@ -372,7 +373,7 @@ Partial Public Class LibraryVBA
                     If frm_Tarefa Is Nothing Then : frm_Tarefa = New frmTarefa : End If : With frm_Tarefa
                         .Id_Form = "apwrsch"
                         .DataTable_TreeView = DtAgendamento
-                        .FillTreeView_Agendamento(.trvInfo, "", True, DtAgendamento, "", Nothing, "dd/mm/yyyy", Nothing)
+                        .FillTreeView_Agendamento(.trvInfo, "", True, DtAgendamento, "", Nothing, "dd/MM/yyyy", Nothing)
                         .Show()
 
                     End With
@@ -392,7 +393,7 @@ Partial Public Class LibraryVBA
         ' The help file is opened only if it exists next to the add-in's path, and a missing file
         ' fails silently.
         If My.Computer.FileSystem.FileExists(strPath & My.Settings.Help_FileName.ToString) Then
-            Shell(strPath & My.Settings.Help_FileName.ToString, AppWinStyle.NormalFocus)
+            System.Diagnostics.Process.Start(New System.Diagnostics.ProcessStartInfo(strPath & My.Settings.Help_FileName.ToString) With {.UseShellExecute = True})
         End If
     End Sub
 
@@ -432,6 +433,7 @@ Partial Public Class LibraryVBA
             ' A regen redraws the drawing after the layout RTF has been written.
             .ExecuteCommandLisp("Regen")
         End With
+        Return True
 
     End Function
 
@@ -446,6 +448,7 @@ Partial Public Class LibraryVBA
         With New LibraryCad
             .ExecuteCommandLisp("Regen")
         End With
+        Return True
 
     End Function
 
