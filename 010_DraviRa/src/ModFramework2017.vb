@@ -154,6 +154,7 @@ Module ModFramework2017
             End With
             ' Clearing the reference after the dialog closes makes the next call build a fresh
             ' window for the new id.
+            frm_HelpVis.Dispose()
             frm_HelpVis = Nothing
         Catch ex As Exception
         End Try
