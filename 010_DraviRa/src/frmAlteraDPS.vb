@@ -149,7 +149,7 @@ Public Class frmAlteraDPS
         If Dt_ApwrSpda_B7.Rows.Count <= 0 Then cargaTabReal = True
 
         If cargaTabReal = True Then
-            adTemp = New OleDb.OleDbDataAdapter("Select * From ApwrSpda_B7 Where ID_B7 <= 4", ConnApower_)
+            adTemp = New OleDb.OleDbDataAdapter("Select * From ApwrSpda_B7 Where ID_B7 <= 5", ConnApower_)
             adTemp.Fill(Dt_ApwrSpda_B7)
             adTemp = Nothing
         End If
