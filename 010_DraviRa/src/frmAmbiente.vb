@@ -265,7 +265,7 @@ Public Class frmAmbiente
         Dim dataAdaptAmb As OleDb.OleDbDataAdapter
         Try
             'Verifica se a descrição do ambiente foi informada
-            If TextoAmbiente = "" And txtAmbiente.Text = "" Then
+            If Trim(TextoAmbiente) = "" And Trim(txtAmbiente.Text) = "" Then
                 MsgBox("Informe a descrição do ambiente primeiro !", MsgBoxStyle.Information, "Ambiente inválido")
                 Return False
             End If
@@ -353,6 +353,17 @@ Public Class frmAmbiente
                 Return False
             End If
 
+            Dim TableNew As New System.Data.DataTable
+            dataAdaptAmb = New OleDb.OleDbDataAdapter("SELECT * FROM AELEAMB WHERE Des_Amb = ? AND Des_Amb <> ? AND Id = " & IdTactual, ConnApwr)
+            dataAdaptAmb.SelectCommand.Parameters.AddWithValue("?", NewDesc)
+            dataAdaptAmb.SelectCommand.Parameters.AddWithValue("?", Trim(Me.txtAmbiente.Text))
+            dataAdaptAmb.Fill(TableNew)
+
+            If TableNew.Rows.Count > 0 Then
+                MsgBox("O Ambiente informado já se encontra cadastrado na lista do projeto. Verifique por favor !", MsgBoxStyle.Information, "Ambiente já cadastrado")
+                Return False
+            End If
+
             With Command
                 ' The parameters follow the order of the "?" placeholders: the new name for SET
                 ' first, then the currently selected name for WHERE.
@@ -424,6 +435,7 @@ Public Class frmAmbiente
             SetAllObjects_Ambiente("delete", KtextareaDesc, KtextareaDesc)
 
             Command = Nothing
+            Return True
 
         Catch ex As Exception
             'cria um novo erro
