@@ -426,6 +426,7 @@ Public Class frmAterramentoSpda
     ''' </summary>
     Function Calc_EntHorizontal() As Double
         Try
+            lblInfoHor.Visible = False
             If Not IsNumeric(txt_ResSoloHor.Text) Then
                 MsgBox("Informe um valor válido para o campo 'Resistividade do solo'!", MsgBoxStyle.Information, msgbox_CampoInvalido)
                 txt_ResSoloHor.Focus()
@@ -481,7 +482,7 @@ Public Class frmAterramentoSpda
                 If dResFinal < 0 Or Double.IsInfinity(dResFinal) Or dResDes <= 0 Then
                     lblInfoHor.Visible = True
                     txt_CaboHor.Text = "-"
-                    Exit Do
+                    Return 0
                 End If
 
             Loop
@@ -489,7 +490,7 @@ Public Class frmAterramentoSpda
 
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Ocorrência de restrição de cálculo - Enterrado Horizontalmente - " & ex.Message, False, ModFramework.mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "Calc_EntHorizontal", False, "", "suporte@empresa.example")
-            txt_ResDeHor.Text = "-"
+            txt_CaboHor.Text = "-"
             Return 0
         End Try
     End Function
@@ -538,25 +539,25 @@ Public Class frmAterramentoSpda
             ' throwing. An ID above 0 updates that row; anything else inserts a new row for the
             ' current project.
             If IsNumeric(Me.txt_ID_ATERRAMENTO.Text) And Integer.Parse("0" & Me.txt_ID_ATERRAMENTO.Text) > 0 Then
-                ' Numbers go into the SQL as literals with commas turned into dots, since SQL
-                ' numeric literals use a dot while the form may show a comma. Only the description
+                ' Numbers go into the SQL as literals written with a dot as decimal separator, since
+                ' SQL numeric literals use a dot while the form may show a comma. Only the description
                 ' is bound as a parameter.
                 SQLString = "Update APWRSPDA_DATERRAMENTO Set " _
                                 & "DES_ATERRAMENTO = ?, " _
-                                & "NUM_RESDES_HASTE = " & txt_ResDHaste.Text.Replace(",", ".") & ", " _
-                                & "NUM_RESSOLO_HASTE = " & txt_ResSolo.Text.Replace(",", ".") & ", " _
-                                & "NUM_TAM_HASTE = " & txt_TamHaste.Text.Replace(",", ".") & ", "
+                                & "NUM_RESDES_HASTE = " & SqlNum(txt_ResDHaste.Text) & ", " _
+                                & "NUM_RESSOLO_HASTE = " & SqlNum(txt_ResSolo.Text) & ", " _
+                                & "NUM_TAM_HASTE = " & SqlNum(txt_TamHaste.Text) & ", "
                 SQLString = SQLString _
-                                & "NUM_REST_HASTE = " & txt_Result_HasteVertical.Text.Replace(",", ".") & ", " _
-                                & "NUM_RAIO_HASTE = " & txt_Raio.Text.Replace(",", ".") & ", " _
-                                & "NUM_QTD_HASTE = " & txt_QtdHaste.Text.Replace(",", ".") & ", " _
-                                & "NUM_RESFINAL_HASTE = " & txt_ResFinalHaste.Text.Replace(",", ".") & ", "
+                                & "NUM_REST_HASTE = " & SqlNum(txt_Result_HasteVertical.Text) & ", " _
+                                & "NUM_RAIO_HASTE = " & SqlNum(txt_Raio.Text) & ", " _
+                                & "NUM_QTD_HASTE = " & SqlNum(txt_QtdHaste.Text) & ", " _
+                                & "NUM_RESFINAL_HASTE = " & SqlNum(txt_ResFinalHaste.Text) & ", "
                 SQLString = SQLString _
-                                & "NUM_RESSOLO_HOR = " & txt_ResSoloHor.Text.Replace(",", ".") & ", " _
-                                & "NUM_AREA_HOR = " & txt_AreaHor.Text.Replace(",", ".") & ", " _
-                                & "NUM_PROF_HOR = " & txt_ProfHor.Text.Replace(",", ".") & ", " _
-                                & "NUM_RESDES_HOR = " & txt_ResDeHor.Text.Replace(",", ".") & ", " _
-                                & "NUM_COMPCABO_HOR = " & txt_CaboHor.Text.Replace(",", ".") & ""
+                                & "NUM_RESSOLO_HOR = " & SqlNum(txt_ResSoloHor.Text) & ", " _
+                                & "NUM_AREA_HOR = " & SqlNum(txt_AreaHor.Text) & ", " _
+                                & "NUM_PROF_HOR = " & SqlNum(txt_ProfHor.Text) & ", " _
+                                & "NUM_RESDES_HOR = " & SqlNum(txt_ResDeHor.Text) & ", " _
+                                & "NUM_COMPCABO_HOR = " & SqlNum(txt_CaboHor.Text) & ""
 
                 SQLString = SQLString & " WHERE Id_Aterramento = " & txt_ID_ATERRAMENTO.Text
             Else
@@ -579,22 +580,22 @@ Public Class frmAterramentoSpda
                                 & "NUM_COMPCABO_HOR) " _
                                 & "Values (" & Id_Tactual & ", " _
                                 & "?, " _
-                                & txt_ResDHaste.Text.Replace(",", ".") & ", " _
-                                & txt_ResSolo.Text.Replace(",", ".") & ",  " _
-                                & txt_TamHaste.Text.Replace(",", ".") & ", "
+                                & SqlNum(txt_ResDHaste.Text) & ", " _
+                                & SqlNum(txt_ResSolo.Text) & ",  " _
+                                & SqlNum(txt_TamHaste.Text) & ", "
 
                 SQLString = SQLString _
-                                & txt_Result_HasteVertical.Text.Replace(",", ".") & ", " _
-                                & txt_Raio.Text.Replace(",", ".") & ",  " _
-                                & txt_QtdHaste.Text.Replace(",", ".") & ", " _
-                                & txt_ResFinalHaste.Text.Replace(",", ".") & ", "
+                                & SqlNum(txt_Result_HasteVertical.Text) & ", " _
+                                & SqlNum(txt_Raio.Text) & ",  " _
+                                & SqlNum(txt_QtdHaste.Text) & ", " _
+                                & SqlNum(txt_ResFinalHaste.Text) & ", "
 
                 SQLString = SQLString _
-                                & txt_ResSoloHor.Text.Replace(",", ".") & ", " _
-                                & txt_AreaHor.Text.Replace(",", ".") & ", " _
-                                & txt_ProfHor.Text.Replace(",", ".") & ", " _
-                                & txt_ResDeHor.Text.Replace(",", ".") & ", " _
-                                & txt_CaboHor.Text.Replace(",", ".") & ")"
+                                & SqlNum(txt_ResSoloHor.Text) & ", " _
+                                & SqlNum(txt_AreaHor.Text) & ", " _
+                                & SqlNum(txt_ProfHor.Text) & ", " _
+                                & SqlNum(txt_ResDeHor.Text) & ", " _
+                                & SqlNum(txt_CaboHor.Text) & ")"
                 InsertSQL = True
 
             End If
@@ -644,6 +645,10 @@ Public Class frmAterramentoSpda
             LibraryError.CreateErrorGalravan(ex, "Ocorrência de restrição ao salvar os dados do aterramento - " & ex.Message, False, ModFramework.mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "SaveReg", True, "", "suporte@empresa.example")
             Return False
         End Try
+    End Function
+
+    Private Function SqlNum(ByVal sValue As String) As String
+        Return CDbl(sValue).ToString(System.Globalization.CultureInfo.InvariantCulture)
     End Function
 #End Region
 

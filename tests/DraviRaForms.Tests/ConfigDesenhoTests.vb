@@ -382,3 +382,34 @@ Public Class ConfigDesenhoTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The SPDA earthing calculation under Brazilian settings, as its users run it.
+''' </summary>
+<Collection("Plugin")>
+Public Class AterramentoBrazilianTests
+    Inherits BrazilianCulture
+
+    ''' <summary>A soil resistivity typed with the thousands point is saved as the number typed.</summary>
+    <Fact>
+    Public Sub Aterramento_SavesTheResistivityTypedWithAThousandsPoint()
+        OpenProject(97, "P1", "D1")
+        PluginStart()
+        FreshSpda()
+
+        Dim Dialog As New Driver
+        Dialog.On("frmAterramentoSpda",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txt_DES_ATERRAMENTO").Text = "Malha 97"
+                      Driver.Ctl(Of TextBox)(f, "txt_ResSolo").Text = "1.500"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Aterramento())
+
+        Dim Saved As DataTable = Query("APOWER", "Select NUM_RESSOLO_HASTE From APWRSPDA_DATERRAMENTO Where ID = 97")
+        Exec("APOWER", "Delete From APWRSPDA_DATERRAMENTO Where ID = 97")
+        Assert.Equal(1500.0, CDbl(Saved.Rows(0)(0)))
+    End Sub
+
+End Class
