@@ -57,6 +57,10 @@ Public Class frmAudit
 
             End If
 
+            DtFunctions_Audit.Rows.Clear()
+
+            CountAudit = 1
+
             Dim C As Integer = 1
 
             For Each ItOptions In lstOptions.CheckedItems
@@ -78,8 +82,8 @@ Public Class frmAudit
 
             Next
 
-            ' DtFunctions_Audit is created only in frmAudit_Load, so rows from earlier clicks stay
-            ' in it and appear in the tree again.
+            ' DtFunctions_Audit is emptied at the start of each click, so the tree shows only
+            ' the findings of this run.
             FillTrvView_Auditoria(trvAuditResult, True, DtFunctions_Audit)
 
         Catch ex As Exception
@@ -469,7 +473,7 @@ Public Class frmAudit
                             If UBound(groupData.asarray()) >= 1 Then
 
                                 Dim FindRow = From Grupos In DtFunctions_Group.AsEnumerable()
-                                              Where Grupos.Field(Of String)("LISHANOBJTUB").Contains(auHandle)
+                                              Where Grupos.Field(Of String)("LISHANOBJTUB").Contains("|" & auHandle & "|")
                                               Select Grupos
 
                                 If FindRow.Count <= 0 Then
@@ -622,8 +626,10 @@ Public Class frmAudit
 
             Next
 
-            ' If no layer returns any objects, ARY_Brch is still Nothing. The Count read here then
-            ' throws, and the function returns False.
+            ' If no layer returns any objects, ARY_Brch is still Nothing, and there is nothing to
+            ' audit.
+            If ARY_Brch Is Nothing Then Return True
+
             pBar1.Maximum = ARY_Brch.Count + 1
             pBar1.Value = 0
             pBar1.Visible = True : pBar1.Refresh()
@@ -661,9 +667,9 @@ Public Class frmAudit
                                 Dim RowAudit As DataRow = DtFunctions_Audit.NewRow
 
                                 RowAudit.Item("ID") = CountAudit
-                                ' Bounds is nullable. An entity without bounds throws on .Value
-                                ' and ends the whole loop in the catch.
-                                RowAudit.Item("DESCRICAO") = "O objeto relacionado ao layer " & EleEnt.Layer.ToString & " está corrompido ou com propriedades apagadas -  (Localização : " & EleEnt.Bounds.Value.MaxPoint.ToString & " / " & EleEnt.Bounds.Value.MinPoint.ToString & ")"
+                                ' Bounds is nullable. An entity without bounds is described
+                                ' without a location.
+                                RowAudit.Item("DESCRICAO") = "O objeto relacionado ao layer " & EleEnt.Layer.ToString & " está corrompido ou com propriedades apagadas -  (Localização : " & If(EleEnt.Bounds.HasValue, EleEnt.Bounds.Value.MaxPoint.ToString & " / " & EleEnt.Bounds.Value.MinPoint.ToString, "Sem referência, objeto pode estar corrompido") & ")"
                                 RowAudit.Item("HANDLE") = EleEnt.Handle.ToString
                                 RowAudit.Item("TYPEAUDIT") = "Objetos corrompidos - Tubulações"
                                 RowAudit.Item("NIVEL") = "Nível: Alto"
