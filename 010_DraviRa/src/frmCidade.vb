@@ -239,7 +239,9 @@ Public Class frmCidade
         img_MS_MT_GO_DF_.Visible = False
         img_PR_SC_RS_.Visible = False
 
-        If img_AM_AC_RO_RR_PA_AP_TO_.Name.ToString().Contains(UF) Then
+        If UF = "_" Then
+            img_brasil.Visible = True
+        ElseIf img_AM_AC_RO_RR_PA_AP_TO_.Name.ToString().Contains(UF) Then
             img_AM_AC_RO_RR_PA_AP_TO_.Visible = True
         ElseIf img_MA_CE_PI_BA_AL_SE_PE_PB_RN_.Name.ToString().Contains(UF) Then
             img_MA_CE_PI_BA_AL_SE_PE_PB_RN_.Visible = True
