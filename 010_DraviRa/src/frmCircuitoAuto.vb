@@ -162,7 +162,7 @@ Public Class frmCircuitoAuto
 
         Dim DtCondutor As New DataTable
         Dim DtCircuito As New DataTable
-        Dim ConnGalravan As OleDb.OleDbConnection = New OleDb.OleDbConnection
+        Dim ConnGalravan As OleDb.OleDbConnection = Nothing
         Dim DsDataSet As DataSet
 
         Dim da As OleDb.OleDbDataAdapter
@@ -247,6 +247,7 @@ Public Class frmCircuitoAuto
 
         Finally
 
+            If ConnGalravan IsNot Nothing Then ConnGalravan.Dispose()
             btnSave.Focus()
 
         End Try
@@ -278,6 +279,7 @@ Public Class frmCircuitoAuto
             Dim PathFileCfg As String = Component_Library.GetAppInstall() & ProjFolder & "\QUAD_TER_" & UserCfg & ".dat"
             Dim myFile As System.IO.StreamReader
             Dim Buff As String
+            txtTemp.Clear()
             If My.Computer.FileSystem.FileExists(PathFileCfg) = True Then
 
                 myFile = New System.IO.StreamReader(PathFileCfg, System.Text.Encoding.Default)
