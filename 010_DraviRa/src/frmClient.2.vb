@@ -10,7 +10,7 @@ Partial Public Class frmClient
 
     Private Shared mVar_NameClass As String = "frmClient"
 
-    Private Shared mVar_Id_Formatacao As String = ""
+    Private mVar_Id_Formatacao As String = ""
 
     Public Property Id_Formatacao() As String
         Get
