@@ -189,6 +189,14 @@ Partial Public Class frmClient
                 If Resp = True Then MsgBox("Informações do cliente excluidas com sucesso!", vbInformation, "Dados atualizados")
             End If
 
+            ' The client is only deactivated (IDT_ATIVO "F"), so its row is taken out of the cached
+            ' list that the find panel shows.
+            If TypeOf Resp Is Boolean AndAlso Resp = True Then
+                For Each DtR As DataRow In Dt_GalravanCli.Select("Id_Cliente = " & CInt(txtID_CLIENTE.Text))
+                    Dt_GalravanCli.Rows.Remove(DtR)
+                Next
+            End If
+
             ClearFields_Client()
 
             txtDes_Nome.Focus()

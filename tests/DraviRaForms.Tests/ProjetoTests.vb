@@ -28,6 +28,36 @@ Public Class ProjetoTests
         Assert.Equal("obras@alfa.example", Cli.Rows(0)("DES_EMAIL"))
     End Sub
 
+    <Fact>
+    Public Sub CadastroCliente_TheClientDeletedLeavesTheFindList()
+        OpenProject(45, "P1", "D1")
+        PluginStart()
+        Reset("GALRAVAN", "GALRAVANCLI")
+        Exec("GALRAVAN", "Insert Into GalravanCli (ID_CLIENTE, DES_NOME, IDT_ATIVO) Values (931, 'Construtora Beta', 'T')")
+        ' The client list as a new CAD session has it (not yet read).
+        GetType(DraviRa.frmClient).GetField("mVar_Dt_GalravanCli", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Nothing)
+
+        Dim Listados As New List(Of String)
+        Dim Dialog As New Driver
+        Dialog.On("frmClient",
+                  Sub(f)
+                      Driver.Click(f, "btnFindClient")
+                      Driver.Ctl(Of ComboBox)(f, "cboClient").SelectedValue = 931
+                      Driver.Click(f, "btnSelect")
+                      Driver.Click(f, "btnDelete")
+                  End Sub,
+                  Sub(f)
+                      Driver.Click(f, "btnFindClient")
+                      Dim Lista As ComboBox = Driver.Ctl(Of ComboBox)(f, "cboClient")
+                      Listados.AddRange(Lista.Items.Cast(Of Object)().Select(Function(i) Lista.GetItemText(i)))
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Dialog.Run(Sub() Host.Run("CadastroCliente"))
+
+        Assert.Equal("F", Query("GALRAVAN", "Select IDT_ATIVO From GALRAVANCLI Where ID_CLIENTE = 931").Rows(0)(0))
+        Assert.DoesNotContain("Construtora Beta", Listados)
+    End Sub
+
     ''' <summary>
     ''' A new user's first run, from the program folder as installed: (Load_ApwrIni) opens the new
     ''' drawing dialog, where a client is registered and gets project 1 with its drawing (rows, cfg
