@@ -48,9 +48,9 @@ Partial Public Class frmClient
                 End If
             End If
             If Not cboDwgProj.SelectedValue Is Nothing Then
-                ' Skips blank values and any value whose text contains "row", such as the type
-                ' name of a DataRowView, so only a real drawing name becomes a filter.
-                If cboDwgProj.SelectedValue.ToString <> "" And Not cboDwgProj.SelectedValue.ToString.ToLower.Contains("row") Then
+                ' Skips blank values and DataRowView items, so only a real drawing name becomes
+                ' a filter.
+                If cboDwgProj.SelectedValue.ToString <> "" And Not TypeOf cboDwgProj.SelectedValue Is DataRowView Then
                     If RowFilter <> "" Then RowFilter &= " And "
                     ' Single quotes are doubled so a name like O'Neil becomes 'O''Neil' and does
                     ' not end the RowFilter string early.
@@ -315,6 +315,7 @@ Partial Public Class frmClient
             newRow("DES_FIELD1") = ""
             newRow("DES_FIELD2") = ""
             newRow("PRJDWGNOME") = txtPrjNomeDwg.Text
+            If Not cboDwgProj.SelectedValue Is Nothing AndAlso cboDwgProj.SelectedValue.ToString <> "" Then newRow("PRJDWGNOME") = cboDwgProj.SelectedValue
             newRow("IDT_ATIVO") = IDT_ATIVO
             newRow("ID_CLIENTE") = "0" & txtID_CLIENTE.Text
             If Not IsNumeric(txtID_Acomp.Text) Then mvar_Dt_GalravanAcomp.Rows.Add(newRow) Else newRow.EndEdit()
