@@ -398,6 +398,14 @@ Public Class frmConfigSpda
                                 ArquivoINI & My.Settings.File_IniApp)
         End If
 
+        If IsNumeric(ModFramework.Galravan_GetCfg("SPDA",
+                                "LayerColorVisA",
+                                ArquivoINI & My.Settings.File_IniApp).ToString) Then
+            LayerColorVisA = ModFramework.Galravan_GetCfg("SPDA",
+                               "LayerColorVisA",
+                                ArquivoINI & My.Settings.File_IniApp)
+        End If
+
         ' txtHachura is filled from Hachura_E, which is read here from the same "Hachura" key.
         If ModFramework.Galravan_GetCfg("SPDA",
                                 "Hachura",
