@@ -39,8 +39,10 @@ Public Class frmCurtoCircuito
 
     Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
 
-        ' This only clears the shared reference; it does not dispose this instance.
+        ' This clears the shared reference and disposes this instance.
         ModFramework2017.frm_CurtoCircuito = Nothing
+
+        Dispose(True)
 
     End Sub
 
