@@ -318,10 +318,10 @@ Public Class frmDPS
                 ' match the insert's column order.
                 If txtCodDr.Text = "" Then .Parameters.AddWithValue("@CodDr", Cod)
                 .Parameters.AddWithValue("@DescDr", txtDps.Text)
-                .Parameters.AddWithValue("@Vi", Double.Parse(txtTIni.Text, Globalization.CultureInfo.InvariantCulture))
-                .Parameters.AddWithValue("@VF", Double.Parse(txtTFim.Text, Globalization.CultureInfo.InvariantCulture))
-                .Parameters.AddWithValue("@IndPs", Double.Parse(txtI.Text, Globalization.CultureInfo.InvariantCulture))
-                .Parameters.AddWithValue("@Imax", Double.Parse(txtIMax.Text, Globalization.CultureInfo.InvariantCulture))
+                .Parameters.AddWithValue("@Vi", Double.Parse(txtTIni.Text, Globalization.CultureInfo.CurrentCulture))
+                .Parameters.AddWithValue("@VF", Double.Parse(txtTFim.Text, Globalization.CultureInfo.CurrentCulture))
+                .Parameters.AddWithValue("@IndPs", Double.Parse(txtI.Text, Globalization.CultureInfo.CurrentCulture))
+                .Parameters.AddWithValue("@Imax", Double.Parse(txtIMax.Text, Globalization.CultureInfo.CurrentCulture))
                 ' In the update CodDr fills the last ?, after the five Set values, which is why it
                 ' is added after them.
                 If txtCodDr.Text <> "" Then .Parameters.AddWithValue("@CodDr", CDbl(txtCodDr.Text))

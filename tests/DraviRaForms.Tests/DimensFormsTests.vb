@@ -305,3 +305,42 @@ Public Class DimensFormsTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The surge device register under Brazilian settings, as its users run it.
+''' </summary>
+<Collection("Plugin")>
+Public Class DimensFormsBrazilianTests
+    Inherits BrazilianCulture
+
+    ''' <summary>A current typed with the decimal comma is stored as typed, not ten times larger.</summary>
+    <Fact>
+    Public Sub DPS_SavesTheCurrentTypedWithADecimalComma()
+        OpenProject(93, "P1", "D1")
+        PluginStart()
+        Reset("APOWER", "AELEDPDPS")
+        Exec("APOWER", "Insert Into AeleDpDps Values (931, 'DPS 275V 20kA', 0, 275, 20, 40, 0)")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmDPS",
+                  Sub(f) Driver.Click(f, "btnNew"),
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtDps").Text = "DPS 175V 12,5kA"
+                      Driver.Ctl(Of TextBox)(f, "txtTIni").Text = "0"
+                      Driver.Ctl(Of TextBox)(f, "txtTFim").Text = "175"
+                      Driver.Ctl(Of TextBox)(f, "txtI").Text = "12,5"
+                      Driver.Ctl(Of TextBox)(f, "txtIMax").Text = "25"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub()
+                       Dim Dps As New DraviRa.frmDPS
+                       Dps.ShowDialog()
+                   End Sub)
+
+        Dim Saved As DataTable = Query("APOWER", "Select IndPs From AeleDpDps Where DescDr = 'DPS 175V 12,5kA'")
+        Reset("APOWER", "AELEDPDPS")
+        Assert.Equal(12.5, CDbl(Saved.Rows(0)("IndPs")))
+    End Sub
+
+End Class
