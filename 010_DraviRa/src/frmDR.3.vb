@@ -14,8 +14,8 @@ Partial Public Class frmDR
     Private Sub tdgPropriedades_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles tdgPropriedades.CellEndEdit
         With tdgPropriedades
             Dim codele As String = .CurrentRow.Cells(0).Value.ToString
-            Dim dpten As String = .CurrentRow.Cells(1).Value.ToString
-            Dim dpin As String = .CurrentRow.Cells(2).Value.ToString
+            Dim dpten As String = Convert.ToString(.CurrentRow.Cells(1).Value, System.Globalization.CultureInfo.InvariantCulture)
+            Dim dpin As String = Convert.ToString(.CurrentRow.Cells(2).Value, System.Globalization.CultureInfo.InvariantCulture)
             ' Commas become dots so the invariant-culture parse below accepts values typed with a
             ' decimal comma. For example, "2,5" becomes "2.5" and parses as 2.5.
             Dim dpIRup As String = .CurrentRow.Cells(3).Value.ToString.Replace(",", ".")
@@ -89,13 +89,13 @@ Partial Public Class frmDR
             If DtAELEDPpropriedades.Select("DpCod = '" & codele & "' and DpTen = " & dpten & " And DpIn = " & dpin & "").Length > 0 Then
                 Dim dRow As DataRow = DtAELEDPpropriedades.Select("DpCod = '" & codele & "' and DpTen = " & dpten & " And DpIn = " & dpin & "")(0)
                 dRow.BeginEdit()
-                dRow("DpIRup") = dpIRup
-                dRow("DpIt5S") = dpIt5s
-                dRow("DpAlfa") = dpAlfa
+                dRow("DpIRup") = Double.Parse(dpIRup, System.Globalization.CultureInfo.InvariantCulture)
+                dRow("DpIt5S") = Double.Parse(dpIt5s, System.Globalization.CultureInfo.InvariantCulture)
+                dRow("DpAlfa") = Double.Parse(dpAlfa, System.Globalization.CultureInfo.InvariantCulture)
                 If dpdr Is Nothing Then
                     dRow("DpDr") = DBNull.Value
                 Else
-                    dRow("DpDr") = dpdr
+                    dRow("DpDr") = Double.Parse(dpdr, System.Globalization.CultureInfo.InvariantCulture)
                 End If
                 dRow.EndEdit()
             End If
@@ -259,9 +259,11 @@ Partial Public Class frmDR
             End If
         End If
         ' The selected device, voltage and current are copied into the curve panel.
-        txtDispSelCurva.Text = cbdDispositivos.Text
-        txtTensaoSelCurva.Text = lbdTensoes.Text
-        txtDpInCurva.Text = tdgPropriedades.CurrentRow.Cells("DpIn").Value
+        If pnlCurve.Visible = False Then
+            txtDispSelCurva.Text = cbdDispositivos.Text
+            txtTensaoSelCurva.Text = lbdTensoes.Text
+            txtDpInCurva.Text = tdgPropriedades.CurrentRow.Cells("DpIn").Value
+        End If
         pnlCurve.Visible = Not pnlCurve.Visible
         pnlDisp.Visible = False
     End Sub
