@@ -13,8 +13,8 @@ Imports Document = Autodesk.AutoCAD.ApplicationServices.Document
 Partial Public Class LibraryTable
 
     ''' <summary>
-    ''' Fits column 1 to its longest text and sets the table width to that same value. Row 0 and
-    ''' column 0 are never measured.
+    ''' Fits column 1 to its longest text and sets the table width to column 0's width plus that
+    ''' value. Row 0 and column 0 are never measured.
     ''' </summary>
     Public Shared Sub ChangeTableColumnsWidthsLegenda(ObjIdTable As ObjectId, Doc As Document)
         Try
@@ -58,8 +58,7 @@ Partial Public Class LibraryTable
                 ' With fewer than two rows or two columns the lists are empty and this throws. The
                 ' error goes to the alert below and nothing is committed.
                 Table.Columns.Item(1).Width = list_ColunaArea(0)
-                Table.Width = list_ColunaArea.Sum
-                Table.UpgradeOpen()
+                Table.Width = Table.Columns.Item(0).Width + list_ColunaArea.Sum
 
                 tr.Commit()
             End Using
@@ -231,9 +230,9 @@ Partial Public Class LibraryTable
 
                     mT_Controller.Contents = table.Cells(i, j).TextString
 
-                    ' The height is recomputed on every row, so the width kept is the last row's
-                    ' height times the longest length so far. For example, 10 characters with
-                    ' ActualHeight × 1.25 = 2.5 give a width of 25.
+                    ' The height is recomputed on every row, so the width kept is the last
+                    ' height of a row with text times the longest length so far. For example, 10
+                    ' characters with ActualHeight × 1.25 = 2.5 give a width of 25.
                     AlturaLinhaTemp = mT_Controller.ActualHeight * itr
 
                     If i = 1 Then
@@ -247,7 +246,7 @@ Partial Public Class LibraryTable
 
                     ' A column whose cells are all empty keeps the default width set by
                     ' SetColumnWidth.
-                    If LarguraColunatemp > 0 Then
+                    If LarguraColunatemp > 0 And AlturaLinhaTemp > 0 Then
                         table.Columns(j).Width = LarguraColunatemp * AlturaLinhaTemp
                     End If
                 Next

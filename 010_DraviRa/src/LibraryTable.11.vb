@@ -224,9 +224,9 @@ Partial Public Class LibraryTable
                                 If ConsiderarEstilo.Trim = "T" Then
                                     If tTitulo.Has(STYLETITULO) = False Then
                                         ed.WriteMessage("Estilo padrão foi selecionado para a tabela - " & EstiloPadrao & vbCrLf)
-                                        tb.Cells(0, 0).Contents(0).TextStyleId = tTitulo.Item(EstiloPadrao)
+                                        tb.Cells(1, ArrayContadorColuna).Contents(0).TextStyleId = tTitulo.Item(EstiloPadrao)
                                     Else
-                                        tb.Cells(0, 0).Contents(0).TextStyleId = tTitulo.Item(STYLETITULO)
+                                        tb.Cells(1, ArrayContadorColuna).Contents(0).TextStyleId = tTitulo.Item(STYLETITULO)
                                     End If
 
                                 End If
@@ -245,9 +245,9 @@ Partial Public Class LibraryTable
                                 If ConsiderarEstilo.Trim = "T" Then
                                     If tTitulo.Has(STYLETITULO) = False Then
                                         ed.WriteMessage("Estilo padrão foi selecionado para a tabela - " & EstiloPadrao & vbCrLf)
-                                        tb.Cells(0, 0).Contents(0).TextStyleId = tTitulo.Item(EstiloPadrao)
+                                        tb.Cells(ArrayContador, ArrayContadorColuna).Contents(0).TextStyleId = tTitulo.Item(EstiloPadrao)
                                     Else
-                                        tb.Cells(0, 0).Contents(0).TextStyleId = tTitulo.Item(STYLETITULO)
+                                        tb.Cells(ArrayContador, ArrayContadorColuna).Contents(0).TextStyleId = tTitulo.Item(STYLETITULO)
                                     End If
                                 End If
 

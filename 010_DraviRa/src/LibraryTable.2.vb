@@ -84,7 +84,6 @@ Partial Public Class LibraryTable
                 Next
                 ' The overall width is set to the sum so it matches the new column widths.
                 tbl.Width = listOfMaxes.Sum
-                tbl.UpgradeOpen()
                 tr.Commit()
             End Using
         Catch ex As System.Exception
@@ -221,34 +220,34 @@ Partial Public Class LibraryTable
                     ta = db.TransactionManager.StartTransaction
                     Dim dbObject As DBObject
                     Dim tableSelected As Table
+                    Dim arrayData As New ArrayList
                     Using ta
                         dbObject = ta.GetObject(CType(ent, PromptEntityResult).ObjectId, OpenMode.ForWrite)
                         tableSelected = dbObject
+
+                        TableID = tableSelected.Handle.ToString
+                        objectIDTable = tableSelected.ObjectId
+                        If tableSelected.IsHeaderSuppressed Then possuiHeaderTable = False
+                        ' tudoOK only records whether the title row is shown and is passed on as
+                        ' PossuiTitulo.
+                        If tableSelected.IsTitleSuppressed Then tudoOK = False
+                        Dim celDadosColunas As Integer = tableSelected.Columns.Count
+                        Dim celDadosLinhas As Integer = tableSelected.Rows.Count
+                        Dim linha As String
+                        ' Every row, title and header included, becomes one string with cells joined
+                        ' by "|". The form gets the flags that tell which leading rows are title and
+                        ' header.
+                        For l As Integer = 0 To celDadosLinhas - 1
+                            linha = ""
+                            For c As Integer = 0 To celDadosColunas - 1
+                                If linha <> "" Then linha = linha & "|"
+                                linha = linha & tableSelected.Cells(l, c).TextString
+                            Next
+                            arrayData.Add(linha)
+                        Next
                         ta.Commit()
                     End Using
                     ta = Nothing
-
-                    TableID = tableSelected.Handle.ToString
-                    objectIDTable = tableSelected.ObjectId
-                    If tableSelected.IsHeaderSuppressed Then possuiHeaderTable = False
-                    ' tudoOK only records whether the title row is shown and is passed on as
-                    ' PossuiTitulo.
-                    If tableSelected.IsTitleSuppressed Then tudoOK = False
-                    Dim arrayData As New ArrayList
-                    Dim celDadosColunas As Integer = tableSelected.Columns.Count
-                    Dim celDadosLinhas As Integer = tableSelected.Rows.Count
-                    Dim linha As String
-                    ' Every row, title and header included, becomes one string with cells joined
-                    ' by "|". The form gets the flags that tell which leading rows are title and
-                    ' header.
-                    For l As Integer = 0 To celDadosLinhas - 1
-                        linha = ""
-                        For c As Integer = 0 To celDadosColunas - 1
-                            If linha <> "" Then linha = linha & "|"
-                            linha = linha & tableSelected.Cells(l, c).TextString
-                        Next
-                        arrayData.Add(linha)
-                    Next
                     ' This is true only for a table with no rows.
                     If arrayData.Count <= 0 Then
                         MsgBox("Não existem dados válidos na tabela selecionada. Verifique por favor...", vbInformation, "Dados inválidos")

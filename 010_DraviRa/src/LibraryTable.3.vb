@@ -113,6 +113,7 @@ Partial Public Class LibraryTable
                         ' Returning inside the Using disposes the transaction without Commit, so
                         ' the table is never added to the drawing.
                         ed.WriteMessage("Comando cancelado pelo usuário...")
+                        table.Dispose()
                         Return Nothing
                     End If
                 End If
@@ -156,12 +157,13 @@ Partial Public Class LibraryTable
                         mtInstance.Contents = table.Cells(I, E).TextString
                         MediaColuna = mtInstance.ActualHeight * _Ratio_
 
-                        ' Unit is never reset, so it holds the longest text seen so far across all
-                        ' rows and columns. Each column from index 2 on is sized from that running
-                        ' maximum, not from its own text. With Unit 12 and MediaColuna 0.85 the
-                        ' width is 10.2.
+                        ' ListaTamanhoColuna holds the longest text seen so far in each column,
+                        ' so each column from index 2 on is sized from its own text. With Unit 12
+                        ' and MediaColuna 0.85 the width is 10.2.
+                        Unit = ListaTamanhoColuna(E)
                         If Unit < table.Cells(I, E).TextString.Length Then
                             Unit = table.Cells(I, E).TextString.Length
+                            ListaTamanhoColuna(E) = Unit
                         End If
 
                         ' Columns 0 and 1 keep the configured widths set above, and only later
@@ -183,9 +185,9 @@ Partial Public Class LibraryTable
                     cel = 0
                 Next
 
-                ' Exactly one row, the one at index 3, is removed whatever the number of input
-                ' rows.
-                table.DeleteRows(3, 1)
+                ' The row the new table started with sits after the inserted rows and is
+                ' removed.
+                table.DeleteRows(QuantidadeRows, 1)
 
                 'Colorindo a tabela
                 If ForeColor_PrintRelatorio1_Titulo = "" Then ForeColor_PrintRelatorio1_Titulo = "7"

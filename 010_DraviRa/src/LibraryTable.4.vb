@@ -235,6 +235,8 @@ Partial Public Class LibraryTable
                     table.Position = PP1.Value
                 Else
                     Ed.WriteMessage("Comando cancelado pelo usuário...")
+                    ActualHeight.Dispose()
+                    table.Dispose()
                     Exit Sub
 
                 End If

@@ -184,12 +184,12 @@ Partial Public Class LibraryTable
                         If FatorReducaoTit = 0 Then
                             'Grava o valor default da configuração
                             FatorReducaoTit = 1.15
-                            Galravan_SetCfg("Layout", "RatioTit", 1.25, Component_Library.GetAppInstall & "IniApp.ini")
+                            Galravan_SetCfg("Layout", "RatioTit", 1.15, Component_Library.GetAppInstall & "IniApp.ini")
                         End If
 
 
                         ' Title height is the measured MText height times RatioTit. A tenth of it
-                        ' becomes the header row height at the line that sets Rows(1).Height.
+                        ' becomes the height of the body rows with text.
                         AlturaTexto = MTextTitulo.ActualHeight * FatorReducaoTit
                         AlturaTitulo = AlturaTexto / 10
 
@@ -242,6 +242,7 @@ Partial Public Class LibraryTable
                         ' Exit Sub leaves both Using blocks. The transaction is disposed without
                         ' Commit, so no table is added, and the lock is released.
                         oEd.WriteMessage("Comando cancelado pelo usuário...")
+                        tbl.Dispose()
                         Exit Sub
                     End If
 
@@ -260,7 +261,7 @@ Partial Public Class LibraryTable
                     If FatorReducaoText = 0 Then
                         'Grava o valor default da configuração
                         FatorReducaoText = 1.15
-                        Galravan_SetCfg("Layout", "RatioTit", 1.25, Component_Library.GetAppInstall & "IniApp.ini")
+                        Galravan_SetCfg("Layout", "RatioTit", 1.15, Component_Library.GetAppInstall & "IniApp.ini")
                     End If
 
 
@@ -369,10 +370,10 @@ Partial Public Class LibraryTable
                                             AlturaTitulo = 0.16
                                         End If
 
-                                        ' Row 1 height is reset for every non-empty body cell. An
-                                        ' AlturaTitulo of 0 falls back to 0.16, and without a
+                                        ' Each body row with text gets AlturaTitulo as its height.
+                                        ' An AlturaTitulo of 0 falls back to 0.16, and without a
                                         ' title it keeps its initial 0.16.
-                                        tbl.Rows(1).Height = AlturaTitulo
+                                        tbl.Rows(intLin).Height = AlturaTitulo
                                         Dim ComponenteSpec = ArrayInfoTexto(intLin).ToString.Split("|")(intCol).ToString.Substring(0, 1)
                                         ' The first character sets alignment: ¹ left, with
                                         ' My.Settings.SpaceBefore prepended, ² centre, ³ right,

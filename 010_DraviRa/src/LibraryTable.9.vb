@@ -194,7 +194,7 @@ Partial Public Class LibraryTable
                 Dim RatioTit = Double.Parse("0" & ModFramework.Galravan_GetCfg("Layout", "RatioTit", Component_Library.GetAppInstall + "IniApp.ini"))
                 If RatioTit = 0 Then
                     RatioTit = 1.15
-                    ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.25, Component_Library.GetAppInstall + "IniApp.ini")
+                    ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.15, Component_Library.GetAppInstall + "IniApp.ini")
                 End If
                 ' For example, an ActualHeight of 2.5 and a RatioTit of 1.15 give a title text
                 ' height of 2.875. That makes the header row height below 0.2875.
@@ -235,6 +235,7 @@ Partial Public Class LibraryTable
                     tb.Position = insPtRes.Value
                 Else
                     ed.WriteMessage("Comando cancelado pelo usuário...")
+                    tb.Dispose()
                     Exit Sub
                 End If
                 '.....................Fim  esta parte....................
@@ -248,7 +249,7 @@ Partial Public Class LibraryTable
                 Dim RatioTitAux = Double.Parse("0" & ModFramework.Galravan_GetCfg("Layout", "RatioTit", Component_Library.GetAppInstall + "IniApp.ini"))
                 If RatioTitAux = 0 Then
                     RatioTitAux = 1.15
-                    ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.25, Component_Library.GetAppInstall + "IniApp.ini")
+                    ModFramework.Galravan_SetCfg("Layout", "RatioTit", 1.15, Component_Library.GetAppInstall + "IniApp.ini")
                 End If
 
 
@@ -315,7 +316,7 @@ Partial Public Class LibraryTable
                             ' empty string. A leading "¹" turns the cell text by 90 degrees, and
                             ' the "¹²³" markers are stripped from what is shown.
                             If TextoFormatacaoSup.ToString().Substring(0, 1) = "¹" Then
-                                tb.Cells(i, nColuna).Contents(0).Rotation = Math.PI / 2
+                                tb.Cells(CountLin, nColuna).Contents(0).Rotation = Math.PI / 2
                             End If
 
                             tb.Cells(CountLin, nColuna).TextString = TextoFormatacaoSup.Replace("¹", "").Replace("²", "").Replace("³", "").Trim()
@@ -345,7 +346,7 @@ Partial Public Class LibraryTable
                                 LarguraColuna_PrintRelatorio4 = 0.16
                             End If
 
-                            tb.Rows(1).Height = LarguraColuna_PrintRelatorio4
+                            tb.Rows(CountLin).Height = LarguraColuna_PrintRelatorio4
 
                             DirectCast(tb.Cells(CountLin, nColuna), Autodesk.AutoCAD.DatabaseServices.CellRange).Alignment = New System.Nullable(Of CellAlignment)(Autodesk.AutoCAD.DatabaseServices.CellAlignment.MiddleLeft)
                             TextoFormatacaoSup = TextoFormatacaoSup.ToString().Replace("¹", "").Replace("²", "").Replace("³", "")
@@ -528,7 +529,7 @@ Partial Public Class LibraryTable
                     ModFramework.Galravan_SetCfg("Layout", "RatioColumn", ColumnRatio, Component_Library.GetAppInstall + "IniApp.ini")
                 End If
                 If Not (IsNumeric(ColumnRatio)) Then
-                    ColumnRatio = "1.25"
+                    ColumnRatio = CStr(1.25)
                 End If
 
                 Using current_transaction
@@ -583,7 +584,6 @@ Partial Public Class LibraryTable
 
                     ' The table width is kept equal to the sum of the new column widths.
                     table_object.Width = fatorCaractre.Sum()
-                    table_object.UpgradeOpen()
                     current_transaction.Commit()
                 End Using
             Catch ex As Exception

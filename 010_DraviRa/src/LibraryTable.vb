@@ -99,12 +99,12 @@ Partial Public Class LibraryTable
             If ForeColor_PrintRelatorio4_Titulo = "" Then ForeColor_PrintRelatorio4_Titulo = "10"
 
             Dim docCurrent As Document = Application.DocumentManager.MdiActiveDocument
-            Dim db As Database = docCurrent.Database
-            Dim ed As Editor = docCurrent.Editor
 
             If docCurrent Is Nothing Then
                 Return False
             Else
+                Dim db As Database = docCurrent.Database
+                Dim ed As Editor = docCurrent.Editor
 
                 Using trans As Transaction = docCurrent.TransactionManager.StartTransaction()
 

@@ -678,8 +678,8 @@ Public Class frmEditTable
                 For ColunasTabela = 0 To GridTable.ColumnCount - 1
 
                     ' Header texts are matched against row 1 of the drawing table. A cell there
-                    ' with no value throws into the Catch.
-                    If lstRotacionar.Items.Contains(mVar_TableCAD.Cells(1, ColunasTabela).Value.ToString) Then
+                    ' with no value is skipped.
+                    If Not mVar_TableCAD.Cells(1, ColunasTabela).Value Is Nothing AndAlso lstRotacionar.Items.Contains(mVar_TableCAD.Cells(1, ColunasTabela).Value.ToString) Then
 
                         'Mede a largura do texto do cabeçalho...
                         Dim MtextCab As New MText
@@ -687,6 +687,7 @@ Public Class frmEditTable
                         ' header text is.
                         MtextCab.Contents = mVar_TableCAD.Cells(1, ColunasTabela).TextString.Trim
                         If RowMaior < MtextCab.ActualWidth Then RowMaior = MtextCab.ActualWidth
+                        MtextCab.Dispose()
 
                     End If
 
@@ -703,9 +704,9 @@ Public Class frmEditTable
                 End If
 
                 If RowMaior > 0 Then
-                    ' Scales the widest header width to a row height: a width of 42.9 gives about
-                    ' 4.99.
-                    RowMaior = RowMaior * 100.0 / 858.9
+                    ' Scales the widest header width to a row height: with the default 858.9, a
+                    ' width of 42.9 gives about 4.99.
+                    RowMaior = RowMaior * 100.0 / AllMaior
                 End If
 
                 'Caso os angulos estejam exatamente entre 30 a 150 ou de 210 a 330 então... será alterado...
@@ -919,9 +920,9 @@ Public Class frmEditTable
                                 ' Grid row i goes to table row i+2, after the title row 0 and the
                                 ' header row 1. The rows are written in the grid's current order,
                                 ' so moves made with the arrow buttons take effect here. No rows
-                                ' are added to the table. A grid cell whose value is Nothing makes
-                                ' ToString throw into the Catch.
-                                .SetTextString(mVar_RowIndexStart, ContadorConteudo, GridTable.Rows(RowGrid).Cells(ContadorConteudo).Value.ToString)
+                                ' are added to the table. A grid cell whose value is Nothing is
+                                ' written as an empty text.
+                                .SetTextString(mVar_RowIndexStart, ContadorConteudo, Convert.ToString(GridTable.Rows(RowGrid).Cells(ContadorConteudo).Value))
 
                             End With
 

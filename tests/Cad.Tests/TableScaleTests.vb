@@ -83,4 +83,22 @@ Public Class TableScaleTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Legend_KeepsItsSymbolColumn_AndFitsItsTextColumnToTheLongestText()
+        OpenProject(36, "P1", "D1")
+        PluginStart()
+        Using New OwnDrawing()
+            InsertBlock("S990201", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9902"), New TypedValue(1000, "990201")))
+            Host.Run("(setvar ""USERR2"" 1.0)", "(setvar ""USERR3"" 1.0)")
+            Drawer("Legenda")()
+            Dim Ms As BlockTableRecord = SymbolUtilityServices.GetBlockModelSpaceId(Host.ActiveDocument.Database).GetObject(OpenMode.ForRead)
+            Dim Legenda As Table = Ms.Cast(Of ObjectId)().Select(Function(i) i.GetObject(OpenMode.ForRead)).OfType(Of Table)().Last()
+            Dim Maior As Integer = Enumerable.Range(1, Legenda.Rows.Count - 1).Max(Function(r) Legenda.Cells(r, 1).TextString.Length)
+            ' The symbol column keeps the width 5 it is made with; the text column takes 1,25 × the
+            ' text height 0,75 per character of its longest text.
+            Assert.Equal(5, Legenda.Columns(0).Width, 6)
+            Assert.Equal(Maior * 0.75 * 1.25, Legenda.Columns(1).Width, 6)
+        End Using
+    End Sub
+
 End Class

@@ -96,6 +96,41 @@ Public Class TableTests
     End Sub
 
     <Fact>
+    Public Sub AlterarTabela_WritesTheGridBack_WhenTheTableHoldsABlankRow()
+        Host.Run("(InsertTable)", "0,0")
+        Dim Tabela As Table = UltimaTabela()
+        ' A data row left blank in the drawing: the grid lists it with no values.
+        For Coluna As Integer = 0 To Tabela.Columns.Count - 1
+            Tabela.Cells(3, Coluna).TextString = ""
+        Next
+        Dim Editado As Boolean = False
+        Dim AoOcioso As EventHandler =
+            Sub(s, e)
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Name = "MessageBoxForm" Then
+                        f.Controls.OfType(Of Button)().First().PerformClick()
+                    ElseIf f.Name = "frmEditTable" AndAlso Not Editado Then
+                        Editado = True
+                        Dim Grade As DataGridView = f.Controls.Find("GridTable", True)(0)
+                        Grade.Rows(2).Cells(1).Value = "Sabiá"
+                        CType(f.Controls.Find("btnUpdateTable", True)(0), Button).PerformClick()
+                    End If
+                Next
+            End Sub
+        AddHandler Application.Idle, AoOcioso
+        Try
+            Host.Run("AlterarTabela", Tabela.Handle.ToString())
+        Finally
+            RemoveHandler Application.Idle, AoOcioso
+        End Try
+
+        Assert.True(Editado)
+        Assert.Equal("Sabiá", Tabela.Cells(4, 1).TextString)
+        Assert.Equal("", Tabela.Cells(3, 0).TextString)
+        Assert.Equal("0985-4", Tabela.Cells(2, 0).TextString)
+    End Sub
+
+    <Fact>
     Public Sub PrintLayout1_DrawsTheLayoutFile_OnThePrintLayer_ScaledByUserR2TimesUserR3()
         File.WriteAllLines(Path.Combine(Pasta, "Layout1.txt"), {"*HEAD*", "RELATORIO DE TESTE", "*BODY*", "Linha um", "Linha dois"}, Text.Encoding.Default)
 
