@@ -438,9 +438,8 @@ Public Class frmInicial
                 folderDesktop = Ispecial.SpecialFolders("Desktop")
                 Shortcut = Ispecial.CreateShortcut(folderDesktop & "\Seleção de versões CAD - Autopower.lnk")
                 Shortcut.TargetPath = Ispecial.ExpandEnvironmentStrings(Diretorio + My.Settings.Exe_VersionCad)
-                ' The working folder is the selector path without ".exe". For example, X\Sel.exe
-                ' gives X\Sel.
-                Shortcut.WorkingDirectory = Ispecial.ExpandEnvironmentStrings(Diretorio + My.Settings.Exe_VersionCad.Replace(".exe", ""))
+                ' The working folder is the selector's own folder.
+                Shortcut.WorkingDirectory = Ispecial.ExpandEnvironmentStrings(Diretorio)
                 Shortcut.WindowStyle = 4 ' Window type when run
                 Shortcut.Save()
 
@@ -1033,6 +1032,7 @@ Public Class frmInicial
                     GoTo Instal
                 End If
 
+                DirectCast(ocon, OleDb.OleDbConnection).Dispose()
                 Return False
             Catch ex As Exception
 
