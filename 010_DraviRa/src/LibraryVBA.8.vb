@@ -18,6 +18,7 @@ Partial Public Class LibraryVBA
     ''' </summary>
     Public Function Aengedt3_Luminoso(ArrayInfo As Object)
         If LibraryReference Is Nothing Then LibraryReference = New LibraryReference()
+        Dim tSW As System.IO.StreamWriter = Nothing
 
         Try
             Dim strPathApp As String
@@ -29,8 +30,6 @@ Partial Public Class LibraryVBA
             Dim strCodEle As String
             Dim strFluxoHor As Object
             Dim strFluxOver As Object
-
-            Dim tSW As System.IO.StreamWriter
 
             Dim ds As DataTable
             Dim dr As DataRow
@@ -95,6 +94,8 @@ Partial Public Class LibraryVBA
             tSW.Close()
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_Luminoso - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "LibraryVBA0020", False, "", "suporte@fornecedor.example", Nothing)
+        Finally
+            If tSW IsNot Nothing Then tSW.Close()
         End Try
 
         Return True
@@ -106,6 +107,7 @@ Partial Public Class LibraryVBA
     ''' </summary>
     Public Function Aengedt3_AeleUtil(ArrayInfo As Object)
         If LibraryReference Is Nothing Then LibraryReference = New LibraryReference()
+        Dim tSW As System.IO.StreamWriter = Nothing
 
         Try
             Dim strPathApp As String
@@ -117,8 +119,6 @@ Partial Public Class LibraryVBA
             Dim strId As Object
             Dim strCodElet As String
             Dim strFatLocal As Object
-
-            Dim tSW As System.IO.StreamWriter
 
             Dim ds As DataTable
             Dim dr As DataRow
@@ -192,6 +192,8 @@ Partial Public Class LibraryVBA
             LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_AeleUtil - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "LibraryVBA0021", False, "", "suporte@fornecedor.example", Nothing)
 
             Return False
+        Finally
+            If tSW IsNot Nothing Then tSW.Close()
         End Try
 
         Return True
@@ -203,6 +205,7 @@ Partial Public Class LibraryVBA
     ''' </summary>
     Public Function Aengedt3_AeleReg(ArrayInfo As Object)
         If LibraryReference Is Nothing Then LibraryReference = New LibraryReference()
+        Dim tsw As System.IO.StreamWriter = Nothing
 
         Try
             Dim strPathApp As String
@@ -215,7 +218,6 @@ Partial Public Class LibraryVBA
             Dim strRegEst As Object
             Dim strValInclu As String
             Dim strValInclu1 As String
-            Dim tsw As System.IO.StreamWriter
             Dim ds As DataTable
             Dim dr As DataRow
             strPathApp = LibraryReference.ReturnPathApplication
@@ -298,6 +300,8 @@ Partial Public Class LibraryVBA
             LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_AeleReg - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "LibraryVBA0022", False, "", "suporte@fornecedor.example", Nothing)
 
             Return False
+        Finally
+            If tsw IsNot Nothing Then tsw.Close()
         End Try
 
         Return True

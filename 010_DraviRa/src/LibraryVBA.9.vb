@@ -24,6 +24,7 @@ Partial Public Class LibraryVBA
         Dim Parametros As New List(Of Object)
 
         If LibraryReference Is Nothing Then LibraryReference = New LibraryReference
+        Dim swArq As StreamWriter = Nothing
 
         Try
             Dim Str_Registro As String
@@ -34,7 +35,7 @@ Partial Public Class LibraryVBA
 
             ' False overwrites the file on every export, and Encoding.Default writes in the system
             ' ANSI code page.
-            Dim swArq As StreamWriter = New StreamWriter(File_Dt3, False, System.Text.Encoding.Default)
+            swArq = New StreamWriter(File_Dt3, False, System.Text.Encoding.Default)
 
             ' The file holds one section: this header, one "CodLux|Descricao|Lux" line per row,
             ' then "[]".
@@ -118,6 +119,8 @@ Partial Public Class LibraryVBA
                 mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA0023", _
                 False, "", "suporte@fornecedor.example", Nothing)
             Return False
+        Finally
+            If swArq IsNot Nothing Then swArq.Close()
         End Try
 
         Return True
