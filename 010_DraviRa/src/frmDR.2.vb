@@ -127,7 +127,11 @@ Partial Public Class frmDR
             cmd = Nothing
             ' This copies the saved value into the in-memory table, so the table matches the
             ' database without a reload. In the filter the text keys are quoted and the numeric
-            ' keys are not, the same split as in the update.
+            ' keys are not, the same split as in the update. The numbers go into the filter
+            ' written with a dot, whatever the decimal separator of the user's settings.
+            str_Ten = Convert.ToString(CDbl(str_Ten), System.Globalization.CultureInfo.InvariantCulture)
+            str_In = Convert.ToString(CDbl(str_In), System.Globalization.CultureInfo.InvariantCulture)
+            str_Icc = Convert.ToString(CDbl(str_Icc), System.Globalization.CultureInfo.InvariantCulture)
             If DtAELEDPI2T.Select("DpKey = '" & str_Key & "' and DpCod = '" & str_Cod & "' and DpTen = " & str_Ten & " And DpIn = " & str_In & " And DpIcc = " & str_Icc & "").Length > 0 Then
                 Dim dr As DataRow = DtAELEDPI2T.Select("DpKey = '" & str_Key & "' and DpCod = '" & str_Cod & "' and DpTen = " & str_Ten & " And DpIn = " & str_In & " And DpIcc = " & str_Icc & "")(0)
                 dr.BeginEdit()
