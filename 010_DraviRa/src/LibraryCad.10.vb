@@ -46,7 +46,7 @@ Partial Public Class LibraryCad
 
         ' A single argument replaces the default class name. With two or more arguments
         ' "camera" stays.
-        If Rbf.AsArray.Count <= 1 Then
+        If Rbf IsNot Nothing AndAlso Rbf.AsArray.Count = 1 Then
             classecam = Rbf.AsArray(0).Value.ToString
         End If
 
@@ -251,7 +251,7 @@ Partial Public Class LibraryCad
         Try
             ' A single argument replaces the default class name. With two or more arguments
             ' "captor" stays.
-            If Rbf.AsArray.Count <= 1 Then
+            If Rbf.AsArray.Count = 1 Then
                 classecam = Rbf.AsArray(0).Value.ToString
             End If
             ' Calls with "captorfiltro" never prompt about or erase the existing
