@@ -26,6 +26,22 @@ Partial Public Class LibraryCad
 #Region "Grupo -> CmdFramework"
 
     ''' <summary>
+    ''' Activates the first palette tab whose name contains the text, otherwise the second when
+    ''' there are at least two.
+    ''' </summary>
+    Private Shared Sub ActivatePaletteTab(ByVal Text As String)
+        With ModFramework.MyPaletteObjectType
+            For i As Integer = 0 To .Count - 1
+                If ModFramework.MyPaletteObjectType(i).Name.Contains(Text) Then
+                    .Activate(i)
+                    Exit Sub
+                End If
+            Next
+            If .Count >= 2 Then .Activate(1)
+        End With
+    End Sub
+
+    ''' <summary>
     ''' Shows the scheduled tasks of the current project from DtAgendamento in the shared palette
     ''' set.
     ''' </summary>
@@ -78,20 +94,7 @@ Partial Public Class LibraryCad
                 .KeepFocus = True
                 .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                ' The first tab whose name contains Text_PaletteAgenda is activated, otherwise
-                ' the second when there are at least two.
-                Dim TabIndex As Integer = -1
-                For i As Integer = 0 To .Count - 1
-                    If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteAgenda) Then
-                        TabIndex = i
-                        Exit For
-                    End If
-                Next
-                If TabIndex >= 0 Then
-                    .Activate(TabIndex)
-                Else
-                    If .Count >= 2 Then .Activate(1)
-                End If
+                ActivatePaletteTab(My.Settings.Text_PaletteAgenda)
 
             End With
         Else
@@ -123,18 +126,7 @@ Partial Public Class LibraryCad
                 .KeepFocus = True
                 .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                Dim TabIndex As Integer = -1
-                For i As Integer = 0 To .Count - 1
-                    If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteAgenda) Then
-                        TabIndex = i
-                        Exit For
-                    End If
-                Next
-                If TabIndex >= 0 Then
-                    .Activate(TabIndex)
-                Else
-                    If .Count >= 2 Then .Activate(1)
-                End If
+                ActivatePaletteTab(My.Settings.Text_PaletteAgenda)
 
             End With
 
@@ -200,20 +192,7 @@ Partial Public Class LibraryCad
                     .Visible = True
                     .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                    ' The first tab whose name contains Text_PaletteProject is activated,
-                    ' otherwise the second when there are at least two.
-                    Dim TabIndex As Integer = -1
-                    For i As Integer = 0 To .Count - 1
-                        If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteProject) Then
-                            TabIndex = i
-                            Exit For
-                        End If
-                    Next
-                    If TabIndex >= 0 Then
-                        .Activate(TabIndex)
-                    Else
-                        If .Count >= 2 Then .Activate(1)
-                    End If
+                    ActivatePaletteTab(My.Settings.Text_PaletteProject)
 
                 End With
             Else
@@ -248,18 +227,7 @@ Partial Public Class LibraryCad
                     .Visible = True
                     .WindowState = Autodesk.AutoCAD.Windows.Window.State.Normal
 
-                    Dim TabIndex As Integer = -1
-                    For i As Integer = 0 To .Count - 1
-                        If ModFramework.MyPaletteObjectType(i).Name.Contains(My.Settings.Text_PaletteProject) Then
-                            TabIndex = i
-                            Exit For
-                        End If
-                    Next
-                    If TabIndex >= 0 Then
-                        .Activate(TabIndex)
-                    Else
-                        If .Count >= 2 Then .Activate(1)
-                    End If
+                    ActivatePaletteTab(My.Settings.Text_PaletteProject)
 
                 End With
 
