@@ -576,7 +576,7 @@ Partial Public Class frmDR
 
                     RowAEleBase.BeginEdit()
                     RowAEleBase("EleMenu") = lstTipoDisp.Text
-                    RowAEleBase("EleLeg") = txtDispositivo.Text
+                    RowAEleBase("EleLeg") = txtDispositivo.Text.ToString.Replace("'", "´")
                     RowAEleBase.EndEdit()
 
                 End If
@@ -585,7 +585,7 @@ Partial Public Class frmDR
                     Dim RowDisp As DataRow = DtDr.Select("CodEle = '" & txtCodele.Text & "'")(0)
 
                     RowDisp.BeginEdit()
-                    RowDisp("Eleleg") = txtDispositivo.Text
+                    RowDisp("Eleleg") = txtDispositivo.Text.ToString.Replace("'", "´")
                     RowDisp.EndEdit()
 
                 End If
