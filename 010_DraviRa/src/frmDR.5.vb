@@ -295,7 +295,7 @@ Partial Public Class frmDR
             ' Numbers are pasted into the filter expression as text. They must be valid numeric
             ' literals with "." as the decimal separator, otherwise Select throws and the catch
             ' returns False.
-            If DtAELEDPI2T.Select("DpCod = '" & cbdDispositivos.SelectedValue & "' and DpTen = " & Me.txtTensaoSelCurva.Text & " And DpIn = " & Me.txtDpInCurva.Text & " And DpIcc = " & Me.txtDpIcc.Text & "").Length > 0 Then
+            If DtAELEDPI2T.Select("DpCod = '" & cbdDispositivos.SelectedValue & "' and DpTen = " & Me.txtTensaoSelCurva.Text & " And DpIn = " & Me.txtDpInCurva.Text & " And DpIcc = " & Me.txtDpIcc.Text.Replace(",", ".") & "").Length > 0 Then
                 MsgBox("Já existe um registro cadastrado com esses parâmetros. Não é necessário o cadastro. Verifique por favor os dados informados !", MsgBoxStyle.Information, "Registro existente")
                 Me.txtDpIcc.Focus()
                 Return False
@@ -313,14 +313,15 @@ Partial Public Class frmDR
 
             ' The new DpKey is the highest existing key plus one. For example, "000041" plus 1
             ' gives 42, which is then passed to CompleteString. Keys of equal length sort the same
-            ' as text or as numbers. With no curves cached, Rows(0) throws and the method returns
-            ' False.
+            ' as text or as numbers. With no curves cached, the default key "000001" is kept.
             Dim dv As New DataView(DtAELEDPI2T)
             dv.Sort = "DpKey DESC"
-            Dim dr As DataRow = dv.ToTable.Rows(0)
+            If dv.Count > 0 Then
+                Dim dr As DataRow = dv.ToTable.Rows(0)
 
-            mKey = dr(0) + 1
-            mKey = CompleteString(mKey, 6, "0", True)
+                mKey = dr(0) + 1
+                mKey = CompleteString(mKey, 6, "0", True)
+            End If
 
             ' Values are positional, so they must follow the column order of AeleDpI2T.
             Dim mStrSql As String = "Insert into AeleDpI2T Values (?, ?, ?, ?, ?, ?)"

@@ -76,6 +76,52 @@ Public Class DimensTests
         Assert.Equal(20.0, CDbl(Dp.Rows(0)("DPIN")))
     End Sub
 
+    ''' <summary>The first I²t curve point of a device is saved while no curve exists yet.</summary>
+    <Fact>
+    Public Sub DR_SavesTheFirstCurvePointOfTheDevice()
+        OpenProject(46, "P1", "D1")
+        PluginStart()
+        Reset("APOWER", "AELEDPI2T")
+        Exec("APOWER", "Delete From AeleDp Where DpCod In (Select CodEle From AeleBase Where EleLeg = 'DJ 25A curva B')")
+        Exec("APOWER", "Delete From AeleBase Where EleLeg = 'DJ 25A curva B'")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmDR",
+                  Sub(f) Driver.Click(f, "btnNew"),
+                  Sub(f)
+                      Driver.Ctl(Of ListBox)(f, "lstTipoDisp").Text = "DISJUNTOR"
+                      Driver.Ctl(Of TextBox)(f, "txtDispositivo").Text = "DJ 25A curva B"
+                      Driver.Ctl(Of TextBox)(f, "txtTensao").Text = "220"
+                      Driver.Ctl(Of TextBox)(f, "txtCapacidade").Text = "25"
+                      Driver.Ctl(Of TextBox)(f, "txtRuptura").Text = "5000"
+                      Driver.Ctl(Of TextBox)(f, "txtFatorCaract").Text = "1.5"
+                      Driver.Ctl(Of TextBox)(f, "txt5seg").Text = "200"
+                      Driver.Click(f, "btnSaveDisp")
+                  End Sub,
+                  Sub(f)
+                      Dim Dispositivos As ComboBox = Driver.Ctl(Of ComboBox)(f, "cbdDispositivos")
+                      Dispositivos.SelectedIndex = Dispositivos.FindStringExact("DJ 25A curva B")
+                  End Sub,
+                  Sub(f) Driver.Ctl(Of ListBox)(f, "lbdTensoes").SelectedIndex = 0,
+                  Sub(f) Driver.Click(f, "btnNewCurve"),
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtDpIcc").Text = "3000"
+                      Driver.Ctl(Of TextBox)(f, "txtDpi2t").Text = "45000"
+                      Driver.Click(f, "btnSaveCurve")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub()
+                       Dim Dr As New DraviRa.frmDR
+                       Dr.ShowDialog()
+                   End Sub)
+
+        Dim Curva As DataTable = Query("APOWER", "Select DpKey, DpTen, DpIn, DpIcc, DpI2t From AeleDpI2t Where DpCod In (Select CodEle From AeleBase Where EleLeg = 'DJ 25A curva B')")
+        Reset("APOWER", "AELEDPI2T")
+        Exec("APOWER", "Delete From AeleDp Where DpCod In (Select CodEle From AeleBase Where EleLeg = 'DJ 25A curva B')")
+        Exec("APOWER", "Delete From AeleBase Where EleLeg = 'DJ 25A curva B'")
+        Assert.Equal({"000001", "220", "25", "3000", "45000"}, Curva.Rows.Cast(Of DataRow)().Single().ItemArray.Select(Function(v) v.ToString))
+    End Sub
+
     <Fact>
     Public Sub Lumens_PrintsTheMemorialOfTheRoomsSaved()
         OpenProject(50, "P1", "D1")
