@@ -37,7 +37,7 @@ Partial Public Class frmDR
             ' The duplicate check runs against the cached DataTable, not the database. Only rows
             ' already loaded or added by this form are compared, keyed on device, voltage and
             ' current capacity.
-            If DtAELEDPpropriedades.Select("DpCod = '" & cbdDispositivos.SelectedValue & "' and DpTen = " & txtTensaoSel.Text & " And DpIn = " & txtDpIn.Text & "").Length > 0 Then
+            If DtAELEDPpropriedades.Select("DpCod = '" & cbdDispositivos.SelectedValue & "' and DpTen = " & ToDbNumber(txtTensaoSel.Text).ToString(CultureInfo.InvariantCulture) & " And DpIn = " & ToDbNumber(txtDpIn.Text).ToString(CultureInfo.InvariantCulture) & "").Length > 0 Then
                 MsgBox("Já existe um registro cadastrado com esses parâmetros. Não é necessário o cadastro. Verifique por favor os dados informados !", MsgBoxStyle.Information, "Registro existente")
                 txtDpIn.Focus()
                 Return False
@@ -90,7 +90,7 @@ Partial Public Class frmDR
                 DrRow("DpIrup") = txtDpIrup.Text
                 DrRow("DpIt5S") = txtDpIt5s.Text
                 DrRow("DpAlfa") = txtDpAlfa.Text
-                DrRow("DpDr") = DrInfo
+                DrRow("DpDr") = If(IsNumeric(DrInfo), CObj(ToDbNumber(DrInfo)), DBNull.Value)
 
                 DtAELEDPpropriedades.Rows.Add(DrRow)
             End If
@@ -193,11 +193,15 @@ Partial Public Class frmDR
                     .Parameters.AddWithValue("@DpCod", Convert.ToString(cbdDispositivos.SelectedValue))
                 End If
                 wRegistro = .ExecuteNonQuery()
+                If NewTensao = False Then
+                    .CommandText = VAlidaDispCorrente
+                    .ExecuteNonQuery()
+                End If
             End With
 
             ' The cache row is added only when the cache has been loaded. Otherwise there is
             ' nothing to keep in step.
-            If wRegistro > 0 And DtAELEDPpropriedades IsNot Nothing Then
+            If wRegistro > 0 And NewTensao = True And DtAELEDPpropriedades IsNot Nothing Then
                 Dim DrTen As DataRow = DtAELEDPpropriedades.NewRow()
                 DrTen("DpCod") = cbdDispositivos.SelectedValue
                 DrTen("DpTen") = txtTensao.Text
@@ -212,6 +216,10 @@ Partial Public Class frmDR
                 End If
 
                 DtAELEDPpropriedades.Rows.Add(DrTen)
+            ElseIf wRegistro > 0 And DtAELEDPpropriedades IsNot Nothing Then
+                For Each DrOld As DataRow In DtAELEDPpropriedades.Select("DpCod = '" & Convert.ToString(cbdDispositivos.SelectedValue) & "' and DpTen = " & ToDbNumber(mskCodten.Text).ToString(CultureInfo.InvariantCulture))
+                    DrOld("DpTen") = ValueTensao
+                Next
             End If
 
             MsgBox("Os dados da nova tensão foram salvos com sucesso !", MsgBoxStyle.Information, "Registro salvo")
