@@ -208,6 +208,7 @@ Partial Public Class frmDetail
         txtDescRes.Text = ""
         txtDescricaoDet.Text = ""
         txtDwgPath.Text = ""
+        If PicDetailCad.Image IsNot Nothing Then PicDetailCad.Image.Dispose()
         PicDetailCad.Image = Nothing
         If Not IsNumeric(txtCodEleSel.Text) Then Exit Sub
         Try
@@ -296,6 +297,7 @@ Partial Public Class frmDetail
         ' the numeric check. After that, the default block is applied.
         txtCodEleSel.Text = ""
         txtDescricaoDet.Text = ""
+        If PicDetailCad.Image IsNot Nothing Then PicDetailCad.Image.Dispose()
         PicDetailCad.Image = Nothing
         txtDwgPath.Text = ""
         txtDescRes.Text = ""
@@ -355,6 +357,7 @@ Partial Public Class frmDetail
 
         frm_Insumo.Id_Formatacao = "insumodetalhe"
         frm_Insumo.ShowDialog()
+        If frm_Insumo IsNot Nothing Then frm_Insumo.Dispose()
         frm_Insumo = Nothing
 
         ' ValorSelecionado is read after the dialog closes. Nothing means the user picked no
