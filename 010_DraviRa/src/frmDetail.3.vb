@@ -61,7 +61,9 @@ Partial Public Class frmDetail
 
         ' Cleared first so a row without a .dwg file shows no picture left over from the previous
         ' row.
+        If Not PicDetailCad.Image Is Nothing Then PicDetailCad.Image.Dispose()
         PicDetailCad.Image = Nothing
+        If Not picDetail.Image Is Nothing Then picDetail.Image.Dispose()
         picDetail.Image = Nothing
 
         If AeleBaseBLL Is Nothing Then
@@ -392,7 +394,7 @@ Partial Public Class frmDetail
 
                 ' An empty cached class table counts as not loaded and is refetched with all
                 ' classes. A non-empty one may hold only the classes of the selected group from
-                ' FillCbo_Classe, and the lookup below searches only that set.
+                ' FillCbo_Classe, so a class missing from it is looked up among all classes below.
                 If Not DtAeleClas Is Nothing Then
                     If DtAeleClas.Rows.Count <= 0 Then
                         DtAeleClas = Nothing
@@ -404,8 +406,11 @@ Partial Public Class frmDetail
                     DtAeleClas = AeleClasBLL.S_sp_AeleClas()
                 End If
 
-                ' When CodComp is empty or the class is not in the table, tbPCon stays empty.
+                ' When CodComp is empty or the class is not found among all classes, tbPCon stays empty.
                 Dim drAeleClas() As DataRow = DtAeleClas.Select(AeleClasBLL._CODCLAS & " = '" & CodComp & "'")
+                If drAeleClas.Count <= 0 AndAlso CodComp <> "" Then
+                    drAeleClas = AeleClasBLL.S_sp_AeleClas().Select(AeleClasBLL._CODCLAS & " = '" & CodComp & "'")
+                End If
                 If drAeleClas.Count > 0 Then
                     'Foi alterado para que...ao buscar um dado dentro do objeto, não havere mais segurança qto
                     'a sua estrutura. Em algumas versões o sistema estará usando PCON ou Comp... sem indicar o seu 
@@ -458,6 +463,13 @@ Partial Public Class frmDetail
 
                 If drAeleBase.Count > 0 Then
                     DtAeleBase.Rows.Remove(drAeleBase(0))
+                End If
+
+                Dim DtGrid As DataTable = TryCast(gridDetail.DataSource, DataTable)
+                If Not DtGrid Is Nothing Then
+                    For Each drGrid As DataRow In DtGrid.Select(AeleBaseBLL._CODELE & " = '" & txtCodEleSel.Text & "'")
+                        DtGrid.Rows.Remove(drGrid)
+                    Next
                 End If
 
                 'Inserido para atualizar o grid qdo ele remover o detalhe. 
