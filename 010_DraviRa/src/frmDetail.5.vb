@@ -72,7 +72,7 @@ Partial Public Class frmDetail
                     ' G01.
                     mVar_Handle = mVar_Linha.ToString.Split("|")(0)
                     mVar_GroupCod = ""
-                    If mVar_Linha.ToString.Split("|").Count >= 2 Then
+                    If mVar_Linha.ToString.Split("|").Count >= 3 Then
                         mVar_GroupCod = mVar_Linha.ToString.Split("|")(2)
                     End If
                     Dim ObjDbSelected As DBObject
@@ -362,9 +362,9 @@ Partial Public Class frmDetail
             If LibCad Is Nothing Then LibCad = New LibraryCad
 
             'start a transaction
-            Using objTrans As Transaction = Tr
-                ' Tr is the caller's transaction, and this Using block disposes it at End Using
-                ' without calling Commit. The caller must not use or commit Tr after this returns.
+            Dim objTrans As Transaction = Tr
+                ' Tr is the caller's transaction and is not ended by this function itself (DelXData
+                ' below commits it when a name matches); the caller disposes it after this returns.
                 Dim mVar_obj As [Object]
                 Dim objDbSelected As DBObject = Tr.GetObject(ObjIdSelected, OpenMode.ForRead)
 
@@ -411,7 +411,6 @@ Partial Public Class frmDetail
                 'Send the data to the Entity
                 LibCad.SetXData(ObjIdSelected, My.Settings.XDataName_DetailFull, objRetXData, True, Nothing)
 
-            End Using
 
             Return mVar_objRetVerValue
 
