@@ -92,6 +92,7 @@ Partial Public Class frmDetail
             Dim ObjReturn As Object
 
             Dim ResultBufferIsNothing, SearchCodEle As Boolean
+            SearchCodEle = True
             Dim ConcatXData2 As Object = "|"
             Dim countDataMember, countDataMemberConut As Integer
             countDataMemberConut = 0
@@ -194,7 +195,7 @@ Partial Public Class frmDetail
             End Using
         Catch ex As System.Exception
             LibError.CreateErrorGalravan(ex, "Restrição ao confirmar a seleção dos objetos no desenho - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDetail011", False, "", "suporte@empresa.example", False)
-            Return False
+            Return Nothing
         End Try
     End Function
 
@@ -257,6 +258,7 @@ Partial Public Class frmDetail
                 End With
 
                 ' Clearing the reference makes the next call build a new dialog.
+                If frm_SelObject IsNot Nothing Then frm_SelObject.Dispose()
                 frm_SelObject = Nothing
 
                 If ValorSelecionado Is Nothing Then

@@ -77,6 +77,31 @@ Public Class DrawingTests
         Assert.NotNull(XData(Handle, Setting("XDataName_Detail") & "_000011"))
     End Sub
 
+    ''' <summary>Relating the detail a second time to the same symbol asks before its detail data is replaced.</summary>
+    <Fact>
+    Public Sub Detail_AsksBeforeReplacingTheDetailAlreadyRelatedToTheSymbol()
+        Dim Handle As String = InsertSymbol("0205", "000005")
+
+        Dim Dialog As Driver = Nothing
+        For Vez As Integer = 1 To 2
+            Dialog = New Driver
+            Dialog.On("frmDetail",
+                      Sub(f)
+                          Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "gridDetail")
+                          Grid.CurrentCell = Grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Cells("CODELE").Value.ToString = "000011").Cells(4)
+                          Driver.Ctl(Of TextBox)(f, "txtQtd").Text = "1"
+                          Driver.Ctl(Of RadioButton)(f, "rdoObj").Checked = True
+                          Driver.Click(f, "btnSelectObj")
+                      End Sub,
+                      Sub(f) f.Close())
+            Dialog.On("frmSelObject",
+                      Sub(f) Driver.Click(f, "pnlConfirmSel"))
+            Dialog.Run(Sub() Host.Run(Sub() Call New DraviRa.frmDetail With {.CODGRP = CInt(Setting("CodGrp_Eletrical")), .GRPACTIVATE = False}.ShowDialog(), Handle))
+        Next
+
+        Assert.Contains(Dialog.Messages, Function(m) m.StartsWith("Sobrepor informações"))
+    End Sub
+
     ''' <summary>
     ''' The detail commands (DetalheEletrico, DetalheLogico, DETALHESEGURANCA, DETALHESPDA,
     ''' DetalheAutomacao) open the form on the group of their setting once past the menu's licence
