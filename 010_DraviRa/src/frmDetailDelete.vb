@@ -165,7 +165,6 @@ Public Class frmDetailDelete
 
                                             'Captura o símbolo com detalhamento e o exclui...
                                             Dim entTab As Entity = TR.GetObject(objTab(0), OpenMode.ForWrite)
-                                            entTab.DowngradeOpen()
                                             entTab.Erase(True)
 
                                         End If
@@ -198,7 +197,7 @@ Public Class frmDetailDelete
                                                         rbDetail = dbObj.GetXDataForApplication(rbItem.Value.ToString)
 
                                                         If rbDetail IsNot Nothing Then
-                                                            dbObj.UpgradeOpen()
+                                                            If Not dbObj.IsWriteEnabled Then dbObj.UpgradeOpen()
                                                             ' Assigning a buffer that holds only the application
                                                             ' name removes that application's XData. XData of
                                                             ' other applications is left in place.
@@ -230,7 +229,10 @@ Public Class frmDetailDelete
                     Else
 
                         'Seleciona os objetos...
-                        Me.ACAD_SelectMultiObjects("Selecione os objetos no desenho que se deseja excluir os detalhamentos:", TR, Me.pBar1, ed)
+                        If Not CBool(Me.ACAD_SelectMultiObjects("Selecione os objetos no desenho que se deseja excluir os detalhamentos:", TR, Me.pBar1, ed)) Then
+                            TR.Abort()
+                            Exit Sub
+                        End If
 
                     End If
 
@@ -363,8 +365,8 @@ Public Class frmDetailDelete
                 If MsgBox("Deseja realmente retirar todos os detalhamentos de objetos e informações relacionadas aos símbolos selecionados?" & vbCrLf & vbCrLf & _
                               "Atenção: Os símbolos serão mantidos, apenas as informações relacionadas aos detalhamentos serão retirados e não irão mais aparecer na lista de materiais e outras funções relacionadas, mas as propriedades dos símbolos originais serão mantidas...",
                               MsgBoxStyle.YesNo, "Retirar detalhes") = MsgBoxResult.No Then
-                    ' On No nothing was changed. The caller still commits the transaction, which
-                    ' is then empty.
+                    ' On No nothing was changed. The caller then aborts the transaction, which
+                    ' is empty.
                     Return False
                 End If
 
@@ -401,7 +403,6 @@ Public Class frmDetailDelete
 
                                 'Captura o símbolo com detalhamento e o exclui...
                                 Dim entTab As Entity = Tr.GetObject(objTabler(0), OpenMode.ForWrite)
-                                entTab.DowngradeOpen()
                                 entTab.Erase(True)
 
                             End If
@@ -429,7 +430,7 @@ Public Class frmDetailDelete
                                         rbDetail = dbObj.GetXDataForApplication(rbItem.Value.ToString)
 
                                         If rbDetail IsNot Nothing Then
-                                            dbObj.UpgradeOpen()
+                                            If Not dbObj.IsWriteEnabled Then dbObj.UpgradeOpen()
                                             dbObj.XData = New ResultBuffer(New TypedValue() {New TypedValue(DxfCode.ExtendedDataRegAppName, rbItem.Value.ToString())})
                                             rbDetail.Dispose()
                                         End If
@@ -456,8 +457,8 @@ Public Class frmDetailDelete
 
         Catch ex As System.Exception
             Me.LibError.CreateErrorGalravan(ex, "Restrição ao retirar os detalhamentos de símbolos para lista de materiais e informações complementares - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "", False, "", "suporte@empresa.example", Nothing)
-            ' An error partway through leaves earlier changes in the transaction. The caller still
-            ' commits them.
+            ' An error partway through leaves earlier changes in the transaction. The caller then
+            ' aborts them.
             Return False
         End Try
 

@@ -493,6 +493,11 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 Return _erased
             End Get
         End Property
+        Public ReadOnly Property IsWriteEnabled As Boolean
+            Get
+                Return _writeEnabled
+            End Get
+        End Property
         Public Sub UpgradeOpen()
             _writeEnabled = True
         End Sub
