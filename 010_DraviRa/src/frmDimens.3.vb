@@ -87,7 +87,7 @@ Partial Public Class frmDimens
             Else
                 cmdErros.Visible = False
             End If
-            VerificaQtdFases(lstQuadro.SelectedNode.Text)
+            If lstQuadro.SelectedNode IsNot Nothing Then VerificaQtdFases(lstQuadro.SelectedNode.Text)
             Inicializa()
             If chkDem.Checked Then
                 chkDem_Click()
@@ -96,7 +96,7 @@ Partial Public Class frmDimens
             Dim SQlFilter As String = "'"
             Msg = True
             ' A panel with a row in TabAeleSoma skips the phase-order check.
-            If TabAeleSoma.Select("CIRSOMA = '" & DrAeleCir("CIRQDC").ToString & "'").Length > 0 Then
+            If DrAeleCir IsNot Nothing AndAlso TabAeleSoma.Select("CIRSOMA = '" & DrAeleCir("CIRQDC").ToString & "'").Length > 0 Then
                 bPrintMsgBoxDps = True
             End If
             If bPrintMsgBoxDps = False Then
@@ -247,7 +247,7 @@ Partial Public Class frmDimens
 
                 If tabAeleCir.Rows.Count > 0 Then
                     Dim View1 As New DataView(tabAeleCir)
-                    View1.RowFilter = "CirQdc = '" & Quadro & "'"
+                    If optQdc.Checked = True Then View1.RowFilter = "CirQdc = '" & Quadro & "'"
 
                     For Each Drv As DataRowView In View1
                         Drv.Row.BeginEdit()
@@ -261,7 +261,7 @@ Partial Public Class frmDimens
                 ' new query.
                 If TabSoma1.Rows.Count > 0 Then
                     Dim View1 As New DataView(TabSoma1)
-                    View1.RowFilter = "CirQdc = '" & Quadro & "'"
+                    If optQdc.Checked = True Then View1.RowFilter = "CirQdc = '" & Quadro & "'"
 
                     For Each Drv As DataRowView In View1
                         Drv.Row.BeginEdit()
@@ -447,6 +447,7 @@ Partial Public Class frmDimens
                         End With
                         CircuitoAnterior = Reader("CirCod").ToString
                         NodeQuadro.Nodes.Add(NodeCircuito)
+                        If PrimeiroNode Is Nothing Then PrimeiroNode = NodeCircuito
                     ElseIf CircuitoAnterior <> Reader("CirCod").ToString Then
                         NodeCircuito = New TreeNode()
                         With NodeCircuito
@@ -454,8 +455,7 @@ Partial Public Class frmDimens
                             .ToolTipText = Reader("CirCod").ToString & vbCr
                             .Text = Reader("CirCod").ToString
                             .ForeColor = Color.Black
-                            ' PrimeiroNode is set only in this branch, never for the first circuit
-                            ' of a panel.
+                            ' PrimeiroNode is already set by the first circuit of the first panel.
                             If PrimeiroNode Is Nothing Then PrimeiroNode = NodeCircuito
                         End With
                         CircuitoAnterior = Reader("CirCod").ToString
@@ -466,8 +466,8 @@ Partial Public Class frmDimens
             Trv.ExpandAll()
             ' Setting SelectedNode raises AfterSelect, which loads DrAeleCir for that node, so
             ' Load can read DrAeleCir only after this call. Selection lands on the first circuit
-            ' that follows another in the same panel. For panels Q1{C1} and Q2{C1, C2} it selects
-            ' Q2/C2. If no panel has two circuits, nothing is selected.
+            ' of the first panel. For panels Q1{C1} and Q2{C1, C2} it selects Q1/C1. With no
+            ' rows, nothing is selected.
             Trv.SelectedNode = PrimeiroNode
             Return True
         Catch ex As Exception
@@ -548,10 +548,17 @@ Partial Public Class frmDimens
             lblInfoCompl.Text = "Calculando informações do(s) quadro(s). Aguarde alguns segundos..."
             lblInfoCompl.Refresh()
             Me.Refresh()
-            ' The panel calculated is the one in the first SOMA row of tabAeleCir. Without any
-            ' SOMA row nothing is calculated.
-            If tabAeleCir.Select("CirCod = 'SOMA'").Length > 0 Then
-                DrAeleCir = tabAeleCir.Select("CirCod = 'SOMA'")(0)
+            ' The panel calculated is the one selected in the tree, through its SOMA row. Without
+            ' that SOMA row nothing is calculated.
+            If lstQuadro.SelectedNode IsNot Nothing Then
+                If lstQuadro.SelectedNode.Tag.ToString.Contains("NODE1") Then
+                    Quadro = lstQuadro.SelectedNode.Parent.Text
+                Else
+                    Quadro = lstQuadro.SelectedNode.Text
+                End If
+            End If
+            If tabAeleCir.Select("CirCod = 'SOMA' And CirQdc = '" & Quadro & "'").Length > 0 Then
+                DrAeleCir = tabAeleCir.Select("CirCod = 'SOMA' And CirQdc = '" & Quadro & "'")(0)
             Else
                 MsgBox("Selecione o quadro a ser calculado primeiro !", MsgBoxStyle.Information, "Quadro inválido")
                 lstQuadro.Focus()

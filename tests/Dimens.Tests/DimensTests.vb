@@ -331,4 +331,32 @@ Public Class DimensTests
         Assert.Equal({"QDC|1", "QDC|SOMA"}, Grade("QDC"))
     End Sub
 
+    ''' <summary>Project 917: panels Q917A and Q917C. Calcular Quadros works on the panel picked in the tree, Q917C.</summary>
+    <Fact>
+    Public Sub FrmDimens_CalculatesThePanelPicked()
+        Exec("Delete From AeleSoma Where Id = 917")
+        Exec("Delete From AeleCir Where Id = 917")
+        For Each C As String() In {New String() {"Q917A", "SOMA"}, New String() {"Q917A", "1"}, New String() {"Q917C", "SOMA"}, New String() {"Q917C", "1"}}
+            Exec("Insert Into AeleCir (ID, CIRQDC, CIRCOD, CIRPOTW, CIRPOTVA, CIRTEN, CIRESQ, CIRESQTIPO, CIRLEN, CIRCOND, CIRINTER, CIRMANCOD) " &
+                 "Values (917, ?, ?, 1000, 1000, 127, 'FNT', '1', 0, '060001', '000002', '7')", C(0), C(1))
+        Next
+
+        Dim Grade As String() = Nothing
+        Dim Calcula As EventHandler =
+            Sub(s, e)
+                Dim Tela As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) TypeOf f Is frmDimens AndAlso f.Visible AndAlso f.Modal)
+                If Tela IsNot Nothing AndAlso Grade Is Nothing Then
+                    Dim Quadros As TreeView = DirectCast(Tela.Controls.Find("lstQuadro", True)(0), TreeView)
+                    Quadros.SelectedNode = Quadros.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = "Q917C")
+                    DirectCast(Tela.Controls.Find("cmdCalc", True)(0), Button).PerformClick()
+                    Grade = DirectCast(Tela.Controls.Find("tdbGeral", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow) _
+                        .Select(Function(r) CStr(r.Cells("CIRQDC").Value & "|" & r.Cells("CIRCOD").Value)).OrderBy(Function(l) l).ToArray()
+                End If
+                Fechar(s, e)
+            End Sub
+        AbreDimensionamento(917, Calcula)
+
+        Assert.Equal({"Q917C|1", "Q917C|SOMA"}, Grade)
+    End Sub
+
 End Class
