@@ -95,7 +95,7 @@ Partial Public Class frmDimens
                     ' The link row between the selected board and this sub-board carries CIRREP.
                     ' Rows(0) throws when no link exists, which ends the whole sum through the
                     ' Catch.
-                    adoSoma.RowFilter = "CIRSOMA= '" & lstQuadro.SelectedNode.Text & "' AND CIRQDC ='" + DrowSoma("CIRQDC").ToString() + "'"
+                    adoSoma.RowFilter = "CIRSOMA= '" & DrAeleCir("CirQdc").ToString & "' AND CIRQDC ='" + DrowSoma("CIRQDC").ToString() + "'"
                     DrowRr = adoSoma.ToTable.Rows(0)
                     DrowCirSoma = tabAeleCir.Select("CIRQDC = '" & adoSoma.ToTable.Rows(0)("CIRQDC").ToString() & "' AND CIRCOD ='SOMA'")(0)
                     DrowCirSoma.BeginEdit()
@@ -142,7 +142,7 @@ Partial Public Class frmDimens
                     Dim Indice As Object
                     Dim indiceNum As Object
                     Dim DrowCirSom As DataRow
-                    DrowCirSom = tabAeleCir.Select("CIRQDC ='" & lstQuadro.Text & "' AND CIRCOD ='SOMA'")(0)
+                    DrowCirSom = tabAeleCir.Select("CIRQDC ='" & DrAeleCir("CirQdc").ToString & "' AND CIRCOD ='SOMA'")(0)
                     DrowCirSom.BeginEdit()
                     DrowCirSom("CIRPOTW") = TotCirWa
                     DrowCirSom("CIRPOTVA") = TotCirVAa
@@ -207,6 +207,7 @@ Partial Public Class frmDimens
         ' The circuit table is read from the database only when it does not exist yet; otherwise
         ' the rows in memory are used.
         If tabAeleCir Is Nothing Then
+            tabAeleCir = New DataTable
             DaConsult = New OleDb.OleDbDataAdapter("Select * From AeleCir Where Id = " & Id_Tactual, ConnApower)
             DaConsult.Fill(tabAeleCir)
             DaConsult = Nothing
@@ -408,6 +409,7 @@ Partial Public Class frmDimens
             For Each rowCir In RowsQdc
                 ' Reset per circuit so that values from the previous circuit do not carry over.
                 StrDr = ""
+                TipoEsq = Nothing
                 ValorDr = 0
                 cirTen = 0
                 TensaoC = 0
@@ -493,6 +495,7 @@ Partial Public Class frmDimens
             TensIdisp = 0
             ' The device table is read from the database only when it is missing or empty.
             If tabAeleDP Is Nothing Then
+                tabAeleDP = New DataTable
                 Col = True
             ElseIf tabAeleDP.Rows.Count <= 0 Then
                 Col = True
