@@ -59,6 +59,7 @@ Partial Public Class frmDimens
                 ' The device table is read from the database only when it is missing or empty.
                 ' Otherwise the rows already loaded are reused.
                 daAeleDP = New System.Data.OleDb.OleDbDataAdapter("Select * From AeleDp", Component_Library.ConnApower)
+                If TabAeleDp Is Nothing Then TabAeleDp = New DataTable
                 daAeleDP.Fill(TabAeleDp)
                 daAeleDP = Nothing
             End If
@@ -186,6 +187,7 @@ Partial Public Class frmDimens
             '* Variável para verificar a tabela de ajuste do dispositivo
             If mVar_Flag Then
                 daAeleDP = New System.Data.OleDb.OleDbDataAdapter("Select * From AeleDp", Component_Library.ConnApower)
+                If tabAeleDP Is Nothing Then tabAeleDP = New DataTable
                 daAeleDP.Fill(tabAeleDP)
                 daAeleDP = Nothing
             End If
@@ -374,13 +376,15 @@ L0:
                     End If
                 End If
 
-                If frm_Dimension Is Nothing Then
-                    frm_Dimension = New frmDimension
+                If CalcularSoma Then
+                    If frm_Dimension Is Nothing Then
+                        frm_Dimension = New frmDimension
+                    End If
+                    frm_Dimension.ShowDialog()
+                    ' Cleared after the modal dialog closes, so the next call builds a new
+                    ' frmDimension.
+                    frm_Dimension = Nothing
                 End If
-                frm_Dimension.ShowDialog()
-                ' Cleared after the modal dialog closes, so the next call builds a new
-                ' frmDimension.
-                frm_Dimension = Nothing
             End If
 
             ' The grid is reloaded after sizing. vQuadro, read before the reload, puts the same
