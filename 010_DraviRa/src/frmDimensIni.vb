@@ -84,7 +84,7 @@ Public Class frmDimensIni
             Frm_Dimens = Nothing
 
         Catch ex As Exception
-
+            LibraryError.CreateErrorGalravan(ex, "Ocorrência de restrição - frmDimensIni_Load - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mvar_NameClass, "frmDimensIni_Load", False, "", "", Nothing)
         Finally
             ' Repeats the cleanup so the loading window also closes on early exit or exception;
             ' clearing it above makes this a no-op on the normal path.
