@@ -133,7 +133,7 @@ Partial Public Class frmDimension
 
 
         Catch ex As Exception
-
+            LibError.CreateErrorGalravan(ex, "Restrição no cálculo da corrente de curto-circuito - " & ex.Message, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension001", "LIBENTI001", False, "", "suporte@empresa.example", False)
         End Try
 
     End Sub
@@ -154,7 +154,7 @@ Partial Public Class frmDimension
             Me.DialogResult = DialogResult.Cancel
             Me.Dispose(True)
         Catch ex As Exception
-
+            LibError.CreateErrorGalravan(ex, "Restrição ao fechar o formulário de calculo de seção - " & ex.Message, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension002", "LIBENTI001", False, "", "suporte@empresa.example", False)
         End Try
     End Sub
 
