@@ -228,9 +228,10 @@ Partial Public Class frmDimension
             Dim TempItem As Integer
             If Repos Then
 
-                ' The stored temperature follows the list position, not the item text. It matches
-                ' the default list, where index n holds 10 + 5n (index 6 gives 40). Index 4 and
-                ' any unlisted position, including -1, fall to the Else branch and give 30.
+                ' The stored temperature is the selected item's text when it is a whole number.
+                ' Otherwise it follows the list position, which matches the default list, where
+                ' index n holds 10 + 5n (index 6 gives 40). Index 4 and any unlisted position,
+                ' including -1, fall to the Else branch and give 30.
                 If cmbTemperatura.SelectedIndex = 14 Then
                     TempItem = 80
                 ElseIf cmbTemperatura.SelectedIndex = 13 Then
@@ -262,6 +263,8 @@ Partial Public Class frmDimension
                 Else
                     TempItem = 30
                 End If
+                Dim ValorItem As Integer
+                If cmbTemperatura.SelectedIndex >= 0 AndAlso Integer.TryParse(cmbTemperatura.SelectedItem.ToString, ValorItem) Then TempItem = ValorItem
 
                 TempPadrao = TempItem
                 Frm_Dimens.DrAeleCir.BeginEdit()
@@ -312,6 +315,8 @@ Partial Public Class frmDimension
                 If y <> "" Then
                     If tabAeleSMin.ToTable.Select(y).Length <= 0 Then
                         DrAeleSMin = tabAeleSMin.ToTable.Rows(0)
+                    Else
+                        DrAeleSMin = tabAeleSMin.ToTable.Select(y)(0)
                     End If
                 Else
                     DrAeleSMin = tabAeleSMin.ToTable.Rows(0)
@@ -518,7 +523,7 @@ Partial Public Class frmDimension
             ElseIf x = "2" Then
                 If cmbResistividade.Items.Count > 3 Then cmbResistividade.SelectedIndex = 2
             ElseIf x = "3" Then
-                If cmbResistividade.Items.Count > 5 Then cmbResistividade.SelectedIndex = 4
+                If cmbResistividade.Items.Count > 4 Then cmbResistividade.SelectedIndex = 4
             Else
                 If cmbResistividade.Items.Count > 4 Then cmbResistividade.SelectedIndex = 3
             End If
