@@ -186,7 +186,7 @@ Partial Public Class frmDimension
             End If
             Repos = True
 
-            If Not Dr("CIRESQ") Is Nothing Then
+            If Not Dr.IsNull("CIRESQ") Then
                 'PESQUISA NA BASE DE DADOS DA FORMA DE INSTALAÇÃO SELECIONADA NO TRECHO
                 Var_StrQuery = "CODESQ = '" + Dr("CIRESQ") + "'"
 
@@ -210,7 +210,7 @@ Partial Public Class frmDimension
 
                         ' The grounded counterpart must match the stored scheme's conductor count,
                         ' factor and neutral count, and have EsqTer = 1.
-                        TabAeleEsq_Aterr.RowFilter = "EsqNCond = " & Var_IntCondutoresSec & " And EsqFat = " & Var_DblFatorIntera & " And EsqNeu = " & Var_DblNumNeutro & " And EsqTer = 1"
+                        TabAeleEsq_Aterr.RowFilter = "EsqNCond = " & Var_IntCondutoresSec & " And EsqFat = " & Var_DblFatorIntera.ToString(System.Globalization.CultureInfo.InvariantCulture) & " And EsqNeu = " & Var_DblNumNeutro & " And EsqTer = 1"
                         If TabAeleEsq_Aterr.ToTable().Rows.Count > 0 Then
                             DrAeleCir = TabAeleEsq_Aterr.ToTable().Rows(0)
                             ' With two or more matches, the second row replaces the first only
