@@ -507,7 +507,7 @@ Partial Public Class frmDimension
                             End If
 
                         End If
-                        If DrAelePVal("PROP1").ToString = "" Then
+                        If Not DrAelePVal("PROP1").ToString = "" Then
                             Dim Prop1 As String = DrAelePVal("PROP1").ToString
                             Call BuscaSMin(Prop0, Prop1)
                         End If
