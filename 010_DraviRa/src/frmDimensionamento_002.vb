@@ -282,6 +282,7 @@ Partial Public Class frmDimension
     End Sub
 
     Private Sub txtTensao_LostFocus(sender As Object, e As System.EventArgs) Handles txtTensao.LostFocus
+        txtTensao_LostFocus()
     End Sub
 
     Private Sub txtTensao_TextChanged(sender As Object, e As System.EventArgs) Handles txtTensao.TextChanged
@@ -370,7 +371,12 @@ Partial Public Class frmDimension
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, "Queda de Tensão máxima inválida")
+            If IsNumeric(Frm_Dimens.DrAeleCir("CIRQTMAX")) Then
+                txtQTensao.Text = Frm_Dimens.DrAeleCir("CIRQTMAX")
+            Else
+                txtQTensao.Text = 4
+            End If
         End Try
     End Sub
 
