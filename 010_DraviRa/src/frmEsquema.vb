@@ -17,6 +17,7 @@ Public Class frmEsquema
     Private CirDpsCurrent As String = ""
     Private CirCond As String = ""
     Private CirInter As String = ""
+    Private ArquivoGerado As Boolean = False
     Private Sub btnHelp_Click(sender As Object, e As EventArgs) Handles btnHelp.Click
         CallHelp()
     End Sub
@@ -28,9 +29,8 @@ Public Class frmEsquema
         mVar_TitleReport = txtTitulo.Text
 
         Application.DoEvents()
-        ' This is set even if writing the file failed, because CreateTxtQuadIn reports its own
-        ' errors and returns no status.
-        RetornoBoolean = True
+        ' This reports whether CreateTxtQuadIn wrote the data file completely.
+        RetornoBoolean = ArquivoGerado
         Me.Dispose(True)
 
     End Sub
@@ -212,7 +212,7 @@ Public Class frmEsquema
 
 
     Private Sub GridCircuito_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles GridCircuito.CellValueChanged
-        If e.RowIndex <= 0 Then Exit Sub
+        If e.RowIndex < 0 Then Exit Sub
 
         ValidateFieldsGrid()
 
@@ -460,6 +460,7 @@ Public Class frmEsquema
         ' while a DataSource is bound.
         cboDispProt.DataSource = Nothing
         cboDispProt.Text = ""
+        cboDispProt.Enabled = True
 
         Try
 
@@ -476,10 +477,9 @@ Public Class frmEsquema
                 Exit Sub
             End If
 
-            ' The table is loaded only on the first call, filtered to the panel selected at that
-            ' time. For panels chosen later, the Select below finds nothing and CirDpsCurrent is
-            ' used instead.
-            If RsAeleCir Is Nothing Then
+            ' The table is reloaded, filtered to the selected panel, whenever it holds no SOMA row
+            ' for that panel. If the panel has none, CirDpsCurrent is used instead.
+            If RsAeleCir Is Nothing OrElse RsAeleCir.Select("CirQdc = '" & cboQdc.Text & "' AND CirCod = 'SOMA'").Length = 0 Then
                 RsAeleCir = New DataTable
 
                 Dim cAdp3 As New OleDb.OleDbDataAdapter("Select CirQdc, CirCod, CirDPS From AeleCir Where Id = ? And CirQdc = ? And CirCod = 'SOMA'", ConnApower)
@@ -625,9 +625,9 @@ Public Class frmEsquema
                     ' If the project has several panels, these three fields keep the values from
                     ' the last SOMA row read. FillCboDPS, the breaker combo and the form load use
                     ' them as fallbacks.
-                    CirDpsCurrent = xRow1("CirDps")
-                    CirCond = xRow1("CirCond")
-                    CirInter = xRow1("CirInter")
+                    CirDpsCurrent = xRow1("CirDps").ToString()
+                    CirCond = xRow1("CirCond").ToString()
+                    CirInter = xRow1("CirInter").ToString()
                 Else
                     xNewRow(1) = xRow1(1)
 
@@ -926,6 +926,8 @@ Public Class frmEsquema
 
     Private Sub CreateTxtQuadIn()
 
+        ArquivoGerado = False
+
         If RsQuadIn Is Nothing Then
             MsgBox("Informe um quadro válido primeiro para a geração do esquema trifilar !", vbInformation, "Quadro inválido")
             cboQdc.Focus()
@@ -954,7 +956,7 @@ Public Class frmEsquema
 
             ' False overwrites any earlier file. Encoding.Default uses the machine's ANSI code
             ' page, so the reader must decode with the same page.
-            Dim sw As New StreamWriter(Arquivo, False, System.Text.Encoding.Default)
+            Using sw As New StreamWriter(Arquivo, False, System.Text.Encoding.Default)
             ' The first line is the panel name. Every following line is one circuit, total or
             ' reserve.
             sw.WriteLine(cboQdc.Text)
@@ -977,7 +979,7 @@ Public Class frmEsquema
 
             TensaoLinha = "0" : Condutor = "0"
             Cod = ""
-            CirDps = cboDispProt.Text
+            If cboDispProt.Enabled Then CirDps = cboDispProt.Text
 
             Dim objRegister As New LibraryRegister
             ' RsQuadIn is rebuilt from the grid contents, including user edits, and holds only the
@@ -997,7 +999,7 @@ Public Class frmEsquema
                 NumCir = GridCircuito.Rows(lc).Cells(0).Value.ToString
                 NewRow(0) = NumCir
 
-                NCircuit = GridCircuito.Rows(lc).Cells(1).Value.ToString
+                NCircuit = LTrim(GridCircuito.Rows(lc).Cells(1).Value.ToString)
 
                 NewRow(1) = LTrim(NCircuit)
                 DescCir = GridCircuito.Rows(lc).Cells(2).Value.ToString
@@ -1146,6 +1148,8 @@ Public Class frmEsquema
             End If
 
             sw.Close()
+            End Using
+            ArquivoGerado = True
 
         Catch ex As Exception
             With LibraryError

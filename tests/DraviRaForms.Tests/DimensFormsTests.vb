@@ -210,7 +210,7 @@ Public Class DimensFormsTests
         Dim Linhas As String() = File.ReadAllLines(Path.Combine(AppFolder(), "P1", "QuadIn_D12.dat"))
         File.Delete(Path.Combine(AppFolder(), "P1", "QuadIn_D12.dat"))
         Assert.Equal("QD93", Linhas(0))
-        Assert.Equal("QD93|     1|Tomadas|1|1|1|2.5|2.5|2.5|20|DPS 275V|0|A", Linhas(1))
+        Assert.Equal("QD93|1|Tomadas|1|1|1|2.5|2.5|2.5|20|DPS 275V|0|A", Linhas(1))
         Assert.EndsWith("|DPS 275V|0|ABC", Linhas(2))
         Assert.Equal(True, Plugin("ModFramework", "RetornoBoolean"))
     End Sub
