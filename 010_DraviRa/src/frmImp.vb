@@ -427,6 +427,7 @@ Friend Class frmImp
 
         Catch ex As Exception
             MsgBox("Error write file for priting - " & ex.Message, MsgBoxStyle.Information, "Erro")
+            If CtrWrite IsNot Nothing Then CtrWrite.Close()
             Return False
         End Try
     End Function
@@ -462,7 +463,7 @@ Friend Class frmImp
                     Line_Data.Add(il_.ToString)
                 Next
 
-                WriteFileTxt_PrintLayout(Line_Data, "Layout1.txt")
+                If Not CBool(WriteFileTxt_PrintLayout(Line_Data, "Layout1.txt")) Then Return False
             End With
 
             ' Both flags are set before the windows below are disposed.
