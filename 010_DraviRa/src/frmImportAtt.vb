@@ -180,6 +180,8 @@ Public Class frmImportAtt
 
             Return True
         Catch ex As Exception
+            MsgBox("Falha ao carregar os atributos do bloco - " _
+                    + ex.Message, vbInformation, "Importação")
             Return False
         End Try
     End Function
