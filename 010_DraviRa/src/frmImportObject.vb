@@ -28,8 +28,8 @@ Public Class frmImportObject
     Private IndexColumn_ListaAtt As Integer = 3
     Private LibCad As LibraryCad
     ''' <summary>
-    ''' Replaced at load by the table from CreateDataTable. Each read appends to it without
-    ''' clearing, so reading twice lists the same blocks again.
+    ''' Replaced at load by the table from CreateDataTable. Each read clears it before listing
+    ''' the blocks again.
     ''' </summary>
     Dim Dt As New Data.DataTable
     Dim DtAeleClasGrid As New Data.DataTable 'Grade de registros para cadastro de classes de símbolos
@@ -71,7 +71,7 @@ Public Class frmImportObject
                 End If
                 ' A row must have a value in the first column (ObjId) before any of the button
                 ' columns act on it.
-                If .Item(0, e.RowIndex).Value.ToString = "" Or .Item(0, e.RowIndex).Value.ToString = "" Then
+                If e.RowIndex < 0 OrElse Convert.ToString(.Item(0, e.RowIndex).Value) = "" Then
                     MsgBox("Informe um registro válido a ser selecionado primeiro !", MsgBoxStyle.Information, "Registro inválido")
                     Exit Sub
                 End If
@@ -156,10 +156,10 @@ Public Class frmImportObject
         Dim nameCont As String = txtIdSel.Text.ToLower
         If nameCont = "grp".ToLower Then
             'Selecao do grupo - guarda grupo
-            gridSymbol.Rows(txtIdSel.Text).Cells("Grupo").Tag = cboGrp.SelectedValue
+            gridSymbol.CurrentRow.Cells("Grupo").Tag = cboGrp.SelectedValue
         ElseIf nameCont = "cls".ToLower Then
             'Selecao de classe - guarda classe
-            gridSymbol.Rows(txtIdSel.Text).Cells("Classe").Tag = cboClass.SelectedValue
+            gridSymbol.CurrentRow.Cells("Classe").Tag = cboClass.SelectedValue
         End If
     End Sub
     Private Sub cboGrp_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cboGrp.KeyPress
@@ -241,6 +241,7 @@ Public Class frmImportObject
             Dim ListaAtt2 As String = ""
             Dim AttributeRefAux As String
 
+            Dt.Rows.Clear()
             Dim dtBlock As Transaction = acCurDb.TransactionManager.StartTransaction()
 
             'seleção do dwg ativo e leitura do conteudo selecionado
@@ -250,7 +251,7 @@ Public Class frmImportObject
                 For Each selObjId As ObjectId In ss.GetObjectIds()
                     'transação do objeto selecionado
                     'for each object in the selection
-                    Dim BlockReferencePluginTable As BlockReference = tr.GetObject(selObjId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
+                    Dim BlockReferencePluginTable As BlockReference = tr.GetObject(selObjId, Autodesk.AutoCAD.DatabaseServices.OpenMode.ForRead)
                     NameBlock = BlockReferencePluginTable.Name.ToString
                     Handle2 = BlockReferencePluginTable.Handle.ToString
                     objId = BlockReferencePluginTable.ObjectId
@@ -321,8 +322,8 @@ Public Class frmImportObject
 ' Skipped blocks jump here, so Cont is not incremented for them.
 ProximoRegistro:
                 Next
-                ' Committing ends the transaction normally. The references opened for write are
-                ' not modified above.
+                ' Committing ends the transaction normally. The references are only read
+                ' above.
                 tr.Commit()
             End Using
             dtBlock.Dispose()
