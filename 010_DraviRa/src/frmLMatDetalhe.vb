@@ -72,13 +72,14 @@ Public Class frmLMatDetalhe
 
     Private Sub btnInsumo_Click(sender As Object, e As EventArgs) Handles btnInsumo.Click
         If ModFramework2017.frm_Insumo Is Nothing Then
-            ' The material manager is shown modally and its reference dropped afterwards. The
+            ' The material manager is shown modally, then disposed and its reference dropped. The
             ' combo here is filled only in Load, so materials added there appear after this dialog
             ' is reopened.
             ModFramework2017.frm_Insumo = New frmInsumo
         End If
         With ModFramework2017.frm_Insumo
             .ShowDialog()
+            .Dispose()
         End With
         ModFramework2017.frm_Insumo = Nothing
     End Sub
@@ -94,6 +95,7 @@ Public Class frmLMatDetalhe
 
             'Carrega materiais existentes...
             Dim DtAeleInsu As New OleDb.OleDbDataAdapter("Select * From AeleInsu Where TRIM(InsuDes) <> '' Order By InsuDes ASC", Component_Library.ConnApower)
+            mVar_DtAeleInsu.Clear()
             DtAeleInsu.Fill(mVar_DtAeleInsu)
 
             ' Carrega combo com materiais...
@@ -166,7 +168,7 @@ Public Class frmLMatDetalhe
                 ' The element code is the value at index 2 of the buffer, and it is the key into
                 ' AeleBase and AeleLMtsC.
                 ResultBlock = Me.mVar_ArrayResult(3)
-                If ResultBlock.AsArray.Count >= 2 Then
+                If ResultBlock.AsArray.Count >= 3 Then
                     mVar_CodEle = ResultBlock.AsArray(2).Value.ToString
                 End If
 
@@ -352,6 +354,17 @@ Public Class frmLMatDetalhe
                     drow("Field1") = mVar_ObjectId
                     drow("Field2") = mVar_NameDgwTactual
                     drow("Id_Proj") = Component_Library.Id_Tactual
+                    Dim insuRows() As DataRow = mVar_DtAeleInsu.Select("CodInsu = '" & cboInsumo.SelectedValue & "'")
+                    If insuRows.Length > 0 Then
+                        drow("InsuDes") = insuRows(0)("InsuDes")
+                        If Me.DtAeleUnit IsNot Nothing Then
+                            Dim unitRows() As DataRow = Me.DtAeleUnit.Select("CodUnit = '" & insuRows(0)("CodUnit").ToString & "'")
+                            If unitRows.Length > 0 Then
+                                drow("UnitDes") = unitRows(0)("UnitDes")
+                                drow("UnitBase") = unitRows(0)("UnitBase")
+                            End If
+                        End If
+                    End If
                 Else
                     drow = Me.DtAeleLMtsC.Select("CodEle = '" & mVar_CodEle & "' And CodInsu = '" & cboInsumo.SelectedValue & "' And Des_Handle = '" &
                                                  mVar_HandleObject & "' And Id_Proj = " & Component_Library.Id_Tactual & " And Field2 = '" & mVar_NameDgwTactual & "'")(0)
