@@ -105,7 +105,7 @@ Public Class frmLayers
 
             ' Both forms are hidden so the user can click in the drawing area.
             ModFramework2017.frm_Layers.Visible = False
-            ModFramework2017.frm_RecArq.Visible = False
+            If ModFramework2017.frm_RecArq IsNot Nothing Then ModFramework2017.frm_RecArq.Visible = False
 
             ' Request for objects to be selected in the drawing area
             Dim acEntSelOpts As PromptEntityOptions =
@@ -152,7 +152,7 @@ Public Class frmLayers
         Catch ex As System.Exception
             LibraryError.CreateErrorGalravan(ex, "Restrição de seleção de objetos - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, mVar_NameClass & "001", True, "", "suporte@empresa.example", Nothing)
         Finally
-            ModFramework2017.frm_RecArq.Visible = True
+            If ModFramework2017.frm_RecArq IsNot Nothing Then ModFramework2017.frm_RecArq.Visible = True
         End Try
 
     End Sub
