@@ -448,7 +448,7 @@ Public Class frmLumens
             Return False
         End If
 
-        If TB_APWRLUMENS.Select("Des_Ambiente = '" & TxtDES_AMBIENTE.Text & "' and Id_Reg <> 0" & TxtID_REG.Text & "").Length > 0 Then
+        If TB_APWRLUMENS.Select("Des_Ambiente = '" & TxtDES_AMBIENTE.Text.Replace("'", "''") & "' and Id_Reg <> 0" & TxtID_REG.Text & "").Length > 0 Then
             MsgBox("Já existe uma descrição de ambiente cadastrada com o nome de " & TxtDES_AMBIENTE.Text & ". Por favor selecione outra descrição por favor !", MsgBoxStyle.Information, "Descrição inválida")
             TxtDES_AMBIENTE.Focus()
             Return False
@@ -502,7 +502,11 @@ Public Class frmLumens
 
             Da_Dt.Fill(Dt)
 
-            If Dt.Rows.Count > 0 Then
+            If TxtID_REG.Text <> "" Then
+
+                IsNew = False
+
+            ElseIf Dt.Rows.Count > 0 Then
 
                 IsNew = False
                 sqlwhere = " Where Id = " & Component_Library.Id_Tactual & " And Des_Ambiente = ?"
@@ -559,7 +563,7 @@ Public Class frmLumens
                 .Parameters.AddWithValue("?", NumericValue(TxtNUM_LUXREAL.Text))
                 .Parameters.AddWithValue("?", TxtDES_AMBIENTE.Text)
                 .Parameters.AddWithValue("?", TxtDES_OBS.Text)
-                If Not IsNew Then .Parameters.AddWithValue("?", TxtDES_AMBIENTE.Text)
+                If Not IsNew AndAlso TxtID_REG.Text = "" Then .Parameters.AddWithValue("?", TxtDES_AMBIENTE.Text)
 
                 .Connection = ConnApwr_
                 .ExecuteNonQuery()
@@ -642,7 +646,10 @@ Public Class frmLumens
     End Function
 
     Private Shared Function NumericValue(ByVal text As String) As Double
-        Return Double.Parse("0" & text, NumberStyles.Float, CultureInfo.InvariantCulture)
+        If text.Trim() = "" Then Return 0
+        Dim value As Double
+        If Double.TryParse(text, NumberStyles.Float, CultureInfo.CurrentCulture, value) Then Return value
+        Return Double.Parse(text, NumberStyles.Float, CultureInfo.InvariantCulture)
     End Function
 
     Private Shared mVar_NameClass As String = "frmLumens"

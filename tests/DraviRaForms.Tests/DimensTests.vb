@@ -154,3 +154,44 @@ Public Class DimensTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The lighting memorial under Brazilian settings, as its users run it.
+''' </summary>
+<Collection("Plugin")>
+Public Class DimensBrazilianTests
+    Inherits BrazilianCulture
+
+    ''' <summary>A room measured with the decimal comma is saved with its measures.</summary>
+    <Fact>
+    Public Sub Lumens_SavesTheRoomTypedWithADecimalComma()
+        OpenProject(50, "P1", "D1")
+        PluginStart()
+        Exec("APOWER", "Delete From ApwrLumens Where Id = 50")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmLumens",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "TxtDES_AMBIENTE").Text = "Sala de reuniões"
+                      Driver.Ctl(Of TextBox)(f, "TxtNUM_COMPR").Text = "6,5"
+                      Driver.Ctl(Of TextBox)(f, "TxtNUM_LARG").Text = "4"
+                      Driver.Ctl(Of TextBox)(f, "TxtNUM_ALT").Text = "2,8"
+                      Driver.Ctl(Of TextBox)(f, "TxtNUM_LUX").Text = "500"
+                      Driver.Ctl(Of TextBox)(f, "TxtDES_LUMINARIA").Text = "Luminária 2x32W"
+                      Driver.Ctl(Of TextBox)(f, "TxtNUM_LUMINARIA").Text = "6"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub()
+                       Dim Lumens As New DraviRa.frmLumens
+                       Lumens.ShowDialog()
+                   End Sub)
+
+        Dim Salvo As DataTable = Query("APOWER", "Select NUM_COMPR, NUM_ALT From ApwrLumens Where Id = 50")
+        Exec("APOWER", "Delete From ApwrLumens Where Id = 50")
+        Assert.Equal(1, Salvo.Rows.Count)
+        Assert.Equal(6.5, CDbl(Salvo.Rows(0)("NUM_COMPR")))
+        Assert.Equal(2.8, CDbl(Salvo.Rows(0)("NUM_ALT")))
+    End Sub
+
+End Class
