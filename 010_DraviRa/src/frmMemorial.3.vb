@@ -309,7 +309,7 @@ Partial Public Class frmMemorial
                 .Text &= "Densidade de descargas: " & Dr_ESTRUT("ID_DENDES").ToString & vbCrLf
                 .Text &= "Quantidade de zonas (regiões) cadastradas:" & NumZonas.ToString & vbCrLf
                 .Text += "Valor da estrutura: " & Dr_ESTRUT("NUM_VALORESTRUT").ToString & "  /  Número de pessoa(s) atendida(s):" & Dr_ESTRUT("NUM_QUANTPES").ToString & vbCrLf
-                If Dr_ESTRUT("IDT_HOSP") <> "SIM" Then
+                If Dr_ESTRUT("IDT_HOSP") = "SIM" Then
                     .Text &= "Atenção!  A opção de hospital/risco de explosão foi selecionada. Pela norma, os cálculos de R1 e R4 sempre considera os parâmetros Rc, Rm, Rz e Rw para os resultados. Quando não está selecionada está opção no cadastro da estrutura, os mesmos não são considerados..." & vbCrLf
                 End If
                 .Text &= "Hospital / Risco de explosão: " & Dr_ESTRUT("IDT_HOSP").ToString & vbCrLf & vbCrLf
