@@ -346,9 +346,9 @@ Partial Public Class frmMemorial
         Try
             Dim Id_B5 As Integer
 
-            ' This table is reloaded only when Nothing, not when it holds no rows, unlike the B3,
-            ' B4, A2 and A4 caches.
-            If ModSpda.Dt_ApwrSpda_B5 Is Nothing Then
+            ' This table is reloaded when Nothing or when it holds no rows, like the B3, B4, A2
+            ' and A4 caches.
+            If ModSpda.Dt_ApwrSpda_B5 Is Nothing OrElse ModSpda.Dt_ApwrSpda_B5.Rows.Count <= 0 Then
                 ModSpda.Dt_ApwrSpda_B5 = New DataTable()
                 Dim da As New OleDbDataAdapter("Select * From APWRSPDA_B5", ConnApower_)
                 da.Fill(ModSpda.Dt_ApwrSpda_B5)
