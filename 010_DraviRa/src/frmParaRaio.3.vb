@@ -62,6 +62,12 @@ Partial Friend Class frmParaRaio
             Return False
         End If
 
+        If CDbl(txtAng.Text) <= 0 Then
+            MsgBox("Informe um ângulo válido primeiro !", MsgBoxStyle.Information, "Angulo inválido")
+            txtAng.Focus()
+            Return False
+        End If
+
         Cont = 0
         i = 1
         x = CDbl(txtCap1.Text)
@@ -109,7 +115,7 @@ Partial Friend Class frmParaRaio
         '***** REFAZ O CÁLCULO PARA SABER A QUANTIDADE MÍMIMA DE CAPTORES DA LARGURA SE HOUVER ************************************************
         '**********************************************************************************************************************************************
 
-        Dim Larg As Double = (Comp * 2)
+        Dim Larg As Double = CDbl(txtLarg.Text) / Cont
         txtNroCaptorLarg_Frank.Text = Arredonda(Larg, 0)
         ' The stored counts keep the unrounded quotients, while the text boxes show the rounded
         ' values.

@@ -171,3 +171,42 @@ Public Class SpdaTests
     End Sub
 
 End Class
+
+''' <summary>
+''' The air-termination sizing under Brazilian settings, as its users run it.
+''' </summary>
+<Collection("Plugin")>
+Public Class SpdaBrazilianTests
+    Inherits BrazilianCulture
+
+    <Fact>
+    Public Sub ParaRaio_Franklin_CountsTheWidthTerminalsByTheirSpacing()
+        OpenProject(41, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTCALC", "APWRSPDA_ZONA")
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT, NUM_COMPR, NUM_LARG, NUM_ALT) Values (?, ?, ?, ?, ?, ?)", 41, 5, "Galpão", 40, 10, 6)
+
+        Dim Comprimento As String = "", Largura As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmMemorial", Sub(f) Driver.Click(f, "btnSpda"), Sub(f) f.Close())
+        Dialog.On("frmParaRaio",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "txtTPlano").SelectedIndex = 7
+                      Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "11"
+                      Driver.Ctl(Of ComboBox)(f, "cboNivel").Text = "II"
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnCalculate"),
+                  Sub(f)
+                      Comprimento = Driver.Ctl(Of TextBox)(f, "txtNroCaptor_Frank").Text
+                      Largura = Driver.Ctl(Of TextBox)(f, "txtNroCaptorLarg_Frank").Text
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Memorial())
+
+        ' Radius 5 m, so the terminals stand 5 x 1,41 = 7,07 m apart: 40 m take 5,66 and 10 m take 1,41,
+        ' which the form rounds up.
+        Assert.Equal("6", Comprimento)
+        Assert.Equal("2", Largura)
+    End Sub
+
+End Class
