@@ -170,13 +170,14 @@ Public Class frmPerfilUser
     Function FillCbo_Transfer() As Boolean
         Try
             If GalravanUserBLL Is Nothing Then GalravanUserBLL = New JalriRa.GalravanUserBLL
-            ' This relies on FillDtGalravanUser having run first. It fills DtGalravanUser and leaves
-            ' ID_USER at 0 for the second query below.
+            ' This relies on FillDtGalravanUser having run first to fill DtGalravanUser. ID_USER is
+            ' set to 0 for the second query below, since a save or delete may have changed it.
             LibComp.FillCombo(cboOrigem, DtGalravanUser, GalravanUserBLL._DES_USER, GalravanUserBLL._ID_USER, False, True)
             Dim dtAux As New DataTable
             With GalravanUserBLL
                 ' cboDestino gets a separate table from a second query, so it does not share a
                 ' data source with cboOrigem.
+                .ID_USER = 0
                 dtAux = .S_sp_GalravanUser
             End With
             LibComp.FillCombo(cboDestino, dtAux, GalravanUserBLL._DES_USER, GalravanUserBLL._ID_USER, False, True)
@@ -289,6 +290,7 @@ Public Class frmPerfilUser
             Dim dr As DataRow = DtGalravanUser.Select(GalravanUserBLL._ID_USER & " = " & txtID_USER.Text)(0)
             dr.Delete()
             FillDtGrid_GalravanUser()
+            FillCbo_Transfer()
             ClearFields()
             txtID_USER.Text = ""
             Return True
@@ -368,6 +370,7 @@ Public Class frmPerfilUser
             ' before this line.
             If IsNumeric(ID_USER) Then txtID_USER.Text = ID_USER
             FillDtGrid_GalravanUser()
+            FillCbo_Transfer()
             Return True
         Catch ex As Exception
             LibError.CreateErrorGalravan(ex, "Restrição ao salvar/editar dados do perfil/usuário - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "FRMPERFILUSER001", False, "", "suporte@fornecedor.example", False)
