@@ -286,7 +286,7 @@ Public Class frmPlanos
 
                 Filled = AlEntGeometria(0)
                 IdEntGeometria = If(AlEntGeometria(1) Is Nothing, Nothing, AlEntGeometria(1))
-                If AlEntGeometria.Count >= 2 Then
+                If AlEntGeometria.Count > 2 Then
 
                     hdlEntGeometria = AlEntGeometria(2)
                 End If
@@ -336,8 +336,8 @@ Public Class frmPlanos
             Dim CompPlano, LargPlano As Double
             CompPlano = 0 : LargPlano = 0
 
-            ' The form is hidden so points can be picked in the drawing. It is shown again only
-            ' after both distances are read.
+            ' The form is hidden so points can be picked in the drawing. It is shown again after
+            ' both distances are read, or when picking fails.
             Me.Visible = False
             With objCad
 
@@ -362,6 +362,7 @@ Public Class frmPlanos
 
             objCad = Nothing : Exit Sub
         Catch ex As Exception
+            Me.Visible = True
             LibraryError.CreateErrorGalravan(Nothing, "Restrição de busca - " & ex.Message, _
                                           False, mVar_NameApplication, _
                                           mVar_NameOwner, _
@@ -418,7 +419,7 @@ Public Class frmPlanos
                                           mVar_NameOwner, _
                                           mVar_NameClass, _
                                           "btnDesc_click", False, "", "suporte@example.com", False)
-            frm_Consulta = Nothing
+            frm_Cidade = Nothing
         End Try
 
     End Sub
@@ -550,9 +551,9 @@ Public Class frmPlanos
             If mVar_Id_Estrut > 0 Then txt_ID_ESTRUT.Text = mVar_Id_Estrut
             If Not ConnApower Is Nothing Then
 
-                If ConnApower.State = ConnectionState.Open Then ConnApower = Nothing
+                If ConnApower.State <> ConnectionState.Open Then ConnApower = Nothing
             End If
-            If ConnApower Is Nothing Then ValidateConnection("apower")
+            If ConnApower Is Nothing Then ConnApower = ValidateConnection("apower")
 
             Dim cmd As New OleDbCommand
 
@@ -585,26 +586,26 @@ Public Class frmPlanos
     End Sub
 
     ''' <summary>
-    ''' Fields are cleared only when MsgConfirm is True and the user answers Yes; with MsgConfirm
-    ''' False the call changes nothing. ClearId False keeps the structure key, so the record can
-    ''' still be updated.
+    ''' With MsgConfirm True the user is asked first and No leaves the fields untouched; with
+    ''' MsgConfirm False they are cleared without asking. ClearId False keeps the structure key,
+    ''' so the record can still be updated.
     ''' </summary>
     Private Sub ClearFields(Optional MsgConfirm As Boolean = False, Optional ClearId As Boolean = True)
 
         If MsgConfirm Then
 
             If MsgBox("Limpar todos os campos do formulário ?", MsgBoxStyle.YesNo, "Limpar campos") = MsgBoxResult.No Then Exit Sub
-            txt_DES_ESTRUT.Text = ""
-            txt_NUM_COMPR.Text = "" : txt_NUM_LARG.Text = "" : txt_NUM_ALT.Text = ""
-            txt_NUM_COMPR_ADJ.Text = "" : txt_NUM_LARG_ADJ.Text = "" : txt_NUM_ALT_ADJ.Text = ""
-            If rdoZonaMult.Checked Then txt_NUM_QUANTZONA.Text = ""
-            txt_NUM_VALORESTRUT.Text = "" : txt_NUM_QUANTPES.Text = ""
-            txt_DES_ESTRUT.Focus()
-            txt_ID_ESTRUTADJ.Text = ""
-            If ClearId Then txt_ID_ESTRUT.Text = ""
-            cboTemAdj.Text = "NÃO" : txt_ID_DENS.Text = "" : lblCidade.Text = TextNocidade
-
         End If
+        txt_DES_ESTRUT.Text = ""
+        txt_NUM_COMPR.Text = "" : txt_NUM_LARG.Text = "" : txt_NUM_ALT.Text = ""
+        txt_NUM_COMPR_ADJ.Text = "" : txt_NUM_LARG_ADJ.Text = "" : txt_NUM_ALT_ADJ.Text = ""
+        If rdoZonaMult.Checked Then txt_NUM_QUANTZONA.Text = ""
+        txt_NUM_VALORESTRUT.Text = "" : txt_NUM_QUANTPES.Text = ""
+        txt_DES_ESTRUT.Focus()
+        txt_ID_ESTRUTADJ.Text = ""
+        If ClearId Then txt_ID_ESTRUT.Text = ""
+        cboTemAdj.Text = "NÃO" : txt_ID_DENS.Text = "" : lblCidade.Text = TextNocidade
+
     End Sub
 
     Public Function ValidateFieldsAdj() As Boolean
@@ -911,7 +912,11 @@ Public Class frmPlanos
                 ' The new key is taken from the last row of the reloaded table. Assigning it fires
                 ' txt_ID_ESTRUT_TextChanged, which runs GetDataReg and refills the whole form from
                 ' that row.
+                ' GetDataReg clears the adjacent fields, and a new structure has no adjacent row to
+                ' read back yet, so the values typed are kept for SaveRegAdj below.
+                Dim Adj() As String = {txt_NUM_COMPR_ADJ.Text, txt_NUM_LARG_ADJ.Text, txt_NUM_ALT_ADJ.Text}
                 txt_ID_ESTRUT.Text = Dt_ApwrSpda_Estrut.Rows(Dt_ApwrSpda_Estrut.Rows.Count - 1)("ID_ESTRUT")
+                txt_NUM_COMPR_ADJ.Text = Adj(0) : txt_NUM_LARG_ADJ.Text = Adj(1) : txt_NUM_ALT_ADJ.Text = Adj(2)
             End If
 
             ' This must run after the key is known, because an adjacent insert stores

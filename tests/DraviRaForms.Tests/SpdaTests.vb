@@ -39,6 +39,47 @@ Public Class SpdaTests
         Assert.False(IsDBNull(Estrut.Rows(0)("ID_ESTRUT")))
     End Sub
 
+    ''' <summary>A structure entered after deleting the one shown is saved as a new one, with its adjacent structure.</summary>
+    <Fact>
+    Public Sub Planos_SavesTheStructureEnteredAfterDeletingTheOneShown()
+        OpenProject(42, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ESTRUTADJ")
+
+        Dim Entra As Action(Of Form, String) = Sub(f, Descricao)
+                                                   Driver.Ctl(Of TextBox)(f, "txt_DES_ESTRUT").Text = Descricao
+                                                   Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPR").Text = "30"
+                                                   Driver.Ctl(Of TextBox)(f, "txt_NUM_LARG").Text = "12"
+                                                   Driver.Ctl(Of TextBox)(f, "txt_NUM_ALT").Text = "9"
+                                                   Driver.Ctl(Of TextBox)(f, "txt_ID_DENDES").Text = "4"
+                                                   Driver.Ctl(Of ComboBox)(f, "cbo_FatorLocal").SelectedValue = 3
+                                                   Driver.Ctl(Of ComboBox)(f, "cbo_SPDA").SelectedValue = 4
+                                               End Sub
+        Dim Dialog As New Driver
+        Dialog.On("frmPlanos",
+                  Sub(f) Entra(f, "Bloco A"),
+                  Sub(f) Driver.Click(f, "btnSave"),
+                  Sub(f) Driver.Click(f, "btnDelete"),
+                  Sub(f)
+                      Entra(f, "Bloco B")
+                      Driver.Ctl(Of ComboBox)(f, "cboTemAdj").SelectedIndex = 0
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPR_ADJ").Text = "20"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_LARG_ADJ").Text = "8"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_ALT_ADJ").Text = "5"
+                      Driver.Ctl(Of ComboBox)(f, "cbo_FatorLocal_Adj").SelectedValue = 3
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnSave"),
+                  Sub(f) f.Close())
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Estrutura(New ArrayList))
+
+        Dim Estrut As DataTable = Query("APOWER", "Select * From APWRSPDA_ESTRUT")
+        Dim Adj As DataTable = Query("APOWER", "Select * From APWRSPDA_ESTRUTADJ")
+        Assert.Equal({"Bloco B"}, Estrut.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DES_ESTRUT"))))
+        Assert.Equal(1, Adj.Rows.Count)
+        Assert.Equal(CInt(Estrut.Rows(0)("ID_ESTRUT")), CInt(Adj.Rows(0)("ID_ESTRUT")))
+        Assert.Equal(20.0, CDbl(Adj.Rows(0)("NUM_COMPRADJ")))
+    End Sub
+
     <Fact>
     Public Sub Planos_DrawsTheAreaOfTheStructure_KeepingTheAreaOfAnother()
         OpenProject(44, "P1", "D1")
