@@ -157,9 +157,11 @@ Public Class frmPrint
                     lineWrite.Add(item.ToString)
                 Next
 
-                ' The file is written before the table call below. The Boolean it returns is not
-                ' checked here.
-                Call WriteFileTxt_PrintLayout(lineWrite, "Layout1.txt")
+                ' The file is written before the table call below. If writing fails, nothing is
+                ' inserted.
+                If WriteFileTxt_PrintLayout(lineWrite, "Layout1.txt") = False Then
+                    Return (False)
+                End If
             End With
 
             Dim doc As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument()
@@ -212,8 +214,8 @@ Public Class frmPrint
         ' Only a missing table fails validation. A table with zero rows passes and produces an
         ' empty body.
         If mVar_DataSource Is Nothing Then
-            Me.RDados.Text = "========================================"
-            Me.RDados.Text = "VISUALIZAÇÃO NÃO GERADA !"
+            Me.RDados.Text = "========================================" & vbCrLf
+            Me.RDados.Text &= "VISUALIZAÇÃO NÃO GERADA !" & vbCrLf
             Me.RDados.Text &= "========================================"
 
             Return (False)
