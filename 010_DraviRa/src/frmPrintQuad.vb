@@ -68,8 +68,8 @@ Public Class frmPrintQuad
 
     ''' <summary>
     ''' Memorial mode creates the calculation report for the chosen panel. Any other mode writes the
-    ''' schedule file and hands it on. Errors end the click silently. Finally hides the loading
-    ''' label in every case, including the early Exit Sub.
+    ''' schedule file and hands it on. Errors are logged and end the click. Finally hides the
+    ''' loading label in every case, including the early Exit Sub.
     ''' </summary>
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Try
@@ -110,6 +110,7 @@ Public Class frmPrintQuad
 
 
         Catch ex As Exception
+            LibError.CreateErrorGalravan(ex, "Restrição na impressão das informações de quadros - Dimensionamentos e cálculos - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "", False, "", "suporte@empresa.example", False)
         Finally
             lblLoad.Visible = False
             Refresh()
@@ -1031,6 +1032,7 @@ Public Class frmPrintQuad
                         '=========================================================================================================================
                         Dim sr As New System.IO.StreamReader(FileDat, Encoding.Default)
                         Dim LineCount As Integer = 0
+                        Try
                         '=========================================================================================================================
                         While sr.Peek <> -1
                             DataFile = sr.ReadLine
@@ -1062,7 +1064,7 @@ Public Class frmPrintQuad
                                                 ' the parsed number is stored back as text. A line
                                                 ' with more fields than the header raises an error,
                                                 ' and the method then returns False.
-                                                dr(i) = Double.Parse(item.ToString.Replace(",", "."))
+                                                dr(i) = Double.Parse(item.ToString.Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture)
                                             Else
                                                 dr(i) = item.ToString
                                             End If
@@ -1072,7 +1074,9 @@ Public Class frmPrintQuad
                                 End Select
                             End If
                         End While
-                        sr.Close()
+                        Finally
+                            sr.Close()
+                        End Try
                         sr = Nothing
                     End If
                 Next
@@ -1626,12 +1630,12 @@ Public Class frmPrintQuad
                                                 If Not drQdcForSomaPrintLayoutAll(0)(AeleCirBLL._CIRIP) Is DBNull.Value Then RowNewCirSoma1(AeleCirBLL._CIRIP) = FormatNumber(Double.Parse("0" & drQdcForSomaPrintLayoutAll(0)(AeleCirBLL._CIRIP).ToString) * iCirRep, 2)
                                                 sqlNewRow = FormatNumber(Double.Parse("0" & drQdcForSomaPrintLayoutAll(0)(AeleCirBLL._CIRIP).ToString) * iCirRep, 2).ToString
                                             ' Columns that are not totals come from the member's
-                                            ' SOMA row in dtQdc. Numeric text has its comma
-                                            ' replaced by a dot before FormatNumber.
+                                            ' SOMA row in dtQdc. Numeric text is passed to
+                                            ' FormatNumber as it is, in the current culture.
                                             Case Else
                                                 sqlItens &= AlinhSoma
                                                 If IsNumeric(drQdcForSoma(0)(col.ColumnName.ToString).ToString) Then
-                                                    sqlNewRow = FormatNumber(drQdcForSoma(0)(col.ColumnName.ToString).ToString.Replace(",", "."), 2).ToString
+                                                    sqlNewRow = FormatNumber(drQdcForSoma(0)(col.ColumnName.ToString).ToString, 2).ToString
                                                 Else
                                                     sqlNewRow = drQdcForSoma(0)(col.ColumnName.ToString).ToString
                                                 End If
