@@ -200,6 +200,8 @@ Public Class frmRecArq
                 chkRotNome.Checked = False
             End If
 
+            Return True
+
         Catch ex As Exception
             Me.LibraryError.CreateErrorGalravan(ex, "Restrição de consulta aos dados de arquitetura do desenho (dados gerais) - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "GetFields_Default", False, "", "suporte@empresa.example", Nothing)
             Return False
@@ -512,10 +514,13 @@ Public Class frmRecArq
 
             End With
 
+            Return True
+
         Catch ex As Exception
             ' Errors are caught here and not rethrown, so btnClose_Click disposes the form whether
             ' or not the save succeeded.
             Me.LibraryError.CreateErrorGalravan(ex, "Restrição ao salvar as informações de configurações de arquitetura - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmRecArq_Disposed", True, "", "suporte@empresa.example", Nothing)
+            Return False
         End Try
     End Function
 End Class
