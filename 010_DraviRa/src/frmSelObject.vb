@@ -45,6 +45,7 @@ Public Class frmSelObject
         For i As Integer = 0 To LstObjSelected.Items.Count - 1
             LstObjSelected.SetItemChecked(i, chkAll.Checked)
         Next
+        qtdObjectSel.Text = LstObjSelected.CheckedItems.Count
 
     End Sub
     Private Sub LstObjSelected_Click(sender As Object, e As EventArgs) Handles LstObjSelected.Click
@@ -122,6 +123,7 @@ Public Class frmSelObject
             ' entry with fewer than five fields throws, the error is logged and the method returns
             ' False.
             For Each linha In ArrayInfo
+                Desc = "" : NameGroupTub = ""
                 '-- Desmembra os dados
                 Handle = CStr(linha).Split("|")(1)
                 Descripition = CStr(linha).Split("|")(2)
@@ -172,7 +174,8 @@ Public Class frmSelObject
                 LstObjSelected.SelectedIndex = i
                 If LstObjSelected.GetItemChecked(i) = True Then
                     If mVar_IdFormatacao.ToLower = "frmDetailTUB".ToLower Then
-                        If LstObjSelected.Text.Split("/").Length > 0 Then
+                        ID = ""
+                        If LstObjSelected.Text.Split("/").Length > 1 Then
                             ' The ID is the text after the colon in the last "/" part of the item
                             ' text. For example, "VALV - Localizacao: (10,20) / Tamanho: 50" gives
                             ' "50".
