@@ -135,6 +135,8 @@ Public Class frmSelectCam
             StrCodEleCmd &= ")"
             StrCodEleCmd = StrCodEleCmd.Replace(",)", "")
             StrCodEleCmd = StrCodEleCmd.Replace(")", "")
+            ' An empty list still needs a valid IN clause, so NULL is used to match no rows.
+            If StrCodEleCmd = "" Then StrCodEleCmd = "NULL"
 
             ' The saved list is queried only once per form instance. After that, DtAeleBaseTemp is
             ' the in-memory copy of the saved list, and SaveOject and DeleteOject keep it in step
