@@ -205,6 +205,8 @@ Public Class frmSetAmbiente
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Erro de chamada de exportação - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "frmSetAmbiente008", False, "", "suporte@empresa.example", Nothing)
         Finally
+            ' A finished export closes the form (DialogResult set); any other end shows it again.
+            If Me.DialogResult = DialogResult.None Then Me.Show()
             Application.DoEvents()
         End Try
     End Sub
@@ -320,7 +322,7 @@ Public Class frmSetAmbiente
 
         Try
             If Conn Is Nothing Then
-                ConnApwr = LibraryConnection.Galravan_OpenConnectionDB
+                Conn = LibraryConnection.Galravan_OpenConnectionDB
             End If
 
             ' IdTactual is an Int16, so it is concatenated without quotes. Only rooms of that Id
@@ -358,7 +360,7 @@ Public Class frmSetAmbiente
             lstTSaida.Items.Clear()
 
             If Conn Is Nothing Then
-                ConnApwr = LibraryConnection.Galravan_OpenConnectionDB
+                Conn = LibraryConnection.Galravan_OpenConnectionDB
             End If
 
             ' Unlike AELEAMB, output types are not filtered by IdTactual.
@@ -505,6 +507,7 @@ ErrorHandler:
             DocumentoCopiado = CopyExcelMat("out")
 
             If DocumentoCopiado = "" Then
+                ApXLApp.Quit()
                 Return False
             End If
 
@@ -608,7 +611,10 @@ ErrorHandler:
 
             DocumentoCopiado = CopyExcelMat("in")
 
-            If DocumentoCopiado = "" Then Return False
+            If DocumentoCopiado = "" Then
+                ApXLApp.Quit()
+                Return False
+            End If
 
             ' Verifica se existe objetos
             Dim DT As Data.DataTable = RsExcel

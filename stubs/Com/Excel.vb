@@ -20,6 +20,11 @@ Namespace Excel
                 Return If(Workbooks.Active Is Nothing, Nothing, Workbooks.Active.Sheet)
             End Get
         End Property
+
+        ' Ends Excel; each change was already written to its workbook's file.
+        Public Sub Quit()
+            Visible = False
+        End Sub
     End Class
 
     Public Class Workbooks

@@ -104,4 +104,24 @@ Public Class AutomacaoTests
         Assert.Contains(String.Join(Sep, "r62", "", "C62", "006102", ""), Linhas("AutomacaoIn"))
     End Sub
 
+    ''' <summary>An export that finds no objects leaves the report dialog open, so the user can go on.</summary>
+    <Fact>
+    Public Sub SetAmbiente_StaysOpenWhenTheExportFindsNoObjects()
+        OpenProject(61, "P1", "D1")
+        Dim Aberto As Boolean = False
+        Dim Dialog As New Driver
+        Dialog.On("frmSetAmbiente",
+                  Sub(f) Driver.Click(f, "btnExportar"),
+                  Sub(f)
+                      Aberto = True
+                      Driver.Click(f, "btnCancel")
+                  End Sub)
+        Using Vazio As New OwnDrawing()
+            Dialog.Run(Sub() Host.Run(Sub() Call New DraviRa.frmSetAmbiente With {.UpdateLst_AmbienteSaida = False}.ShowDialog()))
+        End Using
+
+        Assert.Contains(Dialog.Messages, Function(m) m.Contains("Não foram encontrados objetos para a exportação"))
+        Assert.True(Aberto)
+    End Sub
+
 End Class
