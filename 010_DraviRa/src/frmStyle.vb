@@ -352,6 +352,7 @@ Public Class frmStyle
             Return True
 
         Catch ex As Exception
+            LibraryError.CreateErrorGalravan(ex, ex.Message, False, mVar_NameApplication, mVar_NameOwner, mvar_NameClass, "ReadFileStyleSave", True, "", "suporte@fornecedor.example", Nothing)
             Return False
         End Try
     End Function
