@@ -204,7 +204,7 @@ Public Class frmTSaida
                 Dim dataA As OleDbDataAdapter
                 dataA = New OleDb.OleDbDataAdapter("SELECT * FROM AELETSAIDA WHERE Des_TSaida = ? ORDER BY Des_TSaida ASC", ConnApwr)
                 ' The lookup trims the text and ignores Id, so a description that exists under any
-                ' Id blocks the insert. The INSERT below stores the untrimmed text.
+                ' Id blocks the insert. The INSERT below stores the trimmed text as well.
                 dataA.SelectCommand.Parameters.AddWithValue("@Des_TSaida", Trim(Me.txtTipoSaida.Text))
                 dataA.Fill(ds)
                 If ds.Rows.Count > 0 Then
@@ -218,7 +218,7 @@ Public Class frmTSaida
                         ' OLE DB binds "?" by position, so parameters must be added in placeholder
                         ' order; their names are ignored.
                         .CommandText = "INSERT INTO AELETSAIDA (Des_TSaida, Id) VALUES (?, ?)"
-                        .Parameters.AddWithValue("@Des_TSaida", Me.txtTipoSaida.Text)
+                        .Parameters.AddWithValue("@Des_TSaida", Trim(Me.txtTipoSaida.Text))
                         .Parameters.AddWithValue("@Id", CInt(IdTactual))
                         .CommandType = CommandType.Text
                         .ExecuteNonQuery()
@@ -267,14 +267,14 @@ Public Class frmTSaida
 
             ' Read before the list is refilled, for the same reason. It is the name passed on so
             ' the drawing objects can be updated.
-            Dim OldName As String = Me.txtTipoSaida.Text
+            Dim OldName As String = Me.lstTipoSaida.Text
 
             Dim ds As New DataTable
             Dim dataA As OleDbDataAdapter
             ' The existence check filters on the current Id, but the UPDATE below matches on the
             ' description only. Rows with the same description under other Ids are renamed too.
             dataA = New OleDb.OleDbDataAdapter("SELECT * FROM AELETSAIDA WHERE Des_TSaida = ? AND Id = ? ORDER BY Des_TSaida ASC", ConnApwr)
-            dataA.SelectCommand.Parameters.AddWithValue("@Des_TSaida", Trim(Me.txtTipoSaida.Text))
+            dataA.SelectCommand.Parameters.AddWithValue("@Des_TSaida", Me.lstTipoSaida.Text)
             dataA.SelectCommand.Parameters.AddWithValue("@Id", CInt(IdTactual))
             dataA.Fill(ds)
             If ds.Rows.Count <= 0 Then
@@ -362,7 +362,7 @@ Public Class frmTSaida
 
                 ' Taken before the box is cleared. It is passed as both arguments because a delete
                 ' has no new name.
-                Dim OldName As String = Me.txtTipoSaida.Text
+                Dim OldName As String = Me.lstTipoSaida.Text
                 Me.txtTipoSaida.Text = ""
                 MsgBox("Tipo de TSaida excluido com sucesso !", MsgBoxStyle.Information, "Registro excluido")
                 System.Windows.Forms.Application.DoEvents()
@@ -371,9 +371,9 @@ Public Class frmTSaida
                 ' atualizar no projeto
                 Me.SetAllObjects_TSaida("delete", OldName, OldName)
 
-                ' No Return follows, so the function yields the Boolean default False after a
-                ' successful delete as well.
+                ' A successful delete returns True.
                 cmd = Nothing
+                Return True
 
             End If
 
