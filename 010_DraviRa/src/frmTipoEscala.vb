@@ -46,8 +46,8 @@ Public Class frmTipoEscala
             lblEleEsc.Text = "-"
             lblEleLeg.Text = "Mais de um símbolo selecionado !"
 
-        ElseIf (DtAeleCir.Select("CodEle = " & lstSymbol.SelectedValue).Length > 0) Then
-            drs = DtAeleCir.Select("CodEle = " & lstSymbol.SelectedValue)(0)
+        ElseIf (DtAeleCir.Select("CodEle = '" & lstSymbol.SelectedValue.ToString() & "'").Length > 0) Then
+            drs = DtAeleCir.Select("CodEle = '" & lstSymbol.SelectedValue.ToString() & "'")(0)
 
             lblEleEsc.Text = drs("EleEsc").ToString()
             lblEleLeg.Text = drs("EleLeg").ToString()
