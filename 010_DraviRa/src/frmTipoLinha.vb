@@ -457,16 +457,16 @@ Public Class frmTipoLinha
 
             dtAdapter = New OleDb.OleDbDataAdapter("SELECT * FROM ApwrSpda_Linhas WHERE IDT_TIPOLINHA = 'E' AND ID_ESTRUT = " & cboEstrut.SelectedValue, ConnApower_)
             dtAdapter.Fill(DataTable)
-            ' Adjacency comes from the structure row for mVar_ID_Estrut, not from the structure
-            ' picked in cboEstrut. If no row matches, blAdjct stays True.
-            If Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & mVar_ID_Estrut).Length > 0 Then
-                Dim dtr As DataRow = Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & mVar_ID_Estrut)(0)
-                If dtr("IDT_ADJA") <> "SIM" Then
+            ' Adjacency comes from the structure row picked in cboEstrut. If no row matches,
+            ' blAdjct stays True.
+            If Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & cboEstrut.SelectedValue).Length > 0 Then
+                Dim dtr As DataRow = Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & cboEstrut.SelectedValue)(0)
+                If dtr("IDT_ADJA").ToString <> "SIM" Then
                     blAdjct = False
                 End If
             End If
             ' Re-enabled on every load so that a lock from the previously shown structure does not
-            ' carry over. The lock is applied only when a saved line exists.
+            ' carry over. The lock is applied whether or not a saved line exists.
             cboIdtAdj.Enabled = True
             If DataTable.Rows.Count > 0 Then
                 Dim dtrLim_ As DataRow
@@ -506,9 +506,13 @@ Public Class frmTipoLinha
                 txt_NUM_WM2.Text = dtrLim_("NUM_WM2").ToString
 
             Else
-                ' With no saved line, the ID is cleared too, so the next Save inserts. Combo
+                ' With no saved line, the ID is cleared too, so the next Save inserts. Other combo
                 ' selections keep whatever was shown before.
                 ClearFields(False, True)
+                If Not blAdjct Then
+                    cboIdtAdj.Text = "NÃO"
+                    cboIdtAdj.Enabled = False
+                End If
             End If
 
             Return True
@@ -609,8 +613,8 @@ Public Class frmTipoLinha
                     .CommandText = strUpdate
                 End If
                 ' Val("0" & text) turns empty text into 0. Val reads "." as the decimal point and
-                ' stops at the first other character: "12.5" gives 12.5, but "12,5" gives 12.
-                .Parameters.AddWithValue("NUM_COMPRLINHA", Val("0" & txt_NUM_COMPRLINHA.Text))
+                ' stops at the first other character, so decimal fields replace the comma first.
+                .Parameters.AddWithValue("NUM_COMPRLINHA", Val("0" & txt_NUM_COMPRLINHA.Text.Replace(",", ".")))
                 .Parameters.AddWithValue("ID_A2", cboA2.SelectedValue)
                 .Parameters.AddWithValue("ID_A3", cboA3.SelectedValue)
                 .Parameters.AddWithValue("ID_A4", cboA4.SelectedValue)
@@ -620,11 +624,11 @@ Public Class frmTipoLinha
                 .Parameters.AddWithValue("ID_B4", Val("0" & cboB4.SelectedValue))
                 .Parameters.AddWithValue("ID_B5", Val("0" & cboB5.SelectedValue))
                 .Parameters.AddWithValue("ID_B3", Val("0" & cboB3.SelectedValue))
-                .Parameters.AddWithValue("NUM_B3VALUE", Val("0" & txt_NUM_PEB_NOTA4.Text))
+                .Parameters.AddWithValue("NUM_B3VALUE", Val("0" & txt_NUM_PEB_NOTA4.Text.Replace(",", ".")))
                 .Parameters.AddWithValue("IDT_ADJ", cboIdtAdj.Text)
                 .Parameters.AddWithValue("IDT_BLINDAGEM", cboBlindagem.Text)
-                .Parameters.AddWithValue("NUM_WM1", Val("0" & txt_NUM_WM1.Text))
-                .Parameters.AddWithValue("NUM_WM2", Val("0" & txt_NUM_WM2.Text))
+                .Parameters.AddWithValue("NUM_WM1", Val("0" & txt_NUM_WM1.Text.Replace(",", ".")))
+                .Parameters.AddWithValue("NUM_WM2", Val("0" & txt_NUM_WM2.Text.Replace(",", ".")))
                 ' On update, ID_LINHA must be the last parameter because it fills the Where
                 ' placeholder after the fourteen SET values.
                 If Not InsertReg Then
