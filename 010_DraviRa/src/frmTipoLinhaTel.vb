@@ -623,7 +623,7 @@ Public Class frmTipoLinhaTel
                 Else
                     .CommandText = sSQL
                 End If
-                .Parameters.AddWithValue("@NUM_COMPRLINHA", ToNumber(txt_NUM_COMPRLINHA.Text))
+                .Parameters.AddWithValue("@NUM_COMPRLINHA", ToNumber(txt_NUM_COMPRLINHA.Text.Replace(",", ".")))
                 .Parameters.AddWithValue("@ID_A2", ToInteger(cboA2.SelectedValue))
                 .Parameters.AddWithValue("@ID_A3", ToInteger(cboA3.SelectedValue))
                 .Parameters.AddWithValue("@ID_A4", ToInteger(cboA4.SelectedValue))
@@ -631,17 +631,17 @@ Public Class frmTipoLinhaTel
                 ' must follow the '?' order exactly. On insert, ID_ESTRUT comes first. On update,
                 ' ID_LINHA comes last, after the shared list.
                 .Parameters.AddWithValue("@ID_B8", ID_B8)
-                ' This is the only value whose commas are turned into dots before the
+                ' Decimal values have their commas turned into dots before the
                 ' invariant-culture parse in ToNumber.
                 .Parameters.AddWithValue("@NUM_TENSAO", ToNumber(cboTensao.Text.Replace(",", ".")))
                 .Parameters.AddWithValue("@ID_B4", ToInteger(cboB4.SelectedValue))
                 .Parameters.AddWithValue("@ID_B5", ToInteger(cboB5.SelectedValue))
                 .Parameters.AddWithValue("@ID_B3", ToInteger(cboB3.SelectedValue))
-                .Parameters.AddWithValue("@NUM_B3VALUE", ToNumber(txt_NUM_PEB_NOTA4.Text))
+                .Parameters.AddWithValue("@NUM_B3VALUE", ToNumber(txt_NUM_PEB_NOTA4.Text.Replace(",", ".")))
                 .Parameters.AddWithValue("@IDT_ADJ", cboIdtAdj.Text)
                 .Parameters.AddWithValue("@IDT_BLINDAGEM", cboBlindagem.Text)
-                .Parameters.AddWithValue("@NUM_WM1", ToNumber(txt_NUM_WM1.Text))
-                .Parameters.AddWithValue("@NUM_WM2", ToNumber(txt_NUM_WM2.Text))
+                .Parameters.AddWithValue("@NUM_WM1", ToNumber(txt_NUM_WM1.Text.Replace(",", ".")))
+                .Parameters.AddWithValue("@NUM_WM2", ToNumber(txt_NUM_WM2.Text.Replace(",", ".")))
                 If Not Insert Then
                     .Parameters.AddWithValue("@ID_LINHA", ToInteger(txt_ID_LINHA.Text))
                 End If

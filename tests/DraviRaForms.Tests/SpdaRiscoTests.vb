@@ -69,6 +69,35 @@ Public Class SpdaRiscoTests
         Assert.False(IsDBNull(Linhas.Rows(0)("ID_LINHA")))
     End Sub
 
+    ''' <summary>Under Brazilian settings the length typed with a decimal comma is saved as typed.</summary>
+    <Fact>
+    Public Sub TipoLinhaTel_SavesTheLengthTypedWithADecimalComma_UnderBrazilianSettings()
+        OpenProject(47, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_LINHAS")
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT) Values (?, ?, ?)", 47, 12, "Bloco D")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmTipoLinhaTel",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_COMPRLINHA").Text = "12,5"
+                      Driver.Ctl(Of ComboBox)(f, "cboTensao").Text = "1,5"
+                  End Sub,
+                  Sub(f) CType(f, DraviRa.frmTipoLinhaTel).SaveReg(False),
+                  Sub(f) f.Close())
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_TipoLinhaTel())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+        End Try
+
+        Dim Linhas As DataTable = Query("APOWER", "Select * From APWRSPDA_LINHAS")
+        Assert.Equal(1, Linhas.Rows.Count)
+        Assert.Equal(12.5, CDbl(Linhas.Rows(0)("NUM_COMPRLINHA")))
+    End Sub
+
     <Fact>
     Public Sub TipoLinhaTel_KeepsTheDataLineOfEachStructure()
         OpenProject(47, "P1", "D1")
