@@ -162,7 +162,7 @@ Public Class frmTubDetail
 					' Only real-typed entries get the new quantity, so IsNumeric above is the only
 					' check on the text written here.
 					If ObjRb.TypeCode = DxfCode.ExtendedDataReal Then
-						rbAll.Add(New TypedValue(ObjRb.TypeCode, txtQuant.Text))
+						rbAll.Add(New TypedValue(ObjRb.TypeCode, CDbl(txtQuant.Text)))
 					Else
 						rbAll.Add(New TypedValue(ObjRb.TypeCode, ObjRb.Value))
 					End If
@@ -598,7 +598,7 @@ Public Class frmTubDetail
 			Select Case acSSPPointRes.Status
 				Case PromptStatus.OK
 					'Seleciona a entidade principal escolhida pelo usuário...
-					Dim ObjDbPolyline As Object
+					Dim ObjDbPolyline As Object = Nothing
 					Dim ObjDbTub As Object
 					Dim HandleTub As String = ""
 					Dim IdObjTub As ObjectId
@@ -634,6 +634,11 @@ Public Class frmTubDetail
 						End If
 						acTrans.Commit()
 					End Using
+
+					If ObjDbPolyline Is Nothing Then
+						MsgBox("A tubulação selecionada não é uma tubulação do software ou as suas propriedades foram retiradas. Verifique por favor e se necessário, insira novamente a tubulação no trecho consultado...", MsgBoxStyle.Information, "Tubulação inválida")
+						Continue Do
+					End If
 
 					'Armazena o handle da tubulação que está sendo selecionada
 					HandlePline = ObjDbPolyline.Handle.ToString
