@@ -35,12 +35,11 @@ Public Class frmUpdateBitola
                     MsgBox("Informe somente caracteres númericos para o campo !", vbInformation, "Valor inválido")
                     .Rows(RowCurrent).Cells(e.ColumnIndex).Value = 0
                 Else
-                    ' The "0" prefix lets an empty cell parse as 0; "16" becomes "016", which is
-                    ' 16.
-                    If Double.Parse("0" & .Rows(RowCurrent).Cells(e.ColumnIndex).Value.ToString) > 0 Then
-                        .Rows(RowCurrent).Cells("CirFas").Style.BackColor = Color.White
+                    ' The value has already passed IsNumeric, so it converts directly.
+                    If CDbl(.Rows(RowCurrent).Cells(e.ColumnIndex).Value) > 0 Then
+                        .Rows(RowCurrent).Cells(e.ColumnIndex).Style.BackColor = Color.White
                     Else
-                        .Rows(RowCurrent).Cells("CirFas").Style.BackColor = Color.Salmon
+                        .Rows(RowCurrent).Cells(e.ColumnIndex).Style.BackColor = Color.Salmon
                     End If
                 End If
             End If
@@ -324,13 +323,13 @@ Public Class frmUpdateBitola
                                             ' parameter names, so the order of AddWithValue must
                                             ' match the order of the placeholders in CommandText.
                                             .Parameters.Clear()
-                                            .Parameters.AddWithValue("@CirFas", CDbl("0" & GridCirc.Rows(idx).Cells("CirFas").Value))
-                                            .Parameters.AddWithValue("@CirNeu", CDbl("0" & GridCirc.Rows(idx).Cells("CirNeu").Value))
-                                            .Parameters.AddWithValue("@CirTer", CDbl("0" & GridCirc.Rows(idx).Cells("CirTer").Value))
+                                            .Parameters.AddWithValue("@CirFas", CellToDouble(GridCirc.Rows(idx).Cells("CirFas").Value))
+                                            .Parameters.AddWithValue("@CirNeu", CellToDouble(GridCirc.Rows(idx).Cells("CirNeu").Value))
+                                            .Parameters.AddWithValue("@CirTer", CellToDouble(GridCirc.Rows(idx).Cells("CirTer").Value))
                                             ' Commas become dots and apostrophes become "´" before
                                             ' the description is stored.
                                             .Parameters.AddWithValue("@CirDesc", GridCirc.Rows(idx).Cells("CirDesc").Value.ToString.Replace(",", ".").Replace("'", "´"))
-                                            .Parameters.AddWithValue("@CirProt", CDbl("0" & GridCirc.Rows(idx).Cells("CirProt").Value))
+                                            .Parameters.AddWithValue("@CirProt", CellToDouble(GridCirc.Rows(idx).Cells("CirProt").Value))
                                             .Parameters.AddWithValue("@CirQdc", GridCirc.Rows(idx).Cells("CirQdc").Value.ToString)
                                             .Parameters.AddWithValue("@CirCod", GridCirc.Rows(idx).Cells("CirCod").Value.ToString)
                                             .ExecuteNonQuery()
@@ -342,6 +341,9 @@ Public Class frmUpdateBitola
                     End If
                 Next
             End With
+            If MessageText <> "" Then
+                MsgBox(MessageText, vbInformation, "Valor inválido")
+            End If
             Return ResultBf
         Catch ex As Exception
             ' Rows updated before the exception stay in the database, and the caller receives
@@ -349,5 +351,12 @@ Public Class frmUpdateBitola
             LibraryError.CreateErrorGalravan(ex, ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "SetData_Objects", True, "", "suporte@fornecedor.example", ConnApower_)
             Return Nothing
         End Try
+    End Function
+
+    Private Shared Function CellToDouble(ByVal Value As Object) As Double
+        If IsNumeric(Value) Then
+            Return CDbl(Value)
+        End If
+        Return CDbl("0" & Value)
     End Function
 End Class
