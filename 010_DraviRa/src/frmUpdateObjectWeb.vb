@@ -63,7 +63,7 @@ Public Class frmUpdateObjectWeb
                 ' is counted in lblQtd but never listed.
                 LblQuantidadeDisponivel += 1
                 NameObjContent = ""
-                Dim ReadFile As New StreamReader(RFile.FullName)
+                Using ReadFile As New StreamReader(RFile.FullName)
                 Dim RwFiles As DataRow = Dt_Files.NewRow
 
                 lcCx_ = ReadFile.ReadLine
@@ -88,6 +88,7 @@ Public Class frmUpdateObjectWeb
                 Dt_Files.Rows.Add(RwFiles)
 
                 ReadFile.Close()
+                End Using
 
             End If
 
@@ -263,6 +264,10 @@ Public Class frmUpdateObjectWeb
         Dim ObjFileImp As Boolean = False
         Dim ObjParamPattern As String = ""
         Dim NameTableLogInsertDatabase As String = ""
+        Dim AeleINSU_Inserted As New ArrayList
+        Dim AeleCOMP_Inserted As New ArrayList
+        Dim AeleConj_Inserted As New ArrayList
+        Dim ObjData As StreamReader = Nothing
 
         Dim UpdateOK As Integer
 
@@ -315,7 +320,7 @@ Public Class frmUpdateObjectWeb
                 Exit Function
             End If
 
-            Dim ObjData As New StreamReader(FileAen.ToString)
+            ObjData = New StreamReader(FileAen.ToString)
 
             Dim ObjFirstContent As Object = ObjData.ReadLine()
             If Not ObjFirstContent Is Nothing Then ObjCode = ObjFirstContent.ToString.Trim
@@ -399,6 +404,7 @@ Public Class frmUpdateObjectWeb
                         LoadNextObjects = True
                         ObjFirstContent = ObjData.ReadLine()
                     Loop
+                    LoadNextObjects = True
 
             End Select
 
@@ -487,7 +493,7 @@ Public Class frmUpdateObjectWeb
             ' Width and depth are embedded as numbers, and the remaining columns bind
             ' positionally. The value list must match the column order of AeleBase, including the
             ' leading 0 and the trailing FALSE.
-            SqlQr = "Insert Into AeleBase Values (0, ?, ?, ?, ?, ?, ?, ?, ?, ?, " & ObjWDth & ",  " & ObjDpth & ", ?, FALSE )"
+            SqlQr = "Insert Into AeleBase Values (0, ?, ?, ?, ?, ?, ?, ?, ?, ?, " & ObjWDth.ToString(Globalization.CultureInfo.InvariantCulture) & ",  " & ObjDpth.ToString(Globalization.CultureInfo.InvariantCulture) & ", ?, FALSE )"
             UpdateOK = ExecuteWithParameters(TObjSql, SqlQr, AeleBaseCod, SymbolCode, SymbolNameExtended, PatrimonyCode, SymbolNameDWG, ObjFlgBt, ObjFlgBe, ObjPatt, ObjLayr, ObjNam)
             NameTableLogInsertDatabase &= "AELEBASE"
 
@@ -584,8 +590,8 @@ Public Class frmUpdateObjectWeb
 
                 ' An insumo whose description already exists reuses that code and is not inserted
                 ' again.
-                If EleInsuInsert.Select("InsuDes = '" & NameINS_Insert & "'").Length > 0 Then
-                    AeleINSU_LastIDinsertCMP.Add(EleInsuInsert.Select("InsuDes = '" & NameINS_Insert & "'")(0)("CodInsu").ToString)
+                If EleInsuInsert.Select("InsuDes = '" & NameINS_Insert.Replace("'", "''") & "'").Length > 0 Then
+                    AeleINSU_LastIDinsertCMP.Add(EleInsuInsert.Select("InsuDes = '" & NameINS_Insert.Replace("'", "''") & "'")(0)("CodInsu").ToString)
 
                 Else
                     SqlQr = "Insert Into AeleInsu (CODINSU, INSUDES, INSUVOL, CODUNIT) Values (?, ?, ?, ?)"
@@ -597,6 +603,7 @@ Public Class frmUpdateObjectWeb
                     ' way.
                     If UpdateOK > 0 Then
                         AeleINSU_LastIDinsertCMP.Add(AeleINSU_LastID)
+                        AeleINSU_Inserted.Add(AeleINSU_LastID)
                     End If
 
                     LastEleInsuInsert = CompleteString(Double.Parse(AeleINSU_LastID) + 1, 6, "0", True)
@@ -632,8 +639,8 @@ Public Class frmUpdateObjectWeb
                     UndMedidaCMP = " "
                 End If
 
-                If EleCompInsert.Select("CompDes = '" & NameCMP_Insert & "'").Length > 0 Then
-                    AeleCOMP_LastIDinsertINS.Add(EleCompInsert.Select("CompDes = '" & NameCMP_Insert & "'")(0)("CodComp").ToString)
+                If EleCompInsert.Select("CompDes = '" & NameCMP_Insert.Replace("'", "''") & "'").Length > 0 Then
+                    AeleCOMP_LastIDinsertINS.Add(EleCompInsert.Select("CompDes = '" & NameCMP_Insert.Replace("'", "''") & "'")(0)("CodComp").ToString)
                 Else
 
                     SqlQr = "Insert Into AeleComp Values (?, ?, ?, ?, ?)"
@@ -643,6 +650,7 @@ Public Class frmUpdateObjectWeb
 
                     If UpdateOK > 0 Then
                         AeleCOMP_LastIDinsertINS.Add(AeleCOMP_LastID)
+                        AeleCOMP_Inserted.Add(AeleCOMP_LastID)
                     End If
 
                     LastEleCompInsert = CompleteString(Double.Parse(AeleCOMP_LastID) + 1, 6, "0", True)
@@ -672,6 +680,7 @@ Public Class frmUpdateObjectWeb
 
                             UpdateOK = .ExecuteNonQuery
                             NameTableLogInsertDatabase &= "AELECONJ"
+                            AeleConj_Inserted.Add(New String() {CodComp, CodInsu})
                         End With
                     End If
                 Next
@@ -728,7 +737,7 @@ Public Class frmUpdateObjectWeb
                             If Dt_FluxoLuminoso.Select("CodEle = '" & AeleBaseCod & "'").Length <= 0 Then
 
                                 With TObjSql
-                                    .CommandText = "Insert Into TFluxoLuminoso Values ('" & AeleBaseCod & "'," & MULTI_LUX_W & ", " & MULTI_LUX_LX & ")"
+                                    .CommandText = "Insert Into TFluxoLuminoso Values ('" & AeleBaseCod & "'," & MULTI_LUX_W.ToString(Globalization.CultureInfo.InvariantCulture) & ", " & MULTI_LUX_LX.ToString(Globalization.CultureInfo.InvariantCulture) & ")"
                                     UpdateOK = .ExecuteNonQuery
                                     NameTableLogInsertDatabase &= "LUMINARIA"
 
@@ -755,7 +764,7 @@ Public Class frmUpdateObjectWeb
                                             MULTI_CD_LUM = Double.Parse("0" & Dt_.ToString.Split("@")(0))
                                             MULTI_COEF_UG = Double.Parse("0" & Dt_.ToString.Split("@")(1))
 
-                                            .CommandText = "Insert Into TIntensidadeLuminosa Values ('" & AeleBaseCod & "'," & MULTI_CD_LUM & ", " & MULTI_COEF_UG & ")"
+                                            .CommandText = "Insert Into TIntensidadeLuminosa Values ('" & AeleBaseCod & "'," & MULTI_CD_LUM.ToString(Globalization.CultureInfo.InvariantCulture) & ", " & MULTI_COEF_UG.ToString(Globalization.CultureInfo.InvariantCulture) & ")"
                                             UpdateOK = .ExecuteNonQuery
                                             ' The LUMINARIA marker is appended only once, however
                                             ' many rows are inserted.
@@ -838,11 +847,10 @@ Public Class frmUpdateObjectWeb
 
                             If Dt_AeleUtil.Select("CodEle = '" & AeleBaseCod & "'").Length <= 0 Then
 
-                                SqlQr = "Insert Into AeleUtil Values (0, ?, ?, " & ObjLd & ", " & ObjLp & ", " & ObjLt & ", " & ObjLtc & ", " & ObjLn & ", " & ObjH & ", " & ObjPw & ", " & ObjTHDI & ", " & ObjFPot & ", " & ObjRCrr & ", " & ObjHPrt & ", " & ObjCdemand & ", " & ObjDiv & ")"
+                                SqlQr = "Insert Into AeleUtil Values (0, ?, ?, " & SqlNumberOrNull(ObjLd) & ", " & SqlNumberOrNull(ObjLp) & ", " & SqlNumberOrNull(ObjLt) & ", " & SqlNumberOrNull(ObjLtc) & ", " & SqlNumberOrNull(ObjLn) & ", " & SqlNumberOrNull(ObjH) & ", " & SqlNumberOrNull(ObjPw) & ", " & SqlNumberOrNull(ObjTHDI) & ", " & SqlNumberOrNull(ObjFPot) & ", " & SqlNumberOrNull(ObjRCrr) & ", " & SqlNumberOrNull(ObjHPrt) & ", " & SqlNumberOrNull(ObjCdemand) & ", " & SqlNumberOrNull(ObjDiv) & ")"
                                 ' Every field that was missing or not numeric still holds the
-                                ' sentinel -1. This replace turns those into NULL in the SQL text,
+                                ' sentinel -1. SqlNumberOrNull turns those into NULL in the SQL text,
                                 ' so -1 itself can never be stored as a real value.
-                                SqlQr = SqlQr.Replace("-1", "NULL")
 
                                 UpdateOK = ExecuteWithParameters(TObjSql, SqlQr, AeleBaseCod, SymbolElementUtil)
 
@@ -887,6 +895,7 @@ Public Class frmUpdateObjectWeb
             Return True
 
         Catch ex As Exception
+            If ObjData IsNot Nothing Then ObjData.Close()
             LibraryError.CreateErrorGalravan(ex, ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "UpdateFileAEn", True, "", "suporte@suporte.example", Nothing)
             txtUpdate.Text &= "Falha ao carregar as informações do objeto (Arquivo " & FileAen & ") - Os dados foram carregados para o diretório Failed. Entre em contato com o suporte técnico e informe o código : " & ObjCode & vbCr
             txtUpdate.Text &= vbCr & "Detalhes : " & ex.Message & vbCr
@@ -908,19 +917,33 @@ Public Class frmUpdateObjectWeb
 
                     .CommandText = "Delete From AelePConSym Where CodEle = '" & AeleBaseCod & "'"
                     .ExecuteNonQuery()
+                    If NameTableLogInsertDatabase.Contains("AELEPVAL") Then
+                        ExecuteWithParameters(cmdRollback, "Delete From AelePVal Where CodEle = ?", AeleBaseCod)
+                    End If
+                    If NameTableLogInsertDatabase.Contains("LUMINARIA") Then
+                        ExecuteWithParameters(cmdRollback, "Delete From AeleUtil Where CodEle = ?", AeleBaseCod)
+                        ExecuteWithParameters(cmdRollback, "Delete From TFluxoLuminoso Where CodEle = ?", AeleBaseCod)
+                        ExecuteWithParameters(cmdRollback, "Delete From TIntensidadeLuminosa Where CodEle = ?", AeleBaseCod)
+                    End If
+                    For Each ConjPair As String() In AeleConj_Inserted
+                        ExecuteWithParameters(cmdRollback, "Delete From AeleConj Where CodComp = ? And CodInsu = ?", ConjPair(0), ConjPair(1))
+                    Next
                     .CommandText = "Delete From AeleBase Where CodEle = '" & AeleBaseCod & "'"
                     .ExecuteNonQuery()
                     .CommandText = "Delete From TObj Where CodEle = '" & AeleBaseCod & "'"
                     .ExecuteNonQuery()
 
                     If NameTableLogInsertDatabase.Contains("AELEINSU") Then
-                        .CommandText = "Delete From AELEINSU Where CodInsu = '" & AeleINSU_LastID & "'"
-                        .ExecuteNonQuery()
+                        For Each InsuCod As String In AeleINSU_Inserted
+                            .CommandText = "Delete From AELEINSU Where CodInsu = '" & InsuCod & "'"
+                            .ExecuteNonQuery()
+                        Next
                     End If
 
                     If NameTableLogInsertDatabase.Contains("AELECOMP") Then
-                        .CommandText = "Delete From AELECOMP Where CodInsu = '" & AeleINSU_LastID & "'"
-                        .ExecuteNonQuery()
+                        For Each CompCod As String In AeleCOMP_Inserted
+                            ExecuteWithParameters(cmdRollback, "Delete From AELECOMP Where CodComp = ?", CompCod)
+                        Next
                     End If
 
                     ' The source files reach the failed folder only in this branch. Otherwise the
@@ -964,6 +987,11 @@ Public Class frmUpdateObjectWeb
         If Not FullBase.EndsWith(Path.DirectorySeparatorChar.ToString) Then FullBase &= Path.DirectorySeparatorChar
         ' The comparison ignores case because Windows paths are case-insensitive.
         Return Path.GetFullPath(FilePath).StartsWith(FullBase, StringComparison.OrdinalIgnoreCase)
+    End Function
+
+    Private Shared Function SqlNumberOrNull(Value As Double) As String
+        If Value = -1 Then Return "NULL"
+        Return Value.ToString(Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Private Function ExecuteWithParameters(Command As OleDbCommand, Sql As String, ParamArray Values() As Object) As Integer
