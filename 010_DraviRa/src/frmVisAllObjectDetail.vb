@@ -146,7 +146,8 @@ Public Class frmVisAllObjectDetail
                             'ObjId
                             mHandle = CType(acObj, Group).Name.ToString.Replace("AENGETUB", "")
                             'Capturando o objeto polyline...
-                            Dim ObjPoly As Polyline = LibCad.ObjectFromHandle(mHandle, Nothing)
+                            Dim ObjPoly As Polyline = TryCast(LibCad.ObjectFromHandle(mHandle, Nothing), Polyline)
+                            If ObjPoly Is Nothing Then Continue For
                             'Extraindo as informações do "ResultBuffer"
                             ResultBuff = acObj.GetXDataForApplication(My.Settings.XDataName_Power)
                             'Processando informação...
