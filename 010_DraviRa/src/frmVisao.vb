@@ -264,6 +264,7 @@ Public Class frmVisao
 
     Private Sub frmVisao_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         Me.LibraryError = Nothing
+        If ApwrConn_ IsNot Nothing Then ApwrConn_.Dispose()
     End Sub
 
     Private Sub frmVisao_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -574,9 +575,9 @@ Public Class frmVisao
             Dim ID_LENTE As Integer = MaxIdLente()
             Dim strCommand As String, strCommand_Update As String
             ' OLE DB binds "?" markers by position, not by name. For an insert, parameters must be
-            ' added as ID_LENTE, ID, then the thirteen below, in the table's column order. The
-            ' sixteenth column is always written as 0.
-            strCommand = "Insert Into ApwrLente Values(?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, 0)"
+            ' added as ID_LENTE, ID, then the fourteen below, in the table's column order. The
+            ' sixteenth column is the object width.
+            strCommand = "Insert Into ApwrLente Values(?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
 
             strCommand_Update = "Update ApwrLente Set DES_HANDLE = ?, " + _
                             "DES_OBJECTID = ?, " + _
@@ -590,7 +591,8 @@ Public Class frmVisao
                             "NUM_LENTESUG = ?, " + _
                             "DES_NAMEBLOCK = ?, " + _
                             "DES_DESCRICAOBLOCK = ?, " + _
-                            "DES_DWG = ?"
+                            "DES_DWG = ?, " + _
+                            "NUM_LARGOBJ = ?"
 
             strCommand_Update = strCommand_Update + " Where Id_Lente = ?"
 
@@ -608,7 +610,7 @@ Public Class frmVisao
                     .CommandText = strCommand_Update
                 End If
 
-                ' These thirteen parameters serve both statements. Their order must follow both
+                ' These fourteen parameters serve both statements. Their order must follow both
                 ' the Set list and the insert column order after ID.
                 .Parameters.AddWithValue("@DES_HANDLE", Des_Handle)
                 .Parameters.AddWithValue("@DES_OBJECTID", ObjectId)
@@ -625,9 +627,10 @@ Public Class frmVisao
                 .Parameters.AddWithValue("@DES_NAMEBLOCK", NomBlock)
                 .Parameters.AddWithValue("@DES_DESCRICAOBLOCK", DesLente)
                 .Parameters.AddWithValue("@DES_DWG", DesDwg)
+                .Parameters.AddWithValue("@NUM_LARGOBJ", TamObj)
 
                 ' For an update, Id_Lente is added last because its marker sits in the Where
-                ' clause after the thirteen Set markers.
+                ' clause after the fourteen Set markers.
                 If .CommandText = strCommand_Update Then
                     .Parameters.AddWithValue("@Id_Lente", CInt(Me.txtId_Lente.Text))
                 End If
@@ -895,7 +898,7 @@ Public Class frmVisao
             End With
 
             With Me.Text2
-                If .Text = "" Or CShort(.Text) = 0 Then
+                If .Text = "" OrElse CShort(.Text) = 0 Then
                     Exit Sub
                 ElseIf CShort(.Text) = 0 Then
                     Exit Sub
@@ -961,7 +964,7 @@ Public Class frmVisao
         Dim posicao As Short, prv As String, ptvirgula As Boolean
         'obter parte decimal e formatar
         posicao = 1 : ptvirgula = False
-        While posicao <> Len(txt.Text)
+        While posicao <= Len(txt.Text)
             If Mid(txt.Text, posicao, 1) = "," Then
                 prv = prv + Mid(txt.Text, posicao, 1)
                 posicao = posicao + 1
@@ -1152,11 +1155,11 @@ Public Class frmVisao
         ' written there is not cleared by this handler.
         Select Case Texto
 
+            Case ""
+                Text5.Text = ""
             Case Is > 92
                 Text5.Text = "Não encontrado"
             Case Is < 92
-                Text5.Text = ""
-            Case ""
                 Text5.Text = ""
         End Select
 
@@ -1312,9 +1315,13 @@ TrataErro:
 
             ' A handle that does not resolve gives Nothing. Reading its extents then fails into
             ' the Catch, which shows the message and returns False.
-            Dim objEntity As Entity = ObjectFromHandle(HandleOj, ThisDrawing)
+            Dim ext As Extents3d
+            Using trans As Transaction = ThisDrawing.TransactionManager.StartTransaction
+                Dim objEntity As Entity = ObjectFromHandle(HandleOj, ThisDrawing)
 
-            Dim ext As Extents3d = objEntity.GeometricExtents
+                ext = objEntity.GeometricExtents
+                trans.Commit()
+            End Using
 
             ' Extents are in world coordinates. The inverse UCS matrix brings them into the
             ' current UCS before the view is built.
