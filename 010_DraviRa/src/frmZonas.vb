@@ -641,6 +641,7 @@ Public Class frmZonas
             Dim Varl_L4 As String = ""
             Dim KeySave As Boolean = False
             Dim NUM_QUANTZONA As Single
+            Dim IdEstrutAnterior As Object = Nothing
             Dim S1 As String
             Dim S2 As String
             Dim S3 As String
@@ -735,21 +736,20 @@ Public Class frmZonas
                 DesconsiderarConsulta = False
                 DaReg = Nothing
                 DtReg = Nothing
-                ' From here on Dt_ApwrSpda_Zona holds only the zones of the selected structure,
-                ' because the query adds ID_Estrut = ?. The table built in Load holds every
-                ' structure of Id_Atual.
+                ' Dt_ApwrSpda_Zona is reread with every structure of Id_Atual, as the table
+                ' built in Load.
                 Dt_ApwrSpda_Zona = Nothing
                 Dt_ApwrSpda_Zona = New DataTable
                 StrSQL = "SELECT ('Estrut: ' & APWRSPDA_ESTRUT.DES_ESTRUT) AS DES_ESTRUT, APWRSPDA_ZONA.* FROM APWRSPDA_ZONA, APWRSPDA_ESTRUT "
-                StrSQL += " WHERE APWRSPDA_ESTRUT.ID_ESTRUT = APWRSPDA_ZONA.ID_ESTRUT AND APWRSPDA_ESTRUT.ID = " & ModSpda.Id_Atual & " AND APWRSPDA_ESTRUT.ID_Estrut = ?"
+                StrSQL += " WHERE APWRSPDA_ESTRUT.ID_ESTRUT = APWRSPDA_ZONA.ID_ESTRUT AND APWRSPDA_ESTRUT.ID = " & ModSpda.Id_Atual
                 StrSQL += " ORDER BY APWRSPDA_ESTRUT.DES_ESTRUT ASC, APWRSPDA_ZONA.DES_ZONA ASC"
                 DaReg = New OleDbDataAdapter(StrSQL, ConnApower_)
-                DaReg.SelectCommand.Parameters.AddWithValue("?", cboEstrut.SelectedValue)
                 DaReg.Fill(Dt_ApwrSpda_Zona)
             Else
                 ' Mirrors the UPDATE in the in-memory row, so the tree and zone count match
                 ' without a new query. ID is set here only; the UPDATE does not write it.
                 Rw_ApwrSpda_Zona = Dt_ApwrSpda_Zona.Select("ID_ZONA = " & txt_ID_ZONA.Text)(0)
+                IdEstrutAnterior = Rw_ApwrSpda_Zona("ID_ESTRUT")
                 Rw_ApwrSpda_Zona.BeginEdit()
                 Rw_ApwrSpda_Zona("DES_ZONA") = StrDES_ZONA
                 Rw_ApwrSpda_Zona("ID_ESTRUT") = cboEstrut.SelectedValue
@@ -786,6 +786,17 @@ Public Class frmZonas
                 .Parameters.AddWithValue("?", cboEstrut.SelectedValue)
                 .ExecuteNonQuery()
             End With
+            If IdEstrutAnterior Is Nothing = False AndAlso IdEstrutAnterior.ToString <> cboEstrut.SelectedValue.ToString Then
+                Dim Dv_Anterior As New DataView(Dt_ApwrSpda_Zona)
+                Dv_Anterior.RowFilter = "Id_Estrut = " & IdEstrutAnterior.ToString
+                NUM_QUANTZONA = Dv_Anterior.Count
+                With Cmd_ApwrSpda_Zona
+                    .Parameters.Clear()
+                    .Parameters.AddWithValue("?", NUM_QUANTZONA)
+                    .Parameters.AddWithValue("?", IdEstrutAnterior)
+                    .ExecuteNonQuery()
+                End With
+            End If
             Cmd_ApwrSpda_Zona = Nothing
             'Refresca a sua lista de dados...
             Varáveis = New ArrayList

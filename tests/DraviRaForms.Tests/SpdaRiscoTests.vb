@@ -42,6 +42,35 @@ Public Class SpdaRiscoTests
     End Sub
 
     <Fact>
+    Public Sub Zona_CountsTheZonesOfEachStructure_WhenAZoneMovesToAnother()
+        OpenProject(46, "P1", "D1")
+        FreshSpda()
+        Reset("APOWER", "APWRSPDA_ESTRUT", "APWRSPDA_ZONA")
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT, IDT_HOSP, NUM_QUANTZONA) Values (?, ?, ?, ?, ?)", 46, 11, "Bloco C", "SIM", 0)
+        Exec("APOWER", "Insert Into APWRSPDA_ESTRUT (ID, ID_ESTRUT, DES_ESTRUT, IDT_HOSP, NUM_QUANTZONA) Values (?, ?, ?, ?, ?)", 46, 12, "Bloco D", "SIM", 1)
+        Exec("APOWER", "Insert Into APWRSPDA_ZONA (DES_ZONA, ID_ESTRUT, ID) Values (?, ?, ?)", "Recepção", 12, 46)
+
+        ' A new zone saved on Bloco C, then moved to Bloco D and saved again.
+        Dim Save As Action(Of Form) = Sub(f) Driver.Click(f, "btnSave")
+        Dim Dialog As New Driver
+        Dialog.On("frmZonas",
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cboEstrut").SelectedValue = 11
+                      Driver.Ctl(Of TextBox)(f, "txt_DES_ZONA").Text = "Enfermaria"
+                      Driver.Ctl(Of TextBox)(f, "txt_NUM_PESSOA").Text = "20"
+                      Driver.Ctl(Of TextBox)(f, "txt_TEMPO_EXP").Text = "4380"
+                      Driver.Ctl(Of ComboBox)(f, "cboC2_lf").SelectedValue = 2
+                      Driver.Ctl(Of ComboBox)(f, "cboC2_lo").SelectedValue = 7
+                  End Sub, Save,
+                  Sub(f) Driver.Ctl(Of ComboBox)(f, "cboEstrut").SelectedValue = 12, Save,
+                  Sub(f) f.Close())
+        Dialog.Run(Sub() Call New DraviRa.CDialogApwrSpda().CallForm_Zona())
+
+        Dim Estrut As DataTable = Query("APOWER", "Select ID_ESTRUT, NUM_QUANTZONA From APWRSPDA_ESTRUT Order By ID_ESTRUT")
+        Assert.Equal({"11|0", "12|2"}, Estrut.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0)) & "|" & CDbl(r(1))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub TipoLinhaTel_SavesTheDataLineOnce_AndUpdatesItOnTheNextSave()
         OpenProject(47, "P1", "D1")
         FreshSpda()
