@@ -170,7 +170,7 @@ Public Class frm_FotoV_ConfigTub
     Public Function GALRAVAN_DeleteData(CodReg As Integer)
         Try
             If CodReg <= 0 Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.OkOnly, "Excluir dados")
                 Return False
             End If
 
