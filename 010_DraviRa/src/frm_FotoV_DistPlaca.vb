@@ -181,10 +181,10 @@ Public Class frm_FotoV_DistPlaca
 
             '**Valida se foi encontrado um sistema relacionado e sai
             If DtSist.Rows.Count <= 0 Then
-                ' With no system there is nothing to edit, so the form disposes itself. The
-                ' Disposed handler then clears the global reference.
+                ' With no system there is nothing to edit, so the form closes itself once Load has
+                ' returned, and the caller's ShowDialog returns.
                 MsgBox("Não foi encontrado nenhum sistema relacionado ou cadastrado. Verifique por favor se os dados relacionados ao sistema foram salvos!", MsgBoxStyle.Information, "Sistema inválido")
-                Me.Dispose()
+                Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
                 Exit Sub
             End If
 
@@ -455,7 +455,7 @@ Public Class frm_FotoV_DistPlaca
         End If
 
         '*Valida a Pot. total gerada e se não estiver informada calcula
-        If Not IsNumeric(txtNUM_POTGERADO.Text) Or Double.Parse("0" & txtNUM_POTGERADO.Text) <= 0 Then
+        If Not IsNumeric(txtNUM_POTGERADO.Text) OrElse CDbl(txtNUM_POTGERADO.Text) <= 0 Then
             '*Calcula o valor utilizando os parametros de c e h
             If IsNumeric(txtNUM_C.Text) And IsNumeric(txtNUM_H.Text) Then
                 ' Fallback follows the rule shown in Label37: c and h in mm become metres, and

@@ -165,6 +165,23 @@ Public Class FotoVoltaicoCalculoTests
     End Sub
 
     <Fact>
+    Public Sub DistPlaca_WithNoSystemSaved_SaysSoAndCloses()
+        SeedSystem()
+        Exec("APOWER", "Delete From APWRFOTOV_SIST")
+
+        Dim Dialog As New Driver
+        ' As FotoVoltaico_CadastroDistanciaPlacas opens it.
+        Dialog.Run(Sub()
+                       Dim Form As New DraviRa.frm_FotoV_DistPlaca With {.ID_SIST = 0}
+                       SetGlobal("frm_FotoVDistPlaca", Form)
+                       Form.ShowDialog()
+                       SetGlobal("frm_FotoVDistPlaca", Nothing)
+                   End Sub)
+
+        Assert.Contains(Dialog.Messages, Function(m) m.StartsWith("Sistema inválido"))
+    End Sub
+
+    <Fact>
     Public Sub Inversor_SizesTheStringsAndTheVoltageDrop_AndSavesThem()
         SeedSystem()
         Exec("APOWER", "Insert Into APWRFOTOV_PLACASINST (ID_SIST, NUM_POTPAINEL, NUM_TPLACA, NUM_FIELD1) Values (?, 400, 40, 10)", Sist)
