@@ -325,7 +325,7 @@ Public Class frm_FotoV_Equip
         Try
             pnlConsult.Visible = False
             If (CodReg <= 0) Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.Information, "Excluir dados")
                 Return False
             End If
 
