@@ -92,9 +92,10 @@ Public Class frm_FotoV_InitialData
             .ID_SIST = txtID_SIST.Text
             ' RetExcl is tested with If further down, so it must convert to Boolean.
             Dim RetExcl As Object = .D_sp_APWRFOTOV_SIST
+            If CBool(RetExcl) = False Then Exit Sub
 
-            ' The DataTable row is removed whatever the stored procedure returned. The related
-            ' tables below are also cleared whether or not RetExcl is true.
+            ' The DataTable row and the related tables below are only cleared once the stored
+            ' procedure has confirmed the deletion.
             Dim EditRows() As DataRow = DtSist.Select(._ID_SIST & " = " & txtID_SIST.Text)
             If EditRows.Count > 0 Then EditRows(0).Delete()
             'Exclui registros relacionados...
