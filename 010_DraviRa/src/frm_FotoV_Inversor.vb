@@ -195,7 +195,7 @@ Public Class frm_FotoV_Inversor
             If IsNumeric(Galravan_GetCfg("DIMENSIONAMENTO", "TENSAO", Component_Library.GetAppInstall & mVar_NameProjTactual & "/" & mVar_NameDgwTactual & ".cfg")) Then
                 txtTensaoProj.Text = Galravan_GetCfg("DIMENSIONAMENTO", "TENSAO", Component_Library.GetAppInstall & mVar_NameProjTactual & "/" & mVar_NameDgwTactual & ".cfg")
             Else
-                txtTensaoProj.Text = "0"
+                txtTensaoProj.Text = ""
             End If
 
             ' From here on, edits recalculate. One full pass runs now on the loaded values.
@@ -364,7 +364,7 @@ Public Class frm_FotoV_Inversor
                 .Parameters.AddWithValue("@NUM_QTENSAOSTRING", APWR_SqlNumber(txtNUM_QTENSAOSTRING.Text))
                 .Parameters.AddWithValue("@NUM_QTENSAOINV", APWR_SqlNumber(txtNUM_QTENSAOINV.Text))
                 .Parameters.AddWithValue("@NUM_DISTSTRING", APWR_SqlNumber(txtNUM_DISTSTRING.Text))
-                .Parameters.AddWithValue("@NUM_FIELD2", txtNUM_FIELD2.Text)
+                .Parameters.AddWithValue("@NUM_FIELD2", APWR_SqlNumber(txtNUM_FIELD2.Text))
                 .Parameters.AddWithValue("@NUM_DISTINV", APWR_SqlNumber(txtNUM_DISTINV.Text))
                 ' Appending "" turns a Nothing SelectedValue into an empty string, so the
                 ' parameter always has a value.
