@@ -157,6 +157,9 @@ Public Class frm_FotoV_Radiacao
                     If IsNumeric(results(0)(._ID_CIDADE)) Then
 
                         cboCidade.SelectedValue = results(0)(._ID_CIDADE)
+                        ' The same city raises no change event, so the generation is recalculated
+                        ' here for the newly selected system.
+                        GALRAVAN_CalcRad()
                     Else
                         ' A system without a numeric city clears the city selection. The city
                         ' handler then blanks the site fields and exits.
@@ -291,6 +294,7 @@ Public Class frm_FotoV_Radiacao
             With ApwrFotoV_CidadeRad
                 .ID_CIDADE = cboCidade.SelectedValue
                 DtCidadeRad = .S_sp_APWRFOTOV_CIDADERAD
+                gridConsumo.DataSource = DtCidadeRad
                 GALRAVAN_ConfigGrid()
             End With
 
@@ -336,7 +340,7 @@ Public Class frm_FotoV_Radiacao
         Try
             ' A non-positive CodReg is rejected before the confirmation prompt.
             If CodReg <= 0 Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.OkOnly, "Excluir dados")
                 Return False
             End If
 
