@@ -538,11 +538,13 @@ Public Class frm_FotoV_Resultado
             End If
             Dim TextoAjeitado As String = ""
             ' Splitting on "|" restores the lines that btnSaveInfo joined. A "|" typed inside a
-            ' line also becomes a line break after reload, and every piece, including the last, is
-            ' followed by vbCrLf.
+            ' line also becomes a line break after reload, and the pieces are separated by vbCrLf.
+            ' The single leading space that btnSaveInfo puts in front of the text is removed first.
+            If TmpTextMemorial.StartsWith(" ") Then TmpTextMemorial = TmpTextMemorial.Substring(1)
             For Each tmpvalor As String In TmpTextMemorial.Split("|")
                 TextoAjeitado = TextoAjeitado & tmpvalor & vbCrLf
             Next
+            If TextoAjeitado.EndsWith(vbCrLf) Then TextoAjeitado = TextoAjeitado.Substring(0, TextoAjeitado.Length - vbCrLf.Length)
             txtComplemento.Text = TextoAjeitado
 
         Catch ex As Exception
@@ -1148,10 +1150,8 @@ Public Class frm_FotoV_Resultado
             If Me.ApwrFotoV_EconAnoBLL Is Nothing Then Me.ApwrFotoV_EconAnoBLL = New ApwrFotoV_EconAnoBLL
             With Me.ApwrFotoV_EconAnoBLL
                 .ID_SIST = mVar_ID_SIST
-                ' Every run of this calculation deletes the stored yearly rows for mVar_ID_SIST,
-                ' including the run made from Load. Those rows are written back only by
+                ' The stored yearly rows for mVar_ID_SIST are replaced only by
                 ' GALRAVAN_SaveData_EconAno, called from btnSave.
-                .D_sp_APWRFOTOV_ECONANO()
             End With
 
             'Checar a quantidade de informações definidas... Se não foi definida então pode setar como ZERO que não continua...

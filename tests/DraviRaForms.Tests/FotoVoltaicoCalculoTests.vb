@@ -280,6 +280,22 @@ Public Class FotoVoltaicoCalculoTests
     End Sub
 
     <Fact>
+    Public Sub Resultado_OpenedAndClosed_KeepsTheSavedYearlySavings()
+        SeedSystem()
+        SeedPanels()
+        Exec("APOWER", "Insert Into APWRFOTOV_ECONANO (ID_SIST, DES_ANO, NUM_POUP, NUM_VALOR, NUM_VALORINV) Values (?, '1', 620.29, 620.29, 13200)", Sist)
+
+        Dim Dialog As New Driver
+        Dialog.On("frm_FotoV_Resultado", Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub()
+                       Dim Form As New DraviRa.frm_FotoV_Resultado With {.ID_SIST = Sist}
+                       Form.ShowDialog()
+                   End Sub)
+
+        Assert.Equal(1, Query("APOWER", "Select * From APWRFOTOV_ECONANO").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub Resultado_PrintsTheMemorialThroughTheReportForm()
         SeedSystem()
         SeedPanels()
