@@ -135,7 +135,7 @@ Public Class frm_FotoV_Simulator
                 ' The cached DTSist row gets the new tariff here. GALRAVAN_GetData only queries
                 ' DTSist again when it is empty, so without this the old tariff would come back
                 ' when the system is reselected.
-                Dim DT As DataRow() = DTSist.Select(ApwrFotoV_SisTBLL._ID_SIST & " = " & cboSistema.SelectedValue)
+                Dim DT As DataRow() = If(DTSist Is Nothing, New DataRow() {}, DTSist.Select(ApwrFotoV_SisTBLL._ID_SIST & " = " & cboSistema.SelectedValue))
                 If DT.Count > 0 Then
                     DT(0).BeginEdit()
                     DT(0)(ApwrFotoV_SisTBLL._NUM_CONSUMOVALTARIFA) = txtTarifa.Text
@@ -144,6 +144,7 @@ Public Class frm_FotoV_Simulator
             '-------------------------------------------------------------------------------------------------------------------------------------------------------
             With ApwrFotoV_EquipSisBLL
                 .ID_FTV_SISTEMA = cboSistema.SelectedValue
+                .ID_EQUIP = 0
                 ' All equipment rows of the system are deleted first and then every grid row is
                 ' inserted again. The saved list therefore ends up exactly as shown in the grid.
                 .D_sp_APWRFOTOV_EQUIPSIS()
@@ -200,8 +201,8 @@ Public Class frm_FotoV_Simulator
                 txtValDefault.Focus()
                 Exit Sub
             End If
-            ' Commas become periods before IsNumeric, so both separators are accepted as input.
-            txtValDefault.Text = txtValDefault.Text.Replace(",", ".")
+            ' Commas and periods become the locale's decimal separator before IsNumeric, so both separators are accepted as input.
+            txtValDefault.Text = txtValDefault.Text.Replace(",", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator).Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
             If Not IsNumeric(txtValDefault.Text) Then
                 MsgBox("Informe valores numéricos para o campo!", MsgBoxStyle.Information, "Apenas números")
                 txtValDefault.Focus()
@@ -209,6 +210,11 @@ Public Class frm_FotoV_Simulator
             End If
             '-------------------------------------------------------------------------------------------------------------------
             Dim Index As Integer = 4
+            If cboField.SelectedIndex < 0 Then
+                MsgBox("Selecione o campo a ser preenchido!", MsgBoxStyle.Information, "Campo inválido")
+                cboField.Focus()
+                Exit Sub
+            End If
             For Each Row As DataGridViewRow In GridEquip.Rows
                 ' The items in cboField follow the grid columns from NUM_POT on. "Potência" (index
                 ' 0) writes column 4 and "Tensão" (index 6) writes column 10, so the two lists
@@ -276,6 +282,7 @@ Public Class frm_FotoV_Simulator
                 ' Indexing (0) throws if the catalogue has no row for the selected id. The catch
                 ' block then logs the error and nothing is added.
                 Dim Dtr As DataRow = DtEquip.Select(ApwrFotoV_EquipBLL._ID_EQUIP & " = " & cboEquip.SelectedValue)(0)
+                If DtEquipSis Is Nothing Then ApwrFotoV_EquipSisBLL.ID_FTV_SISTEMA = cboSistema.SelectedValue : DtEquipSis = ApwrFotoV_EquipSisBLL.S_sp_APWRFOTOV_EQUIPSIS_Id_Ftv_Sistema_Full()
                 Dim NRow As DataRow = DtEquipSis.NewRow()
                 'Perfaz a inserção de novo registro no Grid enviado
                 'o comando NewRow() inicializa automáticamente o registro com seus valores padrões
