@@ -2,9 +2,10 @@ Imports LantaLia
 Imports Galravan.Library.Log
 
 ''' <summary>
-''' Business layer over AeleBaseDAL. Every backing field is Shared while the properties are instance
-''' members. A value set through one instance is therefore seen by all instances until it is
-''' overwritten. Each query copies its filter into a new DAL and runs it. On failure it logs the
+''' Business layer over AeleBaseDAL. The query filter fields belong to each instance; the other backing
+''' fields are Shared while the properties are instance members. A value set in one of those through
+''' one instance is therefore seen by all instances until it is overwritten. Each query copies its
+''' filter into a new DAL and runs it. On failure it logs the
 ''' error and returns Nothing, so callers must test for Nothing.
 ''' </summary>
 Public Class AeleBaseBLL
@@ -25,18 +26,18 @@ Public Class AeleBaseBLL
     Private Shared mVar_NameClass As String = "AELEBASEDAL"
     '==============================
     'Propriedades dos campos da tabela 
-    Private Shared mVar_CODCLAS As String
+    Private mVar_CODCLAS As String
     ''' <summary>
     ''' CODELE is the filter for S_sp_AeleBase_CodEle. CODCLAS is the filter for
     ''' S_sp_AeleBase_CodClas and S_sp_AeleBase_ListEleNome_FotoVoltaico. CODGRP is the filter for
     ''' S_sp_AeleBase_Grupo. The other fields are only stored and read back here.
     ''' </summary>
-    Private Shared mVar_CODELE As String
+    Private mVar_CODELE As String
     Private Shared mVar_ELEMENU As String
     Private Shared mVar_ELELEG As String
     Private Shared mVar_CODTUB As String
     Private Shared mVar_ERASED As Boolean
-    Private Shared mVar_CODGRP As Integer
+    Private mVar_CODGRP As Integer
     Private Shared mVar_ELENOME As String
     Private Shared mVar_ID As String
     Private Shared mVar_CODLAY As String
@@ -49,8 +50,8 @@ Public Class AeleBaseBLL
     ''' Both list queries send CODELELIST. A value left over from S_sp_AeleBase_ListCodEle therefore
     ''' also filters S_sp_AeleBase_ListCodClas.
     ''' </summary>
-    Private Shared mVar_CODELELIST As String
-    Private Shared mVar_CODCLASLIST As String
+    Private mVar_CODELELIST As String
+    Private mVar_CODCLASLIST As String
     'Propriedades da lista de nomes contidos na classe do database
     Public Property CODCLASLIST() As String
         Get
@@ -361,7 +362,7 @@ Public Class AeleBaseBLL
         Dim AELEBASEDAL As New LantaLia.AeleBaseDAL
         Dim Result As New DataTable
         Try
-            ' This uses the same Shared CODCLAS that S_sp_AeleBase_CodClas reads.
+            ' This uses the same CODCLAS that S_sp_AeleBase_CodClas reads.
             AELEBASEDAL.CODCLAS = mVar_CODCLAS
             Result = AELEBASEDAL.S_sp_AeleBase_ListEleNome_FotoVoltaico
             Return Result  ' sucesso
