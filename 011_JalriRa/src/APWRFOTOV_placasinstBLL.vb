@@ -16,10 +16,10 @@ Public Class ApwrFotoV_PlacasInstBLL
     Shared mVar_NameOwner As String
     Private Shared FormatoData As String
     ''' <summary>
-    ''' The DAL object is shared by all instances. The constructor below replaces it each time a BLL
+    ''' Each instance holds its own DAL object. The constructor below creates it each time a BLL
     ''' is created.
     ''' </summary>
-    Private Shared ApwrFotoV_PlacasInstDAL As LantaLia.ApwrFotoV_PlacaInstDAL
+    Private ApwrFotoV_PlacasInstDAL As LantaLia.ApwrFotoV_PlacaInstDAL
 
 #Region "Variavéis da tabela APWRFOTOV_placasinst"
 
@@ -57,36 +57,36 @@ Public Class ApwrFotoV_PlacasInstBLL
     Public _COD_CABOINV As String = "COD_CABOINV"
 
     ''' <summary>
-    ''' Shared backing fields. Setting a property on one instance changes what every instance sends
-    ''' in its next insert/update.
+    ''' Per-instance backing fields. Setting a property on one instance changes only what that
+    ''' instance sends in its next insert/update.
     ''' </summary>
-    Private Shared mVar_ID_SIST As Int32
-    Private Shared mVar_NUM_SECAOINV As Double
-    Private Shared mVar_NUM_SECAOSTRING As Double
-    Private Shared mVar_NUM_QT1 As Double
-    Private Shared mVar_NUM_QT2 As Double
-    Private Shared mVar_NUM_H As Double
-    Private Shared mVar_NUM_ALFA As Double
-    Private Shared mVar_NUM_BREAL As Double
-    Private Shared mVar_NUM_POTGERADO As Double
-    Private Shared mVar_NUM_POTPAINEL As Double
-    Private Shared mVar_NUM_C As Double
-    Private Shared mVar_NUM_D1 As Double
-    Private Shared mVar_NUM_D2 As Double
-    Private Shared mVar_NUM_D As Double
-    Private Shared mVar_DES_ORIENT As String
-    Private Shared mVar_NUM_FIELD1 As Double
-    Private Shared mVar_NUM_TPLACA As Double
+    Private mVar_ID_SIST As Int32
+    Private mVar_NUM_SECAOINV As Double
+    Private mVar_NUM_SECAOSTRING As Double
+    Private mVar_NUM_QT1 As Double
+    Private mVar_NUM_QT2 As Double
+    Private mVar_NUM_H As Double
+    Private mVar_NUM_ALFA As Double
+    Private mVar_NUM_BREAL As Double
+    Private mVar_NUM_POTGERADO As Double
+    Private mVar_NUM_POTPAINEL As Double
+    Private mVar_NUM_C As Double
+    Private mVar_NUM_D1 As Double
+    Private mVar_NUM_D2 As Double
+    Private mVar_NUM_D As Double
+    Private mVar_DES_ORIENT As String
+    Private mVar_NUM_FIELD1 As Double
+    Private mVar_NUM_TPLACA As Double
     ''' <summary>
     ''' These two are Strings despite the NUM_ prefix. They reach the DAL as strings.
     ''' </summary>
-    Private Shared mVar_NUM_FIELD2 As String
-    Private Shared mVar_NUM_FIELD3 As String
-    Private Shared mVar_NUM_PLACASTRING As Double
-    Private Shared mVar_NUM_STRINGINV As Double
-    Private Shared mVar_NUM_INVERSOR As Double
+    Private mVar_NUM_FIELD2 As String
+    Private mVar_NUM_FIELD3 As String
+    Private mVar_NUM_PLACASTRING As Double
+    Private mVar_NUM_STRINGINV As Double
+    Private mVar_NUM_INVERSOR As Double
     ''' <summary>
-    ''' Unlike the fields above, these six are public per-instance fields with no property wrapper.
+    ''' Unlike the fields above, these six are public fields with no property wrapper.
     ''' Callers assign them directly.
     ''' </summary>
     Public mVar_NUM_QTENSAOSTRING As Double
@@ -99,214 +99,213 @@ Public Class ApwrFotoV_PlacasInstBLL
 #End Region
 
     ''' <summary>
-    ''' Every new instance swaps in a fresh shared DAL. Values another instance had assigned to the
-    ''' old DAL are dropped. After any construction the Nothing checks in the methods find the DAL
-    ''' already set.
+    ''' Every new instance creates its own DAL. After construction the Nothing checks in the
+    ''' methods find the DAL already set.
     ''' </summary>
     Public Sub New()
         ApwrFotoV_PlacasInstDAL = New LantaLia.ApwrFotoV_PlacaInstDAL
     End Sub
 
     ''' <summary>
-    ''' The properties below only read and write the shared fields. There is no range or sign check,
+    ''' The properties below only read and write the backing fields. There is no range or sign check,
     ''' and 0 and negative values pass through to the DAL.
     ''' </summary>
     Property NUM_QT2() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_QT2
+            Return Me.mVar_NUM_QT2
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_QT2 = Value
+            Me.mVar_NUM_QT2 = Value
         End Set
     End Property
 
     Property NUM_QT1() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_QT1
+            Return Me.mVar_NUM_QT1
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_QT1 = Value
+            Me.mVar_NUM_QT1 = Value
         End Set
     End Property
 
     Property NUM_SECAOINV() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_SECAOINV
+            Return Me.mVar_NUM_SECAOINV
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_SECAOINV = Value
+            Me.mVar_NUM_SECAOINV = Value
         End Set
     End Property
 
     Property NUM_SECAOSTRING() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_SECAOSTRING
+            Return Me.mVar_NUM_SECAOSTRING
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_SECAOSTRING = Value
+            Me.mVar_NUM_SECAOSTRING = Value
         End Set
     End Property
 
     Property NUM_PLACASTRING() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_PLACASTRING
+            Return Me.mVar_NUM_PLACASTRING
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_PLACASTRING = Value
+            Me.mVar_NUM_PLACASTRING = Value
         End Set
     End Property
 
     Property NUM_STRINGINV() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_STRINGINV
+            Return Me.mVar_NUM_STRINGINV
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_STRINGINV = Value
+            Me.mVar_NUM_STRINGINV = Value
         End Set
     End Property
 
     Property NUM_INVERSOR() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_INVERSOR
+            Return Me.mVar_NUM_INVERSOR
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_INVERSOR = Value
+            Me.mVar_NUM_INVERSOR = Value
         End Set
     End Property
 
     Property NUM_TPLACA() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_TPLACA
+            Return Me.mVar_NUM_TPLACA
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_TPLACA = Value
+            Me.mVar_NUM_TPLACA = Value
         End Set
     End Property
 
     Property NUM_FIELD1() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_FIELD1
+            Return Me.mVar_NUM_FIELD1
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_FIELD1 = Value
+            Me.mVar_NUM_FIELD1 = Value
         End Set
     End Property
 
     Property NUM_FIELD2() As String
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_FIELD2
+            Return Me.mVar_NUM_FIELD2
         End Get
         Set(ByVal Value As String)
-            APWRFOTOV_placasinstBLL.mVar_NUM_FIELD2 = Value
+            Me.mVar_NUM_FIELD2 = Value
         End Set
     End Property
 
     Property NUM_FIELD3() As String
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_FIELD3
+            Return Me.mVar_NUM_FIELD3
         End Get
         Set(ByVal Value As String)
-            APWRFOTOV_placasinstBLL.mVar_NUM_FIELD3 = Value
+            Me.mVar_NUM_FIELD3 = Value
         End Set
     End Property
 
     Property NUM_POTGERADO() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_POTGERADO
+            Return Me.mVar_NUM_POTGERADO
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_POTGERADO = Value
+            Me.mVar_NUM_POTGERADO = Value
         End Set
     End Property
 
     Property NUM_POTPAINEL() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_POTPAINEL
+            Return Me.mVar_NUM_POTPAINEL
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_POTPAINEL = Value
+            Me.mVar_NUM_POTPAINEL = Value
         End Set
     End Property
 
     Property DES_ORIENT() As String
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_DES_ORIENT
+            Return Me.mVar_DES_ORIENT
         End Get
         Set(ByVal Value As String)
-            APWRFOTOV_placasinstBLL.mVar_DES_ORIENT = Value
+            Me.mVar_DES_ORIENT = Value
         End Set
     End Property
 
     Property ID_SIST() As Integer
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_ID_SIST
+            Return Me.mVar_ID_SIST
         End Get
         Set(ByVal Value As Integer)
-            APWRFOTOV_placasinstBLL.mVar_ID_SIST = Value
+            Me.mVar_ID_SIST = Value
         End Set
     End Property
 
 
     Property NUM_H() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_H
+            Return Me.mVar_NUM_H
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_H = Value
+            Me.mVar_NUM_H = Value
         End Set
     End Property
 
     Property NUM_ALFA() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_ALFA
+            Return Me.mVar_NUM_ALFA
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_ALFA = Value
+            Me.mVar_NUM_ALFA = Value
         End Set
     End Property
 
     Property NUM_BREAL() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_BREAL
+            Return Me.mVar_NUM_BREAL
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_BREAL = Value
+            Me.mVar_NUM_BREAL = Value
         End Set
     End Property
 
     Property NUM_C() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_C
+            Return Me.mVar_NUM_C
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_C = Value
+            Me.mVar_NUM_C = Value
         End Set
     End Property
 
     Property NUM_D1() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_D1
+            Return Me.mVar_NUM_D1
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_D1 = Value
+            Me.mVar_NUM_D1 = Value
         End Set
     End Property
 
     Property NUM_D2() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_D2
+            Return Me.mVar_NUM_D2
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_D2 = Value
+            Me.mVar_NUM_D2 = Value
         End Set
     End Property
 
     Property NUM_D() As Double
         Get
-            Return APWRFOTOV_placasinstBLL.mVar_NUM_D
+            Return Me.mVar_NUM_D
         End Get
         Set(ByVal Value As Double)
-            APWRFOTOV_placasinstBLL.mVar_NUM_D = Value
+            Me.mVar_NUM_D = Value
         End Set
     End Property
 
@@ -327,7 +326,7 @@ Public Class ApwrFotoV_PlacasInstBLL
             ' Only ID_SIST is refreshed here. The other DAL properties keep the values of the
             ' previous insert/update.
             With APWRFOTOV_PLACASINSTDAL
-                .ID_SIST = APWRFOTOV_placasinstBLL.mVar_ID_SIST
+                .ID_SIST = Me.mVar_ID_SIST
                 DTPlacasInst = .S_sp_APWRFOTOV_PLACASINST
             End With
 
@@ -363,33 +362,33 @@ Public Class ApwrFotoV_PlacasInstBLL
             End If
 
             With APWRFOTOV_PLACASINSTDAL
-                .ID_SIST = APWRFOTOV_placasinstBLL.mVar_ID_SIST
-                .NUM_H = APWRFOTOV_placasinstBLL.mVar_NUM_H
-                .NUM_ALFA = APWRFOTOV_placasinstBLL.mVar_NUM_ALFA
-                .NUM_BREAL = APWRFOTOV_placasinstBLL.mVar_NUM_BREAL
-                .NUM_C = APWRFOTOV_placasinstBLL.mVar_NUM_C
-                .NUM_D1 = APWRFOTOV_placasinstBLL.mVar_NUM_D1
-                .NUM_D2 = APWRFOTOV_placasinstBLL.mVar_NUM_D2
-                .NUM_D = APWRFOTOV_placasinstBLL.mVar_NUM_D
-                .NUM_POTPAINEL = APWRFOTOV_placasinstBLL.mVar_NUM_POTPAINEL
-                .NUM_POTGERADO = APWRFOTOV_placasinstBLL.mVar_NUM_POTGERADO
-                .NUM_TPLACA = APWRFOTOV_placasinstBLL.mVar_NUM_TPLACA
-                .NUM_FIELD1 = APWRFOTOV_placasinstBLL.mVar_NUM_FIELD1
-                .NUM_FIELD2 = APWRFOTOV_placasinstBLL.mVar_NUM_FIELD2
-                .NUM_FIELD3 = APWRFOTOV_placasinstBLL.mVar_NUM_FIELD3
-                .NUM_INVERSOR = APWRFOTOV_placasinstBLL.mVar_NUM_INVERSOR
-                .NUM_PLACASTRING = APWRFOTOV_placasinstBLL.mVar_NUM_PLACASTRING
-                .NUM_STRINGINV = APWRFOTOV_placasinstBLL.mVar_NUM_STRINGINV
+                .ID_SIST = Me.mVar_ID_SIST
+                .NUM_H = Me.mVar_NUM_H
+                .NUM_ALFA = Me.mVar_NUM_ALFA
+                .NUM_BREAL = Me.mVar_NUM_BREAL
+                .NUM_C = Me.mVar_NUM_C
+                .NUM_D1 = Me.mVar_NUM_D1
+                .NUM_D2 = Me.mVar_NUM_D2
+                .NUM_D = Me.mVar_NUM_D
+                .NUM_POTPAINEL = Me.mVar_NUM_POTPAINEL
+                .NUM_POTGERADO = Me.mVar_NUM_POTGERADO
+                .NUM_TPLACA = Me.mVar_NUM_TPLACA
+                .NUM_FIELD1 = Me.mVar_NUM_FIELD1
+                .NUM_FIELD2 = Me.mVar_NUM_FIELD2
+                .NUM_FIELD3 = Me.mVar_NUM_FIELD3
+                .NUM_INVERSOR = Me.mVar_NUM_INVERSOR
+                .NUM_PLACASTRING = Me.mVar_NUM_PLACASTRING
+                .NUM_STRINGINV = Me.mVar_NUM_STRINGINV
                 .NUM_QTENSAOSTRING = mVar_NUM_QTENSAOSTRING
                 .NUM_QTENSAOINV = mVar_NUM_QTENSAOINV
                 .NUM_DISTSTRING = mVar_NUM_DISTSTRING
                 .NUM_DISTINV = mVar_NUM_DISTINV
                 .COD_CABOSTRING = mVar_COD_CABOSTRING
                 .COD_CABOINV = mVar_COD_CABOINV
-                .NUM_SECAOINV = APWRFOTOV_placasinstBLL.mVar_NUM_SECAOINV
-                .NUM_SECAOSTRING = APWRFOTOV_placasinstBLL.mVar_NUM_SECAOSTRING
-                .NUM_QT1 = APWRFOTOV_placasinstBLL.mVar_NUM_QT1
-                .NUM_QT2 = APWRFOTOV_placasinstBLL.mVar_NUM_QT2
+                .NUM_SECAOINV = Me.mVar_NUM_SECAOINV
+                .NUM_SECAOSTRING = Me.mVar_NUM_SECAOSTRING
+                .NUM_QT1 = Me.mVar_NUM_QT1
+                .NUM_QT2 = Me.mVar_NUM_QT2
 
                 ID = .IU_sp_APWRFOTOV_PLACASINST
 
@@ -419,7 +418,7 @@ Public Class ApwrFotoV_PlacasInstBLL
             End If
 
             With APWRFOTOV_PLACASINSTDAL
-                .ID_SIST = APWRFOTOV_placasinstBLL.mVar_ID_SIST
+                .ID_SIST = Me.mVar_ID_SIST
 
                 Del = .D_sp_APWRFOTOV_PLACASINST
 
