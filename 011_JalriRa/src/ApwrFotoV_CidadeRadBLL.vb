@@ -2,8 +2,8 @@ Imports LantaLia
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Monthly radiation rows. As in the city class, every backing field is Shared, so instances share
-''' one set of values. The key is ID_CIDADE plus DES_MES.
+''' Monthly radiation rows. Each instance holds its own row values in its backing fields. The key is
+''' ID_CIDADE plus DES_MES.
 ''' </summary>
 Public Class ApwrFotoV_CidadeRadBLL
     Dim LibError As New Galravan.Library.Log.LibraryError
@@ -24,13 +24,13 @@ Public Class ApwrFotoV_CidadeRadBLL
     Public _DES_ORIENT As String = "DES_ORIENT"
     Public _NUM_TOTALGERACAO As String = "NUM_TOTALGERACAO"
 
-    Shared mVar_ID_CIDADE As Integer
-    Shared mVar_DES_MES As String
-    Shared mVar_NUM_EFICIENCIA As Double
-    Shared mVar_NUM_VALRAD As Double
-    Shared mVar_NUM_ANGULO As Double
-    Shared mVar_DES_ORIENT As String
-    Shared mVar_NUM_TOTALGERACAO As Double
+    Dim mVar_ID_CIDADE As Integer
+    Dim mVar_DES_MES As String
+    Dim mVar_NUM_EFICIENCIA As Double
+    Dim mVar_NUM_VALRAD As Double
+    Dim mVar_NUM_ANGULO As Double
+    Dim mVar_DES_ORIENT As String
+    Dim mVar_NUM_TOTALGERACAO As Double
 
     ''' <summary>
     ''' The property is named NUM_TOTALGERADO, but it backs mVar_NUM_TOTALGERACAO and the column
@@ -114,7 +114,7 @@ Public Class ApwrFotoV_CidadeRadBLL
     End Function
 
     ''' <summary>
-    ''' Filters by both key parts, so the shared DES_MES must be set as well as ID_CIDADE.
+    ''' Filters by both key parts, so DES_MES must be set as well as ID_CIDADE.
     ''' </summary>
     Public Function S_sp_APWRFOTOV_CIDADERAD_Des_Mes()
         Dim _DT As New DataTable
@@ -180,7 +180,7 @@ Public Class ApwrFotoV_CidadeRadBLL
     End Function
 
     ''' <summary>
-    ''' Deletes by city and month, so both shared key fields must hold the intended row. Returns
+    ''' Deletes by city and month, so both key fields must hold the intended row. Returns
     ''' False on failure.
     ''' </summary>
     Public Function D_sp_APWRFOTOV_CIDADERAD()
