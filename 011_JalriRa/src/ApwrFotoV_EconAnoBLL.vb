@@ -2,8 +2,8 @@ Imports LantaLia
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Yearly savings per system. Backing fields and the DAL instance are all Shared, so every instance
-''' uses the same values and the same DAL object.
+''' Yearly savings per system. Backing fields and the DAL instance belong to each instance, so every
+''' instance uses its own values and its own DAL object.
 ''' </summary>
 Public Class ApwrFotoV_EconAnoBLL
     Dim LibError As New Galravan.Library.Log.LibraryError
@@ -12,9 +12,9 @@ Public Class ApwrFotoV_EconAnoBLL
     Shared FormatoData As String
     Shared mVar_NameClass As String = "APWRFOTOV_ECONANODAL"
     ''' <summary>
-    ''' Shared, unlike the other two classes: one DAL object serves all instances.
+    ''' One DAL object per instance.
     ''' </summary>
-    Shared ApwrFotoV_EconAnoDAL As ApwrFotoV_EconAnoDAL
+    Dim ApwrFotoV_EconAnoDAL As ApwrFotoV_EconAnoDAL
     Public _TableName As String = "APWRFOTOV_ECONANO"
 
     Public _ID_SIST As String = "ID_SIST"
@@ -23,14 +23,14 @@ Public Class ApwrFotoV_EconAnoBLL
     Public _NUM_VALOR As String = "NUM_VALOR"
     Public _NUM_VALORINV As String = "NUM_VALORINV"
 
-    Shared mVar_ID_SIST As Integer
-    Shared mVar_DES_ANO As String
-    Shared mVar_NUM_POUP As Double
-    Shared mVar_NUM_VALOR As Double
-    Shared mVar_NUM_VALORINV As Double
+    Dim mVar_ID_SIST As Integer
+    Dim mVar_DES_ANO As String
+    Dim mVar_NUM_POUP As Double
+    Dim mVar_NUM_VALOR As Double
+    Dim mVar_NUM_VALORINV As Double
 
     ''' <summary>
-    ''' Each New replaces the shared DAL, including for instances created earlier.
+    ''' Each New creates the DAL for this instance only.
     ''' </summary>
     Public Sub New()
         ApwrFotoV_EconAnoDAL = New ApwrFotoV_EconAnoDAL
@@ -79,13 +79,12 @@ Public Class ApwrFotoV_EconAnoBLL
     End Property
 
     ''' <summary>
-    ''' Filters by the shared ID_SIST; DES_ANO is not sent. Returns Nothing after logging a failure.
+    ''' Filters by ID_SIST; DES_ANO is not sent. Returns Nothing after logging a failure.
     ''' </summary>
     Public Function S_sp_APWRFOTOV_ECONANO()
         Dim _DT As New DataTable
         Try
-            ' Guards the case where no instance has run the constructor, for example when the
-            ' shared field was never assigned.
+            ' Guards the case where the DAL object was never assigned.
             If ApwrFotoV_EconAnoDAL Is Nothing Then ApwrFotoV_EconAnoDAL = New ApwrFotoV_EconAnoDAL
             With ApwrFotoV_EconAnoDAL
                 .ID_SIST = mVar_ID_SIST
@@ -100,8 +99,8 @@ Public Class ApwrFotoV_EconAnoBLL
     End Function
 
     ''' <summary>
-    ''' The key is ID_SIST plus DES_ANO. All shared values are copied, so stale ones from an earlier
-    ''' caller are written too. Returns 0 on failure.
+    ''' The key is ID_SIST plus DES_ANO. All values of this instance are copied, so stale ones from an
+    ''' earlier call on it are written too. Returns 0 on failure.
     ''' </summary>
     Public Function IU_sp_APWRFOTOV_ECONANO()
         Dim _Row = Nothing
