@@ -779,6 +779,9 @@ Public Class frm_FotoV_Resultado
                 .NUM_ENERGANO = "0" & Me.txtNUM_ENERGIAPRODANO.Text
                 .NUM_KWP = "0" & txtNUM_KWP.Text
                 .NUM_VALOR = "0" & txtNUM_VALOR.Text
+                ' The update also writes IDT_TIPOMEDIA, so the system's stored mode is sent back.
+                Dim SistRow() As DataRow = DtSist.Select(._ID_SIST & " = " & mVar_ID_SIST)
+                If SistRow.Count > 0 Then .IDT_TIPOMEDIA = SistRow(0)(._IDT_TIPOMEDIA).ToString
                 Dim DadoTmp = .U_sp_APWRFOTOV_RESULTADO
             End With
             Return True

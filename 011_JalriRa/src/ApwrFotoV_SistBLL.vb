@@ -3,8 +3,8 @@ Imports LantaLia
 
 ''' <summary>
 ''' Business object for one photovoltaic system record. It copies its values onto the data layer
-''' object and calls one stored procedure per method. Every backing field is Shared, so all
-''' instances of this class read and write the same single record state.
+''' object and calls one stored procedure per method. Each instance holds its own record values,
+''' while the data layer object and the naming settings are Shared.
 ''' </summary>
 Public Class ApwrFotoV_SistBLL
 
@@ -76,53 +76,53 @@ Public Class ApwrFotoV_SistBLL
     Public _IDT_TIPOMEDIA As String = "IDT_TIPOMEDIA"
 
     ''' <summary>
-    ''' These Shared fields hold the current record. A value set through one instance is what every
-    ''' other instance sends to the database until it is set again.
+    ''' These fields hold the current record of this instance. A value set through one instance is
+    ''' what that instance sends to the database until it is set again.
     ''' </summary>
-    Private Shared mVar_ID_SIST As Double
-    Private Shared mVar_DES_SIST As String
-    Private Shared mVar_IDT_ATIVO As String
-    Private Shared mVar_ID_CIDADE As Double
-    Private Shared mVar_NUM_CONSUMOMES As Double
-    Private Shared mVar_NUM_CONSUMOANO As Double
-    Private Shared mVar_NUM_PUS As Double
-    Private Shared mVar_NUM_PLACA As Double
-    Private Shared mVar_NUM_PTOPAINEL As Double
-    Private Shared mVar_NUM_ENERGANO As Double
-    Private Shared mVar_NUM_POTSEL As Double
-    Private Shared mVar_NUM_VALOR As Double
-    Private Shared mVar_NUM_KWP As Double
-    Private Shared mVar_NUM_SUPINCLINADA As Double
-    Private Shared mVar_NUM_SUPPLANO As Double
-    Private Shared mVar_DES_ORIDEAL As String
-    Private Shared mVar_DES_ORUSADA As String
-    Private Shared mVar_NUM_INCLIDEAL As Double
-    Private Shared mVar_NUM_PALT As Double
-    Private Shared mVar_NUM_PCOMP As Double
-    Private Shared mVar_NUM_PALFA As Double
-    Private Shared mVar_NUM_PBETA As Double
-    Private Shared mVar_NUM_PBETAUSO As Double
-    Private Shared mVar_NUM_PD As Double
-    Private Shared mVar_NUM_PD1 As Double
-    Private Shared mVar_NUM_PD2 As Double
+    Private mVar_ID_SIST As Double
+    Private mVar_DES_SIST As String
+    Private mVar_IDT_ATIVO As String
+    Private mVar_ID_CIDADE As Double
+    Private mVar_NUM_CONSUMOMES As Double
+    Private mVar_NUM_CONSUMOANO As Double
+    Private mVar_NUM_PUS As Double
+    Private mVar_NUM_PLACA As Double
+    Private mVar_NUM_PTOPAINEL As Double
+    Private mVar_NUM_ENERGANO As Double
+    Private mVar_NUM_POTSEL As Double
+    Private mVar_NUM_VALOR As Double
+    Private mVar_NUM_KWP As Double
+    Private mVar_NUM_SUPINCLINADA As Double
+    Private mVar_NUM_SUPPLANO As Double
+    Private mVar_DES_ORIDEAL As String
+    Private mVar_DES_ORUSADA As String
+    Private mVar_NUM_INCLIDEAL As Double
+    Private mVar_NUM_PALT As Double
+    Private mVar_NUM_PCOMP As Double
+    Private mVar_NUM_PALFA As Double
+    Private mVar_NUM_PBETA As Double
+    Private mVar_NUM_PBETAUSO As Double
+    Private mVar_NUM_PD As Double
+    Private mVar_NUM_PD1 As Double
+    Private mVar_NUM_PD2 As Double
     ''' <summary>
     ''' ID is an Integer while ID_SIST and ID_CIDADE are Double. The same types are carried through
     ''' to the data layer assignments.
     ''' </summary>
-    Private Shared mVar_ID As Integer
-    Private Shared mVar_NUM_CONSUMOVALTARIFA As Double
-    Private Shared mVar_NUM_VALORKWH As Double
-    Private Shared mVar_IDT_TIPOMEDIA As String
-    Private Shared mVar_NUM_REAJ1 As Double
-    Private Shared mVar_NUM_REAJ2 As Double
-    Private Shared mVar_NUM_BVERM As Double
-    Private Shared mVar_NUM_PRECOPERW As Double
-    Private Shared mVar_NUM_DEMAISANO As Double
-    Private Shared mVar_NUM_VALCALC As Double
-    Private Shared mVar_NUM_PERDAEF As Double
-    Private Shared mVar_NUM_TXAA As Double
-    Private Shared mvar_NUM_VALCALGERACAO As Double
-    Private Shared mVar_NUM_POTKWP As Double
+    Private mVar_ID As Integer
+    Private mVar_NUM_CONSUMOVALTARIFA As Double
+    Private mVar_NUM_VALORKWH As Double
+    Private mVar_IDT_TIPOMEDIA As String
+    Private mVar_NUM_REAJ1 As Double
+    Private mVar_NUM_REAJ2 As Double
+    Private mVar_NUM_BVERM As Double
+    Private mVar_NUM_PRECOPERW As Double
+    Private mVar_NUM_DEMAISANO As Double
+    Private mVar_NUM_VALCALC As Double
+    Private mVar_NUM_PERDAEF As Double
+    Private mVar_NUM_TXAA As Double
+    Private mvar_NUM_VALCALGERACAO As Double
+    Private mVar_NUM_POTKWP As Double
     ''' <summary>
     ''' IDT_TIPOMEDIA is sent as-is by U_sp_APWRFOTOV_RESULTADO and IU_sp_APWRFOTOV_SIST, but
     ''' U_sp_APWRFOTOV_CONSUMOCLIENTE ignores it.
@@ -548,7 +548,7 @@ Public Class ApwrFotoV_SistBLL
                 .NUM_VALCALGERACAO = mvar_NUM_VALCALGERACAO
                 .NUM_DEMAISANO = mVar_NUM_DEMAISANO
                 ' This always sends "C", whatever IDT_TIPOMEDIA holds, and it does not change the
-                ' Shared field. A later IU_sp_APWRFOTOV_SIST still sends the field's own value.
+                ' instance field. A later IU_sp_APWRFOTOV_SIST still sends the field's own value.
                 .IDT_TIPOMEDIA = "C"
                 Return .U_sp_APWRFOTOV_CONSUMOCLIENTE
             End With
@@ -577,7 +577,7 @@ Public Class ApwrFotoV_SistBLL
     End Function
     ''' <summary>
     ''' Inserts or updates the full record. This is the only method that sends DES_SIST, IDT_ATIVO,
-    ''' ID_CIDADE, NUM_POTSEL, DES_ORUSADA and the P* geometry values, so every Shared field should
+    ''' ID_CIDADE, NUM_POTSEL, DES_ORUSADA and the P* geometry values, so every record field should
     ''' be set before calling it.
     ''' </summary>
     Public Function IU_sp_APWRFOTOV_SIST()
@@ -628,7 +628,7 @@ Public Class ApwrFotoV_SistBLL
         End Try
     End Function
     ''' <summary>
-    ''' Deletes using only ID_SIST and ID. Both must be set on the Shared fields first, because zero
+    ''' Deletes using only ID_SIST and ID. Both must be set on this instance first, because zero
     ''' values are sent unchanged to the data layer.
     ''' </summary>
     Public Function D_sp_APWRFOTOV_SIST()

@@ -296,6 +296,25 @@ Public Class FotoVoltaicoCalculoTests
     End Sub
 
     <Fact>
+    Public Sub Resultado_SavesTheResultWithTheSystemsOwnConsumptionMode()
+        SeedSystem()
+        SeedPanels()
+        ' As the register leaves its object after saving another system simulated by equipment.
+        Dim Outro As New JalriRa.ApwrFotoV_SistBLL With {.IDT_TIPOMEDIA = "S"}
+
+        Dim Dialog As New Driver
+        Dialog.On("frm_FotoV_Resultado", Sub(f) Driver.Click(f, "btnSave"), Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub()
+                       Dim Form As New DraviRa.frm_FotoV_Resultado With {.ID_SIST = Sist}
+                       Form.ShowDialog()
+                   End Sub)
+
+        Dim Saved As DataRow = Query("APOWER", "Select * From APWRFOTOV_SIST").Rows(0)
+        Assert.Equal(3.3, CDbl(Saved("NUM_POTKWP")))
+        Assert.Equal("C", Saved("IDT_TIPOMEDIA"))
+    End Sub
+
+    <Fact>
     Public Sub Resultado_PrintsTheMemorialThroughTheReportForm()
         SeedSystem()
         SeedPanels()
