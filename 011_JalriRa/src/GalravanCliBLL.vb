@@ -1,9 +1,9 @@
 Imports LantaLia
 
 ''' <summary>
-''' Business wrapper over GalravanCliDAL for customer records. Every backing field is Shared, so all
-''' instances read and write one set of values. A value set through one instance is seen by the next
-''' call on any other instance, including values a method writes itself.
+''' Business wrapper over GalravanCliDAL for customer records. Each instance holds its own record
+''' values; only the logger and data-layer object are Shared. A value a method writes itself stays on
+''' that instance for its next call.
 ''' </summary>
 Public Class GalravanCliBLL
 
@@ -19,7 +19,7 @@ Public Class GalravanCliBLL
 #Region "Declaração dos Campos da Classe"
     ''' <summary>
     ''' Each of these instance fields holds its own column name as text, matching the property of
-    ''' the same name. Unlike the values below, they are not shared.
+    ''' the same name. Like the values below, they are held per instance.
     ''' </summary>
     Public _ID_CLIENTE As String = "ID_CLIENTE"
     Public _DES_NOME As String = "DES_NOME"
@@ -49,31 +49,31 @@ Public Class GalravanCliBLL
     ''' <summary>
     ''' Stored as Double but exposed as Integer through ID_CLIENTE. ID_USER stays Double end to end.
     ''' </summary>
-    Private Shared mVar_ID_CLIENTE As Double
-    Private Shared mVar_DES_NOME As String
-    Private Shared mVar_DES_FANTASIA As String
-    Private Shared mVar_DES_SEXO As String
-    Private Shared mVar_ID_USER As Double
-    Private Shared mVar_DES_CPFCNPJ As String
-    Private Shared mVar_DES_ENDERECO As String
-    Private Shared mVar_DES_NUM As String
-    Private Shared mVar_DES_COMPL As String
-    Private Shared mVar_ID As Integer
-    Private Shared mVar_NUM_CEP As String
-    Private Shared mVar_DES_BAIRRO As String
-    Private Shared mVar_DES_CIDADE As String
-    Private Shared mVar_DES_ESTADO As String
-    Private Shared mVar_DES_PAIS As String
-    Private Shared mVar_NUM_DDDRES As String
-    Private Shared mVar_NUM_TELRES As String
-    Private Shared mVar_NUM_DDDCOM As String
-    Private Shared mVar_NUM_TELCOM As String
-    Private Shared mVar_NUM_DDDCEL As String
-    Private Shared mVar_NUM_TELCEL As String
-    Private Shared mVar_DES_EMAIL As String
-    Private Shared mVar_DES_OBS As String
-    Private Shared mVar_IDT_ATIVO As String
-    Private Shared mVar_IDT_PADRAO As String
+    Private mVar_ID_CLIENTE As Double
+    Private mVar_DES_NOME As String
+    Private mVar_DES_FANTASIA As String
+    Private mVar_DES_SEXO As String
+    Private mVar_ID_USER As Double
+    Private mVar_DES_CPFCNPJ As String
+    Private mVar_DES_ENDERECO As String
+    Private mVar_DES_NUM As String
+    Private mVar_DES_COMPL As String
+    Private mVar_ID As Integer
+    Private mVar_NUM_CEP As String
+    Private mVar_DES_BAIRRO As String
+    Private mVar_DES_CIDADE As String
+    Private mVar_DES_ESTADO As String
+    Private mVar_DES_PAIS As String
+    Private mVar_NUM_DDDRES As String
+    Private mVar_NUM_TELRES As String
+    Private mVar_NUM_DDDCOM As String
+    Private mVar_NUM_TELCOM As String
+    Private mVar_NUM_DDDCEL As String
+    Private mVar_NUM_TELCEL As String
+    Private mVar_DES_EMAIL As String
+    Private mVar_DES_OBS As String
+    Private mVar_IDT_ATIVO As String
+    Private mVar_IDT_PADRAO As String
 #End Region
 
 #Region "Definição das Propriedades da Classe"
@@ -364,7 +364,7 @@ Public Class GalravanCliBLL
         End Try
     End Function
     ''' <summary>
-    ''' Sends only IDT_ATIVO, as it is currently held in shared state.
+    ''' Sends only IDT_ATIVO, as this instance currently holds it.
     ''' </summary>
     Public Function S_sp_GalravanCli() As Object
         Try
@@ -392,8 +392,7 @@ Public Class GalravanCliBLL
         Dim table As DataTable
         Try
             ' In Visual Basic, Nothing compares equal to "", so an unset flag also becomes "T".
-            ' The default is written to shared state and stays in place for later calls on any
-            ' instance.
+            ' The default is written to this instance and stays in place for its later calls.
             If Me.IDT_ATIVO = "" Then Me.IDT_ATIVO = "T"
 
             table = New DataTable
@@ -471,8 +470,8 @@ Public Class GalravanCliBLL
     ''' </summary>
     Public Function D_sp_GalravanCli() As Object
         Try
-            ' Written to shared state before the call and never restored. It stays "F" even if the
-            ' call fails, and later lookups and saves on any instance use "F" until IDT_ATIVO is
+            ' Written to this instance before the call and never restored. It stays "F" even if the
+            ' call fails, and later lookups and saves on this instance use "F" until IDT_ATIVO is
             ' set again.
             mVar_IDT_ATIVO = "F"
             If GalravanCliDAL Is Nothing Then

@@ -37,6 +37,30 @@ Public Class ProjectsTests
     End Sub
 
     <Fact>
+    Public Sub CliProj_ListsTheProjectsOfEveryClient_AfterAnotherClientWasSaved()
+        Reset("GALRAVAN_", "GALRAVANCLI", "GALRAVANDEF", "GALRAVANDES")
+        For Each Nome As String In {"Construtora Sol", "Engenharia Lua"}
+            Dim Novo As New GalravanCliBLL
+            Novo.ID_CLIENTE = 0 : Novo.DES_NOME = Nome : Novo.IDT_ATIVO = "T"
+            Dim IdCliente As Integer = Novo.IU_sp_GalravanCli()
+            Exec("GALRAVAN_", "Insert Into GALRAVANDEF (PRJTIPO, PRJNOME, ID, VERSION, CLOSED, ID_CLIENTE, ID_USER) Values (?, ?, ?, ?, ?, ?, ?)",
+                 "ELE", "Projeto " & Nome, 20 + IdCliente, "1", "N", IdCliente, 1)
+            Exec("GALRAVAN_", "Insert Into GALRAVANDES (PRJNOME, PRJTIPO, PRJDWG, PRJDWGNOME, DTCAD, ID) Values (?, ?, ?, ?, ?, ?)",
+                 "Projeto " & Nome, "ELE", "PLANTA.DWG", "Planta baixa", "2026-12-01", 20 + IdCliente)
+        Next
+        ' The client form saves a change to the second client.
+        Dim Cliente As New GalravanCliBLL
+        Cliente.ID_CLIENTE = 2 : Cliente.DES_NOME = "Engenharia Lua" : Cliente.DES_FANTASIA = "Lua" : Cliente.IDT_ATIVO = "T"
+        Cliente.IU_sp_GalravanCli()
+
+        ' The project manager then lists the projects of the active clients.
+        Dim Projetos As New GalravanCliBLL
+        Projetos.IDT_ATIVO = "T"
+        Assert.Equal({"Projeto Construtora Sol", "Projeto Engenharia Lua"},
+                     Rows(Projetos.S_sp_GalravanCli_ProjCliente()).Select(Function(r) CStr(r("PRJNOME"))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub DefAndDes_ListProjectsAndDrawingsAndTransferAProject()
         SeedProject(3)
         Dim Def As New GalravanDefBLL
