@@ -115,8 +115,9 @@ Public Class GalravanDefBLL
             End With
             Return Result
         Catch ex As Exception
-            ' Unlike the queries, a failure here is not logged. The caller gets False instead of
+            ' Like the queries, a failure here is logged. The caller gets False instead of
             ' Nothing.
+            LibraryError.CreateErrorGalravan(ex, "Erro ao transferir o projeto - dados gerais !", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "AENGEDEFBLL002", False, "", "suportetecnico@empresa.example", False)
             Return False
         End Try
     End Function
