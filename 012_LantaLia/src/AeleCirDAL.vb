@@ -98,84 +98,84 @@ Public Class AeleCirDAL
     Public _CIRDPS As String = "CIRDPS"
 
     ''' <summary>
-    ''' These fields are Shared, so every instance of AeleCirDAL reads and writes the same values.
-    ''' Setting ID or CIRQDC on one instance changes the filter used by queries on any other
+    ''' These fields belong to each instance of AeleCirDAL, so every instance keeps its own values.
+    ''' Setting ID or CIRQDC on one instance changes only the filter used by queries on that
     ''' instance. Values persist between calls until overwritten. Numeric fields start at 0 and
     ''' strings at Nothing.
     ''' </summary>
-    Private Shared mVar_ID As Integer
-    Private Shared mVar_CIRQDC As String
-    Private Shared mVar_CIRCOD As String
-    Private Shared mVar_CIRDESC As String
-    Private Shared mVar_CIRPOTW As Double
-    Private Shared mVar_CIRPOTVA As Double
-    Private Shared mVar_CIRFP As Double
-    Private Shared mVar_CIRFD As Double
-    Private Shared mVar_CIRDEM As Double
-    Private Shared mVar_CIRTEN As Double
-    Private Shared mVar_CIRNFA As Double
-    Private Shared mVar_CIRFAS As Double
-    Private Shared mVar_CIRNNE As Double
-    Private Shared mVar_CIRNEU As Double
-    Private Shared mVar_CIRNTE As Double
-    Private Shared mVar_CIRTER As Double
-    Private Shared mVar_CIRPROT As Double
-    Private Shared mVar_CIRFA As Double
-    Private Shared mVar_CIRFB As Double
-    Private Shared mVar_CIRFC As Double
-    Private Shared mVar_CIRCOND As String
-    Private Shared mVar_CIRESQ As String
-    Private Shared mVar_CIRNCIR As Double
-    Private Shared mVar_CIRMAN As String
-    Private Shared mVar_CIRIP As Double
-    Private Shared mVar_CIRF1 As Double
-    Private Shared mVar_CIRF2 As Double
-    Private Shared mVar_CIRF3 As Double
-    Private Shared mVar_CIRORDBF As String
-    Private Shared mVar_CIRESQTIPO As String
-    Private Shared mVar_CIRINTER As String
-    Private Shared mVar_CIRLEN As Double
-    Private Shared mVar_CIRQTMAX As Double
-    Private Shared mVar_CIRSCRIT As String
-    Private Shared mVar_CIRCTESP As String
-    Private Shared mVar_CIRESPAC As String
-    Private Shared mVar_CIRDIST As String
-    Private Shared mVar_CIRDISPO As String
-    Private Shared mVar_CIRCAMAD As String
-    Private Shared mVar_CIRNROCA As Double
-    Private Shared mVar_CIRTEMP As Double
-    Private Shared mVar_CIRMAG As String
-    Private Shared mVar_CIRSMIN As Double
-    Private Shared mVar_CIRSMCOD As String
-    Private Shared mVar_CIRNCIRPAR As Double
-    Private Shared mVar_CIRTIPO As String
-    Private Shared mVar_CIRNXFAS As String
-    Private Shared mVar_CIRNXNEU As String
-    Private Shared mVar_CIRNXTER As String
-    Private Shared mVar_CIRFCORIN As Double
-    Private Shared mVar_CIRCRITQT As Double
-    Private Shared mVar_CIRCRITPS As Double
-    Private Shared mVar_CIRCRITCC As Double
-    Private Shared mVar_CIRCRITCI As Double
-    Private Shared mVar_CIRSOCC As Double
-    Private Shared mVar_CIRLOCC As Double
-    Private Shared mVar_CIRIKOCC As Double
-    Private Shared mVar_CIRVALCC As Double
-    Private Shared mVar_CIRMANCOD As String
-    Private Shared mVar_CIRCALCONS As Double
-    Private Shared mVar_CIRCONSDEC As String
-    Private Shared mVar_CIRNCARGAS As Double
-    Private Shared mVar_CIRMANCD As String
-    Private Shared mVar_CIRMANREF As String
-    Private Shared mVar_CIRNCIRPCAM As Double
-    Private Shared mVar_CIRNCAMHORIZ As Double
-    Private Shared mVar_CIRRESISTTERM As String
-    Private Shared mVar_CIRQTESPAC As String
-    Private Shared mVar_CIRESQATER As String
-    Private Shared mVar_CIRHAR As Double
-    Private Shared mVar_CIRDPKEY As String
-    Private Shared mVar_CIRDR As Double
-    Private Shared mVar_CIRDPS As String
+    Private mVar_ID As Integer
+    Private mVar_CIRQDC As String
+    Private mVar_CIRCOD As String
+    Private mVar_CIRDESC As String
+    Private mVar_CIRPOTW As Double
+    Private mVar_CIRPOTVA As Double
+    Private mVar_CIRFP As Double
+    Private mVar_CIRFD As Double
+    Private mVar_CIRDEM As Double
+    Private mVar_CIRTEN As Double
+    Private mVar_CIRNFA As Double
+    Private mVar_CIRFAS As Double
+    Private mVar_CIRNNE As Double
+    Private mVar_CIRNEU As Double
+    Private mVar_CIRNTE As Double
+    Private mVar_CIRTER As Double
+    Private mVar_CIRPROT As Double
+    Private mVar_CIRFA As Double
+    Private mVar_CIRFB As Double
+    Private mVar_CIRFC As Double
+    Private mVar_CIRCOND As String
+    Private mVar_CIRESQ As String
+    Private mVar_CIRNCIR As Double
+    Private mVar_CIRMAN As String
+    Private mVar_CIRIP As Double
+    Private mVar_CIRF1 As Double
+    Private mVar_CIRF2 As Double
+    Private mVar_CIRF3 As Double
+    Private mVar_CIRORDBF As String
+    Private mVar_CIRESQTIPO As String
+    Private mVar_CIRINTER As String
+    Private mVar_CIRLEN As Double
+    Private mVar_CIRQTMAX As Double
+    Private mVar_CIRSCRIT As String
+    Private mVar_CIRCTESP As String
+    Private mVar_CIRESPAC As String
+    Private mVar_CIRDIST As String
+    Private mVar_CIRDISPO As String
+    Private mVar_CIRCAMAD As String
+    Private mVar_CIRNROCA As Double
+    Private mVar_CIRTEMP As Double
+    Private mVar_CIRMAG As String
+    Private mVar_CIRSMIN As Double
+    Private mVar_CIRSMCOD As String
+    Private mVar_CIRNCIRPAR As Double
+    Private mVar_CIRTIPO As String
+    Private mVar_CIRNXFAS As String
+    Private mVar_CIRNXNEU As String
+    Private mVar_CIRNXTER As String
+    Private mVar_CIRFCORIN As Double
+    Private mVar_CIRCRITQT As Double
+    Private mVar_CIRCRITPS As Double
+    Private mVar_CIRCRITCC As Double
+    Private mVar_CIRCRITCI As Double
+    Private mVar_CIRSOCC As Double
+    Private mVar_CIRLOCC As Double
+    Private mVar_CIRIKOCC As Double
+    Private mVar_CIRVALCC As Double
+    Private mVar_CIRMANCOD As String
+    Private mVar_CIRCALCONS As Double
+    Private mVar_CIRCONSDEC As String
+    Private mVar_CIRNCARGAS As Double
+    Private mVar_CIRMANCD As String
+    Private mVar_CIRMANREF As String
+    Private mVar_CIRNCIRPCAM As Double
+    Private mVar_CIRNCAMHORIZ As Double
+    Private mVar_CIRRESISTTERM As String
+    Private mVar_CIRQTESPAC As String
+    Private mVar_CIRESQATER As String
+    Private mVar_CIRHAR As Double
+    Private mVar_CIRDPKEY As String
+    Private mVar_CIRDR As Double
+    Private mVar_CIRDPS As String
 
     ''' <summary>
     ''' Passed to the error log as the class name with every logged query failure.
@@ -183,7 +183,7 @@ Public Class AeleCirDAL
     Private Shared mVar_NameClass As String = "AeleCirDAL"
 
     ''' <summary>
-    ''' Each property reads or writes its Shared field directly, with no checks. The queries use
+    ''' Each property reads or writes its instance field directly, with no checks. The queries use
     ''' only ID, CIRQDC and CIRCOD from these values.
     ''' </summary>
     Public Property ID() As Integer
