@@ -232,6 +232,7 @@ Public Class AeleConjDAL
 
                 mRowsAffected = .ExecuteNonQuery
             End With
+            mAppDataCommand.Dispose()
             mAppDataCommand = Nothing
 
             ' An update that matches no row reports False rather than raising an error.
@@ -244,6 +245,7 @@ Public Class AeleConjDAL
             LibraryError.CreateErrorGalravan(ex, "Erro de inserção de dados de conj - composições e inusmos!", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "AELECONJDAL001", False, "", "suporte@fornecedor.example", False)
 
         Finally
+            If mAppDataCommand IsNot Nothing Then mAppDataCommand.Dispose()
 
         End Try
 
