@@ -158,7 +158,7 @@ Public Class AeleHelpBLL
     ''' Retorna os dados relacionados a uma ajudas ao sistema conforme parâmetros fornecidos - procedimento de Inserção e Update
     ''' </summary>
     Public Function IU_sp_AeleHelp()
-        Dim result As New DataTable
+        Dim result As Object
         Try
             If AeleHelpDAL Is Nothing Then
                 AeleHelpDAL = New AeleHelpDAL

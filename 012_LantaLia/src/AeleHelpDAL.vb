@@ -245,6 +245,7 @@ Public Class AeleHelpDAL
         ' This lookup alone decides between insert and update, so it has to run before the command
         ' text is chosen.
         dtGeral = S_sp_AeleHelp_IdHelp() '<< Verifica se já existe o registro com o mesmo IdHelp
+        If dtGeral Is Nothing Then Return Nothing
 
         ' An empty result means no row has this IDHELP, so the entry is inserted. If several rows
         ' share the IDHELP, the update changes all of them.
@@ -303,6 +304,7 @@ Public Class AeleHelpDAL
                 IErr = .ExecuteNonQuery
             End With
             OleCmd = Nothing
+            Return IErr
 
         Catch ex As Exception
 
