@@ -209,7 +209,7 @@ Public Class ApwrFotoV_CidadeDAL
             ' An ID of zero or less lists every city. A positive ID narrows the result to that one
             ' city.
             If mVar_ID_CIDADE > 0 Then
-                tStrSql = tStrSql + " Where ID_CIDADE = '" + CStr(mVar_ID_CIDADE) + "'"
+                tStrSql = tStrSql + " Where ID_CIDADE = " + CStr(mVar_ID_CIDADE)
             End If
             ' Rows come back sorted by city name, whether one city or all of them is returned.
             tStrSql = tStrSql + " Order By " + _DES_CIDADE + " ASC"
