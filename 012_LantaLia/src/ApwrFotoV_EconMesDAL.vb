@@ -87,7 +87,7 @@ Public Class ApwrFotoV_EconMesDAL
             ' With ID_SIST at zero or below, no Where clause is added and every system's months
             ' are returned.
             If mVar_ID_SIST > 0 Then
-                strSelect = strSelect & " Where ID_SIST = '" & mVar_ID_SIST & "'"
+                strSelect = strSelect & " Where ID_SIST = " & mVar_ID_SIST
             End If
             objConsult = New OleDb.OleDbDataAdapter(strSelect, ModFrameWorkDAL.ConnApower_)
             objConsult.Fill(DtFill)
