@@ -224,6 +224,7 @@ Public Class ApwrFotoV_MedConsDAL
         Dim cmd As OleDbCommand = Nothing
         Dim dt1 As New DataTable()
         Dim blnUpdate As Boolean = False
+        Dim intRecordsAffected As Integer = 0
         Dim SQLIns As String
         Dim SQLAlt As String
         Try
@@ -236,6 +237,7 @@ Public Class ApwrFotoV_MedConsDAL
             If dt1.Rows.Count <= 0 Or mVar_ID_MEDCONS = 0 Then
                 blnUpdate = True
                 mVar_ID_MEDCONS = S_sp_APWRFOTOV_MEDCONS_MaxIdMedCons()
+                If mVar_ID_MEDCONS = 0 Then Return 0
             End If
 
             ' With no column list, the values must follow the table's own column order:
@@ -245,7 +247,7 @@ Public Class ApwrFotoV_MedConsDAL
 
             SQLAlt = "Update " & _TableName & " Set ID_FTV_SISTEMA = ?, NUM_CONSUMO = ?, NUM_FIELD1 = ?"
             SQLAlt = SQLAlt & ", DES_MES = ?, DES_FIELD2 = ?"
-            SQLAlt = SQLAlt & " WHERE " & _ID_MEDCONS & " = ?"
+            SQLAlt = SQLAlt & " WHERE " & _ID_MEDCONS & " = ? AND " & _ID_FTV_SISTEMA & " = ?"
 
             cmd = New OleDbCommand
             With cmd
@@ -270,11 +272,13 @@ Public Class ApwrFotoV_MedConsDAL
                     .Parameters.AddWithValue("DES_MES", If(mVar_DES_MES, ""))
                     .Parameters.AddWithValue("DES_FIELD2", If(mVar_DES_FIELD2, ""))
                     .Parameters.AddWithValue("ID_MEDCONS", mVar_ID_MEDCONS)
+                    .Parameters.AddWithValue("ID_FTV_SISTEMA", mVar_ID_FTV_SISTEMA)
                 End If
                 .CommandType = CommandType.Text
-                .ExecuteNonQuery()
+                intRecordsAffected = .ExecuteNonQuery()
             End With
             cmd = Nothing
+            If intRecordsAffected <= 0 Then Return 0
             ' Returns the id that was inserted or updated, or 0 if the write failed.
             Return mVar_ID_MEDCONS
         Catch ex As Exception
