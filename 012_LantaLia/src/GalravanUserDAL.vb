@@ -229,6 +229,9 @@ Public Class GalravanUserDAL
                 Insert = False
             Else
                 mVar_ID_USER = S_sp_GalravanUser_MaxIdUser()
+                If mVar_ID_USER <= 0 Then
+                    Return Nothing
+                End If
             End If
 
             '------------------------------------------------------------------------------
