@@ -97,8 +97,9 @@ Module ModFrameWorkDAL
 
             End If
 
-            ' Reached when the checked connection is already open. It returns ConnApower even when
-            ' ConnApower_ was the one checked.
+            ' Reached when the checked connection is already open. It returns the connection that
+            ' matches the requested type, or ConnApower for a type matching neither name.
+            If TipoConn.ToLower = "APOWER_".ToLower Then Return ConnApower_
             Return ConnApower
 
         Catch ex As Exception
