@@ -384,7 +384,7 @@ Public Class frmAutorizacao
 
     'rotina utilizada para coletar informações sobre o disco rígido da máquina
     Function GetHdInformation()
-        Dim hdCollection As ManagementObjectCollection
+        Dim hdCollection As ManagementObjectCollection = Nothing
         Dim searcher As ManagementObjectSearcher = New ManagementObjectSearcher("select * from Win32_DiskDrive")
         Dim strHdInfo As String = ""
         Dim strInfo01 As String = ""
@@ -411,6 +411,9 @@ Public Class frmAutorizacao
             End If
         Catch ex As Exception
             Return "NOIDEINFO"
+        Finally
+            If hdCollection IsNot Nothing Then hdCollection.Dispose()
+            searcher.Dispose()
         End Try
     End Function
 
