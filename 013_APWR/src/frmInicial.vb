@@ -383,15 +383,15 @@ Public Class frmInicial
             ' together, so the name and value stay paired.
             If RegisterNoExists = True Or LanguageApp = "" Or CadRegLanguage = "" Then
                 Galravan_SetCfg("RegistryCad", "LangUS", "en-US", Diretorio + My.Settings.File_IniApp)
-                Galravan_SetCfg("RegistryCad", "FieldRegLang", "LastLaunchedLanguage", Diretorio + My.Settings.File_IniApp)
+                Galravan_SetCfg("RegistryCad", "LastLaunchedLanguage", "LastLaunchedLanguage", Diretorio + My.Settings.File_IniApp)
                 CadRegLanguage = "LastLaunchedLanguage"
                 LanguageApp = "en-US"
             End If
 
-            ' The key is opened writable. If the key or value is missing, the resulting exception
+            ' The key is opened writable. If the key is missing, the resulting exception
             ' is caught and the method returns False.
             Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(CadRegister, True)
-            ValueCad = key.GetValue(CadRegLanguage).ToString()
+            ValueCad = Convert.ToString(key.GetValue(CadRegLanguage))
             ' The value is written only when it differs, so an unchanged setting causes no
             ' registry write.
             If ValueCad <> LanguageApp Then
@@ -841,7 +841,7 @@ Public Class frmInicial
                 With frm_Config
                     .pnlInfoLoad.Visible = False
                     .Timer1.Enabled = True
-                    frmConfig.ShowDialog()
+                    .ShowDialog()
                 End With
 
                 TrechoTeste = "Trch9"
