@@ -80,19 +80,19 @@ Public Class frmInicial
 
         ' The value "0" is rejected as well as an empty one, so a code 0 counts as no utility
         ' chosen.
-        If cbdConcesUtil.SelectedValue.ToString() = "" Or cbdConcesUtil.SelectedValue.ToString() = "0" Then
+        If Convert.ToString(cbdConcesUtil.SelectedValue) = "" Or Convert.ToString(cbdConcesUtil.SelectedValue) = "0" Then
             MsgBox("Informe uma concessionaria primeiro !", vbInformation, "Campo inválido")
             cbdConcesUtil.Focus()
             Exit Sub
         End If
 
-        If cbTensao.SelectedValue.ToString() = "" Then
+        If Convert.ToString(cbTensao.SelectedValue) = "" Then
             MsgBox("Informe uma tensão primeiro !", vbInformation, "Campo inválido")
             cbTensao.Focus()
             Exit Sub
         End If
 
-        If cbSistema.SelectedValue.ToString() = "" Then
+        If Convert.ToString(cbSistema.SelectedValue) = "" Then
             MsgBox("Informe um sistema primeiro !", vbInformation, "Campo inválido")
             cbSistema.Focus()
             Exit Sub
