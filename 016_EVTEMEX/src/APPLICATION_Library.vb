@@ -128,6 +128,8 @@ Module APPLICATION_Library
         OpenConn()
 
         'Carrega o arquivo de mensagens.
+        ' Loads the message DLL that APWR_sGetMsgRsc reads from.
+        APWR_Library.APWR_LoadResourceMessage()
         nId = "2113"
         sMessage = APWR_Library.APWR_sGetMsgRsc(nId)
 
@@ -156,9 +158,6 @@ Module APPLICATION_Library
             nId = "2112"
             Err.Raise(-10001, , APWR_Library.APWR_sGetMsgRsc(nId))
         End If
-
-        ' Loads the message DLL that APWR_sGetMsgRsc reads from.
-        APWR_Library.APWR_LoadResourceMessage()
 
         frm_Config = New frmConfig
         ' ShowDialog blocks until the dialog closes. The reference is cleared afterwards so later
