@@ -399,7 +399,7 @@ GALRAVAN_ShowError:
         Dim bHasDecimal As Boolean
         Dim i As Short
         Dim lLocale As Integer
-        Dim oDecimal As Object
+        Dim oDecimal As String
         Dim iDecimalAscii As Short
         Dim lRet As Integer
         Dim iLen As Integer
@@ -407,9 +407,11 @@ GALRAVAN_ShowError:
         On Error GoTo GALRAVAN_ShowError
 
         lLocale = GetUserDefaultLCID()
-        iLen = Len(oDecimal.Value)
-        lRet = GetLocaleInfo(lLocale, LOCALE_SDECIMAL, oDecimal.Value, iLen)
-        iDecimalAscii = Asc(oDecimal.Value)
+        oDecimal = Space(4)
+        iLen = Len(oDecimal)
+        lRet = GetLocaleInfo(lLocale, LOCALE_SDECIMAL, oDecimal, iLen)
+        oDecimal = Left(oDecimal, 1)
+        iDecimalAscii = Asc(oDecimal)
 
         sChar = Chr(KeyAscii)
         ' NroCrc is ByRef, so the caller's variable comes back one lower after each call. With
@@ -419,12 +421,12 @@ GALRAVAN_ShowError:
         bHasDecimal = False
         ' Only the first 8 characters are searched for an existing separator.
         For i = 1 To 8
-            If Mid(Str_Renamed, i, 1) = oDecimal.Value Then
+            If Mid(Str_Renamed, i, 1) = oDecimal Then
                 bHasDecimal = True
             End If
         Next
 
-        If (sChar < "0" Or sChar > "9" Or Len(Str_Renamed) > NroCrc) And sChar <> oDecimal.Value And Not (KeyAscii = 8) And Not (KeyAscii = iDecimalAscii) And sChar <> "-" Then
+        If (sChar < "0" Or sChar > "9" Or Len(Str_Renamed) > NroCrc) And sChar <> oDecimal And Not (KeyAscii = 8) And Not (KeyAscii = iDecimalAscii) And sChar <> "-" Then
             KeyAscii = 0
         ElseIf sChar = "-" And InStr(1, Str_Renamed, "-") > 0 Then
             KeyAscii = 0
