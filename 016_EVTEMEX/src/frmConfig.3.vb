@@ -331,7 +331,7 @@ Trata_Exit:
             Me.txtLayerBorCalcDemanda.SelectionStart = 0
             Me.txtLayerBorCalcDemanda.SelectionLength = Len(Me.txtLayerBorCalcDemanda.Text)
         End If
-        If IsNothing(Trim(Me.txtLayerBorCalcDemanda.Text)) Then
+        If Trim(Me.txtLayerBorCalcDemanda.Text) = "" Then
             iRespMsg = "2134"
             Call MsgBox(APWR_sGetMsgRsc(iRespMsg), MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
             SSTab1.SelectedIndex = 6
@@ -378,7 +378,7 @@ bBorcaldem:
             Me.txtLayerBorDimens.SelectionStart = 0
             Me.txtLayerBorDimens.SelectionLength = Len(Me.txtLayerBorDimens.Text)
         End If
-        If IsNothing(Trim(Me.txtLayerBorDimens.Text)) Then
+        If Trim(Me.txtLayerBorDimens.Text) = "" Then
             iRespMsg = "2134"
             Call MsgBox(APWR_sGetMsgRsc(iRespMsg), MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
             SSTab1.SelectedIndex = 2
