@@ -37,6 +37,7 @@ Partial Friend Class frmConfig
 			txtLayerTxtMat.Focus()
 			txtLayerTxtMat.SelectionStart = 0
 			txtLayerTxtMat.SelectionLength = Len(txtLayerTxtMat.Text)
+			Exit Sub
 		End If
 
 
@@ -47,6 +48,7 @@ Partial Friend Class frmConfig
 			txtLayerTxtMat.Focus()
 			txtLayerTxtMat.SelectionStart = 0
 			txtLayerTxtMat.SelectionLength = Len(txtLayerTxtMat.Text)
+			Exit Sub
 		End If
 
 		If Not VerificaLayer(txtLayerTxtMat, labCorTxtMat, labTLinTxtMat) Then
@@ -123,6 +125,7 @@ final:
 			txtLayerUnif.Focus()
 			txtLayerUnif.SelectionStart = 0
 			txtLayerUnif.SelectionLength = Len(txtLayerUnif.Text)
+			Exit Sub
 		End If
 
 
@@ -132,6 +135,7 @@ final:
 			txtLayerUnif.Focus()
 			txtLayerUnif.SelectionStart = 0
 			txtLayerUnif.SelectionLength = Len(txtLayerUnif.Text)
+			Exit Sub
 		End If
 
 		If Not VerificaLayer(txtLayerUnif, labCorUnif, labTLinUnif) Then
