@@ -191,11 +191,11 @@ Errotratar:
 
 
         ' Val returns 0 for text that does not start with a number.
-        nOsnap = CShort(Val(sOsmode))
-        nValor = 1024
+        nOsnap = CShort(Val(sOsmode)) And CShort(2047)
+        nValor = 2048
         ' Splits the OSMODE bit mask into its powers of two, largest first, passing each set bit
         ' to MarcaOpcoes. Example: "37" gives 32, then 4, then 1 (37 - 32 = 5, 5 - 4 = 1). Halving
-        ' starts at 512, so the 1024 bit is reached only by the check after the loop.
+        ' starts at 1024, so every bit kept by the mask is reached in the loop.
         Do While nValor <> nOsnap
             nValor = nValor / 2
             If nValor = nOsnap Then
@@ -205,8 +205,8 @@ Errotratar:
                 nOsnap = CShort(nOsnap - nValor)
             End If
         Loop
-        ' Covers a mask of exactly 1024, where the loop never runs. After a normal run nValor
-        ' already equals nOsnap here, so this call runs then as well.
+        ' The loop always runs and ends with nValor equal to nOsnap, so this passes the last bit
+        ' a second time.
         If nValor = nOsnap Then
             MarcaOpcoes(nOpcao, CShort(nValor))
         End If
@@ -236,7 +236,7 @@ Errotratar:
         ' the current selection stays.
         If tabAELEBASE.Rows.Count > 0 Then
             If sCondutorPadrao <> "" Then
-                If tabAELEBASE.Select("CODELE = '" & Replace(sCondutorPadrao, "'", "''") & "'").Length <= 0 Then
+                If tabAELEBASE.Select("CODELE = '" & Replace(sCondutorPadrao, "'", "''") & "'").Length > 0 Then
                     objDestino = tabAELEBASE.Select("CODELE = '" & Replace(sCondutorPadrao, "'", "''") & "'")(0)
                     sCondutorPadrao = objDestino.Item("CODELE")
                 End If
