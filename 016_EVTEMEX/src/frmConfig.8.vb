@@ -136,9 +136,9 @@ Erro_Renamed:
         I = J
         Dim NomeDwg As String = Mid(NomeDwgComp, I, 1)
 
-        Do Until NomeDwg = "\"
+        Do Until NomeDwg = "\" OrElse I = 0
             I = I - 1
-            NomeDwg = Mid(NomeDwgComp, I, 1)
+            If I > 0 Then NomeDwg = Mid(NomeDwgComp, I, 1)
         Loop
 
         NomeDwg = Microsoft.VisualBasic.Right(NomeDwgComp, J - I)
