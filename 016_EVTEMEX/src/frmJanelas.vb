@@ -124,7 +124,7 @@ sai:
         End If
 
         'Não existe
-        If IsNothing(Trim(txtLayerJanela.Text)) Then
+        If Trim(txtLayerJanela.Text) = "" Then
             MsgBox(APWR_sGetMsgRsc("2134"), MsgBoxStyle.Exclamation, APWR_sGetMsgRsc("2133"))
             txtLayerJanela.Focus()
             txtLayerJanela.SelectionStart = 0
@@ -193,7 +193,6 @@ erro:
             Exit Sub
         End If
 
-        txtLayerJanela.Text = newColorDialog.Color.ColorIndex.ToString
         labCorJanela.Text = newColorDialog.Color.ColorIndex.ToString
         labCorJanela.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(Autodesk.AutoCAD.Colors.ColorMethod.ByAci, newColorDialog.Color.ColorIndex).ColorValue
 

@@ -72,6 +72,26 @@ Public Class ConfigTests
         Assert.Equal("1", Colour)
     End Sub
 
+    <Fact>
+    Public Sub Janelas_ColourPickKeepsTheLayerName()
+        OpenProject(7, "P1", "D1")
+        File.Copy(Path.Combine(AppFolder(), "Projeto.cfg"), Path.Combine(AppFolder(), "P1", "D1.cfg"), True)
+
+        Dim Dialog As New Driver
+        Dim Layers As New List(Of String)
+        Dialog.On("frmConfig", Sub(f) Driver.Click(f, "Command2"), Sub(f) Driver.Click(f, "cmdCancelar"))
+        Dialog.On("frmJanelas", Sub(f)
+                                    Driver.Ctl(Of TextBox)(f, "txtLayerJanela").Text = "JANELAS"
+                                    ' The colour window (closed as it opens) keeps the colour it had.
+                                    Driver.Click(f, "cmdCorJanela")
+                                    Layers.Add(Driver.Ctl(Of TextBox)(f, "txtLayerJanela").Text)
+                                    Driver.Click(f, "cmdCancelar")
+                                End Sub)
+        Dialog.Run(Sub() Call New EVTEMEX.CDialogApwrCfg().DoModal(True, Nothing, Nothing))
+
+        Assert.Equal({"JANELAS"}, Layers)
+    End Sub
+
     ''' <summary>Clicks a colour swatch of frmCores (a picture box), then OK.</summary>
     Private Shared Function Swatch(ByVal Number As Integer) As Action(Of Form)
         Return Sub(f)
