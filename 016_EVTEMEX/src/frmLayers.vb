@@ -157,9 +157,9 @@ err_:
             'Valores padrão
             Dim _LayerDetail As String = "LayerNameDetalhe" 'Texto - Exibirá texto de detalhamento de objetos ou tubulação
             Dim _LayerColor As String = "LayerColorDetalhe" 'Número - Retornará a cor do layer onde o texto será exibido
-            ' Object and piping details use the same visibility key, so the checkbox is shared
-            ' between the two types.
-            Dim _LayerVisible As String = "VisDetalheTub" 'Booleano - Retornará "T" para visível ou "F" para invisível
+            ' Object and piping details use separate visibility keys, so the checkbox follows the
+            ' selected type.
+            Dim _LayerVisible As String = "VisDetalhe" 'Booleano - Retornará "T" para visível ou "F" para invisível
 
             'Demais variáveis...
             Dim _LayerDetail_Value As String = ""
@@ -250,7 +250,7 @@ err_:
             'Valores padrão
             Dim _LayerDetail As String = "LayerNameDetalhe" 'Texto - Exibirá texto de detalhamento de objetos ou tubulação
             Dim _LayerColor As String = "LayerColorDetalhe" 'Número - Retornará a cor do layer onde o texto será exibido
-            Dim _LayerVisible As String = "VisDetalheTub" 'Booleano - Retornará "T" para visível ou "F" para invisível
+            Dim _LayerVisible As String = "VisDetalhe" 'Booleano - Retornará "T" para visível ou "F" para invisível
             Dim _LayerVisible_Value As String = "T"
             ' Checked is stored as "T" and unchecked as "F", matching what the reload expects.
             If chkVis.Checked = False Then _LayerVisible_Value = "F"
