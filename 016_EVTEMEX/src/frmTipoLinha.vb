@@ -32,7 +32,7 @@ Friend Class frmTipoLinha
 				tchar = Mid(tempItem, ind, 1)
 				' Keeps only the text before the first comma, so the entry "DASHED,Dashed __ __"
 				' stores "DASHED".
-				Do Until tchar = ","
+				Do Until tchar = "," Or tchar = ""
 					item = item & tchar
 					ind = ind + 1
 					tchar = Mid(tempItem, ind, 1)
@@ -155,19 +155,19 @@ TrataErro:
 					ResultSearch = BuscaLinha(item)
 					
 					If ModoLayCor = "CONFIGDIMENS" Then
-						' Labels are tried in the order title, header, text, border. Only the
-						' first label equal to the name is checked against its option.
-						If ResultSearch = frm_Config.labTLinTitDimens.Text Then 
+						' Labels are tried in the order title, header, text, border. A label
+						' counts only when its option is checked.
+						If ResultSearch = frm_Config.labTLinTitDimens.Text And frm_Config.OptTituloQuadro.Checked = True Then 
 							If frm_Config.OptTituloQuadro.Checked = True Then 
 								lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 							End If
 						Else
-							If ResultSearch = frm_Config.labTLinCabDimens.Text Then 
+							If ResultSearch = frm_Config.labTLinCabDimens.Text And frm_Config.OptCabecalhoQuadro.Checked = True Then 
 								If frm_Config.OptCabecalhoQuadro.Checked = True Then 
 									lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 								End If
 							Else
-								If ResultSearch = frm_Config.labTLinTxtDimens.Text Then 
+								If ResultSearch = frm_Config.labTLinTxtDimens.Text And frm_Config.OptTextoQuadro.Checked = True Then 
 									If frm_Config.OptTextoQuadro.Checked = True Then 
 										lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 									End If
@@ -189,17 +189,17 @@ TrataErro:
 						End If
 					Else
 						If ModoLayCor = "CONFIGMATERIAIS" Then
-							If ResultSearch = frm_Config.labTLinTitMat.Text Then 
+							If ResultSearch = frm_Config.labTLinTitMat.Text And frm_Config.OptTituloMateriais.Checked = True Then 
 								If frm_Config.OptTituloMateriais.Checked = True Then 
 									lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 								End If
 							Else
-								If ResultSearch = frm_Config.labTLinCabMat.Text Then 
+								If ResultSearch = frm_Config.labTLinCabMat.Text And frm_Config.OptCabecalhoMateriais.Checked = True Then 
 									If frm_Config.OptCabecalhoMateriais.Checked = True Then 
 										lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 									End If
 								Else
-									If ResultSearch = frm_Config.labTLinTxtMat.Text Then 
+									If ResultSearch = frm_Config.labTLinTxtMat.Text And frm_Config.OptTextoMateriais.Checked = True Then 
 										If frm_Config.OptTextoMateriais.Checked = True Then 
 											lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 										End If
@@ -214,12 +214,12 @@ TrataErro:
 							End If
 						Else
 							If ModoLayCor = "CONFIGDEMANDA" Then
-								If ResultSearch = frm_Config.labTLinTitCalcDemanda.Text Then 
+								If ResultSearch = frm_Config.labTLinTitCalcDemanda.Text And frm_Config.optTituloCalcDemanda.Checked = True Then 
 									If frm_Config.optTituloCalcDemanda.Checked = True Then 
 										lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 									End If
 								Else
-									If ResultSearch = frm_Config.labTLinTxtCalcDemanda.Text Then 
+									If ResultSearch = frm_Config.labTLinTxtCalcDemanda.Text And frm_Config.optTextoCalcDemanda.Checked = True Then 
 										If frm_Config.optTextoCalcDemanda.Checked = True Then 
 											lstTipoLinha.SelectedIndex = lstTipoLinha.Items.Count - 1
 										End If
@@ -266,7 +266,7 @@ TrataErro:
 		Dim ind As Short
 		ind = 1
 		tchar = Mid(desc, ind, 1)
-		Do Until tchar = ","
+		Do Until tchar = "," Or tchar = ""
 			lin = lin & tchar
 			ind = ind + 1
 			tchar = Mid(desc, ind, 1)
