@@ -180,7 +180,7 @@ ErrorHandler:
 ErrorHandler:
         Call GALRAVAN_ShowError(Err, "2680", False)
         Me.Close()
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub frmDesenho_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
@@ -285,6 +285,7 @@ ErrorHandler:
             FD = CStr(Fator1Area)
             rtxtRelatorio.Text = "" + vbNewLine + "CÁLCULO DO ALIMENTADOR GERAL" + vbNewLine + vbNewLine + "CARACTERISTICAS DA EDIFICAÇÃO" + vbNewLine + "Nº DE APARTAMENTOS : " & NroApto & vbCr & vbLf + "ÁREA DOS APARTAMENTOS : " & GALRAVAN_CTwoDecimals(AreaAptoTotal) & vbCr & vbLf + vbCr & vbLf + "REFERENTE AOS APARTAMENTOS" + vbCr + vbLf
             For Each rAELEAPTO In tAELEAPTO1.Rows
+                Demcont = CShort(Demcont + 1)
                 rtxtRelatorio.Text = rtxtRelatorio.Text & "Tipo " & Demcont & " : " & rAELEAPTO.Item("QUANTIDADE").ToString & " Apartamentos com área do apto : " & rAELEAPTO.Item("AREA").ToString & " m²" & vbNewLine
             Next
 
@@ -305,7 +306,7 @@ ErrorHandler:
             ' The demand is reported in kVA but compared in VA against CONSPOTATE, so it is
             ' multiplied by 1000. For example, 45.5 kVA becomes 45500 VA.
             Demanda = Demanda * 1000
-            Demanda = CDbl(Replace(CStr(Demanda), ",", "."))
+            Demanda = Val(Replace(CStr(Demanda), ",", "."))
 
 
             Call GetResultadoAELECONS(Demanda)
@@ -405,7 +406,7 @@ ErrorHandler:
                     LAyoutTxt.Add(item.ToString)
                 Next
 
-                WriteFileTxt_PrintLayout(LAyoutTxt, "Layout1.txt")
+                If Not CBool(WriteFileTxt_PrintLayout(LAyoutTxt, "Layout1.txt")) Then Return False
 
             End With
 

@@ -50,6 +50,47 @@ Public Class DemandaTests
     End Sub
 
     <Fact>
+    Public Sub DoModal_ByApartmentArea_WithDecimalComma_SizesTheFeederByTheDemand()
+        OpenProject(7, "P1", "D1")
+        Kernel32.WritePrivateProfileString("DIMENSIONAMENTO", "CONCESSIONARIA", "C1", Path.Combine(AppFolder(), "Projeto.cfg"))
+        Reset("APOWER", "AELEAPTO", "AELECONS")
+        Exec("APOWER", "Insert Into AELEAPTO (ID, AREA, QUANTIDADE) Values (?, ?, ?)", 7, 80, 4)
+        For Each Row As Object() In {New Object() {20000, 70, 16, 32, 25}, New Object() {200000, 400, 95, 85, 65}}
+            Exec("APOWER", "Insert Into AELECONS (CODCONS, CONSDECI, CONSESQTIP, CONSPOTATE, CONSDIS, CONSFAS, CONSELEP, CONSELEA) Values ('C1', 'Demanda(VA)', '3', ?, ?, ?, ?, ?)", Row)
+        Next
+        Dim Layout As String = Path.Combine(AppFolder(), "Layout1.txt")
+        File.Delete(Layout)
+
+        Dim Dialog As New Driver
+        Dialog.On("frmCalcDem",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "opcArea").Checked = True
+                      Dim Aptos As DataTable = DirectCast(Driver.Ctl(Of DataGridView)(f, "dgvAptos").DataSource, DataTable)
+                      Aptos.Rows(0)("FF") = 4 : Aptos.Rows(0)("FA") = 2
+                      Driver.Ctl(Of TextBox)(f, "txtFator1Area").Text = "1"
+                      Driver.Ctl(Of TextBox)(f, "txtFator2").Text = "1"
+                      Driver.Ctl(Of TextBox)(f, "txtDemCondominio").Text = "5,0005"
+                      Driver.Click(f, "cmdCalcular")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "cmdDesenho"))
+        Dialog.On("frmDesenho", Sub(f) Driver.Click(f, "cmdInserir"))
+
+        ' A Brazilian desktop: decimal comma, dot between thousands.
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Dialog.Run(Sub() Call New APWRDEM.CDialogCalculoDemanda().DoModal())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+        End Try
+
+        ' D = 1 x 4 x 2 + 1 x 5,0005 = 13,0005 kVA: the rating of 20000 VA covers it.
+        Dim Text As String = File.ReadAllText(Layout, System.Text.Encoding.Default)
+        Assert.Contains("ALIMENTADOR 16 mm²", Text)
+        Assert.Contains("PROTEÇÃO GERAL : 70A", Text)
+    End Sub
+
+    <Fact>
     Public Sub DoModal_ByPanels_ListsThePanelsSummedAndAddsTheirDemands()
         OpenProject(7, "P1", "D1")
         Reset("APOWER", "AELEAPTO")
