@@ -210,14 +210,16 @@ Public Class frmFatUtil
                 SqlInsert = SqlInsert & "'" & FatLocal.ToString.Replace(",", ".") & "'"
 
                 ' Id 0 marks values shared by all projects, and IdAtual ties them to the current
-                ' project only. The cache lookup below uses the same Id.
+                ' project only. The cache lookup below ignores Id, as the UPDATE does, and the
+                ' cached row takes this Id.
                 If Not optUpdAllProject.Checked Then IdAeleUtil = IdAtual
 
                 'pego ponteiros
-                Dim Rows() As DataRow = DatAeleUtil.Select("Id = " & IdAeleUtil & " And FatLocal = '" & FatLocal & "' And CodEle = '" & CodEle & "'")
+                Dim Rows() As DataRow = DatAeleUtil.Select("FatLocal = '" & FatLocal & "' And CodEle = '" & CodEle & "'")
                 If Rows.Length > 0 Then
-                    datR = DatAeleUtil.Select("Id = " & IdAeleUtil & " And FatLocal = '" & FatLocal & "' And CodEle = '" & CodEle & "'")(0)
+                    datR = Rows(0)
                     datR.BeginEdit()
+                    datR("Id") = IdAeleUtil
                 Else
                     datR = Nothing
                 End If
@@ -442,7 +444,7 @@ Public Class frmFatUtil
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         ' The export runs only after a successful update, and Dispose(True) then closes the form.
         If Update_GalravanDt3 Then
-            CreateFile_GalravanDt3()
+            If CreateFile_GalravanDt3() Then Update_GalravanDt3 = False
         End If
         Me.Dispose(True)
     End Sub
@@ -781,7 +783,9 @@ Public Class frmFatUtil
     Public Function FillDataTable_AeleUtil()
         Try
             ' Loads the whole AeleUtil table once, at form load. Later edits keep this copy in
-            ' step instead of reloading it.
+            ' step instead of reloading it. RowValidated hands it the factors as text with a dot,
+            ' which the invariant culture reads as the decimal mark.
+            DatAeleUtil.Locale = System.Globalization.CultureInfo.InvariantCulture
             With New OleDb.OleDbDataAdapter("Select * From AeleUtil", Conn)
                 .Fill(DatAeleUtil)
             End With
@@ -837,8 +841,9 @@ Public Class frmFatUtil
         ' Text drawn with CreateGraphics is not kept, and the next repaint of the bar erases it.
         ' That is why it is redrawn after each step.
         Dim Pbg As Graphics = pBar.CreateGraphics()
-        Pbg.DrawString(Percentual, New Font("Microsoft Sans Serif", 8, _
-            FontStyle.Regular), New SolidBrush(Drawing.Color.White), 90, 4)
+        Using fnt As New Font("Microsoft Sans Serif", 8, FontStyle.Regular), br As New SolidBrush(Drawing.Color.White)
+            Pbg.DrawString(Percentual, fnt, br, 90, 4)
+        End Using
         Pbg.Dispose()
     End Sub
 #End Region
@@ -966,9 +971,9 @@ Public Class frmFatUtil
                 Dim arq As String = GetAppInstall() & strNome
                 Dim filenum As Long = FreeFile()
 
-                ' The second argument True appends, so each export adds another full set of
-                ' sections to the end of the file.
-                Dim Writer As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(arq, True)
+                ' The second argument False overwrites, so each export replaces the file with
+                ' one full set of sections.
+                Dim Writer As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(arq, False)
                 Writer.WriteLine(txtExport.Text)
                 Writer.Close()
                 Writer = Nothing

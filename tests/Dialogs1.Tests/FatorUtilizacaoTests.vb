@@ -48,4 +48,52 @@ Public Class FatorUtilizacaoTests
         Assert.Contains("[TAB_AELEUTIL]", File.ReadAllText(DataFile))
     End Sub
 
+    ''' <summary>
+    ''' Under Brazilian settings, a factor saved for this project only: the luminaire picked again in
+    ''' the same session shows the factor just saved.
+    ''' </summary>
+    <Fact>
+    Public Sub DoModal_LuminairePickedAgainShowsTheFactorSavedForThisProject()
+        Dim Previous As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        OpenProject(7, "P1", "D1")
+        Reset("APOWER", "AeleUtil", "AELELUX", "TFluxoLuminoso", "TIntensidadeLuminosa")
+        Exec("APOWER", "Delete From AeleClas Where CODCLAS = '0100'")
+        Exec("APOWER", "Delete From AeleBase Where CODCLAS = '0100'")
+        Exec("APOWER", "Insert Into AeleClas (CODCLAS, CLASDES, CODGRP) Values ('0100', 'Luminárias', 33)")
+        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('900001', '0100', 'Luminária A')")
+        Exec("APOWER", "Insert Into AeleBase (CODELE, CODCLAS, ELELEG) Values ('900002', '0100', 'Luminária B')")
+
+        Dim Shown As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmFatUtil",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "optUpdProjAtual").Checked = True
+                      Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "900002"
+                  End Sub,
+                  Sub(f)
+                      Dim Reflec As CheckedListBox = Driver.Ctl(Of CheckedListBox)(f, "lisReflec")
+                      Reflec.SelectedIndex = Reflec.Items.IndexOf("551")
+                      Reflec.SetItemChecked(Reflec.SelectedIndex, True)
+                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "tdgFatUtil")
+                      Grid.CurrentCell = Grid.Rows(0).Cells("R551")
+                      Grid.CurrentCell.Value = "0,45"
+                      Grid.CurrentCell = Grid.Rows(1).Cells("R551")
+                  End Sub,
+                  Sub(f)
+                      Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "900001"
+                      Driver.Ctl(Of ComboBox)(f, "cbdLuminaria").SelectedValue = "900002"
+                      Shown = CStr(Driver.Ctl(Of DataGridView)(f, "tdgFatUtil").Rows(0).Cells("R551").Value)
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Try
+            Dialog.Run(Sub() Call New APWRFUTI.CDialogFatorUtilizacao().DoModal())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Previous
+        End Try
+
+        Assert.Equal("0,45", Shown)
+        Assert.Equal(7, CInt(Query("APOWER", "Select Id From AeleUtil Where CodEle = '900002' And FatLocal = '0.60'").Rows(0)("Id")))
+    End Sub
+
 End Class
