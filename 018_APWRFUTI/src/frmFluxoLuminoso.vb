@@ -30,10 +30,11 @@ Public Class frmFluxoLuminoso
     End Sub
 
     Private Sub dbgFluxoLuminoso_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dbgFluxoLuminoso.CellClick
-        If IsNumeric(dbgFluxoLuminoso.CurrentRow.Cells("CodEle").Value.ToString) Then
-            ' Setting SelectedValue raises SelectedValueChanged, which fills both flux text boxes
-            ' from the cache.
+        If IsNumeric(dbgFluxoLuminoso.CurrentRow.Cells("CodEle").Value) Then
+            ' Setting SelectedValue raises SelectedValueChanged only when the value changes, so the
+            ' handler is also called here to fill both flux text boxes from the cache.
             cbdLuminaria.SelectedValue = dbgFluxoLuminoso.CurrentRow.Cells("CodEle").Value.ToString
+            cbdLuminaria_SelectedValueChanged(cbdLuminaria, EventArgs.Empty)
         End If
     End Sub
 
@@ -50,25 +51,18 @@ Public Class frmFluxoLuminoso
             With dbgFluxoLuminoso
                 ' Column 2 is FluxoHor and column 3 is FluxoVer, the layout FillDg_FluxoLuminoso
                 ' gives the grid. Moving columns in the query breaks this mapping.
-                Select Case e.ColumnIndex
-                    Case 2 'Fluxo luminoso horizontal
-                        If IsNumeric(.CurrentCell.Value) Then
-                            StrEstatistica += " Set FluxoHor = ?"
-                        Else
-                            StrEstatistica = ""
-                        End If
-                    Case 3 'Fluxo luminoso vertical
-                        If IsNumeric(.CurrentCell.Value) Then
-                            StrEstatistica += " Set FluxoVer = ?"
-                        Else
-                            StrEstatistica = ""
-                        End If
-                    Case Else
-                        StrEstatistica = ""
-                End Select
+                Dim ValoresFluxo As New System.Collections.Generic.List(Of Object)
+                If IsNumeric(.CurrentRow.Cells(2).Value) Then 'Fluxo luminoso horizontal
+                    StrEstatistica += " Set FluxoHor = ?"
+                    ValoresFluxo.Add(.CurrentRow.Cells(2).Value)
+                End If
+                If IsNumeric(.CurrentRow.Cells(3).Value) Then 'Fluxo luminoso vertical
+                    StrEstatistica += If(ValoresFluxo.Count > 0, ",", " Set") & " FluxoVer = ?"
+                    ValoresFluxo.Add(.CurrentRow.Cells(3).Value)
+                End If
+                If ValoresFluxo.Count = 0 Then StrEstatistica = ""
 
-                ' An empty string means no statement applies: another column, or a value that is
-                ' not numeric.
+                ' An empty string means no statement applies: neither flux value is numeric.
                 If Not StrEstatistica = "" Then
                     Dim CmdEstatistica As New OleDbCommand
                     With CmdEstatistica
@@ -76,14 +70,23 @@ Public Class frmFluxoLuminoso
                         .CommandType = CommandType.Text
                         StrEstatistica += " Where CodEle = ?"
                         .CommandText = StrEstatistica
-                        ' The first ? is the flux in the SET clause and the second is CodEle in
+                        ' The first ? marks are the fluxes in the SET clause and the last is CodEle in
                         ' the WHERE clause. OleDb ignores the names, so this order must stay.
-                        .Parameters.AddWithValue("@Fluxo", dbgFluxoLuminoso.CurrentCell.Value)
+                        For Each ValorFluxo As Object In ValoresFluxo
+                            .Parameters.AddWithValue("@Fluxo" & .Parameters.Count, ValorFluxo)
+                        Next
                         ' Cells(0) is the hidden CODELE column of the grid.
                         .Parameters.AddWithValue("@CodEle", dbgFluxoLuminoso.CurrentRow.Cells(0).Value.ToString)
                         Dim Retorno As Integer = .ExecuteNonQuery
                         ' This is set only when the database reports at least one changed row.
                         If Retorno > 0 Then Update_GalravanDt3 = True
+                        If Retorno > 0 Then
+                            Dim CacheFluxo As DataRow() = DtFluxoLuminoso.Select("CodEle = '" & dbgFluxoLuminoso.CurrentRow.Cells(0).Value.ToString & "'")
+                            If CacheFluxo.Length > 0 Then
+                                If IsNumeric(dbgFluxoLuminoso.CurrentRow.Cells(2).Value) Then CacheFluxo(0)("FluxoHor") = dbgFluxoLuminoso.CurrentRow.Cells(2).Value
+                                If IsNumeric(dbgFluxoLuminoso.CurrentRow.Cells(3).Value) Then CacheFluxo(0)("FluxoVer") = dbgFluxoLuminoso.CurrentRow.Cells(3).Value
+                            End If
+                        End If
                     End With
                     CmdEstatistica = Nothing
                 End If
