@@ -100,7 +100,7 @@ Public Class frmIntensidadeLuminosa
                         MsgBox("Informe somente valores numéricos para o campo ângulo!", MsgBoxStyle.Information, "Campo inválido")
                         e.Cancel = True
                         .CurrentCell.Value = ""
-                    ElseIf Not ValidaAngulo(.CurrentCell.Value, e.FormattedValue) Then
+                    ElseIf Not ValidaAngulo(Convert.ToString(.CurrentCell.Value), e.FormattedValue) Then
                         MsgBox("O ângulo informado já se encontra informado. Verifique por favor e informe um ângulo válido...", MsgBoxStyle.Information, "Ângulo inválido")
                         e.Cancel = True
                         .CurrentCell.Value = ""
@@ -187,9 +187,9 @@ Public Class frmIntensidadeLuminosa
     End Function
     ''' <summary>
     ''' Saves the grid as the full angle table of the selected luminaire. The old rows are renamed
-    ''' to 'TMP' as a backup, the grid rows are inserted, and on any error the new rows are deleted
-    ''' and the backup is renamed back. The Finally block deletes the 'TMP' rows in both cases, so
-    ''' it must run after the Catch restore.
+    ''' to 'TMP' as a backup, the grid rows are inserted, and on an error after the rename the new
+    ''' rows are deleted and the backup is renamed back. The Finally block deletes the 'TMP' rows
+    ''' unless the restore fails, so it must run after the Catch restore.
     ''' </summary>
     Public Function SaveIntensidade() As Boolean
         ' Read before the numeric check. The Catch block skips the restore when it is empty.
@@ -199,6 +199,8 @@ Public Class frmIntensidadeLuminosa
         Dim Cmd As OleDb.OleDbCommand = New OleDb.OleDbCommand
         Dim IRow As Integer = 0
         Dim SQL As String = ""
+        Dim Renamed As Boolean = False
+        Dim KeepTmp As Boolean = False
         Try
             If Not IsNumeric(cbdLuminaria.SelectedValue) Then Return False
             If dbgIntLuminosa.Rows.Count <= 0 Then
@@ -221,6 +223,7 @@ Public Class frmIntensidadeLuminosa
                 .Parameters.Clear()
                 .Parameters.AddWithValue("?", cod)
                 IRow = .ExecuteNonQuery
+                Renamed = True
             End With
             Dim DR As DataRow
             ' Select returns an array, so removing rows while looping over it is allowed.
@@ -268,7 +271,8 @@ Public Class frmIntensidadeLuminosa
             With Cmd
                 .CommandType = CommandType.Text
                 .Connection = Conn
-                If Not cod = "" Then
+                If Not cod = "" AndAlso Renamed Then
+                    KeepTmp = True
                     .Parameters.Clear()
                     .Parameters.AddWithValue("?", cod)
                     ' The single cod parameter serves both this Delete and the Update below, since
@@ -277,6 +281,9 @@ Public Class frmIntensidadeLuminosa
                     IRow = .ExecuteNonQuery
                     .CommandText = "Update TIntensidadeLuminosa Set CodEle = ? Where CodEle = 'TMP'"
                     IRow = .ExecuteNonQuery
+                    KeepTmp = False
+                    Dt_TIntensidadeLuminosa.Clear()
+                    FillDt_IntensidadeLuminosa()
                 End If
             End With
             Return False
@@ -286,7 +293,7 @@ Public Class frmIntensidadeLuminosa
                 .Parameters.Clear()
                 .CommandType = CommandType.Text
                 .Connection = Conn
-                IRow = .ExecuteNonQuery
+                If Not KeepTmp Then IRow = .ExecuteNonQuery
             End With
             Cmd = Nothing
         End Try
