@@ -14,6 +14,9 @@ Module APPLICATION_Library
             frm_Pot = New frmPot
         End If
         frm_Pot.ShowDialog()
+        ' The form's buttons dispose it, and its Disposed handler clears frm_Pot. Closed from its
+        ' title bar, it is disposed here.
+        If Not frm_Pot Is Nothing Then frm_Pot.Dispose()
         ' Cleared so the next call builds a fresh form.
         frm_Pot = Nothing
     End Sub
