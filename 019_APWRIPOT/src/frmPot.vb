@@ -92,7 +92,7 @@ Public Class frmPot
     ''' the next opening builds a new form.
     ''' </summary>
     Private Sub frmPot_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
-        If Conn.State = ConnectionState.Open Then
+        If Conn IsNot Nothing AndAlso Conn.State = ConnectionState.Open Then
             Conn.Close()
             Conn = Nothing
         End If
@@ -358,7 +358,7 @@ Public Class frmPot
         Dim TrcTeste As String = "Trch0"
         ' Counts scanned entities, skipped ones included. It goes into the error text and into
         ' GetDescTomadaEspecifica's message.
-        Dim Id As Int16 = 0
+        Dim Id As Integer = 0
 
         Dim ATUALPOT As Double = 0
 
@@ -509,8 +509,8 @@ Public Class frmPot
                             ' Looked up in DSDR, not the database, so a second block of the same
                             ' circuit and board in this scan updates the first one's row instead
                             ' of inserting another.
-                            If DSDR.Tables("AeleGer").Select("ID = 0" & IdAtual & " AND CIRC = '" & Circuito & "' AND QDC = '" & QDC & "'").Length > 0 Then
-                                RowIns = DSDR.Tables("AeleGer").Select("ID = 0" & IdAtual & " AND CIRC = '" & Circuito & "' AND QDC = '" & QDC & "'")(0)
+                            If DSDR.Tables("AeleGer").Select("ID = 0" & IdAtual & " AND CIRC = '" & Circuito.Replace("'", "''") & "' AND QDC = '" & QDC.Replace("'", "''") & "'").Length > 0 Then
+                                RowIns = DSDR.Tables("AeleGer").Select("ID = 0" & IdAtual & " AND CIRC = '" & Circuito.Replace("'", "''") & "' AND QDC = '" & QDC.Replace("'", "''") & "'")(0)
                             Else
                                 RowIns = DSDR.Tables("AeleGer").NewRow
                                 IncludeNewRow = True
@@ -799,18 +799,18 @@ Skip:
                     ' str2 repeats the WHERE clause of the SELECT so the UPDATE hits the same row.
                     ' Its values in ParamStr2 are added after the four SET parameters.
                     str2 = "where Id = " & IdAtual & " AND QDC = ? and POT = 0" & POTw.ToString.Replace(",", ".") & " AND DESC_ILU = ? AND CLASSOBJ = ?"
-                    ParamStr2.AddRange(New String() {QUADRO, descILU, ClasseOBjeto})
+                    ParamStr2.AddRange(New String() {QUADRO.Replace(",", "."), descILU.Replace(",", "."), ClasseOBjeto})
                 Case "0006"
                     Str = "Select * from AELEPOT where Id = " & IdAtual & " AND QDC = ? and POT = 0" & POTw.ToString.Replace(",", ".") & " AND DESC_ILU = ? AND CLASSOBJ = ?"
-                    ParamStr.AddRange(New String() {QUADRO, descILU.ToString.Replace(",", "."), ClasseOBjeto})
+                    ParamStr.AddRange(New String() {QUADRO.Replace(",", "."), descILU.ToString.Replace(",", "."), ClasseOBjeto})
                     str2 = "where Id = " & IdAtual & " AND QDC = ? and POT = 0" & POTw.ToString.Replace(",", ".") & " AND DESC_ILU = ? AND CLASSOBJ = ?"
-                    ParamStr2.AddRange(New String() {QUADRO, descILU, ClasseOBjeto})
+                    ParamStr2.AddRange(New String() {QUADRO.Replace(",", "."), descILU.Replace(",", "."), ClasseOBjeto})
 
                 Case Else
                     Str = "Select * from AELEPOT where Id = " & IdAtual & " AND QDC = ? and POT = 0" & POTw.ToString.Replace(",", ".") & " AND CLASSOBJ = ?"
-                    ParamStr.AddRange(New String() {QUADRO, ClasseOBjeto})
+                    ParamStr.AddRange(New String() {QUADRO.Replace(",", "."), ClasseOBjeto})
                     str2 = "where Id = " & IdAtual & " AND QDC = ? and POT = 0" & POTw.ToString.Replace(",", ".") & " AND CLASSOBJ = ?"
-                    ParamStr2.AddRange(New String() {QUADRO, ClasseOBjeto})
+                    ParamStr2.AddRange(New String() {QUADRO.Replace(",", "."), ClasseOBjeto})
             End Select
 
             ' Reopens the connection if it has been cleared. LibraryConnection must already exist,
