@@ -228,6 +228,7 @@ Public Class frmEscolha
     End Sub
 
     Public Function FormataPrintLayout4()
+        Dim SWO As System.IO.StreamWriter = Nothing
         Try
             Dim itemFormat As String
             Dim nfl As Long
@@ -251,7 +252,7 @@ Public Class frmEscolha
             fa = ""
             fa = Diretorio & My.Settings.PrintLayout4
             nfl = FreeFile()
-            Dim SWO As New System.IO.StreamWriter(fa, False, System.Text.Encoding.Default)
+            SWO = New System.IO.StreamWriter(fa, False, System.Text.Encoding.Default)
             With SWO
                 .WriteLine(txtTitulo.Text.Trim)
 
@@ -298,6 +299,7 @@ Public Class frmEscolha
             giReturnDoModal_Class = 2
             Return True
         Catch ex As Exception
+            If SWO IsNot Nothing Then SWO.Close()
             LibError.CreateErrorGalravan(Nothing, "Restrição ao carregar as informações para inserção no Dwg - " & ex.Message, False, mvar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmEscolha002", False, "", "suporte@empresa.example", False)
             Return False
         End Try
@@ -492,11 +494,11 @@ Next_Rec:
         Dim PathDestino As String
         Dim vHora, vMin, vSec As String
 
-        ' The parts are not zero-padded. For example, 1:23:4 and 12:3:4 both give "1234", and
-        ' because CopyFile overwrites, the later export replaces the earlier copy.
-        vHora = Now.Hour.ToString
-        vMin = Now.Minute.ToString
-        vSec = Now.Second.ToString
+        ' The parts are zero-padded to two digits, so different times of day give different
+        ' names. CopyFile overwrites a copy that already has the same name.
+        vHora = Now.Hour.ToString("00")
+        vMin = Now.Minute.ToString("00")
+        vSec = Now.Second.ToString("00")
 
         vHora = vHora & vMin & vSec
 
