@@ -167,13 +167,15 @@ Public Class frmListaMat
             Tipo_Und = Galravan_GetCfg("DRAWING", "UNIDADE_MEDIDA", Diretorio & ProjectTactual & "\" & DwgTactual & ".cfg")
             ParDecimal = 1
 
-            dataview = New DataView(tabAeleLMtS)
-            dataview.RowFilter = "CODINSU = '-1'"
-            mVar_DataTable_Report = Nothing
-            mVar_DataTable_Report = New DataTable
-            mVar_DataTable_Report = dataview.ToTable(True, "CODCOMP", "CODINSU", "COMPDES", "COMPVOL", "COMPUSER", "COEFSEG", "UNIDADE", "QUANT", "PRECOUNT", "PRECO", "QUANTOLD", "CODCLAS", "UNITINT", _
-                                                     "COMPVOLF")
-            ConfigureGridLMat_Composicao(dataview.ToTable)
+            If optComp.Checked = True Then
+                dataview = New DataView(tabAeleLMtS)
+                dataview.RowFilter = "CODINSU = '-1'"
+                mVar_DataTable_Report = Nothing
+                mVar_DataTable_Report = New DataTable
+                mVar_DataTable_Report = dataview.ToTable(True, "CODCOMP", "CODINSU", "COMPDES", "COMPVOL", "COMPUSER", "COEFSEG", "UNIDADE", "QUANT", "PRECOUNT", "PRECO", "QUANTOLD", "CODCLAS", "UNITINT", _
+                                                         "COMPVOLF")
+                ConfigureGridLMat_Composicao(dataview.ToTable)
+            End If
 
             ' The errors button stays hidden unless tabErrors exists and has at least one row.
             If Not (tabErrors Is Nothing) Then
