@@ -179,9 +179,9 @@ Exit Sub
 
 TrataErro: 
 		Call CreateErr(Err.Number, Err.Description)
-		' After an error is reported, execution carries on at the statement after the one that
-		' failed, so later steps still run.
-		Resume Next
+		' After an error is reported, the calculation stops, so later steps do not run on
+		' values that were never computed.
+		Exit Sub
 	End Sub
 	
 End Class
