@@ -126,8 +126,8 @@ L0:
     End Function
 
     ''' <summary>
-    ''' Same steps as CalculaEletroGeometrico, but the plane height is always subtracted, the captor
-    ''' is not checked against the plane, and the count is not raised to an even number.
+    ''' Same steps as CalculaEletroGeometrico, but the plane height is always subtracted, and the
+    ''' count is not raised to an even number.
     ''' </summary>
     Function CalculaEletroGeometrico_AreaLivre()
         On Error GoTo L0
@@ -168,8 +168,14 @@ L0:
             txtR1.Text = "-"
         Else
             ' With the captor at or below the plane height, AuxCalc is zero or negative. That
-            ' gives R1 = 0 or a negative square root argument.
+            ' would give R1 = 0 or a negative square root argument, so the calculation stops.
             AuxCalc = CDbl(txtAlt_Eletro.Text) - CDbl(txtAlt.Text)
+            If AuxCalc <= 0 Then
+                MsgBox("A Altura do captor não pode ser igual ou menor do que a altura do plano no método ELETROGEOMÉTRICO. Verifique por favor !", MsgBoxStyle.Information, "Altura do captor inválida")
+                txtAlt_Eletro.Focus()
+                CalculaEletroGeometrico_AreaLivre = False
+                Exit Function
+            End If
             txtR1.Text = Math.Sqrt(Math.Pow(R, 2) - Math.Pow((R - AuxCalc), 2))
             txtR1.Text = Arredonda(CDbl(txtR1.Text), 0)
         End If
@@ -337,6 +343,12 @@ L0:
             'enquanto o raio calculado for menor do que a metade da largura somada a y_isolada,
             'a altura do captor é incrementada em 0,5
             If auxr1 < y Then
+                If AuxCalc >= R Then
+                    MsgBox("O raio informado não alcança a metade da largura somada a Y (MÉTODO ELETROGEOMÉTRICO). Verifique por favor !", MsgBoxStyle.Information, "MÉTODO ELETROGEOMÉTRICO")
+                    txtRaioE.Focus()
+                    CalculaEletroGeometrico_Quadras = False
+                    Exit Function
+                End If
                 Flag = True
                 ' The raised height is written into the input box itself. After the loop that box
                 ' holds the suggested minimum shown in the message.
@@ -404,6 +416,11 @@ L0:
         'A_total = altura de atuação do captor
         '+------------------------------------------------------------------------------------------------------------+
 
+        If txtAlt_Eletro.Text = "" Or IsNumeric(txtAlt_Eletro.Text) = False Then
+            CalculaEletroGeometrico_Torre = False
+            Exit Function
+        End If
+
         If txtAlt_Eletro.Text = "" Then
             txtR1.Text = "-"
         Else
@@ -465,6 +482,11 @@ L0:
 
         R = CDbl(txtRaioE.Text)
 
+        If txtAlt_Eletro.Text = "" Or IsNumeric(txtAlt_Eletro.Text) = False Then
+            CalculaEletroGeometrico_AreaIsolada = False
+            Exit Function
+        End If
+
         Flag = False
 
         Teste1 = 0
@@ -520,14 +542,14 @@ L0:
             Qtd1 = CDbl(txtComp.Text) / x_calc
             ' Each count is twice the span divided by the prism size. Example: Comp = 60 and a
             ' prism of 40 give 60 / 40 × 2 = 3.
-            txtNroCaptor_Eletro.Text = Arredonda(Qtd1 * 2, 1)
+            txtNroCaptor_Eletro.Text = Arredonda(Qtd1 * 2, 0)
             Qtd2 = CDbl(txtLarg.Text) / x_calc
-            txtNroCaptorLarg_Eletro.Text = Arredonda(Qtd2 * 2, 1)
+            txtNroCaptorLarg_Eletro.Text = Arredonda(Qtd2 * 2, 0)
         Else
             Qtd1 = CDbl(txtComp.Text) / Teste1
-            txtNroCaptor_Eletro.Text = Arredonda(Qtd1 * 2, 1)
+            txtNroCaptor_Eletro.Text = Arredonda(Qtd1 * 2, 0)
             Qtd2 = CDbl(txtLarg.Text) / Teste1
-            txtNroCaptorLarg_Eletro.Text = Arredonda(Qtd2 * 2, 1)
+            txtNroCaptorLarg_Eletro.Text = Arredonda(Qtd2 * 2, 0)
         End If
 
 
@@ -562,9 +584,9 @@ L0:
 
 
         'SE A ÁREA DE PROTEÇÃO FOR ZERO, NEM TEMOS RAIO DA CIRCULAÇÃO DA AREA
-        If txtRaioE.Text = 0 Then
+        If txtRaioE_PredioCom.Text = 0 Then
             MsgBox("Informe um raio válido primeiro para o método eletrogeométrico !", MsgBoxStyle.Information, "Raio inválido")
-            txtRaioE.Focus()
+            txtRaioE_PredioCom.Focus()
             CalculaEletroGeometrico_PredioCom = False
             Exit Function
         Else
@@ -636,8 +658,14 @@ L0:
 
             'confirmar as necessidades de captores, para tal, o próximo passo é verificar os raios de proteção indivíduais
             'NO SEGUNDO PRÉDIO, INDEPENDENTEMENTE DAS DIMENSÕES, SERÁ SEMPRE MENOR OU IGUAL À ALTURA TOTAL DO PRIMEIRO PRÉDIO
-            P1Vert = (CDbl(txtComp.Text) - R1)
-            P1Hor = (CDbl(txtLarg.Text) - R1)
+            If R2 = 0 Then
+                MsgBox("Informe uma altura válida para o segundo prédio !", MsgBoxStyle.Information, "Altura inválida")
+                txtAlt2_Eletro_PredioCom.Focus()
+                CalculaEletroGeometrico_PredioCom = False
+                Exit Function
+            End If
+            P1Vert = Math.Max(CDbl(txtComp.Text) - R1, 0)
+            P1Hor = Math.Max(CDbl(txtLarg.Text) - R1, 0)
             R1Vert = P1Vert / R2
             R1Hor = P1Hor / R2
             NCFora = R1Hor * R1Vert
