@@ -579,7 +579,7 @@ Trata_Exceção:
     ''' assigned, so callers get 0.
     ''' </summary>
     Public Function GetRaio(ByRef Nivel As String, ByRef Altura As Double) As Double
-        Altura = Replace(Altura, ",", ".")
+        Dim AlturaTxt As String = Altura.ToString(System.Globalization.CultureInfo.InvariantCulture)
         'Atribuicao por referencia
         'Pode ser o de faraday.que define a Altura, ou o do eletroduto ou de qualquer comp
         ' Só verificar o que foi passado como parametro
@@ -597,7 +597,7 @@ Trata_Exceção:
         DT = New Data.DataTable
         ' Only NIVEL is a "?" placeholder here, so exactly one parameter is added. If the heights
         ' become placeholders too, their parameters must be added after NIVEL, in query order.
-        Da = New System.Data.OleDb.OleDbDataAdapter("Select * from APARCAPT WHERE NIVEL = ? and HMIN <= 0" & Altura & " AND HMAX >= 0" & Altura & "", Conn)
+        Da = New System.Data.OleDb.OleDbDataAdapter("Select * from APARCAPT WHERE NIVEL = ? and HMIN <= 0" & AlturaTxt & " AND HMAX >= 0" & AlturaTxt & "", Conn)
         Da.SelectCommand.Parameters.AddWithValue("@NIVEL", Nivel)
         Da.Fill(DT)
 
@@ -679,9 +679,9 @@ Trata_Exceção:
         ' Plane type 4 reads the electroduct height from the Predio Com field, matching
         ' GetCaptoresNivelProt.
         If txtCodTPlano.Text = "4" Then
-            GetRaio((TXTnIVEL.Text), (txtAlt_Eletro_PredioCom.Text))
+            GetRaio((TXTnIVEL.Text), If(txtAlt_Eletro_PredioCom.Text = "", 0, CDbl(txtAlt_Eletro_PredioCom.Text)))
         Else
-            GetRaio((TXTnIVEL.Text), (txtAlt_Eletro.Text))
+            GetRaio((TXTnIVEL.Text), If(txtAlt_Eletro.Text = "", 0, CDbl(txtAlt_Eletro.Text)))
         End If
 
 

@@ -129,6 +129,28 @@ Public Class SpdaTests
         Assert.Equal("5", Ini("CALCULO ADICIONAL", "RAIO", "P1\D1.cfg"))
     End Sub
 
+    ''' <summary>
+    ''' 022: the same house with a 7,5 m air terminal: the level's 45 m sphere gives
+    ''' R1 = √(45² - 37,5²) = 24,87, shown as 25.
+    ''' </summary>
+    <Fact>
+    Public Sub TorroTix_RollingSphereOfADecimalAirTerminalHeight()
+        Plan()
+        Dim R1 As String = Nothing
+        Dim Dialog As New Driver
+        Dialog.On("frmParaRaio", AfterLoad(Sub(f)
+                                               Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "7,5"
+                                               Driver.Ctl(Of TextBox)(f, "txtAlt_Eletro").Text = "7,5"
+                                               Driver.Click(f, "CommandButton6")
+                                               R1 = Driver.Ctl(Of TextBox)(f, "txtR1").Text
+                                               Driver.Click(f, "CommandButton1")
+                                           End Sub))
+        Dialog.Run(Sub() Call New TORROTIX.CDialogtorrotix().DoModal())
+
+        Assert.Empty(Dialog.Messages)
+        Assert.Equal("25", R1)
+    End Sub
+
     ''' <summary>024: a 45 m rolling sphere falls in level III (the largest distance not above it).</summary>
     <Fact>
     Public Sub Panv_DoModal_FindsTheLevelOfTheRadius()
