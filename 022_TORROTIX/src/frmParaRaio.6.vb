@@ -22,6 +22,7 @@ Partial Friend Class frmParaRaio
 			Cabo = ""
 			NumeroDescidas = ""
 			
+			PicGeral.Visible = False
 			PicPredioCom.Visible = False
 			picQuadra.Visible = False
 			picAreaIsolada.Visible = False
@@ -45,6 +46,7 @@ Partial Friend Class frmParaRaio
 
             Me.txtLarg.Enabled = True
             Me.txtComp.Enabled = True
+            Me.txtAlt.Enabled = True
 
             Me.Label67.Enabled = True
             Me.Label68.Enabled = True
@@ -186,9 +188,9 @@ Partial Friend Class frmParaRaio
 				Call GetCaptoresNivelProt("III")
 				'FRANKLING Altura
 				If txtCodTPlano.Text = "4" Then
-					Call GetRaio("III", CDbl(txtAlt_Eletro_PredioCom.Text))
+					If IsNumeric(txtAlt_Eletro_PredioCom.Text) Then Call GetRaio("III", CDbl(txtAlt_Eletro_PredioCom.Text))
 				Else
-					Call GetRaio("III", CDbl(txtAlt_Eletro.Text))
+					If IsNumeric(txtAlt_Eletro.Text) Then Call GetRaio("III", CDbl(txtAlt_Eletro.Text))
 				End If
 
 			Else
@@ -196,9 +198,9 @@ Partial Friend Class frmParaRaio
 				Call GetCaptoresNivelProt(tb.Text)
 				'FRANKLING Altura
 				If txtCodTPlano.Text = "4" Then
-					Call GetRaio(tb.Text, CDbl(txtAlt_Eletro_PredioCom.Text))
+					If IsNumeric(txtAlt_Eletro_PredioCom.Text) Then Call GetRaio(tb.Text, CDbl(txtAlt_Eletro_PredioCom.Text))
 				Else
-					Call GetRaio(tb.Text, CDbl(txtAlt_Eletro.Text))
+					If IsNumeric(txtAlt_Eletro.Text) Then Call GetRaio(tb.Text, CDbl(txtAlt_Eletro.Text))
 				End If
 
 			End If
@@ -209,8 +211,8 @@ Partial Friend Class frmParaRaio
 
 
     Public Function SaveDadosGeral() '08/06/2010 - NOVO MÉTODO
-        ' On an error, CreateErr reports it and Resume Next continues at the statement after the
-        ' one that failed.
+        ' On an error, CreateErr reports it and the function returns False without the success
+        ' message.
         On Error GoTo bd
         If txtCodPlano.Text <> "" Then
             If MsgBox("Deseja salvar os dados dos cálculos de Para-Raios ?", MsgBoxStyle.YesNo, "Editar") = MsgBoxResult.No Then
@@ -310,7 +312,7 @@ Partial Friend Class frmParaRaio
         Return True
 bd:
         CreateErr(Err.Number, Err.Description)
-        Resume Next
+        Return False
 
     End Function
 
@@ -497,6 +499,7 @@ bd:
 		Dim objCH1 As Object 'Item do círculo
 		Dim objCH2 As Object 'Item do círculo
 		Dim acRed As Object
+		acRed = 1 ' AutoCAD color index for red
 		
 		Dim ESC_X As Double
 
@@ -617,7 +620,7 @@ L_0002:
 		Application_Library.Eletrodo = txtEletrodo.Text
         Application_Library.Aterramento = txtEletro.Text
 		Application_Library.Aneis = txtAneis.Text
-		Application_Library.NumeroDescidas = txtEsp.Text
+		Application_Library.NumeroDescidas = txtNT.Text
 		Application_Library.EspVertical = Label117.Text
 		
 		' Recorded after the calculation, so the timer and button highlight stop only once results
