@@ -393,8 +393,8 @@ Trata_Erro:
 	''' <summary>
 	''' Goes through RsProj in row order, comparing page numbers as text. The ANT fields keep the
 	''' last row before the row whose NRO_PAG equals NPagTactual. The PROX fields are taken from the
-	''' row where the loop stopped. For example, with pages 1, 2, 3 and current page 2, ANT comes
-	''' from page 1 and PROX from page 2. An empty table changes nothing.
+	''' row after the one where the loop stopped, when there is one. For example, with pages 1, 2, 3
+	''' and current page 2, ANT comes from page 1 and PROX from page 3. An empty table changes nothing.
 	''' </summary>
 	Function GetNextPlan() As Boolean
 
@@ -413,6 +413,9 @@ Trata_Erro:
                     DRAWANT_PAG = row("PRJDWGNOME")
                     NroPAGANT_PAG = row("NRO_PAG")
                 Next
+
+                Dim idxProx As Integer = .Rows.IndexOf(row) + 1
+                If idxProx < .Rows.Count Then row = .Rows(idxProx)
 
                 CODPROX_PAG = row("COD_PAG")
                 DRAWPROX_PAG = row("PRJDWGNOME")
