@@ -164,21 +164,23 @@ Friend Class frmDadosGeral
 
         RsT = Nothing
         'Atualizando lista com novo plano
-        RsT = New OleDbDataAdapter("Select * from APARGERAL WHERE NOMEPLANO = ?", Conn)
-        RsT.SelectCommand.Parameters.AddWithValue("?", txtNome.Text)
+        RsT = New OleDbDataAdapter("Select * from APARGERAL WHERE ID = ?", Conn)
+        RsT.SelectCommand.Parameters.AddWithValue("?", IDTactual)
         lDt = New DataTable
         RsT.Fill(lDt)
-        If lDt.Rows.Count > 0 Then txtCodProj.Text = lDt.Rows(0).Item("CODPLANO").ToString()
+        For Each oRwP As DataRow In lDt.Rows
+            If oRwP.Item("NOMEPLANO").ToString() = txtNome.Text Then txtCodProj.Text = oRwP.Item("CODPLANO").ToString() : Exit For
+        Next
         With New LibraryComponent
             .FillListBox(lstPlano, lDt, "NOMEPLANO", "CODPLANO", False)
         End With
         RsT = Nothing
         Return True
-' Any error is logged and execution resumes at the statement after the one that failed. The
-' remaining steps still run.
+' Any error is logged and the function stops, returning False. The
+' remaining steps do not run.
 CatchEx:
         CreateErr(Err.Number, Err.Description)
-        Resume Next
+        Return False
     End Function
 
     ''' <summary>
