@@ -128,7 +128,7 @@ Friend Class frmImp
 
         .Text = .Text & "5 - INTERPRETAÇÃO DOS RESULTADOS : " & vbNewLine
         .Text = .Text & "a) Se Nc >= 10^-3, a estrutura requer um SPDA;" & vbNewLine
-        .Text = .Text & "b) Se 10^-2 > Nc > 10^-5, a conveniencia de um SPDA deve ser decidida por" & vbNewLine
+        .Text = .Text & "b) Se 10^-3 > Nc > 10^-5, a conveniencia de um SPDA deve ser decidida por" & vbNewLine
         .Text = .Text & "acordo entre projetista e usuário;" & vbNewLine
         .Text = .Text & "c) Se Nc <= 10^-5, a estrutura dispensa um SPDA" & vbNewLine
         .Text = .Text & vbNewLine
@@ -272,7 +272,9 @@ TrataErro:
                 sFieldArr.Add(obj.ToString)
             Next
 
-            WriteFileTxt_PrintLayout(sFieldArr, "Layout1.txt")
+            If Not WriteFileTxt_PrintLayout(sFieldArr, "Layout1.txt") Then
+                Return False
+            End If
             End With
 
             ' These flags are set before the forms are disposed.
