@@ -36,6 +36,7 @@ Friend Class frmCalculo
         If Initialize() = False Then
             Me.Close()
             Me.Dispose(True)
+            Exit Sub
         End If
 
         If LibraryComponent Is Nothing Then
@@ -78,7 +79,7 @@ Friend Class frmCalculo
 
             Dim objTable As New DataTable
             Dim objRow As DataRow
-            Dim oAdapter As New OleDbDataAdapter("Select * from APARDISTC WHERE DISTANCIA <= ?", Application_Library.Conn)
+            Dim oAdapter As New OleDbDataAdapter("Select * from APARDISTC WHERE DISTANCIA <= ? ORDER BY DISTANCIA", Application_Library.Conn)
             ' Non-numeric radius text makes CDbl throw. The Catch then returns False without any
             ' message.
             oAdapter.SelectCommand.Parameters.AddWithValue("?", CDbl(txtRaio.Text))
@@ -138,7 +139,7 @@ Friend Class frmCalculo
         Dim objRow As DataRow
         ' Reverse lookup fills the radius, current and efficiency from the chosen level, taking
         ' the last matching row.
-        Dim oAdapter As New OleDbDataAdapter("Select * from APARDISTC WHERE NIVEL <= ?", Application_Library.Conn)
+        Dim oAdapter As New OleDbDataAdapter("Select * from APARDISTC WHERE NIVEL <= ? ORDER BY NIVEL, DISTANCIA", Application_Library.Conn)
         oAdapter.SelectCommand.Parameters.AddWithValue("?", TXTnIVEL.Text)
 
         oAdapter.Fill(objTable)
