@@ -68,7 +68,7 @@ Public Function APWR_sGetCommonDirectory() As String
 
     ' Retorno da Funcao "Ok"
 
-    APWR_sGetCommonDirectory = True
+    APWR_sGetCommonDirectory = sDirectory
 
     Exit Function
 
