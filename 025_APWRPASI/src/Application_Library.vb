@@ -156,6 +156,7 @@ Sub Main_Renamed()
 
 TrateErro_Main_Renamed:
     MsgBox(Err.Description)
+    If Err.Number = -10 Then Exit Sub
     Resume Next
 End Sub
 
