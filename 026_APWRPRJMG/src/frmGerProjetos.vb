@@ -577,10 +577,11 @@ Public Class frmGerProjetos
             ' matches both project and drawing.
             Select Case Action
                 Case "DP" 'Exclui toda a referencia do projeto
-                    ' Only the first row whose PrjNome matches is removed, once per call.
+                    ' Every row whose PrjNome matches is removed.
                     If Dt_GalravanCliProj.Select("PRJNOME = '" & PrjNome & "' And PRJTIPO = '" & PrjTipo & "'").Length > 0 Then
-                        Dim xx As DataRow = Dt_GalravanCliProj.Select("PRJNOME = '" & PrjNome & "'")(0)
-                        Dt_GalravanCliProj.Rows.Remove(xx)
+                        For Each xx As DataRow In Dt_GalravanCliProj.Select("PRJNOME = '" & PrjNome & "'")
+                            Dt_GalravanCliProj.Rows.Remove(xx)
+                        Next
                     End If
 
                     Return True
@@ -841,11 +842,9 @@ Public Class frmGerProjetos
 
             'Coloca o nome do projeto utlizado após a selação do repositório para efetuar a copia de segurança
             If Not txtProjetoSel.Text = "-" Then
-                ' The project name is not appended when the path already contains it, so
-                ' "D:\Bkp\PRJ01\" stays as is.
-                If Not Local.Contains(txtProjetoSel.Text) Then
-                    lblLocalizacao.Text = Local & txtProjetoSel.Text
-                End If
+                ' The project name is appended even when the path already contains it, because
+                ' the copy always goes to a child folder named after the project.
+                lblLocalizacao.Text = Local & txtProjetoSel.Text
             Else
                 lblLocalizacao.Text = Local
             End If
@@ -1071,7 +1070,7 @@ Public Class frmGerProjetos
                         ' matches on project and drawing.
                         If SomaCm > 0 Then
                             'Coloca os dados do projeto na grid para preenchimento, após restauração...
-                            UpdateDTDados(ProjName.ToString.ToUpper, Application_Library.TypeGalravanApp.ToString.ToUpper, LocalDest & NameDwg.ToString.ToUpper, Mid(NameDwg, 1, Len(NameDwg) - 4).ToString.ToUpper, "", IdProj.ToString, lblNomeCliente.Tag, cboCliente.Text.ToString.ToUpper, "", Mid(NameDwg, 1, Len(NameDwg) - 4).ToString.ToUpper, ProjName.ToString.ToUpper, "I")
+                            UpdateDTDados(ProjName.ToString.ToUpper, Application_Library.TypeGalravanApp.ToString.ToUpper, LocalDest & NameDwg.ToString.ToUpper, Mid(NameDwg, 1, Len(NameDwg) - 4).ToString.ToUpper, "", IdProj.ToString, cboCliente.SelectedValue.ToString, cboCliente.Text.ToString.ToUpper, "", Mid(NameDwg, 1, Len(NameDwg) - 4).ToString.ToUpper, ProjName.ToString.ToUpper, "I")
                         End If
 
                     End With
@@ -1116,7 +1115,7 @@ Public Class frmGerProjetos
                 trvProjeto.Focus()
                 Return False
             End If
-            If IsDwgTactual() = True Then
+            If txtLocal_Origem.Text <> "" AndAlso Path.GetFileNameWithoutExtension(txtLocal_Origem.Text).Trim.ToLower = lblDesenhoAtual.Text.ToString.Trim.ToLower Then
                 MsgBox("O desenho que se deseja restaurar possui o mesmo nome do desenho aberto. Feche o desenho atual caso queria restaurar o mesmo desenho ou caso queria restaurar um desenho com a mesma nomeclatura...", MsgBoxStyle.Information, "Acesso negado")
                 Return False
             End If
@@ -1196,11 +1195,19 @@ Public Class frmGerProjetos
                 ArquivoOrigemAux = Application_Library.Diretorio & txtProjetoSel.Text & "\" & ArquivoName
                 ' PrjTipo is fixed to 'APWR' and DtCad comes from NOW in the SQL text. The four
                 ' parameters below bind to the remaining placeholders in order.
-                .CommandText = "INSERT INTO GalravanDes (PrjNome, PrjTipo, PrjDwg, PrjDwgNome, DtCad, Id) VALUES (?,'APWR',?, ?, NOW, ?)"
-                .Parameters.AddWithValue("@PrjNome", txtProjetoSel.Text)
-                .Parameters.AddWithValue("@PrjDwg", ArquivoOrigemAux.ToString.ToUpper)
-                .Parameters.AddWithValue("@PrjDwgNome", ArquivoName.ToString.ToUpper.Replace(".dwg".ToUpper, ""))
-                .Parameters.AddWithValue("@Id", CInt(lblId.Text))
+                If Dt.Rows.Count > 0 Then
+                    .CommandText = "UPDATE GalravanDes SET PrjDwg = ? WHERE PrjNome = ? AND PrjDwgNome = ? AND Id = ?"
+                    .Parameters.AddWithValue("@PrjDwg", ArquivoOrigemAux.ToString.ToUpper)
+                    .Parameters.AddWithValue("@PrjNome", txtProjetoSel.Text)
+                    .Parameters.AddWithValue("@PrjDwgNome", ArquivoName.ToString.ToUpper.Replace(".dwg".ToUpper, ""))
+                    .Parameters.AddWithValue("@Id", CInt(lblId.Text))
+                Else
+                    .CommandText = "INSERT INTO GalravanDes (PrjNome, PrjTipo, PrjDwg, PrjDwgNome, DtCad, Id) VALUES (?,'APWR',?, ?, NOW, ?)"
+                    .Parameters.AddWithValue("@PrjNome", txtProjetoSel.Text)
+                    .Parameters.AddWithValue("@PrjDwg", ArquivoOrigemAux.ToString.ToUpper)
+                    .Parameters.AddWithValue("@PrjDwgNome", ArquivoName.ToString.ToUpper.Replace(".dwg".ToUpper, ""))
+                    .Parameters.AddWithValue("@Id", CInt(lblId.Text))
+                End If
                 .CommandType = CommandType.Text
                 .Connection = Application_Library.ConnGalravan
                 ItemSelectedShort = .ExecuteNonQuery()

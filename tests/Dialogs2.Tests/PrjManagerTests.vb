@@ -58,4 +58,28 @@ Public Class PrjManagerTests
         Assert.True(File.Exists(Path.Combine(AppFolder(), "P1", "D1.dwg")))
     End Sub
 
+    ''' <summary>The backup of drawing D2 picked as the file dialog does and restored into P1, where D2 is listed.</summary>
+    <Fact>
+    Public Sub DoModal_RestoresADrawingListedInTheProjectWithoutASecondRecord()
+        Projects()
+        Dim Backup As String = Path.Combine(Path.GetTempPath(), "PrjManagerTests")
+        Directory.CreateDirectory(Backup)
+        File.WriteAllText(Path.Combine(Backup, "D2.dwg"), "")
+        Dim Dialog As New Driver
+        Dialog.On("frmGerProjetos", AfterLoad(Sub(f)
+                                                  Dim Tree As TreeView = Driver.Ctl(Of TreeView)(f, "trvProjeto")
+                                                  Dim Node As TreeNode = Tree.Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "Cliente").Nodes.Cast(Of TreeNode)().Single(Function(n) n.Text = "P1")
+                                                  f.GetType().GetMethod("trvProjeto_NodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+                                                      .Invoke(f, {Tree, New TreeNodeMouseClickEventArgs(Node, MouseButtons.Left, 1, 0, 0)})
+                                                  Driver.Ctl(Of RadioButton)(f, "rdoDesenho").Checked = True
+                                                  Driver.Ctl(Of TextBox)(f, "txtLocal_Origem").Text = Path.Combine(Backup, "D2.dwg")
+                                                  Driver.Click(f, "btnRestProjDes")
+                                                  Driver.Click(f, "btnSair")
+                                              End Sub))
+        Dialog.On("", AddressOf AgendaTests.Yes, AddressOf AgendaTests.Yes, AddressOf AgendaTests.Yes)
+        Dialog.Run(Sub() Call New APWRPRJMG.CDialogPrjManager().DoModal())
+
+        Assert.Equal({"D1", "D2"}, Query("GALRAVAN", "Select PrjDwgNome From GalravanDes Order By PrjDwgNome").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
 End Class
