@@ -143,14 +143,14 @@ Public Class frmAgenda
                         txtData.Text = .Item("Data", e.RowIndex).Value.ToString
                         txtDescricao.Text = .Item("Descricao", e.RowIndex).Value.ToString
 
-                        ' An empty Hora means the task was saved without a set time.
-                        If .Item("Hora", e.RowIndex).Value.ToString = "" Then
+                        ' An empty Hora, or a Hora of 00:00, means the task was saved without a set time.
+                        If .Item("Hora", e.RowIndex).Value.ToString = "" OrElse (IsDate(.Item("Hora", e.RowIndex).Value) AndAlso CDate(.Item("Hora", e.RowIndex).Value).TimeOfDay = TimeSpan.Zero) Then
                             chkHora.Checked = True : txtHor.Enabled = False : txtMin.Enabled = False : txtHor.Value = 0 : txtMin.Value = 0
                         Else
                             chkHora.Checked = False
                             ' Hora is split on ":" so the hour and the minute parts go to their
                             ' own spinners.
-                            If .Item("Hora", e.RowIndex).Value.ToString.Split(":").Count >= 1 Then txtHor.Text = .Item("Hora", e.RowIndex).Value.ToString.Split(":")(0)
+                            If .Item("Hora", e.RowIndex).Value.ToString.Split(":").Count >= 1 Then txtHor.Text = .Item("Hora", e.RowIndex).Value.ToString.Split(":")(0).Substring(.Item("Hora", e.RowIndex).Value.ToString.Split(":")(0).LastIndexOf(" ") + 1)
                             If .Item("Hora", e.RowIndex).Value.ToString.Split(":").Count >= 2 Then txtMin.Text = .Item("Hora", e.RowIndex).Value.ToString.Split(":")(1)
                         End If
 
@@ -163,9 +163,9 @@ Public Class frmAgenda
                         If (txtAssunto.Text.StartsWith("(Desenho : ")) Then AssuntoDwg = txtAssunto.Text
 
                         If AssuntoDwg <> "" Then
-                            ' The drawing name is the text before the first "-", with the prefix
-                            ' and ")" removed.
-                            AssuntoDwg = AssuntoDwg.Split("-")(0).Replace("(Desenho : ", "").Replace(")", "").Trim
+                            ' The drawing name is the text before the first ")", with the prefix
+                            ' removed.
+                            AssuntoDwg = AssuntoDwg.Split(")")(0).Replace("(Desenho : ", "").Trim
                             cmbDesenho.Text = AssuntoDwg
                         End If
 
@@ -333,7 +333,7 @@ Public Class frmAgenda
                         ' key is empty.
                         FilterWhere = "SELECT TTAREFAS.ID, TTAREFAS.IDTAREFA, TTAREFAS.Data, TTAREFAS.Hora, TTAREFAS.Assunto, TTAREFAS.Descricao, TTAREFAS.Concluida, TTAREFAS.DataConclusao FROM TTAREFAS WHERE ID = " & IdTactual
                     Else
-                        If cmbDesenhoConsult.Text <> "" Then
+                        If cmbDesenhoConsult.Text <> "" And cmbDesenhoConsult.Text <> "TODOS" Then
                             FilterWhere = "SELECT TTAREFAS.ID, TTAREFAS.IDTAREFA, TTAREFAS.Data, TTAREFAS.Hora, TTAREFAS.Assunto, TTAREFAS.Descricao, TTAREFAS.Concluida, TTAREFAS.DataConclusao FROM TTAREFAS WHERE ID = " & cmbProjetoConsult.SelectedValue & " AND Assunto Like ?"
                             ' The pattern mirrors the prefix SaveAgenda writes. The trailing %
                             ' matches any subject after it.
@@ -489,6 +489,7 @@ Public Class frmAgenda
             Return True
 
         Catch ex As Exception
+            LibraryError.CreateErrorGalravan(ex, "Erro ao carregar os desenhos do projeto - " & ex.Message, False, "APWRSCH", "Dratevio", mVar_NameClass, "", False, "", "suporte@empresa.example", False)
             Return False
         End Try
 
@@ -670,7 +671,7 @@ Public Class frmAgenda
 
             Else
 
-                SqlInsert = "Insert Into TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) Values (" & IdProject & ", " & IdTarefa & ", '" & Date.Parse(txtData.Text).ToString("MM/dd/yy") & "', " & " '" & HoraTarefa & "', ?, ?, " & AgendamentoConcluido & ")"
+                SqlInsert = "Insert Into TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) Values (" & IdProject & ", " & IdTarefa & ", #" & Date.Parse(txtData.Text).ToString("MM/dd/yy") & "#, " & " #" & HoraTarefa & "#, ?, ?, " & AgendamentoConcluido & ")"
 
             End If
             '##********************************************************************************************************************
@@ -693,6 +694,8 @@ Public Class frmAgenda
             MsgBox("Agendamento efetuado com sucesso !", vbInformation, "Registro salvo")
 
             Call ClearFields()
+
+            Return True
 
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Erro ao salvar os dados do agendamento - " & ex.Message, False, "APWRSCH", "Dratevio", mVar_NameClass, "", False, "", "suporte@empresa.example", False)

@@ -104,6 +104,40 @@ Public Class AgendaTests
         Assert.Equal({#12/21/2026#, #12/22/2026#}, Query("APOWER", "Select Data From TTarefas Order By Data").Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0))).ToArray())
     End Sub
 
+    ''' <summary>A task of drawing D-1 saved without a time, picked in the list and saved again.</summary>
+    <Fact>
+    Public Sub Consult_KeepsTheDrawingAndTheNoTimeOfTheTaskPicked()
+        OpenProject(3, "P1", "D-1")
+        Reset("APOWER", "TTarefas")
+        Reset("GALRAVAN", "GalravanDes", "GalravanDef")
+        Exec("GALRAVAN", "Insert Into GalravanDef (PrjTipo, PrjNome, Id) Values ('apwr', 'P1', 3)")
+        Exec("GALRAVAN", "Insert Into GalravanDes (PrjNome, PrjTipo, PrjDwg, PrjDwgNome, Id) Values ('P1', 'apwr', 'P1\D-1.dwg', 'D-1', 3)")
+        Exec("APOWER", "Insert Into TTarefas (Id, IdTarefa, Data, Hora, Assunto, Descricao, Concluida) Values (3, 7, ?, '00:00:00', '(Desenho : D-1) - Rever', 'Rever quadros', False)", Date.Today)
+
+        Dim NoTime As Boolean
+        Dim Dialog As New Driver
+        Dialog.On("frmAgenda",
+                  Sub(f)
+                      ' The project is chosen again, which lists its drawings.
+                      Driver.Ctl(Of ComboBox)(f, "cmbProjeto").SelectedIndex = -1
+                      Driver.Ctl(Of ComboBox)(f, "cmbProjeto").SelectedIndex = 0
+                      Driver.Click(f, "cmdConsultarTarefas")
+                      Driver.Ctl(Of RadioButton)(f, "rdoDtTodos").Checked = True
+                      Driver.Click(f, "btnConsultarFiltro")
+                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridConsult")
+                      Dim Col As Integer = Grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) c.Name.ToLower = "colselect").Index
+                      GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Col, 0)})
+                      NoTime = Driver.Ctl(Of CheckBox)(f, "chkHora").Checked
+                      Driver.Click(f, "cmdAgendarTarefas")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("", AddressOf Yes, AddressOf Yes)
+        Dialog.Run(Sub() Call New APWRSCH.CDialogAgenda().DoModal(True))
+
+        Assert.True(NoTime)
+        Assert.Equal({"(Desenho : D-1) - Rever", "00:00:00"}, Query("APOWER", "Select Assunto, Hora From TTarefas").Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) CStr(v)).ToArray())
+    End Sub
+
     ''' <summary>Answers Yes to the question box on top (and OK to a notice).</summary>
     Friend Shared Sub Yes(ByVal f As Form)
         f.Controls.OfType(Of Button)().First(Function(b) {"Yes", "OK"}.Contains(b.Text.Replace("&", ""))).PerformClick()
