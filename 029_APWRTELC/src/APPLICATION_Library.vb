@@ -284,7 +284,7 @@ Tratar_Erro:
     ''' </summary>
     Public Function CalcCaboCxDist(ByRef RsCaboDist As DataTable, ByRef RsTipoCab As DataTable, ByRef NroPtosDis As Double, ByRef txtNroParesDis As TextBox, ByRef txtDescDis As TextBox, Optional ByRef txtDExt As TextBox = Nothing, Optional ByRef txtCNom As TextBox = Nothing)
         On Error GoTo Tratar_Erro
-        Dim Pares As String
+        Dim Pares As String = "0"
         Dim RsTpC As DataRow
         Dim Rs As DataRow
 
