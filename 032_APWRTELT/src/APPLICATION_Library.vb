@@ -389,7 +389,7 @@ HandleErr:
 
         APWR_LoadResourceMessage()
 
-        OpenConn()
+        If Conn Is Nothing Then OpenConn()
 
         If Not BuscaDadosProjeto_Inicio() Then
             MsgBox("Informe antes os dados da edificação !", MsgBoxStyle.Information)
@@ -605,7 +605,7 @@ L_Err:
                             Else
                                 descr = ""
                             End If
-                            Return False
+                            Return True
                         End If
                     End If
                 Next
