@@ -34,6 +34,7 @@ Partial Public Class frmDetail
                 .ArrayInfo = ArrayDetail
                 .ShowDialog()
             End With
+            If frm_SelObject IsNot Nothing Then frm_SelObject.Dispose()
             frm_SelObject = Nothing
 
             Return ValorSelecionado IsNot Nothing
