@@ -278,6 +278,7 @@ Partial Public Class frmDimension
             End If
 
         Catch ex As Exception
+            Call LibError.CreateErrorGalravan(ex, "Restrição ao gravar a temperatura do circuito - " + ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmDimension0036", False, "", "suporte@fornecedor.example", False)
         End Try
     End Sub
 
