@@ -239,8 +239,9 @@ Partial Public Class frmDimension
             If Repos = False Then Exit Sub
 
             Dim TempCursor As Integer
-            ' Each index maps to 10 + 5 × index degrees, e.g. index 7 gives 45. Index 4, no
-            ' selection (-1) and any index past 14 all fall to the Else and give 30.
+            ' The stored temperature is the selected item's text when it is a whole number.
+            ' Otherwise each index maps to 10 + 5 × index degrees, e.g. index 7 gives 45. Index 4,
+            ' no selection (-1) and any index past 14 all fall to the Else and give 30.
             If cmbTemperatura.SelectedIndex = 14 Then ' 80
                 TempCursor = 80
 
@@ -285,6 +286,8 @@ Partial Public Class frmDimension
             Else
                 TempCursor = 30
             End If
+            Dim ValorItem As Integer
+            If cmbTemperatura.SelectedIndex >= 0 AndAlso Integer.TryParse(cmbTemperatura.SelectedItem.ToString, ValorItem) Then TempCursor = ValorItem
 
             ' TempPadrao is updated along with the record, so the chosen temperature also becomes
             ' the default.
