@@ -332,6 +332,12 @@ Partial Friend Class frmParaRaio
             End If
         End If
 
+        If CDbl(txtAng.Text) <= 0 Then
+            MsgBox("Informe um ângulo válido primeiro !", MsgBoxStyle.Information, "Angulo inválido")
+            txtAng.Focus()
+            Return False
+        End If
+
         limiteBase = 0
         DistAtracC = 1
         AtracC = CDbl(txtCap1.Text)
@@ -363,13 +369,12 @@ Partial Friend Class frmParaRaio
         If BControl Then
             MsgBox("Altura informada insuficiente. Altura mínima sugerida para método Frankling deve ser " & txtCap1.Text)
         End If
-        ' The length count is the length over the operating radius. The width count is twice the
-        ' length count, not the width over the radius.
+        ' The length and width counts are the length and the width over the operating radius.
         limiteBase = limiteBase * Math.Sqrt(2)
         LComp = CDbl(txtComp.Text) / limiteBase
         txtNroCaptor_Frank.Text = CStr(Arredonda(LComp, 0))
 
-        LLarg = LComp * 2
+        LLarg = CDbl(txtLarg.Text) / limiteBase
         txtNroCaptorLarg_Frank.Text = CStr(Arredonda(LLarg, 0))
 
         Return True
