@@ -390,6 +390,7 @@ oErr:
             Return True
         Catch ex As Exception
             MsgBox("Error write file for priting - " & ex.Message, MsgBoxStyle.Information, "Erro")
+            If MyFile IsNot Nothing Then MyFile.Close()
             Return False
         End Try
     End Function
@@ -417,14 +418,13 @@ oErr:
                     arryLine.Add(strLine.ToString)
                 Next strLine
 
-                WriteFileTxt_PrintLayout(arryLine, "Layout1.txt")
+                If Not CBool(WriteFileTxt_PrintLayout(arryLine, "Layout1.txt")) Then Return False
 
             End With
 
-            ' The return flags are set before the forms are disposed. The forms close whether or
-            ' not the layout file was written, because a write failure is reported only by the
-            ' message inside WriteFileTxt_PrintLayout. frm_Pararaio can go because ConfiguraDados
-            ' already copied what the report needs.
+            ' The return flags are set before the forms are disposed, once the layout file is
+            ' written. frm_Pararaio can go because ConfiguraDados already copied what the report
+            ' needs.
             GALRAVAN_Library.giReturnDoModal_Class = 2
             gbReadyToClose = True
             frm_Imp.Dispose()
