@@ -194,12 +194,12 @@ Public Class frmImp
         Try
             FileID = Microsoft.VisualBasic.FreeFile()
 
-            Dim wrtr As New StreamWriter(FullName, False, System.Text.Encoding.Default)
+            Using wrtr As New StreamWriter(FullName, False, System.Text.Encoding.Default)
 
             For Each LeadMember In FieldText
                 wrtr.WriteLine(LeadMember.ToString)
             Next
-            wrtr.Close()
+            End Using
 
             Return True
         Catch ex As Exception
@@ -223,7 +223,7 @@ Public Class frmImp
                 For Each ControlLine In .Lines
                     newArray.Add(ControlLine.ToString)
                 Next
-                WriteFileTxt_PrintLayout(newArray, "Layout1.txt")
+                If Not CBool(WriteFileTxt_PrintLayout(newArray, "Layout1.txt")) Then Return False
 
             End With
 
