@@ -492,7 +492,7 @@ Partial Public Class frmMemorial
                 Next
             End With
 
-            WriteFileTxt_PrintLayout(mVar_ArrayReport, "Layout1.txt")
+            If Not CBool(WriteFileTxt_PrintLayout(mVar_ArrayReport, "Layout1.txt")) Then Return False
 
             ' Marks the dialog as done and disposes this form. After this returns True, callers
             ' must not touch its controls.
@@ -523,7 +523,7 @@ Partial Public Class frmMemorial
                 Next
             End With
 
-            WriteFileTxt_PrintLayout(mVar_ArrayReport, "Layout1.txt")
+            If Not CBool(WriteFileTxt_PrintLayout(mVar_ArrayReport, "Layout1.txt")) Then Return False
 
             giReturnDoModal_Class = 2 'Status OK - Close
             gbReadyToClose = True
@@ -542,13 +542,13 @@ Partial Public Class frmMemorial
             Dim mVar_HdFileTxt As Long = FreeFile()
             ' Overwrites any earlier Layout1.txt in the install folder. Encoding.Default writes
             ' the system ANSI code page, not UTF-8.
-            Dim sw As New StreamWriter(mVar_PathFile, False, System.Text.Encoding.Default)
+            Using sw As New StreamWriter(mVar_PathFile, False, System.Text.Encoding.Default)
 
-            For Each itemValue As Object In FieldText
-                sw.WriteLine(itemValue.ToString)
-            Next
+                For Each itemValue As Object In FieldText
+                    sw.WriteLine(itemValue.ToString)
+                Next
 
-            sw.Close()
+            End Using
             Return True
         Catch ex As Exception
             MsgBox("Error write file for priting - " + ex.Message, MsgBoxStyle.Information, "Erro")
