@@ -461,17 +461,16 @@ Public Class frmTipoLinhaTel
 
             DataAd.Fill(DT)
 
-            ' The adjacency flag is read from the structure row for mVar_ID_Estrut, not from the
-            ' value currently shown in cboEstrut.
-            If Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & mVar_ID_Estrut).Length > 0 Then
-                Dim Myrow As DataRow = Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & mVar_ID_Estrut)(0)
-                If Myrow("IDT_ADJA") <> "SIM" Then
+            ' The adjacency flag is read from the structure row picked in cboEstrut.
+            If Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & cboEstrut.SelectedValue).Length > 0 Then
+                Dim Myrow As DataRow = Dt_ApwrSpda_Estrut.Select("ID_ESTRUT = " & cboEstrut.SelectedValue)(0)
+                If Myrow("IDT_ADJA").ToString <> "SIM" Then
                     IDT_ADJA = False
                 End If
             End If
 
             ' The combo is re-enabled on every call so an earlier disable does not persist. It is
-            ' disabled again only when a record exists and the structure is not marked "SIM".
+            ' disabled again whenever the structure is not marked "SIM".
             cboIdtAdj.Enabled = True
 
             ' When the structure has no record, the fields and the ID are cleared, so the next Save
@@ -511,6 +510,10 @@ Public Class frmTipoLinhaTel
 
             Else
                 ClearFields(False, True)
+                If IDT_ADJA = False Then
+                    cboIdtAdj.Text = "NÃO"
+                    cboIdtAdj.Enabled = False
+                End If
             End If
 
             Return True
