@@ -338,14 +338,14 @@ Public Class frmAmbiente
             End If
 
             Dim Command As New OleDb.OleDbCommand
-            ' The old name has to be captured here, before the refill and the new selection below
-            ' overwrite txtAmbiente through SelectedIndexChanged. The drawing update at the end
-            ' needs the name as it was.
-            Dim OldDesc As String = Me.txtAmbiente.Text
+            ' The old name is the list entry the UPDATE below renames. It has to be captured here,
+            ' before the refill and the new selection below. The drawing update at the end needs
+            ' the name as it was.
+            Dim OldDesc As String = Me.lstAmbiente.Text
             Dim Table As New System.Data.DataTable
 
             dataAdaptAmb = New OleDb.OleDbDataAdapter("SELECT * FROM AELEAMB WHERE Des_Amb = ? AND Id = " & IdTactual & " ORDER BY Des_Amb ASC", ConnApwr)
-            dataAdaptAmb.SelectCommand.Parameters.AddWithValue("?", Trim(Me.txtAmbiente.Text))
+            dataAdaptAmb.SelectCommand.Parameters.AddWithValue("?", OldDesc)
             dataAdaptAmb.Fill(Table)
 
             If Table.Rows.Count <= 0 Then
@@ -356,7 +356,7 @@ Public Class frmAmbiente
             Dim TableNew As New System.Data.DataTable
             dataAdaptAmb = New OleDb.OleDbDataAdapter("SELECT * FROM AELEAMB WHERE Des_Amb = ? AND Des_Amb <> ? AND Id = " & IdTactual, ConnApwr)
             dataAdaptAmb.SelectCommand.Parameters.AddWithValue("?", NewDesc)
-            dataAdaptAmb.SelectCommand.Parameters.AddWithValue("?", Trim(Me.txtAmbiente.Text))
+            dataAdaptAmb.SelectCommand.Parameters.AddWithValue("?", OldDesc)
             dataAdaptAmb.Fill(TableNew)
 
             If TableNew.Rows.Count > 0 Then
@@ -423,10 +423,10 @@ Public Class frmAmbiente
                 Return False
             End If
 
-            ' The name is saved before the textbox is cleared, since the drawing update after the
-            ' refill still needs it.
+            ' The name of the deleted entry is saved before the list is refilled, since the
+            ' drawing update after the refill still needs it.
             Dim KtextareaDesc As String
-            KtextareaDesc = Me.txtAmbiente.Text
+            KtextareaDesc = Me.lstAmbiente.Text
             Me.txtAmbiente.Text = ""
             MsgBox("Ambiente excluido com sucesso !", MsgBoxStyle.Information, "Registro excluido")
             System.Windows.Forms.Application.DoEvents()
