@@ -247,7 +247,7 @@ Public Class frmSetTSaida
 
             'Verificando conexão com o banco
             If frmSetTSaida.Conn Is Nothing Then
-                ConnApwr = Me.LibraryConnection.Galravan_OpenConnectionDB()
+                frmSetTSaida.Conn = Me.LibraryConnection.Galravan_OpenConnectionDB()
             End If
 
             'Lendo banco de dados e preenchendo grid
@@ -293,7 +293,7 @@ Public Class frmSetTSaida
 
             'Verificando conexão com o banco
             If frmSetTSaida.Conn Is Nothing Then
-                ConnApwr = Me.LibraryConnection.Galravan_OpenConnectionDB()
+                frmSetTSaida.Conn = Me.LibraryConnection.Galravan_OpenConnectionDB()
             End If
 
             'Lendo banco de dados e preenchendo grid
@@ -427,6 +427,7 @@ L0:
             Dim FileMode_Excel As String = CopyExcelMat("out")
 
             If FileMode_Excel = "" Then
+                Obj_Excel.Quit()
                 Return False
             End If
 
@@ -554,6 +555,7 @@ L0:
             Dim FileMode_Excel As String = CopyExcelMat("in")
 
             If FileMode_Excel = "" Then
+                Obj_Excel.Quit()
                 Return False
             End If
 
