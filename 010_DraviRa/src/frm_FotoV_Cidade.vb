@@ -370,7 +370,7 @@ Public Class frm_FotoV_Cidade
         Try
             Me.pnlCidade.Visible = False
             If Not IsNumeric(Me.txtID_CIDADE.Text) Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", vbYesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", vbInformation, "Excluir dados")
                 btnConsult.Focus()
                 Return False
             End If

@@ -694,7 +694,7 @@ Public Class frm_FotoV_DistPlaca
         Try
             '****Valida as informações do formulário
             If CodReg <= 0 Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.Information, "Excluir dados")
                 Return False
             End If
 

@@ -584,7 +584,7 @@ Public Class frm_FotoV_InitialData
         Try
 
             If CodReg <= 0 Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.Information, "Excluir dados")
                 Return False
             ElseIf MsgBox("Deseja EXCLUIR as informações relacionadas ao registro?" & Chr(13) & _
                 "Atenção: Após excluir informações do sistema não será possível acessá-las novamente. " & _

@@ -259,7 +259,7 @@ Public Class frm_FotoV_Print
 
             ' A non-positive CodReg is rejected before the confirmation prompt.
             If CodReg <= 0 Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.Information, "Excluir dados")
                 Return False
             End If
 

@@ -908,7 +908,7 @@ Public Class frm_FotoV_Resultado
         'Objetivo.....: Excluir as informações
         Try
             If CodReg <= 0 Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.Information, "Excluir dados")
                 Return False
             End If
 

@@ -783,7 +783,7 @@ Public Class frm_FotoV_Simulator
     Public Function GALRAVAN_DeleteData(ByVal CodReg As Integer)
         Try
             If CodReg <= 0 Then
-                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.YesNo, "Excluir dados")
+                MsgBox("Informe um registro válido a ser excluido primeiro!", MsgBoxStyle.Information, "Excluir dados")
                 Return False
             End If
             If MsgBox("Deseja EXCLUIR as informações relacionadas ao registro?" & vbCr & _
