@@ -126,6 +126,7 @@ Public Class frm_FotoV_InitialData
             Dim EquipSisBLL As New ApwrFotoV_EquipSisBLL
             With EquipSisBLL
                 .ID_FTV_SISTEMA = txtID_SIST.Text
+                .ID_EQUIP = 0
                 .D_sp_APWRFOTOV_EQUIPSIS()
             End With
 
