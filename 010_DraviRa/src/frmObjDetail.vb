@@ -167,7 +167,7 @@ Public Class frmObjDetail
                     ' quantity, and all other entries are copied unchanged in their original
                     ' order.
                     If item.TypeCode = 1040 Then
-                        xDataNovo.Add(New TypedValue(item.TypeCode, txtQuant.Text))
+                        xDataNovo.Add(New TypedValue(item.TypeCode, CDbl(txtQuant.Text)))
                     Else
                         xDataNovo.Add(New TypedValue(item.TypeCode, item.Value))
                     End If
