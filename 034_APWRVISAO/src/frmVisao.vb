@@ -231,6 +231,10 @@ ErrLabel:
 		Call GALRAVAN_ShowError(Err, "4060", False)
 	End Sub
 
+	Private Sub frmVisao_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+		If ApwrConn_ IsNot Nothing Then ApwrConn_.Dispose()
+	End Sub
+
 	''' <summary>Carrega o formulário, as câmeras do desenho e os dados da visão.</summary>
 	''' <param name="eventSender">Objeto que está chamando o evento</param>
 	''' <param name="eventArgs">Uma variável de evento.</param>
@@ -863,7 +867,7 @@ ErrLabel:
         End With
 
         With Text2
-            If .Text = "" Or CShort(.Text) = 0 Then Exit Sub
+            If .Text = "" OrElse CShort(.Text) = 0 Then Exit Sub
             If CShort(.Text) = 0 Then Exit Sub
 
             .Text = Trim(.Text)
@@ -1135,12 +1139,12 @@ ErrLabel:
 		Dim CaseValue As String = Text4.Text
 
 		Select Case CaseValue
+			Case ""
+				Text5.Text = ""
 			Case Is > 92
 				Text5.Text = "Não encontrado"
 			' A value of exactly 92 matches no case and leaves Text5 unchanged.
 			Case Is < 92
-				Text5.Text = ""
-			Case ""
 				Text5.Text = ""
 		End Select
 	End Sub
@@ -1292,11 +1296,14 @@ ErrLabel:
 			Ed = Cad.Editor
 			db = Cad.Database
 
-			'Seleciono o objeto pelo ObjectId
-			Entity = ObjectFromHandle(HandleOj, Cad)
+			Using Trans As Transaction = Cad.TransactionManager.StartTransaction
+				'Seleciono o objeto pelo ObjectId
+				Entity = ObjectFromHandle(HandleOj, Cad)
 
-			'Efetuo o zoom no objeto selecionado
-			Extend = Entity.GeometricExtents
+				'Efetuo o zoom no objeto selecionado
+				Extend = Entity.GeometricExtents
+				Trans.Commit()
+			End Using
 			' GeometricExtents are in world coordinates. Applying the inverse UCS puts them in the
 			' frame the view is set in.
 			Extend.TransformBy(Ed.CurrentUserCoordinateSystem.Inverse())
