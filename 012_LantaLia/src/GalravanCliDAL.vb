@@ -580,6 +580,9 @@ Public Class GalravanCliDAL
                 mInsert = False
             Else
                 mVar_ID_CLIENTE = S_sp_GalravanCli_MaxIdCliente()
+                If mVar_ID_CLIENTE <= 0 Then
+                    Return Nothing
+                End If
             End If
 
             ' With no column list, the values fill the table's columns in their defined order: the
