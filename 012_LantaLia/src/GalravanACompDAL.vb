@@ -446,6 +446,9 @@ Public Class GalravanACompDAL
 
             Else
                 mVar_ID_ACOMP = S_sp_GalravanAcomp_MaxIdAcomp()
+                If mVar_ID_ACOMP <= 0 Then
+                    Return Nothing
+                End If
 
             End If
 
