@@ -408,12 +408,11 @@ Module ModFramework
         num2 = ""
         F = False
 
-        ' CStr uses the current culture. The split below looks only for ",", so with a "."
-        ' separator the whole text goes to num1.
+        ' CStr uses the current culture, so the split below takes "," or "." as the separator.
         Valor = CStr(nValor)
         nTam = Len(Valor)
         For i = 1 To nTam
-            If Mid(Valor, i, 1) = "," Then
+            If Mid(Valor, i, 1) = "," Or Mid(Valor, i, 1) = "." Then
                 F = True
             Else
                 If Not F Then
