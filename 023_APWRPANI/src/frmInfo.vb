@@ -332,9 +332,8 @@ LIMPA_ERRO:
         nTamanho = Len(txt)
         '
         For i = 1 To nTamanho
-            ' Only a comma counts as the decimal separator, so the split follows the culture CStr
-            ' uses. Under a culture with a dot, the whole text lands in bInteiros.
-            If Mid(txt, i, 1) = "," Then
+            ' CStr uses the current culture, so "," or "." counts as the decimal separator.
+            If Mid(txt, i, 1) = "," Or Mid(txt, i, 1) = "." Then
                 lAchei = True
             Else
                 If Not lAchei Then
