@@ -144,7 +144,7 @@ ErrTrap:
             .Text = " " & .Text & "INTERPRETAÇÃO DOS RESULTADOS : " & vbCr & vbCr & vbLf
             ' These thresholds are report text only. No comparison against Nd is made here.
             .Text = " " & .Text & "a) Se Nd >= 10^-3, a estrutura requer um SPDA;" & vbCr & vbCr & vbCr & vbLf
-            .Text = " " & .Text & "b) Se 10^-2 > ND > 10^-5, a conveniencia de um SPDA deve ser decidida por acordo entre projetista e usuário;" & vbCr & vbCr & vbCr & vbLf
+            .Text = " " & .Text & "b) Se 10^-3 > ND > 10^-5, a conveniencia de um SPDA deve ser decidida por acordo entre projetista e usuário;" & vbCr & vbCr & vbCr & vbLf
             .Text = " " & .Text & "c) Se Nd <= 10^-5, a estrutura dispensa um SPDA" & vbCr & vbCr & vbCr & vbLf
             .Text = " " & .Text & "CONCLUSÃO : " & vbCr & vbCr & vbLf
             .Text = " " & .Text & "Como resultado obtido " & ResultadoObtido & " está muito próximo do valor frequência admissivel de danos" & " em que seria considerado necessário o SPDA, é conveniente providenciar sua instalação" & vbCr & vbCr & vbCr & vbLf
