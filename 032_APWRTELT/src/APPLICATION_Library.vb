@@ -408,10 +408,11 @@ HandleErr:
 
         Exit Sub
 L_Err:
+        ' The error raised for a missing database file ends start-up once it is reported.
+        If Err.Number = vbObjectError + 20000 Then Call GALRAVAN_ShowError(Err, "0501 - " & NomeMod, True) : Exit Sub
         Call GALRAVAN_ShowError(Err, "0501 - " & NomeMod, True)
-        ' Resume Next carries on at the statement after the one that failed, so each error is
-        ' reported and start-up continues. The error raised for a missing database file does not
-        ' by itself stop the code that follows.
+        ' Resume Next carries on at the statement after the one that failed, so each other error
+        ' is reported and start-up continues.
         Resume Next
     End Sub
 
