@@ -40,7 +40,7 @@ Partial Friend Class frmConfig
             txtLayerBorMat.SelectionLength = Len(txtLayerBorMat.Text)
         End If
 
-        If IsNothing(Trim(txtLayerBorMat.Text)) Then
+        If Trim(txtLayerBorMat.Text) = "" Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
             SSTab1.SelectedIndex = 3
             Call txtLayerBorMat.Focus()
@@ -92,7 +92,7 @@ ErrorHandler:
             txtLayerCabDimens.SelectionLength = Len(txtLayerCabDimens.Text)
         End If
 
-        If IsNothing(Trim(txtLayerCabDimens.Text)) Then
+        If Trim(txtLayerCabDimens.Text) = "" Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
             SSTab1.SelectedIndex = 2
             Call txtLayerCabDimens.Focus()
@@ -139,7 +139,7 @@ ErrorHandler:
             txtLayerCabMat.SelectionLength = Len(txtLayerCabMat.Text)
         End If
 
-        If IsNothing(Trim(txtLayerCabMat.Text)) Then
+        If Trim(txtLayerCabMat.Text) = "" Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
             SSTab1.SelectedIndex = 3
             Call txtLayerCabMat.Focus()
@@ -186,7 +186,7 @@ ErrorHandler:
             txtLayerLeg.SelectionLength = Len(txtLayerLeg.Text)
         End If
 
-        If IsNothing(Trim(txtLayerLeg.Text)) Then
+        If Trim(txtLayerLeg.Text) = "" Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
             SSTab1.SelectedIndex = 5
             Call txtLayerLeg.Focus()
@@ -273,7 +273,7 @@ cleanup:
             txtLayerTitCalcDemanda.SelectionLength = Len(txtLayerTitCalcDemanda.Text)
         End If
 
-        If IsNothing(Trim(txtLayerTitCalcDemanda.Text)) Then
+        If Trim(txtLayerTitCalcDemanda.Text) = "" Then
             MsgBox(APWR_Library.APWR_sGetMsgRsc(2134), MsgBoxStyle.Exclamation, APWR_Library.APWR_sGetMsgRsc(2133))
             SSTab1.SelectedIndex = 6
             Call txtLayerTitCalcDemanda.Focus()

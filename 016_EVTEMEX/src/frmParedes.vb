@@ -140,7 +140,7 @@ EventExitSub:
         ' a colour without being stopped by a warning.
         If ActiveControl.Name = "cmdCancelar" Or ActiveControl.Name = "cmdCorParede" Then Exit Sub
         Dim lRetorno As Integer
-        If IsNothing(Trim(txtLayerParede.Text)) Then
+        If Trim(txtLayerParede.Text) = "" Then
             lRetorno = CInt("2134")
             'UPGRADE_WARNING: MsgBox Style graphical values have changed '4096' to '0'. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="79B15851-F6B5-403D-ACAB-1E57802B882E"'
             MsgBox(APWR_Library.APWR_sGetMsgRsc(lRetorno), CInt("48") + 0, APWR_Library.APWR_sGetMsgRsc(CInt("2133")))
