@@ -55,6 +55,7 @@ Partial Friend Class frmConfig
 			' Selecting the whole name lets the next keystroke replace it.
 			Me.txtLayerTitDimens.SelectionStart = 0
 			Me.txtLayerTitDimens.SelectionLength = Len(Me.txtLayerTitDimens.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o valor é NULO
 		If Trim(Me.txtLayerTitDimens.Text) = "" Then
@@ -65,13 +66,12 @@ Partial Friend Class frmConfig
 			Me.txtLayerTitDimens.Focus()
 			Me.txtLayerTitDimens.SelectionStart = 0
 			Me.txtLayerTitDimens.SelectionLength = Len(Me.txtLayerTitDimens.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o layer já foi criado, para x tabelas de cores
 		If VerificaLayer(Me.txtLayerTitDimens, Me.labCorTitDimens, Me.labTLinTitDimens) = False Then
-			' The three tests do not exclude each other, because no Exit Sub follows a warning. A
-			' name that fails several tests gets one warning per failure, and this test runs even
-			' after earlier warnings. VerificaLayer must get this box's own labCor and labTLin
-			' labels.
+			' Reached only when the two tests above passed, since each warning ends the handler.
+			' VerificaLayer must get this box's own labCor and labTLin labels.
 			sMsgRsp = APWR_sGetMsgRsc("2135") & Chr(13) & APWR_sGetMsgRsc("2136")
 			MsgBox(sMsgRsp, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, APWR_sGetMsgRsc("2133"))
 			Me.SSTab1.SelectedIndex = 2
@@ -114,6 +114,7 @@ Err_Handler:
 			Me.txtLayerTitMat.Focus()
 			Me.txtLayerTitMat.SelectionStart = 0
 			Me.txtLayerTitMat.SelectionLength = Len(Me.txtLayerTitMat.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o valor é NULO
 		If Trim(Me.txtLayerTitMat.Text) = "" Then
@@ -123,6 +124,7 @@ Err_Handler:
 			Me.txtLayerTitMat.Focus()
 			Me.txtLayerTitMat.SelectionStart = 0
 			Me.txtLayerTitMat.SelectionLength = Len(Me.txtLayerTitMat.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o layer já foi criado, para x tabelas de cores
 		If VerificaLayer(Me.txtLayerTitMat, Me.labCorTitMat, Me.labTLinTitMat) = False Then
@@ -212,6 +214,7 @@ Exit_Handler:
 			Me.txtLayerTxtCalcDemanda.Focus()
 			Me.txtLayerTxtCalcDemanda.SelectionStart = 0
 			Me.txtLayerTxtCalcDemanda.SelectionLength = Len(Me.txtLayerTxtCalcDemanda.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o valor é NULO
 		If Trim(Me.txtLayerTxtCalcDemanda.Text) = "" Then
@@ -221,6 +224,7 @@ Exit_Handler:
 			Me.txtLayerTxtCalcDemanda.Focus()
 			Me.txtLayerTxtCalcDemanda.SelectionStart = 0
 			Me.txtLayerTxtCalcDemanda.SelectionLength = Len(Me.txtLayerTxtCalcDemanda.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o layer já foi criado, para x tabelas de cores
 		If VerificaLayer(Me.txtLayerTxtCalcDemanda, Me.labCorTxtCalcDemanda, Me.labTLinTxtCalcDemanda) = False Then
@@ -447,6 +451,7 @@ Exit_Handler:
 			Me.txtLayerTxtDimens.Focus()
 			Me.txtLayerTxtDimens.SelectionStart = 0
 			Me.txtLayerTxtDimens.SelectionLength = Len(Me.txtLayerTxtDimens.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o valor é NULO
 		If Trim(Me.txtLayerTxtDimens.Text) = "" Then
@@ -456,6 +461,7 @@ Exit_Handler:
 			Me.txtLayerTxtDimens.Focus()
 			Me.txtLayerTxtDimens.SelectionStart = 0
 			Me.txtLayerTxtDimens.SelectionLength = Len(Me.txtLayerTxtDimens.Text)
+			Exit Sub
 		End If
 		'-- Verifica se o layer já foi criado, para x tabelas de cores
 		If VerificaLayer(Me.txtLayerTxtDimens, Me.labCorTxtDimens, Me.labTLinTxtDimens) = False Then

@@ -316,8 +316,8 @@ Trata_Exit:
             Me.ActiveControl.Name = "cmdCorCalcDemanda" Then
             Exit Sub
         End If
-        ' The three checks run one after another without exiting, so a bad entry can raise more
-        ' than one message before focus returns.
+        ' The three checks run in turn, and the first one that fails ends the handler, so a bad
+        ' entry raises one message.
         If Not VerificaCaracteres(Me.txtLayerBorCalcDemanda.Text) Then
             sMsg = APWR_sGetMsgRsc("2128") & vbCr & vbCr & APWR_sGetMsgRsc("2129") & vbCr & vbCr & _
             APWR_sGetMsgRsc("2130") & vbCr & APWR_sGetMsgRsc("2131") & vbCr & _
@@ -330,6 +330,7 @@ Trata_Exit:
             Me.txtLayerBorCalcDemanda.Focus()
             Me.txtLayerBorCalcDemanda.SelectionStart = 0
             Me.txtLayerBorCalcDemanda.SelectionLength = Len(Me.txtLayerBorCalcDemanda.Text)
+            Exit Sub
         End If
         If Trim(Me.txtLayerBorCalcDemanda.Text) = "" Then
             iRespMsg = "2134"
@@ -338,6 +339,7 @@ Trata_Exit:
             Me.txtLayerBorCalcDemanda.Focus()
             Me.txtLayerBorCalcDemanda.SelectionStart = 0
             Me.txtLayerBorCalcDemanda.SelectionLength = Len(Me.txtLayerBorCalcDemanda.Text)
+            Exit Sub
 
         End If
         If Not VerificaLayer(Me.txtLayerBorCalcDemanda, Me.labCorBorCalcDemanda, Me.labTLinBorCalcDemanda) Then
@@ -377,6 +379,7 @@ bBorcaldem:
             Me.txtLayerBorDimens.Focus()
             Me.txtLayerBorDimens.SelectionStart = 0
             Me.txtLayerBorDimens.SelectionLength = Len(Me.txtLayerBorDimens.Text)
+            Exit Sub
         End If
         If Trim(Me.txtLayerBorDimens.Text) = "" Then
             iRespMsg = "2134"
@@ -385,6 +388,7 @@ bBorcaldem:
             Me.txtLayerBorDimens.Focus()
             Me.txtLayerBorDimens.SelectionStart = 0
             Me.txtLayerBorDimens.SelectionLength = Len(Me.txtLayerBorDimens.Text)
+            Exit Sub
         End If
         If Not VerificaLayer(Me.txtLayerBorDimens, Me.labCorBorDimens, Me.labTLinBorDimens) Then
             iRespMsg = "2135"

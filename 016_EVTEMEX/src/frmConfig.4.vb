@@ -38,6 +38,7 @@ Partial Friend Class frmConfig
             txtLayerBorMat.SelectionStart = 0
             ' Selecting the whole text lets the next keystrokes replace the rejected name.
             txtLayerBorMat.SelectionLength = Len(txtLayerBorMat.Text)
+            Exit Sub
         End If
 
         If Trim(txtLayerBorMat.Text) = "" Then
@@ -46,6 +47,7 @@ Partial Friend Class frmConfig
             Call txtLayerBorMat.Focus()
             txtLayerBorMat.SelectionStart = 0
             txtLayerBorMat.SelectionLength = Len(txtLayerBorMat.Text)
+            Exit Sub
         End If
 
         'Verificar se o Layer existe
@@ -90,6 +92,7 @@ ErrorHandler:
             Call txtLayerCabDimens.Focus()
             txtLayerCabDimens.SelectionStart = 0
             txtLayerCabDimens.SelectionLength = Len(txtLayerCabDimens.Text)
+            Exit Sub
         End If
 
         If Trim(txtLayerCabDimens.Text) = "" Then
@@ -98,6 +101,7 @@ ErrorHandler:
             Call txtLayerCabDimens.Focus()
             txtLayerCabDimens.SelectionStart = 0
             txtLayerCabDimens.SelectionLength = Len(txtLayerCabDimens.Text)
+            Exit Sub
         End If
 
         'Verificar se o Layer existe
@@ -137,6 +141,7 @@ ErrorHandler:
             Call txtLayerCabMat.Focus()
             txtLayerCabMat.SelectionStart = 0
             txtLayerCabMat.SelectionLength = Len(txtLayerCabMat.Text)
+            Exit Sub
         End If
 
         If Trim(txtLayerCabMat.Text) = "" Then
@@ -145,6 +150,7 @@ ErrorHandler:
             Call txtLayerCabMat.Focus()
             txtLayerCabMat.SelectionStart = 0
             txtLayerCabMat.SelectionLength = Len(txtLayerCabMat.Text)
+            Exit Sub
         End If
 
         'Verificar se o Layer existe
@@ -184,6 +190,7 @@ ErrorHandler:
             Call txtLayerLeg.Focus()
             txtLayerLeg.SelectionStart = 0
             txtLayerLeg.SelectionLength = Len(txtLayerLeg.Text)
+            Exit Sub
         End If
 
         If Trim(txtLayerLeg.Text) = "" Then
@@ -192,6 +199,7 @@ ErrorHandler:
             Call txtLayerLeg.Focus()
             txtLayerLeg.SelectionStart = 0
             txtLayerLeg.SelectionLength = Len(txtLayerLeg.Text)
+            Exit Sub
         End If
 
         'Verificar se o Layer existe
@@ -271,6 +279,7 @@ cleanup:
             Call txtLayerTitCalcDemanda.Focus()
             txtLayerTitCalcDemanda.SelectionStart = 0
             txtLayerTitCalcDemanda.SelectionLength = Len(txtLayerTitCalcDemanda.Text)
+            Exit Sub
         End If
 
         If Trim(txtLayerTitCalcDemanda.Text) = "" Then
@@ -279,6 +288,7 @@ cleanup:
             Call txtLayerTitCalcDemanda.Focus()
             txtLayerTitCalcDemanda.SelectionStart = 0
             txtLayerTitCalcDemanda.SelectionLength = Len(txtLayerTitCalcDemanda.Text)
+            Exit Sub
         End If
 
         'Verificar se o Layer existe
