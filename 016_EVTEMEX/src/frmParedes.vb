@@ -209,11 +209,9 @@ ErrorHandler:
         Dim bla As Object = cDialog.ShowDialog()
         'SE ELE RETORNAR UMA COR ATRIBUIMOS.
         If cDialog.Color Is Nothing Then
-            ' With no colour returned, the layer text, colour text and swatch keep their previous
-            ' values.
+            ' With no colour returned, the colour text and swatch keep their previous values.
             MsgBox("Não foi selecionada uma cor válida! Permanecerá o valor padrão anterior para a cor...", MsgBoxStyle.Information, "Cor não selecionada")
         Else
-            txtLayerParede.Text = cDialog.Color.ColorIndex.ToString
             labCorParede.Text = cDialog.Color.ColorIndex.ToString
             'Configura cor no botão baseando-se no layer selecionado
             labCorParede.BackColor = Autodesk.AutoCAD.Colors.Color.FromColorIndex(ColorMethod.ByAci, cDialog.Color.ColorIndex).ColorValue
