@@ -63,7 +63,7 @@ Public Class frmCfgIni
     Private Sub btnOk_Click(sender As Object, e As EventArgs) Handles btnOk.Click
 
         'Valida se o campo esta vazio
-        If cbdConcesUtil.SelectedValue.ToString = "" Or cbdConcesUtil.SelectedValue.ToString = "0" Then
+        If Convert.ToString(cbdConcesUtil.SelectedValue) = "" Or Convert.ToString(cbdConcesUtil.SelectedValue) = "0" Then
             ' A code of "0" counts as no utility chosen, the same as an empty one.
             MsgBox("Informe uma concessionaria primeiro !", MsgBoxStyle.Information, "Campo inválido")
             cbdConcesUtil.Focus()
@@ -71,14 +71,14 @@ Public Class frmCfgIni
         End If
 
         'Valida se o campo esta vazio
-        If cbTensao.SelectedValue.ToString = "" Then
+        If Convert.ToString(cbTensao.SelectedValue) = "" Then
             MsgBox("Informe uma tensão primeiro !", MsgBoxStyle.Information, "Campo inválido")
             cbTensao.Focus()
             Exit Sub
         End If
 
         'Valida se o campo esta vazio
-        If cbSistema.SelectedValue.ToString = "" Then
+        If Convert.ToString(cbSistema.SelectedValue) = "" Then
             MsgBox("Informe um sistema primeiro !", MsgBoxStyle.Information, "Campo inválido")
             cbSistema.Focus()
             Exit Sub

@@ -41,6 +41,32 @@ Public Class CfgIniTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Ok_WithNoUtilityRegistered_AsksForOne()
+        Dim Pasta As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c, "\"c) & "\"
+        Dim Guardados As Dictionary(Of String, String) = Guardar(Pasta, "dratevio.cfg", "projeto.cfg", ".cfg")
+        Try
+            ' A fresh install has no utility (AeleCebr ships empty), so the list has none to choose.
+            Dim PlugIn As Reflection.Assembly = Reflection.Assembly.LoadFrom(Pasta & "DraviRa.dll")
+            Dim CfgIni As Type = PlugIn.GetType("DraviRa.frmCfgIni", True)
+            Using d As New Dialogs(Function(f)
+                                       If f.GetType() IsNot CfgIni Then Return True
+                                       CType(f.Controls.Find("btnOk", True)(0), Button).PerformClick()
+                                       Return True
+                                   End Function)
+                PlugIn.GetType("DraviRa.Component_Library", True).GetMethod("ValidateConnection").Invoke(Nothing, {"all"})
+                Using Janela As Form = CType(Activator.CreateInstance(CfgIni), Form)
+                    Janela.ShowDialog()
+                End Using
+                Assert.Contains("Campo inválido | Informe uma concessionaria primeiro !", d.Shown)
+            End Using
+        Finally
+            For Each Arquivo In Guardados
+                If Arquivo.Value Is Nothing Then IO.File.Delete(Arquivo.Key) Else IO.File.WriteAllText(Arquivo.Key, Arquivo.Value)
+            Next
+        End Try
+    End Sub
+
     Private Shared Function Ler(Chave As String, Arquivo As String) As String
         Dim Valor As String = Space(260)
         Dim Tamanho As Integer = GetPrivateProfileString("DIMENSIONAMENTO", Chave, "", Valor, 260, Arquivo)
