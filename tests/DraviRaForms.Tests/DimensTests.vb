@@ -187,11 +187,13 @@ Public Class DimensBrazilianTests
                        Lumens.ShowDialog()
                    End Sub)
 
-        Dim Salvo As DataTable = Query("APOWER", "Select NUM_COMPR, NUM_ALT From ApwrLumens Where Id = 50")
+        Dim Salvo As DataTable = Query("APOWER", "Select ID_REG, NUM_COMPR, NUM_ALT From ApwrLumens Where Id = 50")
         Exec("APOWER", "Delete From ApwrLumens Where Id = 50")
         Assert.Equal(1, Salvo.Rows.Count)
         Assert.Equal(6.5, CDbl(Salvo.Rows(0)("NUM_COMPR")))
         Assert.Equal(2.8, CDbl(Salvo.Rows(0)("NUM_ALT")))
+        ' The room gets its own Id_Reg, by which the list picks it again.
+        Assert.False(IsDBNull(Salvo.Rows(0)("ID_REG")))
     End Sub
 
 End Class
