@@ -958,6 +958,7 @@ L0:
                 Res = FindNextFile(hFile, winFind)
             Loop
             Res = FindClose(hFile)
+            hFile = INVALID_HANDLE_VALUE
         End If
 
         hFile = FindFirstFile(path & SearchStr, winFind)
@@ -970,7 +971,7 @@ L0:
                     Case "."
                     Case ".."
                     Case Else
-                        FileSize = FileSize + winFind.nFileSizeHigh * MAXDWORD + winFind.nFileSizeLow
+                        FileSize = FileSize + winFind.nFileSizeHigh * 4294967296.0 + winFind.nFileSizeLow
                         ' FileCount and iVector are Short, so more than 32767 matches raises an
                         ' overflow. The handler then returns the size summed so far, and the
                         ' arrays keep what was already filled.
@@ -993,6 +994,7 @@ L0:
                 Res = FindNextFile(hFile, winFind)
             Loop
             Res = FindClose(hFile)
+            hFile = INVALID_HANDLE_VALUE
         End If
 
         If dirNames > 0 Then
@@ -1013,6 +1015,9 @@ L0:
 ' far.
 L0:
         ' ERRO
+        If hFile <> INVALID_HANDLE_VALUE And hFile <> 0 Then
+            FindClose(hFile)
+        End If
         FindAllFilesAPI = FileSize
     End Function
 
@@ -1058,7 +1063,7 @@ L0:
                     Case "."
                     Case ".."
                     Case Else
-                        FileSize = FileSize + winFind.nFileSizeHigh * MAXDWORD + winFind.nFileSizeLow
+                        FileSize = FileSize + winFind.nFileSizeHigh * 4294967296.0 + winFind.nFileSizeLow
                         FileCount = FileCount + 1
                         ReDim Preserve sVectorFiles(iVector)
                         ReDim Preserve sVectorPaths(iVector)
@@ -1074,6 +1079,7 @@ L0:
                 Res = FindNextFile(hFile, winFind)
             Loop
             Res = FindClose(hFile)
+            hFile = INVALID_HANDLE_VALUE
         End If
 
         If dirNames > 0 Then
@@ -1090,6 +1096,9 @@ L0:
         Exit Function
 L0:
         ' ERRO
+        If hFile <> INVALID_HANDLE_VALUE And hFile <> 0 Then
+            FindClose(hFile)
+        End If
         FindFilesAPI = FileSize
     End Function
 
