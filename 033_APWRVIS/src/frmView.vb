@@ -210,6 +210,7 @@ AVGERR_BTNHELP:
                 End With
                 'Soma total
                 With Me.tdgQuadros
+                    .Columns(1).DefaultCellStyle.Format = strFormatNumber
                     .Columns(1).ValueType = GetType(Double)
                     .Columns(2).DefaultCellStyle.Format = strFormatNumber
                     .Columns(2).ValueType = GetType(Double)

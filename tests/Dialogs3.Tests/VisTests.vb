@@ -12,7 +12,10 @@ Public Class VisTests
         Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD1', '1', 'Iluminação', 1200)")
         Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD1', '2', 'Tomadas', 1800)")
         Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD2', '1', 'Chuveiro', 5400)")
-        Dim Boards As Integer, Circuits As String = "", Columns As Integer, Detailed As Integer
+        ' QD2 is totalled into QD1: its SOMA line is QD1's sum grid.
+        Exec("APOWER", "Insert Into AELECIR (ID, CIRQDC, CIRCOD, CIRDESC, CIRPOTW) Values (3, 'QD2', 'SOMA', 'Soma', 5400)")
+        Exec("APOWER", "Insert Into AELESOMA (ID, CIRQDC, CIRSOMA, CIRCOD) Values (3, 'QD2', 'QD1', 'SOMA')")
+        Dim Boards As Integer, Circuits As String = "", Columns As Integer, Detailed As Integer, Summed As Integer
         Dim Dialog As New Driver
         Dialog.On("frmView",
                   Sub(f)
@@ -20,6 +23,7 @@ Public Class VisTests
                       Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "tdgComp")
                       Circuits = String.Join(",", DirectCast(Grid.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Circuito"))))
                       Columns = DirectCast(Grid.DataSource, DataTable).Columns.Count
+                      Summed = DirectCast(Driver.Ctl(Of DataGridView)(f, "tdgQuadros").DataSource, DataTable).Rows.Count
                       Driver.Click(f, "cmdDetalhes")
                       Detailed = DirectCast(Driver.Ctl(Of DataGridView)(f, "tdgComp").DataSource, DataTable).Columns.Count
                       Driver.Click(f, "btnClose")
@@ -28,6 +32,7 @@ Public Class VisTests
 
         Assert.Equal(2, Boards)
         Assert.Equal("1,2", Circuits)
+        Assert.Equal(1, Summed)
         Assert.True(Detailed > Columns)
     End Sub
 
