@@ -94,6 +94,7 @@ Public Sub Main_Renamed(ByVal ArrayObject As Object, ByVal CadApplication As Obj
   Dim sAeleData(22) As String
   ' Ensures the trailing backslash before "DrateVio.cfg" is appended to form the path.
   If Right$(sInstall, 1) <> "\" Then sInstall = sInstall & "\"
+  gsInstall = sInstall
   DiretorioCorrente = APWR_sGetProjectAppDirectory()
   DiretorioBD = APWR_sGetDataBaseDirectory() & "\" & "APower.mdb"
   DesenhoAtual = Trim(Galravan_GetCfg("AppData", "AENGEDWG", sInstall + "DrateVio.cfg"))
