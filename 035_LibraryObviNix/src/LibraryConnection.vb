@@ -13,6 +13,7 @@ Public Class LibraryConnection
                              ByRef TypeConn As String) As OleDbConnection
 
         On Error GoTo Sair
+        If Conn IsNot Nothing Then Conn.Dispose()
         Conn = New OleDbConnection
 
         Dim Pathexe As String
