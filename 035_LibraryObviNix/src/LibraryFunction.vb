@@ -12,9 +12,9 @@ Public Class LibraryFunction
 
         Dim iCount As Short
         Dim Len_Maximo As Short
-        Dim Colun_Departamento As Short
+        Dim Colun_Departamento As Integer
         Dim StrSet As String
-        Dim LenTextControl As Short
+        Dim LenTextControl As Integer
         Dim LenSplit As Short
         Dim IntLoop As Short
         Dim Str_Linhas As String
@@ -57,6 +57,7 @@ Public Class LibraryFunction
         LibraryApplication = Nothing
         Exit Function
 Error_Renamed:
+        If intFile <> 0 Then FileClose(intFile)
         MsgBox("Ocorrência de erro : " & Err.Description & " - " & Err.Number, MsgBoxStyle.Information, "Erro de formatação para arquivos de relatórios")
         Exit Function
 

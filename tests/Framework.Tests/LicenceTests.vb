@@ -108,6 +108,9 @@ Public Class LicenceTests
         Try
             Assert.Equal(2S, New LibraryFunction().FormatText_Print(dados, codigo, "Quadro QD1", file))
             Assert.Equal({"*HEAD*", "Quadro QD1", "*BODY*", "Circuito 1 - 1200 W"}, IO.File.ReadAllLines(file).Where(Function(l) l <> "").ToArray())
+            ' A report longer than 32767 characters.
+            Dim longo As Object = New TextBox With {.MaxLength = 0, .Text = New String("x"c, 40000)}
+            Assert.Equal(2S, New LibraryFunction().FormatText_Print(longo, New TextBox, "Quadro QD1", file))
         Finally
             IO.File.Delete(file)
         End Try
