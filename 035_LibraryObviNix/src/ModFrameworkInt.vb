@@ -163,7 +163,7 @@ Module ModFrameworkInt
     End Function
 
 #Region "Validade CPF"
-    Dim dadosArray As String() = {"111.111.111-11", "222.222.222-22", "333.333.333-33", "444.444.444-44", "555.555.555-55", "666.666.666-66", "777.777.777-77", "888.888.888-88", "999.999.999-99"}
+    Dim dadosArray As String() = {"000.000.000-00", "111.111.111-11", "222.222.222-22", "333.333.333-33", "444.444.444-44", "555.555.555-55", "666.666.666-66", "777.777.777-77", "888.888.888-88", "999.999.999-99"}
 
     ''' <summary>
     ''' Expects the 14-character form shown in dadosArray. Only the digit positions are read, so the
@@ -225,6 +225,7 @@ Module ModFrameworkInt
         CNPJ_Aux(3) = CNPJ.Substring(11, 4)
         CNPJ_Aux(4) = CNPJ.Substring(16)
         CNPJ = CNPJ_Aux(0) + CNPJ_Aux(1) + CNPJ_Aux(2) + CNPJ_Aux(3) + CNPJ_Aux(4)
+        If CNPJ = "00000000000000" Then Return False
         b = efetivaValidacao(CNPJ)
         If b = True Then Return True Else Return False
     End Function
@@ -237,8 +238,9 @@ Module ModFrameworkInt
         Dim iSoma As Integer
 
         For iCont = 0 To CNPJA.Length - 1
-            ' The implicit string-to-Integer conversion throws InvalidCastException on a non-digit
-            ' character.
+            ' A non-digit character makes the number invalid before the implicit string-to-Integer
+            ' conversion.
+            If cnpj(iCont) < "0"c Or cnpj(iCont) > "9"c Then Return False
             CNPJA(iCont) = cnpj.Substring(iCont, 1)
         Next
         ' Example 11.222.333/0001-81: the sum 102 gives mod 3, so the first digit is 11 - 3 = 8.

@@ -66,6 +66,8 @@ Public Class LicenceTests
         Using frm
             Find(Of TextBox)(frm, "txtName").Text = "Fulano"
             Dim doc As MaskedTextBox = Find(Of MaskedTextBox)(frm, "txtCpfCnpj")
+            ' As users run it: under pt-BR the mask's separators read as dots.
+            doc.Culture = New Globalization.CultureInfo("pt-BR")
             Dim refused As Func(Of String, Control) = Function(value)
                                                            doc.Text = value
                                                            CloseModals(Sub() Assert.False(frm.ValidateFields()))
@@ -73,9 +75,13 @@ Public Class LicenceTests
                                                        End Function
             Assert.Equal("txtCpfCnpj", refused("52998224724").Name)
             Assert.Equal("txtDDD", refused("52998224725").Name)
+            Assert.Equal("txtCpfCnpj", refused("00000000000").Name)
             Find(Of RadioButton)(frm, "rdoCnpj").Checked = True
             Assert.Equal("txtCpfCnpj", refused("11222333000180").Name)
             Assert.Equal("txtDDD", refused("11222333000181").Name)
+            Assert.Equal("txtCpfCnpj", refused("00000000000000").Name)
+            ' A digit left out in the middle of the mask.
+            Assert.Equal("txtCpfCnpj", refused("11222333 00181").Name)
         End Using
     End Sub
 
