@@ -64,7 +64,7 @@ Module ModRegistry
     Public Const REG_DWORD As Integer = 4
     Public Const HKEY_CLASSES_ROOT As Integer = &H80000000
     Public Const HKEY_CURRENT_USER As Integer = &H80000001
-    Public Const HKEY_LOCAL_MACHINE As Integer = &H80000001
+    Public Const HKEY_LOCAL_MACHINE As Integer = &H80000002
     Public Const HKEY_USERS As Integer = &H80000003
     Public Const HKEY_CURRENT_CONFIG As Integer = &H80000004
     Public Const ERROR_NONE As Short = 0
@@ -324,6 +324,7 @@ Module ModRegistry
         Dim sValue As String
         Dim lret As Integer
 
+        lret = -1
         Select Case lType
             Case REG_SZ
                 sValue = vValue
@@ -332,7 +333,6 @@ Module ModRegistry
                 lValue = vValue
                 lret = RegSetValueExLong(hKey, sValueName, 0, lType, lValue, 4)
         End Select
-        lret = -1
         SetValueEx = lret
     End Function
 
@@ -342,8 +342,10 @@ Module ModRegistry
         Select Case lPredefinedKey
             Case HKEY_CURRENT_USER
                 hKey = My.Computer.Registry.CurrentUser.CreateSubKey(sNewKeyName, Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
+                If Not (hKey Is Nothing) Then hKey.Close()
             Case Else
                 hKey2 = My.Computer.Registry.CurrentUser.CreateSubKey(sNewKeyName, Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
+                If Not (hKey2 Is Nothing) Then hKey2.Close()
         End Select
         CreateNewKey = True
     End Function
@@ -356,10 +358,12 @@ Module ModRegistry
                 hKey = My.Computer.Registry.CurrentUser.OpenSubKey(sKeyName, Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
                 If Not (hKey Is Nothing) Then
                     hKey.SetValue(sValueName, vValueSetting, Microsoft.Win32.RegistryValueKind.String)
+                    hKey.Close()
                 End If
             Case Else
                 hKey2 = My.Computer.Registry.CurrentUser.OpenSubKey(sKeyName, Microsoft.Win32.RegistryKeyPermissionCheck.ReadWriteSubTree)
                 hKey2.SetValue(sValueName, vValueSetting, Microsoft.Win32.RegistryValueKind.String)
+                hKey2.Close()
         End Select
         SetKeyValue = True
     End Function
@@ -377,6 +381,7 @@ Module ModRegistry
                         Exit Function
                     End If
                     sValue = hKey.GetValue(sValueName, Microsoft.Win32.RegistryValueKind.String)
+                    hKey.Close()
                 Case Else
                     hKey2 = My.Computer.Registry.CurrentUser.OpenSubKey(sKeyName, True)
                     If hKey2 Is Nothing Then
@@ -384,6 +389,7 @@ Module ModRegistry
                         Exit Function
                     End If
                     sValue = hKey2.GetValue(sValueName, Microsoft.Win32.RegistryValueKind.String)
+                    hKey2.Close()
             End Select
 
             If sValue.ToString = "String" Then
@@ -408,11 +414,13 @@ Module ModRegistry
                 If hKey2 Is Nothing Then
                     Return False
                 End If
+                hKey2.Close()
             Case Else
                 hKey3 = My.Computer.Registry.CurrentUser.OpenSubKey(KeyName, True)
                 If hKey3 Is Nothing Then
                     Return False
                 End If
+                hKey3.Close()
         End Select
         Return KeyValue
     End Function
