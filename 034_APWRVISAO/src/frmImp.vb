@@ -148,6 +148,7 @@ Public Class frmImp
 
                         .Text &= SpaceBefore & "Tamanho do Objeto : " & myRow.Item("NUM_TAM").ToString() & " (Mais significativo na " & orient & ")" & ControlChars.NewLine
 
+                        str = ""
                         Select Case myRow.Item("IDT_CCD").ToString()
                             Case "1"
                                 str = "1/2 ''"
