@@ -318,8 +318,8 @@ Public Class frmPrint
 
                     .Text &= space & "Tamanho do Objeto : " & row("NUM_TAM").ToString & " (Mais significativo na " & vVal & ")" & vbCrLf
 
-                    ' A code outside 1..5 leaves vCCD unchanged. The first record then prints an
-                    ' empty format, and later ones print the previous record's format.
+                    ' A code outside 1..5 prints an empty format.
+                    vCCD = ""
                     Select Case row("IDT_CCD").ToString
                         Case "1"
                             vCCD = "1/2 ''"

@@ -60,4 +60,30 @@ Public Class VisaoTests
         Assert.Equal(2, Listed)
     End Sub
 
+    <Fact>
+    Public Sub Visao_PrintsTheCalculationOfEachCamera()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "APWRLENTE")
+        Exec("APOWER", "Insert Into APWRLENTE (ID_LENTE, ID, IDT_CCD, DES_DESCRICAOBLOCK, DES_DWG) Values (1, 3, '1', 'Câmera 1', 'D1')")
+        Exec("APOWER", "Insert Into APWRLENTE (ID_LENTE, ID, IDT_CCD, DES_DESCRICAOBLOCK, DES_DWG) Values (2, 3, '', 'Câmera 2', 'D1')")
+        Dim Printed As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmVisao",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "rdoAll").Checked = True
+                      Driver.Click(f, "btnOk")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.On("frmPrint",
+                  Sub(f)
+                      Printed = Driver.Ctl(Of TextBox)(f, "RDados").Text
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Dialog.Run(Sub() Call New APWRVISAO.CDialogVisao() With {.ArrayObject = New ArrayList}.DoModal())
+
+        ' A camera without a CCD code shows none, not the format of the camera before it.
+        Assert.Contains("Câmera 2", Printed)
+        Assert.Single(Printed.Split({"1/2 ''"}, StringSplitOptions.None).Skip(1))
+    End Sub
+
 End Class
