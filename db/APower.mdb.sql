@@ -1007,7 +1007,7 @@ CREATE TABLE APARINDUT (
     INDUT DOUBLE
 );
 
--- default symbols per kind (LibraryCad.11)
+-- default symbols per kind (LibraryCad.FilterSelection)
 CREATE TABLE APWRDEFAULT (
     CODDEFAULT INT,
     CODELE_SECURITY TEXT COLLATE NOCASE,
