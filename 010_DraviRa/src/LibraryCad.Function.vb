@@ -157,9 +157,9 @@ Partial Public Class LibraryCad
                 'Criar tabela com variaveis reservadas do sistema
                 TipoCircuito = Autodesk.AutoCAD.ApplicationServices.Core.Application.GetSystemVariable("USERS5").ToString
                 Dim CircFilha As String = ""
-                If CStr(TipoCircuito).ToString.Split("|").Count > 1 Then
-                    CircFilha = CStr(TipoCircuito).ToString.Split("|")(1).ToString.Trim
-                    TipoCircuito = CStr(TipoCircuito).ToString.Split("|")(0).ToString.Trim
+                If TipoCircuito.ToString.Split("|").Count > 1 Then
+                    CircFilha = TipoCircuito.ToString.Split("|")(1).ToString.Trim
+                    TipoCircuito = TipoCircuito.ToString.Split("|")(0).ToString.Trim
                 End If
 
                 ListComp = FilhasTubulacao.Split("|")
@@ -350,7 +350,7 @@ Partial Public Class LibraryCad
                     ' way.
                     StrPathReturn = LTrim(Circobject("Circuito").ToString) & "@" & Circobject("Fase").ToString & "F" & Circobject("Neutro").ToString & _
                         "N" & Circobject("Terra").ToString & "T" & Circobject("Retorno").ToString & "R"
-                    .Add(New TypedValue(5005, CStr(StrPathReturn)))
+                    .Add(New TypedValue(5005, StrPathReturn))
                 Next
                 .Add(New TypedValue((5017)))
                 .Add(New TypedValue((5017)))

@@ -110,7 +110,7 @@ Partial Public Class LibraryCad
                             ' The handles go back as one LISP list of strings.
                             .Add(New TypedValue(LispDataType.ListBegin))
                             For Each HandleText As String In Collection
-                                .Add(New TypedValue(LispDataType.Text, CStr(HandleText.ToString)))
+                                .Add(New TypedValue(LispDataType.Text, HandleText.ToString))
                             Next
                             .Add(New TypedValue(LispDataType.ListEnd))
                         End With

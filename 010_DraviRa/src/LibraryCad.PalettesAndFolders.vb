@@ -328,7 +328,7 @@ Partial Public Class LibraryCad
         ' the last folder name.
         If (Library_Reference Is Nothing) Then Library_Reference = New LibraryReference
 
-        Dim OldFolderGalravan As String = CType(Library_Reference.Return_Old_FolderDratevio(), String)
+        Dim OldFolderGalravan As String = Library_Reference.Return_Old_FolderDratevio()
 
         Dim ObjRetun As ResultBuffer
 
@@ -363,9 +363,9 @@ Partial Public Class LibraryCad
 
         Dim ObjRetun As ResultBuffer
 
-        Dim OldFolderProject As String = CType(Library_Reference.Return_Old_FolderDratevio(), String)
+        Dim OldFolderProject As String = Library_Reference.Return_Old_FolderDratevio()
 
-        Dim OldProject As String = CType(Library_Reference.Return_Old_TactualProject(), String)
+        Dim OldProject As String = Library_Reference.Return_Old_TactualProject()
 
         ' No separator is added between the project name and FolderApwr here, while
         ' Return_Old_FolderCfgDrawing adds "\". With a base folder "C:\Base\", project "P1" and
@@ -469,7 +469,7 @@ Partial Public Class LibraryCad
 
         Dim OldFolderCfgDrawing As String = Library_Reference.Return_Old_FolderDratevio()
 
-        Dim OldProject As String = CType(Library_Reference.Return_Old_TactualProject(), String)
+        Dim OldProject As String = Library_Reference.Return_Old_TactualProject()
 
         OldFolderCfgDrawing = OldFolderCfgDrawing & OldProject & "\" & My.Settings.FolderApwr
 
@@ -503,9 +503,9 @@ Partial Public Class LibraryCad
 
         Dim OldFileCfgDrawing As String = Library_Reference.Return_Old_FolderDratevio()
 
-        Dim OldProject As String = CType(Library_Reference.Return_Old_TactualProject(), String)
+        Dim OldProject As String = Library_Reference.Return_Old_TactualProject()
 
-        Dim OldDrawing As String = CType(Library_Reference.Return_Old_TactualDrawing(), String)
+        Dim OldDrawing As String = Library_Reference.Return_Old_TactualDrawing()
 
         ' With base "C:\Base\", project "P1", FolderApwr "Apwr\" and drawing "D1", the result is
         ' "C:\Base\P1\Apwr\D1.cfg". FolderApwr must end with a separator or the drawing name joins
@@ -542,9 +542,9 @@ Partial Public Class LibraryCad
 
         Dim OldFileCfgProject As String = Library_Reference.Return_Old_FolderDratevio()
 
-        Dim OldProject As String = CType(Library_Reference.Return_Old_TactualProject(), String)
+        Dim OldProject As String = Library_Reference.Return_Old_TactualProject()
 
-        Dim OldDrawing As String = CType(Library_Reference.Return_Old_TactualDrawing(), String)
+        Dim OldDrawing As String = Library_Reference.Return_Old_TactualDrawing()
 
         ' Same folder as the drawing file, but the file name comes from File_ProjectCfg instead of
         ' the drawing name.

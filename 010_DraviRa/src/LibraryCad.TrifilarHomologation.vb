@@ -308,7 +308,7 @@ NextObject:
             For Each Item_ In rbf.AsArray()
                 ' List delimiters are skipped so that only values are examined.
                 If Not Item_.TypeCode = 5016 And Not Item_.TypeCode = 5017 Then
-                    S_Circ = CType(Item_, TypedValue).Value.ToString
+                    S_Circ = Item_.Value.ToString
                     If S_Circ.Length >= 3 Then
                         ' Mid is 1-based, so these three checks test the last three, two and one
                         ' characters. For "QD-012", "012" gives 12; the result is the largest such
