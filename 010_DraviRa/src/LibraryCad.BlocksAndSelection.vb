@@ -408,9 +408,7 @@ Partial Public Class LibraryCad
             PSR = aEd.SelectAll(SF)
 
             If PSR.Status = PromptStatus.OK Then
-                Dim SS As SelectionSet
-                SS = PSR.Value
-                Return SS
+                Return PSR.Value
             Else
                 Return Nothing
             End If

@@ -210,8 +210,7 @@ Partial Public Class LibraryCad
         End Try
         ' Group code 5005 is a Lisp string, so the caller receives "True" or "False" rather than T
         ' or nil.
-        Dim rb As ResultBuffer = New ResultBuffer(New TypedValue(5005, bolResult.ToString()))
-        Return rb
+        Return New ResultBuffer(New TypedValue(5005, bolResult.ToString()))
     End Function
 
     <Autodesk.AutoCAD.Runtime.LispFunction("GALRAVAN_InfoTubulacao")>
@@ -467,8 +466,7 @@ Partial Public Class LibraryCad
             bolResult = False
         Finally
         End Try
-        Dim rb As ResultBuffer = New ResultBuffer(New TypedValue(5005, bolResult.ToString()))
-        Return rb
+        Return New ResultBuffer(New TypedValue(5005, bolResult.ToString()))
     End Function
 
 End Class
