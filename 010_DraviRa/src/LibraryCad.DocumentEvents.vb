@@ -340,11 +340,11 @@ Partial Public Class LibraryCad
             With rb
                 ' Codes 5016 and 5017 open and close a LISP list, so the drawings come back as one
                 ' list of strings.
-                .Add(New TypedValue(5016))
+                .Add(New TypedValue(LispDataType.ListBegin))
                 For Each it As Object In Array
                     .Add(New TypedValue(LispDataType.Text, it.ToString))
                 Next
-                .Add(New TypedValue(5017))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
 
             Return rb

@@ -379,9 +379,9 @@ Partial Public Class LibraryCad
             If buf Is Nothing Then
                 buf = New ResultBuffer
                 With buf
-                    .Add(New TypedValue(5016))
+                    .Add(New TypedValue(LispDataType.ListBegin))
                     .Add(New TypedValue(LispDataType.Text, "CANCELADO"))
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListEnd))
                 End With
             End If
 

@@ -202,16 +202,16 @@ Partial Public Class LibraryCad
                     If Not qdc = rowView.Item("Qdc").ToString Then
                         ' The first group has nothing to close; every later change of panel closes
                         ' the previous list before opening the next.
-                        If Not qdc = "" Then .Add(New TypedValue(5017))
-                        .Add(New TypedValue(5016))
-                        .Add(New TypedValue(5005, rowView.Item("Qdc").ToString))
+                        If Not qdc = "" Then .Add(New TypedValue(LispDataType.ListEnd))
+                        .Add(New TypedValue(LispDataType.ListBegin))
+                        .Add(New TypedValue(LispDataType.Text, rowView.Item("Qdc").ToString))
                         qdc = rowView.Item("Qdc")
                     End If
                     .Add(New TypedValue(LispDataType.Text, rowView.Item("Retorno").ToString))
                 Next
                 ' Closes the last group; with no rows at all, nothing is added and the buffer
                 ' stays empty.
-                If Not qdc = "" Then .Add(New TypedValue(5017))
+                If Not qdc = "" Then .Add(New TypedValue(LispDataType.ListEnd))
             End With
             Return listaFilter
 
@@ -233,18 +233,18 @@ Partial Public Class LibraryCad
         Dim listaFilter As New ResultBuffer
         Try
             With listaFilter
-                .Add(New TypedValue(5016))
+                .Add(New TypedValue(LispDataType.ListBegin))
                 For Each str As String In My.Settings.Auto_ListClass_LocRetorno.Split(";")
                     ' Entries longer than two characters, or that are not whole numbers, are tagged
                     ' as text (5005); the others are tagged as short integers (5003).
                     Dim v_short As Short
                     If str.ToString.Length > 2 OrElse Not Short.TryParse(str, v_short) Then
-                        .Add(New TypedValue(5005, str.ToString))
+                        .Add(New TypedValue(LispDataType.Text, str.ToString))
                     Else
-                        .Add(New TypedValue(5003, v_short))
+                        .Add(New TypedValue(LispDataType.Int16, v_short))
                     End If
                 Next
-                .Add(New TypedValue(5017))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
 
             Return listaFilter

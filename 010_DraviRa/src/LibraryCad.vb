@@ -82,9 +82,9 @@ Partial Public Class LibraryCad
                 ' so a missing value shows up as nil. A found value goes back as text (5005).
                 If ValueField Is Nothing Then
                     .Add(New TypedValue(LispDataType.ListBegin))
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListEnd))
                 Else
-                    .Add(New TypedValue(5005, ValueField))
+                    .Add(New TypedValue(LispDataType.Text, ValueField))
                 End If
             End With
 
@@ -253,13 +253,13 @@ Partial Public Class LibraryCad
             Else
                 For Each DrV In GridDtv
                     .Add(New TypedValue(LispDataType.ListBegin))
-                    .Add(New TypedValue(5005, DrV("Circuito").ToString))
+                    .Add(New TypedValue(LispDataType.Text, DrV("Circuito").ToString))
                     ' Powers are sent as text with two decimals, for example 1500 becomes
                     ' "1500.00". Both parsing and formatting use the current culture's decimal
                     ' separator.
-                    .Add(New TypedValue(5005, Double.Parse(CStr(DrV("PotW"))).ToString("0.00")))
-                    .Add(New TypedValue(5005, Double.Parse(CStr(DrV("PotVA"))).ToString("0.00")))
-                    .Add(New TypedValue(5005, DrV("Tensao")))
+                    .Add(New TypedValue(LispDataType.Text, Double.Parse(CStr(DrV("PotW"))).ToString("0.00")))
+                    .Add(New TypedValue(LispDataType.Text, Double.Parse(CStr(DrV("PotVA"))).ToString("0.00")))
+                    .Add(New TypedValue(LispDataType.Text, DrV("Tensao")))
                     .Add(New TypedValue(LispDataType.ListEnd))
                 Next
             End If
