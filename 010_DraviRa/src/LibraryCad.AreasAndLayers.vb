@@ -236,41 +236,41 @@ Partial Public Class LibraryCad
         Dim doc As Document = Application.DocumentManager.MdiActiveDocument
         Dim pts As New Point2dCollection
 
-        Dim opene As New PromptPointOptions("")
-        opene.Message = vbLf & "Specify first point: "
+        Dim pointOptions As New PromptPointOptions("")
+        pointOptions.Message = vbLf & "Specify first point: "
 
-        Dim transformedTo As PromptPointResult = doc.Editor.GetPoint(opene)
+        Dim pointResult As PromptPointResult = doc.Editor.GetPoint(pointOptions)
 
         ' The point is stored before the status check. On cancel the method exits, so the stored
         ' value is never used.
-        pts.Add(New Point2d(transformedTo.Value.X, transformedTo.Value.Y))
+        pts.Add(New Point2d(pointResult.Value.X, pointResult.Value.Y))
 
-        If transformedTo.Status = PromptStatus.Cancel Then
+        If pointResult.Status = PromptStatus.Cancel Then
             Exit Sub
         End If
 
-        Dim writeNode As Integer
-        For writeNode = 1 To 4
-            Select Case writeNode
+        Dim pointIndex As Integer
+        For pointIndex = 1 To 4
+            Select Case pointIndex
                 Case 1
-                    opene.Message = vbLf & "Specify second point: "
+                    pointOptions.Message = vbLf & "Specify second point: "
                 Case 2
-                    opene.Message = vbLf & "Specify third point: "
+                    pointOptions.Message = vbLf & "Specify third point: "
                 Case 3
-                    opene.Message = vbLf & "Specify fourth point: "
+                    pointOptions.Message = vbLf & "Specify fourth point: "
                 Case 4
-                    opene.Message = vbLf & "Specify fifth point: "
+                    pointOptions.Message = vbLf & "Specify fifth point: "
             End Select
 
             ' Each prompt rubber-bands from the previous point.
-            opene.UseBasePoint = True
-            opene.BasePoint = transformedTo.Value
-            transformedTo = doc.Editor.GetPoint(opene)
-            pts.Add(New Point2d(transformedTo.Value.X, transformedTo.Value.Y))
+            pointOptions.UseBasePoint = True
+            pointOptions.BasePoint = pointResult.Value
+            pointResult = doc.Editor.GetPoint(pointOptions)
+            pts.Add(New Point2d(pointResult.Value.X, pointResult.Value.Y))
 
             '04/10/2013 - restrição ao processar a opção "enter" sem validação
 
-            If transformedTo.Status = PromptStatus.Cancel Then
+            If pointResult.Status = PromptStatus.Cancel Then
                 Exit Sub
             End If
 
