@@ -242,8 +242,8 @@ Partial Public Class LibraryCad
         Dim Sql_Classe As String = ""
         Dim Objeto As String = My.Settings.Captores_CodClasCam
         Dim Resultado As New ResultBuffer
-        Dim ListObjetos As Object = Nothing
         Dim ListPontos As Object = Nothing
+        Dim ListObjetos As Object = Nothing
         Dim Altura As Decimal = Nothing
 
         'Verificar se possui visualizações de Áreas
@@ -331,8 +331,8 @@ Partial Public Class LibraryCad
                         Acdb = db.TransactionManager.StartTransaction
                         Using Acdb
 
-                            ListObjetos = New ArrayList
                             ListPontos = New ArrayList
+                            ListObjetos = New ArrayList
 
                             For Each objid As ObjectId In seleção1.GetObjectIds
                                 Dim objBr As BlockReference = Acdb.GetObject(objid, OpenMode.ForWrite)
@@ -371,11 +371,11 @@ Partial Public Class LibraryCad
                                             Item += 1
 
                                             ' Both lists grow together, so they keep the same
-                                            ' order and count. ListObjetos holds insertion
-                                            ' points and ListPontos holds
+                                            ' order and count. ListPontos holds insertion
+                                            ' points and ListObjetos holds
                                             ' "handle|objectId|name|height" text.
-                                            CType(ListObjetos, ArrayList).Add(Ponto)
-                                            CType(ListPontos, ArrayList).Add(ElementoHand.ToString & "|" & ElementoGeom.ToString & "|" & ObjNome & "|" & Altura)
+                                            CType(ListPontos, ArrayList).Add(Ponto)
+                                            CType(ListObjetos, ArrayList).Add(ElementoHand.ToString & "|" & ElementoGeom.ToString & "|" & ObjNome & "|" & Altura)
                                         End If
 
                                     End If
@@ -389,9 +389,9 @@ Partial Public Class LibraryCad
                     End If
                     Acdb = Nothing
 
-                    ' ListObjetos stays Nothing when the selection is empty or the class is
+                    ' ListPontos stays Nothing when the selection is empty or the class is
                     ' not a captor one, and the caller gets nil.
-                    If ListObjetos Is Nothing Then
+                    If ListPontos Is Nothing Then
                         Return Nothing
                     End If
 
@@ -401,15 +401,15 @@ Partial Public Class LibraryCad
                     Select Case classecam
                         Case "captorfiltro"
                             ' An empty match gives nil rather than an empty LISP list.
-                            If CType(ListPontos, ArrayList).Count <= 0 Then
+                            If CType(ListObjetos, ArrayList).Count <= 0 Then
                                 Return Nothing
                             Else
                                 With Resultado
                                     ' The result is one flat LISP list of strings, for example
                                     ' ("handle|objectId|name|0").
                                     .Add(New TypedValue(LispDataType.ListBegin))
-                                    For Each Elevação In ListPontos
-                                        .Add(New TypedValue(LispDataType.Text, Elevação.ToString))
+                                    For Each Descricao In ListObjetos
+                                        .Add(New TypedValue(LispDataType.Text, Descricao.ToString))
                                     Next
 
                                     .Add(New TypedValue(LispDataType.ListEnd))
@@ -418,14 +418,14 @@ Partial Public Class LibraryCad
 
                         Case Else
                             ' An empty match gives nil rather than an empty LISP list.
-                            If CType(ListObjetos, ArrayList).Count <= 0 Then
+                            If CType(ListPontos, ArrayList).Count <= 0 Then
                                 Return Nothing
                             Else
                                 With Resultado
                                     ' The result is one flat LISP list of block insertion
                                     ' points.
                                     .Add(New TypedValue(LispDataType.ListBegin))
-                                    For Each ponto In ListObjetos
+                                    For Each ponto In ListPontos
                                         .Add(New TypedValue(LispDataType.Point3d, ponto))
                                     Next
 
