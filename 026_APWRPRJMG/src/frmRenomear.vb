@@ -177,12 +177,12 @@ Public Class frmRenomear
                     ' OleDb binds "?" placeholders by position, not by name, so the AddWithValue
                     ' calls must stay in the same order as the placeholders.
                     .CommandText = "UPDATE AENGEDES SET PRJDWGNOME = ?, PRJDWG = ? WHERE PrjDwgNome = ? AND PrjNome = ?"
-                    .Parameters.AddWithValue("@PRJDWGNOME", CType(txtNomeNovo.Text, String).ToUpper)
+                    .Parameters.AddWithValue("@PRJDWGNOME", txtNomeNovo.Text.ToUpper)
                     ' The stored path is PathProjeto, which now ends with a backslash, plus the
                     ' new name, uppercased. For example, "C:\P\A\" and "planta" give
                     ' "C:\P\A\PLANTA.DWG".
-                    .Parameters.AddWithValue("@PRJDWG", CType(PathProjeto + CType(txtNomeNovo.Text, String) + ".dwg", String).ToUpper)
-                    .Parameters.AddWithValue("@PrjDwgNome", CType(txtNomeAtual.Text, String))
+                    .Parameters.AddWithValue("@PRJDWG", (PathProjeto + txtNomeNovo.Text + ".dwg").ToUpper)
+                    .Parameters.AddWithValue("@PrjDwgNome", txtNomeAtual.Text)
                     .Parameters.AddWithValue("@PrjNome", frm_GerProjetos.txtProjetoSel.Text)
                     .CommandType = CommandType.Text
                     .Connection = ConnGalravan
@@ -195,9 +195,9 @@ Public Class frmRenomear
             With frm_GerProjetos
                 ' The full path and the name are passed uppercased to match what was written to
                 ' AENGEDES.
-                .UpdateDTDados(frm_GerProjetos.txtProjetoSel.Text, "", CType(PathProjeto + CType(txtNomeNovo.Text, String) + ".dwg", String).ToUpper, txtNomeAtual.Text, "", frm_GerProjetos.lblId.Text, frm_GerProjetos.lblNomeCliente.Tag.ToString, frm_GerProjetos.lblNomeCliente.Text, CType(PathProjeto + CType(txtNomeNovo.Text, String) + ".dwg", String).ToUpper, CType(txtNomeNovo.Text, String).ToUpper, frm_GerProjetos.txtProjetoSel.Text, "U")
+                .UpdateDTDados(frm_GerProjetos.txtProjetoSel.Text, "", (PathProjeto + txtNomeNovo.Text + ".dwg").ToUpper, txtNomeAtual.Text, "", frm_GerProjetos.lblId.Text, frm_GerProjetos.lblNomeCliente.Tag.ToString, frm_GerProjetos.lblNomeCliente.Text, (PathProjeto + txtNomeNovo.Text + ".dwg").ToUpper, txtNomeNovo.Text.ToUpper, frm_GerProjetos.txtProjetoSel.Text, "U")
                 .ReconsultDataProj()
-                .txtDesenhoSel.Text = CType(txtNomeNovo.Text, String)
+                .txtDesenhoSel.Text = txtNomeNovo.Text
 
             End With
 
