@@ -247,12 +247,12 @@ TrataErro:
         End If
 
         '* Busca tabelas do projeto: 1 - Dados Quant. Ptos /   2 - Dados Resumo de Quant Ptos
-        DAQuantPtos = New OleDb.OleDbDataAdapter("select * from ATELQUANTPTOS where id = " & CDbl(IDProj) & "", APPLICATION_Library.Conn)
+        DAQuantPtos = New OleDb.OleDbDataAdapter("select * from ATELQUANTPTOS where id = " & IDProj & "", APPLICATION_Library.Conn)
         ' TabQuantPtos and TabContAptos stay in memory. Later Select("ID = ...") calls on them
         ' decide between INSERT and UPDATE.
         DAQuantPtos.Fill(APPLICATION_Library.TabQuantPtos)
         DAQuantPtos = Nothing
-        DAContAptos = New OleDb.OleDbDataAdapter("select * from ATELCONTAPTOS where id = " & CDbl(IDProj) & "", APPLICATION_Library.Conn)
+        DAContAptos = New OleDb.OleDbDataAdapter("select * from ATELCONTAPTOS where id = " & IDProj & "", APPLICATION_Library.Conn)
         DAContAptos.Fill(APPLICATION_Library.TabContAptos)
         DAContAptos = Nothing
 

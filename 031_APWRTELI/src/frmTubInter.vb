@@ -81,7 +81,7 @@ Erro_frmTubInter_Activated:
                                     "ATELTRECHOINTER.COMPR, " & _
                                     "ATELTRECHOINTER.COD " & _
                                     "FROM ATELTRECHOINTER " & _
-                                    " WHERE ATELTRECHOINTER.ID = " & CDbl(IDProj) & _
+                                    " WHERE ATELTRECHOINTER.ID = " & IDProj & _
                                     " ORDER BY ATELTRECHOINTER.TRECHO ASC", Conn)
 		
 		Rs.Fill(AtelTrecho)
@@ -427,12 +427,12 @@ Erro_ExcluiTrecho:
 
                 ' Diametro nominal ( Parte do Tubo sub )
                 If DimTubSub <> 0 Then
-                    InsertSql = InsertSql & ", DNOMINAL = " & CDbl(DimTubSub).ToString.Replace(",", ".") & ""
+                    InsertSql = InsertSql & ", DNOMINAL = " & DimTubSub.ToString.Replace(",", ".") & ""
                 End If
 
                 ' Nr de dutos ( Parte do Tubo sub )
                 If Quant <> 0 Then
-                    InsertSql = InsertSql & ", Quant = " & CDbl(Quant).ToString.Replace(",", ".") & ""
+                    InsertSql = InsertSql & ", Quant = " & Quant.ToString.Replace(",", ".") & ""
                 End If
 
                 ' Cabo designação
@@ -442,12 +442,12 @@ Erro_ExcluiTrecho:
 
                 ' Diametro do cabo
                 If Diametro <> 0 Then
-                    InsertSql = InsertSql & ", Diametro = " & CDbl(Diametro).ToString.Replace(",", ".") & ""
+                    InsertSql = InsertSql & ", Diametro = " & Diametro.ToString.Replace(",", ".") & ""
                 End If
 
                 ' Compr. do cabo interno
                 If Comprimento <> 0 Then
-                    InsertSql = InsertSql & ", Compr = " & CDbl(Comprimento).ToString.Replace(",", ".") & ""
+                    InsertSql = InsertSql & ", Compr = " & Comprimento.ToString.Replace(",", ".") & ""
                 End If
 
                 ' Nr. pares
@@ -457,7 +457,7 @@ Erro_ExcluiTrecho:
 
                 ' Nro de pontos
                 If NroPtos.ToString.Trim <> "" Then
-                    InsertSql = InsertSql & ", NroPtos = " & CDbl(NroPtos).ToString.Replace(",", ".")
+                    InsertSql = InsertSql & ", NroPtos = " & NroPtos.ToString.Replace(",", ".")
                 End If
 
                 ' Cod identifies exactly one section row, so each UPDATE touches only the row
@@ -573,7 +573,7 @@ Erro_CaixaDistribuicao:
                                             "ATELTRECHOINTER.COMPR, " & _
                                             "ATELTRECHOINTER.COD " & _
                                             "FROM ATELTRECHOINTER " & _
-                                            " WHERE ATELTRECHOINTER.ID = " & CDbl(IDProj) & _
+                                            " WHERE ATELTRECHOINTER.ID = " & IDProj & _
                                             " ORDER BY ATELTRECHOINTER.TRECHO ASC", Conn)
 			
             Rs.Fill(AtelTrecho)
