@@ -982,7 +982,7 @@ L0:
                         ReDim Preserve sVectorPaths(iVector)
                         ' path always ends in a backslash here, so the stored folder never has
                         ' one. Put "\" back between folder and name to rebuild the full path.
-                        If CStr(Right(path, 1)) = "\" Then
+                        If Right(path, 1) = "\" Then
                             curdir = Mid(path, 1, Len(path) - 1)
                         Else
                             curdir = path
@@ -1067,7 +1067,7 @@ L0:
                         FileCount = FileCount + 1
                         ReDim Preserve sVectorFiles(iVector)
                         ReDim Preserve sVectorPaths(iVector)
-                        If CStr(Right(path, 1)) = "\" Then
+                        If Right(path, 1) = "\" Then
                             curdir = Mid(path, 1, Len(path) - 1)
                         Else
                             curdir = path
