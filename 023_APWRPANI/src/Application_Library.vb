@@ -78,7 +78,7 @@ Module Application_Library
 
         Try
             Dim lLen As Integer, lSize As Integer
-            Dim aStr1 As String = "", aStr2 As String
+            Dim aStr1 As String = ""
             Dim sTmp As String
             sTmp = Space(260)
 
@@ -92,9 +92,7 @@ Module Application_Library
             ' The API returns the number of characters copied, not counting the null, so this cuts
             ' off the space padding. For example, the value "PRJ01" gives lSize 5 and the result
             ' "PRJ01". A result of 0 gives "".
-            aStr2 = Mid(sTmp, 1, lSize)
-
-            Galravan_GetCfg = aStr2
+            Galravan_GetCfg = Mid(sTmp, 1, lSize)
 
         Catch ex As Exception
 

@@ -83,7 +83,6 @@ Module APWR_Library
             Dim sDefault As String
             Dim sRetorno As String
             Dim iSize, lRet As Integer
-            Dim iRet As String
             Dim i As Integer
 			
 			sDefault = ""
@@ -95,8 +94,7 @@ Module APWR_Library
             lRet = GetPrivateProfileString(sAppName, sKeyName, sDefault, sRetorno, iSize, sFileName)
             ' lRet counts the characters copied, excluding the null. For example, a value of PRJ01
             ' gives lRet 5 and returns exactly PRJ01, with the padding dropped.
-            iRet = Mid(sRetorno, 1, lRet)
-            Return iRet
+            Return Mid(sRetorno, 1, lRet)
 		Catch ex As Exception
 			MsgBox("Erro ao consultar as informações cadastradas no Cf", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "Galravan Error")
 			Galravan_GetCfg = ""

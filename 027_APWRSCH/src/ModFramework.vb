@@ -56,9 +56,7 @@ Module ModFramework
             Dim iAppReturnValue As Integer = GetPrivateProfileString(sAppName, sKeyName, sNull, sSetting, iAppLen, sFileName)
             ' The API returns the number of characters copied, so Mid drops the padding
             ' spaces. A missing key takes the empty default and returns 0, which gives "".
-            Dim AppValue As String = Mid(sSetting, 1, iAppReturnValue)
-
-            Return AppValue
+            Return Mid(sSetting, 1, iAppReturnValue)
 
         Catch ex As Exception
             MsgBox("Erro ao consultar as informações cadastradas no Cf", MsgBoxStyle.Information, "Galravan Error")

@@ -50,7 +50,6 @@ Module APPLICATION_Library
             Dim ls_ReturnedString As String
             Dim ln_nSize As Integer
             Dim ln_Return As Integer
-            Dim ls_Return As String
 
             ' The API writes into this buffer, so it must be filled out to its full length
             ' beforehand. Values longer than 259 characters come back cut short.
@@ -59,8 +58,7 @@ Module APPLICATION_Library
             ln_Return = GetPrivateProfileString(sAppName, sKeyName, ls_Default, ls_ReturnedString, ln_nSize, sFileName)
             ' The API returns how many characters it copied. Keeping only that many drops the
             ' padding, so a missing key gives an empty string.
-            ls_Return = Mid(ls_ReturnedString, 1, ln_Return)
-            Galravan_GetCfg = ls_Return
+            Galravan_GetCfg = Mid(ls_ReturnedString, 1, ln_Return)
         Catch ex As Exception
             MsgBox("Erro ao consultar as informações cadastradas no Cf", MsgBoxStyle.Information + MsgBoxStyle.OKOnly, "Galravan Error")
             Galravan_GetCfg = ""

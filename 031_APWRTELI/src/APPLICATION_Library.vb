@@ -93,7 +93,6 @@ Module APPLICATION_Library
         Try
             Dim lValueSize As Integer
             Dim lValueNeeded As Integer
-            Dim sValue As String
             Dim sAux As String
             Dim sDefault As String = ""
 
@@ -107,9 +106,7 @@ Module APPLICATION_Library
             ' The API returns how many characters it copied, not counting the terminating null, so
             ' Mid drops the space padding. A 7-character value returns only the first 7 of the 260
             ' characters.
-            sValue = Mid(sAux, 1, lValueNeeded)
-
-            Return sValue
+            Return Mid(sAux, 1, lValueNeeded)
 
         Catch ex As Exception
             MsgBox("Erro ao consultar as informações cadastradas no Cf", MsgBoxStyle.Information, "Galravan Error")

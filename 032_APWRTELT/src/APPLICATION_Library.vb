@@ -107,7 +107,6 @@ Module APPLICATION_Library
                                   ByVal sFileName As String)
         Dim lpAppName As String
         Dim lpKeyName As String
-        Dim sBuffer As String
         Dim lpDefault As String
         Dim lpReturnString As String
         Dim nSize As Integer
@@ -128,8 +127,7 @@ Module APPLICATION_Library
                                                 nSize, lpFileName)
             ' lReturn counts the characters copied, without the null. A missing key returns the
             ' empty default, so Mid yields "".
-            sBuffer = Mid(lpReturnString, 1, lReturn)
-            Galravan_GetCfg = sBuffer
+            Galravan_GetCfg = Mid(lpReturnString, 1, lReturn)
 
         Catch ex As Exception
             MsgBox("Erro ao consultar as informações cadastradas no Cf", MsgBoxStyle.Information, "Galravan Error")
