@@ -67,11 +67,11 @@ End Function
 ''' is shown only in the error case.
 ''' </summary>
 Public Function Galravan_SetCfg(ByVal sAppName As String, ByVal sKeyName As String, ByVal sSetting As String, ByVal sFileName As String) As Boolean
-    Dim lhWnd As Integer
+    Dim lRet As Integer
     Galravan_SetCfg = True
     On Error GoTo galravan_SetCfg_Err
-    lhWnd = WritePrivateProfileString(sAppName, sKeyName, sSetting, sFileName)
-    If lhWnd = 0 Then
+    lRet = WritePrivateProfileString(sAppName, sKeyName, sSetting, sFileName)
+    If lRet = 0 Then
        Galravan_SetCfg = False
        Exit Function
     End If
@@ -87,16 +87,16 @@ End Function
 ''' </summary>
 Public Function Galravan_GetCfg(ByVal sAppName As String, ByVal sKeyName As String, ByVal sFileName As String)
 On Error GoTo galravan_GetCfg_Err
-Dim lhWnd As Integer
+Dim lLen As Integer
 Dim size As Integer
 Dim lres As String
 Dim sbuff As String
 lres = ""
 sbuff = Space(260)
 size = Len(sbuff)
-lhWnd = GetPrivateProfileString(sAppName, sKeyName, lres, sbuff, size, sFileName)
+lLen = GetPrivateProfileString(sAppName, sKeyName, lres, sbuff, size, sFileName)
 ' If the stored value is "PROJ1", the API returns 5 and Mid keeps the first 5 characters.
-Galravan_GetCfg = Mid(sbuff, 1, lhWnd)
+Galravan_GetCfg = Mid(sbuff, 1, lLen)
 Exit Function
 
 galravan_GetCfg_Err:
