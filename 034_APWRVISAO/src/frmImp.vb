@@ -188,7 +188,7 @@ Public Class frmImp
     Function WriteFileTxt_PrintLayout(ByVal FieldText As Object, ByVal NameFileTxt As String)
         Dim FileID As Long
         Dim FullName As String
-        Dim LeadMember As Object
+        Dim oItem As Object
 
         FullName = GALRAVAN_Library.GetAppInstall() & NameFileTxt
 
@@ -197,8 +197,8 @@ Public Class frmImp
 
             Using wrtr As New StreamWriter(FullName, False, System.Text.Encoding.Default)
 
-            For Each LeadMember In FieldText
-                wrtr.WriteLine(LeadMember.ToString)
+            For Each oItem In FieldText
+                wrtr.WriteLine(oItem.ToString)
             Next
             End Using
 
