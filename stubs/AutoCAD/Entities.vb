@@ -758,8 +758,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         ''' <summary>The contents without format codes.</summary>
         Public ReadOnly Property Text As String
             Get
-                Dim s = Text_Plain(Contents)
-                Return s
+                Return Text_Plain(Contents)
             End Get
         End Property
         Friend Shared Function Text_Plain(s As String) As String

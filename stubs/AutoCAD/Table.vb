@@ -617,8 +617,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         End Sub
 
         Friend Function Data(row As Integer, column As Integer) As CellData
-            Dim d = _cells(row)(column)
-            Return d
+            Return _cells(row)(column)
         End Function
         Friend Function StyleTextHeight() As Double
             Dim st = TryCast(_tableStyle.Obj, TableStyle)
