@@ -539,22 +539,22 @@ Namespace Autodesk.AutoCAD.DatabaseServices
         Implements IEnumerable
         Friend Const DxfTypeName As String = "POLYLINE"
         Private _pts As New List(Of Point3d)
-        Private _closed2 As Boolean
+        Private _closed As Boolean
         Public Shadows Property Closed As Boolean
             Get
-                Return _closed2
+                Return _closed
             End Get
             Set(value As Boolean)
-                _closed2 = value
+                _closed = value
             End Set
         End Property
         Friend Overrides Function IsClosedCore() As Boolean
-            Return _closed2
+            Return _closed
         End Function
         Public Sub New()
         End Sub
         Public Sub New(type As Poly2dType, vertices As Point3dCollection, elevation As Double, closed As Boolean, startWidth As Double, endWidth As Double, bulges As DoubleCollection)
-            _pts.AddRange(vertices) : _closed2 = closed
+            _pts.AddRange(vertices) : _closed = closed
         End Sub
         Public Function AppendVertex(v As Vertex2d) As ObjectId
             _pts.Add(v.Position)
@@ -583,7 +583,7 @@ Namespace Autodesk.AutoCAD.DatabaseServices
                 For i = 1 To _pts.Count - 1
                     t += _pts(i - 1).DistanceTo(_pts(i))
                 Next
-                If _closed2 AndAlso _pts.Count > 1 Then t += _pts(_pts.Count - 1).DistanceTo(_pts(0))
+                If _closed AndAlso _pts.Count > 1 Then t += _pts(_pts.Count - 1).DistanceTo(_pts(0))
                 Return t
             End Get
         End Property
