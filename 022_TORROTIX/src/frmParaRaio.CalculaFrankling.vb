@@ -66,7 +66,7 @@ Partial Friend Class frmParaRaio
             End If
             ' The protected radius is the attraction height times the tangent of the protection
             ' angle. The angle is entered in degrees and converted to radians here.
-            txtC1.Text = CDbl(CAtracc) * Math.Tan(CDbl(txtAng.Text) * 3.14153 / 180)
+            txtC1.Text = CAtracc * Math.Tan(CDbl(txtAng.Text) * 3.14153 / 180)
             txtC1.Text = Arredonda(CDbl(txtC1.Text))
         End If
         ' Raio_opt is a Short, so the protected radius times √2 is rounded to a whole number
@@ -122,7 +122,7 @@ Partial Friend Class frmParaRaio
             If txtCap1.Text = "" Then
                 txtC1.Text = "-"
             Else
-                txtC1.Text = CDbl(CAtracc1) * Math.Tan(CDbl(txtAng.Text) * 3.14153 / 180)
+                txtC1.Text = CAtracc1 * Math.Tan(CDbl(txtAng.Text) * 3.14153 / 180)
                 txtC1.Text = Arredonda(CDbl(txtC1.Text))
             End If
             Raio_opt = CDbl(txtC1.Text) * Math.Sqrt(2) 'Raio operante
@@ -181,7 +181,7 @@ Partial Friend Class frmParaRaio
         If txtCap1_PredioCom.Text = "" Then
             txtC1_PredioCom.Text = "-"
         Else
-            txtC1_PredioCom.Text = CDbl(AlturasMaior) * Math.Tan(CDbl(txtAng_PredioCom.Text) * 3.14153 / 180)
+            txtC1_PredioCom.Text = AlturasMaior * Math.Tan(CDbl(txtAng_PredioCom.Text) * 3.14153 / 180)
             txtC1_PredioCom.Text = Arredonda(CDbl(txtC1_PredioCom.Text))
         End If
         'Altura do Captor 2
