@@ -1440,10 +1440,10 @@ ChkErr:
                                 End If
 
 
-                                If grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & CStr(Secao.ToString.Replace(",", ".")) & " AND Tipo = '" & sTipo & "'").Length > 0 Then
-                                    drx1 = grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & CStr(Secao.ToString.Replace(",", ".")) & " AND Tipo = '" & sTipo & "'")(0)
-                                ElseIf grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & CStr(Secao.ToString.Replace(",", ".")) & " AND Tipo = 'NENHUM'").Length > 0 Then
-                                    drx1 = grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & CStr(Secao.ToString.Replace(",", ".")) & " AND Tipo = 'NENHUM'")(0)
+                                If grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & Secao.ToString.Replace(",", ".") & " AND Tipo = '" & sTipo & "'").Length > 0 Then
+                                    drx1 = grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & Secao.ToString.Replace(",", ".") & " AND Tipo = '" & sTipo & "'")(0)
+                                ElseIf grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & Secao.ToString.Replace(",", ".") & " AND Tipo = 'NENHUM'").Length > 0 Then
+                                    drx1 = grsAelePCon.Select("CODELE = '" & DrLev("BOMCODELE") & "' AND SECAO = " & Secao.ToString.Replace(",", ".") & " AND Tipo = 'NENHUM'")(0)
                                 Else
 
                                     Dim nCodEle = ""
