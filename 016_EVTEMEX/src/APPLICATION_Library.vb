@@ -103,9 +103,7 @@ Module APPLICATION_Library
 
 
     Function GetIdAtual() As String
-        Dim objValor As Object
-        objValor = GALRAVAN_Library.Galravan_GetCfg("AppData", "AENGEPROJID", GALRAVAN_Library.GetAppInstall & "Dratevio.cfg")
-        Return objValor
+        Return GALRAVAN_Library.Galravan_GetCfg("AppData", "AENGEPROJID", GALRAVAN_Library.GetAppInstall & "Dratevio.cfg")
     End Function
 
     ''' <summary>

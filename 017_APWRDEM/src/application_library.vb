@@ -173,9 +173,7 @@ ErrorHandler:
     ''' install directory.
     ''' </summary>
     Function GetIdAtual() As String
-        Dim strId As String
-        strId = Galravan_GetCfg("AppData", "AENGEPROJID", GetAppInstall() & GalravanFile)
-        Return strId
+        Return Galravan_GetCfg("AppData", "AENGEPROJID", GetAppInstall() & GalravanFile)
     End Function
 
     ''' <summary>
