@@ -167,13 +167,13 @@ Partial Friend Class frmConfig
             chkProf.Checked = False
         End If
 
-        Dim ValweOnl As String
-        ValweOnl = GALRAVAN_Library.Galravan_GetCfg("Configuration", "ValidaOnline", Caminho_Iniapp)
+        Dim sValOnline As String
+        sValOnline = GALRAVAN_Library.Galravan_GetCfg("Configuration", "ValidaOnline", Caminho_Iniapp)
         ' A missing ValidaOnline entry counts as "T", so online validation starts checked.
-        If ValweOnl = "" Then
-            ValweOnl = "T"
+        If sValOnline = "" Then
+            sValOnline = "T"
         End If
-        If ValweOnl = "T" Then
+        If sValOnline = "T" Then
             chkOnline.Checked = True
         Else
             chkOnline.Checked = False
