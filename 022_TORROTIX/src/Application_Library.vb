@@ -335,9 +335,9 @@ trataErro:
 
         Dim RsGeralACL As New System.Data.DataTable
         With RsGeralACL
-            Dim dadapter111111 As New OleDbDataAdapter(Sql, Conn)
+            Dim Adapter As New OleDbDataAdapter(Sql, Conn)
             Dim dtable As New DataTable
-            dadapter111111.Fill(dtable)
+            Adapter.Fill(dtable)
             If dtable.Rows.Count > 0 Then
                 GetCampoString = dtable.Rows(0).Item(Campo).ToString
             Else
