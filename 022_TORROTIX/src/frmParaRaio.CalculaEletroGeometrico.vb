@@ -456,7 +456,7 @@ L0:
         Dim Flag As Boolean
         Dim R As Double
         Dim x_captor As Double
-        Dim Teste1 As Double
+        Dim RaioPrisma As Double
         Dim x_calc As Object
         Dim Qtd1, Qtd2 As Double
 
@@ -489,7 +489,7 @@ L0:
 
         Flag = False
 
-        Teste1 = 0
+        RaioPrisma = 0
 
         y_calc = 1
         x_captor = 1
@@ -516,11 +516,11 @@ L0:
             y_calc = CDbl(txtLarg.Text) / 2 + CDbl(txtY_Area.Text)
             x_captor = CDbl(txtComp.Text) / 2 + CDbl(txtX_Area.Text)
 
-            Teste1 = CDbl(txtR1.Text) * Math.Sqrt(2)
+            RaioPrisma = CDbl(txtR1.Text) * Math.Sqrt(2)
 
             'Enquanto o raio do prisma não alcançar a largura nem o comprimento calculados,
             'a altura do captor é incrementada em 0,5
-            If Teste1 < y_calc And Teste1 < x_captor Then
+            If RaioPrisma < y_calc And RaioPrisma < x_captor Then
                 Flag = True
                 txtAlt_Eletro.Text = CDbl(txtAlt_Eletro.Text) + 0.5
             Else
@@ -546,9 +546,9 @@ L0:
             Qtd2 = CDbl(txtLarg.Text) / x_calc
             txtNroCaptorLarg_Eletro.Text = Arredonda(Qtd2 * 2, 0)
         Else
-            Qtd1 = CDbl(txtComp.Text) / Teste1
+            Qtd1 = CDbl(txtComp.Text) / RaioPrisma
             txtNroCaptor_Eletro.Text = Arredonda(Qtd1 * 2, 0)
-            Qtd2 = CDbl(txtLarg.Text) / Teste1
+            Qtd2 = CDbl(txtLarg.Text) / RaioPrisma
             txtNroCaptorLarg_Eletro.Text = Arredonda(Qtd2 * 2, 0)
         End If
 
