@@ -228,7 +228,7 @@ Public Class AeleCompDAL
 
             ' The class value selects which link table is read, e.g. a value of 3 reads AelePCon3.
             ' A null value becomes an empty suffix, so the table name is AelePCon.
-            mtrPCon = CStr(mAppDataTable3.Rows(0).Item(mAeleClasDAL._CLASPCON).ToString)
+            mtrPCon = mAppDataTable3.Rows(0).Item(mAeleClasDAL._CLASPCON).ToString
 
             mSQLCodComp = "Select CODCOMP "
             mSQLCodComp = mSQLCodComp & " From AelePCon" & mtrPCon
