@@ -20,9 +20,7 @@ Public Class InfoProdutoGalravan
 
     Public ReadOnly Property NomeAplicacao() As String
         Get
-            Dim Retorno As String = mVar_NomeAplicacao
-            Retorno = mVar_NomeAplicacao
-            Return Retorno
+            Return mVar_NomeAplicacao
         End Get
     End Property
 

@@ -481,9 +481,7 @@ Public Class LibraryComponent
                 ' String input is parsed with the current thread culture, then always written as
                 ' pt-BR with two decimals. For example, 1234567.891 gives "1.234.567,89" and 0.5
                 ' gives "0,50". A parse failure returns Nothing without logging.
-                Dim Val As String = Double.Parse(ValNumber).ToString("#,0.00", New Globalization.CultureInfo("pt-BR"))
-
-                Return Val
+                Return Double.Parse(ValNumber).ToString("#,0.00", New Globalization.CultureInfo("pt-BR"))
 
             End If
 

@@ -105,12 +105,10 @@ Public Class AeleCompBLL
     ''' </summary>
     Public Function S_sp_AeleComp_NextCodComp() As Object
         Try
-            Dim objReturn As Object
             If AeleCompDAL Is Nothing Then
                 AeleCompDAL = New LantaLia.AeleCompDAL
             End If
-            objReturn = Me.AeleCompDAL.S_sp_AeleComp_NextCodComp
-            Return objReturn
+            Return Me.AeleCompDAL.S_sp_AeleComp_NextCodComp
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Erro ao consultar as informações relacionadas a composição - dados gerais !", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "AELECOMPBLL001", False, "", "suportetecnico@empresa.example", False)
             Return Nothing
