@@ -154,7 +154,7 @@ Public Class frmConfigureCad
 
             'Inicializa as variaveis
             Dim VersionCAD As Integer = 2013
-            Dim IdVersionCad As String = ""
+            Dim FolderVersionCad As String = ""
             Dim CadIdVersion As String = "19"
             ' The integer literal becomes the string "64", and rdo32 turns it into "32". It goes
             ' into the folder path, the update URLs and the messages.
@@ -185,7 +185,7 @@ Public Class frmConfigureCad
             If rdo32.Checked Then WindowsMode = 32
 
             'Efetua a configuração
-            IdVersionCad = GetAppInstall() & FolderCAD & "\" & WindowsMode.ToString & "\" & VersionCAD.ToString
+            FolderVersionCad = GetAppInstall() & FolderCAD & "\" & WindowsMode.ToString & "\" & VersionCAD.ToString
 
             ' Answering No here leaves the registry key and the settings entries already written
             ' by GALRAVAN_RegCADApplications in place. Only the remaining steps are skipped.
@@ -253,7 +253,7 @@ Public Class frmConfigureCad
                 Dim myFileName As String
                 With My.Computer.FileSystem
                     'Seleciona todos os arquivos
-                    myFiles = .GetFiles(IdVersionCad)
+                    myFiles = .GetFiles(FolderVersionCad)
 
                     For Each myFile In myFiles
                         myFileName = .GetFileInfo(myFile).Name.ToString()
@@ -463,12 +463,12 @@ Public Class frmConfigureCad
 
         Try
             Dim KillProcess As Boolean = True
-            Dim Extensoes As Object = My.Settings.NameProcess.ToString.Split("|")
+            Dim NomesProcesso As Object = My.Settings.NameProcess.ToString.Split("|")
 
             'Após coloque uma varredura em todos os processos de CAD efetuados no computador
-            For Each ext As String In Extensoes
+            For Each NomeProcesso As String In NomesProcesso
                 ' GetProcessesByName expects the name without the ".exe" extension.
-                For Each Process As System.Diagnostics.Process In System.Diagnostics.Process.GetProcessesByName(ext)
+                For Each Process As System.Diagnostics.Process In System.Diagnostics.Process.GetProcessesByName(NomeProcesso)
                     If MsgBox("A aplicação CAD está sendo utilizada em sua máquina. Deseja finalizar o sistema para que possa ser feita a configuração ?" & vbCr &
                               "ATENÇÃO : Caso selecione 'SIM', os dados não salvos no sistema serão perdidos.", vbYesNo, "Aplicação aberta") = vbNo Then
                         KillProcess = False : Exit For
