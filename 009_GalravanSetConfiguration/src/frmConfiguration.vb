@@ -166,10 +166,10 @@ Public Class frmConfiguration
     End Function
 
     Private Sub frmConfiguration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ReadFaz As New frmStatus
-        ReadFaz.Show()
-        ReadFaz.Visible = True
-        ReadFaz.Refresh()
+        Dim StatusForm As New frmStatus
+        StatusForm.Show()
+        StatusForm.Visible = True
+        StatusForm.Refresh()
         Application.DoEvents()
 
 
@@ -194,8 +194,8 @@ Public Class frmConfiguration
 
         Catch ex As Exception
         Finally
-            ReadFaz.Dispose()
-            ReadFaz = Nothing
+            StatusForm.Dispose()
+            StatusForm = Nothing
 
         End Try
         End
