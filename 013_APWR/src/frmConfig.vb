@@ -27,7 +27,7 @@ Public Class frmConfig
     Private Sub frmConfig_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Dim _CadVersionCur As String = ""
-        Dim _d As String = ""
+        Dim _PathExe As String = ""
 
         Dim _oLibApp As New Library_ObviNix.LibraryApplication
 
@@ -39,18 +39,18 @@ Public Class frmConfig
         _CadVersionCur = ""
         _CadVersion_tmp = ""
         Me.Refresh()
-        _d = _oLibApp.Return_PathExe()
+        _PathExe = _oLibApp.Return_PathExe()
 
-        _NameApp = Galravan_GetCfg("Configuration", "NameApplication", _d & My.Settings.File_IniApp)
-        _VerApp = Galravan_GetCfg("Configuration", "VerAp", _d & My.Settings.File_IniApp)
-        _CadVersion_tmp = Galravan_GetCfg("Configuration", "CadVersion", _d & My.Settings.File_IniApp)
-        _CadVersionCur = Galravan_GetCfg("Configuration", "CadVersionCurrent", _d & My.Settings.File_IniApp)
+        _NameApp = Galravan_GetCfg("Configuration", "NameApplication", _PathExe & My.Settings.File_IniApp)
+        _VerApp = Galravan_GetCfg("Configuration", "VerAp", _PathExe & My.Settings.File_IniApp)
+        _CadVersion_tmp = Galravan_GetCfg("Configuration", "CadVersion", _PathExe & My.Settings.File_IniApp)
+        _CadVersionCur = Galravan_GetCfg("Configuration", "CadVersionCurrent", _PathExe & My.Settings.File_IniApp)
 
         'Show Version App
         lblVersion.Text = _NameApp & " - " & _VerApp
         lblCadVer.Text = _CadVersion_tmp
 
-        Dim _GalravanProduct As String = Galravan_GetCfg("Configuration", "GalravanProduct", _d & My.Settings.File_IniApp)
+        Dim _GalravanProduct As String = Galravan_GetCfg("Configuration", "GalravanProduct", _PathExe & My.Settings.File_IniApp)
 
         lblTitulo.Text = _GalravanProduct & " - Configurando aplicação..."
 
