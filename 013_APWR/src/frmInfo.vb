@@ -1,6 +1,6 @@
 Public Class frmInfo
 
-    Private Sub lblBody_Click(sender As Object, e As EventArgs) Handles lblTitle.Click
+    Private Sub lblTitle_Click(sender As Object, e As EventArgs) Handles lblTitle.Click
 
 
     End Sub
