@@ -335,9 +335,9 @@ Public Class frmInicial
                 Application.DoEvents()
 
                 For Each dr As DataRow In .Rows
-                    Dim CodelePVAL As String = dr("CODCLASSE").ToString()
+                    Dim CodClasPVAL As String = dr("CODCLASSE").ToString()
 
-                    Select Case CodelePVAL
+                    Select Case CodClasPVAL
                         Case "0001", "0003", "0004", "0011"
                             If dr("PROP5").ToString() <> "" Then
                                 sComandoPVAL = "UPDATE AELEPVAL SET PROP5 = ? WHERE CODELE = ?"
@@ -396,14 +396,14 @@ Public Class frmInicial
         Dim nome_arquivo_dwg As String
 
         ' Holds the drawing name read at Load, used only to build the drawing file name.
-        Dim sConcessName As String = DwgTactual
+        Dim sDwgName As String = DwgTactual
         Dim sDirTemp As String
         Dim sDirProj As String = ProJTactual
         sDirTemp = PathDiretorio
 
         Try
             'Grava as definições de concessionaria/tensão e sistema para todos os desenhos
-            nome_arquivo_dwg = PathDiretorio & sDirProj & "\" & sConcessName & ".cfg"
+            nome_arquivo_dwg = PathDiretorio & sDirProj & "\" & sDwgName & ".cfg"
 
             'Grava as definições de concessionaria/tensão e sistema para todos os desenhos
             nome_arquivo_proj = PathDiretorio
