@@ -1373,17 +1373,17 @@ Public Class frmConcessionaria
 
         If e.Row.Index > 0 Then
             Dim CodCons, CONSESQTIP, CONSDECI, CONSPOTDE, CONSPOTATE, CONSTENFN, CONSTENFF As String
-            Dim SiteRow As String
+            Dim CONSSET As String
             CodCons = tdgConces.CurrentRow.Cells("CODCONS").Value
             CONSTENFN = tdgConces.CurrentRow.Cells("CONSTENFN").Value
             CONSTENFF = tdgConces.CurrentRow.Cells("CONSTENFF").Value
-            SiteRow = tdgConces.CurrentRow.Cells("CONSSET").Value
+            CONSSET = tdgConces.CurrentRow.Cells("CONSSET").Value
             CONSESQTIP = tdgConces.CurrentRow.Cells("CONSESQTIP").Value
             CONSDECI = tdgConces.CurrentRow.Cells("CONSDECI").Value
             CONSPOTDE = tdgConces.CurrentRow.Cells("CONSPOTDE").Value
             CONSPOTATE = tdgConces.CurrentRow.Cells("CONSPOTATE").Value
             ' Text columns are quoted and numeric ones are not.
-            Dim Sql As String = "CodCons = '" & CodCons & "' And CONSTENFN = " & CONSTENFN & " And CONSTENFF = " & CONSTENFF & " And CONSSET = '" & SiteRow & "' And CONSESQTIP = '" & CONSESQTIP & "' And CONSDECI = '" & CONSDECI & "' And CONSPOTDE = " & CONSPOTDE & " And CONSPOTATE = " & CONSPOTATE
+            Dim Sql As String = "CodCons = '" & CodCons & "' And CONSTENFN = " & CONSTENFN & " And CONSTENFF = " & CONSTENFF & " And CONSSET = '" & CONSSET & "' And CONSESQTIP = '" & CONSESQTIP & "' And CONSDECI = '" & CONSDECI & "' And CONSPOTDE = " & CONSPOTDE & " And CONSPOTATE = " & CONSPOTATE
             If TabAeleCons.Select(Sql).Length > 0 Then
                 Dim dr As DataRow = TabAeleCons.Select(Sql)(0)
                 TabAeleCons.Rows.Remove(dr)
