@@ -251,10 +251,10 @@ Public Class AeleBaseBLL
         Dim AELEBASEDAL As New LantaLia.AeleBaseDAL
         ' This is declared As String, so the DAL result is converted to text. A value that cannot
         ' convert throws inside the Try and is logged like a query failure.
-        Dim Count As String
+        Dim NextCodEle As String
         Try
-            Count = AELEBASEDAL.S_sp_AeleBase_NextCodEle
-            Return Count  ' sucesso
+            NextCodEle = AELEBASEDAL.S_sp_AeleBase_NextCodEle
+            Return NextCodEle  ' sucesso
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Erro ao consultar as informações relacionadas aos objetos do banco de dados - Next CodEle !", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "AELEBASEBLL001", False, "", "suporte@fornecedor.example", False)
             Return Nothing
