@@ -240,7 +240,7 @@ Public Class AeleHelpDAL
         Dim blnInsert As Boolean = False '1 = Insert | 0 = Update
         '******************************************
         'RESULTADO SAIDA
-        Dim IErr As Integer, SErr As String = ""
+        Dim RowsAffected As Integer, SErr As String = ""
 
         ' This lookup alone decides between insert and update, so it has to run before the command
         ' text is chosen.
@@ -271,7 +271,7 @@ Public Class AeleHelpDAL
 
             Dim OleCmd As OleDbCommand = New OleDbCommand()
 
-            IErr = 0
+            RowsAffected = 0
             With OleCmd
 
                 .Connection = ConnApower
@@ -300,11 +300,11 @@ Public Class AeleHelpDAL
                     .Parameters.AddWithValue("@" & _CODELE, If(mVar_CODELE, ""))
                     .Parameters.AddWithValue("@" & _IDHELP, If(mVar_IDHELP, ""))
                 End If
-                ' ExecuteNonQuery gives the number of rows changed, which is kept in IErr.
-                IErr = .ExecuteNonQuery
+                ' ExecuteNonQuery gives the number of rows changed, which is kept in RowsAffected.
+                RowsAffected = .ExecuteNonQuery
             End With
             OleCmd = Nothing
-            Return IErr
+            Return RowsAffected
 
         Catch ex As Exception
 
