@@ -394,7 +394,7 @@ Public Class ApwrFotoV_PlacaInstDAL
     Public Function IU_sp_APWRFOTOV_PLACASINST()
         Dim v_Comand As OleDbCommand
         Dim v_Dtc_CommUser As New DataTable
-        Dim modAlterar As Boolean = False
+        Dim modInserir As Boolean = False
         Dim IntTotReg As Integer
         Dim SqlIn As String
         Dim SqlUp As String
@@ -409,7 +409,7 @@ Public Class ApwrFotoV_PlacaInstDAL
             v_Dtc_CommUser = S_sp_APWRFOTOV_PLACASINST()
 
             If v_Dtc_CommUser.Rows.Count <= 0 Then
-                modAlterar = True
+                modInserir = True
             End If
 
             ' The insert gives no column list, so its 27 values are matched by position to the
@@ -437,9 +437,9 @@ Public Class ApwrFotoV_PlacaInstDAL
             With v_Comand
                 .Connection = ModFrameWorkDAL.ConnApower_
 
-                ' modAlterar is True only when the lookup found no row, so True takes the insert
+                ' modInserir is True only when the lookup found no row, so True takes the insert
                 ' branch and False takes the update branch.
-                If modAlterar = True Then
+                If modInserir = True Then
                     .CommandText = SqlIn
                     ' OLE DB binds "?" placeholders by position, not by name. These four must be
                     ' added in the same order as the "?" marks in SqlIn: FIELD2, FIELD3, then the
