@@ -207,7 +207,7 @@ Public Class ApwrFotoV_MedConsBLL
     ''' 0 cannot be told from an error.
     ''' </summary>
     Public Function IU_sp_APWRFOTOV_MEDCONS()
-        Dim ID As Object
+        Dim Result As Object
 
         Try
 
@@ -222,15 +222,15 @@ Public Class ApwrFotoV_MedConsBLL
                 .NUM_CONSUMO = APWRFOTOV_MEDCONSBLL.mVar_NUM_CONSUMO
                 .NUM_FIELD1 = APWRFOTOV_MEDCONSBLL.mVar_NUM_FIELD1
                 .DES_FIELD2 = APWRFOTOV_MEDCONSBLL.mVar_DES_FIELD2
-                ID = .IU_sp_APWRFOTOV_MEDCONS
+                Result = .IU_sp_APWRFOTOV_MEDCONS
             End With
 
-            Return ID
+            Return Result
 
         Catch ex As Exception
             LibError.CreateErrorGalravan(ex, "Erro ao inserir e atualizar as informações relacionadas à dados de cidades - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "APWRFOTOV_MEDCONSDAL003", False, "", "suportetecnico@empresa.example", False)
-            ID = 0
-            Return ID
+            Result = 0
+            Return Result
         End Try
 
     End Function
@@ -240,7 +240,7 @@ Public Class ApwrFotoV_MedConsBLL
     ''' Returns False on failure.
     ''' </summary>
     Public Function D_sp_APWRFOTOV_MEDCONS()
-        Dim ID As Object
+        Dim Result As Object
 
         Try
 
@@ -250,15 +250,15 @@ Public Class ApwrFotoV_MedConsBLL
 
             With APWRFOTOV_MEDCONSDAL
                 .ID_MEDCONS = APWRFOTOV_MEDCONSBLL.mVar_ID_MEDCONS
-                ID = .D_sp_APWRFOTOV_MEDCONS
+                Result = .D_sp_APWRFOTOV_MEDCONS
             End With
 
-            Return ID
+            Return Result
 
         Catch ex As Exception
             LibError.CreateErrorGalravan(ex, "Erro ao excluir as informações relacionadas à dados de consumo e dados - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "APWRFOTOV_MEDCONSDAL005", False, "", "suportetecnico@empresa.example", False)
-            ID = False
-            Return ID
+            Result = False
+            Return Result
         End Try
 
     End Function
@@ -267,7 +267,7 @@ Public Class ApwrFotoV_MedConsBLL
     ''' Only ID_FTV_SISTEMA is assigned before the DAL delete. Returns False on failure.
     ''' </summary>
     Public Function D_sp_APWRFOTOV_MEDCONS_ID_FTV_SISTEMA()
-        Dim ID As Object
+        Dim Result As Object
 
         Try
 
@@ -277,15 +277,15 @@ Public Class ApwrFotoV_MedConsBLL
 
             With APWRFOTOV_MEDCONSDAL
                 .ID_FTV_SISTEMA = APWRFOTOV_MEDCONSBLL.mVar_ID_FTV_SISTEMA
-                ID = .D_sp_APWRFOTOV_MEDCONS_ID_FTV_SISTEMA
+                Result = .D_sp_APWRFOTOV_MEDCONS_ID_FTV_SISTEMA
             End With
 
-            Return ID
+            Return Result
 
         Catch ex As Exception
             LibError.CreateErrorGalravan(ex, "Erro ao excluir as informações relacionadas à dados de consumo e dados (sistema) - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "APWRFOTOV_MEDCONSDAL005", False, "", "suportetecnico@empresa.example", False)
-            ID = False
-            Return ID
+            Result = False
+            Return Result
         End Try
 
     End Function

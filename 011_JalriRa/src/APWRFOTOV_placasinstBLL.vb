@@ -351,7 +351,7 @@ Public Class ApwrFotoV_PlacasInstBLL
     Public Function IU_sp_APWRFOTOV_PLACASINST()
         ' The False default is replaced by the DAL result on success. On failure the method
         ' returns 0, not False.
-        Dim ID As Object = False
+        Dim Result As Object = False
 
         Try
 
@@ -390,11 +390,11 @@ Public Class ApwrFotoV_PlacasInstBLL
                 .NUM_QT1 = Me.mVar_NUM_QT1
                 .NUM_QT2 = Me.mVar_NUM_QT2
 
-                ID = .IU_sp_APWRFOTOV_PLACASINST
+                Result = .IU_sp_APWRFOTOV_PLACASINST
 
             End With
 
-            Return ID
+            Return Result
 
         Catch ex As Exception
             ' Log codes in this class: 001 for the query, 003 for insert/update and 005 for
