@@ -331,9 +331,9 @@ Public Class LibraryComponent
 
         End If
 
-        ' VarID starts empty, so the first row opens a group unless its group text is itself
+        ' VarGroupText starts empty, so the first row opens a group unless its group text is itself
         ' empty.
-        Dim VarID As String = ""
+        Dim VarGroupText As String = ""
         Dim VarIDSec As String = ""
         Dim VarColumn3 As String = ""
         Dim VarNoInform As String = "Não informado"
@@ -363,7 +363,7 @@ Public Class LibraryComponent
                 ' equal text but different ids merge into one node. A null in column 1 or 3 fails
                 ' the conversion, is logged, and False is returned, leaving the nodes already
                 ' added in place.
-                If VarID <> drTrv.Item(ArrayColumns(1)).ToString Then
+                If VarGroupText <> drTrv.Item(ArrayColumns(1)).ToString Then
                     'Grupo Principal Sintético - Primário
 
                     MyNode = New System.Windows.Forms.TreeNode
@@ -378,7 +378,7 @@ Public Class LibraryComponent
 
                     End With
 
-                    VarID = drTrv.Item(ArrayColumns(1))
+                    VarGroupText = drTrv.Item(ArrayColumns(1))
                     CountNode += 1
 
                     ' A new group takes its first subgroup from the same row, so every group node
