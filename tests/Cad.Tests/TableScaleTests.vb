@@ -57,7 +57,7 @@ Public Class TableScaleTests
         End Select
     End Function
 
-    ' LibraryTable.11 (NoFormat) leaves the table unscaled when USERR2 is 0,001.
+    ' LibraryTable.Layout4NoFormat (NoFormat) leaves the table unscaled when USERR2 is 0,001.
     <Theory>
     <InlineData("Legenda", 0.001, 50.0, 0.05)>
     <InlineData("FotoVoltaico", 0.001, 50.0, 0.05)>
