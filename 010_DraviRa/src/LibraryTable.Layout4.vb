@@ -230,7 +230,7 @@ Partial Public Class LibraryTable
                     If EstiloTexto2 = "" Then EstiloTexto2 = EstiloPadrao
 
                     Dim intC As Integer = CType(intinicial, Integer)
-                    Dim intA As Integer = CType(intQtLinhas - 1, Integer)
+                    Dim intA As Integer = intQtLinhas - 1
 
                     ' Without a title, row 0 is processed as an ordinary body row.
                     For intC = intinicial To intA
@@ -433,7 +433,7 @@ Partial Public Class LibraryTable
                             ' body rows.
                             If x + 1 < intQtLinhas Then Tbl.Cells(x + 1, y).ContentColor = Color.FromColorIndex(ColorMethod.ByAci, CType(ccSub, Short))
                             If desMaxwidthfinal > 0 And doubleMaxWidthCelula > 0 Then
-                                Tbl.Columns(y).Width = CType(desMaxwidthfinal, Double) * CType(doubleMaxWidthCelula, Double)
+                                Tbl.Columns(y).Width = desMaxwidthfinal * doubleMaxWidthCelula
                             End If
 
                         Next

@@ -219,7 +219,7 @@ Partial Public Class LibraryTable
                 ' stored in model space.
                 returnhandle = table.Handle.ToString()
             End Using
-            Return CStr(returnhandle)
+            Return returnhandle
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Restrição de inserção - " & ex.Message & " - Inserção de tabela", MsgBoxStyle.Information, "Restrição de inserção")
             Return Nothing
