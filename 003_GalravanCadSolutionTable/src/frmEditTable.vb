@@ -578,7 +578,7 @@ Partial Public Class frmEditTable
                     ' added to the drawing.
                     If (Not mVar_TableCAD.Cells(1, Col).Value Is Nothing AndAlso Me.lstRotacionar.Items.Contains(mVar_TableCAD.Cells(1, Col).Value.ToString)) Then
                         Dim txtColum As New MText()
-                        txtColum.Contents = CStr(mVar_TableCAD.Cells(1, col).TextString).Trim
+                        txtColum.Contents = mVar_TableCAD.Cells(1, col).TextString.Trim
 
                         If (WidthColumn < txtColum.ActualWidth) Then
                             WidthColumn = txtColum.ActualWidth
