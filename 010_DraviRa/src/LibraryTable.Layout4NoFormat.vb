@@ -388,12 +388,11 @@ Partial Public Class LibraryTable
 
                 Dim strTable As TextStyleTable
 
-                ' 0 is OpenMode.ForRead.
-                strTable = acTrans.GetObject(acCurDb.TextStyleTableId, 0, False)
+                strTable = acTrans.GetObject(acCurDb.TextStyleTableId, OpenMode.ForRead, False)
 
                 For Each objId As ObjectId In strTable
 
-                    Dim dbobj As DBObject = acTrans.GetObject(objId, 0)
+                    Dim dbobj As DBObject = acTrans.GetObject(objId, OpenMode.ForRead)
 
                     Style = DirectCast(dbobj, TextStyleTableRecord).Name.ToString
 
@@ -452,7 +451,7 @@ Partial Public Class LibraryTable
 
                 For Each objId As ObjectId In acTextStyleTbl
 
-                    Dim dbobj As DBObject = tr.GetObject(objId, 0)
+                    Dim dbobj As DBObject = tr.GetObject(objId, OpenMode.ForRead)
 
                     ' vbCr puts each style name on its own line in the message box.
                     Styles &= DirectCast(dbobj, TextStyleTableRecord).Name & vbCr

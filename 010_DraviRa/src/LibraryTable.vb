@@ -108,7 +108,7 @@ Partial Public Class LibraryTable
 
                 Using trans As Transaction = docCurrent.TransactionManager.StartTransaction()
 
-                    Dim bt As BlockTable = CType(trans.GetObject(db.BlockTableId, 0), BlockTable)
+                    Dim bt As BlockTable = CType(trans.GetObject(db.BlockTableId, OpenMode.ForRead), BlockTable)
                     ' This array stays index-aligned with ArrayInfoBlock. A missing block stores
                     ' Nothing instead of being skipped, so that ArrayInfoBlock(NumObjLeg) still
                     ' matches its record later.
@@ -135,7 +135,7 @@ Partial Public Class LibraryTable
                         Dim StyleStringLegenda As String = ""
                         Dim ColorString As Color = Color.FromColorIndex(ColorMethod.ByAci, Border_TableRel)
 
-                        Dim btrLegenda As BlockTable = trans.GetObject(db.BlockTableId, 0)
+                        Dim btrLegenda As BlockTable = trans.GetObject(db.BlockTableId, OpenMode.ForRead)
                         Dim TableData As Table = New Table
                         TableData.TableStyle = db.Tablestyle
 
