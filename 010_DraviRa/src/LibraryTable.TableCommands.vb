@@ -208,7 +208,7 @@ Partial Public Class LibraryTable
             Dim selectTableStatus As PromptStatus
             Dim objectIDTable As ObjectId
             Dim ta As Transaction
-            Dim tudoOK As Boolean = True
+            Dim possuiTituloTable As Boolean = True
             Dim possuiHeaderTable As Boolean = True
 
             selectTableOption.SetRejectMessage("Você deve selecionar uma tabela válida !" & vbCrLf)
@@ -228,9 +228,9 @@ Partial Public Class LibraryTable
                         TableID = tableSelected.Handle.ToString
                         objectIDTable = tableSelected.ObjectId
                         If tableSelected.IsHeaderSuppressed Then possuiHeaderTable = False
-                        ' tudoOK only records whether the title row is shown and is passed on as
+                        ' possuiTituloTable only records whether the title row is shown and is passed on as
                         ' PossuiTitulo.
-                        If tableSelected.IsTitleSuppressed Then tudoOK = False
+                        If tableSelected.IsTitleSuppressed Then possuiTituloTable = False
                         Dim celDadosColunas As Integer = tableSelected.Columns.Count
                         Dim celDadosLinhas As Integer = tableSelected.Rows.Count
                         Dim linha As String
@@ -256,7 +256,7 @@ Partial Public Class LibraryTable
                             .ArrayData = arrayData
                             .ObjectIDTable = objectIDTable
                             .Db = db
-                            .PossuiTitulo = tudoOK
+                            .PossuiTitulo = possuiTituloTable
                             .PossuiHeader = possuiHeaderTable
 
                             .ShowDialog()
@@ -427,16 +427,16 @@ Partial Public Class LibraryTable
 
         Dim LabelOptions As New ArrayList
         Dim ReadTextArray As Object
-        Dim teste As String
+        Dim PadraoTabela As String
 
         ' This is Nothing when reading failed, and it is passed on unchanged.
         ReadTextArray = ReadTxtPrint(My.Settings.PrintLayout4.ToString)
 
         ' An empty PadraoTabela is written back as "0" so later reads find a value.
-        teste = Galravan_GetCfg("Layout", "PadraoTabela", Diretorio)
-        If teste = "" Then
-            teste = "0"
-            Galravan_SetCfg("Layout", "PadraoTabela", teste, Diretorio)
+        PadraoTabela = Galravan_GetCfg("Layout", "PadraoTabela", Diretorio)
+        If PadraoTabela = "" Then
+            PadraoTabela = "0"
+            Galravan_SetCfg("Layout", "PadraoTabela", PadraoTabela, Diretorio)
         End If
 
         CreateTableReport_Layout4(ReadTextArray)
