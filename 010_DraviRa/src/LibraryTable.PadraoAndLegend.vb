@@ -417,26 +417,26 @@ Partial Public Class LibraryTable
                     table.Position = pPtRes.Value
 
                     ' Bounds 5 and 2 give 6 × 3 slots, and only columns 0 and 1 are filled.
-                    Dim AAA(5, 2) As String
+                    Dim TextosLegenda(5, 2) As String
 
-                    AAA(0, 0) = TextoTitle
-                    AAA(0, 1) = ObsTitle
+                    TextosLegenda(0, 0) = TextoTitle
+                    TextosLegenda(0, 1) = ObsTitle
 
-                    AAA(1, 0) = TextoAdicionado
+                    TextosLegenda(1, 0) = TextoAdicionado
                     ' The Obs fields are Object and are converted to String when stored here.
-                    AAA(1, 1) = ObsAdicionado
+                    TextosLegenda(1, 1) = ObsAdicionado
 
-                    AAA(2, 0) = TextoExcluido
-                    AAA(2, 1) = ObsExcluido
+                    TextosLegenda(2, 0) = TextoExcluido
+                    TextosLegenda(2, 1) = ObsExcluido
 
-                    AAA(3, 0) = TextoInalterado
-                    AAA(3, 1) = ObsInalterado
+                    TextosLegenda(3, 0) = TextoInalterado
+                    TextosLegenda(3, 1) = ObsInalterado
 
-                    AAA(4, 0) = TextoAlteradoOr
-                    AAA(4, 1) = ObsAlteradoOr
+                    TextosLegenda(4, 0) = TextoAlteradoOr
+                    TextosLegenda(4, 1) = ObsAlteradoOr
 
-                    AAA(5, 0) = TextoAlteradoComp
-                    AAA(5, 1) = ObsAlteradoComp
+                    TextosLegenda(5, 0) = TextoAlteradoComp
+                    TextosLegenda(5, 1) = ObsAlteradoComp
 
 
                     Dim row As Integer = 0
@@ -445,19 +445,19 @@ Partial Public Class LibraryTable
                         ' Row 0 writes only column 0, using the title background and foreground.
                         ' Rows 1 to 5 use the passed colour for both cells.
                         .SetTextHeight(0, 0, 1)
-                        .SetTextString(0, 0, AAA(0, 0))
+                        .SetTextString(0, 0, TextosLegenda(0, 0))
                         .SetAlignment(0, 0, CellAlignment.MiddleLeft)
                         .SetBackgroundColor(0, 0, Color.FromColorIndex(ColorMethod.ByAci, ColorTitle))
                         .SetContentColor(0, 0, 0, Color.FromColorIndex(ColorMethod.ByAci, ForeColorTitle))
                         row += 1
 
                         .SetTextHeight(row, 0, 1)
-                        .SetTextString(row, 0, AAA(row, 0))
+                        .SetTextString(row, 0, TextosLegenda(row, 0))
                         .SetAlignment(row, 0, CellAlignment.TopLeft)
                         .SetContentColor(row, 0, 0, ColorAdicionado)
 
                         .SetTextHeight(row, 1, 1)
-                        .SetTextString(row, 1, AAA(row, 1))
+                        .SetTextString(row, 1, TextosLegenda(row, 1))
                         .SetAlignment(row, 1, CellAlignment.TopLeft)
                         .SetContentColor(row, 1, 0, ColorAdicionado)
 
@@ -465,36 +465,36 @@ Partial Public Class LibraryTable
 
 
                         .SetTextHeight(row, 0, 1)
-                        .SetTextString(row, 0, AAA(row, 0))
+                        .SetTextString(row, 0, TextosLegenda(row, 0))
                         .SetAlignment(row, 0, CellAlignment.TopLeft)
                         .SetContentColor(row, 0, 0, ColorExcluido)
 
                         .SetTextHeight(row, 1, 1)
-                        .SetTextString(row, 1, AAA(row, 1))
+                        .SetTextString(row, 1, TextosLegenda(row, 1))
                         .SetAlignment(row, 1, CellAlignment.TopLeft)
                         .SetContentColor(row, 1, 0, ColorExcluido)
 
                         row += 1
 
                         .SetTextHeight(row, 0, 1)
-                        .SetTextString(row, 0, AAA(row, 0))
+                        .SetTextString(row, 0, TextosLegenda(row, 0))
                         .SetAlignment(row, 0, CellAlignment.TopLeft)
                         .SetContentColor(row, 0, 0, ColorInalterado)
 
                         .SetTextHeight(row, 1, 1)
-                        .SetTextString(row, 1, AAA(row, 1))
+                        .SetTextString(row, 1, TextosLegenda(row, 1))
                         .SetAlignment(row, 1, CellAlignment.TopLeft)
                         .SetContentColor(row, 1, 0, ColorInalterado)
 
                         row += 1
 
                         .SetTextHeight(row, 0, 1)
-                        .SetTextString(row, 0, AAA(row, 0))
+                        .SetTextString(row, 0, TextosLegenda(row, 0))
                         .SetAlignment(row, 0, CellAlignment.TopLeft)
                         .SetContentColor(row, 0, 0, ColorAlterado_Original)
 
                         .SetTextHeight(row, 1, 1)
-                        .SetTextString(row, 1, AAA(row, 1))
+                        .SetTextString(row, 1, TextosLegenda(row, 1))
                         .SetAlignment(row, 1, CellAlignment.TopLeft)
                         .SetContentColor(row, 1, 0, ColorAlterado_Original)
 
@@ -502,12 +502,12 @@ Partial Public Class LibraryTable
 
 
                         .SetTextHeight(row, 0, 1)
-                        .SetTextString(row, 0, AAA(row, 0))
+                        .SetTextString(row, 0, TextosLegenda(row, 0))
                         .SetAlignment(row, 0, CellAlignment.TopLeft)
                         .SetContentColor(row, 0, 0, ColorAlterado_Comparar)
 
                         .SetTextHeight(row, 1, 1)
-                        .SetTextString(row, 1, AAA(row, 1))
+                        .SetTextString(row, 1, TextosLegenda(row, 1))
                         .SetAlignment(row, 1, CellAlignment.TopLeft)
                         .SetContentColor(row, 1, 0, ColorAlterado_Comparar)
 
