@@ -480,17 +480,17 @@ Partial Public Class LibraryTable
                     System.Windows.Forms.Application.DoEvents()
 
                     Dim dblReducao As Double = 1
-                    Dim ctrl2 As Double = 1
-                    Dim ctrl3 As Double = 1
+                    Dim userR2 As Double = 1
+                    Dim userR3 As Double = 1
 
                     Dim strHandle5 As String = Tbl.Handle.ToString
-                    If IsNumeric(Core.Application.GetSystemVariable("USERR2")) = True Then ctrl2 = Core.Application.GetSystemVariable("USERR2")
-                    If IsNumeric(Core.Application.GetSystemVariable("USERR3")) = True Then ctrl3 = Core.Application.GetSystemVariable("USERR3")
+                    If IsNumeric(Core.Application.GetSystemVariable("USERR2")) = True Then userR2 = Core.Application.GetSystemVariable("USERR2")
+                    If IsNumeric(Core.Application.GetSystemVariable("USERR3")) = True Then userR3 = Core.Application.GetSystemVariable("USERR3")
 
                     ' The scale factor is USERR2 times USERR3, and each is 1 when not numeric, so
                     ' 2 and 0.5 give 1. A zero product becomes 0.05, because SCALE does not take
                     ' zero.
-                    dblReducao = ctrl2 * ctrl3
+                    dblReducao = userR2 * userR3
 
                     If dblReducao = 0.00 Then
                         dblReducao = 0.05
