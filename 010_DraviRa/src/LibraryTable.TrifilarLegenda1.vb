@@ -239,7 +239,7 @@ Partial Public Class LibraryTable
     <Obsolete()> _
     Public Sub PrintLayout1()
         Dim ArrayRowcoll As New ArrayList
-        Dim Stringfuncao As Object = ReadTxtPrint(My.Settings.PrintLayout1.ToString)
+        Dim ReadTextArray As Object = ReadTxtPrint(My.Settings.PrintLayout1.ToString)
         ArrayRowcoll.Add(5)   'AlturaCell
         ArrayRowcoll.Add(4)   'Quantidade de linhas
         ArrayRowcoll.Add(3)   'Quantidade de linhas
@@ -248,7 +248,7 @@ Partial Public Class LibraryTable
         ArrayRowcoll.Add("Titulo da tabela") 'Titulo tabela lateral
         ArrayRowcoll.Add(1)  'Linhas tabela
 
-        FormatarTabela_Layout1(ArrayRowcoll, Stringfuncao)
+        FormatarTabela_Layout1(ArrayRowcoll, ReadTextArray)
     End Sub
 
     ''' <summary>
