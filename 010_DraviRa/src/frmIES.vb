@@ -415,14 +415,14 @@ Public Class frmIES
 
         ' This local Diretorio hides the form field of the same name, so nothing here changes the
         ' field set in Load.
-        Dim Diretorio, Diretorio_Projeto, NomeSolvivia As String
+        Dim Diretorio, Diretorio_Projeto, NomeProjeto As String
         Dim Image1, Image2 As Image
         Dim _PathImage1, _PathImage2, _Tensao As String
 
         'Vamos buscar algumas informações que precisaremos na tela...
         Try
 
-            NomeSolvivia = ""
+            NomeProjeto = ""
             Diretorio_Projeto = GetAppInstall()
 
             Diretorio = ""
@@ -433,11 +433,11 @@ Public Class frmIES
             _val = Decimal.Parse("0" & Galravan_GetCfg("DimenQuadro", "FatPotLum", Diretorio_Projeto & My.Settings.File_IniApp))
             txtFatPot.Text = _val.ToString
 
-            NomeSolvivia = Galravan_GetCfg("AppData", "AENGEPROJ", Diretorio_Projeto & FileDratevio)
+            NomeProjeto = Galravan_GetCfg("AppData", "AENGEPROJ", Diretorio_Projeto & FileDratevio)
             Diretorio = Galravan_GetCfg("AppData", "AENGEDWG", Diretorio_Projeto & FileDratevio)
             ' The voltage is read from the project's config file at install dir + project name +
             ' "\" + drawing dir + "\Projeto.cfg".
-            _Tensao = Galravan_GetCfg("DIMENSIONAMENTO", "TENSAO", Diretorio_Projeto & NomeSolvivia & "\" & Diretorio & "\Projeto.cfg")
+            _Tensao = Galravan_GetCfg("DIMENSIONAMENTO", "TENSAO", Diretorio_Projeto & NomeProjeto & "\" & Diretorio & "\Projeto.cfg")
             cboTensao.Text = _Tensao
 
             'Imagens para a tela...
