@@ -83,8 +83,8 @@ Public Class frmStyle
                     For Each data In Me.ArrayStyleSave
                         ' This name match is case-sensitive, unlike the matches used by export and
                         ' selection. Only the first record with that name is imported.
-                        If CType(ItemList, ListViewItem).Text = CType(data, String).Split("|")(0) Then
-                            ArrayRowData = CType(data, String).Split("|")
+                        If CType(ItemList, ListViewItem).Text = data.Split("|")(0) Then
+                            ArrayRowData = data.Split("|")
                             ' chkSobrepor is passed through, so the overwrite rule for existing
                             ' styles is applied by CreateSytleCad.
                             ObjLibrarySave.CreateSytleCad(ArrayRowData, chkSobrepor.Checked)
@@ -134,7 +134,7 @@ Public Class frmStyle
             For Each item In lstStyles.Items
                 If CType(item, ListViewItem).Checked = True Then
                     For Each data In ArrayStyleCurrent
-                        If CType(data, String).Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
+                        If data.Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
                             ArrayData.Add(data)
                             Exit For
                         End If
@@ -156,7 +156,7 @@ Public Class frmStyle
 
                     If Ckcsave = True Then
                         For Each data In ArrayStyleSave
-                            If CType(data, String).Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
+                            If data.Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
                                 ArrayData.Add(data)
                                 Exit For
                             End If
@@ -172,7 +172,7 @@ Public Class frmStyle
             For Each item In lstStyleSave.Items
                 If CType(item, ListViewItem).Checked = True Then
                     For Each data In ArrayStyleSave
-                        If CType(data, String).Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
+                        If data.Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
                             ArrayData.Add(data)
                             Exit For
                         End If
@@ -194,7 +194,7 @@ Public Class frmStyle
 
                     If Ckcsave = True Then
                         For Each data In ArrayStyleCurrent
-                            If CType(data, String).Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
+                            If data.Split("|")(0).ToLower = CType(item, ListViewItem).Text.ToLower Then
                                 ArrayData.Add(data)
                                 Exit For
                             End If
@@ -324,8 +324,8 @@ Public Class frmStyle
                 ckcExist = False
 
                 For Each data In ArrayStyleSave
-                    NameStyle = CType(data, String).Split("|")(0)
-                    NameFont = CType(data, String).Split("|")(8)
+                    NameStyle = data.Split("|")(0)
+                    NameFont = data.Split("|")(8)
 
                     NewItem = .Items.Add(New ListViewItem(New String() {NameStyle, NameFont}))
 
@@ -390,8 +390,8 @@ Public Class frmStyle
                 X = 0
 
                 For Each data In ArrayStyleCurrent
-                    NameStyle = CType(data, String).Split("|")(0)
-                    NameFont = CType(data, String).Split("|")(8)
+                    NameStyle = data.Split("|")(0)
+                    NameFont = data.Split("|")(8)
                     .Items.Add(New ListViewItem(New String() {NameStyle, NameFont}))
                     .Items(X).Checked = True
                     X = X + 1
