@@ -359,11 +359,11 @@ Public Class frmTubDetail
 							' Select(...)(0) needs a matching base row. If none is found, the
 							' exception is logged and Nothing is returned for the whole list.
 							DtRow = DtAeleBase.Select("CodEle = '" & Cod_Base & "'")(0)
-							TreeFinal.Text = DescricaoClas & " - " & CStr(DtRow(AeleBaseBLL._ELELEG).ToString)
+							TreeFinal.Text = DescricaoClas & " - " & DtRow(AeleBaseBLL._ELELEG).ToString
 							' The tag prefix is what AfterSelect looks for to enable detail
 							' editing. The other two parts are read back by Save and Delete.
 							TreeFinal.Tag = My.Settings.XDataName_Detail_Tub & "|" & objStr & "|" & ArrayTub(0)
-							TreeDescCabo = TreeFinal.Nodes.Add("Descrição da composição: " & CStr(DtRow(AeleBaseBLL._ELELEG).ToString) & "")
+							TreeDescCabo = TreeFinal.Nodes.Add("Descrição da composição: " & DtRow(AeleBaseBLL._ELELEG).ToString & "")
 							TreeQuantCaboFio = TreeFinal.Nodes.Add("Quantidade relacionada: " & (XData_Quant) & "")
 							TreeCab_Detail(Cont) = TreeFinal
 							Cont += 1
@@ -461,7 +461,7 @@ Public Class frmTubDetail
 
 								TreeFinal = New TreeNode : DtRow = DtAeleBase.Select("CodEle = '" & Cod_Base & "'")(0)
 								TreeFinal.Text = DescricaoClas
-								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & CStr(DtRow(AeleBaseBLL._ELELEG).ToString) & "")
+								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & DtRow(AeleBaseBLL._ELELEG).ToString & "")
 								TreeDistrib = TreeFinal.Nodes.Add("Distribuidor - " & Cod_Distrib & "")
 								TreeNameDistrib = TreeFinal.Nodes.Add("Descrição do Cabo - " & DescCabo & "")
 								TreeQuantCaboFio = TreeFinal.Nodes.Add("Contagem dos cabos - " & QuantCabPares & "")
@@ -489,7 +489,7 @@ Public Class frmTubDetail
 
 								TreeFinal = New TreeNode : DtRow = DtAeleBase.Select("CodEle = '" & Cod_Base & "'")(0)
 								TreeFinal.Text = DescricaoClas
-								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & CStr(DtRow(AeleBaseBLL._ELELEG).ToString) & "")
+								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & DtRow(AeleBaseBLL._ELELEG).ToString & "")
 								TreeDistrib = TreeFinal.Nodes.Add("Distribuidor - " & Cod_Distrib & "")
 								TreeNameDistrib = TreeFinal.Nodes.Add("Descrição do Cabo - " & DescCabo & "")
 								TreePontDist = TreeFinal.Nodes.Add("Pavimento original - " & DescCabo_PavOrigin & "")
@@ -516,7 +516,7 @@ Public Class frmTubDetail
 
 								TreeFinal = New TreeNode : DtRow = DtAeleBase.Select("CodEle = '" & Cod_Base & "'")(0)
 								TreeFinal.Text = DescricaoClas
-								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & CStr(DtRow(AeleBaseBLL._ELELEG).ToString) & "")
+								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & DtRow(AeleBaseBLL._ELELEG).ToString & "")
 								TreeDistrib = TreeFinal.Nodes.Add("Distribuidor - " & Cod_Distrib & "")
 								TreeNameDistrib = TreeFinal.Nodes.Add("Descrição do Cabo - " & DescCabo & "")
 								ListCab_Detail(Cont) = TreeFinal
@@ -541,7 +541,7 @@ Public Class frmTubDetail
 
 								TreeFinal = New TreeNode : DtRow = DtAeleBase.Select("CodEle = '" & Cod_Base & "'")(0)
 								TreeFinal.Text = DescricaoClas
-								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & CStr(DtRow(AeleBaseBLL._ELELEG).ToString) & "")
+								TreeDescCabo = TreeFinal.Nodes.Add("Descrição - " & DtRow(AeleBaseBLL._ELELEG).ToString & "")
 								TreeDistrib = TreeFinal.Nodes.Add("Distribuidor - " & Cod_Distrib & "")
 								TreeNomeCamer = TreeFinal.Nodes.Add("Câmeras atendidas - " & CameraAtend & "")
 								TreeNameDistrib = TreeFinal.Nodes.Add("Descrição do Cabo - " & DescCabo & "")
