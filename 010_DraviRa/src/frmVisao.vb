@@ -229,7 +229,7 @@ Public Class frmVisao
         Else
             ' The combo index doubles as the array index; field 1 of the item is the handle zoomed
             ' to.
-            intId = CInt(Me.cboCamera.SelectedIndex)
+            intId = Me.cboCamera.SelectedIndex
             DesObject = CStr(Me.mVar_ArrayObject(intId).ToString.Split("|")(1))
             objObject = Me.mVar_ArrayObject(intId).ToString.Split("|")(0).ToString.Replace("(", "").Replace(")", "")
             Call ZoomObject(DesObject, 20)
@@ -257,7 +257,7 @@ Public Class frmVisao
                     DesName = CStr(Me.mVar_ArrayObject(cboCamera.SelectedIndex).ToString.Split("|")(1)).ToString
                 End If
 
-                Me.txtDesHandle.Text = CStr(DesName).ToString
+                Me.txtDesHandle.Text = DesName.ToString
             End If
         End If
     End Sub
@@ -512,7 +512,7 @@ Public Class frmVisao
 
                 Else
                     Dim intId As Short = 0
-                    intId = CInt(Me.cboCamera.SelectedIndex)
+                    intId = Me.cboCamera.SelectedIndex
 
                     ' Each mVar_ArrayObject item is a "|"-separated string. Field 0 is stored as
                     ' DES_OBJECTID, field 1 as DES_HANDLE, field 2 as DES_NAMEBLOCK and field 3 as
