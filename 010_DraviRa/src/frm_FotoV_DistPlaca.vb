@@ -605,7 +605,7 @@ Public Class frm_FotoV_DistPlaca
                 Return False
             End If
 
-            If MsgBox("Deseja salvar as informações relacionadas à cidade " & CStr(cboCidade.Text) & "?", MsgBoxStyle.YesNo, "Salvar dados") = MsgBoxResult.No Then
+            If MsgBox("Deseja salvar as informações relacionadas à cidade " & cboCidade.Text & "?", MsgBoxStyle.YesNo, "Salvar dados") = MsgBoxResult.No Then
                 Return False
             End If
 
