@@ -1123,12 +1123,12 @@ Public Class frm_FotoV_Resultado
                     ' Worked example: 409.2 kWh × 0.8 × (1 + 10 / 100) = 360.096.
                     NumT = (NumRad * NumValor) * (1 + NumPerda / 100)
 
-                    GridEconomia.Rows(NumColunaAtu).Cells(ApwrFotoV_MedConsBLL._NUM_CONSUMO).Value = LibFComp.GALRAVAN_FormatDecimal(CDbl(NumT), My.Settings.NumDigitsAfterDecimal)
-                    NumTotalEcon = CDbl(NumTotalEcon + NumT)
+                    GridEconomia.Rows(NumColunaAtu).Cells(ApwrFotoV_MedConsBLL._NUM_CONSUMO).Value = LibFComp.GALRAVAN_FormatDecimal(NumT, My.Settings.NumDigitsAfterDecimal)
+                    NumTotalEcon = NumTotalEcon + NumT
                 Next
             End With
 
-            txtNUM_TOTALECON.Text = LibFComp.GALRAVAN_FormatDecimal(CDbl(NumTotalEcon), My.Settings.NumDigitsAfterDecimal)
+            txtNUM_TOTALECON.Text = LibFComp.GALRAVAN_FormatDecimal(NumTotalEcon, My.Settings.NumDigitsAfterDecimal)
             Return True
 
         Catch ex As Exception
