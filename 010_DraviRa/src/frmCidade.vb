@@ -96,8 +96,7 @@ Public Class frmCidade
             ' Catch.
             If e.Node.Tag.ToString().Contains("NODE1") Then
                 Dim _cidade = e.Node.Parent.Text.ToString()
-                Dim _NodeText = e.Node.Text.ToString()
-                RegSelected = _NodeText
+                RegSelected = e.Node.Text.ToString()
                 Id_Register = e.Node.Tag.ToString().Split("|"c)(1)
 
                 'Exibindo as informações do Indice pesquisado
