@@ -421,8 +421,7 @@ ProximoRegistro:
             ' the status is not OK and Nothing is returned.
             Dim selectionRes As PromptSelectionResult = ed.SelectAll(selFilter)
             If selectionRes.Status = PromptStatus.OK Then
-                Dim selSet As SelectionSet = selectionRes.Value
-                Return selSet
+                Return selectionRes.Value
             Else
                 Return Nothing
             End If
