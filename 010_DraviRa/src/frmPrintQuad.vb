@@ -81,7 +81,7 @@ Public Class frmPrintQuad
                     lblLoad.Visible = True
                     Refresh()
                     If cboQdc.Text = "" Then
-                        MsgBox("Informe um quadro válido ou uma opção válida primeiro!", 64, "Quadro inválido")
+                        MsgBox("Informe um quadro válido ou uma opção válida primeiro!", MsgBoxStyle.Information, "Quadro inválido")
                         cboQdc.Focus()
                         Exit Sub
                     Else
