@@ -315,7 +315,7 @@ Public Class frmTubDetail
 
 			Cod_Classe = "" : Cod_Base = "" : XData_Quant = "" : HandleTub = "" : NameDetail = ""
 			HandleTub = CStr(ArrayTub(0))
-			Using Traaa As Transaction = acCurDb.TransactionManager.StartTransaction
+			Using tr As Transaction = acCurDb.TransactionManager.StartTransaction
 
 				Dim ObjDB As DBObject = LibCad.ObjectFromHandle(HandleTub, Nothing)
 				Dim ArrayStr As New ArrayList
