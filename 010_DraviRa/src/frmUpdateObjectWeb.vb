@@ -252,7 +252,7 @@ Public Class frmUpdateObjectWeb
         Dim ObsComposicao As String = ""
         Dim AeleINSU_LastID As String = ""
         Dim NameINS_Insert As String = ""
-        Dim Codie As String = ""
+        Dim InsuVol As String = ""
         Dim InsuCodUndMedida As String = "0003"
         Dim IdxSymbol As Integer = 0
 
@@ -579,13 +579,13 @@ Public Class frmUpdateObjectWeb
             For Each RDt_Insu In MultiText_TextListINS
                 Dim InsuData As Object = RDt_Insu.ToString.Split("|")
                 NameINS_Insert = InsuData(0).ToString
-                Codie = InsuData(1).ToString
+                InsuVol = InsuData(1).ToString
 
                 If InsuData(2).ToString <> "" Then
                     InsuCodUndMedida = InsuData(2)
                 End If
-                If Codie = "" Then
-                    Codie = " "
+                If InsuVol = "" Then
+                    InsuVol = " "
                 End If
 
                 ' An insumo whose description already exists reuses that code and is not inserted
@@ -595,7 +595,7 @@ Public Class frmUpdateObjectWeb
 
                 Else
                     SqlQr = "Insert Into AeleInsu (CODINSU, INSUDES, INSUVOL, CODUNIT) Values (?, ?, ?, ?)"
-                    UpdateOK = ExecuteWithParameters(TObjSql, SqlQr, AeleINSU_LastID, NameINS_Insert, Codie, InsuCodUndMedida)
+                    UpdateOK = ExecuteWithParameters(TObjSql, SqlQr, AeleINSU_LastID, NameINS_Insert, InsuVol, InsuCodUndMedida)
 
                     NameTableLogInsertDatabase &= "AELEINSU"
 
