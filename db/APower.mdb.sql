@@ -531,7 +531,7 @@ CREATE TABLE AELEDPDPS (
     FIELD1 DOUBLE
 );
 
--- material list items per element (LibraryVBA.13 positional insert of 10: element, composition,
+-- material list items per element (LibraryVBA.LMatTables positional insert of 10: element, composition,
 -- quantity, descriptions, FIELD2 the drawing, handle, project, supply)
 CREATE TABLE AELELMTSC (
     CODELE TEXT COLLATE NOCASE,
@@ -596,7 +596,7 @@ CREATE TABLE AELEBOM (
     FIELD2 TEXT COLLATE NOCASE
 );
 
--- material list of the conduit rises and falls by drawing, laid out as AELEBOM (LibraryVBA.12 positional
+-- material list of the conduit rises and falls by drawing, laid out as AELEBOM (LibraryVBA.LMatSubidaDescida positional
 -- insert of 12 and its update by BOMORIGEM/BOMCODELE/BOMCODCLAS; 021 copies it by position into AELEBOMTEMP)
 CREATE TABLE APWRLMAT (
     ID INT,
@@ -613,7 +613,7 @@ CREATE TABLE APWRLMAT (
     FIELD2 TEXT COLLATE NOCASE
 );
 
--- audit log (LibraryVBA.12 positional insert of 8)
+-- audit log (LibraryVBA.LMatSubidaDescida positional insert of 8)
 CREATE TABLE APWRAUDIT (
     DT_AUDIT TEXT COLLATE NOCASE,
     DES_ORIGEM TEXT COLLATE NOCASE,
@@ -901,7 +901,7 @@ CREATE TABLE AELEDPDR (
     DESCDR TEXT COLLATE NOCASE
 );
 
--- registers (LibraryVBA.7)
+-- registers (LibraryVBA.GalravanDt3)
 CREATE TABLE AELEREG (
     CODREG TEXT COLLATE NOCASE,
     REGNOME TEXT COLLATE NOCASE,
