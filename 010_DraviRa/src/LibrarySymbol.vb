@@ -410,9 +410,9 @@ Partial Public Class LibrarySymbol
                         characterSet = CType(o, TextStyleTableRecord).Font.CharacterSet
                         pitchFamily = CType(o, TextStyleTableRecord).Font.PitchAndFamily
 
-                        Dim Annotative As Integer = CType(o, DBObject).Annotative
+                        Dim Annotative As Integer = o.Annotative
                         Dim FlagBits As Object = CType(o, TextStyleTableRecord).FlagBits
-                        Dim PaperOrientation As Object = CType(o, DBObject).PaperOrientation
+                        Dim PaperOrientation As Object = o.PaperOrientation
                         Dim SXFName As String = CType(o, TextStyleTableRecord).BigFontFileName.ToString
 
                         ' Each text style becomes one record of 17 pipe-separated fields in this
@@ -1014,7 +1014,7 @@ Partial Public Class LibrarySymbol
                                             ' first one read supplies the Handle column.
                                             If .Select("Qdc = '" & HandleQdc & "' and Circuito = '" & CircuitQdc & "' And Classe = '" & ClassCircuit & "'").Length <= 0 Then
                                                 newRowSUM("Qdc") = HandleQdc
-                                                newRowSUM("Handle") = CType(Ent_, Entity).Handle.ToString
+                                                newRowSUM("Handle") = Ent_.Handle.ToString
                                                 newRowSUM("Circuito") = CircuitQdc
                                                 newRowSUM("Classe") = ClassCircuit
                                                 DtCircuito.Rows.Add(newRowSUM)
@@ -1914,7 +1914,7 @@ NextTypeCurrent:
 
                                                 Dim Final As New Point3d(PtoInsert_.X, PtoInsert_.Y, CType(Altura_, Double))
                                                 Dim vectorPoin3 As Autodesk.AutoCAD.Geometry.Vector3d = PtoInsert_0.GetVectorTo(Final)
-                                                CType(enty, Entity).TransformBy(Matrix3d.Displacement(vectorPoin3))
+                                                enty.TransformBy(Matrix3d.Displacement(vectorPoin3))
 
 
                                             End If
