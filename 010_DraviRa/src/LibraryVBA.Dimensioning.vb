@@ -122,7 +122,7 @@ Partial Public Class LibraryVBA
                 If Item_Total Is Nothing = False Then
                     Dim SW As StreamWriter = New StreamWriter(ArqTxt1, False, System.Text.Encoding.Default)
                     For Each ItemSplit In Arry_Total
-                        SW.WriteLine(CStr(ItemSplit))
+                        SW.WriteLine(ItemSplit)
                     Next
                     SW.Close()
                 End If
