@@ -1081,11 +1081,11 @@ Partial Public Class LibrarySymbol
         Dim Da As OleDb.OleDbDataAdapter
         Dim DtClass As DataTable
         Dim P_Total As Double
-        Dim QuadrTl As Short
-        Dim IdQdcTl As Short
-        Dim CircuitoTX As Short
-        Dim ClasseTX As Short
-        Dim FieplanTl As Short
+        Dim PosPotencia As Short
+        Dim PosCorrente As Short
+        Dim PosTensao As Short
+        Dim PosCircuito As Short
+        Dim PosFatorPot As Short
 
         Dim NewRow As DataRow
         Dim LibraryRegister As LibraryRegister
@@ -1117,11 +1117,11 @@ Partial Public Class LibrarySymbol
             Cod_classe = "001"
 
             Campo = Nothing
-            QuadrTl = 0
-            IdQdcTl = 0
-            CircuitoTX = 0
-            ClasseTX = 0
-            FieplanTl = 0
+            PosPotencia = 0
+            PosCorrente = 0
+            PosTensao = 0
+            PosCircuito = 0
+            PosFatorPot = 0
             DataR = LibraryRegister.CreateTable("quadro", 20)
 
             ApwrConn_ = CType(ValidateConnApower_(), OleDb.OleDbConnection)
@@ -1160,13 +1160,13 @@ Partial Public Class LibrarySymbol
                             cont = 0
                             ' -1 marks a code that the class does not list. That value then keeps
                             ' its default.
-                            QuadrTl = -1
-                            IdQdcTl = -1
-                            CircuitoTX = -1
+                            PosPotencia = -1
+                            PosCorrente = -1
+                            PosTensao = -1
                             Circuito = ""
-                            ClasseTX = -1
+                            PosCircuito = -1
                             FatorPot = 0
-                            FieplanTl = -1
+                            PosFatorPot = -1
                             If XData.AsArray.Count > 1 Then Classe = XData.AsArray(1).Value.ToString
                             If XData.AsArray.Count >= 4 Then QdcHandle = XData.AsArray(3).Value.ToString
 
@@ -1182,20 +1182,20 @@ Partial Public Class LibrarySymbol
                             ' circuit in item 3, the power in item 4 and the factor in item 5.
                             Campo = DtClass.Select("CodClas = '" & Classe & "'")(0)("Des_Field").ToString.Split("|")
                             For Each item_ As String In Campo
-                                ' Codes map as 004 to QuadrTl (power), 003 to IdQdcTl (current),
-                                ' 007 to CircuitoTX (voltage), 001 to ClasseTX (circuit) and 005
-                                ' to FieplanTl (factor).
+                                ' Codes map as 004 to PosPotencia, 003 to PosCorrente,
+                                ' 007 to PosTensao, 001 to PosCircuito and 005
+                                ' to PosFatorPot.
                                 Select Case item_.ToString
                                     Case Cod_quadro
-                                        QuadrTl = cont
+                                        PosPotencia = cont
                                     Case Cod_Circuito
-                                        IdQdcTl = cont
+                                        PosCorrente = cont
                                     Case Cod_fases
-                                        CircuitoTX = cont
+                                        PosTensao = cont
                                     Case Cod_classe
-                                        ClasseTX = cont
+                                        PosCircuito = cont
                                     Case Cod_Qdc
-                                        FieplanTl = cont
+                                        PosFatorPot = cont
                                     Case Else
                                 End Select
                                 cont += 1
@@ -1208,33 +1208,33 @@ Partial Public Class LibrarySymbol
                             ' factor field. A factor field that is present but empty parses as 0
                             ' and gives PotW 0.
                             FatorPot = 1
-                            If ClasseTX <> -1 Then
-                                If XData.AsArray.Count > 3 + ClasseTX Then
-                                    Circuito = XData.AsArray(3 + ClasseTX).Value.ToString
+                            If PosCircuito <> -1 Then
+                                If XData.AsArray.Count > 3 + PosCircuito Then
+                                    Circuito = XData.AsArray(3 + PosCircuito).Value.ToString
                                 End If
                             End If
-                            If QuadrTl <> -1 Then
-                                If XData.AsArray.Count > 3 + QuadrTl Then
+                            If PosPotencia <> -1 Then
+                                If XData.AsArray.Count > 3 + PosPotencia Then
                                     ' The "0" prefix turns an empty value into 0 and leaves digits
                                     ' intact, so "220" becomes "0220", which is 220. Parsing
                                     ' follows the current culture. A value that starts with a sign
                                     ' or a letter throws and ends the whole sum with Nothing.
-                                    P_Total = Double.Parse("0" & XData.AsArray(3 + QuadrTl).Value.ToString)
+                                    P_Total = Double.Parse("0" & XData.AsArray(3 + PosPotencia).Value.ToString)
                                 End If
                             End If
-                            If IdQdcTl <> -1 Then
-                                If XData.AsArray.Count > 3 + IdQdcTl Then
-                                    Corrente = Double.Parse("0" & XData.AsArray(3 + IdQdcTl).Value.ToString)
+                            If PosCorrente <> -1 Then
+                                If XData.AsArray.Count > 3 + PosCorrente Then
+                                    Corrente = Double.Parse("0" & XData.AsArray(3 + PosCorrente).Value.ToString)
                                 End If
                             End If
-                            If CircuitoTX <> -1 Then
-                                If XData.AsArray.Count > 3 + CircuitoTX Then
-                                    Tensao = Double.Parse("0" & XData.AsArray(3 + CircuitoTX).Value.ToString)
+                            If PosTensao <> -1 Then
+                                If XData.AsArray.Count > 3 + PosTensao Then
+                                    Tensao = Double.Parse("0" & XData.AsArray(3 + PosTensao).Value.ToString)
                                 End If
                             End If
-                            If FieplanTl <> -1 Then
-                                If XData.AsArray.Count > 3 + FieplanTl Then
-                                    FatorPot = Double.Parse("0" & XData.AsArray(3 + FieplanTl).Value.ToString)
+                            If PosFatorPot <> -1 Then
+                                If XData.AsArray.Count > 3 + PosFatorPot Then
+                                    FatorPot = Double.Parse("0" & XData.AsArray(3 + PosFatorPot).Value.ToString)
                                 End If
                             End If
                             ' Objects with power, current and voltage all zero produce no row. For
