@@ -270,20 +270,20 @@ Partial Public Class LibraryVBA
         'Chamada para a estrutura de dados 
         Dim Identificador As String
         Dim Id_Estrut As Integer
-        Dim String_1 As String
+        Dim DescricaoLocal As String
         Try
             ' With no arguments, nothing is written and LISP receives nil.
             If rbf Is Nothing Then Return Nothing
             If rbf.AsArray.Length < 1 Then Return Nothing
             Identificador = "area"
             Id_Estrut = 0
-            String_1 = ""
+            DescricaoLocal = ""
             Dim LibCad As LibraryCad = New LibraryCad
             If rbf.AsArray.Length >= 2 Then Identificador = rbf.AsArray(1).Value.ToString
             If rbf.AsArray.Length >= 3 Then
                 If IsNumeric(rbf.AsArray(2).Value) Then Id_Estrut = CInt(rbf.AsArray(2).Value.ToString)
             End If
-            If rbf.AsArray.Length >= 4 Then String_1 = rbf.AsArray(3).Value.ToString
+            If rbf.AsArray.Length >= 4 Then DescricaoLocal = rbf.AsArray(3).Value.ToString
 
             Dim rbfx As New ResultBuffer
             ' The registered application name must be the first item of an xdata buffer.
@@ -292,7 +292,7 @@ Partial Public Class LibraryVBA
             ' Stored as a real (1040), so readers get a Double back and must convert it, as
             ' SelectAreaProt_Spda does with CInt.
             rbfx.Add(New TypedValue(1040, Id_Estrut))
-            rbfx.Add(New TypedValue(1000, String_1)) 'Para armazenar a descrição do local
+            rbfx.Add(New TypedValue(1000, DescricaoLocal)) 'Para armazenar a descrição do local
 
             Dim vectorId As Object = rbf.AsArray(0).Value.ToString
             For Each vSt As String In vectorId.ToString.Split("|")
