@@ -663,14 +663,14 @@ Public Class LibraryArquiteture
             End Using
 
             'Preparando o insumo dos vértices
-            Dim AreaFoFeation As String = ""
+            Dim AreaVertices As String = ""
 
             'Montando o insumo de areas a ser redirecionado para o módulo de carga e montagem dos dados
             For Each pointCalc As Autodesk.AutoCAD.Geometry.Point3d In LstVertices
                 ' Each picked point becomes "x|y|z@", so (0,0,0) and (10,5,0) give
                 ' "0|0|0@10|5|0@". Doubles are converted with the current culture, so the decimal
                 ' separator follows the system settings.
-                AreaFoFeation &= pointCalc.X & "|" & pointCalc.Y & "|" & pointCalc.Z & "@"
+                AreaVertices &= pointCalc.X & "|" & pointCalc.Y & "|" & pointCalc.Z & "@"
             Next
 
             'Montando o insumo de retorno
@@ -679,7 +679,7 @@ Public Class LibraryArquiteture
             ' 3 ObjectId, 4 bounding-box centre, 5 TotalArea, which is always 0 here.
             ObjOutput = New Object(5) {}
             ObjOutput(0) = AreaHandle
-            ObjOutput(1) = AreaFoFeation
+            ObjOutput(1) = AreaVertices
             ObjOutput(2) = AreaCurve
             ObjOutput(3) = AreaObjectId
             ObjOutput(4) = pCentroide
