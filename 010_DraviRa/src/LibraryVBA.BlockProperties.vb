@@ -154,7 +154,7 @@ Partial Public Class LibraryVBA
             Dim Conn As OleDbConnection = Me.LibraryConnection.Galravan_OpenConnectionDB
             Try
 
-            TbName = CStr(rBf.AsArray(0).Value.ToString)
+            TbName = rBf.AsArray(0).Value.ToString
             ' Only the first field of a "CodEle|..." string is used as the key.
             Arry = Split(TbName, "|")
             CodEle = Arry(0)
