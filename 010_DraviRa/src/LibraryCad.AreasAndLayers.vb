@@ -211,11 +211,11 @@ Partial Public Class LibraryCad
             ' corner followed by L2 and L1, each formatted to two decimals.
             Dim newrb As New ResultBuffer
             With newrb
-                .Add(New TypedValue(5016))
-                .Add(New TypedValue(5009, ptBaseInsert))
-                .Add(New TypedValue(5001, FormatNumber(dbaseL2, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)))
-                .Add(New TypedValue(5001, FormatNumber(dbaseL1, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)))
-                .Add(New TypedValue(5017))
+                .Add(New TypedValue(LispDataType.ListBegin))
+                .Add(New TypedValue(LispDataType.Point3d, ptBaseInsert))
+                .Add(New TypedValue(LispDataType.Double, FormatNumber(dbaseL2, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)))
+                .Add(New TypedValue(LispDataType.Double, FormatNumber(dbaseL1, 2, TriState.UseDefault, TriState.UseDefault, TriState.UseDefault)))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
 
             Return newrb

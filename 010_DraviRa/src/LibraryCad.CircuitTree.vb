@@ -272,11 +272,11 @@ Partial Public Class LibraryCad : Implements IExtensionApplication
             With rb
                 ' The reply is a Lisp list of three strings (5005 is text), in the order object,
                 ' conduit, key.
-                .Add(New TypedValue(5016))
-                .Add(New TypedValue(5005, strHandle_Obj.ToString))
-                .Add(New TypedValue(5005, strHandle_Tub.ToString))
-                .Add(New TypedValue(5005, strHandle_Qdc.ToString))
-                .Add(New TypedValue(5017))
+                .Add(New TypedValue(LispDataType.ListBegin))
+                .Add(New TypedValue(LispDataType.Text, strHandle_Obj.ToString))
+                .Add(New TypedValue(LispDataType.Text, strHandle_Tub.ToString))
+                .Add(New TypedValue(LispDataType.Text, strHandle_Qdc.ToString))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
             Return rb
         Catch ex As Exception
@@ -351,24 +351,24 @@ Partial Public Class LibraryCad : Implements IExtensionApplication
             ' outer list.
             dvCircuitoRetorno.Sort = "Circuito ASC"
             With rb
-                .Add(New TypedValue(5016))
+                .Add(New TypedValue(LispDataType.ListBegin))
                 For Each row As DataRow In dvCircuitoRetorno.ToTable().Rows
                     ' A change of circuit closes the current sublist before the next one opens.
                     If (strCirc <> "" And row("Circuito").ToString <> strCirc) Then
-                        .Add(New TypedValue(5017))
+                        .Add(New TypedValue(LispDataType.ListEnd))
                         strCirc = ""
                     End If
                     If (strCirc = "" And row("Circuito").ToString <> "") Then
-                        .Add(New TypedValue(5016))
+                        .Add(New TypedValue(LispDataType.ListBegin))
                         strCirc = row("Circuito").ToString
-                        .Add(New TypedValue(5005, strCirc))
+                        .Add(New TypedValue(LispDataType.Text, strCirc))
                     End If
-                    .Add(New TypedValue(5005, row("Handle").ToString))
+                    .Add(New TypedValue(LispDataType.Text, row("Handle").ToString))
                 Next
                 ' When a sublist is open, the first marker closes it, and the second closes the
                 ' outer list.
-                If strCirc <> "" Then .Add(New TypedValue(5017))
-                .Add(New TypedValue(5017))
+                If strCirc <> "" Then .Add(New TypedValue(LispDataType.ListEnd))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
             Return rb
         Catch ex As Exception

@@ -864,7 +864,7 @@ Partial Public Class LibraryCad
             'grava error
             Me.LibraryError.CreateErrorGalravan(Err, "Ocorrência de erro : " & Ex_Circuit.Message, False, mVar_NameApplication, mVar_NameOwner, Me.mVar_NameClass, "LibraryCad003", False, "", "suporte@exemplo.example", Nothing)
 
-            Dim rbfRetorno As New ResultBuffer(New TypedValue(5005, "False"))
+            Dim rbfRetorno As New ResultBuffer(New TypedValue(LispDataType.Text, "False"))
 
         End Try
         ' Always returns Nothing, so the Lisp caller gets nil whether the update ran or an

@@ -53,9 +53,9 @@ Partial Public Class LibraryCad
             With Rb
                 If Exist Then
                     ' 5005 is LISP text, so callers get the string "T" or "F", not T or nil.
-                    .Add(New TypedValue(5005, "T"))
+                    .Add(New TypedValue(LispDataType.Text, "T"))
                 Else
-                    .Add(New TypedValue(5005, "F"))
+                    .Add(New TypedValue(LispDataType.Text, "F"))
                 End If
             End With
             Return Rb
@@ -86,7 +86,7 @@ Partial Public Class LibraryCad
         ' Path_App is joined to the file name with no separator added, so it has to end with one.
         Version = Galravan_GetCfg("Configuration", "VerAp", Path_App & "IniApp.ini")
         With Rb
-            .Add(New TypedValue(5005, Version.ToString))
+            .Add(New TypedValue(LispDataType.Text, Version.ToString))
         End With
 
         Library_Reference = Nothing

@@ -55,8 +55,8 @@ Partial Public Class LibraryCad
             ' Text values are wrapped as LispDataType lists: 5016 opens a list, 5017 closes one
             ' and 5005 is a text item. The outer list opened here is closed only at the very end.
             ' The list opened next holds one group per input row and is closed after the row loop.
-            RBf.Add(New TypedValue(5016))
-            RBf.Add(New TypedValue(5016)) 'Adiciona um Type de ponto para ter um espaco e um vazio 
+            RBf.Add(New TypedValue(LispDataType.ListBegin))
+            RBf.Add(New TypedValue(LispDataType.ListBegin)) 'Adiciona um Type de ponto para ter um espaco e um vazio 
 
 
             ''Trabalha os dados gerando um ordenamento conforme caminho + prioridade do filtro
@@ -192,21 +192,21 @@ Partial Public Class LibraryCad
 
                 'Armazena os caminhos da linha com os circuitos filhos
                 With RBf
-                    .Add(New TypedValue(5016))
+                    .Add(New TypedValue(LispDataType.ListBegin))
                     For Each ItemListPath As Object In ArrayListPath
                         ListCaminho = ItemListPath.ToString.Split("|")
-                        .Add(New TypedValue(5016))
+                        .Add(New TypedValue(LispDataType.ListBegin))
                         For Each ItemPathHandle As Object In ListCaminho
-                            .Add(New TypedValue(5005, ItemPathHandle.ToString))
+                            .Add(New TypedValue(LispDataType.Text, ItemPathHandle.ToString))
                         Next
-                        .Add(New TypedValue(5017))
+                        .Add(New TypedValue(LispDataType.ListEnd))
                     Next
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListEnd))
                 End With
                 FilhasTubulacao = ""
             Next
 
-            RBf.Add(New TypedValue(5017))
+            RBf.Add(New TypedValue(LispDataType.ListEnd))
 
             Dim dv As New DataView(TabCircuitTemp)
             Dim dv2 As New DataView(DtMapeamento)
@@ -234,19 +234,19 @@ Partial Public Class LibraryCad
             ' holding only the paths.
             If Not ArrayReturnGeneral Is Nothing Then
                 With RBf
-                    .Add(New TypedValue(5016))
+                    .Add(New TypedValue(LispDataType.ListBegin))
                     For Each ItemReturn As Object In ArrayReturnGeneral
                         ArrayHandleCircuit = ItemReturn.ToString.Split("|")
-                        .Add(New TypedValue(5016))
+                        .Add(New TypedValue(LispDataType.ListBegin))
                         For Each ItemHandle As Object In ArrayHandleCircuit
-                            .Add(New TypedValue(5005, ItemHandle.ToString))
+                            .Add(New TypedValue(LispDataType.Text, ItemHandle.ToString))
                         Next
-                        .Add(New TypedValue(5017))
+                        .Add(New TypedValue(LispDataType.ListEnd))
                     Next
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListEnd))
                 End With
                 ' This closes the outer list opened first, which balances the buffer.
-                RBf.Add(New TypedValue(5017))
+                RBf.Add(New TypedValue(LispDataType.ListEnd))
             Else
                 RBf = Nothing
             End If
@@ -335,25 +335,25 @@ Partial Public Class LibraryCad
             With RBF_ReturnCircuit
                 ' The result is ((handles) (circuit strings)). Both inner lists come from the same
                 ' sorted view, so item n of one matches item n of the other.
-                .Add(New TypedValue((5016)))
-                .Add(New TypedValue((5016)))
+                .Add(New TypedValue(LispDataType.ListBegin))
+                .Add(New TypedValue(LispDataType.ListBegin))
 
                 For Each HandleCircuit In CircOrderGeneralView.ToTable.Rows
-                    .Add(New TypedValue(5005, CStr(HandleCircuit("Handle").ToString)))
+                    .Add(New TypedValue(LispDataType.Text, CStr(HandleCircuit("Handle").ToString)))
                 Next
-                .Add(New TypedValue(5017))
+                .Add(New TypedValue(LispDataType.ListEnd))
                 StrPathReturn = ""
-                .Add(New TypedValue((5016)))
+                .Add(New TypedValue(LispDataType.ListBegin))
 
                 For Each Circobject In CircOrderGeneralView.ToTable.Rows
                     ' The rebuilt string keeps the input format, so callers can parse it the same
                     ' way.
                     StrPathReturn = LTrim(Circobject("Circuito").ToString) & "@" & Circobject("Fase").ToString & "F" & Circobject("Neutro").ToString & _
                         "N" & Circobject("Terra").ToString & "T" & Circobject("Retorno").ToString & "R"
-                    .Add(New TypedValue(5005, StrPathReturn))
+                    .Add(New TypedValue(LispDataType.Text, StrPathReturn))
                 Next
-                .Add(New TypedValue((5017)))
-                .Add(New TypedValue((5017)))
+                .Add(New TypedValue(LispDataType.ListEnd))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
             Return RBF_ReturnCircuit
 

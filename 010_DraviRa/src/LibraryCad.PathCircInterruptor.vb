@@ -133,25 +133,25 @@ Partial Public Class LibraryCad
             _dvTubulacao.Sort = "Circuito ASC"
             With _lstCir
                 ' 5016 and 5017 are Lisp list begin and end, and 5005 is a text item.
-                .Add(New TypedValue(5016))
+                .Add(New TypedValue(LispDataType.ListBegin))
                 For Each r As DataRow In _dvTubulacao.ToTable.Rows
                     If Not r("Handle").ToString = "" Then
                         ' Rows sharing a Circuito merge into one sublist even when they come from
                         ' different switches; the sort puts them next to each other.
                         If _CircObj <> r("Circuito").ToString Then
-                            If Not _CircObj = "" Then .Add(New TypedValue(5017))
-                            .Add(New TypedValue(5016))
+                            If Not _CircObj = "" Then .Add(New TypedValue(LispDataType.ListEnd))
+                            .Add(New TypedValue(LispDataType.ListBegin))
                             _CirNovo = True
-                            .Add(New TypedValue(5005, r("Circuito").ToString))
+                            .Add(New TypedValue(LispDataType.Text, r("Circuito").ToString))
                             _CircObj = r("Circuito").ToString
                         End If
-                        .Add(New TypedValue(5005, r("Handle").ToString))
+                        .Add(New TypedValue(LispDataType.Text, r("Handle").ToString))
                     End If
                 Next
                 ' Closes the last sublist only if one was opened, which keeps the list balanced
                 ' when no row has a handle.
-                If _CirNovo = True Then .Add(New TypedValue(5017))
-                .Add(New TypedValue(5017))
+                If _CirNovo = True Then .Add(New TypedValue(LispDataType.ListEnd))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
 
             dvMapDisj.Dispose()
@@ -234,21 +234,21 @@ Partial Public Class LibraryCad
             Dim Cir_TubAnt As String = ""
             _dvTubulacao.Sort = "Circuito ASC"
             With _lstCir
-                .Add(New TypedValue(5016))
+                .Add(New TypedValue(LispDataType.ListBegin))
                 For Each r As DataRow In _dvTubulacao.ToTable.Rows
                     If Not r("Handle").ToString = "" Then
                         If Not _CircObj = r("Circuito").ToString Then
-                            If Not _CircObj = "" Then .Add(New TypedValue(5017))
-                            .Add(New TypedValue(5016))
-                            .Add(New TypedValue(5005, r("Circuito").ToString))
+                            If Not _CircObj = "" Then .Add(New TypedValue(LispDataType.ListEnd))
+                            .Add(New TypedValue(LispDataType.ListBegin))
+                            .Add(New TypedValue(LispDataType.Text, r("Circuito").ToString))
                             _CircObj = r("Circuito").ToString
                         End If
-                        .Add(New TypedValue(5005, r("Handle").ToString))
+                        .Add(New TypedValue(LispDataType.Text, r("Handle").ToString))
                     End If
                 Next
 
-                If Not _CircObj = "" Then .Add(New TypedValue(5017))
-                .Add(New TypedValue(5017))
+                If Not _CircObj = "" Then .Add(New TypedValue(LispDataType.ListEnd))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
 
             Return _lstCir
@@ -297,21 +297,21 @@ Partial Public Class LibraryCad
 
             If _where = "" Then
                 With _lstCir
-                    .Add(New TypedValue(5016))
-                    .Add(New TypedValue(5005, _CircObj))
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListBegin))
+                    .Add(New TypedValue(LispDataType.Text, _CircObj))
+                    .Add(New TypedValue(LispDataType.ListEnd))
                 End With
             Else
                 dvMapqdc.RowFilter = _where
                 dvMapqdc.Sort = "TamChave ASC"
                 With _lstCir
-                    .Add(New TypedValue(5016))
+                    .Add(New TypedValue(LispDataType.ListBegin))
                     If dvMapqdc.ToTable.Rows.Count > 0 Then
-                        .Add(New TypedValue(5005, dvMapqdc.ToTable.Rows(0).Item("HandleTub")))
+                        .Add(New TypedValue(LispDataType.Text, dvMapqdc.ToTable.Rows(0).Item("HandleTub")))
                     Else
-                        .Add(New TypedValue(5005, _CircObj))
+                        .Add(New TypedValue(LispDataType.Text, _CircObj))
                     End If
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListEnd))
                 End With
             End If
             Return _lstCir

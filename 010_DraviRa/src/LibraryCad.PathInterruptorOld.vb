@@ -105,27 +105,27 @@ Partial Public Class LibraryCad
             dv.Sort = "Circuito ASC"
             ' 5016 and 5017 open and close a Lisp list, and 5005 is a text item. The result is
             ' ((circuit handle ...) ...), or an empty outer list when there are no handles.
-            rbfBack.Add(New TypedValue(5016))
+            rbfBack.Add(New TypedValue(LispDataType.ListBegin))
             For Each KeyMap In dv.ToTable.Rows
                 ' A change of circuit closes the previous group before the next one opens. The
                 ' first row only opens a group.
                 If KeyAtual.ToString <> "" And KeyAtual <> KeyMap("Circuito") Then
-                    rbfBack.Add(New TypedValue(5017))
+                    rbfBack.Add(New TypedValue(LispDataType.ListEnd))
                     isFirst = False
                 End If
                 If KeyAtual.ToString <> KeyMap("Circuito") Then
-                    rbfBack.Add(New TypedValue(5016))
+                    rbfBack.Add(New TypedValue(LispDataType.ListBegin))
                     KeyAtual = KeyMap("Circuito")
-                    rbfBack.Add(New TypedValue(5005, KeyMap("Circuito").ToString()))
+                    rbfBack.Add(New TypedValue(LispDataType.Text, KeyMap("Circuito").ToString()))
                     isFirst = True
                 End If
-                rbfBack.Add(New TypedValue(5005, KeyMap("Handle").ToString()))
+                rbfBack.Add(New TypedValue(LispDataType.Text, KeyMap("Handle").ToString()))
             Next
 
             ' isFirst is true once any group was opened, so the last group is closed only when
             ' rows exist.
-            If isFirst = True Then rbfBack.Add(New TypedValue(5017))
-            rbfBack.Add(New TypedValue(5017))
+            If isFirst = True Then rbfBack.Add(New TypedValue(LispDataType.ListEnd))
+            rbfBack.Add(New TypedValue(LispDataType.ListEnd))
             Return rbfBack
 
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
@@ -384,20 +384,20 @@ Partial Public Class LibraryCad
             ' one row per handle per chain.
             ModFramework.Dt_HandleTub_Circ = CreateDataTable("handletub_circ")
 
-            ResultBufferOrder.Add(New TypedValue(5016))
+            ResultBufferOrder.Add(New TypedValue(LispDataType.ListBegin))
             For Each DrTree As DataRow In dtInter.Rows
-                ResultBufferOrder.Add(New TypedValue(5016))
+                ResultBufferOrder.Add(New TypedValue(LispDataType.ListBegin))
                 With ResultBufferOrder
                     Dim ArrCampo3 As Object = DrTree("Chave").ToString().Split("|")
                     NumberColumnMax = UBound(ArrCampo3)
                     ' Chave ends with "|", so the last split item is empty and skipped.
                     For Each ParentID In ArrCampo3
                         If ParentID.ToString() <> "" Then
-                            .Add(New TypedValue(5016))
-                            .Add(New TypedValue(5005, ParentID.ToString()))
-                            .Add(New TypedValue(5005, DrTree("CircObj").ToString()))
-                            .Add(New TypedValue(5005, DrTree("Campo2").ToString()))
-                            .Add(New TypedValue(5017))
+                            .Add(New TypedValue(LispDataType.ListBegin))
+                            .Add(New TypedValue(LispDataType.Text, ParentID.ToString()))
+                            .Add(New TypedValue(LispDataType.Text, DrTree("CircObj").ToString()))
+                            .Add(New TypedValue(LispDataType.Text, DrTree("Campo2").ToString()))
+                            .Add(New TypedValue(LispDataType.ListEnd))
 
                             Dim DrHandleTub As DataRow = ModFramework.Dt_HandleTub_Circ.NewRow()
                             DrHandleTub("Handle") = ParentID.ToString()
@@ -409,9 +409,9 @@ Partial Public Class LibraryCad
                         End If
                     Next
                 End With
-                ResultBufferOrder.Add(New TypedValue(5017))
+                ResultBufferOrder.Add(New TypedValue(LispDataType.ListEnd))
             Next
-            ResultBufferOrder.Add(New TypedValue(5017))
+            ResultBufferOrder.Add(New TypedValue(LispDataType.ListEnd))
             Return ResultBufferOrder
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             ' Only AutoCAD runtime exceptions are logged here, and the caller then receives

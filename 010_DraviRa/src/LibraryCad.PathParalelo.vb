@@ -372,10 +372,10 @@ Public Partial Class LibraryCad
 
                 ' 5016 and 5017 are the LISP list-begin and list-end codes, and 5005 is text. The
                 ' result is a list of rows, each a list of (tube handle, circuit, return) triples.
-                objP.Add(New TypedValue(5016))
+                objP.Add(New TypedValue(LispDataType.ListBegin))
 
                 For Each mRowDT As DataRow In mDtNewOrdem.Rows
-                    objP.Add(New TypedValue(5016))
+                    objP.Add(New TypedValue(LispDataType.ListBegin))
 
                     Dim mVetChave As Object = mRowDT("Chave").ToString.Split("|")
                     mId = UBound(mVetChave)
@@ -386,13 +386,13 @@ Public Partial Class LibraryCad
                         ' Empty pieces produce no triple.
                         If Not cObjs.ToString = "" Then
 
-                            objP.Add(New TypedValue(5016))
+                            objP.Add(New TypedValue(LispDataType.ListBegin))
 
-                            objP.Add(New TypedValue(5005, cObjs.ToString))
-                            objP.Add(New TypedValue(5005, mRowDT("CircObj").ToString))
-                            objP.Add(New TypedValue(5005, mRowDT("Campo2").ToString))
+                            objP.Add(New TypedValue(LispDataType.Text, cObjs.ToString))
+                            objP.Add(New TypedValue(LispDataType.Text, mRowDT("CircObj").ToString))
+                            objP.Add(New TypedValue(LispDataType.Text, mRowDT("Campo2").ToString))
 
-                            objP.Add(New TypedValue(5017))
+                            objP.Add(New TypedValue(LispDataType.ListEnd))
 
                             Dim mRowHandleCirc As DataRow = Dt_HandleTub_Circ.NewRow
                             mRowHandleCirc("Handle") = cObjs.ToString
@@ -404,19 +404,19 @@ Public Partial Class LibraryCad
                         End If
                     Next
 
-                    objP.Add(New TypedValue(5017))
+                    objP.Add(New TypedValue(LispDataType.ListEnd))
                 Next
 
-                objP.Add(New TypedValue(5017))
+                objP.Add(New TypedValue(LispDataType.ListEnd))
 
                 CircuitoAuto_CreatePathParalelo = objP
             Else
                 ' When no pair was processed, the caller receives the single-item list ("VAZIO").
                 Dim objR As New ResultBuffer
 
-                objR.Add(New TypedValue(5016))
-                objR.Add(New TypedValue(5005, "VAZIO"))
-                objR.Add(New TypedValue(5017))
+                objR.Add(New TypedValue(LispDataType.ListBegin))
+                objR.Add(New TypedValue(LispDataType.Text, "VAZIO"))
+                objR.Add(New TypedValue(LispDataType.ListEnd))
 
                 CircuitoAuto_CreatePathParalelo = objR
             End If

@@ -228,9 +228,9 @@ NextEnt:
 
                 With rbf_Sample
 
-                    .Add(New TypedValue(5016))
-                    .Add(New TypedValue(5005, handle_blkRef))
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListBegin))
+                    .Add(New TypedValue(LispDataType.Text, handle_blkRef))
+                    .Add(New TypedValue(LispDataType.ListEnd))
 
                 End With
 

@@ -175,9 +175,9 @@ NextObject:
 
                 ' 5016 and 5017 open and close a LISP list; 5005 carries the new handle as text.
                 With ReturnBuff
-                    .Add(New TypedValue(5016))
-                    .Add(New TypedValue(5005, sHandle))
-                    .Add(New TypedValue(5017))
+                    .Add(New TypedValue(LispDataType.ListBegin))
+                    .Add(New TypedValue(LispDataType.Text, sHandle))
+                    .Add(New TypedValue(LispDataType.ListEnd))
                 End With
 
                 transaction.Commit()
@@ -225,9 +225,9 @@ NextObject:
             Dim ReturnBuff As New ResultBuffer
 
             With ReturnBuff
-                .Add(New TypedValue(5016))
-                .Add(New TypedValue(5005, Handle_Table))
-                .Add(New TypedValue(5017))
+                .Add(New TypedValue(LispDataType.ListBegin))
+                .Add(New TypedValue(LispDataType.Text, Handle_Table))
+                .Add(New TypedValue(LispDataType.ListEnd))
             End With
 
             Return ReturnBuff
@@ -332,7 +332,7 @@ NextObject:
 
             With Retorno
 
-                Retorno.Add(New TypedValue(5005, circ.ToString))
+                Retorno.Add(New TypedValue(LispDataType.Text, circ.ToString))
 
             End With
 

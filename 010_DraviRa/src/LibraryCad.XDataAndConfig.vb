@@ -328,19 +328,19 @@ Partial Public Class LibraryCad
 
                 Case "string"
                     ' 5005 returns a Lisp string and 5010 returns a Lisp integer.
-                    RBfReturn.Add(New TypedValue(5005, ValuesReturn))
+                    RBfReturn.Add(New TypedValue(LispDataType.Text, ValuesReturn))
 
                 Case "inteiro"
                     ' A non-numeric value requested as "inteiro" is returned as 0 instead of
                     ' failing.
                     If Not IsNumeric(ValuesReturn) Then
-                        RBfReturn.Add(New TypedValue(5010, 0))
+                        RBfReturn.Add(New TypedValue(LispDataType.Int32, 0))
                     Else
-                        RBfReturn.Add(New TypedValue(5010, ValuesReturn))
+                        RBfReturn.Add(New TypedValue(LispDataType.Int32, ValuesReturn))
                     End If
                 ' An unknown return type is treated as "string".
                 Case Else
-                    RBfReturn.Add(New TypedValue(5005, ValuesReturn))
+                    RBfReturn.Add(New TypedValue(LispDataType.Text, ValuesReturn))
 
             End Select
 

@@ -859,7 +859,7 @@ Partial Public Class LibrarySymbol
             ctv.Add(New TypedValue(LispDataType.ListBegin))
             For Each ItV As String In ListHandle
                 ' Type code 5005 is LispDataType.Text, so each handle reaches LISP as a string.
-                ctv.Add(New TypedValue(5005, ItV.ToString))
+                ctv.Add(New TypedValue(LispDataType.Text, ItV.ToString))
                 DocumentValidat = True
             Next
             ctv.Add(New TypedValue(LispDataType.ListEnd))

@@ -429,7 +429,7 @@ Partial Public Class LibraryVBA
                     If Not Strparam1 = "" Then
                         result = New ResultBuffer
                         With result
-                            .Add(New TypedValue(5005, DadosPval))
+                            .Add(New TypedValue(LispDataType.Text, DadosPval))
                         End With
                         Exit For
                     End If

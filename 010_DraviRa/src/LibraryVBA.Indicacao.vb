@@ -465,7 +465,7 @@ FoobarSubGetTub:
             Dim selArr As ResultBuffer = _
                     New ResultBuffer()
             With selArr
-                .Add(New TypedValue(5005, "camera"))
+                .Add(New TypedValue(LispDataType.Text, "camera"))
             End With
 
             With New LibraryCad

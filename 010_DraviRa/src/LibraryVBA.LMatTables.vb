@@ -454,7 +454,7 @@ Partial Public Class LibraryVBA
         Dim TheFilterList = New ResultBuffer()
 
         With TheFilterList
-            .Add(New TypedValue(5005, "SEC"))
+            .Add(New TypedValue(LispDataType.Text, "SEC"))
         End With
 
         Load_ApwrLMat_Indicacao(TheFilterList)
@@ -493,7 +493,7 @@ Partial Public Class LibraryVBA
         Dim TheFilterList = New ResultBuffer()
 
         With TheFilterList
-            .Add(New TypedValue(5005, "NET"))
+            .Add(New TypedValue(LispDataType.Text, "NET"))
         End With
 
         Load_ApwrLMat_Indicacao(TheFilterList)

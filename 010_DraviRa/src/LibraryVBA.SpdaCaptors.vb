@@ -114,14 +114,14 @@ Partial Public Class LibraryVBA
             ' This function always asks. Deciding when to call it is left to the caller. 5005 is a
             ' LISP text value, so the caller receives "T" to continue or "F" to stop.
             If MsgBox(vMsg, MsgBoxStyle.YesNo, "Confirmação de inserção") = MsgBoxResult.No Then
-                vReturn.Add(New TypedValue(5005, "F"))
+                vReturn.Add(New TypedValue(LispDataType.Text, "F"))
             Else
-                vReturn.Add(New TypedValue(5005, "T"))
+                vReturn.Add(New TypedValue(LispDataType.Text, "T"))
             End If
         Catch eA As Autodesk.AutoCAD.Runtime.Exception
             MsgBox("Restrição de inserção de captores - " & eA.Message, MsgBoxStyle.Information, "Restrição")
             ' On failure it answers "F", so insertion stops rather than continuing unconfirmed.
-            vReturn.Add(New TypedValue(5005, "F"))
+            vReturn.Add(New TypedValue(LispDataType.Text, "F"))
         End Try
         Return vReturn
     End Function
@@ -133,7 +133,7 @@ Partial Public Class LibraryVBA
             Dim vResultSelect As ResultBuffer
             vResultBuffer = New ResultBuffer
             vReturn = New ArrayList
-            vResultBuffer.Add(New TypedValue(5005, "captorfiltro"))
+            vResultBuffer.Add(New TypedValue(LispDataType.Text, "captorfiltro"))
             If LibraryCad Is Nothing Then LibraryCad = New LibraryCad
             'Função que irá retornar o tipo de seleção conforme o tipo definido de área.
             'Irá definir o tipo de Forma a ser solicitada no F2 do CAD...
