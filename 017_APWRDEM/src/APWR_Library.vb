@@ -148,9 +148,9 @@ ErrorHandler:
         Dim sArquivo As String
         Dim sDll As String = "ApowerRSMsg.dll"
         sArquivo = GetAppInstall() & sDll
-        ' Flag 2 is LOAD_LIBRARY_AS_DATAFILE, so the DLL is mapped for its resources only and none
+        ' LOAD_LIBRARY_AS_DATAFILE maps the DLL for its resources only and none
         ' of its code runs. A zero handle means the file could not be loaded.
-        lResourceMsg = LoadLibraryEx(sArquivo, 0, 2)
+        lResourceMsg = LoadLibraryEx(sArquivo, 0, LOAD_LIBRARY_AS_DATAFILE)
         If lResourceMsg = 0 Then
             Err.Raise(-10, , "Não foi possível ler o arquivo de mensagens!")
         End If

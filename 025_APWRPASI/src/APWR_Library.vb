@@ -254,9 +254,9 @@ Sub APWR_LoadResourceMessage()
     sInstallDir = GALRAVAN_Library.GetAppInstall()
     sDllPath = sInstallDir & sAuxDir
 
-    ' Flag &H2 is LOAD_LIBRARY_AS_DATAFILE, so the DLL is mapped only to read its string
+    ' LOAD_LIBRARY_AS_DATAFILE maps the DLL only to read its string
     ' resources. The handle is kept in this module's lResourceMsg.
-    lResourceMsg = LoadLibraryEx(sDllPath, 0, &H2)
+    lResourceMsg = LoadLibraryEx(sDllPath, 0, LOAD_LIBRARY_AS_DATAFILE)
 
     ' A zero handle means the load failed. The raised -10 ends in error code 1314.
     If lResourceMsg = 0 Then

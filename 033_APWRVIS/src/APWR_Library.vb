@@ -288,10 +288,10 @@ Public Sub APWR_LoadResourceMessage()
     sFile = "ApowerRSMsg.dll"
     sPath = GALRAVAN_Library.GetAppInstall() & sFile
 
-    ' Flag 2 (LOAD_LIBRARY_AS_DATAFILE) maps the DLL only to read its resources; no code in it
+    ' LOAD_LIBRARY_AS_DATAFILE maps the DLL only to read its resources; no code in it
     ' runs. The handle must stay loaded until APWR_FreeResourceMessage, because APWR_sGetMsgRsc
     ' reads from it.
-    lResourceMsg = LoadLibraryEx(sPath, 0, 2)
+    lResourceMsg = LoadLibraryEx(sPath, 0, LOAD_LIBRARY_AS_DATAFILE)
     If lResourceMsg = 0 Then
         Err.Raise(-10, , "Não foi possível ler o arquivo de mensagens!")
     End If
