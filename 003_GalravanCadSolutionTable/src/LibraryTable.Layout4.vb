@@ -500,8 +500,8 @@ Partial Public Class LibraryTable
 
                     Next
 
-                    Dim AltaliaLayer_Relatorio As String
-                    AltaliaLayer_Relatorio = Galravan_GetCfg("Layout", "PrintRelatorio", GetAppInstall() & "IniApp.ini")
+                    Dim Layer_Relatorio As String
+                    Layer_Relatorio = Galravan_GetCfg("Layout", "PrintRelatorio", GetAppInstall() & "IniApp.ini")
 
                     ' Retorno da Função List
                     Dim ArrayLayer
@@ -509,8 +509,8 @@ Partial Public Class LibraryTable
                     For Each Dado As String In ArrayLayer
                         ' The layer is assigned only when the configured name matches an existing
                         ' layer, ignoring case. An empty setting never matches.
-                        If Dado.ToString.ToLower = AltaliaLayer_Relatorio.ToLower And AltaliaLayer_Relatorio <> "" Then
-                            AcadTable.Layer = AltaliaLayer_Relatorio
+                        If Dado.ToString.ToLower = Layer_Relatorio.ToLower And Layer_Relatorio <> "" Then
+                            AcadTable.Layer = Layer_Relatorio
                             Exit For
                         End If
                     Next
