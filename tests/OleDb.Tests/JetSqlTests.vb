@@ -55,7 +55,7 @@ Public Class JetSqlTests
 
     <Fact>
     Public Sub DeleteStarWithIsNull_RemovesOnlyTheDevicesWithoutCode()
-        ' frmDR.5 stores devices positionally; frmDR.4 then clears those left without a code.
+        ' frmDR.SaveDelete stores devices positionally; frmDR.ButtonsFillLists then clears those left without a code.
         Dim Insert As String = "Insert Into AeleDp Values (?, ?, ?, ?, ?, ?, ?)"
         Exec(Conn, Insert, "DP1", 220, 10, 3, 1.5, 0.5, DBNull.Value)
         Exec(Conn, Insert, DBNull.Value, 220, 16, 3, 1.5, 0.5, DBNull.Value)
