@@ -686,8 +686,7 @@ ErrorHandler:
             End If
 
             ' The columns of the print table come from the "apau_printambiente" definition.
-            Dim Dtable As Data.DataTable = LibraryCad.CreateDataTable("apau_printambiente")
-            Return Dtable
+            Return LibraryCad.CreateDataTable("apau_printambiente")
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(ex, "Error in create rsPrinter - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "frmSetAmbiente003", False, "", "suporte@empresa.example", Nothing)
             Return Nothing

@@ -644,8 +644,7 @@ L0:
             If LibraryCad Is Nothing Then LibraryCad = New LibraryCad()
             ' The column layout of the print table comes from the "apau_printambiente" definition
             ' in LibraryCad. On failure, Nothing is returned.
-            Dim Rs As DataTable = LibraryCad.CreateDataTable("apau_printambiente")
-            Return Rs
+            Return LibraryCad.CreateDataTable("apau_printambiente")
 
         Catch ex As Exception
             Me.LibraryError.CreateErrorGalravan(ex, "Error in create rsPrinter - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "frmSetAmbiente003", False, "", "suporte@fornecedor.example", Nothing)
