@@ -322,9 +322,7 @@ Partial Public Class frmMemorial
 
             If Num_C4 = 0 Then SaveRegAudit("Rb/Rv", "Cálculo RP", "Proteção contra incêndios (Zonas)", "0", "Campo informado no formulário de cadastro e manutenção de zonas como 0")
 
-            Dim Valor_DeRp As Decimal = Num_C4
-
-            Return Valor_DeRp
+            Return Num_C4
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(Nothing, "Restrição de cálculos - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "Calc_PB", False, "", "suporte@fornecedor.example", False)
             Return 0

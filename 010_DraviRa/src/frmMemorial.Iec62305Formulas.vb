@@ -744,8 +744,7 @@ Partial Public Class frmMemorial
 
             ' Tz is scaled by the 8760 hours of a year. Example: LO 0.01, Nz 20, nt 100 and Tz
             ' 4380 give 0.01 × 0.2 × 0.5 = 0.001.
-            Dim resultado As Double = LO_ * (Nz_ / nt_) * (Tz_ / 8760)
-            Return resultado
+            Return LO_ * (Nz_ / nt_) * (Tz_ / 8760)
 
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(Nothing, "Restrição de cálculos - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "Calc_Lc_Lm_Lw_Lz", False, "", "suporte@empresa.example", False)
@@ -771,10 +770,9 @@ Partial Public Class frmMemorial
             End If
 
             'removido tempo de exposição C.3.2
-            Dim resultado As Double = LO_ * (Nz_ / nt_)
             ' Example: LO 0.1, Nz 20 and nt 100 give 0.02, the same ratio as the R1 variant but
             ' without the hours factor.
-            Return resultado
+            Return LO_ * (Nz_ / nt_)
 
         Catch ex As Exception
             LibraryError.CreateErrorGalravan(Nothing, "Restrição de cálculos - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "Calc_Lc_Lm_Lw_Lz_R2", False, "", "suporte@empresa.example", False)
