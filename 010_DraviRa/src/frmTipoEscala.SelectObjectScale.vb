@@ -27,19 +27,19 @@ Partial Class frmTipoEscala
                 End Using
             End If
 
-            DtAeleCir = New DataTable
+            DtAeleBase = New DataTable
             If Codigos.Count > 0 Then
                 Dim Da As New OleDb.OleDbDataAdapter("Select * From AeleBase Where CodEle In (" & String.Join(", ", Codigos.Select(Function(c) "?")) & ") Order By EleNome", ConnApower)
                 For Each CodEle As String In Codigos
                     Da.SelectCommand.Parameters.AddWithValue("?", CodEle)
                 Next
-                Da.Fill(DtAeleCir)
+                Da.Fill(DtAeleBase)
             End If
 
             lstSymbol.DataSource = Nothing
             lstSymbol.DisplayMember = "EleNome"
             lstSymbol.ValueMember = "CodEle"
-            lstSymbol.DataSource = DtAeleCir
+            lstSymbol.DataSource = DtAeleBase
 
         Catch ex As Exception
             Call LibraryError.CreateErrorGalravan(ex, ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "SelectObjectScale", True, "", "suporte@fornecedor.example", Nothing)

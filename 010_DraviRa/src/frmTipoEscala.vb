@@ -7,7 +7,7 @@ Public Class frmTipoEscala
     Dim LibraryError As New LibraryError
 
     Dim DtObjects As DataTable
-    Dim DtAeleCir As New DataTable
+    Dim DtAeleBase As New DataTable
 
 #Region "Métodos do Formulário"
 
@@ -33,9 +33,9 @@ Public Class frmTipoEscala
         lblEleEsc.Text = "-"
         lblEleLeg.Text = "-"
 
-        If (DtAeleCir Is Nothing) Then Exit Sub
+        If (DtAeleBase Is Nothing) Then Exit Sub
 
-        If (DtAeleCir.Rows.Count <= 0) Then Exit Sub
+        If (DtAeleBase.Rows.Count <= 0) Then Exit Sub
 
         If (Me.lstSymbol.SelectedValue Is Nothing) Then Exit Sub
         ' When the list is bound before its ValueMember applies, SelectedValue is the DataRowView
@@ -46,8 +46,8 @@ Public Class frmTipoEscala
             lblEleEsc.Text = "-"
             lblEleLeg.Text = "Mais de um símbolo selecionado !"
 
-        ElseIf (DtAeleCir.Select("CodEle = '" & lstSymbol.SelectedValue.ToString() & "'").Length > 0) Then
-            drs = DtAeleCir.Select("CodEle = '" & lstSymbol.SelectedValue.ToString() & "'")(0)
+        ElseIf (DtAeleBase.Select("CodEle = '" & lstSymbol.SelectedValue.ToString() & "'").Length > 0) Then
+            drs = DtAeleBase.Select("CodEle = '" & lstSymbol.SelectedValue.ToString() & "'")(0)
 
             lblEleEsc.Text = drs("EleEsc").ToString()
             lblEleLeg.Text = drs("EleLeg").ToString()
@@ -159,9 +159,9 @@ Public Class frmTipoEscala
                     ' so the labels show the new mode without reloading.
                     For Each DtRow In ArrListCodEle
 
-                        If (DtAeleCir.Select("CodEle = '" + DtRow.ToString() + "'").Length > 0) Then
+                        If (DtAeleBase.Select("CodEle = '" + DtRow.ToString() + "'").Length > 0) Then
 
-                            drs = DtAeleCir.Select("CodEle = '" + DtRow.ToString() + "'")(0)
+                            drs = DtAeleBase.Select("CodEle = '" + DtRow.ToString() + "'")(0)
 
                             drs.BeginEdit()
 
