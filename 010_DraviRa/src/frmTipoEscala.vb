@@ -157,11 +157,11 @@ Public Class frmTipoEscala
 
                     ' The in-memory rows are changed only after the database reports updated rows,
                     ' so the labels show the new mode without reloading.
-                    For Each DtRow In ArrListCodEle
+                    For Each CodEle In ArrListCodEle
 
-                        If (DtAeleBase.Select("CodEle = '" + DtRow.ToString() + "'").Length > 0) Then
+                        If (DtAeleBase.Select("CodEle = '" + CodEle.ToString() + "'").Length > 0) Then
 
-                            drs = DtAeleBase.Select("CodEle = '" + DtRow.ToString() + "'")(0)
+                            drs = DtAeleBase.Select("CodEle = '" + CodEle.ToString() + "'")(0)
 
                             drs.BeginEdit()
 
