@@ -206,7 +206,7 @@ ErrorHandler:
         'inicializando o array que irá receber a cor
         Dim alCores As New ArrayList
         'RODA A DLG DE COR.
-        Dim bla As Object = cDialog.ShowDialog()
+        Dim Resultado As Object = cDialog.ShowDialog()
         'SE ELE RETORNAR UMA COR ATRIBUIMOS.
         If cDialog.Color Is Nothing Then
             ' With no colour returned, the colour text and swatch keep their previous values.
