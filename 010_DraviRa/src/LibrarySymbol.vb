@@ -1099,22 +1099,22 @@ Partial Public Class LibrarySymbol
         Dim Fase As String
         Dim Circuito As String
         Dim QdcHandle As String
-        Dim Cod_quadro As String
-        Dim Cod_classe As String
+        Dim Cod_Potencia As String
         Dim Cod_Circuito As String
-        Dim Cod_Qdc As String
-        Dim Cod_fases As String
+        Dim Cod_Corrente As String
+        Dim Cod_FatorPot As String
+        Dim Cod_Tensao As String
         Dim FatorPot As Double
         Dim cont As Short
         Try
             DataR = New DataTable
             DtClass = New DataTable
-            Cod_Qdc = "005"
+            Cod_FatorPot = "005"
             LibraryRegister = New LibraryRegister
-            Cod_Circuito = "003"
-            Cod_quadro = "004"
-            Cod_fases = "007"
-            Cod_classe = "001"
+            Cod_Corrente = "003"
+            Cod_Potencia = "004"
+            Cod_Tensao = "007"
+            Cod_Circuito = "001"
 
             Campo = Nothing
             PosPotencia = 0
@@ -1186,15 +1186,15 @@ Partial Public Class LibrarySymbol
                                 ' 007 to PosTensao, 001 to PosCircuito and 005
                                 ' to PosFatorPot.
                                 Select Case item_.ToString
-                                    Case Cod_quadro
+                                    Case Cod_Potencia
                                         PosPotencia = cont
-                                    Case Cod_Circuito
+                                    Case Cod_Corrente
                                         PosCorrente = cont
-                                    Case Cod_fases
+                                    Case Cod_Tensao
                                         PosTensao = cont
-                                    Case Cod_classe
+                                    Case Cod_Circuito
                                         PosCircuito = cont
-                                    Case Cod_Qdc
+                                    Case Cod_FatorPot
                                         PosFatorPot = cont
                                     Case Else
                                 End Select
