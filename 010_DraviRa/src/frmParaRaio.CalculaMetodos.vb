@@ -289,7 +289,7 @@ Partial Friend Class frmParaRaio
                 Return False
             End If
 
-            Dim FDrw As Double = txtRaioE.Text
+            Dim RaioE As Double = txtRaioE.Text
 
             If txtAlt_Eletro.Text = "" Then
                 txtR1.Text = "-"
@@ -313,7 +313,7 @@ Partial Friend Class frmParaRaio
 
                 ' Horizontal reach of the sphere at height h is √(R² − (R − h)²). For example, R =
                 ' 45 and h = 10 give √800 ≈ 28. The root is real only while h stays within 2R.
-                txtR1.Text = Math.Sqrt(Math.Pow(FDrw, 2) - Math.Pow(FDrw - AltEletro, 2))
+                txtR1.Text = Math.Sqrt(Math.Pow(RaioE, 2) - Math.Pow(RaioE - AltEletro, 2))
                 txtR1.Text = ArredondaDecimal(CDbl(txtR1.Text), 0)
 
             End If
@@ -401,7 +401,7 @@ Partial Friend Class frmParaRaio
                 Return False
             End If
 
-            Dim FDrw As Double = txtRaioE.Text
+            Dim RaioE As Double = txtRaioE.Text
 
             If txtAlt_Eletro.Text = "" Then
                 txtR1.Text = "-"
@@ -413,7 +413,7 @@ Partial Friend Class frmParaRaio
 
                 If AltEletro <= 0 Then AltEletro = AlturaPadrao + 1
 
-                txtR1.Text = Math.Sqrt(Math.Pow(FDrw, 2) - Math.Pow(FDrw - AltEletro, 2))
+                txtR1.Text = Math.Sqrt(Math.Pow(RaioE, 2) - Math.Pow(RaioE - AltEletro, 2))
                 txtR1.Text = ArredondaDecimal(CDbl(txtR1.Text), 0)
 
             End If
@@ -482,7 +482,7 @@ Partial Friend Class frmParaRaio
             Return False
         End If
 
-        Dim FDrw As Double = txtRaioE.Text
+        Dim RaioE As Double = txtRaioE.Text
 
         If Not IsNumeric(txtAltura1_Perfil.Text) OrElse Not IsNumeric(txtAltura2_Perfil.Text) OrElse CDbl(txtAltura1_Perfil.Text) < CDbl(txtAltura2_Perfil.Text) Then
             MsgBox("Não é possível calcular se a altura do objeto existente for menor do que a altura do novo objeto !", MsgBoxStyle.Information, "Altura inválida")
@@ -498,7 +498,7 @@ Partial Friend Class frmParaRaio
             txtR1.Text = "-"
 
         Else
-            txtR1.Text = Math.Sqrt(Math.Pow(FDrw, 2) - Math.Pow(FDrw - (CDbl(txtAlt_Eletro.Text.Replace(",", "."))), 2))
+            txtR1.Text = Math.Sqrt(Math.Pow(RaioE, 2) - Math.Pow(RaioE - (CDbl(txtAlt_Eletro.Text.Replace(",", "."))), 2))
             txtR1.Text = ArredondaDecimal(CDbl(txtR1.Text), 0)
 
         End If
