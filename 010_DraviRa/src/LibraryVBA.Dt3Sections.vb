@@ -231,7 +231,8 @@ Partial Public Class LibraryVBA
                 strWhere &= " AND CodReg = ?"
                 lstParam.Add(strCodRege)
             End If
-            If strRegNome <> "" Then
+            ' A name with a star marker is matched by the LIKE below instead.
+            If strRegNome <> "" And Not {"*", "**", "***"}.Contains(Trim(Mid(strRegNome, 1, 3))) Then
                 strWhere &= " AND RegNome = ?"
                 lstParam.Add(strRegNome)
             End If

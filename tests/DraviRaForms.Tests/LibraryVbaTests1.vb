@@ -71,4 +71,16 @@ Public Class LibraryVbaTests1
         Assert.Equal("[TAB_LUMINOSO]|930101|10|30", String.Join("|", Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)))
     End Sub
 
+    <Fact>
+    Public Sub ReturnData_GalravanDt3_AeleReg_FindsTheRegionByAMarkedPartOfItsName()
+        Exec("APOWER", "Delete From AeleReg Where CodReg = '93R'")
+        Exec("APOWER", "Insert Into AeleReg (CodReg, RegNome) Values ('93R', 'Zona Sul 93')")
+
+        Dim Saida As String = Host.Run("(ReturnData_GalravanDt3 ""tab_aelereg||** Sul 93|"")")
+
+        Exec("APOWER", "Delete From AeleReg Where CodReg = '93R'")
+        Assert.DoesNotContain("error", Saida)
+        Assert.StartsWith("93R|Zona Sul 93|", Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)(1))
+    End Sub
+
 End Class
