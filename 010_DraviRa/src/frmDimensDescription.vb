@@ -156,8 +156,8 @@ Public Class frmDimensDescription
                 If Obj.Trim <> "" And Obj.Contains("'") Then
                     ' Each selected circuit adds one "(CirQdc = ? And CirCod = ?) OR " clause of
                     ' 31 characters to the current batch. A batch closes once it reaches 2000
-                    ' characters, which happens after 65 pairs (65 × 31 = 2015). Ten batches hold
-                    ' 650 pairs.
+                    ' characters, which happens after 65 pairs (65 × 31 = 2015). The tenth batch
+                    ' takes every pair after the first 585.
                     Select Case Cont
                         Case 0
                             UpdateQdc1 += "(CirQdc = ? And CirCod = ?) OR "
@@ -204,7 +204,7 @@ Public Class frmDimensDescription
                             ValuesQdc9.Add(Obj.ToString.Split("'")(0))
                             ValuesQdc9.Add(Obj.ToString.Split("'")(1))
                             If UpdateQdc9.Length >= 2000 Then Cont += 1
-                        Case 9
+                        Case Else
                             UpdateQdc10 += "(CirQdc = ? And CirCod = ?) OR "
                             ValuesQdc10.Add(Obj.ToString.Split("'")(0))
                             ValuesQdc10.Add(Obj.ToString.Split("'")(1))

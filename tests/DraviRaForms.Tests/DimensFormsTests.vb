@@ -99,22 +99,21 @@ Public Class DimensFormsTests
         Assert.Equal(2.5, CDbl(Returned(2).Value))
     End Sub
 
+    ''' <summary>699 circuits selected: more than the ten batches of 65 that the save builds.</summary>
     <Fact>
     Public Sub DimensDescription_SavesTheDescriptionOnTheCircuitsSelected()
         OpenProject(93, "P1", "D1")
         PluginStart()
         Exec("APOWER", "Delete From AeleCir Where Id = 93")
-        For Each Cod As String In {"1", "2", "3"}
-            Exec("APOWER", "Insert Into AeleCir (Id, CirQdc, CirCod, CirDesc) Values (93, 'QD93', ?, ?)", Cod, "Cir " & Cod)
-        Next
+        Exec("APOWER", "Insert Into AeleCir (Id, CirQdc, CirCod, CirDesc) Values " &
+             String.Join(", ", Enumerable.Range(1, 700).Select(Function(i) "(93, 'QD93', '" & i & "', 'Cir " & i & "')")))
 
         Dim Dialog As New Driver
         Dialog.On("frmDimensDescription",
                   Sub(f)
-                      Dim Grid As DataGridView = Driver.Ctl(Of DataGridView)(f, "GridCirc")
-                      Grid.ClearSelection()
-                      Grid.Rows(0).Selected = True
-                      Grid.Rows(2).Selected = True
+                      For Each Row As DataGridViewRow In Driver.Ctl(Of DataGridView)(f, "GridCirc").Rows
+                          Row.Selected = Not Row.IsNewRow AndAlso CStr(Row.Cells(2).Value) <> "2"
+                      Next
                       Driver.Click(f, "btnSaveMult")
                   End Sub,
                   Sub(f)
@@ -127,11 +126,10 @@ Public Class DimensFormsTests
                        Description.ShowDialog()
                    End Sub)
 
-        Dim Cir As DataTable = Query("APOWER", "Select CirCod, CirDesc From AeleCir Where Id = 93 Order By CirCod")
+        Dim Cir As DataTable = Query("APOWER", "Select CirCod, CirDesc From AeleCir Where Id = 93 And CirDesc <> 'Tomadas cozinha'")
         Exec("APOWER", "Delete From AeleCir Where Id = 93")
-        Assert.Equal("Tomadas cozinha", Cir.Rows(0)("CirDesc"))
-        Assert.Equal("Cir 2", Cir.Rows(1)("CirDesc"))
-        Assert.Equal("Tomadas cozinha", Cir.Rows(2)("CirDesc"))
+        ' Only the circuit left out keeps its description.
+        Assert.Equal({"2|Cir 2"}, Cir.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
 
     <Fact>
