@@ -75,13 +75,13 @@ Partial Public Class frmDimension
     ''' Declare without Ansi or Unicode marshals strings as ANSI, which matches the "A" entry points
     ''' named in the Alias clauses.
     ''' </summary>
-    Private Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As Long
-    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As Long) As Long
+    Private Declare Function LoadLibrary Lib "kernel32" Alias "LoadLibraryA" (ByVal lpLibFileName As String) As IntPtr
+    Private Declare Function FreeLibrary Lib "kernel32" (ByVal hLibModule As IntPtr) As Integer
     ''' <summary>
-    ''' In VB.NET, Long is 64-bit. Handle values move through these declarations and the Resource
-    ''' field as Long.
+    ''' Handles are pointer-sized, so they move through these declarations and the Resource field as
+    ''' IntPtr.
     ''' </summary>
-    Private Declare Function LoadBitmap Lib "user32" Alias "LoadBitmapA" (ByVal hInstance As Long, ByVal lpBitmapName As String) As Long
+    Private Declare Function LoadBitmap Lib "user32" Alias "LoadBitmapA" (ByVal hInstance As IntPtr, ByVal lpBitmapName As String) As IntPtr
 #End Region
 
     ''' <summary>
@@ -100,7 +100,7 @@ Partial Public Class frmDimension
     ''' 0.
     ''' </summary>
     Dim OldValue As Double
-    Dim Resource As Long
+    Dim Resource As IntPtr
     Dim TempPadrao As Integer
     Dim CirMagPadrao As String
 
