@@ -267,7 +267,7 @@ Public Class frmIES
 
                                 ' Each entry here consumes one more line from the reader. The Peek
                                 ' check stops before ReadLine can run past the end of the stream.
-                                For Each _Iten As String In ListValoresLum
+                                For Each _Iten As String In ListValoresAng
 
                                     If sr.Peek = -1 Then
                                         Exit For
