@@ -299,7 +299,8 @@ Partial Public Class frmMemorial
     End Function
 
     ''' <summary>
-    ''' Same shape as Calc_RV_R4, but the loss is the shared factor from Calc_Lc_Lm_Lw_Lz_R4.
+    ''' Same shape as Calc_RV_R4, but with Calc_Pw, and the loss is the shared factor from
+    ''' Calc_Lc_Lm_Lw_Lz_R4.
     ''' </summary>
     Function Calc_RW_R4() As Double
 
@@ -322,8 +323,8 @@ Partial Public Class frmMemorial
             l_NL_D = Calc_NL("dados")
             l_NDJ_E = Calc_NDJ("energia")
             l_NDJ_D = Calc_NDJ("dados")
-            l_PU_E = Calc_Pv("energia")
-            l_PU_D = Calc_Pv("dados")
+            l_PU_E = Calc_Pw("energia")
+            l_PU_D = Calc_Pw("dados")
             l_LcLmLwLz = Calc_Lc_Lm_Lw_Lz_R4()
 
             l_RW = ((l_NL_E + l_NDJ_E) * l_PU_E * l_LcLmLwLz) + ((l_NL_D + l_NDJ_D) * l_PU_D * l_LcLmLwLz)
