@@ -423,6 +423,9 @@ Partial Friend Class frmParaRaio
 
         ' Fixed radius of the small marker circle drawn at each point.
         Ang = 5
+        ' Both circles are drawn red (AutoCAD colour index 1).
+        ColorAci = 1
+        ColorAciI = 1
 
 AddItem:
         ' Any runtime error in the loop, including from the point prompt, jumps to Erro, and the
