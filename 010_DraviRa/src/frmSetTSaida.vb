@@ -456,15 +456,13 @@ L0:
             '------------------------------------------------------------------------------------------------------
             For Each Rs As DataRowView In RsExcelSorted
 
-                For iCols As Integer = 0 To RsExcel.Columns.Count - 1 Step 1
-
                     ' Records with a blank Circuito or Retorno write no values. lin_excel still
                     ' advances below, so such a record leaves an empty row in the sheet.
                     If Not Microsoft.VisualBasic.Trim(Rs("Circuito").ToString) = "" And
                         Not Microsoft.VisualBasic.Trim(Rs("Retorno").ToString) = "" Then
 
                         For j As Integer = 1 To 5 Step 1
-                            Obj_Excel.ActiveSheet.Cells(lin_excel, 1).Insert()
+                            Obj_Excel.ActiveSheet.Cells(lin_excel, j).Insert()
                         Next
 
                         Obj_Excel.ActiveSheet.Cells(lin_excel, 1).Value = Rs("Retorno").ToString
@@ -474,8 +472,6 @@ L0:
                         Obj_Excel.ActiveSheet.Cells(lin_excel, 5).Value = Rs("Ambiente").ToString
 
                     End If
-
-                Next
 
                 lin_excel = lin_excel + 1
 
@@ -581,10 +577,8 @@ L0:
             '------------------------------------------------------------------------------------------------------
             For Each Rs As DataRowView In RsExcelSorted
 
-                For iCols As Integer = 0 To RsExcel.Columns.Count - 1 Step 1
-
                     For j As Integer = 1 To 5 Step 1
-                        Obj_Excel.ActiveSheet.Cells(lin_excel, 1).Insert()
+                        Obj_Excel.ActiveSheet.Cells(lin_excel, j).Insert()
                     Next
 
                     ' Records with a blank Circuito or Retorno write no values, but lin_excel
@@ -597,8 +591,6 @@ L0:
                         Obj_Excel.ActiveSheet.Cells(lin_excel, 4).Value = Rs("Tipo").ToString
                         Obj_Excel.ActiveSheet.Cells(lin_excel, 5).Value = Rs("Ambiente").ToString
                     End If
-
-                Next
 
                 lin_excel = lin_excel + 1
 

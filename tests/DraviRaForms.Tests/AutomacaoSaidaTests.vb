@@ -101,6 +101,27 @@ Public Class AutomacaoSaidaTests
         Assert.Contains(String.Join(Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator, "r93", "", "C93", "000594", ""), Linhas)
     End Sub
 
+    ''' <summary>Each output is written once, on one row, whatever the columns of the list.</summary>
+    <Fact>
+    Public Sub SetTSaida_ExportsEachOutputOnceIntoACopyOfTheShippedModel()
+        OpenProject(93, "P1", "D1")
+        InsertBlock("SAUT9306", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "0005"), New TypedValue(1000, "000595"),
+                                                 New TypedValue(1001, "APWR_TSAIDA"), New TypedValue(1000, "Relé 95")),
+                    Attributes:={New AttributeReference With {.Tag = "009", .TextString = "C95"}, New AttributeReference With {.Tag = "030", .TextString = "r95"}})
+        Dim Pasta As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        Dim Antes As String() = Directory.GetFiles(Pasta, "AutomacaoOut_*.xls")
+
+        Dim Dialog As New Driver
+        Dialog.On("frmSetTSaida", Sub(f) Driver.Click(f, "btnExportar"))
+        Dialog.Run(Sub() Call New DraviRa.frmSetTSaida().ShowDialog())
+
+        Dim Copia As String = Directory.GetFiles(Pasta, "AutomacaoOut_*.xls").Except(Antes).Single()
+        Dim Linhas As String() = File.ReadAllLines(Copia)
+        File.Delete(Copia)
+        Assert.Equal(String.Join(Globalization.CultureInfo.CurrentCulture.TextInfo.ListSeparator, "r95", "Relé 95", "C95", "000595", ""),
+                     Assert.Single(Linhas, Function(l) l.Contains("r95")))
+    End Sub
+
     <Fact>
     Public Sub ConfigSpda_WritesTheLayersColoursAndHatchesToTheIni()
         Dim IniFile As String = Path.Combine(AppFolder(), "IniApp.ini")
