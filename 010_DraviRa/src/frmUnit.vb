@@ -129,14 +129,14 @@ Public Class frmUnit
                     .CommandText = SqlIns
                     .Parameters.AddWithValue("@CodUnit", CodUnit)
                     .Parameters.AddWithValue("@UnitDes", UnitNew)
-                    .Parameters.AddWithValue("@UnitConv", Val(txtUnitConv.Text))
+                    .Parameters.AddWithValue("@UnitConv", CDbl(txtUnitConv.Text))
                     .Parameters.AddWithValue("@UnitBase", cboUnitBase.Text)
                     .Parameters.AddWithValue("@UnitInt", cboUnitInt.Text.Replace("ã", "a").Replace("Ã", "A"))
                 Else
                     ' In the update, CodUnit goes last because its ? sits in the Where clause.
                     .CommandText = SqlUpdate
                     .Parameters.AddWithValue("@UnitDes", UnitNew)
-                    .Parameters.AddWithValue("@UnitConv", Val(txtUnitConv.Text))
+                    .Parameters.AddWithValue("@UnitConv", CDbl(txtUnitConv.Text))
                     .Parameters.AddWithValue("@UnitBase", cboUnitBase.Text)
                     .Parameters.AddWithValue("@UnitInt", cboUnitInt.Text.Replace("ã", "a").Replace("Ã", "A"))
                     .Parameters.AddWithValue("@CodUnit", txtCodUnit.Text)

@@ -257,13 +257,13 @@ Public Class ObjetoTests
         Dialog.On("frmUnit",
                   Sub(f)
                       Driver.Ctl(Of TextBox)(f, "txtUnitDes").Text = "Peça"
-                      Driver.Ctl(Of TextBox)(f, "txtUnitConv").Text = "1"
+                      Driver.Ctl(Of TextBox)(f, "txtUnitConv").Text = "2,5"
                       Driver.Click(f, "btnSave")
                   End Sub,
                   Sub(f) Driver.Click(f, "btnClose"))
         Dialog.Run(Sub() Host.Run("(Load_ApwrDetailMat)", Handle))
 
-        Dim Unit As DataTable = Query("APOWER", "Select CodUnit, UnitDes From AeleUnit")
+        Dim Unit As DataTable = Query("APOWER", "Select CodUnit, UnitDes, UnitConv From AeleUnit")
         Dim Insumo As DataTable = Query("APOWER", "Select CodInsu, CodUnit From AeleInsu")
         Reset("APOWER", "AeleUnit", "AeleInsu")
         ' The units installed are put back.
@@ -272,6 +272,8 @@ Public Class ObjetoTests
         Next
         DropCatalogue()
         Assert.Equal({"00001|Peça"}, Unit.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        ' The factor typed with the decimal comma is saved whole.
+        Assert.Equal(2.5, CDbl(Unit.Rows(0)("UnitConv")))
         Assert.Equal({"000001|00001"}, Insumo.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
 
