@@ -1224,16 +1224,16 @@ Public Class frmConcessionaria
                     CONSPOTATE = Double.Parse("0" & td.Rows(ctt).Cells("CONSPOTATE").Value.ToString)
                     ' CONSDIS and the other Integer targets take the parsed Double by implicit
                     ' conversion, which rounds half to even: 2.5 becomes 2 and 3.5 becomes 4.
-                    CONSDIS = Double.Parse("0" & td.Rows(ctt).Cells(8).Value.ToString.Replace(",", "."))
-                    CONSNDIS = Double.Parse("0" & td.Rows(ctt).Cells(9).Value.ToString.Replace(",", "."))
-                    CONSFUS = Double.Parse("0" & td.Rows(ctt).Cells(10).Value.ToString.Replace(",", "."))
-                    CONSNFUS = Double.Parse("0" & td.Rows(ctt).Cells(11).Value.ToString.Replace(",", "."))
-                    CONSCHAVE = Double.Parse("0" & td.Rows(ctt).Cells(12).Value.ToString.Replace(",", "."))
-                    CONSNCHAVE = Double.Parse("0" & td.Rows(ctt).Cells(13).Value.ToString.Replace(",", "."))
-                    CONSFAS = Double.Parse("0" & td.Rows(ctt).Cells(14).Value.ToString.Replace(",", "."))
-                    CONSNFAS = Double.Parse("0" & td.Rows(ctt).Cells(15).Value.ToString.Replace(",", "."))
-                    CONSNEU = Double.Parse("0" & td.Rows(ctt).Cells(16).Value.ToString.Replace(",", "."))
-                    CONSNNEU = Double.Parse("0" & td.Rows(ctt).Cells(17).Value.ToString.Replace(",", "."))
+                    CONSDIS = Double.Parse("0" & td.Rows(ctt).Cells(8).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSNDIS = Double.Parse("0" & td.Rows(ctt).Cells(9).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSFUS = Double.Parse("0" & td.Rows(ctt).Cells(10).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSNFUS = Double.Parse("0" & td.Rows(ctt).Cells(11).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSCHAVE = Double.Parse("0" & td.Rows(ctt).Cells(12).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSNCHAVE = Double.Parse("0" & td.Rows(ctt).Cells(13).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSFAS = Double.Parse("0" & td.Rows(ctt).Cells(14).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSNFAS = Double.Parse("0" & td.Rows(ctt).Cells(15).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSNEU = Double.Parse("0" & td.Rows(ctt).Cells(16).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+                    CONSNNEU = Double.Parse("0" & td.Rows(ctt).Cells(17).Value.ToString.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
                     CONSELEP = td.Rows(ctt).Cells(18).Value.ToString
                     CONSELEA = td.Rows(ctt).Cells(19).Value.ToString
                     CONSTER = Double.Parse("0" & td.Rows(ctt).Cells(20).Value.ToString)
@@ -1252,8 +1252,8 @@ Public Class frmConcessionaria
                     ' becomes 1.5.
                     sqlInsert &= "?, " & CONSTENFN.ToString.Replace(",", ".") & ", " & CONSTENFF.ToString.Replace(",", ".") & ", ?, ?, ?, " & CONSPOTDE.ToString.Replace(",", ".") & ", "
                     sqlInsert &= CONSPOTATE.ToString.Replace(",", ".") & ", " & CONSDIS & ", " & CONSNDIS & ", "
-                    sqlInsert &= " " & CONSFUS & ", " & CONSNFUS & ", " & CONSCHAVE & ", " & CONSNCHAVE & ", " & CONSFAS & ", " & CONSNFAS & ", "
-                    sqlInsert &= " " & CONSNEU & ", " & CONSNNEU & ", ?, ?, " & CONSTER & ", " & CONSNTER & ", '" & CONSELTP & "', '" & CONSELTA & "'"
+                    sqlInsert &= " " & CONSFUS & ", " & CONSNFUS & ", " & CONSCHAVE & ", " & CONSNCHAVE & ", " & CONSFAS.ToString.Replace(",", ".") & ", " & CONSNFAS & ", "
+                    sqlInsert &= " " & CONSNEU.ToString.Replace(",", ".") & ", " & CONSNNEU & ", ?, ?, " & CONSTER & ", " & CONSNTER & ", '" & CONSELTP & "', '" & CONSELTA & "'"
                     sqlInsert &= ")"
 
                     With cmd

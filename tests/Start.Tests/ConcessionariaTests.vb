@@ -117,4 +117,32 @@ Public Class ConcessionariaTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A phase and a neutral section typed with the decimal comma, under Brazilian settings, are saved
+    ''' as typed when the utility is saved.
+    ''' </summary>
+    <Fact>
+    Public Sub Renomear_SavesTheRangesSectionsTypedWithADecimalComma()
+        Banco.Exec("Delete From AeleCebr")
+        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
+        Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Abrir(Sub(f)
+                      Dim Grade As DataGridView = f.Controls.Find("tdgConces", True)(0)
+                      Grade.Rows(0).Cells("CONSFAS").Value = "2,5"
+                      Grade.Rows(0).Cells("CONSNEU").Value = "2,5"
+                      CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
+                  End Sub)
+
+            Assert.Equal(2.5, CDbl(Banco.Valor("Select ConsFas From AeleCons Where CodCons = ?", "001")))
+            Assert.Equal(2.5, CDbl(Banco.Valor("Select ConsNeu From AeleCons Where CodCons = ?", "001")))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+            Banco.Exec("Delete From AeleCebr")
+            Banco.Exec("Delete From AeleCons")
+        End Try
+    End Sub
+
 End Class
