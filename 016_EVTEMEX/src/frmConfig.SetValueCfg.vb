@@ -15,7 +15,7 @@ Partial Friend Class frmConfig
         iTam = Len(sCampo)
         For i = 1 To iTam
             CodChar = Asc(Strings.Right(Strings.Left(sCampo, Len(sCampo) + 1 - i), 1))
-            Return GALRAVAN_Library.GALRAVAN_sGetLayerValidCaracters(CodChar)
+            If Not GALRAVAN_Library.GALRAVAN_sGetLayerValidCaracters(CodChar) Then Return False
 
         Next
 
