@@ -14,7 +14,7 @@ Module APWR_Library
     Public Const gsDBPassword As String = "DB_PASSWORD_PLACEHOLDER" ' gsDBPassword1 string deve ser igual a gsDBPassword
     Public gsDBPassword20 As Object
     Public gsAENGEDBPassword As Object
-    Private lResourceMsg As Integer
+    Friend lResourceMsg As Integer
 
     Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 

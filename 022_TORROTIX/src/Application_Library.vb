@@ -500,7 +500,8 @@ trata_Erro:
         sTemp = Space(iNumBytes)
 
         ' Read message into temporary string
-        iNumBytes = LoadString(lResourceMsg, iId, sTemp, iNumBytes)
+        ' The handle that APWR_LoadResourceMessage sets.
+        iNumBytes = LoadString(APWR_Library.lResourceMsg, iId, sTemp, iNumBytes)
 
         ' Check If any characters were read into the temp string
         If iNumBytes Then
