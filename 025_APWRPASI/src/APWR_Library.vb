@@ -26,7 +26,7 @@ Public gsAENGEDBPassword As Object = New Object
 
 Public sProjeto As String
 
-Private lResourceMsg As Integer
+Friend lResourceMsg As Integer
 Private Declare Function LoadString Lib "user32" Alias "LoadStringA" (ByVal hInstance As Integer, ByVal wID As Integer, ByVal lpBuffer As String, ByVal nBufferMax As Integer) As Integer
 
 Public Function APWR_sGetInstallationDirectory() As String

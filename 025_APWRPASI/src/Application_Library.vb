@@ -302,7 +302,8 @@ Public Function APWR_sGetMsgRsc(ByRef iId As Integer) As String
     
     nLen = 256
     sString = Space(nLen)
-    lAux = LoadString(lResourceMsg, iId, sString, nLen)
+    ' The handle that APWR_LoadResourceMessage sets.
+    lAux = LoadString(APWR_Library.lResourceMsg, iId, sString, nLen)
     
     If lAux Then
         APWR_sGetMsgRsc = Trim(sString)
