@@ -123,6 +123,7 @@ Public Class frmRenomear
                     MsgBox("O Arquivo .dwg informado é inválido ! Verifique por favor...", MsgBoxStyle.Information, "Arquivo inválido")
                     Me.DialogResult = DialogResult.Cancel
                     Dispose(True)
+                    Return False
                 End If
                 ' PathProjeto is a public field and keeps this trailing backslash after this call.
                 ' The companion file paths and the stored PRJDWG below depend on it.
@@ -265,6 +266,7 @@ Public Class frmRenomear
                     MsgBox("Não foi possível renomear. Falha na AENGEDEF", MsgBoxStyle.Information, "Erro ao renomear o projeto")
                     Me.DialogResult = DialogResult.Cancel
                     Dispose(True)
+                    Return False
                 End If
                 Achei = True
 

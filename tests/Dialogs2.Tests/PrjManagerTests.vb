@@ -20,8 +20,8 @@ Public Class PrjManagerTests
         Next
     End Sub
 
-    ''' <summary>Chooses the drawing in the tree (client\project\drawing) as the mouse does, clicks Excluir desenho and leaves.</summary>
-    Private Shared Sub DeleteDrawing(ByVal f As Form, ByVal NodePath As String)
+    ''' <summary>Chooses the drawing in the tree (client\project\drawing) as the mouse does, clicks Excluir desenho (or the button given) and leaves.</summary>
+    Private Shared Sub DeleteDrawing(ByVal f As Form, ByVal NodePath As String, Optional ByVal Button As String = "btnDeleteDes")
         Dim Tree As TreeView = Driver.Ctl(Of TreeView)(f, "trvProjeto")
         Dim Node As TreeNode = Nothing
         For Each Name As String In NodePath.Split("\"c)
@@ -29,7 +29,7 @@ Public Class PrjManagerTests
         Next
         f.GetType().GetMethod("trvProjeto_NodeMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
             .Invoke(f, {Tree, New TreeNodeMouseClickEventArgs(Node, MouseButtons.Left, 1, 0, 0)})
-        Driver.Click(f, "btnDeleteDes")
+        Driver.Click(f, Button)
         Driver.Click(f, "btnSair")
     End Sub
 
@@ -56,6 +56,23 @@ Public Class PrjManagerTests
         Assert.Contains(Dialog.Messages, Function(m) m.Contains("desenho atual"))
         Assert.Equal(2, Query("GALRAVAN", "Select * From GalravanDes").Rows.Count)
         Assert.True(File.Exists(Path.Combine(AppFolder(), "P1", "D1.dwg")))
+    End Sub
+
+    <Fact>
+    Public Sub DoModal_LeavesTheRecordOfADrawingWhoseFileIsMissingUnrenamed()
+        Projects()
+        File.Delete(Path.Combine(AppFolder(), "P1", "D2.dwg"))
+        Dim Dialog As New Driver
+        Dialog.On("frmGerProjetos", AfterLoad(Sub(f) DeleteDrawing(f, "Cliente\P1\D2", "btnRenameDes")))
+        Dialog.On("frmRenomear",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtNomeNovo").Text = "D3"
+                      Driver.Click(f, "cmdConfirmar")
+                  End Sub)
+        Dialog.On("", AddressOf AgendaTests.Yes, AddressOf AgendaTests.Yes)
+        Dialog.Run(Sub() Call New APWRPRJMG.CDialogPrjManager().DoModal())
+
+        Assert.Equal({"D1", "D2"}, Query("GALRAVAN", "Select PrjDwgNome From GalravanDes Order By PrjDwgNome").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
     ''' <summary>The backup of drawing D2 picked as the file dialog does and restored into P1, where D2 is listed.</summary>
