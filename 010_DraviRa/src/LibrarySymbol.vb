@@ -1393,81 +1393,82 @@ Partial Public Class LibrarySymbol
             acWCS_ *= Matrix3d.Scaling(Fator, PtoInsert)
 
 
-            Dim acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
-            Dim acBlkTbl As BlockTable
-            Dim acBlkTblRec As BlockTableRecord
+            Using acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
+                Dim acBlkTbl As BlockTable
+                Dim acBlkTblRec As BlockTableRecord
 
-            acBlkTbl = acTrans.GetObject(acCurDb.BlockTableId, OpenMode.ForRead)
-            acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                acBlkTbl = acTrans.GetObject(acCurDb.BlockTableId, OpenMode.ForRead)
+                acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
-            'R01 Configure block insert
-            Dim ObjIdReturnEntyty As ObjectId
-            Dim BlkTblRec As BlockTableRecord
-            ' An existing definition with this name is reused as it stands. The DWG file is read
-            ' only when the drawing lacks the definition, so a changed file never refreshes a
-            ' definition already in the drawing.
-            If acBlkTbl.Has(EleNome) Then
-                BlkTblRec = DirectCast(acTrans.GetObject(acBlkTbl(EleNome), OpenMode.ForRead), BlockTableRecord)
-                ObjIdReturnEntyty = BlkTblRec.Id
-            Else
-                Dim SourceDb As New Database(False, True)
-                ' The file is Folder_Dwg under the install path plus EleNome and ".dwg". A missing
-                ' file throws, and the call logs the error and returns False.
-                SourceDb.ReadDwgFile(Path_ConsultAPwr, FileOpenMode.OpenTryForReadShare, True, "")
-                ' Insert copies the source drawing's model space into a new block definition named
-                ' EleNome.
-                ObjIdReturnEntyty = acCurDb.Insert(EleNome, SourceDb, False)
-                SourceDb.Dispose()
-            End If
-            'R01 Configure block insert
-
-            'R02 Defining CoordSystem Block
-            Dim acPtInsert As Point3d
-            acPtInsert = PtoInsert
-            acPtInsert = PtoInsert
-            'R02 Defining CoordSystem Block
-
-
-            Dim BlkRef As New BlockReference(acPtInsert, ObjIdReturnEntyty)
-            ' The transform must come before the attributes are built, because
-            ' SetAttributeFromBlock uses BlkRef.BlockTransform to give each attribute the same
-            ' scale and UCS.
-            BlkRef.TransformBy(acWCS_)
-
-            'R04 Atribuindo o nome da layer 
-            If LayNome <> "" Then BlkRef.Layer = LayNome
-            'R04 Atribuindo o nome da layer 
-
-
-            acBlkTblRec.AppendEntity(BlkRef)
-            acTrans.AddNewlyCreatedDBObject(BlkRef, True)
-
-            Dim BlkTblRefCreate As BlockTableRecord
-            BlkTblRefCreate = acTrans.GetObject(ObjIdReturnEntyty, OpenMode.ForRead)
-            For Each ObIdEntyty As ObjectId In BlkTblRefCreate
-
-                Dim Ent As Entity = CType(acTrans.GetObject(ObIdEntyty, OpenMode.ForRead), Entity)
-                If TypeOf (Ent) Is AttributeDefinition Then
-                    Dim acAtDef As AttributeDefinition = CType(Ent, AttributeDefinition)
-                    Dim acAttRef As New AttributeReference()
-                    acAttRef.SetAttributeFromBlock(acAtDef, BlkRef.BlockTransform)
-
-                    ' Entries are "TAG|value". The first entry whose tag equals the definition's
-                    ' tag sets the text, and only the part up to the next pipe is used. Attributes
-                    ' with no entry keep the definition's default text.
-                    For Each ItemProp As String In PosPrimaryKeyAc
-                        If acAtDef.Tag = ItemProp.Split("|")(0) Then
-                            acAttRef.TextString = ItemProp.Split("|")(1).ToString
-                            Exit For
-                        End If
-                    Next
-                    acAttRef.Tag = acAtDef.Tag
-                    Dim idrefAtt As ObjectId = BlkRef.AttributeCollection.AppendAttribute(acAttRef)
-                    acTrans.AddNewlyCreatedDBObject(acAttRef, True)
+                'R01 Configure block insert
+                Dim ObjIdReturnEntyty As ObjectId
+                Dim BlkTblRec As BlockTableRecord
+                ' An existing definition with this name is reused as it stands. The DWG file is read
+                ' only when the drawing lacks the definition, so a changed file never refreshes a
+                ' definition already in the drawing.
+                If acBlkTbl.Has(EleNome) Then
+                    BlkTblRec = DirectCast(acTrans.GetObject(acBlkTbl(EleNome), OpenMode.ForRead), BlockTableRecord)
+                    ObjIdReturnEntyty = BlkTblRec.Id
+                Else
+                    Dim SourceDb As New Database(False, True)
+                    ' The file is Folder_Dwg under the install path plus EleNome and ".dwg". A missing
+                    ' file throws, and the call logs the error and returns False.
+                    SourceDb.ReadDwgFile(Path_ConsultAPwr, FileOpenMode.OpenTryForReadShare, True, "")
+                    ' Insert copies the source drawing's model space into a new block definition named
+                    ' EleNome.
+                    ObjIdReturnEntyty = acCurDb.Insert(EleNome, SourceDb, False)
+                    SourceDb.Dispose()
                 End If
-            Next
-            acTrans.Commit()
-            Return True
+                'R01 Configure block insert
+
+                'R02 Defining CoordSystem Block
+                Dim acPtInsert As Point3d
+                acPtInsert = PtoInsert
+                acPtInsert = PtoInsert
+                'R02 Defining CoordSystem Block
+
+
+                Dim BlkRef As New BlockReference(acPtInsert, ObjIdReturnEntyty)
+                ' The transform must come before the attributes are built, because
+                ' SetAttributeFromBlock uses BlkRef.BlockTransform to give each attribute the same
+                ' scale and UCS.
+                BlkRef.TransformBy(acWCS_)
+
+                'R04 Atribuindo o nome da layer 
+                If LayNome <> "" Then BlkRef.Layer = LayNome
+                'R04 Atribuindo o nome da layer 
+
+
+                acBlkTblRec.AppendEntity(BlkRef)
+                acTrans.AddNewlyCreatedDBObject(BlkRef, True)
+
+                Dim BlkTblRefCreate As BlockTableRecord
+                BlkTblRefCreate = acTrans.GetObject(ObjIdReturnEntyty, OpenMode.ForRead)
+                For Each ObIdEntyty As ObjectId In BlkTblRefCreate
+
+                    Dim Ent As Entity = CType(acTrans.GetObject(ObIdEntyty, OpenMode.ForRead), Entity)
+                    If TypeOf (Ent) Is AttributeDefinition Then
+                        Dim acAtDef As AttributeDefinition = CType(Ent, AttributeDefinition)
+                        Dim acAttRef As New AttributeReference()
+                        acAttRef.SetAttributeFromBlock(acAtDef, BlkRef.BlockTransform)
+
+                        ' Entries are "TAG|value". The first entry whose tag equals the definition's
+                        ' tag sets the text, and only the part up to the next pipe is used. Attributes
+                        ' with no entry keep the definition's default text.
+                        For Each ItemProp As String In PosPrimaryKeyAc
+                            If acAtDef.Tag = ItemProp.Split("|")(0) Then
+                                acAttRef.TextString = ItemProp.Split("|")(1).ToString
+                                Exit For
+                            End If
+                        Next
+                        acAttRef.Tag = acAtDef.Tag
+                        Dim idrefAtt As ObjectId = BlkRef.AttributeCollection.AppendAttribute(acAttRef)
+                        acTrans.AddNewlyCreatedDBObject(acAttRef, True)
+                    End If
+                Next
+                acTrans.Commit()
+                Return True
+            End Using
         Catch ex As Exception
             Call LibraryError.CreateErrorGalravan(ex, "Restrição ao lançar automaticamente da luminária no ambiente - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibrarySymbol001", True, "", "suporte@empresa.example", Nothing)
             Return False
@@ -1496,72 +1497,73 @@ Partial Public Class LibrarySymbol
             Dim acWCS_ As Matrix3d = acDocEditor.CurrentUserCoordinateSystem
             acWCS_ *= Matrix3d.Scaling(Fator, PtoInsert)
 
-            Dim acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
-            Dim acBlkTbl As BlockTable
-            Dim acBlkTblRec As BlockTableRecord
+            Using acTrans As Transaction = acCurDb.TransactionManager.StartTransaction()
+                Dim acBlkTbl As BlockTable
+                Dim acBlkTblRec As BlockTableRecord
 
-            acBlkTbl = acTrans.GetObject(acCurDb.BlockTableId, OpenMode.ForRead)
-            acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
+                acBlkTbl = acTrans.GetObject(acCurDb.BlockTableId, OpenMode.ForRead)
+                acBlkTblRec = acTrans.GetObject(acBlkTbl(BlockTableRecord.ModelSpace), OpenMode.ForWrite)
 
-            'R01 Configure block insert
-            Dim ObjIdReturnEntyty As ObjectId
-            Dim BlkTblRec As BlockTableRecord
-            If acBlkTbl.Has(EleNome) Then
-                BlkTblRec = DirectCast(acTrans.GetObject(acBlkTbl(EleNome), OpenMode.ForRead), BlockTableRecord)
-                ObjIdReturnEntyty = BlkTblRec.Id
-            Else
-                Dim SourceDb As New Database(False, True)
-                SourceDb.ReadDwgFile(PathDwgBlock, FileOpenMode.OpenTryForReadShare, True, "")
-                ObjIdReturnEntyty = acCurDb.Insert(EleNome, SourceDb, False)
-                SourceDb.Dispose()
-            End If
-            'R01 Configure block insert
-
-            'R02 Defining CoordSystem Block
-            Dim acPtInsert As Point3d
-            acPtInsert = PtoInsert
-            acPtInsert = PtoInsert
-            'R02 Defining CoordSystem Block
-
-
-            Dim BlkRef As New BlockReference(acPtInsert, ObjIdReturnEntyty)
-            BlkRef.TransformBy(acWCS_)
-            'R04 Atribuindo o nome da layer 
-            If LayNome <> "" Then BlkRef.Layer = LayNome
-            'R04 Atribuindo o nome da layer 
-
-
-            acBlkTblRec.AppendEntity(BlkRef)
-            acTrans.AddNewlyCreatedDBObject(BlkRef, True)
-
-            Dim BlkTblRefCreate As BlockTableRecord
-            BlkTblRefCreate = acTrans.GetObject(ObjIdReturnEntyty, OpenMode.ForRead)
-            For Each ObIdEntyty As ObjectId In BlkTblRefCreate
-
-                Dim Ent As Entity = CType(acTrans.GetObject(ObIdEntyty, OpenMode.ForRead), Entity)
-                If TypeOf (Ent) Is AttributeDefinition Then
-                    Dim acAtDef As AttributeDefinition = CType(Ent, AttributeDefinition)
-                    Dim acAttRef As New AttributeReference()
-                    acAttRef.SetAttributeFromBlock(acAtDef, BlkRef.BlockTransform)
-
-                    For Each ItemProp As String In ArrayAtt
-                        If acAtDef.Tag = ItemProp.Split("|")(0) Then
-                            acAttRef.TextString = ItemProp.Split("|")(1).ToString
-                            Exit For
-                        End If
-                    Next
-                    acAttRef.Tag = acAtDef.Tag
-                    Dim idrefAtt As ObjectId = BlkRef.AttributeCollection.AppendAttribute(acAttRef)
-                    acTrans.AddNewlyCreatedDBObject(acAttRef, True)
+                'R01 Configure block insert
+                Dim ObjIdReturnEntyty As ObjectId
+                Dim BlkTblRec As BlockTableRecord
+                If acBlkTbl.Has(EleNome) Then
+                    BlkTblRec = DirectCast(acTrans.GetObject(acBlkTbl(EleNome), OpenMode.ForRead), BlockTableRecord)
+                    ObjIdReturnEntyty = BlkTblRec.Id
+                Else
+                    Dim SourceDb As New Database(False, True)
+                    SourceDb.ReadDwgFile(PathDwgBlock, FileOpenMode.OpenTryForReadShare, True, "")
+                    ObjIdReturnEntyty = acCurDb.Insert(EleNome, SourceDb, False)
+                    SourceDb.Dispose()
                 End If
-            Next
-            acTrans.Commit()
-            ' ArrayReturn(2) has three slots: 0 holds the handle as text, 1 the ObjectId, and 2
-            ' stays Nothing.
-            Dim ArrayReturn(2) As Object
-            ArrayReturn(0) = BlkRef.Handle.ToString
-            ArrayReturn(1) = BlkRef.ObjectId
-            Return ArrayReturn
+                'R01 Configure block insert
+
+                'R02 Defining CoordSystem Block
+                Dim acPtInsert As Point3d
+                acPtInsert = PtoInsert
+                acPtInsert = PtoInsert
+                'R02 Defining CoordSystem Block
+
+
+                Dim BlkRef As New BlockReference(acPtInsert, ObjIdReturnEntyty)
+                BlkRef.TransformBy(acWCS_)
+                'R04 Atribuindo o nome da layer 
+                If LayNome <> "" Then BlkRef.Layer = LayNome
+                'R04 Atribuindo o nome da layer 
+
+
+                acBlkTblRec.AppendEntity(BlkRef)
+                acTrans.AddNewlyCreatedDBObject(BlkRef, True)
+
+                Dim BlkTblRefCreate As BlockTableRecord
+                BlkTblRefCreate = acTrans.GetObject(ObjIdReturnEntyty, OpenMode.ForRead)
+                For Each ObIdEntyty As ObjectId In BlkTblRefCreate
+
+                    Dim Ent As Entity = CType(acTrans.GetObject(ObIdEntyty, OpenMode.ForRead), Entity)
+                    If TypeOf (Ent) Is AttributeDefinition Then
+                        Dim acAtDef As AttributeDefinition = CType(Ent, AttributeDefinition)
+                        Dim acAttRef As New AttributeReference()
+                        acAttRef.SetAttributeFromBlock(acAtDef, BlkRef.BlockTransform)
+
+                        For Each ItemProp As String In ArrayAtt
+                            If acAtDef.Tag = ItemProp.Split("|")(0) Then
+                                acAttRef.TextString = ItemProp.Split("|")(1).ToString
+                                Exit For
+                            End If
+                        Next
+                        acAttRef.Tag = acAtDef.Tag
+                        Dim idrefAtt As ObjectId = BlkRef.AttributeCollection.AppendAttribute(acAttRef)
+                        acTrans.AddNewlyCreatedDBObject(acAttRef, True)
+                    End If
+                Next
+                acTrans.Commit()
+                ' ArrayReturn(2) has three slots: 0 holds the handle as text, 1 the ObjectId, and 2
+                ' stays Nothing.
+                Dim ArrayReturn(2) As Object
+                ArrayReturn(0) = BlkRef.Handle.ToString
+                ArrayReturn(1) = BlkRef.ObjectId
+                Return ArrayReturn
+            End Using
         Catch ex As Exception
             Call LibraryError.CreateErrorGalravan(ex, "Restrição ao lançar o objeto no DWG - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibrarySymbol015", True, "", "suporte@empresa.example", Nothing)
             Return Nothing

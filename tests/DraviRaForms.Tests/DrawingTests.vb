@@ -166,6 +166,16 @@ Public Class DrawingTests
         Return CStr(Settings.GetProperty(Name).GetValue(Settings.GetProperty("Default").GetValue(Nothing)))
     End Function
 
+    ''' <summary>A block whose file is not there is not inserted, and what the next command draws still reaches the drawing.</summary>
+    <Fact>
+    Public Sub InsertBlock_OfAFileNotThere_LeavesNoTransactionOpen()
+        Using New OwnDrawing()
+            Host.Run(Sub() Call New DraviRa.LibrarySymbol().ACAD_InsertBlock("BLOCO93", Path.Combine(AppFolder(), "BLOCO93.dwg"), Point3d.Origin, "", New ArrayList))
+
+            Assert.Contains("+ Table", Host.Run("(InsertTable)", "0,0"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub LegendAuto_InsertsTheSymbolsOfTheDrawingOnTheLegendLayer()
         OpenProject(62, "P1", "LEG")
