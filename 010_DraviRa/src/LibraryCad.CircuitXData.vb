@@ -95,14 +95,14 @@ Partial Public Class LibraryCad
 
                     Dim objID As Object
                     handle = Rbf.AsArray(i).Value.ToString
-                    ' A handle that does not give a BlockReference is skipped without a
-                    ' message.
+                    ' A handle that does not give a BlockReference, or gives one with no
+                    ' APWR xdata, is skipped without a message.
                     objID = ObjectFromHandle(handle, Nothing)
                     ' Att_Coll is cleared for each handle, so entries read from the previous
                     ' symbol are never written onto this one.
                     Att_Coll = Nothing
 
-                    If TypeOf objID Is BlockReference Then
+                    If TypeOf objID Is BlockReference AndAlso CType(objID, BlockReference).GetXDataForApplication("APWR") IsNot Nothing Then
 
                         ' The APWR data is taken only when it has at least one entry. Its
                         ' entries are then walked in stored order.

@@ -21,7 +21,9 @@ Public Class CircuitXDataTests
                 End Using
             End Function
 
-        Dim Saida As String = Host.Run("(setxdata_circuit ""T|C2|r2|c|d|e|p2|g|h|i|N1"" """ & Simbolo & """)")
+        ' A block with no APWR xdata picked before the symbol is passed over.
+        Dim Bloco As String = InsertBlock("BLOCO9301", Nothing)
+        Dim Saida As String = Host.Run("(setxdata_circuit ""T|C2|r2|c|d|e|p2|g|h|i|N1"" """ & Bloco & """ """ & Simbolo & """)")
         Dim Onze As String() = XData(Simbolo, "APWR").Skip(5).Select(Function(v) CStr(v.Value)).ToArray()
         Dim OnzeAtributos As String() = Atributos()
         Saida &= Host.Run("(setxdata_circuit ""T|C3|r3|c|d"" """ & Simbolo & """)")
