@@ -436,6 +436,11 @@ Public Class frmDimensDescription
             ' checked.
             If QdcCurrent.ToString.Trim = "" Then Return False
 
+            ' The circuits are read again, so descriptions saved since the form opened show.
+            DtCircuit.Clear()
+            Dim Reload As New OleDbDataAdapter("Select Id, CirQdc, CirCod, CirDesc From AeleCir Where Id = ? Order By CirQdc ASC, CirDesc ASC", ConnApower)
+            Reload.SelectCommand.Parameters.AddWithValue("@Id", Id_Tactual)
+            Reload.Fill(DtCircuit)
             Dim Dv As New DataView(DtCircuit)
             Dim Index As Byte = 0
             Dv.Sort = "CirQdc Asc, CirDesc Asc"

@@ -207,13 +207,13 @@ Public Class frmIES
                                 If _NumPrametro.Length() >= 2 Then
                                     _PotLampada = _NumPrametro(1)
                                 End If
-                                If _NumPrametro.Length() >= 7 Then
+                                If _NumPrametro.Length() >= 8 Then
                                     NumLargura = _NumPrametro(7)
                                 End If
-                                If _NumPrametro.Length() >= 8 Then
+                                If _NumPrametro.Length() >= 9 Then
                                     NumAltura = _NumPrametro(8)
                                 End If
-                                If _NumPrametro.Length() >= 9 Then
+                                If _NumPrametro.Length() >= 10 Then
                                     NumComprim = _NumPrametro(9)
                                 End If
 
@@ -236,7 +236,7 @@ Public Class frmIES
                                 _NumPrametro = Nothing
                                 Dim _AreaLuminaria As Decimal = 0D
                                 _NumPrametro = Num_Linha.Split(" ")
-                                If _NumPrametro.Length() >= 2 Then
+                                If _NumPrametro.Length() >= 3 Then
                                     _AreaLuminaria = _NumPrametro(2)
                                 End If
                                 txtPot.Text = _AreaLuminaria

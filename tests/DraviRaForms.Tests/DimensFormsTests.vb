@@ -37,13 +37,15 @@ Public Class DimensFormsTests
         Assert.Equal(20.0, CDbl(Saved.Rows(0)("Imax")))
     End Sub
 
-    <Fact>
-    Public Sub IES_ImportFillsTheLuminaireFromTheFile()
+    <Theory>
+    <InlineData("2 3200 1 3 1 1 2 0 1 0")>
+    <InlineData("2 3200 1 3 1 1 2 0")>
+    Public Sub IES_ImportFillsTheLuminaireFromTheFile(ByVal FirstLine As String)
         OpenProject(93, "P1", "D1")
         PluginStart()
         Dim FileIes As String = Path.Combine(AppFolder(), "P1", "LUM93.ies")
         File.WriteAllLines(FileIes, {"IESNA:LM-63-2002", "[MANUFAC] Fabricante 93", "[LUMINAIRE] Luminaria 93",
-                                     "TILT=NONE", "2 3200 1 3 1 1 2 0 1 0", "1 1 72", "0 45 90", "0", "100 80 50"})
+                                     "TILT=NONE", FirstLine, "1 1 72", "0 45 90", "0", "100 80 50"})
 
         Dim Campos As New Dictionary(Of String, String)
         Dim Dialog As New Driver
@@ -108,6 +110,7 @@ Public Class DimensFormsTests
         Exec("APOWER", "Insert Into AeleCir (Id, CirQdc, CirCod, CirDesc) Values " &
              String.Join(", ", Enumerable.Range(1, 700).Select(Function(i) "(93, 'QD93', '" & i & "', 'Cir " & i & "')")))
 
+        Dim Shown As Integer
         Dim Dialog As New Driver
         Dialog.On("frmDimensDescription",
                   Sub(f)
@@ -120,7 +123,12 @@ Public Class DimensFormsTests
                       Driver.Ctl(Of TextBox)(f, "txtDesc").Text = "Tomadas cozinha"
                       Driver.Click(f, "btnSaveDesc")
                   End Sub,
-                  Sub(f) Driver.Click(f, "btnClose"))
+                  Sub(f)
+                      ' The board's circuits alone: the grid is built again and shows what was saved.
+                      Driver.Ctl(Of CheckBox)(f, "ChkAll").Checked = False
+                      Shown = Driver.Ctl(Of DataGridView)(f, "GridCirc").Rows.Cast(Of DataGridViewRow).Count(Function(r) CStr(r.Cells(3).Value) = "Tomadas cozinha")
+                      Driver.Click(f, "btnClose")
+                  End Sub)
         Dialog.Run(Sub()
                        Dim Description As New DraviRa.frmDimensDescription
                        Description.ShowDialog()
@@ -130,6 +138,7 @@ Public Class DimensFormsTests
         Exec("APOWER", "Delete From AeleCir Where Id = 93")
         ' Only the circuit left out keeps its description.
         Assert.Equal({"2|Cir 2"}, Cir.Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Assert.Equal(699, Shown)
     End Sub
 
     <Fact>
