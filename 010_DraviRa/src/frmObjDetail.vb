@@ -635,7 +635,10 @@ Public Class frmObjDetail
                                     oleDbData.Fill(DtAeleBase)
                                 End If
 
-                                Dim drEle As DataRow = DtAeleBase.Select("CodEle = '" & XD_CodBase_BufferStructured & "'")(0)
+                                ' An element code with no AeleBase row leaves drEle Nothing, and
+                                ' its description and properties are not listed.
+                                Dim drEle As DataRow = Nothing
+                                If DtAeleBase.Select("CodEle = '" & XD_CodBase_BufferStructured & "'").Length > 0 Then drEle = DtAeleBase.Select("CodEle = '" & XD_CodBase_BufferStructured & "'")(0)
 
                                 'Apesquisar o código do Apower:
                                 Dim AelePCon As String = "AelePCon"
@@ -643,7 +646,7 @@ Public Class frmObjDetail
                                 ' class's CLASPCON value picks the table, for example "AelePCon" &
                                 ' "SYM" gives "AelePConSYM".
                                 Dim Symb_Ext As String = "SYM"
-                                If DtAeleClas.Select(AeleClasBLL._CODCLAS & " = '" & drEle.Item(AeleClasBLL._CODCLAS) & "'").Length > 0 Then
+                                If drEle IsNot Nothing AndAlso DtAeleClas.Select(AeleClasBLL._CODCLAS & " = '" & drEle.Item(AeleClasBLL._CODCLAS) & "'").Length > 0 Then
                                     Dim drAeleClas As DataRow = DtAeleClas.Select(AeleClasBLL._CODCLAS & " = '" & drEle.Item(AeleClasBLL._CODCLAS) & "'")(0)
                                     Symb_Ext = drAeleClas.Item(AeleClasBLL._CLASPCON)
 
@@ -702,6 +705,8 @@ Public Class frmObjDetail
                                     Dim nNo_Comp As TreeNode = nTree.Nodes.Add("COMPOSIÇÕES E INSUMOS")
 
                                     For Each itmAeleCod As DataRow In _DtEquipment.Rows
+                                        ' A composition or input code with no row of its own is skipped.
+                                        If DtAeleComp.Select(AeleCompBLL._CODCOMP & " = '" & itmAeleCod.Item(AeleCompBLL._CODCOMP) & "'").Length = 0 Then Continue For
                                         Dim _Drv_AeleComp As DataRow = DtAeleComp.Select(AeleCompBLL._CODCOMP & " = '" & itmAeleCod.Item(AeleCompBLL._CODCOMP) & "'")(0)
                                         Dim nNo_Comp_01 As TreeNode = nNo_Comp.Nodes.Add("Composição - " & _Drv_AeleComp.Item(AeleCompBLL._COMPDES).ToString)
 
@@ -709,6 +714,7 @@ Public Class frmObjDetail
                                             Dim drv_Aeleconj As DataRow() = DtAeleConj.Select(AeleConjBLL._CODCOMP & " = '" & _Drv_AeleComp.Item(AeleConjBLL._CODCOMP) & "'")
 
                                             For Each itmAele As DataRow In drv_Aeleconj
+                                                If DtAeleInsu.Select(AeleInsuBLL._CODINSU & " = '" & itmAele.Item(AeleInsuBLL._CODINSU) & "'").Length = 0 Then Continue For
                                                 Dim drv_AeleInsu As DataRow = DtAeleInsu.Select(AeleInsuBLL._CODINSU & " = '" & itmAele.Item(AeleInsuBLL._CODINSU) & "'")(0)
 
                                                 Dim nNo_Comp_01_Insu_01 As TreeNode = nNo_Comp_01.Nodes.Add("Insumo - " & drv_AeleInsu.Item(AeleInsuBLL._INSUDES).ToString & " / Quantidade: " & itmAele.Item(AeleConjBLL._INSUQTE).ToString)

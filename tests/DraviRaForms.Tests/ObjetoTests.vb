@@ -117,6 +117,25 @@ Public Class ObjetoTests
     End Sub
 
     <Fact>
+    Public Sub ObjDetail_ShowsTheObjectPicked_WhoseElementIsNotInTheCatalogue()
+        Catalogue()
+        Dim Handle As String = InsertBlock("S930199", New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9301"), New TypedValue(1000, "930199")),
+                                           Position:=New Point3d(5, 5, 0))
+
+        Dim Shown As String = Nothing
+        Dim Dialog As New Driver
+        Dialog.On("frmObjDetail",
+                  Sub(f)
+                      Shown = Driver.Ctl(Of TreeView)(f, "trvData").Nodes(0).Text
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Dialog.Run(Sub() Host.Run("PropriedadesObjeto", Handle))
+        DropCatalogue()
+
+        Assert.Equal("Informações relacionadas ao objeto:", Shown)
+    End Sub
+
+    <Fact>
     Public Sub VisAllObjectDetail_ListsTheDetailedObjectsOfTheDrawing()
         Catalogue()
         DetailedSymbol()
