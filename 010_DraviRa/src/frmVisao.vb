@@ -914,7 +914,7 @@ Public Class frmVisao
             ElseIf Option2.Checked Then
                 IdCent = 4.8
             ElseIf Option1.Checked Then
-                IdCent = 1.2
+                IdCent = 6.4
             ElseIf Option4.Checked Then
                 IdCent = 8.8
             ElseIf Option5.Checked Then

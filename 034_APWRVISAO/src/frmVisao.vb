@@ -881,7 +881,7 @@ ErrLabel:
         ElseIf Option2.Checked = True Then
             TmFoco = 4.8
         ElseIf Option1.Checked = True Then
-            TmFoco = 1.2
+            TmFoco = 6.4
         ElseIf Option4.Checked = True Then
             TmFoco = 8.8
         ElseIf Option5.Checked = True Then

@@ -61,6 +61,27 @@ Public Class VisaoTests
     End Sub
 
     <Fact>
+    Public Sub Visao_GivesTheFocalSizeOfTheHalfInchFormat()
+        OpenProject(3, "P1", "D1")
+        Reset("APOWER", "APWRLENTE", "ATELDADOS")
+        Dim Focal As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmVisao",
+                  Sub(f)
+                      Driver.Ctl(Of RadioButton)(f, "Option1").Checked = True
+                      Driver.Ctl(Of TextBox)(f, "Text1").Text = "10"
+                      Driver.Ctl(Of TextBox)(f, "Text2").Text = "4"
+                      Driver.Click(f, "btnCalc")
+                      Focal = Driver.Ctl(Of TextBox)(f, "Text3").Text
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Dialog.Run(Sub() Call New APWRVISAO.CDialogVisao() With {.ArrayObject = New ArrayList From {"(1)|1461|Apwr_tvcammo|Câmera 1"}}.DoModal())
+
+        ' A 1/2" sensor is 6,4 mm wide: 6,4 x 10 / 4.
+        Assert.Equal(16.0, CDbl(Focal))
+    End Sub
+
+    <Fact>
     Public Sub Visao_PrintsTheCalculationOfEachCamera()
         OpenProject(3, "P1", "D1")
         Reset("APOWER", "APWRLENTE")
