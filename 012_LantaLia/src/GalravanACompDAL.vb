@@ -270,7 +270,7 @@ Public Class GalravanACompDAL
             ' An ID of 0 or less means no project filter.
             If mVar_ID > 0 Then sSelect = sSelect & " And " & _ID & " = " & mVar_ID
 
-            If mVar_PRJDWGNOME.ToString.Trim <> "" Then sSelect = sSelect & " And " & _PRJDWGNOME & " = '" & EscapeSql(mVar_PRJDWGNOME) & "'"
+            If Trim(mVar_PRJDWGNOME) <> "" Then sSelect = sSelect & " And " & _PRJDWGNOME & " = '" & EscapeSql(mVar_PRJDWGNOME) & "'"
 
             sSelect = sSelect & " Order By " & _DT_ACOMP & " DESC, " & _DES_ACOMP & " ASC "
             ds = New OleDbDataAdapter(sSql & sSelect, ConnGalravan)

@@ -89,6 +89,9 @@ Public Class ProjectsTests
         Dim Row As DataRow = Rows(AComp.S_sp_GalravanAComp_ProjDwg()).Single()
         Assert.Equal("Revisão final", Row("DES_ACOMP"))
         Assert.Equal(2.5, CDbl(Row("NUM_HORAS")))
+        ' No drawing named: the entries of the project are listed.
+        AComp.PRJDWGNOME = Nothing
+        Assert.Single(Rows(AComp.S_sp_GalravanAComp_ProjDwg()))
         Assert.True(CBool(AComp.D_sp_GalravanAComp()))
         Assert.Empty(Rows(AComp.S_sp_GalravanAComp_ProjDwg()))
     End Sub
