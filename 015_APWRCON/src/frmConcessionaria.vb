@@ -820,12 +820,15 @@ Public Class frmConcessionaria
                     ' A stored range is disjoint when the new one ends before it starts, or starts
                     ' at or after its end. For a stored range of 0 to 5000, a new range of 5000 to
                     ' 8000 is disjoint (5000 >= 5000 and 8000 > 5000), while 3000 to 4000 is not.
+                    ' The row being edited holds the row's own range and is passed over.
                     If (iDe <= DR("CONSPOTDE") And iAte < DR("CONSPOTDE")) Or (iDe >= DR("CONSPOTATE") And iAte > DR("CONSPOTATE")) Then
 
                     Else
                         If DR("CONSPOTDE") = PotDe And DR("CONSPOTATE") = PotAte Then
-                            Return True
+                            Continue For
                         End If
+                        MsgBox("Intervalo de potência inválido ! Intervalo informado já se encontra cadastrado", MsgBoxStyle.Information, "Intervalo inválido")
+                        Return False
                     End If
                 Next
             End If

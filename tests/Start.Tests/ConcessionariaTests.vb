@@ -145,4 +145,34 @@ Public Class ConcessionariaTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A range typed over another range of the utility on the same basis is refused, and its bounds
+    ''' are zeroed for new values.
+    ''' </summary>
+    <Fact>
+    Public Sub Grade_RefusesARangeTypedOverAnotherOfTheSameBasis()
+        Banco.Exec("Delete From AeleCebr")
+        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
+        For Each Faixa As Integer() In {({0, 5000}), ({6000, 10000})}
+            Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, ?, ?)", "001", "Estrela", "Carga Instalada(W)", Faixa(0), Faixa(1))
+        Next
+        Try
+            Dim Ate As Object = Nothing
+            Abrir(Sub(f)
+                      Dim Grade As DataGridView = f.Controls.Find("tdgConces", True)(0)
+                      Dim Linha As DataGridViewRow = Grade.Rows.Cast(Of DataGridViewRow).First(Function(r) CDbl(r.Cells("CONSPOTDE").Value) = 6000)
+                      Grade.CurrentCell = Linha.Cells("CONSPOTDE")
+                      Grade.BeginEdit(True)
+                      Grade.EditingControl.Text = "3000"
+                      Grade.EndEdit()
+                      Ate = Linha.Cells("CONSPOTATE").Value
+                  End Sub)
+
+            Assert.Equal(0.0, CDbl(Ate))
+        Finally
+            Banco.Exec("Delete From AeleCebr")
+            Banco.Exec("Delete From AeleCons")
+        End Try
+    End Sub
+
 End Class
