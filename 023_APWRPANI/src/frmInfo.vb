@@ -133,11 +133,12 @@ LIMPA_ERRO:
         cmddados.Fill(ds, "APARGERAL")
         dt = ds.Tables("APARGERAL")
         'Adiciona novo registro
-        i = dt.NewRow
+        ' An existing code edits the row read above; otherwise a new row is added.
+        If dt.Rows.Count > 0 Then i = dt.Rows(0) Else i = dt.NewRow
         i("ID") = IDTactual
         i("NOMEPLANO") = txtNomePlano.Text 'Plano
         i("DTCAD") = Today.ToShortDateString
-        dt.Rows.Add(i)
+        If i.RowState = DataRowState.Detached Then dt.Rows.Add(i)
         'Salva novo registro
         Apanele = New OleDb.OleDbCommandBuilder(cmddados)
         cmddados.Update(ds, "APARGERAL")
