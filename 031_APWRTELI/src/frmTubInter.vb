@@ -408,7 +408,7 @@ Erro_ExcluiTrecho:
                     ' The same replacement is used on every value below.
                     InsertSql = InsertSql & "NROCD = " & CDbl(NroCaixaDis).ToString.Replace(",", ".")
                 Else
-                    InsertSql = InsertSql & "NROCD = "
+                    InsertSql = InsertSql & "NROCD = ''"
                 End If
 
                 ' Dimensão das caixas
