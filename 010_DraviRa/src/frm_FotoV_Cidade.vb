@@ -320,6 +320,8 @@ Public Class frm_FotoV_Cidade
                 .DES_PAIS = Me.txtDES_PAIS.Text
                 .NUM_MEDIASOLAR = Me.txtNUM_MEDIASOLAR.Text
                 RowsSave = .IU_sp_APWRFOTOV_CIDADE()
+                ' A failed save returns 0, and the BLL has already logged it.
+                If Not IsNumeric(RowsSave) OrElse CDbl(RowsSave) <= 0 Then Return False
                 If IsNumeric(RowsSave) Then
                     ' LoadInfo is cleared so that setting the id below makes GetData return at
                     ' once instead of clearing the fields just saved. The TextChanged handler
@@ -357,7 +359,7 @@ Public Class frm_FotoV_Cidade
             End With
             ' This runs after the id box holds the saved id, because GALRAVAN_SaveDataRad converts
             ' that text with CInt.
-            Call GALRAVAN_SaveDataRad()
+            If Not GALRAVAN_SaveDataRad() Then Return False
             MsgBox("Informações salvas com sucesso!", vbOKOnly + vbInformation, "Dados salvos")
             Return True
         Catch ex As Exception

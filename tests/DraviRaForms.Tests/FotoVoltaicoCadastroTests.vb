@@ -43,6 +43,34 @@ Public Class FotoVoltaicoCadastroTests
     End Sub
 
     <Fact>
+    Public Sub Cidade_AMonthLeftBlank_IsNotReportedAsSaved()
+        PluginStart()
+        Reset("APOWER", "APWRFOTOV_CIDADE", "APWRFOTOV_CIDADERAD")
+
+        Dim Dialog As New Driver
+        Dialog.On("frm_FotoV_Cidade",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtDES_CIDADE").Text = "Londrina"
+                      Driver.Ctl(Of TextBox)(f, "txtNUM_ANGSOL").Text = "23"
+                      Driver.Ctl(Of TextBox)(f, "txtNUM_EFICIENCIA").Text = "0.8"
+                      Driver.Ctl(Of TextBox)(f, "txtNUM_ANGULO").Text = "25"
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f)
+                      Driver.Ctl(Of DataGridView)(f, "GridRadiacao").Rows(0).Cells("NUM_VALRAD").Value = DBNull.Value
+                      Driver.Click(f, "btnSave")
+                  End Sub,
+                  Sub(f) Driver.Click(f, "btnClose"))
+        Dialog.Run(Sub()
+                       Dim Form As New DraviRa.frm_FotoV_Cidade With {.ID_CIDADE = 0}
+                       Form.ShowDialog()
+                   End Sub)
+
+        ' Only the first save, with every month given, is reported as saved.
+        Assert.Single(Dialog.Messages, Function(m) m.Contains("salvas com sucesso"))
+    End Sub
+
+    <Fact>
     Public Sub Cidade_AfterDeletingACity_AnotherCityOpensWithItsStoredRadiation()
         PluginStart()
         Reset("APOWER", "APWRFOTOV_CIDADE", "APWRFOTOV_CIDADERAD")
