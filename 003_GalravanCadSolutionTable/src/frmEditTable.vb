@@ -454,8 +454,10 @@ Partial Public Class frmEditTable
 
 
             With Me.GridTable
+                ' With no title line the data still starts at the third line, the row that grid
+                ' row 0 is written back to.
                 If (Me.TemMaisColunasComTexto) Then
-                    maxColData -= 1
+                    LinGrid_GridAjuste = -1
                 End If
                 .RowCount = maxColData - 1
                 .ColumnCount = ColGrid

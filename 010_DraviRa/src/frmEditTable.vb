@@ -520,8 +520,9 @@ Public Class frmEditTable
             'Define quantidade de linhas e colunas
             With Me.GridTable
 
-                'Pula linha do titulo se houver...
-                If TemMaisColunasComTexto Then TotalRows = TotalRows - 1
+                ' With no title line the data still starts at the third line, the row that grid
+                ' row 0 is written back to.
+                If TemMaisColunasComTexto Then intRow = -1
 
                 .RowCount = TotalRows - 1
                 .ColumnCount = intColumn
@@ -563,7 +564,7 @@ Public Class frmEditTable
 
                                     Case Else
                                         .Rows(CountColumn - 1).DefaultCellStyle.BackColor = Color.White
-                                        ' With a title line intRow is -1, so data line k lands in
+                                        ' intRow is -1, so data line k lands in
                                         ' grid row k-2. UpdateAllTable writes grid row i back to
                                         ' table row i+2, which keeps the two in step.
                                         .Rows(CountColumn - 1 + intRow).Cells(intColumn).Value = SubItem.ToString

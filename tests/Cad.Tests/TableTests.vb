@@ -131,6 +131,50 @@ Public Class TableTests
     End Sub
 
     <Fact>
+    Public Sub AlterarTabela_ListsTheDataRows_WhenTheFirstRowHasSeveralTexts()
+        ' A table drawn with no title: its first row holds a text in each column.
+        Dim Textos As String()() = {({"Lista", "de", "peças"}), ({"Part No.", "Name", "Material"}), ({"0985-4", "Bolt", "Steel"}), ({"3476-K", "Tile", "Ceramic"})}
+        Dim Tabela As New Table With {.IsTitleSuppressed = True}
+        Using Tr As Transaction = Host.ActiveDocument.Database.TransactionManager.StartTransaction()
+            Tabela.SetSize(Textos.Length, 3)
+            For l As Integer = 0 To Textos.Length - 1
+                For c As Integer = 0 To 2
+                    Tabela.Cells(l, c).TextString = Textos(l)(c)
+                Next
+            Next
+            CType(Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Host.ActiveDocument.Database), OpenMode.ForWrite), BlockTableRecord).AppendEntity(Tabela)
+            Tr.AddNewlyCreatedDBObject(Tabela, True)
+            Tr.Commit()
+        End Using
+        Dim Linhas As New List(Of String)
+        Dim AoOcioso As EventHandler =
+            Sub(s, e)
+                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If f.GetType().Name = "MessageBoxForm" Then
+                        f.Controls.OfType(Of Button)().First().PerformClick()
+                    ElseIf f.Name = "frmEditTable" AndAlso Linhas.Count = 0 Then
+                        Dim Grade As DataGridView = f.Controls.Find("GridTable", True)(0)
+                        For Each Linha As DataGridViewRow In Grade.Rows
+                            Linhas.Add(String.Join("|", Linha.Cells.Cast(Of DataGridViewCell)().Select(Function(c) CStr(c.Value))))
+                        Next
+                        Grade.Rows(1).Cells(2).Value = "Granito"
+                        CType(f.Controls.Find("btnUpdateTable", True)(0), Button).PerformClick()
+                    End If
+                Next
+            End Sub
+        AddHandler Application.Idle, AoOcioso
+        Try
+            Host.Run("AlterarTabela", Tabela.Handle.ToString())
+        Finally
+            RemoveHandler Application.Idle, AoOcioso
+        End Try
+
+        Assert.Equal({"0985-4|Bolt|Steel", "3476-K|Tile|Ceramic"}, Linhas.ToArray())
+        Assert.Equal("Granito", Tabela.Cells(3, 2).TextString)
+        Assert.Equal("Steel", Tabela.Cells(2, 2).TextString)
+    End Sub
+
+    <Fact>
     Public Sub PrintLayout1_DrawsTheLayoutFile_OnThePrintLayer_ScaledByUserR2TimesUserR3()
         File.WriteAllLines(Path.Combine(Pasta, "Layout1.txt"), {"*HEAD*", "RELATORIO DE TESTE", "*BODY*", "Linha um", "Linha dois"}, Text.Encoding.Default)
 
