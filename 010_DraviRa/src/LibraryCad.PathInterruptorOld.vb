@@ -128,7 +128,7 @@ Partial Public Class LibraryCad
             rbfBack.Add(New TypedValue(LispDataType.ListEnd))
             Return rbfBack
 
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             LibraryError.CreateErrorGalravan(Err(), "Error creating path paralphase - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryCad019", False, "", "suporte@empresa.example", Nothing)
             Return Nothing
         End Try
