@@ -214,7 +214,9 @@ Partial Public Class LibraryVBA
                         RowNew.Item(1) = CodEle
                         RowNew.Item(2) = CodClas
                         RowNew.Item(3) = CotaSuportesQuedasA
-                        dtrLista.Rows.Add(RowNew)
+                        ' A group of no length writes no row (see below), so it is not tracked
+                        ' either, and the next group of the pair inserts.
+                        If CotaSuportesQuedasA > 0 Then dtrLista.Rows.Add(RowNew)
                         'Sql para inerir uma linha nova no sistema ! 
                         SqlCmd = "Insert Into ApwrLMat Values (" & Component_Library.Id_Tactual & ", ?, ?, ?, " & BomLadoA.ToString.Replace(",", ".") & ", " & BomLadoB.ToString.Replace(",", ".") & ", " & BomFracionado & ", 0, '', " & CotaSuportesQuedasA.ToString.Replace(",", ".") & ", ?, ?)"
                         SqlParams = New Object() {FileNameTacual, CodEle, CodClas, TagBar, CodTela}

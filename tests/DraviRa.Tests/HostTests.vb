@@ -151,7 +151,7 @@ Public Class HostTests
     ''' height in the field Altura) and, in a group, a 5000-long conduit polyline of class 9910 from the
     ''' socket, 3000 high, carrying circuit C1 of panel Q1; the classes' fields are registered.
     ''' </summary>
-    Private Shared Function DesenhaTubulacao(Optional ByVal NomeGrupo As String = "AENGETUB") As Handle
+    Private Shared Function DesenhaTubulacao(Optional ByVal NomeGrupo As String = "AENGETUB", Optional ByVal Altura As String = "3000", Optional ByVal ObjInicial As String = Nothing) As Handle
         Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')",
               "INSERT INTO ApwrPropClas (CodClas, Des_Field) VALUES ('9910', 'Quadro|CompV|ObjInicial|ObjFinal|Circuitos')",
               "INSERT INTO ApwrPropClas (CodClas, Des_Field) VALUES ('9911', 'Altura')")
@@ -176,7 +176,7 @@ Public Class HostTests
             Tr.AddNewlyCreatedDBObject(Grupo, True)
             Grupo.Append(Tubo.ObjectId)
             Grupo.XData = New ResultBuffer(New TypedValue(1001, "APWR"), New TypedValue(1000, "9910"), New TypedValue(1000, "990010"), New TypedValue(1000, "Q1"),
-                                           New TypedValue(1000, "3000"), New TypedValue(1000, Tomada.Handle.ToString), New TypedValue(1000, "0"), New TypedValue(1000, "{C1@2F1N1T0R}"))
+                                           New TypedValue(1000, Altura), New TypedValue(1000, If(ObjInicial, Tomada.Handle.ToString)), New TypedValue(1000, "0"), New TypedValue(1000, "{C1@2F1N1T0R}"))
             Tr.Commit()
             Return Tomada.Handle
         End Using
@@ -210,8 +210,10 @@ Public Class HostTests
         Assert.Contains("990010|9910||||||5000||", Linhas)
     End Sub
 
-    <Fact>
-    Public Sub Load_ApwrLMat_SubidaDescida_SumsTheRisesOfTheConduitsOfOneKindInOneRow()
+    <Theory>
+    <InlineData("3000", Nothing, 2 * 5.7)>
+    <InlineData("0", "0", 5.7)>
+    Public Sub Load_ApwrLMat_SubidaDescida_SumsTheRisesOfTheConduitsOfOneKindInOneRow(ByVal PrimeiraAltura As String, ByVal PrimeiroInicio As String, ByVal Soma As Double)
         ' A drawing of its own holding two conduits, their groups named as the rise/fall list looks for them,
         ' drawn in millimetres (as the settings' Desenho page writes it), under Brazilian settings.
         Dim Antes As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
@@ -222,7 +224,7 @@ Public Class HostTests
         Try
             EmProjeto(Sub()
                           File.WriteAllText(Path.Combine(Pasta, "PLMAT", "D1.cfg"), "[DRAWING]" & vbCrLf & "UNIDADE_MEDIDA=MM" & vbCrLf)
-                          DesenhaTubulacao("GALRAVANTUB")
+                          DesenhaTubulacao("GALRAVANTUB", PrimeiraAltura, PrimeiroInicio)
                           DesenhaTubulacao("GALRAVANTUB")
                           Banco("DELETE FROM ApwrLMat WHERE BomCodEle = '990010'")
                           Host.Run("(Load_ApwrLMat_SubidaDescida)")
@@ -237,10 +239,11 @@ Public Class HostTests
         End Using
         Banco("DELETE FROM ApwrPropClas WHERE CodClas IN ('9910', '9911')", "DELETE FROM ApwrLMat WHERE BomCodEle = '990010'")
 
-        ' Each conduit rises 3000 - 300 mm from the socket and falls 3000 mm at its open end: 5,7 m each, one row for the kind.
+        ' Each conduit 3000 high rises 3000 - 300 mm from the socket and falls 3000 mm at its open end: 5,7 m
+        ' each, one row for the kind. A first conduit on the floor with no start object adds nothing.
         Dim Linha As DataRow = Lista.Rows.Cast(Of DataRow).Single()
         Assert.Equal({"D1", "990010", "9910"}, {CStr(Linha("BOMORIGEM")), CStr(Linha("BOMCODELE")), CStr(Linha("BOMCODCLAS"))})
-        Assert.Equal(2 * 5.7, CDbl(Linha("BOMQUANT")), 6)
+        Assert.Equal(Soma, CDbl(Linha("BOMQUANT")), 6)
     End Sub
 
     <Fact>
