@@ -264,6 +264,11 @@ Public Class frm_FotoV_Cidade
             With Me.ApwrFotoV_CidadeRadBLL
                 .ID_CIDADE = CInt(Me.txtID_CIDADE.Text)
                 .DES_MES = ""
+                ' Each month is read as a number first, so a blank or wrong month throws before
+                ' the stored months are deleted.
+                For i As Integer = 0 To Me.GridRadiacao.RowCount - 1
+                    Dim Valor As Double = CDbl(Me.GridRadiacao.Rows(i).Cells(._NUM_VALRAD).Value.ToString())
+                Next
                 ' The delete runs once, with DES_MES empty, before any month is written; the loop
                 ' then sends every grid row through IU_sp_APWRFOTOV_CIDADERAD.
                 .D_sp_APWRFOTOV_CIDADERAD()
@@ -274,8 +279,7 @@ Public Class frm_FotoV_Cidade
                     .DES_ORIENT = Me.cboDES_ORIENT.Text
                     .NUM_ANGULO = CDbl(Me.txtNUM_ANGULO.Text)
                     .NUM_EFICIENCIA = CDbl(Me.txtNUM_EFICIENCIA.Text)
-                    ' An empty or non-numeric cell makes CDbl throw; the handler logs it and
-                    ' returns False.
+                    ' Each cell was read as a number above, before the delete.
                     .NUM_VALRAD = CDbl(Me.GridRadiacao.Rows(i).Cells(._NUM_VALRAD).Value.ToString())
                     RowsSave = .IU_sp_APWRFOTOV_CIDADERAD()
                 Next

@@ -66,8 +66,9 @@ Public Class FotoVoltaicoCadastroTests
                        Form.ShowDialog()
                    End Sub)
 
-        ' Only the first save, with every month given, is reported as saved.
+        ' Only the first save, with every month given, is reported as saved, and its months stay.
         Assert.Single(Dialog.Messages, Function(m) m.Contains("salvas com sucesso"))
+        Assert.Equal(12, Query("APOWER", "Select * From APWRFOTOV_CIDADERAD").Rows.Count)
     End Sub
 
     <Fact>
