@@ -91,6 +91,7 @@ Partial Public Class LibraryVBA
                 tSW.WriteLine(strWrite)
             Next
 
+            tSW.WriteLine("[]")
             tSW.Close()
         Catch ex As Autodesk.AutoCAD.Runtime.Exception
             LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_Luminoso - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "LibraryVBA0020", False, "", "suporte@fornecedor.example", Nothing)

@@ -68,7 +68,7 @@ Public Class LibraryVbaTests1
 
         Exec("APOWER", "Delete From TFluxoLuminoso Where CodEle = '930101'")
         Assert.DoesNotContain("error", Saida)
-        Assert.Equal("[TAB_LUMINOSO]|930101|10|30", String.Join("|", Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)))
+        Assert.Equal("[TAB_LUMINOSO]|930101|10|30|[]", String.Join("|", Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)))
     End Sub
 
     <Fact>
