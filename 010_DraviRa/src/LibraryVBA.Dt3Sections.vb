@@ -93,7 +93,7 @@ Partial Public Class LibraryVBA
 
             tSW.WriteLine("[]")
             tSW.Close()
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_Luminoso - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "LibraryVBA0020", False, "", "suporte@fornecedor.example", Nothing)
         Finally
             If tSW IsNot Nothing Then tSW.Close()
@@ -189,7 +189,7 @@ Partial Public Class LibraryVBA
             ' "[]" closes the section.
             tSW.WriteLine("[]")
             tSW.Close()
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_AeleUtil - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "LibraryVBA0021", False, "", "suporte@fornecedor.example", Nothing)
 
             Return False
@@ -298,7 +298,7 @@ Partial Public Class LibraryVBA
             Next
             tsw.WriteLine("[]")
             tsw.Close()
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_AeleReg - " & ex.Message, False, ModFramework.mVar_NameApplication, ModFramework.mVar_NameOwner, mVar_NameClass, "LibraryVBA0022", False, "", "suporte@fornecedor.example", Nothing)
 
             Return False

@@ -264,7 +264,7 @@ Partial Public Class LibraryVBA
             sw.WriteLine(My.Settings.CharEndFile)
             sw.Close()
 
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
 
             Call LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3Full - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA0018", False, "", "suporte@fornecedor.example", Nothing)
 
@@ -344,7 +344,7 @@ Partial Public Class LibraryVBA
 
             sw.Close()
 
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
 
             Call LibraryError.CreateErrorGalravan(ex, "Error executing - GalravanD3_Intensidade - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA0019", False, "", "suporte@fornecedor.example", Nothing)
 

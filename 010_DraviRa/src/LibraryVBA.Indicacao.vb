@@ -113,7 +113,7 @@ Partial Public Class LibraryVBA
             swArq.WriteLine("[]")
             swArq.Close()
 
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             LibraryError.CreateErrorGalravan( _
                 ex, "Error executing - GalravanD3_AeleLux - " & ex.Message, False, _
                 mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryVBA0023", _

@@ -83,4 +83,20 @@ Public Class LibraryVbaTests1
         Assert.StartsWith("93R|Zona Sul 93|", Dt3().Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)(1))
     End Sub
 
+    <Fact>
+    Public Sub ReturnData_GalravanDt3_AeleUtil_LogsAFileThatCannotBeWritten()
+        Dim Arquivo As String = Path.Combine(AppFolder(), "GalravanDt3.dll")
+        File.Delete(Arquivo)
+        Directory.CreateDirectory(Arquivo)
+        Dim Saida As String
+        Try
+            Saida = Host.Run("(ReturnData_GalravanDt3 ""tab_aeleutil|||"")")
+        Finally
+            Directory.Delete(Arquivo)
+        End Try
+
+        Assert.DoesNotContain("error", Saida)
+        Assert.Contains("GalravanD3_AeleUtil", File.ReadAllText(Path.Combine(AppFolder(), "Log", "GalravanError.log")))
+    End Sub
+
 End Class
