@@ -167,7 +167,7 @@ Partial Public Class LibraryVBA
 
             Filter_DescriptionObject_Anterior = Nothing
 
-        Catch ex As Autodesk.AutoCAD.Runtime.Exception
+        Catch ex As System.Exception
             LibraryError.CreateErrorGalravan(ex, "Restrição de leitura de descrições (" & cont & ") - " & ex.Message, False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "Filter_DescriptionObject", False, "", "suporte@empresa.example", Nothing)
             Filter_DescriptionObject_Anterior = Nothing
         End Try
