@@ -597,7 +597,7 @@ Public Class frmInsertSymbol
     End Sub
 
     Private Sub txtDiametro_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDiametro.KeyPress
-        Call AutoComplete(cboCondutor, e, True, Nothing, False)
+        Call AutoComplete(txtDiametro, e, True, Nothing, False)
     End Sub
 
     Private Sub txtDiametro_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDiametro.SelectedIndexChanged
