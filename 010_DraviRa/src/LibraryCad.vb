@@ -281,10 +281,10 @@ Partial Public Class LibraryCad
         Dim OleDbDataTable As New DataTable
         Dim LibraryReferences As New LibraryReference
         Dim LibraryConnection As New LibraryConnection
+        Dim ConnectionDb As OleDb.OleDbConnection = Nothing
 
         Try
             Dim NameDwg As String = LibraryReferences.Return_TactualDrawing
-            Dim ConnectionDb As OleDb.OleDbConnection
             With LibraryConnection
                 .TypeDb = "APOWER"
                 ConnectionDb = .Galravan_OpenConnectionDB
@@ -345,6 +345,8 @@ Partial Public Class LibraryCad
             LibraryError.CreateErrorGalravan(Err, "", False, mVar_NameApplication, mVar_NameOwner, mVar_NameClass, "LibraryCad023", False, "", "suporte@fornecedor.example", Nothing)
             LibraryError = Nothing
             Return Nothing
+        Finally
+            If ConnectionDb IsNot Nothing Then ConnectionDb.Close()
         End Try
 
     End Function
