@@ -246,6 +246,7 @@ Public Class frm_FotoV_Cidade
                 Me.txtNUM_EFICIENCIA.Text = dtrSelect(._NUM_EFICIENCIA).ToString
                 Me.txtNUM_ANGULO.Text = dtrSelect(._NUM_BIDEAL).ToString
                 Me.txtNUM_MEDIASOLAR.Text = dtrSelect(._NUM_MEDIASOLAR).ToString
+                Me.cboDES_ORIENT.Text = dtrSelect(._DES_ORIENT).ToString
             End With
 
             Return True

@@ -76,11 +76,11 @@ Public Class FotoVoltaicoCadastroTests
         PluginStart()
         Reset("APOWER", "APWRFOTOV_CIDADE", "APWRFOTOV_CIDADERAD")
         Exec("APOWER", "Insert Into APWRFOTOV_CIDADE (ID_CIDADE, DES_CIDADE, NUM_EFICIENCIA, NUM_ANGSOL, DES_ORIENT, NUM_BIDEAL) Values (1, 'Londrina', 0.8, 23, 'NORTE', 25)")
-        Exec("APOWER", "Insert Into APWRFOTOV_CIDADE (ID_CIDADE, DES_CIDADE, NUM_EFICIENCIA, NUM_ANGSOL, DES_ORIENT, NUM_BIDEAL) Values (2, 'Maringá', 0.8, 23, 'NORTE', 25)")
+        Exec("APOWER", "Insert Into APWRFOTOV_CIDADE (ID_CIDADE, DES_CIDADE, NUM_EFICIENCIA, NUM_ANGSOL, DES_ORIENT, NUM_BIDEAL) Values (2, 'Maringá', 0.8, 23, 'SUL', 25)")
         Exec("APOWER", "Insert Into APWRFOTOV_CIDADERAD (ID_CIDADE, NUM_ANGULO, DES_MES, NUM_VALRAD, NUM_EFICIENCIA, DES_ORIENT) Values (1, 25, 'JAN', 5.1, 0.8, 'NORTE')")
         Exec("APOWER", "Insert Into APWRFOTOV_CIDADERAD (ID_CIDADE, NUM_ANGULO, DES_MES, NUM_VALRAD, NUM_EFICIENCIA, DES_ORIENT) Values (2, 25, 'JAN', 5.4, 0.8, 'NORTE')")
 
-        Dim Radiation As Object = Nothing
+        Dim Radiation As Object = Nothing, Orientacao As String = ""
         Dim Dialog As New Driver
         Dialog.On("frm_FotoV_Cidade",
                   Sub(f) Driver.Click(f, "btnDelete"),
@@ -89,6 +89,7 @@ Public Class FotoVoltaicoCadastroTests
                       Driver.Ctl(Of ComboBox)(f, "cboCidade").SelectedValue = 2
                       Driver.Click(f, "btnSelCid")
                       Radiation = Driver.Ctl(Of DataGridView)(f, "GridRadiacao").Rows(0).Cells("NUM_VALRAD").Value
+                      Orientacao = Driver.Ctl(Of ComboBox)(f, "cboDES_ORIENT").Text
                       Driver.Click(f, "btnClose")
                   End Sub)
         ' As frm_FotoV_InitialData's city button opens it with the city chosen there.
@@ -98,6 +99,7 @@ Public Class FotoVoltaicoCadastroTests
                    End Sub)
         Assert.Equal(0, Query("APOWER", "Select * From APWRFOTOV_CIDADERAD Where ID_CIDADE = 1").Rows.Count)
         Assert.Equal(5.4, CDbl(Radiation))
+        Assert.Equal("SUL", Orientacao)
     End Sub
 
     <Fact>
