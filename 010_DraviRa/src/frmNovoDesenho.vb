@@ -205,9 +205,8 @@ Public Class frmNovoDesenho
             End If
 
             Dim nCliente As Integer
-            ' An empty AENGEPROJID leaves the filter as "ID = " with nothing after it. Select then
-            ' raises, and Load ends in the catch before Dt_GalravanDef is loaded.
-            If Dt_GalravanCliProj.Select("ID = " & LastProjectID).Length > 0 Then
+            ' Val reads an AENGEPROJID missing from the cfg as 0, which no project has.
+            If Dt_GalravanCliProj.Select("ID = " & Val(LastProjectID)).Length > 0 Then
 
                 Dim vDtRows As DataRow = Dt_GalravanCliProj.Select("ID = " & LastProjectID)(0)
                 ' Prefixing "0" turns a null client into 0, while a value such as 7 reads as "07"
