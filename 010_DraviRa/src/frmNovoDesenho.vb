@@ -175,10 +175,8 @@ Public Class frmNovoDesenho
             If LastProject <> "" Then
                 Dim vTrvProjeto As TreeView = trvProjeto
 
-                ' An empty tree ends Load here, so the client preselection, the Dt_GalravanDef load
-                ' and the table validation below are all skipped.
-                If vTrvProjeto.Nodes.Count <= 0 Then Exit Sub
-
+                ' An empty tree has no node to select; the rest of Load still runs.
+                If vTrvProjeto.Nodes.Count > 0 Then
                 For Each vrvProjeto As TreeNode In vTrvProjeto.Nodes
 
                     ' Both levels compare against LastProject without regard to case. A child is
@@ -199,6 +197,7 @@ Public Class frmNovoDesenho
                     End If
 
                 Next
+                End If
 
                 vTrvProjeto = Nothing
 
