@@ -1065,7 +1065,8 @@ Public Class frmConcessionaria
                 Return (False)
             End If
 
-            tdgConces.Rows.Add(1)
+            ' The grid is bound to the utility's table, so the row goes there, under the utility's code.
+            CType(tdgConces.DataSource, DataTable).Rows.Add(lstCONCES.SelectedValue)
             Return (True)
         Catch ex As Exception
             LibError.CreateErrorGalravan(Nothing, "Restrição na geração do novo registro da faixa de dados - " & ex.Message, False, mvar_NameApplication, mVar_NameOwner, mVar_NameClass, "frmConcessionaria008", False, "", "suportetecnico@fornecedor.example", False)

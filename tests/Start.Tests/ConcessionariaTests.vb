@@ -146,6 +146,27 @@ Public Class ConcessionariaTests
     End Sub
 
     ''' <summary>
+    ''' The panel's Salvar adds a range row to the loaded utility's grid, saved with the utility.
+    ''' </summary>
+    <Fact>
+    Public Sub NovaFaixa_AddsARowThatIsSaved()
+        Banco.Exec("Delete From AeleCebr")
+        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
+        Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
+        Try
+            Abrir(Sub(f)
+                      GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Controls.Find("btnSaveReg", True)(0), {EventArgs.Empty})
+                      CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
+                  End Sub)
+
+            Assert.Equal(2, CInt(Banco.Valor("Select Count(*) From AeleCons Where CodCons = ?", "001")))
+        Finally
+            Banco.Exec("Delete From AeleCebr")
+            Banco.Exec("Delete From AeleCons")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A range typed over another range of the utility on the same basis is refused, and its bounds
     ''' are zeroed for new values.
     ''' </summary>
