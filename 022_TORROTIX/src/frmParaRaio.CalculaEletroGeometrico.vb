@@ -371,9 +371,9 @@ L0:
         'Número de captores no comprimento e na largura
         NroCapt = CDbl(txtComp.Text) / auxr1
         txtNroCaptor_Eletro.Text = Arredonda(NroCapt, 0)
-        ' The second count is twice the unrounded length count and does not use the width.
-        ' Example: Comp = 50 and R1 = 30 give 50 / 42.43 ≈ 1.18 and 2.36.
-        NroCapt2 = NroCapt * 2
+        ' The second count is the width over the same prism. Example: Comp = 50, Larg = 30 and
+        ' R1 = 30 give 50 / 42.43 ≈ 1.18 and 30 / 42.43 ≈ 0.71.
+        NroCapt2 = CDbl(txtLarg.Text) / auxr1
         txtNroCaptorLarg_Eletro.Text = Arredonda(NroCapt2, 0)
 
         ' An odd second count is raised by one, so it always ends up even.

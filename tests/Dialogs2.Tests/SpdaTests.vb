@@ -151,6 +151,29 @@ Public Class SpdaTests
         Assert.Equal("25", R1)
     End Sub
 
+    ''' <summary>
+    ''' 022: a 120 x 30 m court (type 9) of the house's level, with a 15 m pole: R1 = √(45² - 35²) = 28,
+    ''' so a 39,6 m prism; 120 / 39,6 = 3 along the length, 30 / 39,6 = 1 along the width, made even: 2.
+    ''' </summary>
+    <Fact>
+    Public Sub TorroTix_CourtCountsTheRollingSphereCaptorsOfItsWidth()
+        Plan()
+        Exec("APOWER", "Update APARGERAL Set COMP = 120, LARG = 30, DESLOC_Y = 0, INDEX_PLANO = 9")
+        Dim Counts As String() = Nothing
+        Dim Dialog As New Driver
+        Dialog.On("frmParaRaio", AfterLoad(Sub(f)
+                                               Driver.Ctl(Of TextBox)(f, "txtCap1").Text = "26"
+                                               Driver.Ctl(Of TextBox)(f, "txtAlt_Eletro").Text = "15"
+                                               Driver.Click(f, "CommandButton6")
+                                               Counts = {"txtNroCaptor_Eletro", "txtNroCaptorLarg_Eletro"}.Select(Function(n) Driver.Ctl(Of TextBox)(f, n).Text).ToArray()
+                                               Driver.Click(f, "CommandButton1")
+                                           End Sub))
+        Dialog.Run(Sub() Call New TORROTIX.CDialogtorrotix().DoModal())
+
+        Assert.Empty(Dialog.Messages)
+        Assert.Equal({"3", "2"}, Counts)
+    End Sub
+
     ''' <summary>024: a 45 m rolling sphere falls in level III (the largest distance not above it).</summary>
     <Fact>
     Public Sub Panv_DoModal_FindsTheLevelOfTheRadius()
