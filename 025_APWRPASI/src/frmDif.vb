@@ -141,10 +141,11 @@ Friend Class frmDif
     End Sub
 
     Private Sub txtEletro_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtEletro.TextChanged
-        If txtEletro.Text = "" Then Exit Sub
+        If Not IsNumeric(txtEletro.Text) Then Exit Sub
 
         ' The value is a percentage that CalculaTensaoDescida divides by 100, hence the 0–100
-        ' range. Empty text is skipped because CDbl("") raises an error.
+        ' range. Empty or non-numeric text is skipped because CDbl raises an error on it; on
+        ' leaving the box EhNumero asks for a number.
         If CDbl(txtEletro.Text) < 0 Or CDbl(txtEletro.Text) > 100 Then
             MsgBox("Informe valores de 0 a 100 somente !", 64, "Intervalo inválido")
             txtEletro.Focus()

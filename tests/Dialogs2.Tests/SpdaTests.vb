@@ -212,8 +212,8 @@ Public Class SpdaTests
     End Function
 
     ''' <summary>
-    ''' 025: an 8 mm round conductor carrying 50 % of a 100 kA stroke; the potential of each point is
-    ''' its height times the voltage along the conductor.
+    ''' 025: an 8 mm round conductor carrying 50 % (typed after a lone sign) of a 100 kA stroke; the
+    ''' potential of each point is its height times the voltage along the conductor.
     ''' </summary>
     <Fact>
     Public Sub Pasi_DoModal_GivesThePotentialOfEachPoint()
@@ -221,7 +221,7 @@ Public Class SpdaTests
                               Driver.Ctl(Of RadioButton)(f, "optCircular").Checked = True
                               Driver.Ctl(Of RadioButton)(f, "OptInformar").Checked = True
                               Driver.Ctl(Of RadioButton)(f, "OptRaio").Checked = True
-                              For Each Field As String() In {({"txtDiam", "8"}), ({"txtRaio", "100"}), ({"txtEletro", "50"}), ({"txtCotaA", "1"}), ({"txtCotaB", "2"}), ({"txtCotaC", "3"}), ({"txtCotaD", "4"})}
+                              For Each Field As String() In {({"txtDiam", "8"}), ({"txtRaio", "100"}), ({"txtEletro", "-"}), ({"txtEletro", "50"}), ({"txtCotaA", "1"}), ({"txtCotaB", "2"}), ({"txtCotaC", "3"}), ({"txtCotaD", "4"})}
                                   Driver.Ctl(Of TextBox)(f, Field(0)).Text = Field(1)
                               Next
                           End Sub)
