@@ -147,7 +147,7 @@ ErrTrap:
             .Text = " " & .Text & "b) Se 10^-3 > ND > 10^-5, a conveniencia de um SPDA deve ser decidida por acordo entre projetista e usuário;" & vbCr & vbCr & vbCr & vbLf
             .Text = " " & .Text & "c) Se Nd <= 10^-5, a estrutura dispensa um SPDA" & vbCr & vbCr & vbCr & vbLf
             .Text = " " & .Text & "CONCLUSÃO : " & vbCr & vbCr & vbLf
-            .Text = " " & .Text & "Como resultado obtido " & ResultadoObtido & " está muito próximo do valor frequência admissivel de danos" & " em que seria considerado necessário o SPDA, é conveniente providenciar sua instalação" & vbCr & vbCr & vbCr & vbLf
+            .Text = " " & .Text & "Como resultado obtido " & resultado & " está muito próximo do valor frequência admissivel de danos" & " em que seria considerado necessário o SPDA, é conveniente providenciar sua instalação" & vbCr & vbCr & vbCr & vbLf
             .Text = " " & .Text & "Classificação da estutura : " & Nivel & " - Nível de proteção : " & Protecao & ResultadoObtido & vbCr & vbCr & vbCr & vbLf
 
         End With
