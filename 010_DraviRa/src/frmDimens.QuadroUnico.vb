@@ -145,10 +145,11 @@ Partial Public Class frmDimens
                             dvQuadro.RowFilter = "CIRSOMA = '" & CirQdc & "' AND CIRQDC ='SOMA'"
                             For Each drQuadro As DataRow In dvQuadro.ToTable().Rows
                                 Rep = drQuadro("CIRREP").ToString()
+                                SomaPotW = 0 : SomaPotVA = 0 : SomaDem = 0 : SomaFA = 0 : SomaFB = 0 : SomaFC = 0
                                 If RsSoma5.ToTable().Rows.Count > 0 Then
                                     dvCirSoma = New DataView(ModFramework.tabAeleCir)
-                                    dvCirSoma.RowFilter = "CIRQDC = '" & drQuadro("CIRQDC").ToString() & "' AND CIRCOD = 'SOMA'"
-                                    For Each drCir As DataRow In RsSoma5.ToTable().Rows
+                                    dvCirSoma.RowFilter = "CIRQDC = '" & drQuadro("CIRQDC").ToString() & "' AND CIRCOD <> 'SOMA'"
+                                    For Each drCir As DataRow In dvCirSoma.ToTable().Rows
                                         SomaPotW += drCir("CIRPOTW")
                                         SomaPotVA += drCir("CIRPOTVA")
                                         SomaDem += drCir("CIRDEM")
