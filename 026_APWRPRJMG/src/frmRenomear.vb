@@ -94,6 +94,9 @@ Public Class frmRenomear
     ''' </summary>
     Function RenomeaDesenho() As Boolean
         Dim strPastaProjeto As String
+        ' A typed ".dwg", in any case, is stripped before the name is used for the files and the
+        ' record, so "PLANTA.DWG" renames the drawing to PLANTA.dwg and is saved as "PLANTA".
+        txtNomeNovo.Text = Replace(txtNomeNovo.Text, ".dwg", "", Compare:=CompareMethod.Text)
         ' The target folder is the drawing's own folder, taken from txtCaminho, which holds
         ' PathDesenho plus ".dwg".
         If My.Computer.FileSystem.DirectoryExists(My.Computer.FileSystem.GetFileInfo(txtCaminho.Text).DirectoryName.ToString()) Then
@@ -170,9 +173,6 @@ Public Class frmRenomear
             If dt.Rows.Count <= 0 Then
                 MsgBox("Não foi encontrado o desenho a ser renomeado. Verifique por favor !", MsgBoxStyle.Information)
             Else
-                ' The name is lowercased so that a typed ".DWG" is also stripped. It is uppercased
-                ' again when stored, so "PLANTA.DWG" becomes "planta" and is saved as "PLANTA".
-                txtNomeNovo.Text = Replace(LCase(txtNomeNovo.Text), ".dwg", "")
                 SQLCmd = New OleDb.OleDbCommand
                 With SQLCmd
                     ' OleDb binds "?" placeholders by position, not by name, so the AddWithValue

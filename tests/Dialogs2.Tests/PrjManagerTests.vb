@@ -75,6 +75,23 @@ Public Class PrjManagerTests
         Assert.Equal({"D1", "D2"}, Query("GALRAVAN", "Select PrjDwgNome From GalravanDes Order By PrjDwgNome").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub DoModal_RenamesADrawingTypedWithItsExtension()
+        Projects()
+        Dim Dialog As New Driver
+        Dialog.On("frmGerProjetos", AfterLoad(Sub(f) DeleteDrawing(f, "Cliente\P1\D2", "btnRenameDes")))
+        Dialog.On("frmRenomear",
+                  Sub(f)
+                      Driver.Ctl(Of TextBox)(f, "txtNomeNovo").Text = "D3.DWG"
+                      Driver.Click(f, "cmdConfirmar")
+                  End Sub)
+        Dialog.On("", AddressOf AgendaTests.Yes)
+        Dialog.Run(Sub() Call New APWRPRJMG.CDialogPrjManager().DoModal())
+
+        Assert.Equal({"D3.dwg"}, Directory.GetFiles(Path.Combine(AppFolder(), "P1"), "D3*.dwg").Select(AddressOf Path.GetFileName))
+        Assert.Equal({"D1", "D3"}, Query("GALRAVAN", "Select PrjDwgNome From GalravanDes Order By PrjDwgNome").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
     ''' <summary>The backup of drawing D2 picked as the file dialog does and restored into P1, where D2 is listed.</summary>
     <Fact>
     Public Sub DoModal_RestoresADrawingListedInTheProjectWithoutASecondRecord()
