@@ -276,8 +276,18 @@ LIMPA_ERRO:
             x = Dt_APARNIVEL1.Select("COD_NIVEL = 0" & i("CODNIVEL") & "")(0)
             lblNivel.Text = x("TIPO")
             lblProt.Text = x("NIVEL")
-            ' When no row matches, the description and factor labels keep whatever they held
-            ' before. ClearForm does not reset the factor labels.
+            ' The descriptions and factors are blanked first, so a code with no matching row
+            ' shows none and its factor counts as 0, not the previous plan's.
+            lblTipo.Text = ""
+            Label26.Text = ""
+            lblConstr.Text = ""
+            Label28.Text = ""
+            lblCont.Text = ""
+            Label30.Text = ""
+            lblLoc.Text = ""
+            Label32.Text = ""
+            lblTop.Text = ""
+            Label34.Text = ""
             If Dt_APARDESCOCUP.Select("COD_DESC = 0" & i("TIPO_OCUP") & "").Length > 0 Then
                 w = Dt_APARDESCOCUP.Select("COD_DESC = 0" & i("TIPO_OCUP") & "")(0)
                 lblTipo.Text = w("DESCRICAO")

@@ -38,6 +38,24 @@ Public Class SpdaTests
         Assert.Contains("acordo entre projetista", Shown(4))
     End Sub
 
+    ''' <summary>023: a second plan registered with only its occupancy and topography picked shows no other factor.</summary>
+    <Fact>
+    Public Sub Pani_PlanWithoutConstructionShowsNoFactorOfTheFormerPlan()
+        Plan()
+        Exec("APOWER", "Insert Into APARGERAL (ID, NOMEPLANO, COMP, LARG, ALT, IND_CER, CODNIVEL, TIPO_OCUP, TIPO_TOP, INDEX_PLANO) Values (3, 'Ala B', 30, 12, 9, 40, '15', '16', '32', 0)")
+        Dim Shown As String() = Nothing
+        Dim Dialog As New Driver
+        Dialog.On("frmInfo", AfterLoad(Sub(f)
+                                           Dim Cbo As ComboBox = Driver.Ctl(Of ComboBox)(f, "cboPlano")
+                                           Cbo.SelectedIndex = Cbo.FindStringExact("Ala B")
+                                           Shown = {"lblConstr", "Label28", "Label26"}.Select(Function(n) f.Controls.Find(n, True)(0).Text).ToArray()
+                                           Driver.Click(f, "btnClose")
+                                       End Sub))
+        Dialog.Run(Sub() Call New APWRPANI.CDialogapwrpani().DoModal())
+
+        Assert.Equal({"", "", "1,7"}, Shown)
+    End Sub
+
     ''' <summary>023: the plan register opened on a plan and closed without saving gives the form back.</summary>
     <Fact>
     Public Sub Pani_EditClosedWithoutSaving()
