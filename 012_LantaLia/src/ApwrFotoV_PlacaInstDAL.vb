@@ -42,41 +42,41 @@ Public Class ApwrFotoV_PlacaInstDAL
 
 #Region "Declare Variables"
     ''' <summary>
-    ''' These fields are Shared, so every instance of this class reads and writes the same values.
-    ''' Setting a property on one instance changes what every other instance sends to the database.
+    ''' The names below are Shared. The value fields after them are per instance: setting a
+    ''' property on one instance changes only what that instance sends to the database.
     ''' </summary>
     Private Shared mVar_NameApplication As String
     Private Shared mVar_NameOwner As String
     Private Shared mVar_NameClass As String = "APWRFOTOV_PLACASINSTDAL"
     Private Shared FormatoData As String
 
-    Private Shared mVar_ID_SIST As Integer
-    Private Shared mVar_NUM_SECAOINV As Double
-    Private Shared mVar_NUM_SECAOSTRING As Double
-    Private Shared mVar_NUM_QT1 As Double
-    Private Shared mVar_NUM_QT2 As Double
-    Private Shared mVar_NUM_H As Double
-    Private Shared mVar_NUM_ALFA As Double
-    Private Shared mVar_NUM_BREAL As Double
-    Private Shared mVar_NUM_POTGERADO As Double
-    Private Shared mVar_NUM_POTPAINEL As Double
-    Private Shared mVar_NUM_C As Double
-    Private Shared mVar_NUM_D1 As Double
-    Private Shared mVar_NUM_D2 As Double
-    Private Shared mVar_NUM_D As Double
+    Private mVar_ID_SIST As Integer
+    Private mVar_NUM_SECAOINV As Double
+    Private mVar_NUM_SECAOSTRING As Double
+    Private mVar_NUM_QT1 As Double
+    Private mVar_NUM_QT2 As Double
+    Private mVar_NUM_H As Double
+    Private mVar_NUM_ALFA As Double
+    Private mVar_NUM_BREAL As Double
+    Private mVar_NUM_POTGERADO As Double
+    Private mVar_NUM_POTPAINEL As Double
+    Private mVar_NUM_C As Double
+    Private mVar_NUM_D1 As Double
+    Private mVar_NUM_D2 As Double
+    Private mVar_NUM_D As Double
 
-    Private Shared mVar_DES_ORIENT As String
+    Private mVar_DES_ORIENT As String
 
-    Private Shared mVar_NUM_FIELD1 As Double
-    Private Shared mVar_NUM_TPLACA As Double
-    Private Shared mVar_NUM_FIELD2 As String
-    Private Shared mVar_NUM_FIELD3 As String
+    Private mVar_NUM_FIELD1 As Double
+    Private mVar_NUM_TPLACA As Double
+    Private mVar_NUM_FIELD2 As String
+    Private mVar_NUM_FIELD3 As String
 
-    Private Shared mVar_NUM_PLACASTRING As Double
-    Private Shared mVar_NUM_STRINGINV As Double
-    Private Shared mVar_NUM_INVERSOR As Double
+    Private mVar_NUM_PLACASTRING As Double
+    Private mVar_NUM_STRINGINV As Double
+    Private mVar_NUM_INVERSOR As Double
     ''' <summary>
-    ''' Unlike the Shared fields above, these six are per instance and also public. The queries read
+    ''' Like the value fields above, these six are per instance, and also public. The queries read
     ''' them from the instance whose method is called.
     ''' </summary>
     Public mVar_NUM_QTENSAOSTRING As Double

@@ -145,6 +145,10 @@ Public Class PhotovoltaicTests
         Dim Row As DataRow = Rows(Placas.S_sp_APWRFOTOV_PLACASINST()).Single()
         Assert.Equal(1.5, CDbl(Row("NUM_H")))
         Assert.Equal("000061", Row("COD_CABOINV"))
+        ' Two layouts open at once, each for its own system.
+        Dim Sist7 As New LantaLia.ApwrFotoV_PlacaInstDAL, Sist8 As New LantaLia.ApwrFotoV_PlacaInstDAL
+        Sist7.ID_SIST = 7 : Sist8.ID_SIST = 8
+        Assert.Single(Rows(Sist7.S_sp_APWRFOTOV_PLACASINST()))
         Assert.True(CBool(Placas.D_sp_APWRFOTOV_PLACASINST()))
         Assert.Empty(Rows(Placas.S_sp_APWRFOTOV_PLACASINST()))
     End Sub
