@@ -183,12 +183,12 @@ erro:
 
                 Case Else
                     'DEFAULT MENU
-                    If .FileExists(sAppDataLocation & mnu_New) Then
+                    If .FileExists(sAppDataLocation & mnu_Old) Then
                         If .FileExists(sAppDataLocation & mnu_Tactual) Then
                             .DeleteFile(sAppDataLocation & mnu_Tactual)
                         End If
                         System.Windows.Forms.Application.DoEvents()
-                        .CopyFile(sAppDataLocation & mnu_New, sAppDataLocation & mnu_Tactual, True)
+                        .CopyFile(sAppDataLocation & mnu_Old, sAppDataLocation & mnu_Tactual, True)
                     End If
 
                 End Select
