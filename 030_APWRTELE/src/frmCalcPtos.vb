@@ -267,11 +267,11 @@ TrataErro:
         ' any stored data is loaded.
         Combo1.SelectedIndex = 0
 
-        ' This may change Combo1.SelectedIndex and the frame mode to match the stored INSTALACAO.
-        Call BuscaDadosProjeto()
-
         '* Habilita os controles para o caso de Residencial (sempre o primeiro).
         Option2.Checked = True
+
+        ' This may change Combo1.SelectedIndex and the frame mode to match the stored INSTALACAO.
+        Call BuscaDadosProjeto()
 
         Exit Sub
 TrataErro:

@@ -42,6 +42,23 @@ Public Class TelTests
     End Sub
 
     <Fact>
+    Public Sub Tele_ReopensTheSavedBuildingAsSaved()
+        NewProject()
+        OpenProject(6, "P1", "D1") ' the form keeps the rows it has read in memory
+        Exec("APOWER", "Insert Into ATELQUANTPTOS (ID, INSTALACAO, PAV, AAPTO, QQUARTO, QANDAR, QPAPTO, QTERREO, TOTAL) Values (6, 0, 10, 80, 1, 4, 3, 2, 126)")
+        Dim Shown As String = ""
+        Dim Dialog As New Driver
+        Dialog.On("frmCalcPtos",
+                  Sub(f)
+                      Shown = Driver.Ctl(Of RadioButton)(f, "Option1").Checked & "," & String.Join(",", {"Text3", "Text10"}.Select(Function(n) Driver.Ctl(Of TextBox)(f, n).Text))
+                      Driver.Click(f, "btnClose")
+                  End Sub)
+        Dialog.Run(Sub() Call New APWRTELE.CDialogEdificacao().DoModal())
+
+        Assert.Equal("True,3,126", Shown)
+    End Sub
+
+    <Fact>
     Public Sub Tela_NumbersTheFlatsFromTheBuildingData()
         NewProject()
         Building()
