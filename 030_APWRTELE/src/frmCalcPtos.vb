@@ -1214,15 +1214,15 @@ TrataErro:
             Else
                 Label17.Text = drAtelQuantPtos.Item("MINPTOSSALA").ToString
             End If
-            If drAtelQuantPtos.Item("TOTAL").ToString.Trim = "" Then
-                Text10.Text = ""
-            Else
-                Text10.Text = drAtelQuantPtos.Item("TOTAL").ToString
-            End If
             If drAtelQuantPtos.Item("OPTOS").ToString.Trim = "" Then
                 Text2.Text = ""
             Else
                 Text2.Text = drAtelQuantPtos.Item("OPTOS").ToString
+            End If
+            If drAtelQuantPtos.Item("TOTAL").ToString.Trim = "" Then
+                Text10.Text = ""
+            Else
+                Text10.Text = drAtelQuantPtos.Item("TOTAL").ToString
             End If
             Instalacao = drAtelQuantPtos.Item("INSTALACAO").ToString
 

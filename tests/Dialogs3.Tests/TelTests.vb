@@ -45,7 +45,7 @@ Public Class TelTests
     Public Sub Tele_ReopensTheSavedBuildingAsSaved()
         NewProject()
         OpenProject(6, "P1", "D1") ' the form keeps the rows it has read in memory
-        Exec("APOWER", "Insert Into ATELQUANTPTOS (ID, INSTALACAO, PAV, AAPTO, QQUARTO, QANDAR, QPAPTO, QTERREO, TOTAL) Values (6, 0, 10, 80, 1, 4, 3, 2, 126)")
+        Exec("APOWER", "Insert Into ATELQUANTPTOS (ID, INSTALACAO, PAV, AAPTO, QQUARTO, QANDAR, QPAPTO, QTERREO, OPTOS, TOTAL) Values (6, 0, 10, 80, 1, 4, 3, 2, 6, 132)")
         Dim Shown As String = ""
         Dim Dialog As New Driver
         Dialog.On("frmCalcPtos",
@@ -55,7 +55,7 @@ Public Class TelTests
                   End Sub)
         Dialog.Run(Sub() Call New APWRTELE.CDialogEdificacao().DoModal())
 
-        Assert.Equal("True,3,126", Shown)
+        Assert.Equal("True,3,132", Shown)
     End Sub
 
     <Fact>
