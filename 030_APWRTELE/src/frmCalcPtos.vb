@@ -249,7 +249,9 @@ TrataErro:
         '* Busca tabelas do projeto: 1 - Dados Quant. Ptos /   2 - Dados Resumo de Quant Ptos
         DAQuantPtos = New OleDb.OleDbDataAdapter("select * from ATELQUANTPTOS where id = " & IDProj & "", APPLICATION_Library.Conn)
         ' TabQuantPtos and TabContAptos stay in memory. Later Select("ID = ...") calls on them
-        ' decide between INSERT and UPDATE.
+        ' decide between INSERT and UPDATE. TabQuantPtos is read afresh on each opening, so the
+        ' project's row shown is the one saved.
+        APPLICATION_Library.TabQuantPtos.Clear()
         DAQuantPtos.Fill(APPLICATION_Library.TabQuantPtos)
         DAQuantPtos = Nothing
         DAContAptos = New OleDb.OleDbDataAdapter("select * from ATELCONTAPTOS where id = " & IDProj & "", APPLICATION_Library.Conn)

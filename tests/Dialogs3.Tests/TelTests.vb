@@ -31,12 +31,19 @@ Public Class TelTests
                       Driver.Click(f, "btnClc")
                       Total = Driver.Ctl(Of TextBox)(f, "Text10").Text
                       Driver.Click(f, "btnOk")
+                  End Sub,
+                  Sub(f)
+                      Total &= "," & Driver.Ctl(Of TextBox)(f, "Text10").Text
+                      Driver.Click(f, "btnClose")
                   End Sub)
         Dim Result As Short
-        Dialog.Run(Sub() Result = New APWRTELE.CDialogEdificacao().DoModal())
+        Dialog.Run(Sub()
+                       Result = New APWRTELE.CDialogEdificacao().DoModal()
+                       Call New APWRTELE.CDialogEdificacao().DoModal()
+                   End Sub)
 
         Assert.Equal(1, Result)
-        Assert.Equal("84", Total)
+        Assert.Equal("84,84", Total) ' and as saved when it opens again
         Dim Row As DataRow = Query("APOWER", "Select INSTALACAO, PAV, TOTAL From ATELQUANTPTOS Where ID = 5").Rows.Cast(Of DataRow).Single()
         Assert.Equal({0.0, 10.0, 84.0}, Row.ItemArray.Select(Function(v) CDbl(v)).ToArray())
     End Sub
@@ -44,8 +51,7 @@ Public Class TelTests
     <Fact>
     Public Sub Tele_ReopensTheSavedBuildingAsSaved()
         NewProject()
-        OpenProject(6, "P1", "D1") ' the form keeps the rows it has read in memory
-        Exec("APOWER", "Insert Into ATELQUANTPTOS (ID, INSTALACAO, PAV, AAPTO, QQUARTO, QANDAR, QPAPTO, QTERREO, OPTOS, TOTAL) Values (6, 0, 10, 80, 1, 4, 3, 2, 6, 132)")
+        Exec("APOWER", "Insert Into ATELQUANTPTOS (ID, INSTALACAO, PAV, AAPTO, QQUARTO, QANDAR, QPAPTO, QTERREO, OPTOS, TOTAL) Values (5, 0, 10, 80, 1, 4, 3, 2, 6, 132)")
         Dim Shown As String = ""
         Dim Dialog As New Driver
         Dialog.On("frmCalcPtos",
