@@ -8,12 +8,16 @@
 Friend Class Driver
 
     Private ReadOnly Steps As New Dictionary(Of String, Queue(Of Action(Of Form)))
-    ' Set by Mono's form when it raises Activated.
-    Private Shared ReadOnly IsActive As Reflection.PropertyInfo = GetType(Form).GetProperty("IsActive", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
     Public ReadOnly Messages As New List(Of String)
     Private Pending As Boolean
+    ' Forms whose step is still running: a handler that pumps messages (DoEvents) must not take
+    ' the next step of its own form before it ends.
+    Private ReadOnly Busy As New HashSet(Of Form)
     Private ReadOnly Seen As New List(Of Form)
     Private StepError As Exception
+    ' Mono's message queue; WM_QUIT ends the innermost message loop.
+    Private Shared ReadOnly PostMessage As Reflection.MethodInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).First(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
+    Private Const WM_QUIT As Integer = &H12
 
     ''' <summary>Queues the steps done on the form of that name, each on a later tick.</summary>
     Public Function [On](ByVal FormName As String, ParamArray Actions() As Action(Of Form)) As Driver
@@ -28,7 +32,19 @@ Friend Class Driver
         Dim Started As DateTime = Now
         Dim Shown As Form = Nothing, ShownAt As DateTime
         Dim T As New Timer With {.Interval = 50}
+        Dim Waker As New Control, GoneSince As DateTime = Now
         AddHandler T.Tick, Sub()
+                               ' A form that disposes itself in its modal loop ends that loop with the WM_QUIT its closing
+                               ' posts to its own window, which Mono drops when the window is gone first: the loop, the
+                               ' innermost, would then wait for ever. After two seconds the message is posted again, to a
+                               ' window that lives.
+                               Dim Gone As Form = Seen.LastOrDefault(Function(f) f.IsDisposed AndAlso f.Modal)
+                               If Gone Is Nothing OrElse Seen.Skip(Seen.IndexOf(Gone) + 1).Any(Function(f) f.Modal) Then GoneSince = Now
+                               If (Now - GoneSince).TotalSeconds > 2 Then
+                                   GoneSince = Now
+                                   PostMessage.Invoke(Nothing, {Waker.Handle, [Enum].ToObject(PostMessage.GetParameters()(1).ParameterType, WM_QUIT), IntPtr.Zero, IntPtr.Zero})
+                                   Exit Sub
+                               End If
                                If Pending Then Exit Sub
                                Dim Open_ As Form() = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToArray()
                                If Open_.Length = 0 Then Exit Sub
@@ -40,22 +56,30 @@ Friend Class Driver
                                    Messages.Add("timeout: " & Top.Name) : Top.Dispose() : Exit Sub
                                End If
                                ' As a user clicks into a window before using it, the window manager activates it and
-                               ' the form raises Activated (with none, nothing is active: the step goes on after a second).
+                               ' the form raises Activated (with none, nothing is active: the step goes on after a second). The
+                               ' top form must be the active one: when a dialog closes, the focus may pass to the form below
+                               ' it first, and Mono ignores Close on a form while another modal form is active.
                                ' A modal form hidden above the top one ends its loop once that loop hands on a message: until then
                                ' what is done on the form below would run inside it (a user's next click comes after it has ended).
                                If Seen.Skip(Seen.IndexOf(Top) + 1).Any(Function(f) f.Modal AndAlso Not f.Visible) Then Top.Invalidate() : Exit Sub
                                If Top IsNot Shown Then Shown = Top : ShownAt = Now
-                               If Not CBool(IsActive.GetValue(Top)) AndAlso (Form.ActiveForm IsNot Nothing OrElse (Now - ShownAt).TotalSeconds < 1) Then Top.Activate() : Exit Sub
+                               If Form.ActiveForm IsNot Top AndAlso (Form.ActiveForm IsNot Nothing OrElse (Now - ShownAt).TotalSeconds < 1) Then Top.Activate() : Exit Sub
+                               If Busy.Contains(Top) Then Exit Sub
                                If Steps.ContainsKey(Top.Name) AndAlso Steps(Top.Name).Count > 0 Then
                                    Dim Act As Action(Of Form) = Steps(Top.Name).Dequeue()
                                    Pending = True
                                    ' Posted, so a step that opens a modal form does not hold this tick.
                                    Top.BeginInvoke(Sub()
                                                        Pending = False
+                                                       ' The focus may have moved since the tick: the step waits for the next one.
+                                                       If Form.ActiveForm IsNot Nothing AndAlso Form.ActiveForm IsNot Top Then Steps(Top.Name) = New Queue(Of Action(Of Form))({Act}.Concat(Steps(Top.Name))) : Exit Sub
+                                                       Busy.Add(Top)
                                                        Try
                                                            Act(Top)
                                                        Catch Ex As Exception
                                                            If StepError Is Nothing Then StepError = Ex
+                                                       Finally
+                                                           Busy.Remove(Top)
                                                        End Try
                                                    End Sub)
                                ElseIf Not Steps.ContainsKey(Top.Name) Then
@@ -69,6 +93,7 @@ Friend Class Driver
         Finally
             T.Stop()
             T.Dispose()
+            Waker.Dispose()
             ' The dialogs the program closed without disposing are released here: under Mono the
             ' finalizer of an owned form fails when the runner unloads the test domain.
             For Each F As Form In Enumerable.Reverse(Seen)
