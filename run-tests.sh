@@ -1,16 +1,19 @@
 #!/usr/bin/env bash
 # Builds the whole suite (APWR.sln) and runs every test project under Mono in Xvfb (run-x.sh),
-# each test assembly in its own process (the parts keep shared state), in a copy of the build output
-# (tests/run/), so bin/ stays as the build makes it.
+# each test assembly in its own process (the parts keep shared state), in a fresh copy of the build
+# output (tests/run/) made for each run of an assembly, so bin/ stays as the build makes it and a run
+# that failed or was stopped leaves nothing for the next.
 set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build APWR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 runner=$(ls "${NUGET_PACKAGES:-$HOME/.nuget/packages}"/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
-rm -rf tests/run && cp -a bin tests/run || exit 1
-cd tests/run
+root=$(pwd)
+fresh() { cd "$root" && rm -rf tests/run && cp -a bin tests/run && cd tests/run; }
+fresh || exit 1
 passed=0; failed=0; status=0
 for t in *.Tests.dll; do
+  fresh || exit 1
   out=$(timeout 300 ../../run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
   rc=$?
   if [ $rc -ne 0 ]; then
@@ -18,6 +21,7 @@ for t in *.Tests.dll; do
     # fault from a run that lost a race with the display.
     echo "$out" | grep -E '\[FAIL\]|Total:'
     echo "$t: failed or stopped (exit $rc), run once more"
+    fresh || exit 1
     out=$(timeout 300 ../../run-x.sh mono "$runner" "$t" -noshadow -parallel none 2>&1)
     rc=$?
   fi
