@@ -1089,6 +1089,7 @@ Public Class frmConcessionaria
         ' the caller without being logged.
         Dim OldCodCons As String = lstCONCES.SelectedValue.ToString
         Dim EditCodCons As String = ""
+        Dim ArrDr() As DataRow = {}
 
 
         Try
@@ -1178,14 +1179,15 @@ Public Class frmConcessionaria
                 reg = .ExecuteNonQuery()
 
             End With
-            Dim ArrDr() As DataRow = TabAeleCons.Select("CodCons = '" & txtCodCons.Text & "'")
+            ArrDr = TabAeleCons.Select("CodCons = '" & txtCodCons.Text & "'")
 
             'Alterando o codcons no dataset para gravar o novo código das potencias relacionadas...
             Dim ix As Integer = 0
             While ix < ArrDr.Length
                 Dim DtRow As DataRow = ArrDr(ix)
                 DtRow.BeginEdit()
-                ' EditCodCons keeps the original code of these rows for the Finally block.
+                ' EditCodCons keeps the original code of these rows, and ArrDr the rows, for the
+                ' Finally block.
                 If EditCodCons = "" Then EditCodCons = DtRow("CodCons").ToString
 
                 DtRow("CodCons") = "TMP"
@@ -1335,9 +1337,8 @@ Public Class frmConcessionaria
                     .ExecuteNonQuery()
                 End With
 
-
-                Dim ArrDr() As DataRow = TabAeleCons.Select("CodCons = '" & txtCodCons.Text & "'")
-
+                ' The rows renamed to TMP above get their code back. After a save the tables
+                ' were read again, and these rows are no longer in them.
                 Dim ix As Integer = 0
                 While ix < ArrDr.Length
                     Dim DtRow As DataRow = ArrDr(ix)

@@ -25,6 +25,13 @@ Public Class ConcessionariaTests
         End Try
     End Sub
 
+    ''' <summary>The only utility, 001 Copel, with one range.</summary>
+    Private Shared Sub Copel()
+        Banco.Exec("Delete From AeleCebr")
+        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
+        Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
+    End Sub
+
     ''' <summary>
     ''' Ticking "tensão" stores the utility's search mode "T" in AeleCebr.
     ''' </summary>
@@ -99,9 +106,7 @@ Public Class ConcessionariaTests
     ''' </summary>
     <Fact>
     Public Sub Apagar_TheLastUtilityClearsTheForm()
-        Banco.Exec("Delete From AeleCebr")
-        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
-        Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
+        Copel()
         Try
             Dim Restam As String = Nothing
             Abrir(Sub(f)
@@ -123,9 +128,7 @@ Public Class ConcessionariaTests
     ''' </summary>
     <Fact>
     Public Sub Renomear_SavesTheRangesSectionsTypedWithADecimalComma()
-        Banco.Exec("Delete From AeleCebr")
-        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
-        Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
+        Copel()
         Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         Try
@@ -146,13 +149,35 @@ Public Class ConcessionariaTests
     End Sub
 
     ''' <summary>
+    ''' A save that fails on a range (a negative number of breakers) puts the utility's ranges back,
+    ''' in the database and in the grid.
+    ''' </summary>
+    <Fact>
+    Public Sub Renomear_AFailedSaveKeepsTheRangesInTheGrid()
+        Copel()
+        Try
+            Dim Linhas As Integer = -1
+            Abrir(Sub(f)
+                      Dim Grade As DataGridView = f.Controls.Find("tdgConces", True)(0)
+                      Grade.Rows(0).Cells("CONSNDIS").Value = "-1"
+                      CType(f.Controls.Find("cmdRenomear", True)(0), Button).PerformClick()
+                      Linhas = Grade.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                  End Sub)
+
+            Assert.Equal(1, Linhas)
+            Assert.Equal(1, CInt(Banco.Valor("Select Count(*) From AeleCons Where CodCons = ?", "001")))
+        Finally
+            Banco.Exec("Delete From AeleCebr")
+            Banco.Exec("Delete From AeleCons")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' The panel's Salvar adds a range row to the loaded utility's grid, saved with the utility.
     ''' </summary>
     <Fact>
     Public Sub NovaFaixa_AddsARowThatIsSaved()
-        Banco.Exec("Delete From AeleCebr")
-        Banco.Exec("Insert Into AeleCebr (CodCons, CebDesc, CebProc) Values (?, ?, ?)", "001", "Copel", "N")
-        Banco.Exec("Insert Into AeleCons (CodCons, ConsTenFN, ConsTenFF, ConsSet, ConsEsqTip, ConsDeci, ConsPotDe, ConsPotAte) Values (?, 127, 220, ?, 1, ?, 0, 5000)", "001", "Estrela", "Carga Instalada(W)")
+        Copel()
         Try
             Abrir(Sub(f)
                       GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Controls.Find("btnSaveReg", True)(0), {EventArgs.Empty})
