@@ -248,6 +248,9 @@ Partial Public Class frmDimens
                         If ListaQdc <> "" Then ListaQdc &= ","
                         If drSoma("CirQdc").ToString().Trim() <> "" Then ListaQdc = ListaQdc & "'" & drSoma("CirQdc").ToString() & "'"
                     Next
+                    ' A board with no grouped sub-board gets the empty code, which no board has, so
+                    ' the IN filters below stay valid and match nothing.
+                    If ListaQdc = "" Then ListaQdc = "''"
 
                     tabAeleCir4 = Nothing
                     tabAeleCir4 = New DataView(ModFramework.tabAeleCir)

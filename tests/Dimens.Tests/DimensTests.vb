@@ -299,7 +299,8 @@ Public Class DimensTests
 
     ''' <summary>
     ''' Project 916: QDA groups QDB, QDC stands alone. The sizing screen's grid on the panel picked
-    ''' (the screen looks the panel up with a trailing space, which Jet's comparison ignores).
+    ''' (the screen looks the panel up with a trailing space, which Jet's comparison ignores), and the
+    ''' panel's demand criterion (QDC's sum row is by demand).
     ''' </summary>
     <Fact>
     Public Sub FrmDimens_ListsThePanelPickedWithTheFeedersGroupedIntoIt()
@@ -310,8 +311,10 @@ Public Class DimensTests
             Exec("Insert Into AeleCir (ID, CIRQDC, CIRCOD, CIRPOTW, CIRPOTVA, CIRTEN, CIRESQ, CIRESQTIPO, CIRLEN, CIRCOND, CIRINTER, CIRMANCOD) " &
                  "Values (916, ?, ?, 1000, 1000, 127, 'FNT', '1', 0, '060001', '000002', '7')", C(0), C(1))
         Next
+        Exec("Update AeleCir Set CIRCONSDEC = 'D' Where Id = 916 And CIRQDC = 'QDC' And CIRCOD = 'SOMA'")
 
         Dim Grade As New Dictionary(Of String, String())
+        Dim Criterio As String = ""
         Dim Escolhe As EventHandler =
             Sub(s, e)
                 Dim Tela As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) TypeOf f Is frmDimens AndAlso f.Visible AndAlso f.Modal)
@@ -321,6 +324,7 @@ Public Class DimensTests
                         Quadros.SelectedNode = Quadros.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = Quadro)
                         Grade(Quadro) = DirectCast(Tela.Controls.Find("tdbGeral", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow) _
                             .Select(Function(r) CStr(r.Cells("CIRQDC").Value & "|" & r.Cells("CIRCOD").Value)).OrderBy(Function(l) l).ToArray()
+                        Criterio &= Quadro & "=" & DirectCast(Tela.Controls.Find("cmbCriCons", True)(0), ComboBox).SelectedIndex & " "
                     Next
                 End If
                 Fechar(s, e)
@@ -329,6 +333,7 @@ Public Class DimensTests
 
         Assert.Equal({"QDA|1", "QDA|SOMA", "QDB|SOMA"}, Grade("QDA"))
         Assert.Equal({"QDC|1", "QDC|SOMA"}, Grade("QDC"))
+        Assert.Equal("QDC=0 QDA=1 ", Criterio)
     End Sub
 
     ''' <summary>Project 917: panels Q917A and Q917C. Calcular Quadros works on the panel picked in the tree, Q917C.</summary>
