@@ -792,8 +792,9 @@ TrataErro:
                 SqlCampos = SqlCampos & ", Pav"
                 SqlValores = SqlValores & ", ?"
                 sqlUPD = sqlUPD & ", Pav = ?"
-                ' Numeric fields go through ValorSql, which accepts only invariant format (for
-                ' example "12.5"). Anything else throws, and the handler below reports it.
+                ' Numeric fields go through ValorSql, which reads them as the screen's math does,
+                ' in the current culture (for example "12,5" under pt-BR). Anything else throws,
+                ' and the handler below reports it.
                 Valores.Add(ValorSql(Text1.Text))
             End If
             If Text6.Text <> "" Then
@@ -1553,9 +1554,9 @@ TrataErro:
 
     '* Converte o texto numérico digitado para o valor do parâmetro SQL
     Private Function ValorSql(ByVal texto As String) As Double
-        ' Parses with InvariantCulture: "." is the only decimal separator, and group separators or
-        ' empty text throw FormatException.
-        Return Double.Parse(texto, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.InvariantCulture)
+        ' Parses with the current culture, as CDbl does for the screen's math and as the boxes are
+        ' filled from Doubles. Group separators or empty text throw FormatException.
+        Return Double.Parse(texto, System.Globalization.NumberStyles.Float, System.Globalization.CultureInfo.CurrentCulture)
     End Function
 
 End Class

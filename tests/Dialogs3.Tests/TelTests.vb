@@ -24,7 +24,7 @@ Public Class TelTests
         Dialog.On("frmCalcPtos",
                   Sub(f)
                       Driver.Ctl(Of ComboBox)(f, "Combo1").SelectedIndex = 0
-                      Driver.Ctl(Of TextBox)(f, "Text6").Text = "80"
+                      Driver.Ctl(Of TextBox)(f, "Text6").Text = "80,5"
                       Driver.Ctl(Of TextBox)(f, "Text1").Text = "10"
                       Driver.Ctl(Of TextBox)(f, "Text4").Text = "4"
                       Driver.Ctl(Of TextBox)(f, "Text5").Text = "2"
@@ -37,15 +37,22 @@ Public Class TelTests
                       Driver.Click(f, "btnClose")
                   End Sub)
         Dim Result As Short
-        Dialog.Run(Sub()
-                       Result = New APWRTELE.CDialogEdificacao().DoModal()
-                       Call New APWRTELE.CDialogEdificacao().DoModal()
-                   End Sub)
+        ' A Brazilian desktop: the flat's area typed with a decimal comma.
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
+        Try
+            Dialog.Run(Sub()
+                           Result = New APWRTELE.CDialogEdificacao().DoModal()
+                           Call New APWRTELE.CDialogEdificacao().DoModal()
+                       End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+        End Try
 
         Assert.Equal(1, Result)
         Assert.Equal("84,84", Total) ' and as saved when it opens again
-        Dim Row As DataRow = Query("APOWER", "Select INSTALACAO, PAV, TOTAL From ATELQUANTPTOS Where ID = 5").Rows.Cast(Of DataRow).Single()
-        Assert.Equal({0.0, 10.0, 84.0}, Row.ItemArray.Select(Function(v) CDbl(v)).ToArray())
+        Dim Row As DataRow = Query("APOWER", "Select INSTALACAO, PAV, AAPTO, TOTAL From ATELQUANTPTOS Where ID = 5").Rows.Cast(Of DataRow).Single()
+        Assert.Equal({0.0, 10.0, 80.5, 84.0}, Row.ItemArray.Select(Function(v) CDbl(v)).ToArray())
     End Sub
 
     <Fact>
