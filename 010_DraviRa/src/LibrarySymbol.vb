@@ -458,8 +458,6 @@ Partial Public Class LibrarySymbol
         Try
             Dim acDoc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
             Dim acCurDb As Database = acDoc.Database
-            Dim TRANS As Transaction = acCurDb.TransactionManager.StartTransaction()
-            Dim Lock As DocumentLock = acDoc.LockDocument()
             Dim ed As Editor = acDoc.Editor
 
 
@@ -484,7 +482,8 @@ Partial Public Class LibrarySymbol
             ' obliquing angle, width factor, height, vertical, shape, typeface, bold, italic,
             ' character set, pitch and family, annotative, flag bits, paper orientation, big font
             ' file. Values arrive as Object and are converted implicitly under the current
-            ' culture, and a value that does not convert sends the whole call to the catch.
+            ' culture, and a value that does not convert sends the whole call to the catch
+            ' before the drawing is locked and a transaction started.
             NameStyle = ArrayParameters(0)
             fileNamestyle = ArrayParameters(1)
             PriorSize = ArrayParameters(2)
@@ -503,6 +502,8 @@ Partial Public Class LibrarySymbol
             Dim PaperOrientation As Object = ArrayParameters(15)
             Dim SXFName As String = ArrayParameters(16)
 
+            Dim TRANS As Transaction = acCurDb.TransactionManager.StartTransaction()
+            Dim Lock As DocumentLock = acDoc.LockDocument()
             Using CADTransaction As Transaction = TRANS
                 Using Lock
                     Dim acTextStyleTbl As TextStyleTable

@@ -89,10 +89,14 @@ Public Class ConfigDesenhoTests
         Return Path.Combine(AppFolder(), "Estilos", "Estilos.txt")
     End Function
 
+    ''' <summary>
+    ''' The saved style COTA93 is imported. One that the drawing cannot take (COTA94, its width left
+    ''' empty) is refused with a message and leaves the drawing free: what is drawn next is committed.
+    ''' </summary>
     <Fact>
     Public Sub EstiloTexto_ImportsTheSavedStyleIntoTheDrawing()
         Directory.CreateDirectory(Path.GetDirectoryName(StyleFile()))
-        File.WriteAllLines(StyleFile(), {"COTA93|romans.shx|2.5|0|0.8|3|False|False|Arial|False|False|0|34|0|0|0|"})
+        File.WriteAllLines(StyleFile(), {"COTA94|romans.shx|2.5|0||3|False|False|Arial|False|False|0|34|0|0|0|", "COTA93|romans.shx|2.5|0|0.8|3|False|False|Arial|False|False|0|34|0|0|0|"})
 
         Dim Dialog As New Driver
         Dialog.On("frmStyle",
@@ -108,7 +112,12 @@ Public Class ConfigDesenhoTests
             Assert.Equal("romans.shx", Style.FileName)
             Assert.Equal(3.0, Style.TextSize)
             Assert.Equal(0.8, Style.XScale)
+            Assert.False(St.Has("COTA94"))
         End Using
+        Dim Saida As String = Host.Run(Sub() ObjetoTests.PlainLine())
+
+        Assert.Contains(Dialog.Messages, Function(m) m.StartsWith("Restrição"))
+        Assert.Contains("+ Line", Saida)
     End Sub
 
     <Fact>

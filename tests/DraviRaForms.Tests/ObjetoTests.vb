@@ -51,7 +51,7 @@ Public Class ObjetoTests
     End Sub
 
     ''' <summary>A line of the drawing, no object of the project; returns its handle.</summary>
-    Private Shared Function PlainLine() As String
+    Friend Shared Function PlainLine() As String
         Using Tr As Transaction = Drawing().TransactionManager.StartTransaction()
             Dim Ms As BlockTableRecord = Tr.GetObject(SymbolUtilityServices.GetBlockModelSpaceId(Drawing()), Autodesk.AutoCAD.DatabaseServices.OpenMode.ForWrite)
             Dim L As New Line(New Point3d(0, 0, 0), New Point3d(10, 0, 0))
