@@ -522,7 +522,7 @@ Partial Public Class LibrarySymbol
                                 ' Names are compared without case, as AutoCAD symbol table names
                                 ' are.
                                 If drimStyleNew.Name.ToLower = NameStyle.ToLower Then
-                                    drimStyleNew.UpgradeOpen()
+                                    If Not drimStyleNew.IsWriteEnabled Then drimStyleNew.UpgradeOpen()
 
                                     Exit For
                                 End If
@@ -537,7 +537,8 @@ Partial Public Class LibrarySymbol
                         .Name = NameStyle
                         If VALIDADOR = True Then
                             acTextStyleTbl.Add(drimStyleNew)
-                        Else : acTextStyleTbl.UpgradeOpen()
+                        ElseIf Not acTextStyleTbl.IsWriteEnabled Then
+                            acTextStyleTbl.UpgradeOpen()
                         End If
                         .FileName = fileNamestyle
                         .PriorSize = PriorSize
