@@ -51,6 +51,7 @@ Partial Public Class LibraryVBA
         Dim frmLoading As New frmLoading
         Dim BomQuantAltura As Double = 1
         Dim BomLado As String = ""
+        Dim tr As Autodesk.AutoCAD.DatabaseServices.Transaction = Nothing
 
         Dim LibraryFrameworkCad As LibraryFrameworkCad
         LibraryFrameworkCad = New LibraryFrameworkCad
@@ -127,7 +128,6 @@ Partial Public Class LibraryVBA
             End If
 
 
-            Dim tr As Autodesk.AutoCAD.DatabaseServices.Transaction
             tr = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Database.TransactionManager.StartTransaction()
             Dim AcDb As Autodesk.AutoCAD.DatabaseServices.Database : AcDb = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument.Database
 
@@ -275,6 +275,8 @@ Partial Public Class LibraryVBA
             MsgBox("Atenção - O cálculo de subidas e descidas de tubulações encontrou uma inconsistência no desenho - " & ex.Message, MsgBoxStyle.Information, "Atenção - Subidas e Descidas")
             Return Nothing
         Finally
+            ' The transaction ends here on every path, committed or not.
+            If Not tr Is Nothing Then tr.Dispose()
             LibraryCad = Nothing
             LibrarySymbol = Nothing
             LibraryRegister = Nothing
