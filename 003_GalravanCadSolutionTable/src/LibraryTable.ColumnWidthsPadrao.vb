@@ -8,6 +8,15 @@ Imports Autodesk.AutoCAD.Runtime
 Partial Public Class LibraryTable
 
     <CommandMethod("ChangeTableColumnsWidths")> _
+    Public Shared Sub ChangeTableColumnsWidths()
+        Dim Doc As Document = Autodesk.AutoCAD.ApplicationServices.Core.Application.DocumentManager.MdiActiveDocument
+        Dim peo As New PromptEntityOptions(vbLf & "Select table to fix columns")
+        peo.SetRejectMessage(vbLf & "You have to select table...")
+        peo.AddAllowedClass(GetType(Autodesk.AutoCAD.DatabaseServices.Table), False)
+        Dim per As PromptEntityResult = Doc.Editor.GetEntity(peo)
+        If per.Status = PromptStatus.OK Then ChangeTableColumnsWidths(per.ObjectId, Doc)
+    End Sub
+
     Public Shared Sub ChangeTableColumnsWidths(ByVal ObjIdTable As ObjectId, ByVal Doc As Document)
         Try
             Dim TableObjId As ObjectId = ObjIdTable
